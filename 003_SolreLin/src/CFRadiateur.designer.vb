@@ -1,0 +1,53 @@
+Partial Class CFRadiateur
+  Inherits System.Windows.Forms.Form
+
+  Friend WithEvents Tab As Infragistics.Win.UltraWinTabControl.UltraTabControl
+  Friend WithEvents UltraTabSharedControlsPage1 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+  Friend WithEvents UltraTabPageControl1 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+  Friend WithEvents UltraTabPageControl2 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+  Friend WithEvents GrpOptions As Infragistics.Win.Misc.UltraGroupBox
+  Friend WithEvents BtnOk As Infragistics.Win.Misc.UltraButton
+  Friend WithEvents BtnAppliquer As Infragistics.Win.Misc.UltraButton
+  Friend WithEvents BtnAnnuler As Infragistics.Win.Misc.UltraButton
+  Friend WithEvents ChpLongueur As GaldaNex.TextBoxPlus
+  Friend WithEvents PictureBox As Infragistics.Win.UltraWinEditors.UltraPictureBox
+  Friend WithEvents TrackBar As Infragistics.Win.UltraWinEditors.UltraTrackBar
+  Friend WithEvents UltraToolTipManager1 As Infragistics.Win.UltraWinToolTip.UltraToolTipManager
+  Friend WithEvents GridCotes As Infragistics.Win.UltraWinGrid.UltraGrid
+  Friend WithEvents CtxMenuStrip As System.Windows.Forms.ContextMenuStrip
+  Friend WithEvents CtxActualise As System.Windows.Forms.ToolStripMenuItem
+  Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+  Friend WithEvents CtxSupprimer As System.Windows.Forms.ToolStripMenuItem
+  Friend WithEvents BindingNavigator As System.Windows.Forms.BindingNavigator
+  Friend WithEvents BindingNavigatorCountItem As System.Windows.Forms.ToolStripLabel
+  Friend WithEvents BindingNavigatorDeleteItem As System.Windows.Forms.ToolStripButton
+  Friend WithEvents BindingNavigatorMoveFirstItem As System.Windows.Forms.ToolStripButton
+  Friend WithEvents BindingNavigatorMovePreviousItem As System.Windows.Forms.ToolStripButton
+  Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
+  Friend WithEvents BindingNavigatorPositionItem As System.Windows.Forms.ToolStripTextBox
+  Friend WithEvents BindingNavigatorSeparator1 As System.Windows.Forms.ToolStripSeparator
+  Friend WithEvents BindingNavigatorMoveNextItem As System.Windows.Forms.ToolStripButton
+  Friend WithEvents BindingNavigatorMoveLastItem As System.Windows.Forms.ToolStripButton
+  Friend WithEvents BindingNavigatorSeparator2 As System.Windows.Forms.ToolStripSeparator
+  Friend WithEvents BDsAcDatas As System.Windows.Forms.BindingSource
+  Friend WithEvents BindingNavigatorSaveItem As System.Windows.Forms.ToolStripButton
+  Friend WithEvents BindingNavigatorAddNewItem As System.Windows.Forms.ToolStripButton
+  Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+  Friend WithEvents BtnDefValues As System.Windows.Forms.ToolStripButton
+  Friend WithEvents BtnSetValues As System.Windows.Forms.ToolStripButton
+  Friend WithEvents LblError As Infragistics.Win.Misc.UltraLabel
+  Friend WithEvents ChpHauteur As GaldaNex.TextBoxPlus
+  Friend WithEvents ChpProfondeur As GaldaNex.TextBoxPlus
+  Friend WithEvents LblP As Infragistics.Win.Misc.UltraLabel
+  Friend WithEvents LblL As Infragistics.Win.Misc.UltraLabel
+  Friend WithEvents Lbld As Infragistics.Win.Misc.UltraLabel
+  Friend WithEvents GrpValeurs As Infragistics.Win.Misc.UltraGroupBox
+  Friend WithEvents BtnPickL As Infragistics.Win.Misc.UltraButton
+  Friend WithEvents Lbl_L As Infragistics.Win.Misc.UltraLabel
+  Friend WithEvents Lbl_H0 As Infragistics.Win.Misc.UltraLabel
+  Friend WithEvents Lbl_H As Infragistics.Win.Misc.UltraLabel
+  Friend WithEvents BtnPickH As Infragistics.Win.Misc.UltraButton
+  Friend WithEvents Lbl_P As Infragistics.Win.Misc.UltraLabel
+  Friend WithEvents BtnPickP As Infragistics.Win.Misc.UltraButton
+  Friend WithEvents Lbl_D As Infragistics.Win.Misc.UltraLabel
+End Class

@@ -1,0 +1,4 @@
+Partial Class CFClient
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,55 @@
+Partial Class CFLicence
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BtnCopy As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Tab As Infragistics.Win.UltraWinTabControl.UltraTabControl
+    Friend WithEvents UltraTabSharedControlsPage1 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabPageControl1 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents GrpInformation As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents ChpSendFrom As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents ChpNoMobile As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents ChpNoTel As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents ChpVille As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents ChpCodePostal As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents ChpAdresse As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents ChpPrenom As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents ChpNom As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents LblEntreprise As System.Windows.Forms.Label
+    Friend WithEvents ChpEntreprise As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents LblNom As System.Windows.Forms.Label
+    Friend WithEvents LblEmail As System.Windows.Forms.Label
+    Friend WithEvents LblPrenom As System.Windows.Forms.Label
+    Friend WithEvents LblAdresse As System.Windows.Forms.Label
+    Friend WithEvents LblTel As System.Windows.Forms.Label
+    Friend WithEvents LblVille As System.Windows.Forms.Label
+    Friend WithEvents LblMobile As System.Windows.Forms.Label
+    Friend WithEvents LblCodePostal As System.Windows.Forms.Label
+    Friend WithEvents UltraTabPageControl2 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents UltraTabPageControl3 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents GrpSMTP As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents CkAuthentification As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents ChpPassWord As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents ChpUserName As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents LblServeurName As System.Windows.Forms.Label
+    Friend WithEvents ChpServeurName As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents LblUserName As System.Windows.Forms.Label
+    Friend WithEvents LblPassWord As System.Windows.Forms.Label
+    Friend WithEvents BtnOk As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BtnAnnuler As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents GrpAccessCode As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents GrpIdent As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents ErpFieldsError As System.Windows.Forms.ErrorProvider
+    Friend WithEvents ChpKey_5 As Infragistics.Win.UltraWinMaskedEdit.UltraMaskedEdit
+    Friend WithEvents LblKey_1 As System.Windows.Forms.Label
+    Friend WithEvents ChpKey_4 As Infragistics.Win.UltraWinMaskedEdit.UltraMaskedEdit
+    Friend WithEvents ChpKey_3 As Infragistics.Win.UltraWinMaskedEdit.UltraMaskedEdit
+    Friend WithEvents ChpKey_2 As Infragistics.Win.UltraWinMaskedEdit.UltraMaskedEdit
+    Friend WithEvents ChpKey_1 As Infragistics.Win.UltraWinMaskedEdit.UltraMaskedEdit
+    Friend WithEvents LblKey_4 As System.Windows.Forms.Label
+    Friend WithEvents LblKey_3 As System.Windows.Forms.Label
+    Friend WithEvents LblKey_2 As System.Windows.Forms.Label
+    Friend WithEvents LblKey_Activation As System.Windows.Forms.Label
+    Friend WithEvents ChpIdent As Infragistics.Win.UltraWinMaskedEdit.UltraMaskedEdit
+    Friend WithEvents LblIdent As System.Windows.Forms.Label
+End Class

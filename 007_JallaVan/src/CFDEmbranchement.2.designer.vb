@@ -1,0 +1,51 @@
+Partial Class CFDEmbranchement
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Tab As Infragistics.Win.UltraWinTabControl.UltraTabControl
+    Friend WithEvents UltraTabSharedControlsPage1 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabPageControl1 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents UltraTabPageControl2 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents GrpAngle As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents GrpOptions As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents GrpAspect As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents BtnOk As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BtnAppliquer As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BtnAnnuler As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents OptSetAspect As Infragistics.Win.UltraWinEditors.UltraOptionSet
+    Friend WithEvents OptSetX2 As Infragistics.Win.UltraWinEditors.UltraOptionSet
+    Friend WithEvents ChpScaleAxe As GaldaNex.TextBoxPlus
+    Friend WithEvents LblScaleAxe As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents ChkBlock As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents ChkMarques As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents ChpAngle As GaldaNex.TextBoxPlus
+    Friend WithEvents ChpDiamètre As GaldaNex.TextBoxPlus
+    Friend WithEvents ChpX1 As GaldaNex.TextBoxPlus
+    Friend WithEvents PictureBox As Infragistics.Win.UltraWinEditors.UltraPictureBox
+    Friend WithEvents TrackBar As Infragistics.Win.UltraWinEditors.UltraTrackBar
+    Friend WithEvents UltraToolTipManager1 As Infragistics.Win.UltraWinToolTip.UltraToolTipManager
+    Friend WithEvents Ds_Cotes As TelreNex.DsAcDatas
+    Friend WithEvents GridCotes As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents daCotes As TelreNex.DsAcDatasTableAdapters.mCsl_CotesTableAdapter
+    Friend WithEvents CtxMenuStrip As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CtxActualise As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CtxSupprimer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BindingNavigator As System.Windows.Forms.BindingNavigator
+    Friend WithEvents BindingNavigatorCountItem As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents BindingNavigatorDeleteItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorMoveFirstItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorMovePreviousItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BindingNavigatorPositionItem As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents BindingNavigatorSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BindingNavigatorMoveNextItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorMoveLastItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BDsAcDatas As System.Windows.Forms.BindingSource
+    Friend WithEvents BindingNavigatorSaveItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorAddNewItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BtnDefValues As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BtnSetValues As System.Windows.Forms.ToolStripButton
+    Friend WithEvents LblError As Infragistics.Win.Misc.UltraLabel
+End Class

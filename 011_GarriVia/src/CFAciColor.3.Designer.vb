@@ -1,0 +1,53 @@
+Partial Class CFAciColor
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Color167 As System.Windows.Forms.Label
+    Friend WithEvents Color157 As System.Windows.Forms.Label
+    Friend WithEvents Color147 As System.Windows.Forms.Label
+    Friend WithEvents Color137 As System.Windows.Forms.Label
+    Friend WithEvents Color127 As System.Windows.Forms.Label
+    Friend WithEvents Color117 As System.Windows.Forms.Label
+    Friend WithEvents Color107 As System.Windows.Forms.Label
+    Friend WithEvents Color97 As System.Windows.Forms.Label
+    Friend WithEvents Color87 As System.Windows.Forms.Label
+    Friend WithEvents Color77 As System.Windows.Forms.Label
+    Friend WithEvents Color67 As System.Windows.Forms.Label
+    Friend WithEvents Color57 As System.Windows.Forms.Label
+    Friend WithEvents Color47 As System.Windows.Forms.Label
+    Friend WithEvents Color37 As System.Windows.Forms.Label
+    Friend WithEvents Color27 As System.Windows.Forms.Label
+    Friend WithEvents Color17 As System.Windows.Forms.Label
+    Friend WithEvents Color245 As System.Windows.Forms.Label
+    Friend WithEvents Color235 As System.Windows.Forms.Label
+    Friend WithEvents Color225 As System.Windows.Forms.Label
+    Friend WithEvents Color215 As System.Windows.Forms.Label
+    Friend WithEvents Color205 As System.Windows.Forms.Label
+    Friend WithEvents Color195 As System.Windows.Forms.Label
+    Friend WithEvents Color185 As System.Windows.Forms.Label
+    Friend WithEvents Color175 As System.Windows.Forms.Label
+    Friend WithEvents Color165 As System.Windows.Forms.Label
+    Friend WithEvents Color155 As System.Windows.Forms.Label
+    Friend WithEvents Color145 As System.Windows.Forms.Label
+    Friend WithEvents Color135 As System.Windows.Forms.Label
+    Friend WithEvents Color125 As System.Windows.Forms.Label
+    Friend WithEvents Color115 As System.Windows.Forms.Label
+    Friend WithEvents Color105 As System.Windows.Forms.Label
+    Friend WithEvents Color95 As System.Windows.Forms.Label
+    Friend WithEvents Color85 As System.Windows.Forms.Label
+    Friend WithEvents Color75 As System.Windows.Forms.Label
+    Friend WithEvents Color65 As System.Windows.Forms.Label
+    Friend WithEvents Color55 As System.Windows.Forms.Label
+    Friend WithEvents Color45 As System.Windows.Forms.Label
+    Friend WithEvents Color35 As System.Windows.Forms.Label
+    Friend WithEvents Color25 As System.Windows.Forms.Label
+    Friend WithEvents Color15 As System.Windows.Forms.Label
+    Friend WithEvents Color243 As System.Windows.Forms.Label
+    Friend WithEvents Color233 As System.Windows.Forms.Label
+    Friend WithEvents Color223 As System.Windows.Forms.Label
+    Friend WithEvents Color213 As System.Windows.Forms.Label
+    Friend WithEvents Color203 As System.Windows.Forms.Label
+    Friend WithEvents Color193 As System.Windows.Forms.Label
+    Friend WithEvents Color183 As System.Windows.Forms.Label
+    Friend WithEvents Color173 As System.Windows.Forms.Label
+    Friend WithEvents Color163 As System.Windows.Forms.Label
+End Class

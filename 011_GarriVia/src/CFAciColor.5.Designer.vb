@@ -1,0 +1,53 @@
+Partial Class CFAciColor
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Color140 As System.Windows.Forms.Label
+    Friend WithEvents Color130 As System.Windows.Forms.Label
+    Friend WithEvents Color120 As System.Windows.Forms.Label
+    Friend WithEvents Color110 As System.Windows.Forms.Label
+    Friend WithEvents Color100 As System.Windows.Forms.Label
+    Friend WithEvents Color90 As System.Windows.Forms.Label
+    Friend WithEvents Color80 As System.Windows.Forms.Label
+    Friend WithEvents Color70 As System.Windows.Forms.Label
+    Friend WithEvents Color60 As System.Windows.Forms.Label
+    Friend WithEvents Color50 As System.Windows.Forms.Label
+    Friend WithEvents Color40 As System.Windows.Forms.Label
+    Friend WithEvents Color30 As System.Windows.Forms.Label
+    Friend WithEvents Color20 As System.Windows.Forms.Label
+    Friend WithEvents Color10 As System.Windows.Forms.Label
+    Friend WithEvents Color242 As System.Windows.Forms.Label
+    Friend WithEvents Color232 As System.Windows.Forms.Label
+    Friend WithEvents Color222 As System.Windows.Forms.Label
+    Friend WithEvents Color212 As System.Windows.Forms.Label
+    Friend WithEvents Color202 As System.Windows.Forms.Label
+    Friend WithEvents Color192 As System.Windows.Forms.Label
+    Friend WithEvents Color182 As System.Windows.Forms.Label
+    Friend WithEvents Color172 As System.Windows.Forms.Label
+    Friend WithEvents Color162 As System.Windows.Forms.Label
+    Friend WithEvents Color152 As System.Windows.Forms.Label
+    Friend WithEvents Color142 As System.Windows.Forms.Label
+    Friend WithEvents Color132 As System.Windows.Forms.Label
+    Friend WithEvents Color122 As System.Windows.Forms.Label
+    Friend WithEvents Color112 As System.Windows.Forms.Label
+    Friend WithEvents Color102 As System.Windows.Forms.Label
+    Friend WithEvents Color92 As System.Windows.Forms.Label
+    Friend WithEvents Color82 As System.Windows.Forms.Label
+    Friend WithEvents Color72 As System.Windows.Forms.Label
+    Friend WithEvents Color62 As System.Windows.Forms.Label
+    Friend WithEvents Color52 As System.Windows.Forms.Label
+    Friend WithEvents Color42 As System.Windows.Forms.Label
+    Friend WithEvents Color32 As System.Windows.Forms.Label
+    Friend WithEvents Color22 As System.Windows.Forms.Label
+    Friend WithEvents Color12 As System.Windows.Forms.Label
+    Friend WithEvents Color244 As System.Windows.Forms.Label
+    Friend WithEvents Color234 As System.Windows.Forms.Label
+    Friend WithEvents Color224 As System.Windows.Forms.Label
+    Friend WithEvents Color214 As System.Windows.Forms.Label
+    Friend WithEvents Color204 As System.Windows.Forms.Label
+    Friend WithEvents Color194 As System.Windows.Forms.Label
+    Friend WithEvents Color184 As System.Windows.Forms.Label
+    Friend WithEvents Color174 As System.Windows.Forms.Label
+    Friend WithEvents Color164 As System.Windows.Forms.Label
+    Friend WithEvents Color154 As System.Windows.Forms.Label
+    Friend WithEvents Color144 As System.Windows.Forms.Label
+End Class

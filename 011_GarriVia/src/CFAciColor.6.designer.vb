@@ -1,0 +1,53 @@
+Partial Class CFAciColor
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Color134 As System.Windows.Forms.Label
+    Friend WithEvents Color124 As System.Windows.Forms.Label
+    Friend WithEvents Color114 As System.Windows.Forms.Label
+    Friend WithEvents Color104 As System.Windows.Forms.Label
+    Friend WithEvents Color94 As System.Windows.Forms.Label
+    Friend WithEvents Color84 As System.Windows.Forms.Label
+    Friend WithEvents Color74 As System.Windows.Forms.Label
+    Friend WithEvents Color64 As System.Windows.Forms.Label
+    Friend WithEvents Color54 As System.Windows.Forms.Label
+    Friend WithEvents Color44 As System.Windows.Forms.Label
+    Friend WithEvents Color34 As System.Windows.Forms.Label
+    Friend WithEvents Color24 As System.Windows.Forms.Label
+    Friend WithEvents Color14 As System.Windows.Forms.Label
+    Friend WithEvents Color246 As System.Windows.Forms.Label
+    Friend WithEvents Color236 As System.Windows.Forms.Label
+    Friend WithEvents Color226 As System.Windows.Forms.Label
+    Friend WithEvents Color216 As System.Windows.Forms.Label
+    Friend WithEvents Color206 As System.Windows.Forms.Label
+    Friend WithEvents Color196 As System.Windows.Forms.Label
+    Friend WithEvents Color186 As System.Windows.Forms.Label
+    Friend WithEvents Color176 As System.Windows.Forms.Label
+    Friend WithEvents Color166 As System.Windows.Forms.Label
+    Friend WithEvents Color156 As System.Windows.Forms.Label
+    Friend WithEvents Color146 As System.Windows.Forms.Label
+    Friend WithEvents Color136 As System.Windows.Forms.Label
+    Friend WithEvents Color126 As System.Windows.Forms.Label
+    Friend WithEvents Color116 As System.Windows.Forms.Label
+    Friend WithEvents Color106 As System.Windows.Forms.Label
+    Friend WithEvents Color96 As System.Windows.Forms.Label
+    Friend WithEvents Color86 As System.Windows.Forms.Label
+    Friend WithEvents Color76 As System.Windows.Forms.Label
+    Friend WithEvents Color66 As System.Windows.Forms.Label
+    Friend WithEvents Color56 As System.Windows.Forms.Label
+    Friend WithEvents Color46 As System.Windows.Forms.Label
+    Friend WithEvents Color36 As System.Windows.Forms.Label
+    Friend WithEvents Color26 As System.Windows.Forms.Label
+    Friend WithEvents Color16 As System.Windows.Forms.Label
+    Friend WithEvents Color248 As System.Windows.Forms.Label
+    Friend WithEvents Color238 As System.Windows.Forms.Label
+    Friend WithEvents Color228 As System.Windows.Forms.Label
+    Friend WithEvents Color218 As System.Windows.Forms.Label
+    Friend WithEvents Color208 As System.Windows.Forms.Label
+    Friend WithEvents Color198 As System.Windows.Forms.Label
+    Friend WithEvents Color188 As System.Windows.Forms.Label
+    Friend WithEvents Color178 As System.Windows.Forms.Label
+    Friend WithEvents Color168 As System.Windows.Forms.Label
+    Friend WithEvents Color158 As System.Windows.Forms.Label
+    Friend WithEvents Color148 As System.Windows.Forms.Label
+    Friend WithEvents Color138 As System.Windows.Forms.Label
+End Class

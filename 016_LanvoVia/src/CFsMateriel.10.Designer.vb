@@ -1,0 +1,50 @@
+Partial Class CFsMateriel
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BdnMateriel As System.Windows.Forms.BindingNavigator
+    Friend WithEvents BdnAddNewItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BdnCountItem As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents BdnDeleteItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BdnMoveFirstItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BdnMovePreviousItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BdnPositionItem As System.Windows.Forms.ToolStripTextBox
+    Friend WithEvents BindingNavigatorSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BdnMoveNextItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BdnMoveLastItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BindingNavigatorSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BdnSaveItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BdnEscItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BdnClearAllFilter As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BdnImprime As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BdnClose As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BdnCtrlDatas As System.Windows.Forms.ToolStripButton
+    Friend WithEvents StatusBar As Infragistics.Win.UltraWinStatusBar.UltraStatusBar
+    Friend WithEvents OptRColMerge As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents OptMColMerge As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents OptPColMerge As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents OptDColMerge As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents Tab As Infragistics.Win.UltraWinTabControl.UltraTabControl
+    Friend WithEvents UltraTabSharedControlsPage1 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents TbReference As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents BtnViewEntity As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BtnAddSelect As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BtnSelect As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents GrpRefCols As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents OptRColPrixPrefab As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents OptRColPrixBrut As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents OptRColPrixNet As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents OptRcolCAN As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents GrpOptRefTotal As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents OptRefTotal As Infragistics.Win.UltraWinEditors.UltraOptionSet
+    Friend WithEvents BtnActualiseReference As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents GridAcReference As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents BtnImpRef As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BtnAddMat As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BtnMajMat As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents TbMateriel As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents GrpFmMateriel As Infragistics.Win.Misc.UltraGroupBox
+End Class

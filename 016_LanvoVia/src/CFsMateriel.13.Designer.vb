@@ -1,0 +1,51 @@
+Partial Class CFsMateriel
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents OptNoSortie As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents CbAffaire As Infragistics.Win.UltraWinGrid.UltraCombo
+    Friend WithEvents ChpQte As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpDate As Infragistics.Win.UltraWinEditors.UltraDateTimeEditor
+    Friend WithEvents LbLDwgName As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents ChpDwgName As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents LblDésignation As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents ChpDésignation As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents LblChantier As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents ChpChantier As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents LblObjet As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents ChpObjet As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents LblNoClient As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents LblNoAffaire As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents LblQte As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents LblDate As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents LblNoSortie As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents ChpNoSortie As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents UltraCalcManager As Infragistics.Win.UltraWinCalcManager.UltraCalcManager
+    Friend WithEvents BdsClient As System.Windows.Forms.BindingSource
+    Friend WithEvents Ds_Datas As TelreNex.DsDatas
+    Friend WithEvents BdsTarif As System.Windows.Forms.BindingSource
+    Friend WithEvents Ds_Catalogue As TelreNex.DsCatalogue
+    Friend WithEvents BdsClientsToObjet As System.Windows.Forms.BindingSource
+    Friend WithEvents BdsTarifToTexte As System.Windows.Forms.BindingSource
+    Friend WithEvents UltraToolTipManager As Infragistics.Win.UltraWinToolTip.UltraToolTipManager
+    Friend WithEvents MnuStripGridCatalogue As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CtxAddReference As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CtxAddMateriel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CtxAddPrefabrication As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents BdsDebitage As System.Windows.Forms.BindingSource
+    Friend WithEvents BdsEntete As System.Windows.Forms.BindingSource
+    Friend WithEvents BdsPrefabrication As System.Windows.Forms.BindingSource
+    Friend WithEvents MnuStripCommun As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CtxActualise As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CtxSep0 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CtxNewRef As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CtxDelRef As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CtxSep1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CtxDefTarif As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CtxSetFacteur As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CtxSep2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CtxSelAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CtxSelNone As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,52 @@
+Partial Class CFCadNorm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GrpDbOptions As Infragistics.Win.Misc.UltraGroupBox
+    friend WithEvents CkUseDbPrefixGroupe As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    friend WithEvents CkUseDwgPrefixGroupe As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents TabPageMainOptions As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents DropDownAlias As Infragistics.Win.UltraWinGrid.UltraDropDown
+    Friend WithEvents GrpImporte As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents BtnExporte As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraLabel1 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents OptImporteMode As Infragistics.Win.UltraWinEditors.UltraOptionSet
+    Friend WithEvents LblOptionImporte As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents OptImporte As Infragistics.Win.UltraWinEditors.UltraOptionSet
+    Friend WithEvents BtnImporte As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ChpImporteFile As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents LblFileImporte As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents BtnImporteFile As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BtnImportePath As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents LblImportePath As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents ChpImportePath As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents CtxDefPrefix As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents CeDbColorList As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Private WithEvents CeDwgColorList As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents CtxChangeColor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BtnDbFindReplace As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BtnDwgCancelUpdate As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CtxFindReplace As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BtnDwgFindReplace As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BtnFilterDbRows As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Private WithEvents ACIDbColorList As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents BtnMergeDb As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BtnDbDeleteAliasGroupe As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BtnDbAddNewAliasGroupe As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents LblDbLstAliasGroupe As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents LblDwgLstAliasGroupe As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BtnDwgDeleteAliasGroupe As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BtnDwgAddNewAliasGroupe As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents CtxExporteSelect As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BtnSaveDwgToXml As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents CbDbCategorie As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents BdsDbCategorie As System.Windows.Forms.BindingSource
+    Friend WithEvents CbcLayers As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents BtnSaveDbToXml As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BtnDbCancelUpdate As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents GrpFileXmlData As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents ChpFileXmlData As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents LblFileXmlData As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents BtnFileXmlData As Infragistics.Win.Misc.UltraButton
+End Class

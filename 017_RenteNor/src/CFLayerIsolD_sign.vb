@@ -1,0 +1,4 @@
+Partial Class CFLayerIsol
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,6 @@
+Option Strict On
+
+Partial Class DsReference
+    Partial Public Class TblEntityDataTable
+    End Class
+End Class

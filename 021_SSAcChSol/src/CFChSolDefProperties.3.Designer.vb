@@ -1,0 +1,53 @@
+Partial Public Class CFChSolDefProperties
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BtnAnnuler As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents OptBseStyle As Infragistics.Win.UltraWinEditors.UltraOptionSet
+    Friend WithEvents OptZoneExt As System.Windows.Forms.CheckBox
+    Friend WithEvents OptBsiStyle As Infragistics.Win.UltraWinEditors.UltraOptionSet
+    Friend WithEvents LstDiametre As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents CbLayers As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents GrpTarif As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents GrpLyIsol As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents BtnLyIsolDlg As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents LblGrpIsole As System.Windows.Forms.Label
+    Friend WithEvents CbGrpIsol As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents BdsLyIsolGroupeName As System.Windows.Forms.BindingSource
+    Friend WithEvents Ds_AcDatas As TelreNex.DsAcDatas
+    Friend WithEvents DaPrpCalibrage As TelreNex.DsAcDatasTableAdapters.Prp_CalibrageTableAdapter
+    Friend WithEvents GridPEMD As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents BdsObjectType As System.Windows.Forms.BindingSource
+    Friend WithEvents DaPrpObjectType As TelreNex.DsAcDatasTableAdapters.Prp_ObjectTypeTableAdapter
+    Friend WithEvents Ds_Catalogue As TelreNex.DsCatalogue
+    Friend WithEvents CbTarif As Infragistics.Win.UltraWinGrid.UltraCombo
+    Friend WithEvents Ds_AcLyIsol As TelreNex.DsAcLyIsol
+    Friend WithEvents OptUseCadNorm As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents ChpEtiquette As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents ChpRayon As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents BtnOpenFile As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BtnOpenFolder As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents PbxDwg As Infragistics.Win.UltraWinEditors.UltraPictureBox
+    Friend WithEvents ChpNoColonne As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpNoCollecteur As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpNoBoucle As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpLocalName As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents ChpLongInt As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpLongExt As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpLongTotal As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpLongHorizontal As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpLongFin As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpLongdepart As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpReglage As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpDebit As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpSurface As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpLongTotale As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpDistanceMur As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpLMax As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpNbInt As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpEcartAjust As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpEcartInt As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpNbBordExt As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+    Friend WithEvents ChpNbExt As Infragistics.Win.UltraWinEditors.UltraNumericEditor
+End Class

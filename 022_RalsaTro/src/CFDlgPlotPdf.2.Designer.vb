@@ -1,0 +1,51 @@
+Partial Class CFDlgPlotPdf
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LblSourcePathDrawings As System.Windows.Forms.Label
+    Friend WithEvents BtnOk As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents PanelMainFolders As System.Windows.Forms.Panel
+    Friend WithEvents PanelMainButton As System.Windows.Forms.Panel
+    Friend WithEvents BtnCancel As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents GrpFolders As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents ChpRootPathNas As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents LblCiblePathData As System.Windows.Forms.Label
+    Friend WithEvents ChpRootPathServer As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents ChpPdfFullFileName As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents LblDefaultPlotFileName As System.Windows.Forms.Label
+    Friend WithEvents GrpFiles As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents CbSubDirEq As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Friend WithEvents ChpPlotFileName As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents LblPlotFileName As System.Windows.Forms.Label
+    Friend WithEvents LblToSubDirEq As System.Windows.Forms.Label
+    Friend WithEvents BtnCiblePathData As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BtnSourcePathDrawings As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents ChpDwgFullFileName As Infragistics.Win.UltraWinEditors.UltraTextEditor
+    Friend WithEvents LblDwgFileName As System.Windows.Forms.Label
+    Friend WithEvents ToolTipManager As Infragistics.Win.UltraWinToolTip.UltraToolTipManager
+    Friend WithEvents StatusBar As Infragistics.Win.UltraWinStatusBar.UltraStatusBar
+    Friend WithEvents BtnFindDwgFile As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents OpenFileDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents TabMain As Infragistics.Win.UltraWinTabControl.UltraTabControl
+    Friend WithEvents UltraTabSharedControlsPage1 As Infragistics.Win.UltraWinTabControl.UltraTabSharedControlsPage
+    Friend WithEvents UltraTabPageControl1 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents UltraTabPageControl2 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents UltraTabPageControl3 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents GridFilterKeyTypes As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents PanelGrid As System.Windows.Forms.Panel
+    Friend WithEvents PanelButton As System.Windows.Forms.Panel
+    Friend WithEvents PanelGridFilterKeyTypes As System.Windows.Forms.Panel
+    Friend WithEvents PanelBtnFilterKeyTypes As System.Windows.Forms.Panel
+    Friend WithEvents BtnSaveFilterKeyTypes As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BdsFilterKeyTypes As System.Windows.Forms.BindingSource
+    Friend WithEvents BtnNewFilterKeyTypes As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraTabPageControl4 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents PanelGridFolderTypes As System.Windows.Forms.Panel
+    Friend WithEvents GridFolderTypes As Infragistics.Win.UltraWinGrid.UltraGrid
+    Friend WithEvents PanelButtonFolderTypes As System.Windows.Forms.Panel
+    Friend WithEvents BtnNewFolderTypes As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BtnSaveFolderTypes As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BdsFolderTypes As System.Windows.Forms.BindingSource
+    Friend WithEvents ContextMenuStrip_Grids As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents TsNew As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TsDelete As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,49 @@
+Partial Class CFInsertSym
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LstMateriel As Infragistics.Win.UltraWinGrid.UltraCombo
+    Friend WithEvents lblSample1 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents UltraLabel3 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents UltraLabel1 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents ImgThumbail As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents UltraTabPageControl2 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents DwgPreview As Infragistics.Win.UltraWinEditors.UltraPictureBox
+    Friend WithEvents GrpSelectDir As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents BtnOpenFolderPath As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents LstFolderPath As Infragistics.Win.UltraWinEditors.UltraComboEditor
+    Public WithEvents OptFolderPathSELREVEL As System.Windows.Forms.CheckBox
+    Friend WithEvents LblFolderPath As System.Windows.Forms.Label
+    Friend WithEvents LvwFiles As Infragistics.Win.UltraWinListView.UltraListView
+    Friend WithEvents CFInsertSym_Fill_Panel As System.Windows.Forms.Panel
+    Friend WithEvents ImglToolBar As System.Windows.Forms.ImageList
+    Friend WithEvents ImglAcad As System.Windows.Forms.ImageList
+    Friend WithEvents ToolbarManager As Infragistics.Win.UltraWinToolbars.UltraToolbarsManager
+    Friend WithEvents _CFInsertSym_Toolbars_Dock_Area_Left As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _CFInsertSym_Toolbars_Dock_Area_Right As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _CFInsertSym_Toolbars_Dock_Area_Top As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents _CFInsertSym_Toolbars_Dock_Area_Bottom As Infragistics.Win.UltraWinToolbars.UltraToolbarsDockArea
+    Friend WithEvents PreviewStatus As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents UltraTabPageControl2_Fill_Panel As System.Windows.Forms.Panel
+    Friend WithEvents Tab As Infragistics.Win.UltraWinTabControl.UltraTabControl
+    Friend WithEvents ExpGrpOptInsert As Infragistics.Win.Misc.UltraExpandableGroupBox
+    Friend WithEvents UltraExpandableGroupBoxPanel2 As Infragistics.Win.Misc.UltraExpandableGroupBoxPanel
+    Friend WithEvents OptRedefinir As System.Windows.Forms.CheckBox
+    Friend WithEvents CkDynamic As Infragistics.Win.UltraWinEditors.UltraCheckEditor
+    Friend WithEvents CtxOptBlocDynamic As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BtnSouder As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents BtnReplace As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents PbRename As Infragistics.Win.UltraWinProgressBar.UltraProgressBar
+    Friend WithEvents BtnStopRename As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents Ds_Pinsert As TelreNex.DsPinsert
+    Friend WithEvents BdsMateriel As System.Windows.Forms.BindingSource
+    Friend WithEvents BdsType As System.Windows.Forms.BindingSource
+    Friend WithEvents BdsTypeSymbole As System.Windows.Forms.BindingSource
+    Friend WithEvents UltraTabPageControl3 As Infragistics.Win.UltraWinTabControl.UltraTabPageControl
+    Friend WithEvents GrpOptDivers As Infragistics.Win.Misc.UltraGroupBox
+    Public WithEvents CkHideNoSymbole As System.Windows.Forms.CheckBox
+    Friend WithEvents GrpOptInsert As Infragistics.Win.Misc.UltraGroupBox
+    Public WithEvents CkEnabledPositionZ As System.Windows.Forms.CheckBox
+    Friend WithEvents CtxExplorerWindows As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CtxExplorerSELREVEL As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,6 @@
+''' <summary>
+''' Grid, binding source and dataset are declared in the designer partial.
+''' </summary>
+Public Class CFRefDynBlock
+
+End Class

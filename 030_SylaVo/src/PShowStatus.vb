@@ -1,0 +1,11 @@
+''' <summary>
+''' état de la dialog envisagée
+''' </summary>
+Public Enum PshowStatus
+    ''' <summary>
+    ''' Zero, so an unset status reads as Normal.
+    ''' </summary>
+    Normal = 0      'création ou dimensionnement
+    Edit = 1        'edition d'un objet existant
+    Options = 2     'edition des options
+End Enum

@@ -1,0 +1,4 @@
+Partial Class CFAcDwgConfigure
+    Inherits System.Windows.Forms.Form
+
+End Class

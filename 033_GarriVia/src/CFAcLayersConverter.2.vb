@@ -1,0 +1,4 @@
+Partial Public Class CFAcLayersConverter
+    Inherits System.Windows.Forms.Form
+
+End Class
