@@ -41,6 +41,8 @@ Public Class TextBoxPlus
         ErrEmpty
         ErrFolder
         ErrFile
+        ' Other spellings used by the designers of other parts
+        ERR_VIDE = ErrEmpty : ERR_NUM = ErrNumeric : ERR_NUM_INT = ErrNumeric : ERR_NUM_DOUBLE = ErrNumeric : ERR_NUM_DECIMAL = ErrNumeric : ERR_DATE = ErrDate : ERR_FOLDER_EXIST = ErrFolder : ERR_FILE_EXIST = ErrFile
     End Enum
     Public Enum FormatType
         FmText
@@ -51,6 +53,11 @@ Public Class TextBoxPlus
         FmPercent
         FmFolder
         FmFile
+        ' Other spellings used by the designers of other parts
+        None = FmText : PERCENT = FmPercent : FOLDER = FmFolder
+        cmAff = FmCustom : Custom = FmCustom : Cust = FmCustom : ClassicNum = FmCustom : DecimalNumber = FmCustom : FloatingNumber = FmCustom : FormatNum = FmCustom : NUM = FmCustom : NumDecimal = FmCustom
+        Num_CustomText = FmCustom : Number = FmCustom : NumberFormat = FmCustom : RealNumber = FmCustom : WithDecimals = FmCustom
+        NumDecimax = FmNumeric : NumbType = FmNumeric : NumericOnly = FmNumeric : TypeNumerique = FmNumeric : EnterLeave = FmNumeric
     End Enum
     Public Enum NumType
         NtGeneral
@@ -58,6 +65,11 @@ Public Class TextBoxPlus
         NtDouble
         NtDecimal
         NtInt
+        ' Other spellings used by the designers of other parts
+        NoneType = NtGeneral : NONE = NtGeneral : Automatic = NtGeneral : Auto = NtGeneral : Any = NtGeneral : Text = NtGeneral : Standard = NtGeneral : Numeric = NtGeneral : NONnuméric = NtGeneral
+        Simple = NtSingle : TypeLong = NtInt : Entier = NtInt : [Integer] = NtInt
+        NumDouble = NtDouble : Real = NtDouble : [DOUBLE] = NtDouble : DoubleType = NtDouble : Reel = NtDouble : Doub = NtDouble : Doublef = NtDouble : NumberDouble = NtDouble
+        PositifValue = NtDouble : PositiveR = NtDouble : PositiveOnly = NtDouble : DoublePositif = NtDouble
     End Enum
     Private m_FormatType As FormatType
     Private m_FormatNumType As NumType

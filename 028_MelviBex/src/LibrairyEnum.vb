@@ -2,6 +2,11 @@ Public Enum frmShowMode
 	Windows = 0
 	Autocad = 1
 	Dialogue = 2
+	' Other spellings used by callers
+	FormMode = Windows : ModeActivex = Windows : frmShowIsMDIChild = Windows : MdiChild = Windows : smMDI = Windows : OpenMDI = Windows : AsForm = Windows : CRTE_FormFloat = Windows : FormLoad = Windows : ShowBar = Windows
+	sscad = Autocad : DwgMode = Autocad : ModeAutoCad = Autocad : Modeless = Autocad : AllView = Autocad : ShowDoIdle = Autocad : NodeSelect = Autocad : ShowMenu = Autocad : OpenForm = Autocad : Form = Autocad
+	Modal = Dialogue : Dialog = Dialogue : ShowModal = Dialogue : frmShowIsModal = Dialogue : ModalDialog = Dialogue : ModalDialogue = Dialogue : AsDialog = Dialogue : frmModal = Dialogue : DialogMode = Dialogue
+	ShowSelectMode = Dialogue : smPopUp = Dialogue : Process = Dialogue
 End Enum
 
 ''' <summary>
@@ -11,4 +16,17 @@ Public Enum sVersion
 	Major = 0
 	Minor = 1
 	[Release] = 2
+End Enum
+
+''' <summary>
+''' Add-in (program) that asks the licence manager for its licence.
+''' </summary>
+Public Enum TypeAddin
+	None = 0
+	SELREVEL = 1
+	GRAVITY = 2
+	TEXTE = 3
+	POINTCLOUD = 4
+	' Other spellings used by callers
+	SelrevelNet = SELREVEL : CsApplication = SELREVEL : AcTools = SELREVEL : WpfFtpUpdate = SELREVEL
 End Enum

@@ -7,4 +7,6 @@ Public Enum SSLanguage
 	LgAnglais = 2
 	LgAllemand = 3
 	LgItalien = 4
+	' Other spellings used by callers
+	None = LgNoLanguage
 End Enum

@@ -2416,4 +2416,68 @@ Public Class CsRegistre
 
     End Function
 
+    '**************************************************************
+    'Valeurs de la clé de licence HKLM\SOFTWARE\SELRILIN\Licence\SELREVEL
+    '**************************************************************
+
+    Private Const REG_FULLKEY_LICENCE As String = REG_KEY_SELRILIN_KEYNAME & REG_SECTION_LICENSE
+
+    ' Crée la clé de licence si elle n'existe pas.
+    Public Shared Function CreateKeyLic() As Boolean
+        Try
+            Using Reg As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey(REG_FULLKEY_LICENCE)
+                Return Reg IsNot Nothing
+            End Using
+        Catch ex As Exception
+            m_LastError = ex
+            MessageBox.Show(ex.Message, "CreateKeyLic", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
+        End Try
+    End Function
+
+    ' Valeur de la clé de licence, ou DefautValue si la clé ou la valeur manque.
+    Public Shared Function GetValueInRegLicence(ByVal sValueName As String, ByVal DefautValue As Object) As Object
+        Try
+            Using Reg As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(REG_FULLKEY_LICENCE, False)
+                If Reg Is Nothing Then Return DefautValue
+                Return Reg.GetValue(sValueName, DefautValue)
+            End Using
+        Catch ex As Exception
+            m_LastError = ex
+            MessageBox.Show(ex.Message, "GetValueInRegLicence", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return DefautValue
+        End Try
+    End Function
+
+    Public Shared Function GetValueStrInRegLicence(ByVal sValueName As String, ByVal sDefautValue As String) As String
+        Return CStr(GetValueInRegLicence(sValueName, sDefautValue))
+    End Function
+
+    Public Shared Function SetValueInRegLicence(ByVal sValueName As String, ByVal Value As Object, ByVal ValueKind As Microsoft.Win32.RegistryValueKind) As Boolean
+        Try
+            Using Reg As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey(REG_FULLKEY_LICENCE)
+                Reg.SetValue(sValueName, Value, ValueKind)
+                Return True
+            End Using
+        Catch ex As Exception
+            m_LastError = ex
+            MessageBox.Show(ex.Message, "SetValueInRegLicence", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
+        End Try
+    End Function
+
+    ' Texte d'une valeur (GUID) de la clé CLSID de licence dans HKCR, vide si absente.
+    Public Shared Function GetHKCRRegGuid(ByVal sValueName As String) As String
+        Try
+            Using Reg As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(REG_KEY_PATH & REG_KEY_LIC, False)
+                If Reg Is Nothing Then Return String.Empty
+                Return CStr(Reg.GetValue(sValueName, String.Empty))
+            End Using
+        Catch ex As Exception
+            m_LastError = ex
+            MessageBox.Show(ex.Message, "GetHKCRRegGuid", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return String.Empty
+        End Try
+    End Function
+
 End Class

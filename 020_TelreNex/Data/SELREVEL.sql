@@ -1,0 +1,661 @@
+-- Schema of SELREVEL.accdb (the main database),
+-- made from the typed DataSets DsDatas, DsPinsert, DsAcDatas, DsAcCadNorm, DsAcLyConvert, DsAcLyIsol
+-- in 020_TelreNex/src (tables, columns, types, primary keys).
+-- Here an Access file is a SQLite file (see stubs/OleDb): column types are written with Access
+-- type names, which the OleDb stand-in maps back to the DataSets' .NET types; text columns
+-- compare without case, as in Access. The DataSets keep their relations themselves.
+-- setup.sh at the root makes the file from this script.
+
+-- DsDatas
+
+CREATE TABLE [sCom_Etiquette_Catégorie] (
+    [Catégorie] VARCHAR(50) NOT NULL COLLATE NOCASE,
+    [Texte] VARCHAR(255) COLLATE NOCASE,
+    [LblLigne1] VARCHAR(50) COLLATE NOCASE,
+    [LblLigne2] VARCHAR(50) COLLATE NOCASE,
+    [LblLigne3] VARCHAR(50) COLLATE NOCASE,
+    [LblLigne4] VARCHAR(50) COLLATE NOCASE,
+    [LblLigne5] VARCHAR(50) COLLATE NOCASE,
+    [LblLigne6] VARCHAR(50) COLLATE NOCASE,
+    [LblLigne7] VARCHAR(50) COLLATE NOCASE,
+    [LblLigne8] VARCHAR(50) COLLATE NOCASE,
+    [LblLigne9] VARCHAR(50) COLLATE NOCASE,
+    [LblLigne10] VARCHAR(50) COLLATE NOCASE,
+    [Image] LONGBINARY,
+    [Format] SMALLINT,
+    [ImageRotation] BIT,
+    PRIMARY KEY ([Catégorie])
+);
+
+CREATE TABLE [sCom_CodePays] (
+    [CodeCountry] VARCHAR(2) NOT NULL COLLATE NOCASE DEFAULT '',
+    [CountryName] VARCHAR(20) COLLATE NOCASE DEFAULT '',
+    PRIMARY KEY ([CodeCountry])
+);
+
+CREATE TABLE [sMat_Debitage] (
+    [NoSortie] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT 'No Sortie',
+    [Index] INTEGER NOT NULL DEFAULT 0,
+    [ObjectType] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [Tarif] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [NoTarifCAN] SMALLINT DEFAULT 0,
+    [NoCAN] REAL DEFAULT 0,
+    [NoArticle] VARCHAR(15) COLLATE NOCASE DEFAULT '0',
+    [Qte] DOUBLE DEFAULT 1,
+    [MQte] DOUBLE DEFAULT 1,
+    [Majoration] DOUBLE DEFAULT 0,
+    [Désignation] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [Unité] VARCHAR(25) COLLATE NOCASE DEFAULT '',
+    [EDV] INTEGER DEFAULT 0,
+    [Dimension] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [NoTroncon] INTEGER DEFAULT 0,
+    [Longueur] DOUBLE DEFAULT 0,
+    [PrixNet] REAL DEFAULT 0,
+    [PrixBrut] REAL DEFAULT 0,
+    [PrixPrefab] REAL DEFAULT 0,
+    [PrixTotal] REAL DEFAULT 0,
+    PRIMARY KEY ([NoSortie], [Index])
+);
+
+CREATE TABLE [sMat_Entete] (
+    [NoSortie] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT 'No Sortie',
+    [Date] DATETIME,
+    [Qte] DOUBLE DEFAULT 1,
+    [DwgName] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [NoClient] INTEGER DEFAULT 0,
+    [Objet] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [NoAffaire] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [Chantier] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [Désignation] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [RemLstMat] LONGTEXT COLLATE NOCASE DEFAULT '',
+    [RemLstPref] LONGTEXT COLLATE NOCASE DEFAULT '',
+    [MajorationMat] BIT DEFAULT 0,
+    [MajorationPref] BIT DEFAULT 0,
+    PRIMARY KEY ([NoSortie])
+);
+
+CREATE TABLE [sMat_Reference] (
+    [NoSortie] VARCHAR(50) NOT NULL COLLATE NOCASE,
+    [Index] INTEGER NOT NULL DEFAULT 0,
+    [Tarif] VARCHAR(50) COLLATE NOCASE,
+    [NoTarifCAN] SMALLINT DEFAULT 0,
+    [NoCAN] REAL DEFAULT 0,
+    [NoArticle] VARCHAR(15) COLLATE NOCASE,
+    [Qte] DOUBLE DEFAULT 1,
+    [Désignation] VARCHAR(255) COLLATE NOCASE,
+    [Unité] VARCHAR(25) COLLATE NOCASE,
+    [EDV] INTEGER DEFAULT 0,
+    [Dimension] VARCHAR(50) COLLATE NOCASE,
+    [NoTroncon] INTEGER DEFAULT 0,
+    [Longueur] DOUBLE DEFAULT 0,
+    [Handle] INTEGER DEFAULT 0,
+    [PrixNet] REAL DEFAULT 0,
+    [PrixBrut] REAL DEFAULT 0,
+    [PrixPrefab] REAL DEFAULT 0,
+    [PrixTotal] REAL DEFAULT 0,
+    [ObjectType] VARCHAR(50) COLLATE NOCASE,
+    PRIMARY KEY ([NoSortie], [Index])
+);
+
+CREATE TABLE [sMat_Materiel] (
+    [NoSortie] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT 'No Sortie',
+    [Tarif] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [NoArticle] VARCHAR(15) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Index] INTEGER DEFAULT 0,
+    [NoTarifCAN] SMALLINT DEFAULT 0,
+    [NoCAN] REAL DEFAULT 0,
+    [Qte] DOUBLE DEFAULT 1,
+    [Désignation] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [Unité] VARCHAR(25) COLLATE NOCASE DEFAULT '',
+    [EDV] INTEGER DEFAULT 0,
+    [Dimension] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [PrixNet] REAL DEFAULT 0,
+    [PrixBrut] REAL DEFAULT 0,
+    [PrixPrefab] REAL DEFAULT 0,
+    [PrixTotal] REAL DEFAULT 0,
+    [ObjectType] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [MQte] DOUBLE DEFAULT 1,
+    [Majoration] DOUBLE DEFAULT 0,
+    PRIMARY KEY ([NoSortie], [Tarif], [NoArticle])
+);
+
+CREATE TABLE [sMat_Prefabrication] (
+    [NoSortie] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT 'No Sortie',
+    [Index] INTEGER NOT NULL DEFAULT 0,
+    [Tarif] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [NoTarifCAN] SMALLINT DEFAULT 0,
+    [NoCAN] REAL DEFAULT 0,
+    [NoArticle] VARCHAR(15) COLLATE NOCASE DEFAULT '',
+    [Qte] DOUBLE DEFAULT 1,
+    [Désignation] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [Unité] VARCHAR(25) COLLATE NOCASE DEFAULT '',
+    [EDV] INTEGER DEFAULT 0,
+    [Dimension] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [NoTroncon] INTEGER DEFAULT 0,
+    [Longueur] DOUBLE DEFAULT 0,
+    [PrixNet] REAL DEFAULT 0,
+    [PrixBrut] REAL DEFAULT 0,
+    [PrixPrefab] REAL DEFAULT 0,
+    [PrixTotal] REAL DEFAULT 0,
+    [ObjectType] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [MQte] DOUBLE DEFAULT 1,
+    [Majoration] DOUBLE DEFAULT 0,
+    PRIMARY KEY ([NoSortie], [Index])
+);
+
+CREATE TABLE [sCom_Client] (
+    [NoClient] INTEGER UNIQUE DEFAULT 0,
+    [EntryID] VARCHAR(255) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Catégorie] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [Entête] VARCHAR(100) COLLATE NOCASE DEFAULT '',
+    [Nom] VARCHAR(100) COLLATE NOCASE DEFAULT '',
+    [Prenom] VARCHAR(100) COLLATE NOCASE DEFAULT '',
+    [Adresse] VARCHAR(100) COLLATE NOCASE DEFAULT '',
+    [Adresse1] VARCHAR(100) COLLATE NOCASE DEFAULT '',
+    [Adresse2] VARCHAR(100) COLLATE NOCASE DEFAULT '',
+    [Profession] VARCHAR(100) COLLATE NOCASE DEFAULT '',
+    [CodePostal] VARCHAR(20) COLLATE NOCASE DEFAULT '',
+    [Ville] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [Canton] VARCHAR(20) COLLATE NOCASE DEFAULT '',
+    [Pays] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [Tel] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [Natel] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [Fax] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [Email] VARCHAR(100) COLLATE NOCASE DEFAULT '',
+    [URL] LONGTEXT COLLATE NOCASE DEFAULT '',
+    [Commentaires] LONGTEXT COLLATE NOCASE DEFAULT '',
+    [DateSaisie] DATETIME,
+    [DateModification] DATETIME,
+    [Indice] VARCHAR(20) COLLATE NOCASE DEFAULT '',
+    [DateNaissance] DATETIME,
+    [DateMariage] DATETIME,
+    PRIMARY KEY ([EntryID])
+);
+
+CREATE TABLE [sCom_Contact] (
+    [NoClient] INTEGER NOT NULL DEFAULT 0,
+    [Nom] VARCHAR(100) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Prenom] VARCHAR(100) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Entête] VARCHAR(100) COLLATE NOCASE DEFAULT '',
+    [Tel] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [Natel] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [Fax] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [Email] VARCHAR(100) COLLATE NOCASE DEFAULT '',
+    [Commentaires] LONGTEXT COLLATE NOCASE DEFAULT '',
+    [DateNaissance] DATETIME,
+    [DateSaisie] DATETIME,
+    [DateModification] DATETIME,
+    PRIMARY KEY ([NoClient], [Nom], [Prenom])
+);
+
+CREATE TABLE [sCom_Objet] (
+    [NoAffaire] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [NoClient] INTEGER DEFAULT 0,
+    [Objet] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [Adresse] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [CodePostal] VARCHAR(8) COLLATE NOCASE DEFAULT '',
+    [Ville] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [Canton] VARCHAR(2) COLLATE NOCASE DEFAULT '',
+    PRIMARY KEY ([NoAffaire])
+);
+
+CREATE TABLE [sCom_CodePostal] (
+    [id] INTEGER PRIMARY KEY AUTOINCREMENT,
+    [CodePostal] VARCHAR(20) COLLATE NOCASE DEFAULT '',
+    [Ville] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [Canton] VARCHAR(20) COLLATE NOCASE DEFAULT '',
+    [Pays] VARCHAR(50) COLLATE NOCASE DEFAULT ''
+);
+
+CREATE TABLE [sCom_Etiquette] (
+    [ID] INTEGER PRIMARY KEY AUTOINCREMENT,
+    [LblLigne1] VARCHAR(50) COLLATE NOCASE,
+    [LblLigne2] VARCHAR(50) COLLATE NOCASE,
+    [LblLigne3] VARCHAR(50) COLLATE NOCASE,
+    [LblLigne4] VARCHAR(50) COLLATE NOCASE,
+    [LblLigne5] VARCHAR(50) COLLATE NOCASE,
+    [LblLigne6] VARCHAR(50) COLLATE NOCASE,
+    [LblLigne7] VARCHAR(50) COLLATE NOCASE,
+    [LblLigne8] VARCHAR(50) COLLATE NOCASE,
+    [LblLigne9] VARCHAR(50) COLLATE NOCASE,
+    [LblLigne10] VARCHAR(50) COLLATE NOCASE,
+    [ChpLigne1] VARCHAR(50) COLLATE NOCASE,
+    [ChpLigne2] VARCHAR(50) COLLATE NOCASE,
+    [ChpLigne3] VARCHAR(50) COLLATE NOCASE,
+    [ChpLigne4] VARCHAR(50) COLLATE NOCASE,
+    [ChpLigne5] VARCHAR(50) COLLATE NOCASE,
+    [ChpLigne6] VARCHAR(50) COLLATE NOCASE,
+    [ChpLigne7] VARCHAR(50) COLLATE NOCASE,
+    [ChpLigne8] VARCHAR(50) COLLATE NOCASE,
+    [ChpLigne9] VARCHAR(50) COLLATE NOCASE,
+    [ChpLigne10] VARCHAR(50) COLLATE NOCASE,
+    [Remarques] VARCHAR(255) COLLATE NOCASE,
+    [Image] LONGBINARY,
+    [Catégorie] VARCHAR(50) COLLATE NOCASE,
+    [Format] SMALLINT,
+    [Print] BIT,
+    [ImageRotation] BIT,
+    [ImageCat] BIT
+);
+
+-- DsPinsert
+
+CREATE TABLE [pIns_Type] (
+    [CFC] VARCHAR(10) NOT NULL COLLATE NOCASE DEFAULT 'SS_S',
+    [Materiel] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Type] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [FolderPath] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [InsItemName] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [Create] VARCHAR(10) COLLATE NOCASE DEFAULT 'USER',
+    [URL] LONGTEXT COLLATE NOCASE DEFAULT '',
+    [URLlabel] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [NotList] BIT DEFAULT 0,
+    [IsSoudure] BIT DEFAULT 0,
+    [InsItemUse] INTEGER DEFAULT 0,
+    [InsToLayer] BIT DEFAULT 0,
+    PRIMARY KEY ([CFC], [Materiel], [Type])
+);
+
+CREATE TABLE [pIns_TypeSymbole] (
+    [CFC] VARCHAR(10) NOT NULL COLLATE NOCASE DEFAULT 'SS_S',
+    [Materiel] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Type] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [TypeSymbole] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [DefVue] VARCHAR(5) COLLATE NOCASE DEFAULT 'D',
+    [CurVue] VARCHAR(5) COLLATE NOCASE DEFAULT '',
+    [DefFiltre] VARCHAR(20) COLLATE NOCASE DEFAULT '',
+    [CurFiltre] VARCHAR(20) COLLATE NOCASE DEFAULT '',
+    [Create] VARCHAR(10) COLLATE NOCASE DEFAULT 'USER',
+    [FilterSymbole] VARCHAR(25) COLLATE NOCASE DEFAULT '',
+    [URL] LONGTEXT COLLATE NOCASE DEFAULT '',
+    [URLlabel] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [NotList] BIT DEFAULT 0,
+    [FolderPath] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [InsItemName] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [IsSoudure] BIT DEFAULT 0,
+    [InsItemUse] INTEGER DEFAULT 0,
+    [InsToLayer] BIT DEFAULT 0,
+    PRIMARY KEY ([CFC], [Materiel], [Type], [TypeSymbole])
+);
+
+CREATE TABLE [pIns_Opt_ListInsert] (
+    [FolderPath] VARCHAR(255) NOT NULL COLLATE NOCASE DEFAULT '',
+    [DwgName] VARCHAR(255) NOT NULL COLLATE NOCASE DEFAULT '',
+    [InsToLayer] BIT,
+    [InsItemName] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [DynBlockName] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [IsSoudure] BIT,
+    [IsDynamic] BIT,
+    [OptRotate] BIT,
+    [OptMirror] BIT,
+    [OptMove] BIT,
+    [OptMoveRef] BIT,
+    [OptExplode] BIT,
+    [XRef] DOUBLE DEFAULT 0,
+    [YRef] DOUBLE DEFAULT 0,
+    [OSMODE] INTEGER DEFAULT 4133,
+    [AUTOSNAP] SMALLINT DEFAULT 63,
+    [POLARANG] DOUBLE DEFAULT 90,
+    [POLARMODE] SMALLINT DEFAULT 0,
+    [OSNAPCOORD] SMALLINT DEFAULT 0,
+    [AcOsmode] BIT,
+    [AcPTSmode] BIT,
+    [AcPolarAng] BIT,
+    [InsItemUse] INTEGER DEFAULT 0,
+    PRIMARY KEY ([FolderPath], [DwgName])
+);
+
+CREATE TABLE [pIns_Materiel] (
+    [CFC] VARCHAR(10) NOT NULL COLLATE NOCASE DEFAULT 'SS_S',
+    [Materiel] VARCHAR(255) NOT NULL COLLATE NOCASE DEFAULT '',
+    [URL] LONGTEXT COLLATE NOCASE DEFAULT '',
+    [URLlabel] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [NotList] BIT DEFAULT 0,
+    [Create] VARCHAR(10) COLLATE NOCASE DEFAULT 'USER',
+    [FolderPath] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [InsItemName] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [IsSoudure] BIT DEFAULT 0,
+    [InsItemUse] INTEGER DEFAULT 0,
+    [InsToLayer] BIT DEFAULT 0,
+    PRIMARY KEY ([CFC], [Materiel])
+);
+
+CREATE TABLE [pIns_Reference_Article] (
+    [FolderPath] VARCHAR(255) NOT NULL COLLATE NOCASE DEFAULT '',
+    [DwgName] VARCHAR(255) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Tarif] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [NoArticle] VARCHAR(15) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Désignation] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [Dimension] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [TexteEti] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [Qte] REAL DEFAULT 0,
+    [NoPrincipal] BIT DEFAULT 0,
+    PRIMARY KEY ([FolderPath], [DwgName], [Tarif], [NoArticle])
+);
+
+CREATE TABLE [pIns_Opt_Materiel] (
+    [CFC] VARCHAR(10) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Materiel] VARCHAR(255) NOT NULL COLLATE NOCASE DEFAULT '',
+    [InsItemName] VARCHAR(50) COLLATE NOCASE DEFAULT '0',
+    [IsSoudure] BIT,
+    [OptTriListInsert] SMALLINT DEFAULT 0,
+    [InsToLayer] BIT,
+    [OptRotate] BIT,
+    [OptMirror] BIT,
+    [OptMove] BIT,
+    [OptMoveRef] BIT,
+    [OptExplode] BIT,
+    [XRef] DOUBLE DEFAULT 0,
+    [YRef] DOUBLE DEFAULT 0,
+    [OSMODE] INTEGER DEFAULT 4133,
+    [AUTOSNAP] SMALLINT DEFAULT 63,
+    [POLARANG] DOUBLE DEFAULT 90,
+    [POLARMODE] SMALLINT DEFAULT 0,
+    [OSNAPCOORD] SMALLINT DEFAULT 0,
+    [AcOsmode] BIT,
+    [AcPTSmode] BIT,
+    [AcPolarAng] BIT,
+    [FolderPath] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [InsItemUse] INTEGER DEFAULT 0,
+    PRIMARY KEY ([CFC], [Materiel])
+);
+
+CREATE TABLE [pIns_Opt_Type] (
+    [CFC] VARCHAR(10) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Materiel] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Type] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [InsItemName] VARCHAR(50) COLLATE NOCASE DEFAULT '0',
+    [InsToLayer] BIT DEFAULT 0,
+    [OptRotate] BIT DEFAULT 1,
+    [OptMirror] BIT DEFAULT 1,
+    [OptMove] BIT DEFAULT 0,
+    [OptMoveRef] BIT DEFAULT 0,
+    [OptExplode] BIT DEFAULT 0,
+    [XRef] DOUBLE DEFAULT 0,
+    [YRef] DOUBLE DEFAULT 0,
+    [OSMODE] INTEGER DEFAULT 4133,
+    [AUTOSNAP] SMALLINT DEFAULT 63,
+    [POLARANG] DOUBLE DEFAULT 90,
+    [POLARMODE] SMALLINT DEFAULT 0,
+    [OSNAPCOORD] SMALLINT DEFAULT 0,
+    [AcOsmode] BIT DEFAULT 0,
+    [AcPTSmode] BIT DEFAULT 0,
+    [AcPolarAng] BIT DEFAULT 0,
+    [IsSoudure] BIT DEFAULT 0,
+    [FolderPath] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [InsItemUse] INTEGER DEFAULT 0,
+    PRIMARY KEY ([CFC], [Materiel], [Type])
+);
+
+CREATE TABLE [pIns_Opt_TypeSymbole] (
+    [CFC] VARCHAR(10) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Materiel] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Type] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [TypeSymbole] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [InsItemName] VARCHAR(50) COLLATE NOCASE DEFAULT '0',
+    [InsToLayer] BIT DEFAULT 0,
+    [OptRotate] BIT DEFAULT 1,
+    [OptMirror] BIT DEFAULT 1,
+    [OptMove] BIT DEFAULT 0,
+    [OptMoveRef] BIT DEFAULT 0,
+    [OptExplode] BIT DEFAULT 0,
+    [XRef] DOUBLE DEFAULT 0,
+    [YRef] DOUBLE DEFAULT 0,
+    [OSMODE] INTEGER DEFAULT 4133,
+    [AUTOSNAP] SMALLINT DEFAULT 63,
+    [POLARANG] DOUBLE DEFAULT 90,
+    [POLARMODE] SMALLINT DEFAULT 0,
+    [OSNAPCOORD] SMALLINT DEFAULT 0,
+    [AcOsmode] BIT DEFAULT 0,
+    [AcPTSmode] BIT DEFAULT 0,
+    [AcPolarAng] BIT DEFAULT 0,
+    [IsSoudure] BIT DEFAULT 0,
+    [FolderPath] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [InsItemUse] INTEGER DEFAULT 0,
+    PRIMARY KEY ([CFC], [Materiel], [Type], [TypeSymbole])
+);
+
+-- DsAcDatas
+
+CREATE TABLE [Prp_EuTpeSilentUnion] (
+    [Diamètre] DOUBLE NOT NULL,
+    [NoArticle] VARCHAR(50) COLLATE NOCASE,
+    [DwgName] VARCHAR(50) COLLATE NOCASE,
+    PRIMARY KEY ([Diamètre])
+);
+
+CREATE TABLE [Prp_ObjectType] (
+    [TypeName] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [ObjectType] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [Prefix] VARCHAR(10) COLLATE NOCASE DEFAULT '',
+    [FirstDiamètre] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [Unité] VARCHAR(20) COLLATE NOCASE DEFAULT '',
+    [Tarif] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    PRIMARY KEY ([TypeName])
+);
+
+CREATE TABLE [Prp_Calibrage] (
+    [TypeName] VARCHAR(255) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Diamètre] VARCHAR(20) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Débit] DOUBLE DEFAULT 0,
+    [NoArticle] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    PRIMARY KEY ([TypeName], [Diamètre])
+);
+
+CREATE TABLE [Prp_Elevation] (
+    [DisplayTexte] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [DataValue] DOUBLE DEFAULT 0,
+    PRIMARY KEY ([DisplayTexte])
+);
+
+CREATE TABLE [Prp_ObjectsTypes] (
+    [ObjectType] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    PRIMARY KEY ([ObjectType])
+);
+
+CREATE TABLE [mCsl_Cotes] (
+    [Catégorie] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Materiel] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Type] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [NoArticle] VARCHAR(15) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Dimension] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [d] DOUBLE DEFAULT 0,
+    [d1] DOUBLE DEFAULT 0,
+    [A] DOUBLE DEFAULT 0,
+    [X1] DOUBLE DEFAULT 0,
+    [X2] DOUBLE DEFAULT 0,
+    [X3] DOUBLE DEFAULT 0,
+    [H0] DOUBLE DEFAULT 0,
+    [h] DOUBLE DEFAULT 0,
+    [h1] DOUBLE DEFAULT 0,
+    [K1] DOUBLE DEFAULT 0,
+    [K2] DOUBLE DEFAULT 0,
+    [K3] DOUBLE DEFAULT 0,
+    [r] DOUBLE DEFAULT 0,
+    [Angle] DOUBLE DEFAULT 0,
+    [Create] VARCHAR(10) COLLATE NOCASE DEFAULT 'USER',
+    PRIMARY KEY ([Catégorie], [Materiel], [Type], [NoArticle])
+);
+
+CREATE TABLE [mRad_Cotes] (
+    [NoArticle] VARCHAR(15) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Désignation] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [Longueur] DOUBLE DEFAULT 0,
+    [Profondeur] DOUBLE DEFAULT 0,
+    [Hauteur] DOUBLE DEFAULT 0,
+    [DistanceMur] DOUBLE DEFAULT 0,
+    [Rtype] SMALLINT DEFAULT 12,
+    [Create] VARCHAR(10) COLLATE NOCASE DEFAULT 'USER',
+    PRIMARY KEY ([NoArticle])
+);
+
+CREATE TABLE [Prp_EuTpe] (
+    [Diamètre] DOUBLE NOT NULL DEFAULT 0,
+    [NoArticle] VARCHAR(50) COLLATE NOCASE,
+    [SoudureMirroir] DOUBLE,
+    [SoudureManchon] DOUBLE,
+    [SoudureUnion] DOUBLE,
+    PRIMARY KEY ([Diamètre])
+);
+
+CREATE TABLE [Prp_EUTpeManchon] (
+    [Diamètre] DOUBLE NOT NULL,
+    [NoArticle] VARCHAR(50) COLLATE NOCASE,
+    [DwgName] VARCHAR(50) COLLATE NOCASE,
+    PRIMARY KEY ([Diamètre])
+);
+
+CREATE TABLE [Prp_EuTpeUnion] (
+    [Diamètre] DOUBLE NOT NULL,
+    [NoArticle] VARCHAR(50) COLLATE NOCASE,
+    [DwgName] VARCHAR(50) COLLATE NOCASE,
+    PRIMARY KEY ([Diamètre])
+);
+
+CREATE TABLE [Prp_EuTpeSilent] (
+    [Diamètre] DOUBLE NOT NULL,
+    [NoArticle] VARCHAR(50) COLLATE NOCASE,
+    [SoudureMirroir] DOUBLE,
+    [SoudureManchon] DOUBLE,
+    [SoudureUnion] DOUBLE,
+    PRIMARY KEY ([Diamètre])
+);
+
+CREATE TABLE [Prp_EUTpeSilentManchon] (
+    [Diamètre] DOUBLE NOT NULL,
+    [NoArticle] VARCHAR(50) COLLATE NOCASE,
+    [DwgName] VARCHAR(50) COLLATE NOCASE,
+    PRIMARY KEY ([Diamètre])
+);
+
+-- DsAcCadNorm
+
+CREATE TABLE [CadNorm_Alias] (
+    [Categorie] VARCHAR(10) COLLATE NOCASE,
+    [AliasName] VARCHAR(50) NOT NULL COLLATE NOCASE,
+    [LayerName] VARCHAR(50) COLLATE NOCASE,
+    [LayerNamePrefix] LONGTEXT COLLATE NOCASE,
+    [cLayerName] VARCHAR(50) COLLATE NOCASE,
+    [CeColorIndex] SMALLINT DEFAULT 256,
+    [CadNorm] VARCHAR(22) COLLATE NOCASE,
+    [Description] VARCHAR(50) COLLATE NOCASE,
+    [ColorIndex] SMALLINT DEFAULT 7,
+    [Freeze] BIT DEFAULT 0,
+    [Lock] BIT DEFAULT 0,
+    [LayerOn] BIT DEFAULT 1,
+    [LineType] VARCHAR(50) COLLATE NOCASE,
+    [LineWeight] SMALLINT DEFAULT -3,
+    [Create] VARCHAR(10) COLLATE NOCASE,
+    [Modified] DATETIME,
+    [Id] VARCHAR(255) COLLATE NOCASE,
+    [Owner] VARCHAR(50) COLLATE NOCASE,
+    [DoNotDelete] BIT DEFAULT 0,
+    [DoNotModify] BIT DEFAULT 0,
+    PRIMARY KEY ([AliasName])
+);
+
+CREATE TABLE [CadNorm_Groupe] (
+    [GroupeName] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Modified] DATETIME,
+    [Create] VARCHAR(10) COLLATE NOCASE DEFAULT 'USER',
+    [Id] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [PrefixeAlias] VARCHAR(10) COLLATE NOCASE DEFAULT '',
+    [PrefixeLayer] VARCHAR(10) COLLATE NOCASE DEFAULT '',
+    [PrefixeCadNorm] VARCHAR(10) COLLATE NOCASE DEFAULT '',
+    [Owner] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [DoNotDelete] BIT DEFAULT 0,
+    [DoNotModify] BIT DEFAULT 0,
+    [Description] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    PRIMARY KEY ([GroupeName])
+);
+
+CREATE TABLE [CadNorm_Groupe_Alias] (
+    [GroupeName] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [AliasName] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Owner] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [DoNotDelete] BIT DEFAULT 0,
+    [DoNotModify] BIT DEFAULT 0,
+    [Create] VARCHAR(10) COLLATE NOCASE DEFAULT 'USER',
+    [Modified] DATETIME,
+    [Id] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    PRIMARY KEY ([GroupeName], [AliasName])
+);
+
+CREATE TABLE [CadNorm_Categorie] (
+    [Categorie] VARCHAR(10) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Description] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    PRIMARY KEY ([Categorie])
+);
+
+-- DsAcLyConvert
+
+CREATE TABLE [CadNorm_LyConvert_Model] (
+    [ModelName] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '- Aucun -',
+    [Description] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [Owner] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [DoNotDelete] BIT DEFAULT 0,
+    [DoNotModify] BIT DEFAULT 0,
+    [Create] VARCHAR(10) COLLATE NOCASE DEFAULT 'USER',
+    [Modified] DATETIME,
+    [Id] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    PRIMARY KEY ([ModelName])
+);
+
+CREATE TABLE [CadNorm_LyConvert] (
+    [ModelName] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '- Aucun -',
+    [cLayerName] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [LayerName] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [CadNorm] VARCHAR(22) COLLATE NOCASE DEFAULT '',
+    [ColorIndex] SMALLINT DEFAULT 7,
+    [Freeze] BIT DEFAULT 0,
+    [Lock] BIT DEFAULT 0,
+    [LayerOn] BIT DEFAULT 1,
+    [LineType] VARCHAR(50) COLLATE NOCASE DEFAULT 'Continuous',
+    [LineWeight] SMALLINT DEFAULT -3,
+    [Description] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [Owner] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [DoNotDelete] BIT DEFAULT 0,
+    [DoNotModify] BIT DEFAULT 0,
+    [Create] VARCHAR(10) COLLATE NOCASE DEFAULT 'USER',
+    [Modified] DATETIME,
+    [Id] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [ItemUse] SMALLINT DEFAULT 0,
+    [AliasName] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    PRIMARY KEY ([ModelName], [cLayerName])
+);
+
+-- DsAcLyIsol
+
+CREATE TABLE [LyIsol_LayersName] (
+    [GroupeName] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Id] VARCHAR(255) NOT NULL COLLATE NOCASE DEFAULT '',
+    [ItemUse] SMALLINT DEFAULT 0,
+    [LayerName] VARCHAR(100) COLLATE NOCASE DEFAULT '0',
+    [AliasGroupeName] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [AliasName] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [Description] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [Owner] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [DoNotDelete] BIT DEFAULT 0,
+    [DoNotModify] BIT DEFAULT 0,
+    [Create] VARCHAR(10) COLLATE NOCASE DEFAULT 'USER',
+    [Modified] DATETIME,
+    PRIMARY KEY ([GroupeName], [Id])
+);
+
+CREATE TABLE [LyIsol_GroupeName] (
+    [GroupeName] VARCHAR(50) NOT NULL COLLATE NOCASE DEFAULT '',
+    [Create] VARCHAR(10) COLLATE NOCASE DEFAULT 'USER',
+    [Description] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    [Owner] VARCHAR(50) COLLATE NOCASE DEFAULT '',
+    [DoNotDelete] BIT DEFAULT 0,
+    [DoNotModify] BIT DEFAULT 0,
+    [Modified] DATETIME,
+    [Id] VARCHAR(255) COLLATE NOCASE DEFAULT '',
+    PRIMARY KEY ([GroupeName])
+);
+
+-- Version of the database, read by CsDatasOleDbConnection (first row of VersionBase).
+CREATE TABLE [VersionBase] (
+    [Version] VARCHAR(50) COLLATE NOCASE
+);
+INSERT INTO [VersionBase] ([Version]) VALUES ('2025.00.00');

@@ -1,0 +1,15 @@
+#!/usr/bin/env bash
+# The README's one command: builds every part of the suite and runs the tests (under Mono, with a display).
+set -euo pipefail
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+dotnet build SelRevel.sln -nologo -v q
+xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/SuiteTests/SuiteTests.vbproj --no-build -nologo \
+  --logger "trx;LogFileName=results.trx" --results-directory bin/TestResults | tee bin/test.log
+# The plain closing line: N passed, N failed.
+python3 - <<'PY'
+import re,glob
+t=open(glob.glob('bin/TestResults/results.trx')[0]).read()
+c=lambda k: re.search(r'<Counters[^>]*\b'+k+r'="(\d+)"',t).group(1)
+print(f"{c('passed')} passed, {c('failed')} failed")
+PY
