@@ -15,4 +15,10 @@ Public Enum LicStatus
 
   <Description("Echue")> Expired
 
+  ' Names the start (029) uses for the same states.
+  LicValid = Valid
+  Unvalid = Invalid
+  EvalValid = Essais
+  LicExpiring = Expired
+
 End Enum

@@ -67,7 +67,7 @@ Public Class TextBoxPlus
         NtInt
         ' Other spellings used by the designers of other parts
         NoneType = NtGeneral : NONE = NtGeneral : Automatic = NtGeneral : Auto = NtGeneral : Any = NtGeneral : Text = NtGeneral : Standard = NtGeneral : Numeric = NtGeneral : NONnuméric = NtGeneral
-        Simple = NtSingle : TypeLong = NtInt : Entier = NtInt : [Integer] = NtInt
+        Simple = NtSingle : [Single] = NtSingle : TypeLong = NtInt : Entier = NtInt : [Integer] = NtInt
         NumDouble = NtDouble : Real = NtDouble : [DOUBLE] = NtDouble : DoubleType = NtDouble : Reel = NtDouble : Doub = NtDouble : Doublef = NtDouble : NumberDouble = NtDouble
         PositifValue = NtDouble : PositiveR = NtDouble : PositiveOnly = NtDouble : DoublePositif = NtDouble
     End Enum

@@ -13,4 +13,6 @@ Public Class LayerItem
     Public Property Lock As Boolean
     Public Property LayerOn As Boolean = True
     Public Property Freeze As Boolean
+    Public Property Description As String = String.Empty
+    Public Property Handle As Long
 End Class

@@ -51,9 +51,10 @@ Public Class FtpConnect
         m_FtpDsVersionIdents = New DsVersionIdents()
     End Sub
     Enum ConnectOptions
-        <ComponentModel.Description("Ne pas ce connecter au serveur FTP")> NoConnect
-        <ComponentModel.Description("Connection au serveur FTP")> Connect
-        <ComponentModel.Description("Connection au serveur FTP et Importe les Datas ")> ConnectAndDatas
+        <System.ComponentModel.Description("Ne pas ce connecter au serveur FTP")> NoConnect
+        <System.ComponentModel.Description("Connection au serveur FTP")> Connect
+        <System.ComponentModel.Description("Connection au serveur FTP et Importe les Datas ")> ConnectAndDatas
+        FTP_Licence = Connect
     End Enum
     Public Sub New(ConnectOptions As ConnectOptions)
         InitFtpConnection()

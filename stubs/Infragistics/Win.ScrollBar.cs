@@ -1,0 +1,6 @@
+// Stands in for the Infragistics WinForms controls: Infragistics.Win.UltraWinScrollBar settings (kept as plain values).
+namespace Infragistics.Win.UltraWinScrollBar
+{
+    public enum ScrollBarDisplayStyle { Default, Automatic, Always, Never }
+    public class ScrollBarLook { public ScrollBarDisplayStyle ViewStyle2 { get; set; } public Appearance Appearance { get; set; } = new Appearance(); }
+}
