@@ -302,10 +302,11 @@ Public Class AcadRegistreUtils
                         If usrRegAcad IsNot Nothing Then
                             Dim storegversubkey() As String = usrRegAcad.GetSubKeyNames
                             For i = 0 To storegversubkey.Length - 1
-                                ' Keeps only subkeys whose name starts with "ACAD" and contains a
+                                ' Keeps only subkeys whose name starts with "ACAD" (any case: Mono's
+                                ' registry gives key names in lower case) and contains a
                                 ' colon after the first character. Any other subkey of the version
                                 ' key is ignored.
-                                If storegversubkey(i).StartsWith("ACAD") And storegversubkey(i).IndexOf(":") > 0 Then
+                                If storegversubkey(i).StartsWith("ACAD", StringComparison.OrdinalIgnoreCase) And storegversubkey(i).IndexOf(":") > 0 Then
                                     Dim sfullkey As String = CsRegistre.RegKeyCombine(sKey, storegversubkey(i))
                                     If CsRegistre.ExistFullKey(RegRootKey.HKEY_CURRENT_USER, sfullkey) Then
                                         GetRegACAD.Add(sfullkey)
@@ -351,8 +352,8 @@ Public Class AcadRegistreUtils
     End Function
 
     ''' <summary>
-    ''' Reads ProductName from HKEY_LOCAL_MACHINE for each key. Empty names are not added, so the
-    ''' result can be shorter than RegACAD and is not index-aligned with it.
+    ''' Reads ProductName from HKEY_LOCAL_MACHINE for each key. An empty name is added as "", so the
+    ''' result stays index-aligned with RegACAD (the form reads both lists with the same index).
     ''' </summary>
     Public Function GetRegProductName(ByVal RegACAD As List(Of String)) As List(Of String)
 
@@ -366,6 +367,8 @@ Public Class AcadRegistreUtils
                         sProductName = CsRegistre.GetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, RegACAD.Item(j), "ProductName", True)
                         If sProductName <> String.Empty Then
                             GetRegProductName.Add(sProductName)
+                        Else
+                            GetRegProductName.Add(String.Empty)
                         End If
                     End If
                 Next

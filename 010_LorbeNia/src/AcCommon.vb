@@ -52,7 +52,9 @@ End Enum
 
 Public Enum AglResult
     Radian
+    Radians = Radian
     Degres
+    Degr = Degres
 End Enum
 
 ''' <summary>

@@ -6,6 +6,7 @@ Imports Autodesk.AutoCAD.EditorInput
 Imports Autodesk.AutoCAD.Geometry
 Imports System.Windows.Forms
 Public Class CsAcFunctions
+    Inherits MelviBex.CsAcFunctions
     ''' <summary>
     ''' Uppercase hex without prefix: 255 gives "FF". A negative value gives its 64-bit two's
     ''' complement, so -1 gives sixteen F characters.

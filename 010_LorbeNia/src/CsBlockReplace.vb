@@ -28,7 +28,7 @@ Public Class CsBlockReplace
         Dim BlkMirror As BlockReference = Nothing
         Dim BlockAdded As BlockReference = Nothing
         Dim BlockExploser As Boolean = False
-        Dim DynDefValColl As Dictionary(Of String, String)
+        Dim DynDefValColl As DynBlockPropertyColl
         Dim OldPos As Point3d
         Dim LastPos As Point3d
         Dim IsRotation As Boolean

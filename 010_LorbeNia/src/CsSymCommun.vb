@@ -58,7 +58,7 @@ Public Class CsSymCommun
 
     Public Shared Function SetComLayers() As Boolean
         Dim e = DocumentManager.MdiActiveDocument.Editor
-        Dim CurLayer As Integer
+        Dim CurLayer As Object
         Dim CurColor As Integer
 
         Try
@@ -392,7 +392,7 @@ Public Class CsSymCommun
                             Dim Blk As BlockReference = CType(tr.GetObject(ent.ObjectId, OpenMode.ForWrite, False), BlockReference)
                             Dim BlkTr As BlockTableRecord = CType(tr.GetObject(Blk.BlockTableRecord, OpenMode.ForWrite, False), BlockTableRecord)
 
-                            Blk.BlockUnit = UnitsValue.Millimeters
+                            BlkTr.Units = UnitsValue.Millimeters
                             TraitSubBlock(BlkTr, OptEntity, OptRefBlocks, OptLineWidth, OptPolylignes)
                         End If
                     Next

@@ -209,7 +209,7 @@ Public Class CsSymInformations
 					' Dessus. Any unknown text falls back to Indéterminée.
 					Select Case Result.Item(90).ToString
 						Case "Indéterminée"
-							AConvert = TypeView.Indéterminée
+							AConvert = TypeView.Tous
 						Case "Côté"
 							AConvert = TypeView.Côté
 						Case "Dessus"
@@ -217,7 +217,7 @@ Public Class CsSymInformations
 						Case "Avant"
 							AConvert = TypeView.Avant
 						Case Else
-							AConvert = TypeView.Indéterminée
+							AConvert = TypeView.Tous
 					End Select
 
 					Item.Handle = GetSymHandle(Result.Item(64))
@@ -327,7 +327,7 @@ Public Class CsSymInformations
 				Next
 				Dim AConvert As String
 				Select Case Item.Vue
-					Case TypeView.Indéterminée
+					Case TypeView.Tous
 						AConvert = "Indéterminée"
 					Case TypeView.Côté
 						AConvert = "Côté"
@@ -450,7 +450,7 @@ Public Class CsSymInformations
 			Case TypeView.Dessus : Return "Dessus"
 			' For display, Indéterminée is shown as "Tous", which is not the text SetInfosItem
 			' stores.
-			Case TypeView.Indéterminée : Return "Tous"
+			Case TypeView.Tous : Return "Tous"
 			Case Else : Return "Indéterminée"
 		End Select
 	End Function

@@ -13,8 +13,10 @@ using Infragistics.Win;
 namespace Infragistics.Win.UltraWinGrid
 {
     /// <summary>Common part of the grid controls: the bound list, its bands, columns and row objects.</summary>
-    public abstract class UltraGridBase : Control, ISupportInitialize
+    public abstract class UltraGridBase : Control, ISupportInitialize, UltraControlBase, IUltraControlElement
     {
+        /// <summary>The grid's element tree: ElementFromPoint gives the cell, row or header under a point.</summary>
+        public UIElement MainUIElement => GridUIElement;
         object dataSource; string dataMember = "";
         int initCount; bool bindPending; BindingContext ownContext;
         protected CurrencyManager manager;
@@ -339,7 +341,7 @@ namespace Infragistics.Win.UltraWinGrid
         bool syncing, editOnClick;
         public UltraGrid()
         {
-            view = new GridView(this) { Dock = DockStyle.Fill, AutoGenerateColumns = false, AllowUserToAddRows = false, AllowUserToResizeRows = false, RowHeadersWidth = 24, BackgroundColor = SystemColors.Window, BorderStyle = BorderStyle.None };
+            view = new GridView(this) { ShowCellToolTips = false, Dock = DockStyle.Fill, AutoGenerateColumns = false, AllowUserToAddRows = false, AllowUserToResizeRows = false, RowHeadersWidth = 24, BackgroundColor = SystemColors.Window, BorderStyle = BorderStyle.None };
             Controls.Add(view);
             view.CellFormatting += View_CellFormatting;
             view.CellBeginEdit += View_CellBeginEdit;
@@ -549,7 +551,8 @@ namespace Infragistics.Win.UltraWinGrid
         void RestoreRowStates() { if (manager == null) return; foreach (var r in Rows) if (r.HiddenResolved) ShowRowHidden(r); }
         internal override void AutoResizeColumns() { try { view.AutoResizeColumns(DataGridViewAutoSizeColumnsMode.AllCells); } catch (Exception) { } }
         internal override void EndCurrentEdit() { try { view.EndEdit(); } catch (Exception) { } base.EndCurrentEdit(); }
-        internal override UIElement GridUIElement => new GridElement(this, null);
+        internal override UIElement GridUIElement => gridElement ?? (gridElement = new GridElement(this, null));
+        GridElement gridElement;
 
         public new UltraGridLayout DisplayLayout => base.DisplayLayout;
         public void DeleteSelectedRows() => DeleteSelectedRows(true);
@@ -939,6 +942,15 @@ namespace Infragistics.Win.UltraWinGrid
         {
             readonly UltraGrid g;
             public GridElement(UltraGrid g, object ctx) : base(g, g.ClientRectangle) { this.g = g; }
+            // one element object per row, cell and header, so that the same place gives the same element
+            readonly Dictionary<object, UIElement> cache = new Dictionary<object, UIElement>();
+            T Get<T>(object key, Func<T> make) where T : UIElement { if (!cache.TryGetValue(key, out var e) || !(e is T)) { if (cache.Count > 5000) cache.Clear(); e = make(); cache[key] = e; } return (T)e; }
+            /// <summary>The vertical scroll bar's element while the grid shows one (else Nothing).</summary>
+            public override UIElement GetDescendant(Type type)
+            {
+                if (type == typeof(RowScrollbarUIElement)) return g.view.VScrollVisible ? Get("vscroll", () => new RowScrollbarUIElement(this)) : null;
+                return base.GetDescendant(type);
+            }
             public override UIElement ElementFromPoint(Point p)
             {
                 var vp = g.view.PointToClient(g.PointToScreen(p));
@@ -946,12 +958,18 @@ namespace Infragistics.Win.UltraWinGrid
                 if (hit.Type == DataGridViewHitTestType.Cell)
                 {
                     var cell = g.CellAt(hit.RowIndex, hit.ColumnIndex);
-                    if (cell != null) return new CellUIElement(new RowUIElement(this, cell.Row), cell);
+                    if (cell != null)
+                    {
+                        var rowEl = Get(cell.Row, () => new RowUIElement(this, cell.Row));
+                        var cellEl = Get(cell, () => new CellUIElement(rowEl, cell));
+                        if (g.view.Columns[hit.ColumnIndex] is DataGridViewButtonColumn || cell.StyleResolved == ColumnStyle.EditButton) return Get(Tuple.Create("button", cell), () => new EditButtonUIElement(cellEl, cell));
+                        return cellEl;
+                    }
                 }
-                if (hit.Type == DataGridViewHitTestType.RowHeader) { var r = g.RowAt(hit.RowIndex); if (r != null) return new RowSelectorUIElement(new RowUIElement(this, r), r); }
-                if (hit.Type == DataGridViewHitTestType.ColumnHeader && hit.ColumnIndex >= 0) { var u = g.ColumnOf(g.view.Columns[hit.ColumnIndex]); if (u != null) return new HeaderUIElement(this, u.Header); }
-                if (hit.Type == DataGridViewHitTestType.TopLeftHeader) return new RowSelectorHeaderUIElement(this);
-                if (hit.Type == DataGridViewHitTestType.VerticalScrollBar) return new RowScrollbarUIElement(this);
+                if (hit.Type == DataGridViewHitTestType.RowHeader) { var r = g.RowAt(hit.RowIndex); if (r != null) { var rowEl = Get(r, () => new RowUIElement(this, r)); return Get(Tuple.Create("selector", r), () => new RowSelectorUIElement(rowEl, r)); } }
+                if (hit.Type == DataGridViewHitTestType.ColumnHeader && hit.ColumnIndex >= 0) { var u = g.ColumnOf(g.view.Columns[hit.ColumnIndex]); if (u != null) return Get(u.Header, () => new HeaderUIElement(this, u.Header)); }
+                if (hit.Type == DataGridViewHitTestType.TopLeftHeader) return Get("topleft", () => new RowSelectorHeaderUIElement(this));
+                if (hit.Type == DataGridViewHitTestType.VerticalScrollBar) return Get("vscroll", () => new RowScrollbarUIElement(this));
                 return this;
             }
         }
@@ -961,6 +979,7 @@ namespace Infragistics.Win.UltraWinGrid
         {
             readonly UltraGrid owner;
             public GridView(UltraGrid owner) { this.owner = owner; }
+            internal bool VScrollVisible => VerticalScrollBar != null && VerticalScrollBar.Visible;
         }
     }
 
@@ -1024,7 +1043,7 @@ namespace Infragistics.Win.UltraWinGrid
         public int DropDownWidth { get => box.DropDownWidth; set { if (value > 0) box.DropDownWidth = value; } }
         public bool ReadOnly { get; set; }
         public bool HideSelection { get; set; }
-        public Appearance Appearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public UIElementBorderStyle BorderStyle { get; set; }
         public EmbeddableElementDisplayStyle DisplayStyle { get; set; }
         public Infragistics.Win.UltraWinEditors.EditorButtonsCollection ButtonsRight { get; } = new Infragistics.Win.UltraWinEditors.EditorButtonsCollection();

@@ -77,6 +77,9 @@ namespace Infragistics.Win.UltraWinGrid
     {
         internal Action Changed;
         void C() => Changed?.Invoke();
+        Appearance A(ref Appearance f) { if (f == null) { f = new Appearance(); Hook(f); } return f; }
+        void Hook(Appearance a) { if (a != null) { a.Changed -= OnAppearanceChanged; a.Changed += OnAppearanceChanged; } }
+        void OnAppearanceChanged(object sender, EventArgs e) => C();
         DefaultableBoolean allowDelete, allowUpdate, rowSelectors, cellMultiLine, allowRowFiltering;
         AllowAddNew allowAddNew; CellClickAction cellClickAction; SelectType selectTypeRow, selectTypeCell, selectTypeCol; HeaderClickAction headerClickAction;
         Appearance rowAlt;
@@ -92,38 +95,38 @@ namespace Infragistics.Win.UltraWinGrid
         public SelectType SelectTypeCol { get => selectTypeCol; set { selectTypeCol = value; C(); } }
         public HeaderClickAction HeaderClickAction { get => headerClickAction; set { headerClickAction = value; C(); } }
         public Appearance RowAlternateAppearance { get => rowAlt ?? (rowAlt = new Appearance()); set { rowAlt = value; C(); } }
-        public Appearance ActiveCellAppearance { get; set; } = new Appearance();
-        public Appearance ActiveRowAppearance { get; set; } = new Appearance();
-        public Appearance ActiveRowCellAppearance { get; set; } = new Appearance();
-        public Appearance AddRowAppearance { get; set; } = new Appearance();
-        public Appearance CardAreaAppearance { get; set; } = new Appearance();
-        public Appearance CellAppearance { get; set; } = new Appearance();
-        public Appearance EditCellAppearance { get; set; } = new Appearance();
-        public Appearance FilterRowAppearance { get; set; } = new Appearance();
-        public Appearance FilterCellAppearance { get; set; } = new Appearance();
-        public Appearance FilterRowPromptAppearance { get; set; } = new Appearance();
-        public Appearance FilteredInRowAppearance { get; set; } = new Appearance();
-        public Appearance FilteredOutRowAppearance { get; set; } = new Appearance();
-        public Appearance FixedHeaderAppearance { get; set; } = new Appearance();
-        public Appearance GroupByRowAppearance { get; set; } = new Appearance();
-        public Appearance GroupByColumnHeaderAppearance { get; set; } = new Appearance();
-        public Appearance HeaderAppearance { get; set; } = new Appearance();
-        public Appearance HotTrackCellAppearance { get; set; } = new Appearance();
-        public Appearance HotTrackRowAppearance { get; set; } = new Appearance();
-        public Appearance RowAppearance { get; set; } = new Appearance();
-        public Appearance RowSelectorAppearance { get; set; } = new Appearance();
-        public Appearance RowSelectorHeaderAppearance { get; set; } = new Appearance();
-        public Appearance SelectedCellAppearance { get; set; } = new Appearance();
-        public Appearance SelectedRowAppearance { get; set; } = new Appearance();
-        public Appearance SummaryFooterAppearance { get; set; } = new Appearance();
-        public Appearance SummaryFooterCaptionAppearance { get; set; } = new Appearance();
-        public Appearance SummaryValueAppearance { get; set; } = new Appearance();
-        public Appearance TemplateAddRowAppearance { get; set; } = new Appearance();
-        public Appearance TemplateAddRowPromptAppearance { get; set; } = new Appearance();
-        public Appearance ActiveRowSelectorAppearance { get; set; } = new Appearance();
-        public Appearance ReadOnlyCellAppearance { get; set; } = new Appearance();
-        public Appearance RowPreviewAppearance { get; set; } = new Appearance();
-        public Appearance DataErrorCellAppearance { get; set; } = new Appearance();
+        public Appearance ActiveCellAppearance { get => A(ref _ActiveCellAppearance); set { _ActiveCellAppearance = value; Hook(value); C(); } } Appearance _ActiveCellAppearance;
+        public Appearance ActiveRowAppearance { get => A(ref _ActiveRowAppearance); set { _ActiveRowAppearance = value; Hook(value); C(); } } Appearance _ActiveRowAppearance;
+        public Appearance ActiveRowCellAppearance { get => A(ref _ActiveRowCellAppearance); set { _ActiveRowCellAppearance = value; Hook(value); C(); } } Appearance _ActiveRowCellAppearance;
+        public Appearance AddRowAppearance { get => A(ref _AddRowAppearance); set { _AddRowAppearance = value; Hook(value); C(); } } Appearance _AddRowAppearance;
+        public Appearance CardAreaAppearance { get => A(ref _CardAreaAppearance); set { _CardAreaAppearance = value; Hook(value); C(); } } Appearance _CardAreaAppearance;
+        public Appearance CellAppearance { get => A(ref _CellAppearance); set { _CellAppearance = value; Hook(value); C(); } } Appearance _CellAppearance;
+        public Appearance EditCellAppearance { get => A(ref _EditCellAppearance); set { _EditCellAppearance = value; Hook(value); C(); } } Appearance _EditCellAppearance;
+        public Appearance FilterRowAppearance { get => A(ref _FilterRowAppearance); set { _FilterRowAppearance = value; Hook(value); C(); } } Appearance _FilterRowAppearance;
+        public Appearance FilterCellAppearance { get => A(ref _FilterCellAppearance); set { _FilterCellAppearance = value; Hook(value); C(); } } Appearance _FilterCellAppearance;
+        public Appearance FilterRowPromptAppearance { get => A(ref _FilterRowPromptAppearance); set { _FilterRowPromptAppearance = value; Hook(value); C(); } } Appearance _FilterRowPromptAppearance;
+        public Appearance FilteredInRowAppearance { get => A(ref _FilteredInRowAppearance); set { _FilteredInRowAppearance = value; Hook(value); C(); } } Appearance _FilteredInRowAppearance;
+        public Appearance FilteredOutRowAppearance { get => A(ref _FilteredOutRowAppearance); set { _FilteredOutRowAppearance = value; Hook(value); C(); } } Appearance _FilteredOutRowAppearance;
+        public Appearance FixedHeaderAppearance { get => A(ref _FixedHeaderAppearance); set { _FixedHeaderAppearance = value; Hook(value); C(); } } Appearance _FixedHeaderAppearance;
+        public Appearance GroupByRowAppearance { get => A(ref _GroupByRowAppearance); set { _GroupByRowAppearance = value; Hook(value); C(); } } Appearance _GroupByRowAppearance;
+        public Appearance GroupByColumnHeaderAppearance { get => A(ref _GroupByColumnHeaderAppearance); set { _GroupByColumnHeaderAppearance = value; Hook(value); C(); } } Appearance _GroupByColumnHeaderAppearance;
+        public Appearance HeaderAppearance { get => A(ref _HeaderAppearance); set { _HeaderAppearance = value; Hook(value); C(); } } Appearance _HeaderAppearance;
+        public Appearance HotTrackCellAppearance { get => A(ref _HotTrackCellAppearance); set { _HotTrackCellAppearance = value; Hook(value); C(); } } Appearance _HotTrackCellAppearance;
+        public Appearance HotTrackRowAppearance { get => A(ref _HotTrackRowAppearance); set { _HotTrackRowAppearance = value; Hook(value); C(); } } Appearance _HotTrackRowAppearance;
+        public Appearance RowAppearance { get => A(ref _RowAppearance); set { _RowAppearance = value; Hook(value); C(); } } Appearance _RowAppearance;
+        public Appearance RowSelectorAppearance { get => A(ref _RowSelectorAppearance); set { _RowSelectorAppearance = value; Hook(value); C(); } } Appearance _RowSelectorAppearance;
+        public Appearance RowSelectorHeaderAppearance { get => A(ref _RowSelectorHeaderAppearance); set { _RowSelectorHeaderAppearance = value; Hook(value); C(); } } Appearance _RowSelectorHeaderAppearance;
+        public Appearance SelectedCellAppearance { get => A(ref _SelectedCellAppearance); set { _SelectedCellAppearance = value; Hook(value); C(); } } Appearance _SelectedCellAppearance;
+        public Appearance SelectedRowAppearance { get => A(ref _SelectedRowAppearance); set { _SelectedRowAppearance = value; Hook(value); C(); } } Appearance _SelectedRowAppearance;
+        public Appearance SummaryFooterAppearance { get => A(ref _SummaryFooterAppearance); set { _SummaryFooterAppearance = value; Hook(value); C(); } } Appearance _SummaryFooterAppearance;
+        public Appearance SummaryFooterCaptionAppearance { get => A(ref _SummaryFooterCaptionAppearance); set { _SummaryFooterCaptionAppearance = value; Hook(value); C(); } } Appearance _SummaryFooterCaptionAppearance;
+        public Appearance SummaryValueAppearance { get => A(ref _SummaryValueAppearance); set { _SummaryValueAppearance = value; Hook(value); C(); } } Appearance _SummaryValueAppearance;
+        public Appearance TemplateAddRowAppearance { get => A(ref _TemplateAddRowAppearance); set { _TemplateAddRowAppearance = value; Hook(value); C(); } } Appearance _TemplateAddRowAppearance;
+        public Appearance TemplateAddRowPromptAppearance { get => A(ref _TemplateAddRowPromptAppearance); set { _TemplateAddRowPromptAppearance = value; Hook(value); C(); } } Appearance _TemplateAddRowPromptAppearance;
+        public Appearance ActiveRowSelectorAppearance { get => A(ref _ActiveRowSelectorAppearance); set { _ActiveRowSelectorAppearance = value; Hook(value); C(); } } Appearance _ActiveRowSelectorAppearance;
+        public Appearance ReadOnlyCellAppearance { get => A(ref _ReadOnlyCellAppearance); set { _ReadOnlyCellAppearance = value; Hook(value); C(); } } Appearance _ReadOnlyCellAppearance;
+        public Appearance RowPreviewAppearance { get => A(ref _RowPreviewAppearance); set { _RowPreviewAppearance = value; Hook(value); C(); } } Appearance _RowPreviewAppearance;
+        public Appearance DataErrorCellAppearance { get => A(ref _DataErrorCellAppearance); set { _DataErrorCellAppearance = value; Hook(value); C(); } } Appearance _DataErrorCellAppearance;
         public AllowColMoving AllowColMoving { get; set; }
         public AllowColSizing AllowColSizing { get; set; }
         public AllowColSwapping AllowColSwapping { get; set; }
@@ -184,7 +187,7 @@ namespace Infragistics.Win.UltraWinGrid
         public int FilterRowSpacingAfter { get; set; }
         public int FilterRowSpacingBefore { get; set; }
         public int RowSizingAutoMaxLines { get; set; }
-        public Appearance SpecialRowSeparatorAppearance { get; set; } = new Appearance();
+        public Appearance SpecialRowSeparatorAppearance { get => A(ref _SpecialRowSeparatorAppearance); set { _SpecialRowSeparatorAppearance = value; Hook(value); C(); } } Appearance _SpecialRowSeparatorAppearance;
         public int TemplateAddRowSpacingBefore { get; set; }
         public int TemplateAddRowSpacingAfter { get; set; }
     }
@@ -193,9 +196,9 @@ namespace Infragistics.Win.UltraWinGrid
     public class GroupByBox
     {
         public DefaultableBoolean Hidden { get; set; } = DefaultableBoolean.True;
-        public Appearance Appearance { get; set; } = new Appearance();
-        public Appearance BandLabelAppearance { get; set; } = new Appearance();
-        public Appearance PromptAppearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
+        public Appearance BandLabelAppearance { get => _BandLabelAppearance ?? (_BandLabelAppearance = new Appearance()); set => _BandLabelAppearance = value; } Appearance _BandLabelAppearance;
+        public Appearance PromptAppearance { get => _PromptAppearance ?? (_PromptAppearance = new Appearance()); set => _PromptAppearance = value; } Appearance _PromptAppearance;
         public UIElementBorderStyle BorderStyle { get; set; }
         public string Prompt { get; set; }
         public bool ShowBandLabels2 { get; set; }
@@ -215,7 +218,7 @@ namespace Infragistics.Win.UltraWinGrid
         public UltraGridOverride Override { get; }
         Appearance appearance;
         public Appearance Appearance { get => appearance ?? (appearance = new Appearance()); set { appearance = value; LayoutChanged(); } }
-        public Appearance CaptionAppearance { get; set; } = new Appearance();
+        public Appearance CaptionAppearance { get => _CaptionAppearance ?? (_CaptionAppearance = new Appearance()); set => _CaptionAppearance = value; } Appearance _CaptionAppearance;
         public GroupByBox GroupByBox { get; } = new GroupByBox();
         public ValueListsCollection ValueLists { get; } = new ValueListsCollection();
         public AppearancesCollection Appearances { get; } = new AppearancesCollection();
@@ -306,7 +309,7 @@ namespace Infragistics.Win.UltraWinGrid
         public UltraGridBand ParentBand => layout != null && ParentIndex >= 0 && ParentIndex < layout.Bands.Count ? layout.Bands[ParentIndex] : null;
         public UltraGridColumn ParentColumn => null;
         public int Indentation { get; set; }
-        public Appearance CardView2 { get; set; }
+        public Appearance CardView2 { get => _CardView2 ?? (_CardView2 = new Appearance()); set => _CardView2 = value; } Appearance _CardView2;
         public bool CardView { get; set; }
         public RowLayoutStyle RowLayoutStyle { get; set; }
         public bool UseRowLayout { get; set; }
@@ -322,7 +325,7 @@ namespace Infragistics.Win.UltraWinGrid
     }
     public enum BandOrigin { PreRowArea, RowSelector, RowCellArea }
     /// <summary>Caption above a band's rows (kept).</summary>
-    public class BandHeader { public string Caption { get; set; } public Appearance Appearance { get; set; } = new Appearance(); public bool Enabled { get; set; } = true; public int Height { get; set; } public string ToolTipText { get; set; } public HeaderStyle HeaderStyle { get; set; } }
+    public class BandHeader { public string Caption { get; set; } public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance; public bool Enabled { get; set; } = true; public int Height { get; set; } public string ToolTipText { get; set; } public HeaderStyle HeaderStyle { get; set; } }
 
     public class ColumnEnumerator : IEnumerator<UltraGridColumn>
     {
@@ -385,7 +388,7 @@ namespace Infragistics.Win.UltraWinGrid
         public string DisplayFormat { get; set; }
         public SummaryPosition SummaryPosition { get; set; }
         public UltraGridColumn SummaryPositionColumn { get; set; }
-        public Appearance Appearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public int SummaryDisplayArea { get; set; }
         public bool Hidden { get; set; }
         public object Value => band?.layout?.grid?.ComputeSummary(this);
@@ -412,7 +415,7 @@ namespace Infragistics.Win.UltraWinGrid
         public UltraGridColumn Column => column;
         public override string Caption { get => caption ?? column?.Key; set { caption = value; column?.Changed(); } }
         public int VisiblePosition { get => visiblePosition; set { visiblePosition = value; column?.Changed(); } }
-        public Appearance Appearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public string ToolTipText { get; set; }
         public object Editor { get; set; }
         public bool Enabled { get; set; } = true;
@@ -473,8 +476,8 @@ namespace Infragistics.Win.UltraWinGrid
         public CharacterCasing CharacterCasing { get; set; }
         public Appearance CellAppearance { get => cellAppearance ?? (cellAppearance = new Appearance()); set { cellAppearance = value; Changed(); } }
         internal Appearance CellAppearanceIfAny => cellAppearance;
-        public Appearance CellButtonAppearance { get; set; } = new Appearance();
-        public Appearance MergedCellAppearance { get; set; } = new Appearance();
+        public Appearance CellButtonAppearance { get => _CellButtonAppearance ?? (_CellButtonAppearance = new Appearance()); set => _CellButtonAppearance = value; } Appearance _CellButtonAppearance;
+        public Appearance MergedCellAppearance { get => _MergedCellAppearance ?? (_MergedCellAppearance = new Appearance()); set => _MergedCellAppearance = value; } Appearance _MergedCellAppearance;
         public ButtonDisplayStyle ButtonDisplayStyle { get; set; }
         public ColumnAutoSizeMode AutoSizeMode { get; set; }
         public AutoCompleteMode AutoCompleteMode { get; set; }
@@ -564,8 +567,8 @@ namespace Infragistics.Win.UltraWinGrid
         public object Tag { get; set; }
         public Appearance Appearance { get => appearance ?? (appearance = new Appearance()); set { appearance = value; Row.Grid?.InvalidateRow(Row); } }
         internal Appearance AppearanceIfAny => appearance;
-        public Appearance ButtonAppearance { get; set; } = new Appearance();
-        public Appearance SelectedAppearance { get; set; } = new Appearance();
+        public Appearance ButtonAppearance { get => _ButtonAppearance ?? (_ButtonAppearance = new Appearance()); set => _ButtonAppearance = value; } Appearance _ButtonAppearance;
+        public Appearance SelectedAppearance { get => _SelectedAppearance ?? (_SelectedAppearance = new Appearance()); set => _SelectedAppearance = value; } Appearance _SelectedAppearance;
         public Activation Activation { get => activation ?? Activation.AllowEdit; set { activation = value; } }
         internal Activation? activation;
         public object ValueListResolved => Column.ValueList;
@@ -656,8 +659,8 @@ namespace Infragistics.Win.UltraWinGrid
         public Appearance Appearance { get => appearance ?? (appearance = new Appearance()); set { appearance = value; grid?.InvalidateRow(this); } }
         internal Appearance AppearanceIfAny => appearance;
         public Appearance CellAppearance { get => Appearance; set => Appearance = value; }
-        public Appearance RowSelectorAppearance { get; set; } = new Appearance();
-        public Appearance PreviewAppearance { get; set; } = new Appearance();
+        public Appearance RowSelectorAppearance { get => _RowSelectorAppearance ?? (_RowSelectorAppearance = new Appearance()); set => _RowSelectorAppearance = value; } Appearance _RowSelectorAppearance;
+        public Appearance PreviewAppearance { get => _PreviewAppearance ?? (_PreviewAppearance = new Appearance()); set => _PreviewAppearance = value; } Appearance _PreviewAppearance;
         Activation? activation;
         public Activation Activation { get => activation ?? Activation.AllowEdit; set { activation = value; } }
         internal bool HasActivation => activation.HasValue;

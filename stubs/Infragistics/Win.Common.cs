@@ -338,7 +338,7 @@ namespace Infragistics.Win
         public ValueListItemsCollection ValueListItems { get; }
         public ValueListSortStyle SortStyle { get; set; }
         public ValueListDisplayStyle DisplayStyle { get; set; }
-        public Appearance Appearance { get; set; }
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public int MaxDropDownItems { get; set; } = 8;
         public int SelectedIndex { get; set; } = -1;
         public int SelectedItemIndex { get => SelectedIndex; set => SelectedIndex = value; }
@@ -357,7 +357,7 @@ namespace Infragistics.Win
     }
 
     public enum DropDownListAlignment { Default, Left, Right, Center }
-    public class ValueListItemSettings { public Appearance Appearance { get; set; } = new Appearance(); public Appearance HotTrackAppearance { get; set; } = new Appearance(); public bool HideItemImages { get; set; } }
+    public class ValueListItemSettings { public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance; public Appearance HotTrackAppearance { get => _HotTrackAppearance ?? (_HotTrackAppearance = new Appearance()); set => _HotTrackAppearance = value; } Appearance _HotTrackAppearance; public bool HideItemImages { get; set; } }
 
     /// <summary>The value lists of a grid layout, reachable by key.</summary>
     public class ValueListsCollection : KeyedList<ValueList>
@@ -378,10 +378,12 @@ namespace Infragistics.Win
     /// <summary>Tool tip text shown for an element.</summary>
     public class ToolTipInfo
     {
-        public string ToolTipText { get; set; }
-        public string ToolTipTitle { get; set; }
+        string text, title; DefaultableBoolean enabled;
+        internal Action Changed;
+        public string ToolTipText { get => text; set { text = value; Changed?.Invoke(); } }
+        public string ToolTipTitle { get => title; set { title = value; Changed?.Invoke(); } }
         public ToolTipImage ToolTipImage { get; set; }
-        public DefaultableBoolean Enabled { get; set; }
+        public DefaultableBoolean Enabled { get => enabled; set { enabled = value; Changed?.Invoke(); } }
     }
 
     /// <summary>Drawing helpers.</summary>

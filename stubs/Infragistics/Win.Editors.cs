@@ -30,7 +30,7 @@ namespace Infragistics.Win.UltraWinEditors
         public bool Visible { get; set; } = true;
         public bool Enabled { get; set; } = true;
         public int Width { get; set; }
-        public Appearance Appearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public UIElementButtonStyle ButtonStyle { get; set; }
         public object Editor { get; internal set; }
         internal Button Shown;
@@ -99,6 +99,13 @@ namespace Infragistics.Win.UltraWinEditors
         public bool AutoSize2 { get; set; }
         public EmbeddableElementDisplayStyle DisplayStyle { get; set; }
         public UIElementBorderStyle BorderStyle2 { get; set; }
+        UIElementBorderStyle borderStyle;
+        /// <summary>Border of the editor: None, Solid (a line) or a 3D border.</summary>
+        public new UIElementBorderStyle BorderStyle
+        {
+            get => borderStyle;
+            set { borderStyle = value; base.BorderStyle = value == UIElementBorderStyle.None ? System.Windows.Forms.BorderStyle.None : value == UIElementBorderStyle.Solid || value == UIElementBorderStyle.Dotted || value == UIElementBorderStyle.Dashed || value == UIElementBorderStyle.Rounded1 || value == UIElementBorderStyle.Rounded3 || value == UIElementBorderStyle.Rounded4 ? System.Windows.Forms.BorderStyle.FixedSingle : System.Windows.Forms.BorderStyle.Fixed3D; }
+        }
         public bool IsInEditMode => Focused;
         public string NullText { get; set; }
         public bool Nullable { get; set; } = true;
@@ -107,7 +114,7 @@ namespace Infragistics.Win.UltraWinEditors
         public string FormatString { get; set; }
         public ButtonDisplayStyle ButtonsDisplayStyle2 { get; set; }
         public Color ImageTransparentColor { get; set; }
-        public Appearance NullTextAppearance { get; set; } = new Appearance();
+        public Appearance NullTextAppearance { get => _NullTextAppearance ?? (_NullTextAppearance = new Appearance()); set => _NullTextAppearance = value; } Appearance _NullTextAppearance;
         /// <summary>Converts the Value between the editor's text and its owner.</summary>
         public IEditorDataFilter DataFilter { get; set; }
         public UIElement UIElement => uiElement ?? (uiElement = new UIElement(null, this, ClientRectangle, this));
@@ -414,8 +421,8 @@ namespace Infragistics.Win.UltraWinEditors
         public Appearance Appearance { get { if (appearance == null) Appearance = new Appearance(); return appearance; } set { appearance = AppearanceBase.Bind(this, appearance, value, ApplyAppearance); } }
         void ApplyAppearance() => appearance?.ApplyTo(this);
         public new EditCheckStyle Style { get; set; }
-        public Appearance CheckedAppearance { get; set; } = new Appearance();
-        public Appearance HotTrackAppearance { get; set; } = new Appearance();
+        public Appearance CheckedAppearance { get => _CheckedAppearance ?? (_CheckedAppearance = new Appearance()); set => _CheckedAppearance = value; } Appearance _CheckedAppearance;
+        public Appearance HotTrackAppearance { get => _HotTrackAppearance ?? (_HotTrackAppearance = new Appearance()); set => _HotTrackAppearance = value; } Appearance _HotTrackAppearance;
         public bool UseAppStyling { get; set; } = true;
         public DefaultableBoolean UseOsThemes { get; set; }
         public UIElementButtonStyle ButtonStyle { get; set; }
@@ -427,6 +434,8 @@ namespace Infragistics.Win.UltraWinEditors
         public Color BackColorInternal { get => BackColor; set { try { BackColor = value; } catch (ArgumentException) { } } }
         public event EventHandler ValueChanged;
         public event EventHandler CheckedValueChanged;
+        /// <summary>The checked state as a bindable value (a DBNull or non-True value unchecks).</summary>
+        public object CheckedValue { get => Checked; set => Checked = value is bool b && b; }
         public event EventHandler AfterCheckStateChanged;
         protected override void OnCheckedChanged(EventArgs e) { base.OnCheckedChanged(e); CheckedValueChanged?.Invoke(this, e); }
         public object Value
@@ -450,7 +459,7 @@ namespace Infragistics.Win.UltraWinEditors
         public UltraOptionSet() { valueList.ValueListItems.Changed += (s, e) => Build(); }
         public Appearance Appearance { get { if (appearance == null) Appearance = new Appearance(); return appearance; } set { appearance = AppearanceBase.Bind(this, appearance, value, ApplyAppearance); } }
         void ApplyAppearance() => appearance?.ApplyTo(this);
-        public Appearance ItemAppearance { get; set; } = new Appearance();
+        public Appearance ItemAppearance { get => _ItemAppearance ?? (_ItemAppearance = new Appearance()); set => _ItemAppearance = value; } Appearance _ItemAppearance;
         public ValueListItemsCollection Items => valueList.ValueListItems;
         public UIElementBorderStyle BorderStyle2 { get; set; }
         public new UIElementBorderStyle BorderStyle { get; set; }
@@ -542,7 +551,7 @@ namespace Infragistics.Win.UltraWinEditors
     public class UltraDateTimeEditor : DateTimePicker, ISupportInitialize
     {
         bool isNull;
-        public Appearance Appearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public new object Value
         {
             get => isNull ? null : (object)base.Value;
@@ -564,7 +573,7 @@ namespace Infragistics.Win.UltraWinEditors
     /// <summary>Track bar on the WinForms TrackBar.</summary>
     public class UltraTrackBar : TrackBar, ISupportInitialize
     {
-        public Appearance Appearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public TrackBarViewStyle ViewStyle { get; set; }
         public TrackClickAction TrackClickAction { get; set; }
         public new int MaxValue { get => Maximum; set => Maximum = value; }

@@ -33,8 +33,8 @@ namespace Infragistics.Win.UltraWinListView
         public DefaultableBoolean AllowSizing { get; set; }
         public DefaultableBoolean AllowMoving { get; set; }
         public DefaultableBoolean AllowSorting { get; set; }
-        public Appearance HeaderAppearance { get; set; } = new Appearance();
-        public Appearance ItemAppearance { get; set; } = new Appearance();
+        public Appearance HeaderAppearance { get => _HeaderAppearance ?? (_HeaderAppearance = new Appearance()); set => _HeaderAppearance = value; } Appearance _HeaderAppearance;
+        public Appearance ItemAppearance { get => _ItemAppearance ?? (_ItemAppearance = new Appearance()); set => _ItemAppearance = value; } Appearance _ItemAppearance;
         public string Format { get; set; }
         public object Tag { get; set; }
         public void PerformAutoResize(ColumnAutoSizeMode mode) { if (header != null) header.Width = -2; }
@@ -72,7 +72,7 @@ namespace Infragistics.Win.UltraWinListView
         public string Text { get => Convert.ToString(value); set => Value = value; }
         public UltraListViewSubItemColumn Column => column;
         public string Key => column?.Key;
-        public Appearance Appearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public object Tag { get; set; }
     }
     public class UltraListViewSubItemsCollection : IEnumerable<UltraListViewSubItem>
@@ -97,7 +97,7 @@ namespace Infragistics.Win.UltraWinListView
         internal UltraListView owner; internal ListViewItem lvi;
         object value; Appearance appearance;
         public UltraListViewItem() { SubItems = new UltraListViewSubItemsCollection(this); }
-        public UltraListViewItem(object value) : this() { this.value = value; }
+        public UltraListViewItem(object value) : this() { this.value = value; Key = value as string; }
         public UltraListViewItem(object value, object[] subItemValues) : this(value) { if (subItemValues != null) foreach (var v in subItemValues) SubItems.pending.Add(new UltraListViewSubItem(null, v)); }
         public UltraListViewItem(object value, UltraListViewSubItem[] subItems) : this(value) { if (subItems != null) SubItems.pending.AddRange(subItems); }
         public UltraListViewItem(object value, object[] subItemValues, Appearance appearance) : this(value, subItemValues) { this.appearance = appearance; }
@@ -208,8 +208,8 @@ namespace Infragistics.Win.UltraWinListView
         public ColumnAutoSizeMode ColumnAutoSizeMode { get; set; }
         public ImageList ImageList { get; set; }
         public Size ImageSize { get; set; }
-        public ColumnHeaderStyle ColumnHeaderStyle { get; set; }
-        public Appearance ColumnHeaderAppearance { get; set; } = new Appearance();
+        public HeaderStyle ColumnHeaderStyle { get; set; }
+        public Appearance ColumnHeaderAppearance { get => _ColumnHeaderAppearance ?? (_ColumnHeaderAppearance = new Appearance()); set => _ColumnHeaderAppearance = value; } Appearance _ColumnHeaderAppearance;
         public bool SubItemsAreMultiline2 { get; set; }
         public SubItemTipStyle SubItemTipStyle { get; set; }
     }
@@ -269,7 +269,7 @@ namespace Infragistics.Win.UltraWinListView
         public IEnumerator<UltraListViewGroup> GetEnumerator() => list.GetEnumerator();
         IEnumerator IEnumerable.GetEnumerator() => list.GetEnumerator();
     }
-    public class ItemSettings { public Image DefaultImage { get; set; } public bool SubItemsVisibleInToolTipByDefault { get; set; } public SelectionType SelectionType { get; set; } public bool HideSelection { get; set; } public bool HotTracking { get; set; } public Appearance Appearance { get; set; } = new Appearance(); public Appearance SelectedAppearance { get; set; } = new Appearance(); public Appearance ActiveAppearance { get; set; } = new Appearance(); public bool AllowEdit { get; set; } public bool SubItemsVisibleInToolTip { get; set; } public DefaultableBoolean TipStyle { get; set; } }
+    public class ItemSettings { public Image DefaultImage { get; set; } public bool SubItemsVisibleInToolTipByDefault { get; set; } public SelectionType SelectionType { get; set; } public bool HideSelection { get; set; } public bool HotTracking { get; set; } public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance; public Appearance SelectedAppearance { get => _SelectedAppearance ?? (_SelectedAppearance = new Appearance()); set => _SelectedAppearance = value; } Appearance _SelectedAppearance; public Appearance ActiveAppearance { get => _ActiveAppearance ?? (_ActiveAppearance = new Appearance()); set => _ActiveAppearance = value; } Appearance _ActiveAppearance; public DefaultableBoolean AllowEdit { get; set; } public bool SubItemsVisibleInToolTip { get; set; } public DefaultableBoolean TipStyle { get; set; } }
 
     public class ItemDoubleClickEventArgs : EventArgs { public ItemDoubleClickEventArgs(UltraListViewItem item, bool isSubItem) { Item = item; } public UltraListViewItem Item { get; } public UltraListViewSubItem SubItem { get; internal set; } }
     public class ItemSelectionChangedEventArgs : EventArgs { public ItemSelectionChangedEventArgs(UltraListViewSelectedItemsCollection selected) { SelectedItems = selected; } public UltraListViewSelectedItemsCollection SelectedItems { get; } }
@@ -345,7 +345,7 @@ namespace Infragistics.Win.UltraWinListView
         public ViewSettingsList ViewSettingsList { get; }
         public ViewSettingsIcons ViewSettingsIcons { get; } = new ViewSettingsIcons();
         public ItemSettings ItemSettings { get; } = new ItemSettings();
-        public Appearance Appearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public bool UseAppStyling { get; set; } = true;
         public DefaultableBoolean UseOsThemes { get; set; }
         public UIElementBorderStyle BorderStyle2 { get; set; }

@@ -22,8 +22,8 @@ namespace Infragistics.Win.Misc
         Appearance appearance;
         public UltraButton() { }
         public Appearance Appearance { get { if (appearance == null) Appearance = new Appearance(); return appearance; } set { appearance = AppearanceBase.Bind(this, appearance, value, ApplyAppearance); } }
-        public Appearance HotTrackAppearance { get; set; } = new Appearance();
-        public Appearance PressedAppearance { get; set; } = new Appearance();
+        public Appearance HotTrackAppearance { get => _HotTrackAppearance ?? (_HotTrackAppearance = new Appearance()); set => _HotTrackAppearance = value; } Appearance _HotTrackAppearance;
+        public Appearance PressedAppearance { get => _PressedAppearance ?? (_PressedAppearance = new Appearance()); set => _PressedAppearance = value; } Appearance _PressedAppearance;
         public UIElementButtonStyle ButtonStyle { get; set; }
         public bool ShowFocusRect { get; set; } = true;
         public bool ShowOutline { get; set; } = true;
@@ -51,7 +51,7 @@ namespace Infragistics.Win.Misc
     {
         Appearance appearance;
         public Appearance Appearance { get { if (appearance == null) Appearance = new Appearance(); return appearance; } set { appearance = AppearanceBase.Bind(this, appearance, value, ApplyAppearance); } }
-        public Appearance HotTrackAppearance { get; set; } = new Appearance();
+        public Appearance HotTrackAppearance { get => _HotTrackAppearance ?? (_HotTrackAppearance = new Appearance()); set => _HotTrackAppearance = value; } Appearance _HotTrackAppearance;
         public new UIElementBorderStyle BorderStyleOuter { get; set; }
         public new UIElementBorderStyle BorderStyleInner { get; set; }
         public bool UseAppStyling { get; set; } = true;
@@ -83,8 +83,8 @@ namespace Infragistics.Win.Misc
         Appearance appearance;
         public Appearance Appearance { get { if (appearance == null) Appearance = new Appearance(); return appearance; } set { appearance = AppearanceBase.Bind(this, appearance, value, ApplyAppearance); } }
         void ApplyAppearance() => appearance?.ApplyTo(this);
-        public Appearance HeaderAppearance { get; set; } = new Appearance();
-        public Appearance ContentAreaAppearance { get; set; } = new Appearance();
+        public Appearance HeaderAppearance { get => _HeaderAppearance ?? (_HeaderAppearance = new Appearance()); set => _HeaderAppearance = value; } Appearance _HeaderAppearance;
+        public Appearance ContentAreaAppearance { get => _ContentAreaAppearance ?? (_ContentAreaAppearance = new Appearance()); set => _ContentAreaAppearance = value; } Appearance _ContentAreaAppearance;
         public GroupBoxViewStyle ViewStyle { get; set; }
         public new GroupBoxBorderStyle BorderStyle { get; set; }
         public GroupBoxBorderStyle HeaderBorderStyle { get; set; }
@@ -109,8 +109,8 @@ namespace Infragistics.Win.Misc
     {
         bool expanded = true;
         Size expandedSize;
-        public Appearance Appearance { get; set; } = new Appearance();
-        public Appearance HeaderAppearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
+        public Appearance HeaderAppearance { get => _HeaderAppearance ?? (_HeaderAppearance = new Appearance()); set => _HeaderAppearance = value; } Appearance _HeaderAppearance;
         public GroupBoxViewStyle ViewStyle { get; set; }
         public new GroupBoxBorderStyle BorderStyle { get; set; }
         public GroupBoxHeaderPosition HeaderPosition { get; set; }
@@ -119,7 +119,7 @@ namespace Infragistics.Win.Misc
         public HeaderClickAction HeaderClickAction { get; set; }
         public bool UseAppStyling { get; set; } = true;
         public DefaultableBoolean UseOsThemes { get; set; }
-        public Appearance ContentAreaAppearance { get; set; } = new Appearance();
+        public Appearance ContentAreaAppearance { get => _ContentAreaAppearance ?? (_ContentAreaAppearance = new Appearance()); set => _ContentAreaAppearance = value; } Appearance _ContentAreaAppearance;
         public Size ExpandedSize { get => expandedSize; set => expandedSize = value; }
         public event EventHandler ExpandedStateChanged;
         public event CancelEventHandler ExpandedStateChanging;
@@ -147,7 +147,7 @@ namespace Infragistics.Win.Misc
     /// <summary>Panel; ClientArea is the panel itself.</summary>
     public class UltraPanel : Panel, ISupportInitialize
     {
-        public Appearance Appearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public Panel ClientArea => this;
         public new UIElementBorderStyle BorderStyle { get; set; }
         public bool UseAppStyling { get; set; } = true;
@@ -158,16 +158,17 @@ namespace Infragistics.Win.Misc
     /// <summary>Splitter (WinForms Splitter).</summary>
     public class UltraSplitter : Splitter
     {
-        public Appearance Appearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public bool RestoreExtent2 { get; set; }
         public int RestoreExtent { get; set; }
         public bool CollapseUIType2 { get; set; }
-        public Appearance ButtonAppearance { get; set; } = new Appearance();
-        public Appearance CollapsedAppearance { get; set; } = new Appearance();
-        public Appearance CollapsedButtonAppearance { get; set; } = new Appearance();
-        public Appearance PressedButtonAppearance { get; set; } = new Appearance();
-        public Appearance HotTrackButtonAppearance { get; set; } = new Appearance();
+        public Appearance ButtonAppearance { get => _ButtonAppearance ?? (_ButtonAppearance = new Appearance()); set => _ButtonAppearance = value; } Appearance _ButtonAppearance;
+        public Appearance CollapsedAppearance { get => _CollapsedAppearance ?? (_CollapsedAppearance = new Appearance()); set => _CollapsedAppearance = value; } Appearance _CollapsedAppearance;
+        public Appearance CollapsedButtonAppearance { get => _CollapsedButtonAppearance ?? (_CollapsedButtonAppearance = new Appearance()); set => _CollapsedButtonAppearance = value; } Appearance _CollapsedButtonAppearance;
+        public Appearance PressedButtonAppearance { get => _PressedButtonAppearance ?? (_PressedButtonAppearance = new Appearance()); set => _PressedButtonAppearance = value; } Appearance _PressedButtonAppearance;
+        public Appearance HotTrackButtonAppearance { get => _HotTrackButtonAppearance ?? (_HotTrackButtonAppearance = new Appearance()); set => _HotTrackButtonAppearance = value; } Appearance _HotTrackButtonAppearance;
         public int ButtonExtent { get; set; }
+        public new UIElementBorderStyle BorderStyle { get; set; }
         public UIElementButtonStyle ButtonStyle { get; set; }
         public Color DragIndicatorColor { get; set; }
         public bool UseAppStyling { get; set; } = true;
@@ -243,8 +244,8 @@ namespace Infragistics.Win.UltraWinProgressBar
     /// <summary>Progress bar (WinForms ProgressBar); Value, Minimum, Maximum.</summary>
     public class UltraProgressBar : ProgressBar
     {
-        public Appearance Appearance { get; set; } = new Appearance();
-        public Appearance FillAppearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
+        public Appearance FillAppearance { get => _FillAppearance ?? (_FillAppearance = new Appearance()); set => _FillAppearance = value; } Appearance _FillAppearance;
         public new ProgressBarStyle Style { get => base.Style == System.Windows.Forms.ProgressBarStyle.Marquee ? ProgressBarStyle.Marquee : ProgressBarStyle.Continuous; set => base.Style = value == ProgressBarStyle.Marquee ? System.Windows.Forms.ProgressBarStyle.Marquee : System.Windows.Forms.ProgressBarStyle.Continuous; }
         public UIElementBorderStyle BorderStyle { get; set; }
         public string TextFormat2 { get; set; }
@@ -263,9 +264,9 @@ namespace Infragistics.Win.UltraWinToolTip
         public UltraToolTipInfo() { }
         public UltraToolTipInfo(string toolTipText, ToolTipImage toolTipImage, string toolTipTitle, DefaultableBoolean enabled)
         { ToolTipText = toolTipText; ToolTipImage = toolTipImage; ToolTipTitle = toolTipTitle; Enabled = enabled; }
-        public Appearance Appearance { get; set; } = new Appearance();
-        public Appearance ToolTipTitleAppearance { get; set; } = new Appearance();
-        public Appearance ToolTipTextAppearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
+        public Appearance ToolTipTitleAppearance { get => _ToolTipTitleAppearance ?? (_ToolTipTitleAppearance = new Appearance()); set => _ToolTipTitleAppearance = value; } Appearance _ToolTipTitleAppearance;
+        public Appearance ToolTipTextAppearance { get => _ToolTipTextAppearance ?? (_ToolTipTextAppearance = new Appearance()); set => _ToolTipTextAppearance = value; } Appearance _ToolTipTextAppearance;
         public int ToolTipTextStyle { get; set; }
         /// <summary>Formatted (markup) tool tip text, kept as the plain text.</summary>
         public string ToolTipTextFormatted { get => ToolTipText; set => ToolTipText = value; }
@@ -283,21 +284,29 @@ namespace Infragistics.Win.UltraWinToolTip
         public int InitialDelay { get => tip.InitialDelay; set => tip.InitialDelay = value; }
         public int AutoPopDelay { get => tip.AutoPopDelay; set => tip.AutoPopDelay = value; }
         public bool Enabled { get => tip.Active; set => tip.Active = value; }
-        public Appearance Appearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public int DisplayStyle { get; set; }
         public int ToolTipImage { get; set; }
         public UltraToolTipInfo GetUltraToolTip(Control control)
         {
-            if (!infos.TryGetValue(control, out var i)) { i = new UltraToolTipInfo(); infos[control] = i; }
+            if (!infos.TryGetValue(control, out var i)) { i = new UltraToolTipInfo(); SetUltraToolTip(control, i); }
             return i;
         }
+        /// <summary>Gives a control its tool tip; later changes of the info (text, title, Enabled) show at once.</summary>
         public void SetUltraToolTip(Control control, UltraToolTipInfo info)
         {
             if (control == null) return;
             infos[control] = info;
+            if (info != null) info.Changed = () => Apply(control, info);
+            Apply(control, info);
+        }
+        void Apply(Control control, UltraToolTipInfo info)
+        {
             string text = info == null || info.Enabled == DefaultableBoolean.False ? null : info.ToolTipText;
-            tip.SetToolTip(control, text);
             if (info != null && !string.IsNullOrEmpty(info.ToolTipTitle)) tip.ToolTipTitle = info.ToolTipTitle;
+            // composite stand-ins (grid, combo) show their tip over their inner controls too
+            void Set(Control c) { if (tip.GetToolTip(c) != (text ?? "")) tip.SetToolTip(c, text); foreach (Control k in c.Controls) Set(k); }
+            Set(control);
         }
         public void ShowToolTip(Control control) { var i = GetUltraToolTip(control); if (!string.IsNullOrEmpty(i.ToolTipText)) tip.Show(i.ToolTipText, control, 0, control.Height, 3000); }
         public void ShowToolTip(Control control, Point location) { var i = GetUltraToolTip(control); if (!string.IsNullOrEmpty(i.ToolTipText)) tip.Show(i.ToolTipText, control, control.PointToClient(location), 3000); }
@@ -315,20 +324,21 @@ namespace Infragistics.Win.FormattedLinkLabel
     /// <summary>Link label (WinForms LinkLabel); clicking a URL value opens it.</summary>
     public class UltraFormattedLinkLabel : LinkLabel
     {
-        public Appearance Appearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public TreatValueAs TreatValueAs { get; set; }
         public object Value { get => Text; set => Text = Convert.ToString(value); }
         public bool UseAppStyling { get; set; } = true;
         public bool ShowTitleToolTips { get; set; }
+        public new UIElementBorderStyle BorderStyle { get; set; }
         public Infragistics.Win.UltraWinScrollBar.ScrollBarDisplayStyle ScrollBarDisplayStyle { get; set; }
         protected override void OnLinkClicked(LinkLabelLinkClickedEventArgs e)
         {
             base.OnLinkClicked(e);
             if (TreatValueAs == TreatValueAs.URL && !string.IsNullOrEmpty(Text)) { try { System.Diagnostics.Process.Start(Text); } catch (Exception) { } }
         }
-        public Appearance LinkAppearance { get; set; } = new Appearance();
-        public Appearance VisitedLinkAppearance { get; set; } = new Appearance();
-        public Appearance ActiveLinkAppearance { get; set; } = new Appearance();
-        public Appearance HotTrackLinkAppearance { get; set; } = new Appearance();
+        public Appearance LinkAppearance { get => _LinkAppearance ?? (_LinkAppearance = new Appearance()); set => _LinkAppearance = value; } Appearance _LinkAppearance;
+        public Appearance VisitedLinkAppearance { get => _VisitedLinkAppearance ?? (_VisitedLinkAppearance = new Appearance()); set => _VisitedLinkAppearance = value; } Appearance _VisitedLinkAppearance;
+        public Appearance ActiveLinkAppearance { get => _ActiveLinkAppearance ?? (_ActiveLinkAppearance = new Appearance()); set => _ActiveLinkAppearance = value; } Appearance _ActiveLinkAppearance;
+        public Appearance HotTrackLinkAppearance { get => _HotTrackLinkAppearance ?? (_HotTrackLinkAppearance = new Appearance()); set => _HotTrackLinkAppearance = value; } Appearance _HotTrackLinkAppearance;
     }
 }

@@ -22,8 +22,8 @@ namespace Infragistics.Win.UltraWinStatusBar
         public int Minimum { get => min; set { min = value; Changed?.Invoke(); } }
         public int Maximum { get => max; set { max = value; Changed?.Invoke(); } }
         public Infragistics.Win.UltraWinProgressBar.ProgressBarStyle Style { get; set; }
-        public Appearance Appearance { get; set; } = new Appearance();
-        public Appearance FillAppearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
+        public Appearance FillAppearance { get => _FillAppearance ?? (_FillAppearance = new Appearance()); set => _FillAppearance = value; } Appearance _FillAppearance;
         public string Label { get; set; }
         public bool ShowLabel { get; set; }
     }
@@ -49,7 +49,7 @@ namespace Infragistics.Win.UltraWinStatusBar
         public bool Checked { get; set; }
         public Control Control { get => control; set { control = value; owner?.Rebuild(); } }
         public Appearance Appearance { get => appearance ?? (appearance = new Appearance()); set { appearance = value; Refresh(); } }
-        public Appearance PressedAppearance { get; set; } = new Appearance();
+        public Appearance PressedAppearance { get => _PressedAppearance ?? (_PressedAppearance = new Appearance()); set => _PressedAppearance = value; } Appearance _PressedAppearance;
         public UIElementBorderStyle BorderStyle { get; set; }
         public UIElementMargins Padding2 { get; set; }
         public Size Padding { get; set; }
@@ -106,8 +106,8 @@ namespace Infragistics.Win.UltraWinStatusBar
         public UltraStatusBar() { Panels = new StatusPanelsCollection(this); SizingGrip = false; LayoutStyle = ToolStripLayoutStyle.HorizontalStackWithOverflow; }
         public StatusPanelsCollection Panels { get; }
         public ViewStyle ViewStyle { get; set; }
-        public Appearance Appearance { get; set; } = new Appearance();
-        public Appearance PanelAppearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
+        public Appearance PanelAppearance { get => _PanelAppearance ?? (_PanelAppearance = new Appearance()); set => _PanelAppearance = value; } Appearance _PanelAppearance;
         public UIElementBorderStyle BorderStyle { get; set; }
         public UIElementBorderStyle BorderStylePanel { get; set; }
         public bool UseAppStyling { get; set; } = true;

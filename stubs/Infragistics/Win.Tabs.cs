@@ -39,11 +39,11 @@ namespace Infragistics.Win.UltraWinTabControl
         public UltraTabPageControl TabPage { get => page; set { page = value; if (page != null) { page.Tab = this; if (text != null) page.Text = text; } owner?.Rebuild(); } }
         public bool Visible { get => visible; set { visible = value; owner?.Rebuild(); } }
         public bool Enabled { get => enabled; set { enabled = value; if (page != null) page.Enabled = value; } }
-        public Appearance Appearance { get; set; } = new Appearance();
-        public Appearance ActiveAppearance { get; set; } = new Appearance();
-        public Appearance SelectedAppearance { get; set; } = new Appearance();
-        public Appearance ClientAreaAppearance { get; set; } = new Appearance();
-        public Appearance HotTrackAppearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
+        public Appearance ActiveAppearance { get => _ActiveAppearance ?? (_ActiveAppearance = new Appearance()); set => _ActiveAppearance = value; } Appearance _ActiveAppearance;
+        public Appearance SelectedAppearance { get => _SelectedAppearance ?? (_SelectedAppearance = new Appearance()); set => _SelectedAppearance = value; } Appearance _SelectedAppearance;
+        public Appearance ClientAreaAppearance { get => _ClientAreaAppearance ?? (_ClientAreaAppearance = new Appearance()); set => _ClientAreaAppearance = value; } Appearance _ClientAreaAppearance;
+        public Appearance HotTrackAppearance { get => _HotTrackAppearance ?? (_HotTrackAppearance = new Appearance()); set => _HotTrackAppearance = value; } Appearance _HotTrackAppearance;
         public string ToolTipText { get => page?.ToolTipText; set { if (page != null) page.ToolTipText = value; } }
         public int Index => owner == null ? -1 : owner.Tabs.IndexOf(this);
         public int VisibleIndex => Index;
@@ -93,12 +93,12 @@ namespace Infragistics.Win.UltraWinTabControl
         public new TabStyle Style { get; set; }
         public TabLayoutStyle TabLayoutStyle { get; set; }
         public TabCloseButtonVisibility CloseButtonVisibility { get; set; }
-        public Appearance Appearance { get; set; } = new Appearance();
-        public Appearance ActiveTabAppearance { get; set; } = new Appearance();
-        public Appearance SelectedTabAppearance { get; set; } = new Appearance();
-        public Appearance ClientAreaAppearance { get; set; } = new Appearance();
-        public Appearance TabListButtonAppearance { get; set; } = new Appearance();
-        public Appearance HotTrackAppearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
+        public Appearance ActiveTabAppearance { get => _ActiveTabAppearance ?? (_ActiveTabAppearance = new Appearance()); set => _ActiveTabAppearance = value; } Appearance _ActiveTabAppearance;
+        public Appearance SelectedTabAppearance { get => _SelectedTabAppearance ?? (_SelectedTabAppearance = new Appearance()); set => _SelectedTabAppearance = value; } Appearance _SelectedTabAppearance;
+        public Appearance ClientAreaAppearance { get => _ClientAreaAppearance ?? (_ClientAreaAppearance = new Appearance()); set => _ClientAreaAppearance = value; } Appearance _ClientAreaAppearance;
+        public Appearance TabListButtonAppearance { get => _TabListButtonAppearance ?? (_TabListButtonAppearance = new Appearance()); set => _TabListButtonAppearance = value; } Appearance _TabListButtonAppearance;
+        public Appearance HotTrackAppearance { get => _HotTrackAppearance ?? (_HotTrackAppearance = new Appearance()); set => _HotTrackAppearance = value; } Appearance _HotTrackAppearance;
         public Color BackColorInternal { get; set; }
         public bool UseAppStyling { get; set; } = true;
         public DefaultableBoolean UseOsThemes { get; set; }

@@ -15,7 +15,7 @@ namespace Infragistics.Win.UltraWinToolbars
     public enum ToolbarStyle { Default, Office2000, Office2003, Office2007, Office2010, Office2013, OfficeXP, VisualStudio2005, WindowsVista, Office }
     public enum ToolbarsStyle { Default }
 
-    public class AppearancesSmall { public Appearance Appearance { get; set; } = new Appearance(); public Appearance HotTrackAppearance { get; set; } = new Appearance(); public Appearance PressedAppearance { get; set; } = new Appearance(); }
+    public class AppearancesSmall { public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance; public Appearance HotTrackAppearance { get => _HotTrackAppearance ?? (_HotTrackAppearance = new Appearance()); set => _HotTrackAppearance = value; } Appearance _HotTrackAppearance; public Appearance PressedAppearance { get => _PressedAppearance ?? (_PressedAppearance = new Appearance()); set => _PressedAppearance = value; } Appearance _PressedAppearance; }
     public class AppearancesLarge : AppearancesSmall { }
 
     /// <summary>Settings shared by all instances of a tool (caption, image, enabled...).</summary>
@@ -109,12 +109,12 @@ namespace Infragistics.Win.UltraWinToolbars
         public bool Visible { get; set; } = true;
         public ToolsCollection Tools { get; }
         public ToolsCollection NonInheritedTools => Tools;
-        public Appearance Appearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public bool ShowInToolbarList { get; set; } = true;
         public ToolbarSettings Settings { get; } = new ToolbarSettings();
         public bool FloatingLocation2 { get; set; }
     }
-    public class ToolbarSettings { public Appearance Appearance { get; set; } = new Appearance(); public Appearance ToolAppearance { get; set; } = new Appearance(); }
+    public class ToolbarSettings { public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance; public Appearance ToolAppearance { get => _ToolAppearance ?? (_ToolAppearance = new Appearance()); set => _ToolAppearance = value; } Appearance _ToolAppearance; }
     public class ToolbarsCollection : KeyedList<UltraToolbar>
     {
         readonly UltraToolbarsManager manager;
@@ -157,7 +157,7 @@ namespace Infragistics.Win.UltraWinToolbars
         public bool ShowQuickCustomizeButton { get; set; }
         public bool MenuAnimationStyle2 { get; set; }
         public DefaultableBoolean AlwaysShowMenusExpanded { get; set; }
-        public Appearance Appearance { get; set; } = new Appearance();
+        public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public bool UseAppStyling { get; set; } = true;
         public DefaultableBoolean UseOsThemes { get; set; }
         public bool Enabled { get; set; } = true;

@@ -109,8 +109,29 @@ namespace Autodesk.AutoCAD.DatabaseServices
         public bool IsDynamicBlock => ParametersCount > 0 || entities.Any(e => !e.IsErased && e.Obj is BlockParameterStandIn);
         internal int ParametersCount;
         public bool HasAttributeDefinitions => entities.Any(e => !e.IsErased && e.Obj is AttributeDefinition);
-        public bool HasPreviewIcon => false;
-        public System.Drawing.Bitmap PreviewIcon { get; set; }
+        public bool HasPreviewIcon => PreviewIcon != null;
+        [Transient] System.Drawing.Bitmap preview;
+        /// <summary>The icon the host keeps with a block: a drawing of its curves (bounds of other entities), null when empty.</summary>
+        public System.Drawing.Bitmap PreviewIcon { get => preview ?? (preview = DrawPreview(32)); set => preview = value; }
+        System.Drawing.Bitmap DrawPreview(int size)
+        {
+            var ents = entities.Where(i => !i.IsErased).Select(i => i.Obj as Entity).Where(e => e != null && e.Bounds.HasValue).ToList();
+            if (ents.Count == 0) return null;
+            var ext = ents[0].Bounds.Value; foreach (var e in ents) ext.AddExtents(e.Bounds.Value);
+            double w = Math.Max(ext.MaxPoint.X - ext.MinPoint.X, ext.MaxPoint.Y - ext.MinPoint.Y), k = w > 0 ? (size - 3) / w : 1;
+            System.Drawing.PointF P(Point3d p) => new System.Drawing.PointF((float)(1 + (p.X - ext.MinPoint.X) * k), (float)(size - 2 - (p.Y - ext.MinPoint.Y) * k));
+            var bmp = new System.Drawing.Bitmap(size, size);
+            using (var g = System.Drawing.Graphics.FromImage(bmp))
+            {
+                g.Clear(System.Drawing.Color.Black);
+                foreach (var e in ents)
+                {
+                    var pts = e is Curve c ? c.Tessellate().Select(P).ToArray() : new[] { P(e.Bounds.Value.MinPoint), P(new Point3d(e.Bounds.Value.MaxPoint.X, e.Bounds.Value.MinPoint.Y, 0)), P(e.Bounds.Value.MaxPoint), P(new Point3d(e.Bounds.Value.MinPoint.X, e.Bounds.Value.MaxPoint.Y, 0)), P(e.Bounds.Value.MinPoint) };
+                    if (pts.Length > 1) g.DrawLines(System.Drawing.Pens.White, pts);
+                }
+            }
+            return bmp;
+        }
         public ObjectId DrawOrderTableId => ObjectId.Null;
         public bool IsAProxy => false;
         public ObjectId AppendEntity(Entity e)

@@ -1,0 +1,359 @@
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.Geometry
+Imports LorbeNia
+Imports MelviBex
+
+' 010_LorbeNia: the drawing library the plug-ins use (blocks, layers, Xrecords, selection) and its own
+' commands. The library calls run on the stand-in's active drawing; the jobs run in the host program
+' (stubs/AcHost) on a drawing written here, or are invoked directly.
+<Collection("SSAPPLICATION")>
+Public Class LorbeNiaTests
+    Implements IDisposable
+
+    Private Const AppKey As String = "SOFTWARE\SELRILIN\SELREVEL\SSAPPLICATION"
+    Private ReadOnly _savedVersion As Object
+
+    ''' <summary>The application version that the setup step writes in the user settings (it goes
+    ''' into the symbol records); put back afterwards.</summary>
+    Public Sub New()
+        If Core.Application.DocumentManager.MdiActiveDocument Is Nothing Then AcStandIn.HostSession.NewDrawing()
+        AcStandIn.HostSession.Output = TextWriter.Null
+        Using key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(AppKey)
+            _savedVersion = key.GetValue("AppVersion")
+            key.SetValue("AppVersion", "2025.13.00")
+        End Using
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Using key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(AppKey)
+            If _savedVersion Is Nothing Then key.DeleteValue("AppVersion", False) Else key.SetValue("AppVersion", _savedVersion)
+        End Using
+    End Sub
+
+    Private Shared ReadOnly Property Db As Database
+        Get
+            Return HostApplicationServices.WorkingDatabase
+        End Get
+    End Property
+
+    ''' <summary>Answers the next editor prompts with these lines.</summary>
+    Private Shared Sub Answer(ParamArray lines() As String)
+        Dim q As New Queue(Of String)(lines)
+        AcStandIn.HostSession.LineReader = Function() If(q.Count > 0, q.Dequeue(), Nothing)
+    End Sub
+
+    Private Shared Function Unique(prefix As String) As String
+        Return prefix & Guid.NewGuid().ToString("N").Substring(0, 8).ToUpperInvariant()
+    End Function
+
+    ''' <summary>Adds a block definition holding the given entities; returns its id.</summary>
+    Private Shared Function AddBlock(target As Database, name As String, ParamArray ents() As Entity) As ObjectId
+        Using tr As Transaction = target.TransactionManager.StartTransaction()
+            Dim bt As BlockTable = tr.GetObject(target.BlockTableId, OpenMode.ForWrite)
+            Dim btr As New BlockTableRecord()
+            btr.Name = name
+            Dim id As ObjectId = bt.Add(btr)
+            tr.AddNewlyCreatedDBObject(btr, True)
+            For Each e As Entity In ents
+                btr.AppendEntity(e)
+                tr.AddNewlyCreatedDBObject(e, True)
+            Next
+            tr.Commit()
+            Return id
+        End Using
+    End Function
+
+    Private Shared Function AddToModel(target As Database, ent As Entity) As ObjectId
+        Using tr As Transaction = target.TransactionManager.StartTransaction()
+            Dim bt As BlockTable = tr.GetObject(target.BlockTableId, OpenMode.ForRead)
+            Dim ms As BlockTableRecord = tr.GetObject(bt(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+            Dim id As ObjectId = ms.AppendEntity(ent)
+            tr.AddNewlyCreatedDBObject(ent, True)
+            tr.Commit()
+            Return id
+        End Using
+    End Function
+
+    ''' <summary>A drawing with block PIPE (line, attribute DIAM, nested SSRefPoint) placed at 100,50,
+    ''' block GBT_M771C110 and a multileader whose content is PIPE; returns the handles.</summary>
+    Private Shared Function WriteDrawing(ByRef pipeRef As String, ByRef leader As String) As String
+        Dim file As String = Path.Combine(Path.GetTempPath(), Unique("lorbenia_") & ".dwg")
+        Using d As New Database(True, True)
+            Dim rp As ObjectId = AddBlock(d, "SSRefPoint", New Circle(Point3d.Origin, Vector3d.ZAxis, 1))
+            Dim pipe As ObjectId = AddBlock(d, "PIPE", New Line(New Point3d(0, 0, 0), New Point3d(10, 0, 0)),
+                                            New AttributeDefinition(New Point3d(0, 1, 0), "50", "DIAM", "Diametre", ObjectId.Null),
+                                            New BlockReference(New Point3d(5, 0, 0), rp))
+            AddBlock(d, "GBT_M771C110", New Line(Point3d.Origin, New Point3d(0, 5, 0)))
+            pipeRef = AddToModel(d, New BlockReference(New Point3d(100, 50, 0), pipe)).Handle.ToString()
+            Dim ml As New MLeader()
+            ml.SetDatabaseDefaults(d)
+            ml.MLeaderStyle = d.MLeaderstyle
+            ml.BlockContentId = pipe
+            ml.AddLeaderLine(New Point3d(250, 250, 0))
+            leader = AddToModel(d, ml).Handle.ToString()
+            d.SaveAs(file, DwgVersion.Current)
+        End Using
+        Return file
+    End Function
+
+    Private Shared Function RunJob(input As String) As String
+        Dim pipeRef As String = Nothing, leader As String = Nothing
+        Dim dwg As String = WriteDrawing(pipeRef, leader)
+        Try
+            input = input.Replace("{PIPE}", pipeRef).Replace("{LEADER}", leader)
+            Return AcHostTests.RunHost("""" & Path.Combine(AcHostTests.BinFolder, "LorbeNia.dll") & """ """ & dwg & """", input)
+        Finally
+            File.Delete(dwg)
+        End Try
+    End Function
+
+    ''' <summary>A symbol record as the insert commands fill it.</summary>
+    Private Shared Function Symbol(objectType As String) As InformationItem
+        Dim item As New InformationItem()
+        item.AppName = "SELREVEL"
+        item.AppGroupe = "SSAPP" : item.AppModule = "PINSERT" : item.AppMacro = "SSINSERT"
+        item.ObjectType = objectType
+        item.FilePath = "/lib/sym/pipe.dwg" : item.FileShortPath = "sym/pipe.dwg" : item.FileName = "pipe.dwg" : item.BlockName = "PIPE"
+        Return item
+    End Function
+
+    ' ---------------------------------------------------------------- library calls
+
+    <Fact>
+    Public Sub InsertDynBlock_PlacesTheBlockWithItsPropertiesAttributesAndLayer()
+        Dim name As String = Unique("LN_DYN_")
+        Dim prop As New BlockPropertyDefinition()
+        prop.PropertyName = "Longueur" : prop.PropertyTypeCode = 1 : prop.DefaultValue = "100"
+        AddBlock(Db, name, New Line(Point3d.Origin, New Point3d(100, 0, 0)), prop,
+                 New AttributeDefinition(New Point3d(0, 5, 0), "?", "REF", "Référence", ObjectId.Null))
+        Dim opts As New CsInsertOptions("", name)
+        opts.Rotate = False
+        opts.LayerName = Unique("LN_LAY_")
+        opts.LayerIndexColor = 3
+        opts.DynBlockPropertyColl = New DynBlockPropertyColl()
+        opts.DynBlockPropertyColl.Add(New DynBlockProperty("Longueur", 250.0))
+        opts.DynBlockAttributeColl = New DynBlockAttributeColl()
+        opts.DynBlockAttributeColl.Add(New DynBlockAttributeItem("REF", "A12"))
+        Answer("30,40,0")
+
+        Dim blk As BlockReference = CsInsertDynBlock.InsertDynBlock(opts)
+
+        Using tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim br As BlockReference = tr.GetObject(blk.ObjectId, OpenMode.ForRead)
+            Assert.Equal(New Point3d(30, 40, 0), br.Position)
+            Assert.Equal(opts.LayerName, br.Layer)
+            Assert.Equal(250.0, CDbl(br.DynamicBlockReferencePropertyCollection(0).Value))
+            Dim att As AttributeReference = Nothing
+            For Each id As ObjectId In br.AttributeCollection
+                att = tr.GetObject(id, OpenMode.ForRead)
+            Next
+            Assert.Equal("A12", att.TextString)
+            tr.Commit()
+        End Using
+        Assert.Equal(CShort(3), CsLayers.GetLayerIndexColor(opts.LayerName, 7))
+    End Sub
+
+    <Fact>
+    Public Sub InsertDynBlock_CancelledPlacementLeavesNoBlock()
+        Dim name As String = Unique("LN_CAN_")
+        AddBlock(Db, name, New Line(Point3d.Origin, New Point3d(1, 0, 0)))
+        Dim opts As New CsInsertOptions("", name)
+        Answer("*Cancel*")
+        Dim blk As BlockReference = CsInsertDynBlock.InsertDynBlock(opts)
+        Assert.True(blk.IsErased)
+    End Sub
+
+    <Fact>
+    Public Sub Xrecord_WrittenOnAnEntityReadsBackAndClears()
+        Dim id As ObjectId = AddToModel(Db, New Line(Point3d.Origin, New Point3d(1, 1, 0)))
+        Dim data As New ArrayList From {"SELREVEL", "PIPE", "63"}
+        Assert.True(CsXrecord.SetXrecord("SS_TEST_XRECORD", id, data))
+        Assert.Equal(New Object() {"SELREVEL", "PIPE", "63"}, CsXrecord.GetXrecord("SS_TEST_XRECORD", id).ToArray())
+        Assert.True(CsXrecord.AsDictionary("SS_TEST_XRECORD", id))
+        CsXrecord.ClearXrecord("SS_TEST_XRECORD", id)
+        Assert.Empty(CsXrecord.GetXrecord("SS_TEST_XRECORD", id))
+    End Sub
+
+    <Fact>
+    Public Sub SymInformations_RoundTripThroughTheSymbolXrecord()
+        Dim id As ObjectId = AddToModel(Db, New Circle(Point3d.Origin, Vector3d.ZAxis, 2))
+        Dim item As InformationItem = Symbol("SSTBCUIVRE")
+        item.Vue = TypeView.Dessus
+        Assert.True(CsSymInformations.SetInformations(id, item))
+        Dim back As InformationItem = CsSymInformations.GetInformations(id)
+        Assert.Equal("SELREVEL", back.AppName)
+        Assert.Equal("SSTBCUIVRE", CsSymInformations.GetObjectType(id, False))
+        Assert.Equal(TypeView.Dessus, back.Vue)
+        ' "all views" is stored as the text Indéterminée and read back as Tous
+        item.Vue = TypeView.Tous
+        CsSymInformations.SetInformations(id, item)
+        Assert.Equal("Indéterminée", CsXrecord.GetXrecord("SS_SYM_XRECORD", id)(90))
+        Assert.Equal(TypeView.Tous, CsSymInformations.GetInformations(id).Vue)
+    End Sub
+
+    <Fact>
+    Public Sub DrawingVariables_AreStoredInTheApplicationDictionary()
+        Assert.Equal(17, CsXrdVariable.DwgGetVar(Of Integer)(Unique("LNVAR"), 17))
+        Dim prefix As String = Unique("P")
+        CsXrdVariable.DwgSetVar(CsXrdVariable.XRD_VAR_CADNORM_DWGPREFIX, prefix)
+        Assert.Equal(prefix, CsXrdVariable.DwgGetVar(Of String)("dwgprefix", ""))
+        ' only the names of the fixed list can be set
+        Assert.Null(CsXrdVariable.DwgSetVar(Unique("LNVAR"), "x"))
+        Assert.Equal("SELREVEL", CsXrdVariable.GetVar(CsXrdVariable.XRD_VAR_APPNAME).Value)
+    End Sub
+
+    <Fact>
+    Public Sub CreateLayer_MakesTheLayerAndRenameMovesIt()
+        Dim item As New LayerItem()
+        item.LayerName = Unique("LN_L_")
+        item.ColorIndex = 5
+        item.LineType = "Continuous"
+        Assert.False(CsLayers.ExistLayer(item.LayerName))
+        Assert.False(CsLayers.CreateLayer(item, False, False).IsNull)
+        Assert.True(CsLayers.ExistLayer(item.LayerName))
+        Assert.Equal(CShort(5), CsLayers.GetLayerIndexColor(item.LayerName, 7))
+        Dim renamed As String = item.LayerName & "_R"
+        Assert.False(CsLayers.LayerRename(item.LayerName, renamed).IsNull)
+        Assert.False(CsLayers.ExistLayer(item.LayerName))
+        Assert.True(CsLayers.LstLayers(False, False).Cast(Of LayerItem)().Any(Function(l) l.LayerName = renamed))
+        ' renaming onto a name that exists is refused
+        Assert.True(CsLayers.LayerRename(renamed, "0").IsNull)
+    End Sub
+
+    <Fact>
+    Public Sub GetFilterSelAll_KeepsOnlySelrevelObjectsOfTheAskedTypes()
+        Dim tagged As ObjectId = AddToModel(Db, New Circle(New Point3d(7, 7, 0), Vector3d.ZAxis, 1))
+        Dim plain As ObjectId = AddToModel(Db, New Circle(New Point3d(8, 8, 0), Vector3d.ZAxis, 1))
+        Dim item As InformationItem = Symbol(Unique("SSTB"))
+        CsSymInformations.SetInformations(tagged, item)
+        Dim found As ObjectIdCollection = CsGetEntity.GetFilterSelAll(True, "CIRCLE", New ArrayList From {item.ObjectType}, False, False)
+        Assert.Equal(1, found.Count)
+        Assert.Equal(tagged, found(0))
+        Assert.Empty(CsGetEntity.GetFilterSelAll(True, "LINE", New ArrayList From {item.ObjectType}, False, False).Cast(Of ObjectId)())
+    End Sub
+
+    <Fact>
+    Public Sub GetFileLinesTypes_ReadsTheHeadersOfALinFile()
+        Dim lin As String = Path.Combine(Path.GetTempPath(), Unique("ln_") & ".lin")
+        File.WriteAllText(lin, ";; test" & vbLf & "*AXE,Axe ____ _ ____" & vbLf & "A,12.7,-5.08,2.54,-5.08" & vbLf & "*CACHE,Caché __ __" & vbLf & "A,6.35,-3.175" & vbLf)
+        Try
+            Dim coll As LineTypeColl = Nothing
+            CsLineType.GetFileLinesTypes(coll, lin)
+            Assert.Equal(2, coll.Count)
+            Assert.Equal("Caché __ __", coll.Key("cache").Definition)
+            Assert.Equal(lin, coll.Key("AXE").FileName)
+            Assert.Null(coll.Key("DASHED"))
+        Finally
+            File.Delete(lin)
+        End Try
+    End Sub
+
+    ' ---------------------------------------------------------------- jobs
+
+    <Fact>
+    Public Sub J010_1_ListingCommandsPrintTheDrawingTablesAndBlocks()
+        Dim output As String = RunJob("SSLSTBLOCKS" & vbLf & "SSLSTREFBLOCKS" & vbLf & "SSGETMLEADERSTYLE" & vbLf & "SSLISTTEXTSTYLE" & vbLf & "SSGETHANDLE" & vbLf & "{PIPE}" & vbLf)
+        Assert.DoesNotContain("; error", output)
+        Assert.Contains("Bloc Name : PIPE" & vbLf & "Bloc Position : (100,50,0", output)
+        Assert.Contains("Bloc Name : SSRefPoint" & vbLf & "Entity Name : CIRCLE", output)
+        Assert.Contains("Name = ACAD_MLEADERSTYLE", output)
+        Assert.Contains("Standard", output)
+    End Sub
+
+    <Fact>
+    Public Sub J010_2_TransparentMidpointAnswersThePendingPrompt()
+        ' SSXYPOINT takes X and Z from its first point, Y from its second; the first point is the
+        ' midpoint of (0,0,0)-(10,4,2) given by 'SSMIDPOINT_3D; the result is sent as typed text.
+        Dim output As String = RunJob("SSXYPOINT" & vbLf & "'SSMIDPOINT_3D" & vbLf & "0,0,0" & vbLf & "10,4,2" & vbLf & "7,9,0" & vbLf)
+        Assert.Contains("Unknown command ""5,9,1""", output)
+    End Sub
+
+    <Fact>
+    Public Sub J010_3_CreateMLeaderStyleNamesItFromPrefixAndScale()
+        Dim prefix As String = Unique("EU")
+        Dim output As String = RunJob("SSCREATEMLEADERSTYLE" & vbLf & prefix & vbLf & "50" & vbLf & "SSNEWMLSTYLE" & vbLf & "{LEADER}" & vbLf & "SSGETMLEADERSTYLE" & vbLf)
+        Assert.DoesNotContain("; error", output)
+        Assert.Contains("Name = " & prefix & "50", output)
+        Assert.Contains("Name = NewStyle", output)
+    End Sub
+
+    <Fact>
+    Public Sub J010_3_MLeaderStyleSizesFollowTheScale()
+        Dim name As String = Unique("LN_ML_")
+        Assert.True(CsMleaderStyle.CreateMlTextStyle(name, Db.Textstyle, 0.5))
+        Using tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim dict As DBDictionary = tr.GetObject(Db.MLeaderStyleDictionaryId, OpenMode.ForRead)
+            Dim st As MLeaderStyle = tr.GetObject(dict.GetAt(name), OpenMode.ForRead)
+            Assert.Equal(25.0, st.ArrowSize)
+            Assert.Equal(50.0, st.TextHeight)
+            Assert.Equal(50.0, st.DoglegLength)
+            tr.Commit()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J010_4_LayerStateSavedAsTestAndRestoredOnlyOutsideModelSpace()
+        Dim output As String = RunJob("SSAVELAYISO" & vbLf & "SSLISTLSM" & vbLf & "SSRESTORELAYISO" & vbLf)
+        Assert.DoesNotContain("; error", output)
+        Assert.Contains("LayerState Name : TEST", output)
+
+        ' Restore: the state saved under SS_LAYISOL_STATE comes back when a layout is current.
+        Dim layer As String = Unique("LN_ISO_")
+        CsLayers.CreateLayer(layer, 1, False)
+        CsLayerManager.SaveLayerState(CsLayerManager.LAYISO_STATE_NAME)
+        CsLayers.LayerOnOff(layer, False, False)
+        Dim tile As Object = Core.Application.GetSystemVariable("TILEMODE")
+        Try
+            Core.Application.SetSystemVariable("TILEMODE", 0)
+            Call New CsLayerManager().CmdRestoreLSM()
+        Finally
+            Core.Application.SetSystemVariable("TILEMODE", tile)
+        End Try
+        Assert.True(CsLayers.LstLayers(False, False).Cast(Of LayerItem)().Single(Function(l) l.LayerName = layer).LayerOn)
+    End Sub
+
+    <Fact>
+    Public Sub J010_5_SubBlkMovesTheDefinitionToLayerZeroByBlock()
+        Dim refPoint As String = "SSRefPoint"
+        Using tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim bt As BlockTable = tr.GetObject(Db.BlockTableId, OpenMode.ForRead)
+            If Not bt.Has(refPoint) Then AddBlock(Db, refPoint, New Circle(Point3d.Origin, Vector3d.ZAxis, 1))
+            tr.Commit()
+        End Using
+        If Not CsLayers.ExistLayer("SSYM_REFPOINTS") Then CsLayers.CreateLayer("SSYM_REFPOINTS", 7, False)
+        Dim name As String = Unique("LN_SUB_")
+        Dim line As New Line(Point3d.Origin, New Point3d(5, 0, 0))
+        line.ColorIndex = 1
+        Dim nested As BlockReference
+        Using tr As Transaction = Db.TransactionManager.StartTransaction()
+            nested = New BlockReference(New Point3d(2, 0, 0), CType(tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(refPoint))
+            tr.Commit()
+        End Using
+        Dim def As ObjectId = AddBlock(Db, name, line, nested)
+        Dim ref As ObjectId = AddToModel(Db, New BlockReference(New Point3d(40, 40, 0), def))
+        Answer(ref.Handle.ToString())
+
+        Call New CsBlocks().GetBlkSubEnt()
+
+        Using tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim l As Line = tr.GetObject(line.ObjectId, OpenMode.ForRead)
+            Assert.Equal("0", l.Layer)
+            Assert.Equal(0, CInt(l.ColorIndex))
+            Dim n As BlockReference = tr.GetObject(nested.ObjectId, OpenMode.ForRead)
+            Assert.Equal("SSYM_REFPOINTS", n.Layer)
+            tr.Commit()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J010_6_ZoomCenterCentresTheViewAndNamedViewIsCreated()
+        Call CsZoom.ZoomCenter()
+        Dim v As ViewTableRecord = Core.Application.DocumentManager.MdiActiveDocument.Editor.GetCurrentView()
+        Assert.Equal(5.0, v.CenterPoint.X, 6)
+        Assert.Equal(5.0, v.CenterPoint.Y, 6)
+        Dim output As String = RunJob("SSZoomExtents" & vbLf & "SSZoomWindow" & vbLf & "SSCreateNamedView" & vbLf & "SSBLKJIG" & vbLf & "50,60,0" & vbLf & "SSLSTBLOCKS" & vbLf)
+        Assert.DoesNotContain("; error", output)
+        Assert.Contains("Bloc Position : (50,60,0", output)
+    End Sub
+End Class
