@@ -89,7 +89,12 @@ namespace Autodesk.AutoCAD.Runtime
     /// <summary>Loads a further plug-in assembly the way the host does (see AcStandIn.HostSession).</summary>
     public static class ExtensionLoader
     {
-        public static Assembly Load(string fileName) => AcStandIn.HostSession.LoadExtension(fileName);
+        public static Assembly Load(string fileName)
+        {
+            // A module that is not there is refused with the host's own runtime exception.
+            if (!System.IO.File.Exists(fileName)) throw new Exception(ErrorStatus.FileNotFound, "eFileNotFound: " + fileName);
+            return AcStandIn.HostSession.LoadExtension(fileName);
+        }
         public static bool IsLoaded(Assembly assembly) => AcStandIn.HostSession.LoadedAssemblies.Contains(assembly);
     }
 

@@ -20,6 +20,11 @@ Namespace CalriBexInfragisticsShared
         End Sub
     End Class
 
+    ''' <summary>Tint styles of CsApparence.SetGridAppearance named by the lists that use them.</summary>
+    Public Enum GridApparenceColor
+        MaterielList = 0
+    End Enum
+
     ''' <summary>French texts of the grid's filter lists.</summary>
     Public Class CsGridRessources
         Public Shared Sub SetResourceFrench()

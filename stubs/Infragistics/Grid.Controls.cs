@@ -96,6 +96,9 @@ namespace Infragistics.Win.UltraWinGrid
                 manager.PositionChanged += OnPositionChanged;
                 var props = manager.GetItemProperties();
                 foreach (UltraGridColumn c in band.Columns) if (!c.IsUnbound) c.PropertyDescriptor = null;
+                // columns that came from a former list and are not in this one go (designer and unbound columns stay)
+                foreach (var c in new List<UltraGridColumn>(band.Columns)) if (c.FromData && props.Find(c.Key, false) == null) band.Columns.List.Remove(c);
+                band.Columns.Reindex();
                 int bandIndex = 1;
                 foreach (PropertyDescriptor pd in props)
                 {
@@ -106,7 +109,7 @@ namespace Infragistics.Win.UltraWinGrid
                         continue;
                     }
                     var col = band.Columns.Find(pd.Name);
-                    if (col == null) { col = new UltraGridColumn(pd.Name); col.Header.VisiblePosition = band.Columns.Count; band.Columns.AddColumn(col); }
+                    if (col == null) { col = new UltraGridColumn(pd.Name) { FromData = true }; col.Header.VisiblePosition = band.Columns.Count; band.Columns.AddColumn(col); }
                     col.PropertyDescriptor = pd;
                     col.Key = pd.Name;
                 }
@@ -1015,6 +1018,7 @@ namespace Infragistics.Win.UltraWinGrid
         {
             Controls.Add(box);
             Height = box.PreferredHeight;
+            ButtonsRight = new Infragistics.Win.UltraWinEditors.EditorButtonsCollection { Changed = ShowButtons };
             box.SelectedIndexChanged += (s, e) => { if (syncing) return; var r = SelectedRow; Raise(RowSelected, new RowSelectedEventArgs(r)); Raise(ValueChanged, EventArgs.Empty); };
             box.TextChanged += (s, e) => { if (!syncing) { OnTextChanged(e); if (box.SelectedIndex < 0) Raise(ValueChanged, EventArgs.Empty); } };
             box.DropDown += (s, e) => { Raise(BeforeDropDown, new CancelEventArgs()); Raise(AfterDropDown, EventArgs.Empty); };
@@ -1046,7 +1050,9 @@ namespace Infragistics.Win.UltraWinGrid
         public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public UIElementBorderStyle BorderStyle { get; set; }
         public EmbeddableElementDisplayStyle DisplayStyle { get; set; }
-        public Infragistics.Win.UltraWinEditors.EditorButtonsCollection ButtonsRight { get; } = new Infragistics.Win.UltraWinEditors.EditorButtonsCollection();
+        public Infragistics.Win.UltraWinEditors.EditorButtonsCollection ButtonsRight { get; }
+        Infragistics.Win.UltraWinEditors.SideButtons side;
+        void ShowButtons() { if (side == null) side = new Infragistics.Win.UltraWinEditors.SideButtons(this, b => Raise(EditorButtonClick, new Infragistics.Win.UltraWinEditors.EditorButtonEventArgs(b, null))); side.Show(ButtonsLeft, ButtonsRight); }
         public Infragistics.Win.UltraWinEditors.EditorButtonsCollection ButtonsLeft { get; } = new Infragistics.Win.UltraWinEditors.EditorButtonsCollection();
         public bool IsDroppedDown => box.DroppedDown;
         public bool DroppedDown { get => box.DroppedDown; set => box.DroppedDown = value; }

@@ -269,8 +269,16 @@ namespace Infragistics.Win.UltraWinGrid
         readonly UltraGridLayout layout;
         internal BandsCollection(UltraGridLayout layout) : base(b => b.Key) { this.layout = layout; }
         public UltraGridLayout Layout => layout;
-        public override UltraGridBand this[int index] { get { while (items.Count <= index) Add(new UltraGridBand(items.Count == 0 ? "Band 0" : "Band " + items.Count, items.Count - 1)); return items[index]; } }
-        public UltraGridBand Add(UltraGridBand band) { band.layout = layout; band.Index = items.Count; AddItem(band); return band; }
+        public override UltraGridBand this[int index] { get { while (items.Count <= index) Add(new UltraGridBand(items.Count == 0 ? "Band 0" : "Band " + items.Count, items.Count - 1) { Placeholder = true }); return items[index]; } }
+        public UltraGridBand Add(UltraGridBand band)
+        {
+            band.layout = layout;
+            // A band the designer adds takes the place of an empty one made by an earlier Bands(i) read
+            // (a Resize handler during InitializeComponent, say), so it keeps its index.
+            int i = band.Placeholder ? -1 : items.FindIndex(b => b.Placeholder);
+            if (i >= 0) { band.Index = i; items[i] = band; OnChanged(); return band; }
+            band.Index = items.Count; AddItem(band); return band;
+        }
         public void AddRange(UltraGridBand[] bands) { foreach (var b in bands) Add(b); }
         public new BandEnumerator GetEnumerator() => new BandEnumerator(items.GetEnumerator());
         internal UltraGridBand Root => this[0];
@@ -280,6 +288,7 @@ namespace Infragistics.Win.UltraWinGrid
     public class UltraGridBand
     {
         internal UltraGridLayout layout;
+        internal bool Placeholder;
         public UltraGridBand() : this("Band", -1) { }
         public UltraGridBand(string key, int parentIndex)
         {
@@ -454,7 +463,7 @@ namespace Infragistics.Win.UltraWinGrid
         public ColumnHeader Header { get; }
         public PropertyDescriptor PropertyDescriptor { get; internal set; }
         public bool IsBound => PropertyDescriptor != null;
-        internal bool IsUnbound;
+        internal bool IsUnbound, FromData;
         public bool IsChaptered => false;
         Type dataType;
         public Type DataType { get => dataType ?? PropertyDescriptor?.PropertyType ?? typeof(string); set => dataType = value; }
@@ -589,7 +598,8 @@ namespace Infragistics.Win.UltraWinGrid
         public bool DataChanged { get; internal set; }
         public object OriginalValue { get; internal set; }
         public bool Selected { get => Row.Grid != null && Row.Grid.IsCellSelected(this); set => Row.Grid?.SelectCell(this, value); }
-        public bool Hidden => Column.Hidden || Row.Hidden;
+        bool cellHidden;
+        public bool Hidden { get => cellHidden || Column.Hidden || Row.Hidden; set => cellHidden = value; }
         public Activation ActivationResolved => Row.Grid?.ResolveActivation(this) ?? Activation;
         public bool CanEnterEditMode => ActivationResolved == Activation.AllowEdit;
         public int SelStart { get; set; }
@@ -963,7 +973,7 @@ namespace Infragistics.Win.UltraWinGrid
     public class RowScrollbarUIElement : UIElement { public RowScrollbarUIElement(UIElement parent) : base(parent, parent?.Control, Rectangle.Empty, null) { } }
     public class GroupByRowUIElement : UIElement { }
     public class DataErrorIconUIElement : UIElement { }
-    public class EditButtonUIElement : UIElement { public EditButtonUIElement(UIElement parent, UltraGridCell cell) : base(parent, parent?.Control, Rectangle.Empty, cell) { } public UltraGridCell Cell => Context as UltraGridCell; public UltraGridColumn Column => Cell?.Column; public UltraGridRow Row => Cell?.Row; }
+    public class EditButtonUIElement : Infragistics.Win.ButtonWithStyleUIElement { public EditButtonUIElement(UIElement parent, UltraGridCell cell) : base(parent, cell) { } public UltraGridCell Cell => Context as UltraGridCell; public UltraGridRow Row => Cell?.Row; }
     /// <summary>Turns a grid's events off while AllEventsEnabled is False.</summary>
     public class GridEventManager : EventManagerBase { public bool IsEnabled(GridEventIds id) => AllEventsEnabled; public void SetEnabled(GridEventIds id, bool enabled) { } }
     public enum GridEventIds { AfterCellUpdate, BeforeCellUpdate, InitializeRow, InitializeLayout, AfterRowActivate, AfterSelectChange, CellChange }

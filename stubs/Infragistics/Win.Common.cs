@@ -152,6 +152,7 @@ namespace Infragistics.Win
     public class AppearancesCollection : List<Appearance>
     {
         public Appearance Add(string key) { var a = new Appearance(key); Add(a); return a; }
+        public new int Add(Appearance appearance) { base.Add(appearance); return Count - 1; }
         public Appearance this[string key] => Find(a => a.Key == key);
         public bool Exists(string key) => Find(a => a.Key == key) != null;
     }
@@ -241,6 +242,7 @@ namespace Infragistics.Win
         public void RemoveAt(int index) { items.RemoveAt(index); Renumber(); }
         public void Clear() { items.Clear(); Renumber(); }
         public bool Contains(ValueListItem item) => items.Contains(item);
+        public bool Contains(object dataValue) => dataValue is ValueListItem v ? items.Contains(v) : ValueListItemFromValue(dataValue) != null;
         public int IndexOf(ValueListItem item) => items.IndexOf(item);
         public ValueListItem[] All => items.ToArray();
         public ValueListItem ValueListItemFromValue(object value) { foreach (var i in items) if (Same(i.DataValue, value)) return i; return null; }
@@ -392,6 +394,8 @@ namespace Infragistics.Win
     public interface ISelectionManager { void SelectItem(object item, bool clearExistingSelection); }
 
     /// <summary>A part of a control under a point (stands for the Infragistics element tree: the control and, for grids, the cell or row there).</summary>
+    /// <summary>A button element (base of the grid's cell edit button); Column is the column of the cell it sits in.</summary>
+    public class ButtonWithStyleUIElement : UIElement { public ButtonWithStyleUIElement(UIElement parent, object context) : base(parent, parent?.Control, Rectangle.Empty, context) { } public UltraWinGrid.UltraGridColumn Column => (Context as UltraWinGrid.UltraGridCell)?.Column; }
     public class UIElement
     {
         public UIElement() { }

@@ -33,7 +33,7 @@ namespace Infragistics.Win.UltraWinEditors
         public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public UIElementButtonStyle ButtonStyle { get; set; }
         public object Editor { get; internal set; }
-        internal Button Shown;
+        internal Control Shown;
     }
     public class EditorButtonBase : EditorButton { }
 
@@ -46,6 +46,50 @@ namespace Infragistics.Win.UltraWinEditors
         public EditorButton Add(string key, string text) => Add(new EditorButton(key) { Text = text });
         public void AddRange(EditorButton[] range) { foreach (var b in range) AddItem(b); }
         protected override void OnChanged() => Changed?.Invoke();
+    }
+
+    /// <summary>Shows an editor's buttons at its right edge (a panel beside it in its parent, kept over the editor's
+    /// right end as it moves; Mono does not draw controls placed inside a TextBox).</summary>
+    internal sealed class SideButtons
+    {
+        readonly Control owner; readonly Action<EditorButton> click;
+        readonly Panel panel = new Panel { Width = 0, Cursor = Cursors.Default, Visible = false };
+        public SideButtons(Control owner, Action<EditorButton> click)
+        {
+            this.owner = owner; this.click = click;
+            owner.ParentChanged += (s, e) => Place(); owner.LocationChanged += (s, e) => Place(); owner.SizeChanged += (s, e) => Place();
+            owner.VisibleChanged += (s, e) => Place(); owner.EnabledChanged += (s, e) => { foreach (Control c in panel.Controls) c.Enabled = owner.Enabled && ((EditorButton)c.Tag).Enabled; };
+        }
+        public void Show(IEnumerable<EditorButton> left, IEnumerable<EditorButton> right)
+        {
+            panel.Controls.Clear();
+            int w = 0;
+            var all = new List<EditorButton>(left); all.AddRange(right);
+            foreach (var b in all)
+            {
+                if (!b.Visible) continue;
+                b.Editor = owner;
+                // a label drawn as a button: Mono draws no text on a Button this low
+                var btn = new Label { Text = string.IsNullOrEmpty(b.Text) ? "..." : b.Text, Dock = DockStyle.Right, Width = b.Width > 0 ? b.Width : 22, Enabled = b.Enabled && owner.Enabled, Tag = b, BorderStyle = BorderStyle.FixedSingle, TextAlign = ContentAlignment.MiddleCenter, BackColor = SystemColors.Control, Margin = Padding.Empty };
+                if (b.Appearance.Image is Image img) { btn.Image = img; btn.Text = ""; }
+                btn.Click += (s, e) => click((EditorButton)((Control)s).Tag);
+                b.Shown = btn;
+                panel.Controls.Add(btn);
+                w += btn.Width;
+            }
+            panel.Width = w;
+            Place();
+        }
+        void Place()
+        {
+            var p = owner.Parent;
+            if (panel.Parent != p) { panel.Parent?.Controls.Remove(panel); if (p != null) p.Controls.Add(panel); }
+            panel.Visible = p != null && owner.Visible && panel.Width > 0;
+            if (!panel.Visible) return;
+            panel.Bounds = new Rectangle(owner.Right - panel.Width - 2, owner.Top + 2, panel.Width, Math.Max(4, owner.Height - 4));
+            panel.Anchor = owner.Anchor;
+            panel.BringToFront();
+        }
     }
 
     public class EditorButtonEventArgs : EventArgs
@@ -82,12 +126,10 @@ namespace Infragistics.Win.UltraWinEditors
         /// <summary>The text area; the side buttons are controls of their own.</summary>
         public UIElement MainUIElement => new EditorWithTextUIElement(null, this, ClientRectangle, null);
         Appearance appearance;
-        readonly Panel buttonsPanel = new Panel { Dock = DockStyle.Right, Width = 0, Cursor = Cursors.Default };
         public TextEditorControlBase()
         {
             ButtonsRight = new EditorButtonsCollection { Changed = LayoutButtons };
             ButtonsLeft = new EditorButtonsCollection { Changed = LayoutButtons };
-            Controls.Add(buttonsPanel);
         }
         public Appearance Appearance { get { if (appearance == null) Appearance = new Appearance(); return appearance; } set { appearance = AppearanceBase.Bind(this, appearance, value, ApplyAppearance); } }
         void ApplyAppearance() => appearance?.ApplyTo(this);
@@ -145,23 +187,11 @@ namespace Infragistics.Win.UltraWinEditors
         public void PerformEditorButtonClick(EditorButton b) => EditorButtonClick?.Invoke(this, new EditorButtonEventArgs(b, null));
         public void SelectAll2() => SelectAll();
 
+        SideButtons side;
         void LayoutButtons()
         {
-            buttonsPanel.Controls.Clear();
-            int w = 0;
-            var all = new List<EditorButton>(ButtonsLeft); all.AddRange(ButtonsRight);
-            foreach (var b in all)
-            {
-                if (!b.Visible) continue;
-                b.Editor = this;
-                var btn = new Button { Text = string.IsNullOrEmpty(b.Text) ? "..." : b.Text, Dock = DockStyle.Right, Width = b.Width > 0 ? b.Width : 22, Enabled = b.Enabled, FlatStyle = FlatStyle.Standard, Tag = b };
-                if (b.Appearance?.Image is Image img) { btn.Image = img; btn.Text = ""; }
-                btn.Click += (s, e) => EditorButtonClick?.Invoke(this, new EditorButtonEventArgs((EditorButton)((Button)s).Tag, null));
-                b.Shown = btn;
-                buttonsPanel.Controls.Add(btn);
-                w += btn.Width;
-            }
-            buttonsPanel.Width = w;
+            if (side == null) side = new SideButtons(this, b => EditorButtonClick?.Invoke(this, new EditorButtonEventArgs(b, null)));
+            side.Show(ButtonsLeft, ButtonsRight);
         }
         public virtual void BeginInit() { }
         public virtual void EndInit() { LayoutButtons(); }
@@ -244,8 +274,8 @@ namespace Infragistics.Win.UltraWinEditors
         {
             valueList.ValueListItems.Changed += (s, e) => RefreshItems();
             base.DropDownStyle = ComboBoxStyle.DropDown;
-            ButtonsRight = new EditorButtonsCollection();
-            ButtonsLeft = new EditorButtonsCollection();
+            ButtonsRight = new EditorButtonsCollection { Changed = ShowButtons };
+            ButtonsLeft = new EditorButtonsCollection { Changed = ShowButtons };
             DrawMode = DrawMode.OwnerDrawFixed;
         }
         public Appearance Appearance { get { if (appearance == null) Appearance = new Appearance(); return appearance; } set { appearance = AppearanceBase.Bind(this, appearance, value, ApplyAppearance); } }
@@ -279,6 +309,8 @@ namespace Infragistics.Win.UltraWinEditors
         public EditorButtonsCollection ButtonsRight { get; }
         public EditorButtonsCollection ButtonsLeft { get; }
         public bool IsInEditMode => Focused;
+        SideButtons side;
+        void ShowButtons() { if (side == null) side = new SideButtons(this, b => EditorButtonClick?.Invoke(this, new EditorButtonEventArgs(b, null))); side.Show(ButtonsLeft, ButtonsRight); }
         public bool HasItems => Items.Count > 0;
         public event EventHandler ValueChanged;
         public event EventHandler SelectionChanged;

@@ -225,6 +225,7 @@ namespace Infragistics.Win.UltraWinListView
     }
     public class ViewSettingsIcons { public ImageList ImageList { get; set; } public Size ImageSize { get; set; } public CheckBoxStyle CheckBoxStyle { get; set; } public int MaxLines { get; set; } }
     public enum SubItemTipStyle { Default, Show, Hide, ShowWhenTextIsTruncated }
+    public enum ItemTipStyle { Default, Show, Hide, ShowWhenTextIsTruncated }
     public enum UltraListViewAction { SizeLastColumnToFit = 100, SelectFocusedItem, SelectAll2, ToggleFocusedItemCheckState, SelectNextItem, SelectPreviousItem, SelectFirstItem, SelectLastItem }
     public class ToolTipDisplayingEventArgs : CancelEventArgs
     {
@@ -277,6 +278,7 @@ namespace Infragistics.Win.UltraWinListView
     public class ItemCheckStateChangingEventArgs : CancelEventArgs { public ItemCheckStateChangingEventArgs(UltraListViewItem item, CheckState newState) { Item = item; NewValue = newState; } public UltraListViewItem Item { get; } public CheckState NewValue { get; } }
     public class ItemActivatedEventArgs : EventArgs { public ItemActivatedEventArgs(UltraListViewItem item) { Item = item; } public UltraListViewItem Item { get; } }
     public class UltraListViewItemUIElement : UIElement { public UltraListViewItemUIElement(UIElement p, UltraListViewItem item) : base(p, p?.Control, Rectangle.Empty, item) { } public UltraListViewItem Item => Context as UltraListViewItem; }
+    public class UltraListViewColumnHeaderUIElement : UIElement { public UltraListViewColumnHeaderUIElement(UIElement p, UltraListViewColumnBase column) : base(p, p?.Control, Rectangle.Empty, column) { } public UltraListViewColumnBase Column => Context as UltraListViewColumnBase; }
     public class UltraListViewImageUIElement : UIElement { public UltraListViewImageUIElement(UIElement p, UltraListViewItem item, Image image) : base(p, p?.Control, Rectangle.Empty, item) { Image = image; } public Image Image { get; } }
 
     /// <summary>List view (WinForms ListView): items with sub-items, check boxes, selection.</summary>
@@ -451,6 +453,7 @@ namespace Infragistics.Win.UltraWinListView
             public ListElement(UltraListView lv) : base(null, lv, lv.ClientRectangle, null) { this.lv = lv; }
             public override UIElement ElementFromPoint(Point p) { var it = lv.ItemFromPoint(p); return it == null ? (UIElement)this : new UltraListViewItemUIElement(this, it); }
         }
+        public void EndUpdate(bool invalidate) { EndUpdate(); }
         public void BeginInit() { }
         public void EndInit() { RebuildColumns(); ApplyViewSettings(); }
     }

@@ -159,6 +159,19 @@ namespace Microsoft.Reporting.WinForms
         }
     }
 
+    /// <summary>Base of the errors the viewer reports (RpwMateriel catches it).</summary>
+    public class ReportViewerException : Exception
+    {
+        public ReportViewerException(string message) : base(message) { }
+        public ReportViewerException(string message, Exception inner) : base(message, inner) { }
+    }
+
+    /// <summary>A report parameter that has no value (RpwMateriel catches it).</summary>
+    public class MissingParameterException : ReportViewerException
+    {
+        public MissingParameterException(string message) : base(message) { }
+    }
+
     public class ReportErrorEventArgs : EventArgs
     {
         public ReportErrorEventArgs(Exception exception) { Exception = exception; }
