@@ -20,7 +20,7 @@ make_db() { # target sql...
   cat "$@" | sqlite3 -bail "$target.tmp" && mv "$target.tmp" "$target"
   echo "made   $target"
 }
-make_db "$ROOT/Data/SELREVEL.accdb" "$SQL/SELREVEL.sql" "$SQL/Symboles.sql"
+make_db "$ROOT/Data/SELREVEL.accdb" "$SQL/SELREVEL.sql" "$SQL/Symboles.sql" "$SQL/PrpEuTpe.sql"
 make_db "$ROOT/SSDBCAT.mdg" "$SQL/SSDBCAT.sql"
 make_db "$ROOT/Catalogues/2025/SSCVSE.accdb" "$SQL/SSDBCAT.sql" "$SQL/SSCVSE.sql"
 
@@ -39,7 +39,9 @@ k.SetValue("CkLocal", 1);  // the support folder is AppSupportLocal (the start r
 k.Close();
 // The licence manager looks for the holder data in its file, then under this key, then online; the key
 // stands for holder data entered without keys (the keys are still checked: no key is made here).
-Microsoft.Win32.Registry.LocalMachine.CreateSubKey(@"SOFTWARE\SELRILIN\Licence\SELREVEL").Close();'
+Microsoft.Win32.Registry.LocalMachine.CreateSubKey(@"SOFTWARE\SELRILIN\Licence\SELREVEL").Close();
+// The licence code checks the connection by pinging this address: this machine.
+Microsoft.Win32.Registry.LocalMachine.CreateSubKey(@"SOFTWARE\SELRILIN\Network").SetValue("InternetCheckHost", "127.0.0.1");'
 # The start (029) loads the menu <support folder>/SELREVEL.cuix: a plain one in the host stand-in's
 # customization format (see stubs/AutoCAD/Customization.cs), with the start's own commands.
 [ -e "$ROOT/SELREVEL.cuix" ] || cat > "$ROOT/SELREVEL.cuix" <<'CUIX'
@@ -68,5 +70,67 @@ ms.AppendEntity(c); tr.AddNewlyCreatedDBObject(c, true); tr.Commit(); tr.Dispose
 db.SaveAs(System.Environment.GetEnvironmentVariable("SYM_DWG"), Autodesk.AutoCAD.DatabaseServices.DwgVersion.Current);' >/dev/null
   done
   echo "made   $LIB (2 symbols)"
+fi
+# The PE pipe module (014) loads its blocks from drawings, here in their plainest form in the CAD stand-in's
+# format: the dynamic pipe block SSDYNTUPE (a line with the dynamic properties the code reads and sets) in
+# SSDYNTPE.dwg and the label block SSEtiEuPe.dwg in the support folder, the reference point SSRefPoint.dwg in
+# the application folder (bin/) and the support folder, the sleeves and unions of PrpEuTpe.sql in the library.
+PE="$ROOT/Bibliothèque/Sanitaire/Geberit Pe"
+if [ -e bin/AcStandIn.dll ] && [ ! -e "$ROOT/SSDYNTPE.dwg" ]; then
+  mkdir -p "$PE"
+  PE_SCRIPT="$(mktemp --suffix=.cs)"
+  cat > "$PE_SCRIPT" <<'CS'
+using Autodesk.AutoCAD.DatabaseServices; using Autodesk.AutoCAD.Geometry;
+var env = System.Environment.GetEnvironmentVariable("PE_DWGS").Split('|');
+foreach (var item in env) {
+  var f = item.Split('>'); var db = new Database(true, true); var tr = db.TransactionManager.StartTransaction();
+  var bt = (BlockTable)tr.GetObject(db.BlockTableId, OpenMode.ForWrite);
+  BlockTableRecord owner;
+  if (f.Length > 1) { owner = new BlockTableRecord { Name = f[1], Units = UnitsValue.Millimeters }; bt.Add(owner); tr.AddNewlyCreatedDBObject(owner, true); }
+  else owner = (BlockTableRecord)tr.GetObject(bt[BlockTableRecord.ModelSpace], OpenMode.ForWrite);
+  Entity shape = f.Length > 1 ? (Entity)new Line(Point3d.Origin, new Point3d(1000, 0, 0)) : new Circle(Point3d.Origin, Vector3d.ZAxis, 1.0);
+  owner.AppendEntity(shape); tr.AddNewlyCreatedDBObject(shape, true);
+  if (f.Length > 1) foreach (var p in new[] { "Diamètre=110", "Longueur=1000", "L1=1000", "D1=110", "COTE=1", "DCOTE=85" }) {
+    var d = new BlockPropertyDefinition { PropertyName = p.Split('=')[0], DefaultValue = p.Split('=')[1], UnitsType = DynamicBlockReferencePropertyUnitsType.Distance };
+    owner.AppendEntity(d); tr.AddNewlyCreatedDBObject(d, true);
+  }
+  tr.Commit(); tr.Dispose(); db.SaveAs(f[0], DwgVersion.Current);
+}
+CS
+  PE_DWGS="$ROOT/SSDYNTPE.dwg>SSDYNTUPE|$ROOT/SSEtiEuPe.dwg|$ROOT/SSRefPoint.dwg|bin/SSRefPoint.dwg|$PE/SSMPE110.dwg|$PE/SSMPE125.dwg|$PE/SSUPE110.dwg|$PE/SSUPE125.dwg" \
+    csharp -r:bin/AcStandIn.dll "$PE_SCRIPT" >/dev/null
+  rm -f "$PE_SCRIPT"
+  echo "made   $ROOT/SSDYNTPE.dwg, SSEtiEuPe.dwg, SSRefPoint.dwg (also bin/), $PE (4 blocks)"
+fi
+# The opening library of the openings plug-in (030): <support>/Bibliothèque/Percement/SSPERDYN_HV.dwg,
+# SSPERDYN_TM.dwg and SSPERDYN_PBOX.dwg in their plainest form, in the CAD stand-in's format: each opening
+# block a unit square Solid (its transparency is the opening's) and the dynamic properties the commands set.
+PER="$ROOT/Bibliothèque/Percement"
+if [ -e bin/AcStandIn.dll ] && [ ! -e "$PER/SSPERDYN_HV.dwg" ]; then
+  mkdir -p "$PER"
+  PER_SCRIPT="$(mktemp --suffix=.cs)"
+  cat > "$PER_SCRIPT" <<'PERCS'
+using Autodesk.AutoCAD.DatabaseServices; using Autodesk.AutoCAD.Geometry;
+var lib = new System.Collections.Generic.Dictionary<string, string[]> {
+  { "SSPERDYN_HV", new[] { "SSPERDYN_H", "SSPERDYN_V", "SSPERDYN_CH", "SSPERDYN_CV" } },
+  { "SSPERDYN_TM", new[] { "PERDYNTM_H", "PERDYNTM_V" } }, { "SSPERDYN_PBOX", new[] { "PERDYNPBOX_H", "PERDYNPBOX_V" } } };
+var props = new[] { "LONGUEUR", "LARGEUR", "Rayon", "Angle", "DIAMETRE", "Diamètre", "HDIAMETRE", "VDIAMETRE", "K1", "K2", "K3", "K4" };
+foreach (var f in lib) {
+  var db = new Database(true, true); var tr = db.TransactionManager.StartTransaction();
+  var bt = (BlockTable)tr.GetObject(db.BlockTableId, OpenMode.ForWrite);
+  foreach (var name in f.Value) {
+    var b = new BlockTableRecord { Name = name }; bt.Add(b); tr.AddNewlyCreatedDBObject(b, true);
+    var s = new Solid(new Point3d(0, 0, 0), new Point3d(1, 0, 0), new Point3d(0, 1, 0), new Point3d(1, 1, 0));
+    b.AppendEntity(s); tr.AddNewlyCreatedDBObject(s, true);
+    foreach (var p in props) { var d = new BlockPropertyDefinition { PropertyName = p, DefaultValue = "1" }; b.AppendEntity(d); tr.AddNewlyCreatedDBObject(d, true); }
+    var st = new BlockPropertyDefinition { PropertyName = "Style", PropertyTypeCode = 0, DefaultValue = "" }; b.AppendEntity(st); tr.AddNewlyCreatedDBObject(st, true);
+  }
+  tr.Commit(); tr.Dispose();
+  db.SaveAs(System.IO.Path.Combine(System.Environment.GetEnvironmentVariable("PER_DIR"), f.Key + ".dwg"), DwgVersion.Current);
+}
+PERCS
+  PER_DIR="$PER" csharp -r:bin/AcStandIn.dll "$PER_SCRIPT" >/dev/null
+  rm -f "$PER_SCRIPT"
+  echo "made   $PER (opening library)"
 fi
 echo "registry: HKCU\\SOFTWARE\\SELRILIN\\SELREVEL\\SSAPPLICATION points at $ROOT"

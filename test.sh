@@ -3,6 +3,9 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
+# The licence code checks the connection by pinging the address of the machine setting InternetCheckHost:
+# here it points at this machine.
+csharp -e 'Microsoft.Win32.Registry.LocalMachine.CreateSubKey(@"SOFTWARE\SELRILIN\Network").SetValue("InternetCheckHost", "127.0.0.1");'
 dotnet build SelRevel.sln -nologo -v q
 xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/SuiteTests/SuiteTests.vbproj --no-build -nologo \
   --logger "trx;LogFileName=results.trx" --results-directory bin/TestResults | tee bin/test.log

@@ -1,6 +1,7 @@
 Option Compare Text
 
 Imports Infragistics.Win.UltraWinGrid
+Imports ViewStyle = Infragistics.Win.UltraWinGrid.ViewStyle
 Imports Infragistics.Win
 Imports Infragistics.Win.UltraWinEditors
 Imports Infragistics.Win.Misc

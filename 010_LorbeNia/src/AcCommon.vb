@@ -117,6 +117,8 @@ Public Enum SSEtiType
     ETI_PCECOUPE
     ETI_PERCEMENT
     ETI_OBJECT
+    ' Other spellings used by callers (030 openings labels)
+    Percument = ETI_PERCEMENT : PER = ETI_PERCEMENT : TypePercementEti = ETI_PERCEMENT
 End Enum
 
 #Region "Enum"

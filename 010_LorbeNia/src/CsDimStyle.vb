@@ -163,7 +163,7 @@ Public Class CsDimStyle
     ''' Returns the name for block, text style and linetype records, and the RX class name for any
     ''' other object. It returns an empty string for invalid or erased ids.
     ''' </summary>
-    Private Function GetDbObject(ByVal Trans As Transaction, ByVal ObjId As ObjectId) As String
+    Public Shared Function GetDbObject(ByVal Trans As Transaction, ByVal ObjId As ObjectId) As String
         If ObjId.IsValid = True And ObjId.IsErased = False And ObjId.IsEffectivelyErased = False Then
             Dim DbObj As DBObject = Trans.GetObject(ObjId, OpenMode.ForRead)
             Dim ClassType As String = DbObj.GetRXClass.Name

@@ -14,11 +14,6 @@ Partial Public Class CFCadNorm
 #Region "Interface de Class"
 #End Region
 #Region "Proprietes de Class"
-	''' <summary>
-	''' Cleared only after a save that succeeded.
-	''' </summary>
-	Public Property DataDbChanged As Boolean
-	Public Property DataDwgChanged As Boolean
 #End Region
 
 #Region "Gestion des Databases de CadNorm"

@@ -420,13 +420,13 @@ Partial Public Class CFCadNorm
         ' The dialog shows source details only for a database or XML file source. The internal
         ' default shows placeholder text.
         Select Case _gAcDatasOleDbServer.DataType
-            Case sTypeDatas.DEFAULT_INTERNE
+            Case sTypeDatas.None
                 CFInfosDB.FileName = "Aucune information"
                 CFInfosDB.VersionDataBase = "Aucune information"
-            Case sTypeDatas.DataBase
+            Case sTypeDatas.OleDb
                 CFInfosDB.FileName = _gAcDatasOleDbServer.DataBaseName
                 CFInfosDB.VersionDataBase = _gAcDatasOleDbServer.VersionDataBase
-            Case sTypeDatas.DataXmlFile
+            Case sTypeDatas.Xml
                 CFInfosDB.FileName = _gAcDatasOleDbServer.AcCadNormDataXmlFile
                 CFInfosDB.VersionDataBase = _gAcDatasOleDbServer.VersionDataBase
         End Select

@@ -122,12 +122,12 @@ Partial Public Class CFCadNorm
         StatusBar.Panels("Status").Text = ""
 
         Select Case m_FormShowMode
-            Case frmShowMode.ShowMenu
+            Case MelviBex.frmShowMode.ShowMenu
                 'Applique les modif sans demande si appellé par <Menu>
 
 
 
-            Case frmShowMode.ShowBar
+            Case MelviBex.frmShowMode.ShowBar
 
                 If MessageBox.Show(Msg, _
                                    "Appliquer les modifications", _

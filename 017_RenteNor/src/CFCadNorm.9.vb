@@ -12,6 +12,8 @@ Imports CalriBexInfragisticsShared.CsUltraGridOperations
 
 Imports Infragistics.Win
 Imports Infragistics.Win.UltraWinGrid
+Imports ColumnStyle = Infragistics.Win.UltraWinGrid.ColumnStyle
+Imports ButtonDisplayStyle = Infragistics.Win.UltraWinGrid.ButtonDisplayStyle
 
 
 Partial Public Class CFCadNorm

@@ -13,6 +13,15 @@ Public Class CFCadNormReplace
     Private CurIndexFind As Integer
     Private CurIndexReplace As Integer
 
+    ''' <summary>
+    ''' The values of Options (written for the build from its callers, 033 CFAcLayersConverter.7.vb).
+    ''' </summary>
+    Public Enum SearchOptions
+        cFirstChar = 0
+        [cAll] = 1
+        cLastChar = 2
+    End Enum
+
     Private Sub Form_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub

@@ -99,10 +99,10 @@ Partial Public Class CFLayerIsol
     Private m_ColumnHeaderContext As Infragistics.Win.UltraWinGrid.ColumnHeader
 
     ''' <summary>
-    ''' Only this class can raise or handle these private events.
+    ''' Raised for the host, which applies the filter or turns the layers on in the drawing.
     ''' </summary>
-    Private Event SetFilter As SetFilterEventHandler
-    Private Event SetLayerOn As SetLayerOnEventHandler
+    Public Event SetFilter As SetFilterEventHandler
+    Public Event SetLayerOn As SetLayerOnEventHandler
 
     Private m_DialogOnly As Boolean
     Private m_GroupeSelected As String
@@ -124,7 +124,7 @@ Partial Public Class CFLayerIsol
 
     Private m_CnDatas As OleDb.OleDbConnection
     Private m_VersionDataBase As String
-    Private m_DataType As sTypeDatas
+    Private m_DataType As TelreNex.sTypeDatas
 
     Private m_DataXmlFile As String = String.Empty
 

@@ -57,7 +57,7 @@ Implements INotifyPropertyChanged
     Private m_PbMax As Integer
     Private m_PbValue As Integer
     Private m_sb As New StringBuilder
-    Private m_cts As Threading.CancellationTokenSource
+    Private m_cts As System.Threading.CancellationTokenSource
     Private Enum StatusButtons
         Start = 0
         Finisch = 1

@@ -2,7 +2,6 @@ Option Compare Text
 Imports System.ComponentModel
 Imports Selrevel.WPF.Licence.Manager
 Imports MelviBex
-Imports MineNor
 Imports System.Threading
 Imports System.Reflection
 Imports FluentFTP
@@ -489,7 +488,7 @@ Partial Public Class AboutApp
                     VersionAddIn = Global.Selrevel.WPF.Licence.Resources.Resources.Lic_AutocadVersion + " 2025-2027"
                     BuildVersion = String.Format(Global.Selrevel.WPF.Licence.Resources.Resources.Lic_BuildVersion, ParentAssembyInfos.Version.ToString())
                     Copyright = ParentAssembyInfos.Copyright
-                    ShowMessageEcheance = CsRegistre.GetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SOFTWARE\SELRILIN\SELREVEL NET\SSAPPLICATION", "ShowMessageEcheance", True, True)
+                    ShowMessageEcheance = CsRegistre.GetXRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SELREVEL NET\SSAPPLICATION", "ShowMessageEcheance", True)
             End Select
 
             Status = "..."

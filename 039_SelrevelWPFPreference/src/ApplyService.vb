@@ -128,7 +128,7 @@ Public Class ApplyService
             End If
 
             If MelviBex.CsRegistre.ExistValue(RegRootKey.LOCAL_MACHINE, FullSubKeyName, "AppVersion", True) Then
-                MelviBex.CsRegistre.DeleteRegValue(RegRootKey.LOCAL_MACHINE, FullSubKeyName, "AppVersion")
+                MelviBex.CsRegistre.DeleteFullRegValue(RegRootKey.LOCAL_MACHINE, FullSubKeyName, "AppVersion")
             End If
 
         End If

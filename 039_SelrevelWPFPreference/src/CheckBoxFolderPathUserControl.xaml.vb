@@ -54,7 +54,7 @@ Partial Public Class CheckBoxFolderPath
     ''' </summary>
     Public ReadOnly Property DisplayedImagePath As String
         Get
-            Dim sPath As String = "/Selrevel.WPF.Preference;component/Images/Find.png"
+            Dim sPath As String = "/SSWpfPreference;component/Images/Find.png"
             Return sPath
         End Get
     End Property

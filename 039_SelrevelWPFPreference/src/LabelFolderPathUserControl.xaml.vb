@@ -51,7 +51,7 @@ Partial Public Class LabelFolderPath
 
     Public ReadOnly Property DisplayedImagePath As String
         Get
-            Dim sPath As String = "/Selrevel.WPF.Preference;component/Images/Find.png"
+            Dim sPath As String = "/SSWpfPreference;component/Images/Find.png"
             Return sPath
         End Get
     End Property

@@ -7,6 +7,12 @@ Imports Selrevel
 
 Class MainWindow
 
+    Sub New()
+        InitializeComponent()
+        ' The window shows and edits the preferences view model.
+        DataContext = New MVVM.ViewModel()
+    End Sub
+
 End Class
 
 

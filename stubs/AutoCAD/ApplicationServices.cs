@@ -206,7 +206,10 @@ namespace Autodesk.AutoCAD.ApplicationServices
 
     public class Window
     {
-        public IntPtr Handle => IntPtr.Zero;
+        // The host's main window: a hidden top-level form made on first use (a window that forms can be
+        // shown over, e.g. Form.Show(owner)); Zero when no display is there.
+        System.Windows.Forms.Form frame;
+        public IntPtr Handle { get { try { if (frame == null) frame = new System.Windows.Forms.Form { Text = Text, ShowInTaskbar = false }; return frame.Handle; } catch (System.Exception) { return IntPtr.Zero; } } }
         public string Text { get; set; } = "";
         public bool Visible { get; set; } = true;
         public System.Drawing.Point DeviceIndependentLocation { get; set; }

@@ -25,7 +25,7 @@ namespace Infragistics.Win.UltraWinGrid
         RowsCollection rows;
 
         protected UltraGridBase()
-        {
+        { SetStyle(ControlStyles.SupportsTransparentBackColor, true); 
             DisplayLayout = new UltraGridLayout { grid = this };
             Selected = new Selected(this);
         }
@@ -51,21 +51,24 @@ namespace Infragistics.Win.UltraWinGrid
         public void SetDataBinding(object dataSource, string dataMember, bool hideNewColumns, bool hideNewBands) => SetDataBinding(dataSource, dataMember);
         public void DataBind() => Bind();
         public void ResetDisplayLayout() { }
-        public UltraGridBand[] BandsInUse => new[] { DisplayLayout.Bands[0] };
+        public UltraGridBand[] BandsInUse => new[] { DisplayLayout.B[0] };
 
         public event EventHandler<InitializeLayoutEventArgs> InitializeLayout;
         public event EventHandler<InitializeRowEventArgs> InitializeRow;
 
         /// <summary>The rows of the root band.</summary>
-        public RowsCollection Rows { get { EnsureBound(); return rows ?? (rows = new RowsCollection(this, DisplayLayout.Bands[0], () => List)); } }
+        public RowsCollection Rows { get { EnsureBound(); return rows ?? (rows = new RowsCollection(this, DisplayLayout.B[0], () => List)); } }
         internal IList List => manager?.List;
         public CurrencyManager CurrencyManager => manager;
 
         public virtual void BeginInit() { initCount++; }
-        public virtual void EndInit() { if (initCount > 0) initCount--; if (initCount == 0 && bindPending) Bind(); }
+        public virtual void EndInit() { if (initCount > 0) initCount--; if (initCount == 0 && bindPending && IsHandleCreated) Bind(); }
 
-        void RequestBind() { if (initCount > 0) { bindPending = true; return; } Bind(); }
-        void EnsureBound() { if (bindPending && initCount == 0) Bind(); }
+        /// <summary>Binding waits until the control is created (its form shown) or until the code reads the rows
+        /// or bands: a form's designer code sets DataSource before the BindingSource it names is set up.</summary>
+        void RequestBind() { if (initCount > 0 || !IsHandleCreated) { bindPending = true; return; } Bind(); }
+        internal void EnsureBound() { if (bindPending && initCount == 0) Bind(); }
+        protected override void OnHandleCreated(EventArgs e) { base.OnHandleCreated(e); if (bindPending && initCount == 0) Bind(); }
         protected override void OnBindingContextChanged(EventArgs e)
         {
             base.OnBindingContextChanged(e);
@@ -88,7 +91,7 @@ namespace Infragistics.Win.UltraWinGrid
                 try { manager = (CurrencyManager)ctx[dataSource, dataMember]; }
                 catch (ArgumentException) { manager = null; }
             }
-            var band = DisplayLayout.Bands[0];
+            var band = DisplayLayout.B[0];
             if (manager != null)
             {
                 hooked = manager.List as IBindingList;
@@ -104,7 +107,7 @@ namespace Infragistics.Win.UltraWinGrid
                 {
                     if (typeof(IList).IsAssignableFrom(pd.PropertyType) && pd.PropertyType != typeof(byte[]))
                     {
-                        var child = DisplayLayout.Bands.Find(pd.Name) ?? DisplayLayout.Bands.Add(new UltraGridBand(pd.Name, 0));
+                        var child = DisplayLayout.B.Find(pd.Name) ?? DisplayLayout.B.Add(new UltraGridBand(pd.Name, 0));
                         child.Index = Math.Max(child.Index, bandIndex++);
                         continue;
                     }
@@ -133,7 +136,7 @@ namespace Infragistics.Win.UltraWinGrid
             if (row.ListObject == null) return cbs;
             foreach (var pd in ChildProperties)
             {
-                var band = DisplayLayout.Bands.Find(pd.Name); if (band == null) continue;
+                var band = DisplayLayout.B.Find(pd.Name); if (band == null) continue;
                 IList childList = null;
                 try { childList = pd.GetValue(row.ListObject) as IList; } catch (Exception) { }
                 if (childList == null) continue;
@@ -156,10 +159,10 @@ namespace Infragistics.Win.UltraWinGrid
             switch (e.ListChangedType)
             {
                 case ListChangedType.ItemAdded:
-                    if (e.NewIndex >= 0 && e.NewIndex < List.Count) FireInitializeRow(RowFor(DisplayLayout.Bands[0], List[e.NewIndex]), false);
+                    if (e.NewIndex >= 0 && e.NewIndex < List.Count) FireInitializeRow(RowFor(DisplayLayout.B[0], List[e.NewIndex]), false);
                     break;
                 case ListChangedType.ItemChanged:
-                    if (e.NewIndex >= 0 && e.NewIndex < List.Count && suspendSync == 0) FireInitializeRow(RowFor(DisplayLayout.Bands[0], List[e.NewIndex]), true);
+                    if (e.NewIndex >= 0 && e.NewIndex < List.Count && suspendSync == 0) FireInitializeRow(RowFor(DisplayLayout.B[0], List[e.NewIndex]), true);
                     break;
                 case ListChangedType.Reset:
                     PruneCache();
@@ -231,7 +234,7 @@ namespace Infragistics.Win.UltraWinGrid
         internal virtual UIElement GridUIElement => new UltraGridUIElement(this, ClientRectangle);
         internal virtual UltraGridRow ActiveRowInternal
         {
-            get { if (manager == null || manager.Position < 0 || manager.Position >= manager.Count) return null; return RowFor(DisplayLayout.Bands[0], manager.Current); }
+            get { if (manager == null || manager.Position < 0 || manager.Position >= manager.Count) return null; return RowFor(DisplayLayout.B[0], manager.Current); }
             set { if (manager != null && value != null) { int i = value.Index; if (i >= 0) manager.Position = i; } }
         }
         internal virtual UltraGridCell ActiveCellInternal { get => null; set { } }
@@ -291,7 +294,7 @@ namespace Infragistics.Win.UltraWinGrid
         internal void ApplySort()
         {
             if (manager == null) return;
-            var band = DisplayLayout.Bands[0];
+            var band = DisplayLayout.B[0];
             if (band.SortedColumns.Count == 0) return;
             var descs = new List<ListSortDescription>();
             foreach (var c in band.SortedColumns) if (c.PropertyDescriptor != null) descs.Add(new ListSortDescription(c.PropertyDescriptor, c.SortIndicator == SortIndicator.Descending ? ListSortDirection.Descending : ListSortDirection.Ascending));
@@ -470,7 +473,7 @@ namespace Infragistics.Win.UltraWinGrid
         public event EventHandler<AfterColPosChangedEventArgs> AfterColPosChanged;
 
         bool Ok(int r, int c) => r >= 0 && c >= 0 && r < view.Rows.Count && c < view.Columns.Count && !(view.AllowUserToAddRows && r == view.NewRowIndex);
-        internal UltraGridRow RowAt(int rowIndex) { var l = List; if (l == null || rowIndex < 0 || rowIndex >= l.Count) return null; return RowFor(DisplayLayout.Bands[0], l[rowIndex]); }
+        internal UltraGridRow RowAt(int rowIndex) { var l = List; if (l == null || rowIndex < 0 || rowIndex >= l.Count) return null; return RowFor(DisplayLayout.B[0], l[rowIndex]); }
         internal UltraGridColumn ColumnOf(DataGridViewColumn c) => c?.Tag as UltraGridColumn;
         internal UltraGridCell CellAt(int rowIndex, int colIndex) { var r = RowAt(rowIndex); var c = colIndex >= 0 && colIndex < view.Columns.Count ? ColumnOf(view.Columns[colIndex]) : null; return r == null || c == null ? null : r.Cells[c]; }
         DataGridViewColumn ViewColumn(UltraGridColumn c) { foreach (DataGridViewColumn v in view.Columns) if (v.Tag == c) return v; return null; }
@@ -573,7 +576,7 @@ namespace Infragistics.Win.UltraWinGrid
         }
         internal override UltraGridRow AddNewRow()
         {
-            var e = new BeforeRowInsertEventArgs(DisplayLayout.Bands[0], null);
+            var e = new BeforeRowInsertEventArgs(DisplayLayout.B[0], null);
             Raise(BeforeRowInsert, e);
             if (e.Cancel) return null;
             var r = base.AddNewRow();
@@ -640,7 +643,7 @@ namespace Infragistics.Win.UltraWinGrid
             {
                 var list = new CheckedListBox { Dock = DockStyle.Fill, CheckOnClick = true };
                 var cols = new List<UltraGridColumn>();
-                foreach (var c in DisplayLayout.Bands[0].Columns) if (c.ExcludeFromColumnChooser != ExcludeFromColumnChooser.True) { cols.Add(c); list.Items.Add(c.Header.Caption, !c.Hidden); }
+                foreach (var c in DisplayLayout.B[0].Columns) if (c.ExcludeFromColumnChooser != ExcludeFromColumnChooser.True) { cols.Add(c); list.Items.Add(c.Header.Caption, !c.Hidden); }
                 list.ItemCheck += (s, a) => { cols[a.Index].Hidden = a.NewValue != CheckState.Checked; };
                 f.Controls.Add(list);
                 f.ShowDialog(FindForm());
@@ -666,7 +669,7 @@ namespace Infragistics.Win.UltraWinGrid
         void SortFromView()
         {
             var sc = view.SortedColumn; var u = ColumnOf(sc); if (u == null) return;
-            var band = DisplayLayout.Bands[0];
+            var band = DisplayLayout.B[0];
             foreach (var c in new List<UltraGridColumn>(band.SortedColumns)) if (c != u) c.SetSort(SortIndicator.None, false);
             u.SetSort(view.SortOrder == SortOrder.Descending ? SortIndicator.Descending : SortIndicator.Ascending, false);
             Raise(AfterSortChange, new BandEventArgs(band));
@@ -733,7 +736,7 @@ namespace Infragistics.Win.UltraWinGrid
 
         void SyncColumns()
         {
-            var band = DisplayLayout.Bands[0];
+            var band = DisplayLayout.B[0];
             var ov = DisplayLayout.Override; var bo = band.Override;
             bool bound = manager != null;
             var wanted = new List<UltraGridColumn>();
@@ -998,6 +1001,7 @@ namespace Infragistics.Win.UltraWinGrid
         public event EventHandler<RowSelectedEventArgs> RowSelected;
         internal IEnumerable<KeyValuePair<object, string>> Pairs()
         {
+            EnsureBound();
             var l = List; if (l == null) yield break;
             var props = manager.GetItemProperties();
             var vp = string.IsNullOrEmpty(ValueMember) ? null : props.Find(ValueMember, true);

@@ -210,11 +210,13 @@ namespace Infragistics.Win.UltraWinGrid
     public class UltraGridLayout
     {
         internal UltraGridBase grid;
-        public UltraGridLayout() { Bands = new BandsCollection(this); Override = new UltraGridOverride { Changed = LayoutChanged }; }
+        public UltraGridLayout() { B = new BandsCollection(this); Override = new UltraGridOverride { Changed = LayoutChanged }; }
         internal void LayoutChanged() => grid?.LayoutChanged();
         public UltraGridBase Grid => grid;
-        public BandsCollection Bands { get; }
-        public BandsCollection BandsSerializer => Bands;
+        /// <summary>The bands (reading them binds a grid whose binding waits).</summary>
+        public BandsCollection Bands { get { grid?.EnsureBound(); return B; } }
+        internal BandsCollection B { get; }
+        public BandsCollection BandsSerializer => B;
         public UltraGridOverride Override { get; }
         Appearance appearance;
         public Appearance Appearance { get => appearance ?? (appearance = new Appearance()); set { appearance = value; LayoutChanged(); } }
@@ -315,7 +317,7 @@ namespace Infragistics.Win.UltraWinGrid
         public int ColHeaderLines { get; set; } = 1;
         public bool Expandable { get; set; } = true;
         public bool HeaderVisible { get; set; }
-        public UltraGridBand ParentBand => layout != null && ParentIndex >= 0 && ParentIndex < layout.Bands.Count ? layout.Bands[ParentIndex] : null;
+        public UltraGridBand ParentBand => layout != null && ParentIndex >= 0 && ParentIndex < layout.B.Count ? layout.B[ParentIndex] : null;
         public UltraGridColumn ParentColumn => null;
         public int Indentation { get; set; }
         public Appearance CardView2 { get => _CardView2 ?? (_CardView2 = new Appearance()); set => _CardView2 = value; } Appearance _CardView2;

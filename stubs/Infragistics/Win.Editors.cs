@@ -20,10 +20,10 @@ namespace Infragistics.Win.UltraWinEditors
     public enum OptionSetBorderStyle { }
 
     /// <summary>A button beside an editor's text (EditorButtonClick reports it).</summary>
-    public class EditorButton
+    public class EditorButtonBase
     {
-        public EditorButton() { }
-        public EditorButton(string key) { Key = key; }
+        public EditorButtonBase() { }
+        public EditorButtonBase(string key) { Key = key; }
         public string Key { get; set; }
         public string Text { get; set; }
         public object Tag { get; set; }
@@ -35,16 +35,22 @@ namespace Infragistics.Win.UltraWinEditors
         public object Editor { get; internal set; }
         internal Control Shown;
     }
-    public class EditorButtonBase : EditorButton { }
+    public class EditorButton : EditorButtonBase
+    {
+        public EditorButton() { }
+        public EditorButton(string key) : base(key) { }
+    }
 
-    public class EditorButtonsCollection : KeyedList<EditorButton>
+    public class EditorButtonsCollection : KeyedList<EditorButtonBase>
     {
         internal Action Changed;
         public EditorButtonsCollection() : base(b => b.Key) { }
+        public EditorButtonBase Add(EditorButtonBase b) { AddItem(b); return b; }
         public EditorButton Add(EditorButton b) { AddItem(b); return b; }
-        public EditorButton Add(string key) => Add(new EditorButton(key));
-        public EditorButton Add(string key, string text) => Add(new EditorButton(key) { Text = text });
         public void AddRange(EditorButton[] range) { foreach (var b in range) AddItem(b); }
+        public EditorButton Add(string key) { var b = new EditorButton(key); AddItem(b); return b; }
+        public EditorButton Add(string key, string text) { var b = new EditorButton(key) { Text = text }; AddItem(b); return b; }
+        public void AddRange(EditorButtonBase[] range) { foreach (var b in range) AddItem(b); }
         protected override void OnChanged() => Changed?.Invoke();
     }
 
@@ -52,19 +58,19 @@ namespace Infragistics.Win.UltraWinEditors
     /// right end as it moves; Mono does not draw controls placed inside a TextBox).</summary>
     internal sealed class SideButtons
     {
-        readonly Control owner; readonly Action<EditorButton> click;
+        readonly Control owner; readonly Action<EditorButtonBase> click;
         readonly Panel panel = new Panel { Width = 0, Cursor = Cursors.Default, Visible = false };
-        public SideButtons(Control owner, Action<EditorButton> click)
+        public SideButtons(Control owner, Action<EditorButtonBase> click)
         {
             this.owner = owner; this.click = click;
             owner.ParentChanged += (s, e) => Place(); owner.LocationChanged += (s, e) => Place(); owner.SizeChanged += (s, e) => Place();
-            owner.VisibleChanged += (s, e) => Place(); owner.EnabledChanged += (s, e) => { foreach (Control c in panel.Controls) c.Enabled = owner.Enabled && ((EditorButton)c.Tag).Enabled; };
+            owner.VisibleChanged += (s, e) => Place(); owner.EnabledChanged += (s, e) => { foreach (Control c in panel.Controls) c.Enabled = owner.Enabled && ((EditorButtonBase)c.Tag).Enabled; };
         }
-        public void Show(IEnumerable<EditorButton> left, IEnumerable<EditorButton> right)
+        public void Show(IEnumerable<EditorButtonBase> left, IEnumerable<EditorButtonBase> right)
         {
             panel.Controls.Clear();
             int w = 0;
-            var all = new List<EditorButton>(left); all.AddRange(right);
+            var all = new List<EditorButtonBase>(left); all.AddRange(right);
             foreach (var b in all)
             {
                 if (!b.Visible) continue;
@@ -72,7 +78,7 @@ namespace Infragistics.Win.UltraWinEditors
                 // a label drawn as a button: Mono draws no text on a Button this low
                 var btn = new Label { Text = string.IsNullOrEmpty(b.Text) ? "..." : b.Text, Dock = DockStyle.Right, Width = b.Width > 0 ? b.Width : 22, Enabled = b.Enabled && owner.Enabled, Tag = b, BorderStyle = BorderStyle.FixedSingle, TextAlign = ContentAlignment.MiddleCenter, BackColor = SystemColors.Control, Margin = Padding.Empty };
                 if (b.Appearance.Image is Image img) { btn.Image = img; btn.Text = ""; }
-                btn.Click += (s, e) => click((EditorButton)((Control)s).Tag);
+                btn.Click += (s, e) => click((EditorButtonBase)((Control)s).Tag);
                 b.Shown = btn;
                 panel.Controls.Add(btn);
                 w += btn.Width;
@@ -94,8 +100,8 @@ namespace Infragistics.Win.UltraWinEditors
 
     public class EditorButtonEventArgs : EventArgs
     {
-        public EditorButtonEventArgs(EditorButton button, object context) { Button = button; Context = context; }
-        public EditorButton Button { get; }
+        public EditorButtonEventArgs(EditorButtonBase button, object context) { Button = button; Context = context; }
+        public EditorButtonBase Button { get; }
         public object Context { get; }
     }
     public delegate void EditorButtonEventHandler(object sender, EditorButtonEventArgs e);
@@ -105,8 +111,8 @@ namespace Infragistics.Win.UltraWinEditors
     }
     public class EditorButtonUIElement : UIElement
     {
-        public EditorButtonUIElement(UIElement parent, Control control, EditorButton button) : base(parent, control, control.ClientRectangle, button) { Button = button; }
-        public EditorButton Button { get; }
+        public EditorButtonUIElement(UIElement parent, Control control, EditorButtonBase button) : base(parent, control, control.ClientRectangle, button) { Button = button; }
+        public EditorButtonBase Button { get; }
     }
 
     public class ValidationErrorEventArgs : EventArgs
@@ -127,7 +133,7 @@ namespace Infragistics.Win.UltraWinEditors
         public UIElement MainUIElement => new EditorWithTextUIElement(null, this, ClientRectangle, null);
         Appearance appearance;
         public TextEditorControlBase()
-        {
+        { SetStyle(ControlStyles.SupportsTransparentBackColor, true); 
             ButtonsRight = new EditorButtonsCollection { Changed = LayoutButtons };
             ButtonsLeft = new EditorButtonsCollection { Changed = LayoutButtons };
         }
@@ -184,7 +190,7 @@ namespace Infragistics.Win.UltraWinEditors
         protected override void OnTextChanged(EventArgs e) { base.OnTextChanged(e); ValueChanged?.Invoke(this, EventArgs.Empty); }
         protected override void OnEnter(EventArgs e) { base.OnEnter(e); AfterEnterEditMode?.Invoke(this, EventArgs.Empty); }
         protected override void OnLeave(EventArgs e) { base.OnLeave(e); AfterExitEditMode?.Invoke(this, EventArgs.Empty); }
-        public void PerformEditorButtonClick(EditorButton b) => EditorButtonClick?.Invoke(this, new EditorButtonEventArgs(b, null));
+        public void PerformEditorButtonClick(EditorButtonBase b) => EditorButtonClick?.Invoke(this, new EditorButtonEventArgs(b, null));
         public void SelectAll2() => SelectAll();
 
         SideButtons side;
@@ -271,7 +277,7 @@ namespace Infragistics.Win.UltraWinEditors
         object dataSource; string dataMember = "", displayMember = "", valueMember = "";
         CurrencyManager manager; IBindingList hooked;
         public UltraComboEditor()
-        {
+        { SetStyle(ControlStyles.SupportsTransparentBackColor, true); 
             valueList.ValueListItems.Changed += (s, e) => RefreshItems();
             base.DropDownStyle = ComboBoxStyle.DropDown;
             ButtonsRight = new EditorButtonsCollection { Changed = ShowButtons };
@@ -449,6 +455,7 @@ namespace Infragistics.Win.UltraWinEditors
     /// <summary>Check box editor: Checked/CheckState, Value (True/False/Nothing).</summary>
     public class UltraCheckEditor : CheckBox, ISupportInitialize
     {
+        public UltraCheckEditor() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
         Appearance appearance;
         public Appearance Appearance { get { if (appearance == null) Appearance = new Appearance(); return appearance; } set { appearance = AppearanceBase.Bind(this, appearance, value, ApplyAppearance); } }
         void ApplyAppearance() => appearance?.ApplyTo(this);
@@ -488,7 +495,7 @@ namespace Infragistics.Win.UltraWinEditors
         int checkedIndex = -1;
         Appearance appearance;
         bool building;
-        public UltraOptionSet() { valueList.ValueListItems.Changed += (s, e) => Build(); }
+        public UltraOptionSet() { SetStyle(ControlStyles.SupportsTransparentBackColor, true);  valueList.ValueListItems.Changed += (s, e) => Build(); }
         public Appearance Appearance { get { if (appearance == null) Appearance = new Appearance(); return appearance; } set { appearance = AppearanceBase.Bind(this, appearance, value, ApplyAppearance); } }
         void ApplyAppearance() => appearance?.ApplyTo(this);
         public Appearance ItemAppearance { get => _ItemAppearance ?? (_ItemAppearance = new Appearance()); set => _ItemAppearance = value; } Appearance _ItemAppearance;
@@ -561,6 +568,7 @@ namespace Infragistics.Win.UltraWinEditors
     /// <summary>Picture box; Image takes an image object.</summary>
     public class UltraPictureBox : PictureBox, ISupportInitialize
     {
+        public UltraPictureBox() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
         Appearance appearance;
         public Appearance Appearance { get { if (appearance == null) Appearance = new Appearance(); return appearance; } set { appearance = AppearanceBase.Bind(this, appearance, value, ApplyAppearance); } }
         void ApplyAppearance() => appearance?.ApplyTo(this);
@@ -582,6 +590,7 @@ namespace Infragistics.Win.UltraWinEditors
     /// <summary>Date editor on DateTimePicker; Value may be Nothing.</summary>
     public class UltraDateTimeEditor : DateTimePicker, ISupportInitialize
     {
+        public UltraDateTimeEditor() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
         bool isNull;
         public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public new object Value
@@ -605,6 +614,7 @@ namespace Infragistics.Win.UltraWinEditors
     /// <summary>Track bar on the WinForms TrackBar.</summary>
     public class UltraTrackBar : TrackBar, ISupportInitialize
     {
+        public UltraTrackBar() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
         public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public TrackBarViewStyle ViewStyle { get; set; }
         public TrackClickAction TrackClickAction { get; set; }

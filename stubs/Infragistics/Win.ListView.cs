@@ -327,7 +327,7 @@ namespace Infragistics.Win.UltraWinListView
         UltraListViewStyle style = UltraListViewStyle.Details;
         bool building;
         public UltraListView()
-        {
+        { SetStyle(ControlStyles.SupportsTransparentBackColor, true); 
             MainColumn = new UltraListViewMainColumn { owner = this, Key = "Main" };
             SubItemColumns = new UltraListViewSubItemColumnsCollection(this);
             Items = new UltraListViewItemsCollection(this);

@@ -20,7 +20,7 @@ namespace Infragistics.Win.Misc
     public class UltraButton : Button
     {
         Appearance appearance;
-        public UltraButton() { }
+        public UltraButton() { SetStyle(ControlStyles.SupportsTransparentBackColor, true);  }
         public Appearance Appearance { get { if (appearance == null) Appearance = new Appearance(); return appearance; } set { appearance = AppearanceBase.Bind(this, appearance, value, ApplyAppearance); } }
         public Appearance HotTrackAppearance { get => _HotTrackAppearance ?? (_HotTrackAppearance = new Appearance()); set => _HotTrackAppearance = value; } Appearance _HotTrackAppearance;
         public Appearance PressedAppearance { get => _PressedAppearance ?? (_PressedAppearance = new Appearance()); set => _PressedAppearance = value; } Appearance _PressedAppearance;
@@ -49,6 +49,7 @@ namespace Infragistics.Win.Misc
     /// <summary>Label (WinForms Label).</summary>
     public class UltraLabel : Label
     {
+        public UltraLabel() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
         Appearance appearance;
         public Appearance Appearance { get { if (appearance == null) Appearance = new Appearance(); return appearance; } set { appearance = AppearanceBase.Bind(this, appearance, value, ApplyAppearance); } }
         public Appearance HotTrackAppearance { get => _HotTrackAppearance ?? (_HotTrackAppearance = new Appearance()); set => _HotTrackAppearance = value; } Appearance _HotTrackAppearance;
@@ -80,6 +81,7 @@ namespace Infragistics.Win.Misc
     /// <summary>Group box (WinForms GroupBox).</summary>
     public class UltraGroupBox : GroupBox, ISupportInitialize
     {
+        public UltraGroupBox() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
         Appearance appearance;
         public Appearance Appearance { get { if (appearance == null) Appearance = new Appearance(); return appearance; } set { appearance = AppearanceBase.Bind(this, appearance, value, ApplyAppearance); } }
         void ApplyAppearance() => appearance?.ApplyTo(this);
@@ -102,11 +104,13 @@ namespace Infragistics.Win.Misc
     }
 
     /// <summary>Panel of an expandable group box.</summary>
-    public class UltraExpandableGroupBoxPanel : Panel { }
+    public class UltraExpandableGroupBoxPanel : Panel {
+        public UltraExpandableGroupBoxPanel() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); } }
 
     /// <summary>Expandable group box: a GroupBox whose panel folds away when Expanded is False.</summary>
     public class UltraExpandableGroupBox : GroupBox, ISupportInitialize
     {
+        public UltraExpandableGroupBox() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
         bool expanded = true;
         Size expandedSize;
         public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
@@ -147,6 +151,7 @@ namespace Infragistics.Win.Misc
     /// <summary>Panel; ClientArea is the panel itself.</summary>
     public class UltraPanel : Panel, ISupportInitialize
     {
+        public UltraPanel() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
         public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public Panel ClientArea => this;
         public new UIElementBorderStyle BorderStyle { get; set; }
@@ -158,6 +163,7 @@ namespace Infragistics.Win.Misc
     /// <summary>Splitter (WinForms Splitter).</summary>
     public class UltraSplitter : Splitter
     {
+        public UltraSplitter() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
         public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public bool RestoreExtent2 { get; set; }
         public int RestoreExtent { get; set; }
@@ -244,6 +250,7 @@ namespace Infragistics.Win.UltraWinProgressBar
     /// <summary>Progress bar (WinForms ProgressBar); Value, Minimum, Maximum.</summary>
     public class UltraProgressBar : ProgressBar
     {
+        public UltraProgressBar() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
         public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public Appearance FillAppearance { get => _FillAppearance ?? (_FillAppearance = new Appearance()); set => _FillAppearance = value; } Appearance _FillAppearance;
         public new ProgressBarStyle Style { get => base.Style == System.Windows.Forms.ProgressBarStyle.Marquee ? ProgressBarStyle.Marquee : ProgressBarStyle.Continuous; set => base.Style = value == ProgressBarStyle.Marquee ? System.Windows.Forms.ProgressBarStyle.Marquee : System.Windows.Forms.ProgressBarStyle.Continuous; }
@@ -324,6 +331,7 @@ namespace Infragistics.Win.FormattedLinkLabel
     /// <summary>Link label (WinForms LinkLabel); clicking a URL value opens it.</summary>
     public class UltraFormattedLinkLabel : LinkLabel
     {
+        public UltraFormattedLinkLabel() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
         public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public TreatValueAs TreatValueAs { get; set; }
         public object Value { get => Text; set => Text = Convert.ToString(value); }

@@ -103,7 +103,7 @@ namespace Infragistics.Win.UltraWinStatusBar
     public class UltraStatusBar : StatusStrip, ISupportInitialize
     {
         int init;
-        public UltraStatusBar() { Panels = new StatusPanelsCollection(this); SizingGrip = false; LayoutStyle = ToolStripLayoutStyle.HorizontalStackWithOverflow; }
+        public UltraStatusBar() { SetStyle(ControlStyles.SupportsTransparentBackColor, true);  Panels = new StatusPanelsCollection(this); SizingGrip = false; LayoutStyle = ToolStripLayoutStyle.HorizontalStackWithOverflow; }
         public StatusPanelsCollection Panels { get; }
         public ViewStyle ViewStyle { get; set; }
         public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;

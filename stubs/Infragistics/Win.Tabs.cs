@@ -19,6 +19,7 @@ namespace Infragistics.Win.UltraWinTabControl
     /// <summary>A page of the tab control (a TabPage).</summary>
     public class UltraTabPageControl : TabPage
     {
+        public UltraTabPageControl() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
         public UltraTab Tab { get; internal set; }
         public UltraTabControl TabControl => Parent as UltraTabControl;
     }
@@ -76,7 +77,8 @@ namespace Infragistics.Win.UltraWinTabControl
         protected override void OnChanged() => owner.Rebuild();
     }
 
-    public class SelectedTabChangedEventArgs : EventArgs { public SelectedTabChangedEventArgs(UltraTab tab, UltraTab previous) { Tab = tab; PreviousSelectedTab = previous; } public UltraTab Tab { get; } public UltraTab PreviousSelectedTab { get; } }
+    public class TabEventArgs : EventArgs { public TabEventArgs(UltraTab tab) { Tab = tab; } public UltraTab Tab { get; } }
+    public class SelectedTabChangedEventArgs : TabEventArgs { public SelectedTabChangedEventArgs(UltraTab tab, UltraTab previous) : base(tab) { PreviousSelectedTab = previous; } public UltraTab PreviousSelectedTab { get; } }
     public class SelectedTabChangingEventArgs : CancelEventArgs { public SelectedTabChangingEventArgs(UltraTab tab) { Tab = tab; } public UltraTab Tab { get; } }
     public class ActiveTabChangedEventArgs : EventArgs { public ActiveTabChangedEventArgs(UltraTab tab, UltraTab previous) { Tab = tab; PreviousActiveTab = previous; } public UltraTab Tab { get; } public UltraTab PreviousActiveTab { get; } }
     public class ActiveTabChangingEventArgs : CancelEventArgs { public ActiveTabChangingEventArgs(UltraTab tab) { Tab = tab; } public UltraTab Tab { get; } }
@@ -85,7 +87,7 @@ namespace Infragistics.Win.UltraWinTabControl
     public class UltraTabControl : TabControl, ISupportInitialize
     {
         int init; bool rebuilding; UltraTab previous;
-        public UltraTabControl() { Tabs = new UltraTabsCollection(this); }
+        public UltraTabControl() { SetStyle(ControlStyles.SupportsTransparentBackColor, true);  Tabs = new UltraTabsCollection(this); }
         public UltraTabsCollection Tabs { get; }
         public UltraTabSharedControlsPage SharedControlsPage { get; set; }
         public ViewStyle ViewStyle { get; set; }

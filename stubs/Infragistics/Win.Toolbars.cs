@@ -132,6 +132,7 @@ namespace Infragistics.Win.UltraWinToolbars
     /// <summary>Dock area of the manager on its form (a Panel; the top one holds the toolbars).</summary>
     public class UltraToolbarsDockArea : Panel
     {
+        public UltraToolbarsDockArea() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
         UltraToolbarsManager manager; DockedPosition pos;
         public DockedPosition DockedPosition { get => pos; set { pos = value; Dock = value == DockedPosition.Top ? DockStyle.Top : value == DockedPosition.Bottom ? DockStyle.Bottom : value == DockedPosition.Left ? DockStyle.Left : DockStyle.Right; } }
         public UltraToolbarsManager ToolbarsManager { get => manager; set { manager = value; manager?.AddDockArea(this); } }

@@ -523,8 +523,9 @@ Public Class CsLicenceUtils
             Using Ping As Ping = New Ping()
                 ' Success means only that this address answered within 3000 ms. Any exception
                 ' counts as no connection. The ping blocks the calling thread for up to three
-                ' seconds.
-                If Ping.Send("8.8.8.8", 3000).Status = IPStatus.Success Then
+                ' seconds. The machine setting InternetCheckHost, where present, names the address.
+                Dim Host As Object = Microsoft.Win32.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\SELRILIN\Network", "InternetCheckHost", Nothing)
+                If Ping.Send(If(CStr(Host), "8.8.8.8"), 3000).Status = IPStatus.Success Then
 
                     Res = True
 

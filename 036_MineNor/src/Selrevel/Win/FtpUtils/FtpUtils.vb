@@ -2,7 +2,7 @@ Option Compare Text
 
 Imports System.ComponentModel
 Imports System.IO
-Imports System.Windows
+Imports System.Windows.Forms
 Imports FluentFTP
 Imports MelviBex
 Imports Selrevel.Win.FtpUtils.DataSet
@@ -188,7 +188,7 @@ Public Class FtpUtils
                 ' A failed delete is only reported, and the download is still attempted.
                 IO.File.Delete(TempFilePath)
             Catch ex As Exception
-                MessageBox.Show("Erreur lors de la suppression du fichier temporaire : " & ex.Message, "Téléchargement du fichier", MessageBoxButton.OK, MessageBoxImage.Error)
+                MessageBox.Show("Erreur lors de la suppression du fichier temporaire : " & ex.Message, "Téléchargement du fichier", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
 
@@ -264,11 +264,11 @@ Public Class FtpUtils
                 blnRet = True
 
             Else
-                MessageBox.Show("Le Fichier <" & XmlFile & "> n'existe pas !.", "Erreur", MessageBoxButton.OK, MessageBoxImage.Error)
+                MessageBox.Show("Le Fichier <" & XmlFile & "> n'existe pas !.", "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
 
         Catch ex As Exception
-            MessageBox.Show($"Erreur :{vbCrLf}{vbCrLf}{ex.Message}", "Erreur", MessageBoxButton.OK, MessageBoxImage.Error)
+            MessageBox.Show($"Erreur :{vbCrLf}{vbCrLf}{ex.Message}", "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         Return blnRet
     End Function
@@ -325,7 +325,7 @@ Public Class FtpUtils
                 End If
             End If
         Catch ex As Exception
-            MessageBox.Show($"Erreur lors de l'extraction de l'identifiant de version : {ex.Message}", "Erreur", MessageBoxButton.OK, MessageBoxImage.Error)
+            MessageBox.Show($"Erreur lors de l'extraction de l'identifiant de version : {ex.Message}", "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         Return blnRet
     End Function
@@ -362,7 +362,7 @@ Public Class FtpUtils
             Try
                 IO.File.Delete(TempFilePath)
             Catch ex As Exception
-                MessageBox.Show("Erreur lors de la suppression du fichier temporaire : " & ex.Message, "Téléchargement du fichier", MessageBoxButton.OK, MessageBoxImage.Error)
+                MessageBox.Show("Erreur lors de la suppression du fichier temporaire : " & ex.Message, "Téléchargement du fichier", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
 

@@ -1,0 +1,49 @@
+Partial Class CFAciColor
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BtnAnnuler As Button
+    Friend WithEvents BtnOk As Button
+    Friend WithEvents GroupBox1 As GroupBox
+    Public WithEvents BtnByBlock As Button
+    Public WithEvents BtnByLayer As Button
+    Friend WithEvents Color As Label
+    Friend WithEvents ChpColor As TextBox
+    Friend WithEvents GrpColorStd As GroupBox
+    Friend WithEvents Color9 As Label
+    Friend WithEvents Color8 As Label
+    Friend WithEvents Color7 As Label
+    Friend WithEvents Color6 As Label
+    Friend WithEvents Color5 As Label
+    Friend WithEvents Color4 As Label
+    Friend WithEvents Color3 As Label
+    Friend WithEvents Color2 As Label
+    Friend WithEvents Color1 As Label
+    Friend WithEvents GrpColorACI As GroupBox
+    Friend WithEvents Color249 As Label
+    Friend WithEvents Color239 As Label
+    Friend WithEvents Color229 As Label
+    Friend WithEvents Color219 As Label
+    Friend WithEvents Color209 As Label
+    Friend WithEvents Color199 As Label
+    Friend WithEvents Color189 As Label
+    Friend WithEvents Color179 As Label
+    Friend WithEvents Color169 As Label
+    Friend WithEvents Color159 As Label
+    Friend WithEvents Color149 As Label
+    Friend WithEvents Color139 As Label
+    Friend WithEvents Color129 As Label
+    Friend WithEvents Color119 As Label
+    Friend WithEvents Color109 As Label
+    Friend WithEvents Color99 As Label
+    Friend WithEvents Color89 As Label
+    Friend WithEvents Color79 As Label
+    Friend WithEvents Color69 As Label
+    Friend WithEvents Color59 As Label
+    Friend WithEvents Color49 As Label
+    Friend WithEvents Color39 As Label
+    Friend WithEvents Color29 As Label
+    Friend WithEvents Color19 As Label
+    Friend WithEvents Color247 As Label
+    Friend WithEvents Color237 As Label
+    Friend WithEvents Color227 As Label
+End Class

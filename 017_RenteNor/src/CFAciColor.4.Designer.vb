@@ -1,0 +1,47 @@
+Partial Class CFAciColor
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Color25 As System.Windows.Forms.Label
+    Friend WithEvents Color15 As System.Windows.Forms.Label
+    Friend WithEvents Color243 As System.Windows.Forms.Label
+    Friend WithEvents Color233 As System.Windows.Forms.Label
+    Friend WithEvents Color223 As System.Windows.Forms.Label
+    Friend WithEvents Color213 As System.Windows.Forms.Label
+    Friend WithEvents Color203 As System.Windows.Forms.Label
+    Friend WithEvents Color193 As System.Windows.Forms.Label
+    Friend WithEvents Color183 As System.Windows.Forms.Label
+    Friend WithEvents Color173 As System.Windows.Forms.Label
+    Friend WithEvents Color163 As System.Windows.Forms.Label
+    Friend WithEvents Color153 As System.Windows.Forms.Label
+    Friend WithEvents Color143 As System.Windows.Forms.Label
+    Friend WithEvents Color133 As System.Windows.Forms.Label
+    Friend WithEvents Color123 As System.Windows.Forms.Label
+    Friend WithEvents Color113 As System.Windows.Forms.Label
+    Friend WithEvents Color103 As System.Windows.Forms.Label
+    Friend WithEvents Color93 As System.Windows.Forms.Label
+    Friend WithEvents Color83 As System.Windows.Forms.Label
+    Friend WithEvents Color73 As System.Windows.Forms.Label
+    Friend WithEvents Color63 As System.Windows.Forms.Label
+    Friend WithEvents Color53 As System.Windows.Forms.Label
+    Friend WithEvents Color43 As System.Windows.Forms.Label
+    Friend WithEvents Color33 As System.Windows.Forms.Label
+    Friend WithEvents Color23 As System.Windows.Forms.Label
+    Friend WithEvents Color13 As System.Windows.Forms.Label
+    Friend WithEvents Color241 As System.Windows.Forms.Label
+    Friend WithEvents Color231 As System.Windows.Forms.Label
+    Friend WithEvents Color221 As System.Windows.Forms.Label
+    Friend WithEvents Color211 As System.Windows.Forms.Label
+    Friend WithEvents Color201 As System.Windows.Forms.Label
+    Friend WithEvents Color191 As System.Windows.Forms.Label
+    Friend WithEvents Color181 As System.Windows.Forms.Label
+    Friend WithEvents Color171 As System.Windows.Forms.Label
+    Friend WithEvents Color161 As System.Windows.Forms.Label
+    Friend WithEvents Color151 As System.Windows.Forms.Label
+    Friend WithEvents Color141 As System.Windows.Forms.Label
+    Friend WithEvents Color131 As System.Windows.Forms.Label
+    Friend WithEvents Color121 As System.Windows.Forms.Label
+    Friend WithEvents Color111 As System.Windows.Forms.Label
+    Friend WithEvents Color101 As System.Windows.Forms.Label
+    Friend WithEvents Color91 As System.Windows.Forms.Label
+    Friend WithEvents Color81 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,52 @@
+Imports System.Windows.Forms
+Imports MelviBex
+Imports BelnoTia
+
+''' <summary>008_BelnoTia: the DWG upgrade dialog on a temporary folder, its confirmation answered by a timer.</summary>
+Public Class BelnoTiaTests
+    Implements IDisposable
+
+    Private ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "BelnoTiaTests_" & Guid.NewGuid().ToString("N"))
+
+    Public Sub New()
+        Directory.CreateDirectory(Path.Combine(Root, "Sub"))
+        For Each Name In {"a.dwg", "b.dwt", "c.txt", Path.Combine("Sub", "d.dwg")}
+            File.WriteAllText(Path.Combine(Root, Name), "x")
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(Root, True)
+    End Sub
+
+    ''' <summary>
+    ''' J008.1: the drawings of the saved source folder (sub-folders included) are listed, and the
+    ''' upgrade button hands them and the options to the caller, keeping the options in HKCU SSUPGRADER.
+    ''' </summary>
+    <Fact>
+    Public Sub Upgrader_ListsTheDrawingsAndHandsThemToTheCaller()
+        CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathSourceFiles", Root, False)
+        CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "IncludeSubFolder", True, False)
+        CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PurgeLayers", False, False)
+        Using Closer As New Timer With {.Interval = 100}, Frm As New CFUpgrader
+            AddHandler Closer.Tick, Sub()
+                                        For Each Box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(F) F IsNot Frm AndAlso F.Modal).ToList()
+                                            Box.DialogResult = DialogResult.Yes
+                                        Next
+                                    End Sub
+            Closer.Start()
+            Frm.Show()
+            Application.DoEvents()
+            Dim Find = Function(Name As String) CType(Frm.Controls.Find(Name, True)(0), Button)
+            Find("BtnRechercheFiles").PerformClick()
+            Find("BtnUpgradeFiles").PerformClick()
+            Closer.Stop()
+
+            Assert.Equal(DialogResult.OK, Frm.DialogResult)
+            Assert.Equal({"a.dwg", "d.dwg"}, Frm.FilesToUpgrade.Select(Function(F) F.Name).OrderBy(Function(N) N).ToArray())
+            Assert.False(Frm.OptUpgrade.PurgeLayers)
+            Assert.True(Frm.OptUpgrade.IncludeSubFolder)
+            Assert.Equal(Root, CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathSourceFiles", "", False))
+        End Using
+    End Sub
+End Class

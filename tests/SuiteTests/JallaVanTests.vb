@@ -1,0 +1,37 @@
+Imports System.Windows.Forms
+Imports MelviBex
+Imports JallaVan
+
+''' <summary>007_JallaVan: the elbow dialog reads and keeps its dimensions and options in HKCU SSCONSTRUCTION.</summary>
+Public Class JallaVanTests
+
+    ''' <summary>J007.1: the saved dimensions come back as the dialog's properties; Appliquer stores the options.</summary>
+    <Fact>
+    Public Sub Coude_ReadsItsSizesAndStoresItsOptions()
+        Const Section As String = CFCoude.REGNET_SECTION_V_COUDE
+        CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "Diamètre", 125)
+        CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "Angle", 45)
+        CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, Section, "OptMarques", False)
+        Using Closer As New Timer With {.Interval = 100}, Frm As New CFCoude
+            AddHandler Closer.Tick, Sub()
+                                        For Each Box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(F) F IsNot Frm AndAlso F.Modal).ToList()
+                                            Box.DialogResult = DialogResult.OK
+                                        Next
+                                    End Sub
+            Closer.Start()
+            Frm.Show()
+            Application.DoEvents()
+            Assert.Equal(125.0, Frm.Diamètre)
+            Assert.Equal(45.0, Frm.Angle)
+            Assert.False(Frm.OptMarques)
+
+            CType(Frm.Controls.Find("ChkMarques", True)(0), CheckBox).Checked = True
+            RenteNorTests.Click(Frm.Controls.Find("BtnAppliquer", True)(0))
+            Closer.Stop()
+            Assert.True(Frm.OptMarques)
+            Assert.True(CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, Section, "OptMarques", False))
+            Assert.Equal(125.0, CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "Diamètre", 0))
+            Frm.Close()
+        End Using
+    End Sub
+End Class

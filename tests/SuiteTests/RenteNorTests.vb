@@ -1,0 +1,135 @@
+Imports System.Windows.Forms
+Imports MelviBex
+Imports RenteNor
+Imports TelreNex
+
+''' <summary>
+''' 017_RenteNor: the CadNorm alias editor and the layer-isolation editor, shown as the tools
+''' plug-in shows them, driven through their buttons; their questions are answered by a timer.
+''' </summary>
+Public Class RenteNorTests
+
+    ''' <summary>Shows Frm and runs Act, answering every modal box with Answer (after Setup, if given).</summary>
+    Private Shared Sub Drive(Frm As Form, Act As Action, Answer As DialogResult, Optional Setup As Action(Of Form) = Nothing, Optional Load As Action = Nothing)
+        Using Closer As New Timer With {.Interval = 100}
+            AddHandler Closer.Tick, Sub()
+                                        For Each Box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(F) F IsNot Frm AndAlso F.Modal).ToList()
+                                            If Setup IsNot Nothing Then Setup(Box)
+                                            Box.DialogResult = Answer
+                                        Next
+                                    End Sub
+            Closer.Start()
+            If Load IsNot Nothing Then Load()
+            Frm.Show()
+            Application.DoEvents()
+            Act()
+            Closer.Stop()
+        End Using
+    End Sub
+
+    ''' <summary>Clicks a button even when it sits on a tab page that is not shown.</summary>
+    Friend Shared Sub Click(Btn As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Btn, {EventArgs.Empty})
+    End Sub
+
+    Private Shared Function Find(Of T As Control)(Frm As Control, Name As String) As T
+        Return CType(Frm.Controls.Find(Name, True)(0), T)
+    End Function
+
+    Private Shared Function CadNormData(ParamArray Aliases() As String) As DsAcCadNorm
+        Dim Ds As New DsAcCadNorm
+        For Each AliasName In Aliases
+            Dim Row = Ds.CadNorm_Alias.NewCadNorm_AliasRow()
+            Row.AliasName = AliasName : Row.LayerName = "A-" & AliasName
+            Ds.CadNorm_Alias.AddCadNorm_AliasRow(Row)
+        Next
+        Ds.AcceptChanges()
+        Return Ds
+    End Function
+
+    ''' <summary>J017.1: an alias added to the database list reaches the host through DataUpdated on Appliquer.</summary>
+    <Fact(Skip:="Open: the grid stand-in gives the CadNorm group-to-alias grids no columns while the group list is empty, and the designer's grids then stop on an error box")>
+    Public Sub CadNorm_Appliquer_SendsTheNewAliasToTheHost()
+        Using Frm As New CFCadNorm With {.FormShowMode = frmShowMode.OpenForm}
+            Frm.DataSetDb = CadNormData("CH", "EU")
+            Dim Sent As DsAcCadNorm = Nothing
+            AddHandler Frm.DataUpdated, Sub(sender, e) Sent = CType(e.DataSetChange, DsAcCadNorm)
+            Drive(Frm, Sub()
+                           Dim Row = Frm.DataSetDb.CadNorm_Alias.NewCadNorm_AliasRow()
+                           Row.AliasName = "EP" : Row.LayerName = "A-EP"
+                           Frm.DataSetDb.CadNorm_Alias.AddCadNorm_AliasRow(Row)
+                           Click(Find(Of Button)(Frm, "BtnAppliquer"))
+                       End Sub, DialogResult.Yes)
+            Assert.NotNull(Sent)
+            Assert.Equal({"EP"}, Sent.CadNorm_Alias.Select(Function(R) R.AliasName).ToArray())
+            Assert.False(Frm.DataSetDb.HasChanges()) ' accepted once the host took them
+        End Using
+    End Sub
+
+    ''' <summary>J017.2: find/replace renames the layers of the database list through CFCadNormReplace.</summary>
+    <Fact(Skip:="Open: the grid stand-in gives the CadNorm group-to-alias grids no columns while the group list is empty, and the designer's grids then stop on an error box")>
+    Public Sub CadNorm_FindReplace_RenamesTheLayerPrefix()
+        Using Frm As New CFCadNorm With {.FormShowMode = frmShowMode.OpenForm}
+            Frm.DataSetDb = CadNormData("CH", "EU")
+            Drive(Frm, Sub() Click(Find(Of Button)(Frm, "BtnDbFindReplace")), DialogResult.OK,
+                  Sub(Box)
+                      Dim Dlg = TryCast(Box, CFCadNormReplace)
+                      If Dlg IsNot Nothing Then Dlg.FindText = "A-" : Dlg.ReplaceText = "B-" : Dlg.Options = 0
+                  End Sub)
+            Assert.Equal({"B-CH", "B-EU"}, Frm.DataSetDb.CadNorm_Alias.Select(Function(R) R.LayerName).OrderBy(Function(N) N).ToArray())
+        End Using
+    End Sub
+
+    ''' <summary>J017.2: the toolbar macro of an alias ends with the CadNorm type letter.</summary>
+    <Fact>
+    Public Sub CadNormDlgCmd_MacroEndsWithTheTypeLetter()
+        CsRegistre.SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "TypeCadNorm", CInt(TypeCadNorm.CadNorm), False)
+        Using Dlg As New CFCadNormDlgCmd With {.Commande = "^C^C_SSLAYERSETALIAS CH"}
+            Dlg.Show()
+            Application.DoEvents()
+            Assert.Equal("^C^C_SSLAYERSETALIAS CHC;", Dlg.Commande)
+            Dlg.IsXref = True
+            Dlg.TypeCadNorm = TypeCadNorm.Standard
+            Dlg.Close()
+        End Using
+    End Sub
+
+    ''' <summary>CFCadNormReplace: a whole-name replace with nothing to find cannot be confirmed.</summary>
+    <Fact>
+    Public Sub CadNormReplace_WholeNameNeedsAFindText()
+        Using Dlg As New CFCadNormReplace
+            Dlg.Show()
+            Dlg.FindText = ""
+            Dlg.Options = 1
+            Assert.False(Find(Of Button)(Dlg, "BtnOk").Enabled)
+            Dlg.FindText = "X"
+            Dlg.Options = 0
+            Assert.True(Find(Of Button)(Dlg, "BtnOk").Enabled)
+            Dlg.Close()
+        End Using
+    End Sub
+
+    ''' <summary>J017.3: "apply filter" hands the host the group's layers, wildcards expanded against the drawing's layers.</summary>
+    <Fact(Skip:="Open: the grid stand-in adds a group row by itself when the list is reset (DataGridView new-row), so the group's layers are not shown")>
+    Public Sub LayerIsol_ApplyFilter_ExpandsTheGroupWildcards()
+        Dim Data As New DsAcLyIsol
+        Data.LyIsol_GroupeName.AddLyIsol_GroupeNameRow("G1", "USER", "", "", False, False, Date.Today, "1")
+        For Each Layer In {"A*", "C1"}
+            Dim Row = Data.LyIsol_LayersName.NewLyIsol_LayersNameRow()
+            Row.GroupeName = "G1" : Row.Id = Layer : Row.LayerName = Layer : Row.ItemUse = 0
+            Data.LyIsol_LayersName.AddLyIsol_LayersNameRow(Row)
+        Next
+        Data.AcceptChanges()
+        Dim Layers As New LayerColl
+        For Each Name In {"A1", "A2", "B1", "C1"}
+            Layers.add(New LayerItem With {.LayerName = Name})
+        Next
+        Using Frm As New CFLayerIsol With {.FormShowMode = frmShowMode.OpenForm, .LayerColl = Layers}
+            Dim Filter As ArrayList = Nothing
+            AddHandler Frm.SetFilter, Sub(L) Filter = L
+            Drive(Frm, Sub() Click(Find(Of Button)(Frm, "BtnAppliquerFiltre")), DialogResult.No, Load:=Sub() Frm.DataSetDatas = Data)
+            Assert.NotNull(Filter)
+            Assert.Equal({"A1", "A2", "C1"}, Filter.Cast(Of String)().OrderBy(Function(N) N).ToArray())
+        End Using
+    End Sub
+End Class
