@@ -22,6 +22,7 @@ make_db() { # target sql...
 }
 make_db "$ROOT/Data/SELREVEL.accdb" "$SQL/SELREVEL.sql" "$SQL/Symboles.sql" "$SQL/PrpEuTpe.sql"
 make_db "$ROOT/SSDBCAT.mdg" "$SQL/SSDBCAT.sql"
+make_db "$PWD/bin/SSDBCAT.mdg" "$SQL/SSDBCAT.sql"   # 005 CFNewCatalogue copies it from the application folder
 make_db "$ROOT/Catalogues/2025/SSCVSE.accdb" "$SQL/SSDBCAT.sql" "$SQL/SSCVSE.sql"
 
 SELREVEL_ROOT="$ROOT" csharp -e '
@@ -132,5 +133,39 @@ PERCS
   PER_DIR="$PER" csharp -r:bin/AcStandIn.dll "$PER_SCRIPT" >/dev/null
   rm -f "$PER_SCRIPT"
   echo "made   $PER (opening library)"
+fi
+# The radiator (015) and underfloor-heating loop (021) modules' drawings in the support folder, in their plainest
+# form in the CAD stand-in's format: SSDYNSYM_RAD.dwg with the dynamic radiator block SSDYNSYMRAD (a rectangle, the
+# dynamic properties and the attributes SSRADIATEUR sets), and the loop label SSEtiChSol_Standard.dwg (attributes
+# named after the loop's properties, filled by SSCHBWSOL and SSCHSOLETI).
+if [ -e bin/AcStandIn.dll ] && [ ! -e "$ROOT/SSDYNSYM_RAD.dwg" ]; then
+  CH_SCRIPT="$(mktemp --suffix=.cs)"
+  cat > "$CH_SCRIPT" <<'CHCS'
+using Autodesk.AutoCAD.DatabaseServices; using Autodesk.AutoCAD.Geometry;
+var root = System.Environment.GetEnvironmentVariable("CH_ROOT");
+foreach (var rad in new[] { true, false }) {
+  var db = new Database(true, true); var tr = db.TransactionManager.StartTransaction();
+  var bt = (BlockTable)tr.GetObject(db.BlockTableId, OpenMode.ForWrite);
+  BlockTableRecord owner;
+  if (rad) { owner = new BlockTableRecord { Name = "SSDYNSYMRAD", Units = UnitsValue.Millimeters }; bt.Add(owner); tr.AddNewlyCreatedDBObject(owner, true); }
+  else owner = (BlockTableRecord)tr.GetObject(bt[BlockTableRecord.ModelSpace], OpenMode.ForWrite);
+  var pl = new Polyline(); var corners = rad ? new[] { 0.0, 0, 500, 0, 500, 47, 0, 47 } : new[] { 0.0, 0, 60, 0, 60, 25, 0, 25 };
+  for (int i = 0; i < 4; i++) pl.AddVertexAt(i, new Point2d(corners[2 * i], corners[2 * i + 1]), 0, 0, 0);
+  pl.Closed = true; owner.AppendEntity(pl); tr.AddNewlyCreatedDBObject(pl, true);
+  if (rad) foreach (var p in new[] { "LONGUEUR=500", "PROFONDEUR=47", "DMUR=30", "RACCORDEMENT=Aucun" }) {
+    var d = new BlockPropertyDefinition { PropertyName = p.Split('=')[0], DefaultValue = p.Split('=')[1], PropertyTypeCode = (short)(p.StartsWith("RACC") ? 0 : 1), UnitsType = DynamicBlockReferencePropertyUnitsType.Distance };
+    owner.AppendEntity(d); tr.AddNewlyCreatedDBObject(d, true);
+  }
+  var tags = rad ? new[] { "DESIGNATION", "DIMENSION" } : new[] { "NOBOUCLE", "LTOTALE", "DIEXT" };
+  for (int i = 0; i < tags.Length; i++) {
+    var a = new AttributeDefinition(new Point3d(2, 5 + 7 * i, 0), "", tags[i], tags[i], ObjectId.Null) { Height = 5 };
+    owner.AppendEntity(a); tr.AddNewlyCreatedDBObject(a, true);
+  }
+  tr.Commit(); tr.Dispose(); db.SaveAs(System.IO.Path.Combine(root, rad ? "SSDYNSYM_RAD.dwg" : "SSEtiChSol_Standard.dwg"), DwgVersion.Current);
+}
+CHCS
+  CH_ROOT="$ROOT" csharp -r:bin/AcStandIn.dll "$CH_SCRIPT" >/dev/null
+  rm -f "$CH_SCRIPT"
+  echo "made   $ROOT/SSDYNSYM_RAD.dwg, SSEtiChSol_Standard.dwg"
 fi
 echo "registry: HKCU\\SOFTWARE\\SELRILIN\\SELREVEL\\SSAPPLICATION points at $ROOT"

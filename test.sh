@@ -7,7 +7,7 @@ export MONO_IOMAP=all
 # here it points at this machine.
 csharp -e 'Microsoft.Win32.Registry.LocalMachine.CreateSubKey(@"SOFTWARE\SELRILIN\Network").SetValue("InternetCheckHost", "127.0.0.1");'
 dotnet build SelRevel.sln -nologo -v q
-xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/SuiteTests/SuiteTests.vbproj --no-build -nologo \
+xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/SuiteTests/SuiteTests.vbproj --no-build -nologo --blame-hang-timeout 10m \
   --logger "trx;LogFileName=results.trx" --results-directory bin/TestResults | tee bin/test.log
 # The plain closing line: N passed, N failed.
 python3 - <<'PY'

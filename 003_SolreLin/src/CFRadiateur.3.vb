@@ -386,7 +386,7 @@ Partial Public Class CFRadiateur
             e.Layout.ScrollStyle = ScrollStyle.Immediate
             e.Layout.ScrollBounds = ScrollBounds.ScrollToLastItem
             e.Layout.AutoFitStyle = AutoFitStyle.ExtendLastColumn
-            e.Layout.ViewStyle = ViewStyle.SingleBand
+            e.Layout.ViewStyle = UltraWinGrid.ViewStyle.SingleBand
         Catch ex As Exception
             MessageBox.Show("Erreur lors de l'initialisation du Grid" + vbCrLf + ex.Message, "InitializeLayout", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

@@ -7,4 +7,6 @@ Public Enum PkrButton
     Hauteur = 2
     Profondeur = 3
     DistanceMur = 4
+    ' The names the caller (015 SSRADIATEUR) switches on, one for each pick button.
+    Picking_1 = Longueur : Picking_2 = Hauteur : Picking_3 = Profondeur : Picking_4 = DistanceMur
 End Enum

@@ -333,7 +333,6 @@ Private Sub InitializeComponent()
         '
         Me.BdsClient.DataMember = "sCom_Client"
         Me.BdsClient.DataSource = Me.Ds_Datas
-        Me.BdsClient.Sort = "Nom ASC"
         '
         'Ds_Datas
         '

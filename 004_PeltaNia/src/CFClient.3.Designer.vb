@@ -215,7 +215,6 @@ Partial Class CFClient
         '
         Me.BdsCodePays.DataMember = "sCom_CodePays"
         Me.BdsCodePays.DataSource = Me.Ds_Datas
-        Me.BdsCodePays.Sort = "CountryName"
         Appearance53.TextVAlignAsString = "Middle"
         Me.LblNatel.Appearance = Appearance53
         Me.LblNatel.BackColorInternal = System.Drawing.Color.Transparent

@@ -658,9 +658,8 @@ Partial Class CFClient
         '
         'BdsContact
         '
-        Me.BdsContact.DataMember = "ClientsToContact"
         Me.BdsContact.DataSource = Me.BdsClient
-        Me.BdsContact.Sort = "Nom"
+        Me.BdsContact.DataMember = "ClientsToContact"
         '
         'GridObjet
         '

@@ -11,11 +11,6 @@ Partial Public Class CFClient
 #End Region
 
 #Region "Propriétés publiques de la classe "
-    Public Property NoClient() As Integer
-    'Numéro de l'affaire en cours
-    Public Property NoAffaire() As String
-    'True lorsque des données sont modifiées
-    Public Property DataChanged() As Boolean
 #End Region
 
     '%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%%

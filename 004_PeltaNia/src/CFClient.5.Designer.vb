@@ -362,9 +362,8 @@ Partial Class CFClient
         '
         'BdsObjet
         '
-        Me.BdsObjet.DataMember = "ClientsToObjet"
         Me.BdsObjet.DataSource = Me.BdsClient
-        Me.BdsObjet.Sort = "NoAffaire"
+        Me.BdsObjet.DataMember = "ClientsToObjet"
         '
         'SCom_ClientTableAdapter
         '
@@ -406,8 +405,9 @@ Partial Class CFClient
         Me.UltraPanel1.ClientArea.PerformLayout()
         Me.UltraPanel1.ResumeLayout(False)
         CType(Me.ChpNoClient, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.BdsClient, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.Ds_Datas, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.BdsClient, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.BdsClient.Sort = "Nom ASC"
         CType(Me.ChpCanton, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.ChpCodePostal, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.ChpAdresse2, System.ComponentModel.ISupportInitialize).EndInit()
@@ -428,6 +428,7 @@ Partial Class CFClient
         CType(Me.ChpFax, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.CbPays, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BdsCodePays, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.BdsCodePays.Sort = "CountryName"
         CType(Me.ChpNatel, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.CbIndice, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.ChpEmail, System.ComponentModel.ISupportInitialize).EndInit()

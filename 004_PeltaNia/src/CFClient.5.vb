@@ -353,7 +353,8 @@ Partial Class CFClient
     End Sub
 
     Private Sub SetPositionChanged()
-        If Not BdsClient.Current Is Nothing Then
+        ' Position -1 first: Mono's BindingSource.Current throws there where .NET gives Nothing.
+        If BdsClient.Position <> -1 AndAlso Not BdsClient.Current Is Nothing Then
             Dim Drv As DataRowView = CType(BdsClient.Current, DataRowView)
             Dim Row As DsDatas.sCom_ClientRow = CType(Drv.Row, DsDatas.sCom_ClientRow)
 

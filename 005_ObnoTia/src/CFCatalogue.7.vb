@@ -24,10 +24,10 @@ Partial Public Class CFCatalogue
             Case "PrixNet", "FacteurMatériel", "TempsMontage", "PrixHeure"
                 With R.Cells
                     Try
-                        Dim PrixNet        As Double = .Item("PrixNet").Value.ToString.ConvertToDouble(0, 0)
-                        Dim FacteurMat     As Double = .Item("FacteurMatériel").Value.ToString.ConvertToDouble(1, 1)
-                        Dim PrixHeure      As Double = .Item("PrixHeure").Value.ToString.ConvertToDouble(0, 0)
-                        Dim TempsMontage   As Double = .Item("TempsMontage").Value.ToString.ConvertToDouble(0, 0)
+                        Dim PrixNet        As Double = MelviBex.CsStringConverter.ConvertToDouble(.Item("PrixNet").Value.ToString, 0, 0)
+                        Dim FacteurMat     As Double = MelviBex.CsStringConverter.ConvertToDouble(.Item("FacteurMatériel").Value.ToString, 1, 1)
+                        Dim PrixHeure      As Double = MelviBex.CsStringConverter.ConvertToDouble(.Item("PrixHeure").Value.ToString, 0, 0)
+                        Dim TempsMontage   As Double = MelviBex.CsStringConverter.ConvertToDouble(.Item("TempsMontage").Value.ToString, 0, 0)
                         ' Gross price is net price times material factor plus hourly rate times
                         ' assembly time; for example 100 × 1.2 + 50 × 0.5 = 145. The factor is
                         ' read with 1 where the other three are read with 0.

@@ -59,7 +59,7 @@ Partial Public Class CFCatalogue
                 Frm_NewCatalogue.ListCatalogue = Ds_Catalogue.TblListCatalogue
                 Frm_NewCatalogue.ShowDialog()
                 If Frm_NewCatalogue.DialogResult = DialogResult.OK Then
-                    CreateNewTarif(Frm_NewCatalogue.Tarif, String.Empty, Frm_NewCatalogue.Information, Frm_NewCatalogue.URL)
+                    CreateNewTarif(Frm_NewCatalogue.Tarif, Frm_NewCatalogue.Information, String.Empty, Frm_NewCatalogue.URL)
 
                     If CbTarif.Rows.Count > 0 Then
                         If Not Frm_NewCatalogue.Tarif = String.Empty Then
@@ -354,7 +354,7 @@ Partial Public Class CFCatalogue
                 Case 0
                     GridArticleTexte.Visible = True
                     GridArticlePrix.Visible = False
-                    GridArticleTexte.DisplayLayout.ViewStyle = ViewStyle.MultiBand
+                    GridArticleTexte.DisplayLayout.ViewStyle = UltraWinGrid.ViewStyle.MultiBand
                     GridArticleTexte.DisplayLayout.Bands(0).Hidden = False
                     If GridArticleTexte.DisplayLayout.Bands.Count > 1 Then
                         GridArticleTexte.DisplayLayout.Bands(1).Hidden = False
@@ -366,7 +366,7 @@ Partial Public Class CFCatalogue
                 Case 1
                     GridArticleTexte.Visible = True
                     GridArticlePrix.Visible = False
-                    GridArticleTexte.DisplayLayout.ViewStyle = ViewStyle.SingleBand
+                    GridArticleTexte.DisplayLayout.ViewStyle = UltraWinGrid.ViewStyle.SingleBand
                     GridArticleTexte.DisplayLayout.Bands(0).Hidden = False
                     If GridArticleTexte.DisplayLayout.Bands.Count > 1 Then
                         GridArticleTexte.DisplayLayout.Bands(1).Hidden = True
@@ -376,7 +376,7 @@ Partial Public Class CFCatalogue
                 Case 2
                     GridArticleTexte.Visible = False
                     GridArticlePrix.Visible = True
-                    GridArticlePrix.DisplayLayout.ViewStyle = ViewStyle.SingleBand
+                    GridArticlePrix.DisplayLayout.ViewStyle = UltraWinGrid.ViewStyle.SingleBand
                     Tab.Tabs(1).Enabled = False
             End Select
         Catch ex As Exception

@@ -613,25 +613,22 @@ Partial Class CFCatalogue
         Me.CtxSelNone.Size = New System.Drawing.Size(167, 22)
         Me.CtxSelNone.Text = "Aucune Sélection"
         '
-        'BdsTexteToPrix
-        '
-        Me.BdsTexteToPrix.DataMember = "TexteToPrix"
-        Me.BdsTexteToPrix.DataSource = Me.BdsTarifToTexte
-        Me.BdsTexteToPrix.Sort = "NoArticle"
-        '
-        'BdsTarifToTexte
-        '
-        Me.BdsTarifToTexte.AllowNew = True
-        Me.BdsTarifToTexte.DataMember = "TarifToTexte"
-        Me.BdsTarifToTexte.DataSource = Me.BdsTarif
-        Me.BdsTarifToTexte.Sort = "Tarif,NoArticle,Désignation"
-        '
         'BdsTarif
         '
         Me.BdsTarif.AllowNew = True
         Me.BdsTarif.DataMember = "Article Tarifs"
         Me.BdsTarif.DataSource = Me.Ds_Catalogue
-        Me.BdsTarif.Sort = "Tarif"
+        '
+        'BdsTarifToTexte
+        '
+        Me.BdsTarifToTexte.AllowNew = True
+        Me.BdsTarifToTexte.DataSource = Me.BdsTarif
+        Me.BdsTarifToTexte.DataMember = "TarifToTexte"
+        '
+        'BdsTexteToPrix
+        '
+        Me.BdsTexteToPrix.DataSource = Me.BdsTarifToTexte
+        Me.BdsTexteToPrix.DataMember = "TexteToPrix"
         '
         'Ds_Catalogue
         '
@@ -873,8 +870,8 @@ Partial Class CFCatalogue
         'BdsTarifToDimension
         '
         Me.BdsTarifToDimension.AllowNew = True
-        Me.BdsTarifToDimension.DataMember = "TarifToDimension"
         Me.BdsTarifToDimension.DataSource = Me.BdsTarif
+        Me.BdsTarifToDimension.DataMember = "TarifToDimension"
         '
         'BtnActualiseTarif
         '
@@ -1859,8 +1856,8 @@ Partial Class CFCatalogue
         '
         'BdsTarifToSettings
         '
-        Me.BdsTarifToSettings.DataMember = "TarifToSettings"
         Me.BdsTarifToSettings.DataSource = Me.BdsTarif
+        Me.BdsTarifToSettings.DataMember = "TarifToSettings"
         '
         'ChpDefNoEDV
         '
@@ -1949,8 +1946,8 @@ Partial Class CFCatalogue
         '
         'BdsTabelles
         '
-        Me.BdsTabelles.DataMember = "TarifToTabelles"
         Me.BdsTabelles.DataSource = Me.BdsTarif
+        Me.BdsTabelles.DataMember = "TarifToTabelles"
         '
         'UltraTabSharedControlsPage1
         '
@@ -2363,10 +2360,11 @@ Partial Class CFCatalogue
         CType(Me.GridArticlePrix, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.UltraCalcManager1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.MnuStripCommun.ResumeLayout(False)
-        CType(Me.BdsTexteToPrix, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.BdsTarifToTexte, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.BdsTarif, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.Ds_Catalogue, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.BdsTarif, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.BdsTarif.Sort = "Tarif"
+        CType(Me.BdsTarifToTexte, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.BdsTexteToPrix, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.OptListe, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.CbTarifToTabelles, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.OptMultiLine, System.ComponentModel.ISupportInitialize).EndInit()

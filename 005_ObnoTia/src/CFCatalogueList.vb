@@ -118,9 +118,9 @@ Public Class CFCatalogueList
         Band.Columns("Tarif").Hidden = True
         Band.Columns("Tarif").Header.Caption = "Tarif"
         Band.Columns("Tarif").Width = 100
-        Band.Columns("TarifName").Hidden = False
-        Band.Columns("TarifName").Header.Caption = "Tarif"
-        Band.Columns("TarifName").Width = 150
+        Band.Columns("Tarif").Hidden = False
+        Band.Columns("Tarif").Header.Caption = "Tarif"
+        Band.Columns("Tarif").Width = 150
         Band.Columns("Information").Hidden = False
         Band.Columns("Information").Header.Caption = "Information"
         Band.Columns("Information").Width = 200
@@ -154,8 +154,10 @@ Public Class CFCatalogueList
             If (m_DbCatalogueServer Is Nothing) Then
                 m_DbCatalogueServer = New CsCatalogueOleDbServer(False, True)
             End If
+            ' The list of price lists found by the server in the catalogue folder.
+            Ds_Catalogue.TblListCatalogue.Merge(m_DbCatalogueServer.TblListCatalogue)
 
-            GridTarif.DataSource = Ds_Catalogue.TblListCatalogue
+            GridTarif.SetDataBinding(Ds_Catalogue.TblListCatalogue, "")
 
             ' The selection is redone after binding so the first row stays preselected.
             GridTarif.Selected.Rows.Clear()
@@ -214,6 +216,7 @@ Public Class CFCatalogueList
 
                         m_Tarif = GridTarif.Rows(objRow.Index).Cells("Tarif").Text
                         m_Information = GridTarif.Rows(objRow.Index).Cells("Information").Text
+                        m_DataBaseName = GridTarif.Rows(objRow.Index).Cells("DataBaseName").Text
 
                     End While
                 End With

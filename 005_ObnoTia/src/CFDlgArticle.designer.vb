@@ -277,7 +277,6 @@ Partial Class CFDlgArticle
         '
         Me.BdsArticlesTexte.DataMember = "Article Texte"
         Me.BdsArticlesTexte.DataSource = Me.Ds_Catalogue
-        Me.BdsArticlesTexte.Sort = "NoArticle"
         '
         'CFDlgArticle
         '
@@ -296,8 +295,9 @@ Partial Class CFDlgArticle
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Liste des Articles"
         CType(Me.Ds_Catalogue, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.GridArticles, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BdsArticlesTexte, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.BdsArticlesTexte.Sort = "NoArticle"
+        CType(Me.GridArticles, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
     End Sub

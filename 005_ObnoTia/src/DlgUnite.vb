@@ -199,7 +199,7 @@ Public Class CFDlgUnité
         ColNoUnité.CellActivation = Activation.AllowEdit
         ColNoUnité.CellClickAction = CellClickAction.EditAndSelectText
         ColNoUnité.CellMultiLine = DefaultableBoolean.False
-        ColNoUnité.Style = ColumnStyle.EditButton
+        ColNoUnité.Style = UltraWinGrid.ColumnStyle.EditButton
         ColNoUnité.Hidden = False
         ColNoUnité.AllowRowFiltering = DefaultableBoolean.False
         ColNoUnité.Width = 100
@@ -212,7 +212,7 @@ Public Class CFDlgUnité
         ColUnité.CellActivation = Activation.AllowEdit
         ColUnité.CellClickAction = CellClickAction.EditAndSelectText
         ColUnité.CellMultiLine = DefaultableBoolean.False
-        ColUnité.Style = ColumnStyle.EditButton
+        ColUnité.Style = UltraWinGrid.ColumnStyle.EditButton
         ColUnité.Hidden = False
         ColUnité.AllowRowFiltering = DefaultableBoolean.False
         ColUnité.Width = 100

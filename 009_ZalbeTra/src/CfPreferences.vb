@@ -493,8 +493,8 @@ Public Class CFPreferences
         With LstInsUnits
             .Items.Clear()
             .Items.Add(CInt(SSInsUnits.None), "Sans Unité")
-            .Items.Add(CInt(SSInsUnits.Inch), "Pouces")
-            .Items.Add(CInt(SSInsUnits.Foot), "Pieds")
+            .Items.Add(CInt(SSInsUnits.Inches), "Pouces")
+            .Items.Add(CInt(SSInsUnits.Feet), "Pieds")
             .Items.Add(CInt(SSInsUnits.Miles), "Miles")
             .Items.Add(CInt(SSInsUnits.Milimeter), "Millimètres")
             .Items.Add(CInt(SSInsUnits.Centimeter), "Centimètres")

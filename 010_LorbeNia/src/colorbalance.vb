@@ -160,4 +160,36 @@ Public Class CsColor
             Return Drawing.Color.White
         End Try
     End Function
+
+    ''' <summary>
+    ''' Sets an entity's colour index (027 labels: ByLayer). Same pattern as CsLineType.SetEntLineTypeId.
+    ''' </summary>
+    Public Shared Sub SetEntColor(ByVal ObjId As Autodesk.AutoCAD.DatabaseServices.ObjectId, ByVal ColorIndex As AcColorIndex)
+        Using AcTrans As Autodesk.AutoCAD.DatabaseServices.Transaction = Autodesk.AutoCAD.DatabaseServices.HostApplicationServices.WorkingDatabase.TransactionManager.StartTransaction
+            Try
+                Dim AcEnt As Autodesk.AutoCAD.DatabaseServices.Entity = AcTrans.GetObject(ObjId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite, False)
+                AcEnt.ColorIndex = ColorIndex
+                AcTrans.Commit()
+            Catch Aex As Autodesk.AutoCAD.Runtime.Exception
+                AcTrans.Abort()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Gives the target entity the source entity's colour (027 labels take their object's colour),
+    ''' as CsLineType.SetEntLTypeIdToLTypeId does for the line type.
+    ''' </summary>
+    Public Shared Sub SetEntColorToColor(ByVal ObjIdSource As Autodesk.AutoCAD.DatabaseServices.ObjectId, ByVal ObjIdCible As Autodesk.AutoCAD.DatabaseServices.ObjectId)
+        Using AcTrans As Autodesk.AutoCAD.DatabaseServices.Transaction = Autodesk.AutoCAD.DatabaseServices.HostApplicationServices.WorkingDatabase.TransactionManager.StartTransaction
+            Try
+                Dim AcEntCible As Autodesk.AutoCAD.DatabaseServices.Entity = AcTrans.GetObject(ObjIdCible, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite, False)
+                Dim AcEntSource As Autodesk.AutoCAD.DatabaseServices.Entity = AcTrans.GetObject(ObjIdSource, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead, False)
+                AcEntCible.Color = AcEntSource.Color
+                AcTrans.Commit()
+            Catch Aex As Autodesk.AutoCAD.Runtime.Exception
+                AcTrans.Abort()
+            End Try
+        End Using
+    End Sub
 End Class

@@ -505,10 +505,10 @@ Public Class CFMDI
             ' database connection.
             .FormShowMode = frmShowMode.CRTE_FormFloat
             If m_TypeLicence = TypeLicence.CRTE_TechLicence Then
-                .DataType = sTypeDatas.CRTE_Xml
+                .DataType = sTypeDatas.Xml
                 .DataSetDb = ObjAcDatasServer.DataSetCadNorm
             Else
-                .DataType = sTypeDatas.CRTE_Sql
+                .DataType = sTypeDatas.OleDb
                 .DataSetDb = ObjAcDatasServer.DataSetCadNorm
                 .DataConnection = ObjDatasServer.Connection
             End If
@@ -545,11 +545,11 @@ Public Class CFMDI
             ' Same licence split as CadNorm. Both modes also receive the CadNorm data set
             ' alongside the isolation lists.
             If m_TypeLicence = TypeLicence.CRTE_TechLicence Then
-                .DataType = sTypeDatas.CRTE_Xml
+                .DataType = sTypeDatas.Xml
                 .DataSetDatas = ObjAcDatasServer.DataSetLyIsol
                 .DataSetCadNorm = ObjAcDatasServer.DataSetCadNorm
             Else
-                .DataType = sTypeDatas.CRTE_Sql
+                .DataType = sTypeDatas.OleDb
                 .DataSetDatas = ObjAcDatasServer.DataSetLyIsol
                 .DataSetCadNorm = ObjAcDatasServer.DataSetCadNorm
                 .DataConnection = ObjDatasServer.Connection
@@ -1280,13 +1280,13 @@ Public Class CFMDI
         Dim ObjStatus As UpdateDataEndStatus = Nothing
         Try
             Select Case ObjAcDatasServer.DataType
-                Case sTypeDatas.CRTE_Sql
+                Case sTypeDatas.OleDb
                     ObjAcDatasServer.DataSetCadNorm.Merge(e.DataSetChange)
                     ObjStatus = ObjAcDatasServer.UpdateDb_CadNorm()
-                Case sTypeDatas.CRTE_Xml
+                Case sTypeDatas.Xml
                     ObjAcDatasServer.DataSetCadNorm.Merge(e.DataSetChange)
                     ObjStatus = ObjAcDatasServer.UpdateXml_CadNorm()
-                Case sTypeDatas.CRTE_Null
+                Case sTypeDatas.None
             End Select
 
             If ObjStatus.UpdateError Then
@@ -1321,13 +1321,13 @@ Public Class CFMDI
         Dim ObjStatus As UpdateDataEndStatus = Nothing
         Try
             Select Case ObjAcDatasServer.DataType
-                Case sTypeDatas.CRTE_Sql
+                Case sTypeDatas.OleDb
                     ObjAcDatasServer.DataSetLyIsol.Merge(e.DataSetChange)
                     ObjStatus = ObjAcDatasServer.UpdateDb_LyIsol()
-                Case sTypeDatas.CRTE_Xml
+                Case sTypeDatas.Xml
                     ObjAcDatasServer.DataSetLyIsol.Merge(e.DataSetChange)
                     ObjStatus = ObjAcDatasServer.UpdateXml_LyIsol()
-                Case sTypeDatas.CRTE_Null
+                Case sTypeDatas.None
 
             End Select
             If ObjStatus.UpdateError Then

@@ -229,7 +229,7 @@ Public Class CFOptEgPe
             Case TypeCadNorm.CN_Alias : OptUseCadNorm.Checked = True
             Case TypeCadNorm.CN_Compose : OptUseCadNorm.Checked = True
         End Select
-        Dim CadNormEu As New CsAcCadNormEu(PrfType.CadNormEau)
+        Dim CadNormEu As New CsAcCadNormEu(PrfType.EG)
         m_LayerNameTpe = CadNormEu.LayerNameTpe
         m_LayerNameEti = CadNormEu.LayerNameEti
         m_LayerNameCot = CadNormEu.LayerNameCot

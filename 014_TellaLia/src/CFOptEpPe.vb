@@ -217,7 +217,7 @@ Public Class CFOptEpPe
 
         ' Names, aliases and colours are read through the EP CadNorm object, not from the keys
         ' SetRegValues writes.
-        Dim TmpObj As New GarriVia.CsAcCadNormEu(GarriVia.PrfType.PrfEp)
+        Dim TmpObj As New GarriVia.CsAcCadNormEu(GarriVia.PrfType.EP)
         m_LayerNameTpe = TmpObj.LayerNameTpe
         m_LayerNameEti = TmpObj.LayerNameEti
         m_LayerNameCot = TmpObj.LayerNameCot

@@ -343,7 +343,7 @@ Partial Class CFOptPrTpe
         Me.ChpNoTroncon.EnterForeColor = System.Drawing.Color.Empty
         Me.ChpNoTroncon.FileFolder = Nothing
         Me.ChpNoTroncon.Format = GaldaNex.TextBoxPlus.FormatType.NUM
-        Me.ChpNoTroncon.FormatNumType = GaldaNex.TextBoxPlus.NumType.INT
+        Me.ChpNoTroncon.FormatNumType = GaldaNex.TextBoxPlus.NumType.NtInt
         Me.ChpNoTroncon.FullfilePath = Nothing
         Me.ChpNoTroncon.FullFolderPath = Nothing
         Me.ChpNoTroncon.Location = New System.Drawing.Point(124, 72)

@@ -300,7 +300,7 @@ Public Class CFOptVePe
         'AliasNameTpe
         'AliasNameEti
         'AliasNameCot
-        Dim CadNorm As CsAcCadNormEu = New CsAcCadNormEu(GarriVia.PrfType.PrfVe)
+        Dim CadNorm As CsAcCadNormEu = New CsAcCadNormEu(GarriVia.PrfType.VE)
 
         ' Names, aliases and colours come from CsAcCadNormEu for the ventilation type, not from
         ' the keys written by SetRegValues.

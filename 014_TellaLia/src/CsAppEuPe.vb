@@ -538,6 +538,7 @@ Public Class CsAppEuPe
             ' Clears CurProcess, so blocks appended later are no longer taken as ref points.
             Case "SSINSTPS"
                 Dim ic As Integer = AppendedObjIds.Count
+                SetInsertPts()
                 CurProcess = ""
 
         End Select
@@ -619,7 +620,7 @@ Public Class CsAppEuPe
     End Sub
     ' ----------------------------------------------------------
     Private Sub ObjOptPrTpe_DataUpdated(ByVal sender As Object, ByVal e As UpdateDataEndEventArgs) Handles ObjOptPrTpe.DataUpdated
-        ' User changes are merged into the server DataSet before Update_Prp_Calibrage writes
+        ' User changes are merged into the server DataSet before Update_Prp_EUTpe writes
         ' them. The error flag and counts are copied back onto e so the form can report the
         ' outcome. Because ex is declared with the AutoCAD type, only AutoCAD runtime
         ' exceptions are caught.
@@ -632,7 +633,7 @@ Public Class CsAppEuPe
             'a fait dans les contrôles graphiques et la regroupe (Merge) avec le Dataset du  DataServer 
             ObjAcDatasServer.DataSetDatas.Merge(e.DataSetChange)
 
-            ustat = ObjAcDatasServer.Update_Prp_Calibrage()
+            ustat = ObjAcDatasServer.Update_Prp_EUTpe()
             If ustat.UpdateError Then
                 e.UpdateError = True
             Else
@@ -1768,7 +1769,7 @@ Public Class CsAppEuPe
         Try
             ' Refreshing with the network type comes before the choice, so the LayerItem
             ' properties read below belong to that type.
-            CsAcAppTools.CadNormEU.Refresh(PrfType.EAU_USEE, False)
+            CsAcAppTools.CadNormEU.Refresh(PrfType.EU, False)
             Dim ColorLayer As LayerItem = Nothing
 
             Dim Kw As New PromptKeywordOptions("")
@@ -1844,7 +1845,7 @@ Public Class CsAppEuPe
         Dim Cancelled As Boolean
 
         Try
-            CsAcAppTools.CadNormEU.Refresh(PrfType.EAU_PLUVIALE, False)
+            CsAcAppTools.CadNormEU.Refresh(PrfType.EP, False)
             Dim ColorLayer As LayerItem = Nothing
 
             Dim Kw As New PromptKeywordOptions("")
@@ -1920,7 +1921,7 @@ Public Class CsAppEuPe
         Dim Cancelled As Boolean
 
         Try
-            CsAcAppTools.CadNormEU.Refresh(PrfType.EAU_GRASSE, False)
+            CsAcAppTools.CadNormEU.Refresh(PrfType.EG, False)
             Dim ColorLayer As LayerItem = Nothing
 
             Dim Kw As New PromptKeywordOptions("")
@@ -1996,7 +1997,7 @@ Public Class CsAppEuPe
         Dim Cancelled As Boolean
 
         Try
-            CsAcAppTools.CadNormEU.Refresh(PrfType.VENTILATION, False)
+            CsAcAppTools.CadNormEU.Refresh(PrfType.VE, False)
             Dim ColorLayer As LayerItem = Nothing
 
             Dim Kw As New PromptKeywordOptions("")
@@ -2095,7 +2096,7 @@ Public Class CsAppEuPe
                                                                                  "SS_SYM_XRECORD", _
                                                                                  ObjectTypeFilterTbe)
         If BlkIdsTpe.Count > 0 Then
-            Dim EtiTypeFilter() As SSEtiType = {SSEtiType.STR_TROUS_LATE, SSEtiType.STR_TROUS_PIQUES}
+            Dim EtiTypeFilter() As SSEtiType = {SSEtiType.ETI_EUTUPE, SSEtiType.ETI_EUTUSILENT}
             Dim EtiFilterColl As SSObjectColl = GetFilterEti(AppendedObjIds, EtiTypeFilter)
             ' When no pipe label was copied with the pipes, ClearInfosTpe removes the copies'
             ' label link and gives them fresh section numbers. Otherwise UpdateInfosTpe pairs
@@ -2120,7 +2121,7 @@ Public Class CsAppEuPe
                                                                                  "SS_SYM_XRECORD", _
                                                                                  BlkIdsCpe)
         If BlkIdsTpe.Count > 0 Then
-            Dim EtiTypeFilter() As SSEtiType = {SSEtiType.STR_COUPE_ETI}
+            Dim EtiTypeFilter() As SSEtiType = {SSEtiType.ETI_PCECOUPE}
             Dim EtiFilterColl As SSObjectColl = GetFilterEti(AppendedObjIds, EtiTypeFilter)
             ' When no section label was copied with the sections, ClearInfosCpe drops their
             ' coupe infos. Otherwise UpdateInfosCpe repoints the entries at the copied labels.
@@ -2312,7 +2313,7 @@ Public Class CsAppEuPe
                                                     ' Called per pipe so that HandleEti and HandleTpe
                                                     ' read from EuTpeInsert below belong to the pipe
                                                     ' being processed.
-                                                    Dim TpeInfos As TpeInfosItem = EuTpeInsert.GetTpeInfosItem(PrTpeId)
+                                                    EuTpeInsert.GetTpeInfosItem(PrTpeId)
 
                                                     Dim PrTpeHandle As Int64 = EuTpeInsert.HandleTpe
                                                     Dim Item As SSObjectItem
@@ -2395,7 +2396,7 @@ Public Class CsAppEuPe
                                             Dim ltv() As TypedValue = tXrd.Data.AsArray()
                                             If ltv.Length > 0 Then
 
-                                                Dim TpeInfos As TpeInfosItem = EuTpeInsert.GetTpeInfosItem(PrTpeId)
+                                                EuTpeInsert.GetTpeInfosItem(PrTpeId)
 
                                                 With EuTpeInsert
                                                     .HandleEti = 0

@@ -8,6 +8,7 @@ Imports LorbeNia
 Imports SSAcTools.CsAcAppTools
 Imports MelviBex
 Imports MelviBex.CsRegistre
+Imports CsAcFunctions = LorbeNia.CsAcFunctions
 Imports Application = Autodesk.AutoCAD.ApplicationServices.Core.Application
 
 Public Class CsEuCpeEti
@@ -64,7 +65,7 @@ Public Class CsEuCpeEti
                 ' -- Création des Information Xrecord
                 Dim iEtiInfos As New CsEtiInformations
                 With iEtiInfos
-                    .EtiType = SSEtiType.CpeEti
+                    .EtiType = SSEtiType.ETI_PCECOUPE
                     .HandleEti = CsAppEuPe.MleaderObjId.Handle.Value
 
                     .HandleObject = Pts.BlockId.Handle.Value

@@ -1132,7 +1132,7 @@ Public Class CsEuTpeInsert
                             ' the pipe's rotation.
                             .Rotation = m_AngleRadian
                             .ScaleFactors = New Scale3d(ScaleFactor)   ' 100 , 100 , 100
-                            .BlockUnit = UnitsValue.Millimeters        ' ScaleFactor Vaut 100 si Meters 
+                            ' (BlockUnit is read-only: the block definition's units) .BlockUnit = UnitsValue.Millimeters        ' ScaleFactor Vaut 100 si Meters 
                         End With
 
                         BlkTblRcd.AppendEntity(m_PrMpeBlock1)
@@ -1171,7 +1171,7 @@ Public Class CsEuTpeInsert
                             .Layer = m_PrTpeBlock.Layer
                             .Rotation = m_AngleRadian
                             .ScaleFactors = New Scale3d(ScaleFactor)  ' 100 , 100 , 100 (Saisie en centimètres)
-                            .BlockUnit = UnitsValue.Millimeters       ' ScaleFactor Vaut 100 si Meters 
+                            ' (BlockUnit is read-only: the block definition's units) .BlockUnit = UnitsValue.Millimeters       ' ScaleFactor Vaut 100 si Meters 
                         End With
 
                         Dim Id As ObjectId = BlkTblRcd.AppendEntity(m_PrMpeBlock2)
@@ -1242,7 +1242,7 @@ Public Class CsEuTpeInsert
 
             ' Position Points de soudres Tuyau
             m_AngleRadian = GetAngle(m_PtSoudure1, m_PtSoudure2, AglResult.Radian)
-            m_AngleDegres = GetAngle(m_PtSoudure1, m_PtSoudure2, AglResult.Degré)
+            m_AngleDegres = GetAngle(m_PtSoudure1, m_PtSoudure2, AglResult.Degres)
 
             ' Brings negative angles into 0..360 before the range test. For example, -30 becomes
             ' 330, which is outside ]90..270], so no swap happens.
@@ -1260,7 +1260,7 @@ Public Class CsEuTpeInsert
                 m_TypeSoudure2 = Soudure
 
                 m_AngleRadian = GetAngle(m_PtSoudure1, m_PtSoudure2, AglResult.Radian)
-                m_AngleDegres = GetAngle(m_PtSoudure1, m_PtSoudure2, AglResult.Degré)
+                m_AngleDegres = GetAngle(m_PtSoudure1, m_PtSoudure2, AglResult.Degres)
 
             End If
 

@@ -136,7 +136,7 @@ Public Class CsEuTpeUtils
                 Case sdResult.Canceled
                     Exit Select
 
-                Case sdResult.Exception
+                Case sdResult.sError
                     Exit Select
 
             End Select
@@ -302,7 +302,7 @@ Public Class CsEuTpeUtils
                         Case sdResult.Canceled
                             CS_Stop = True
 
-                        Case sdResult.Exception
+                        Case sdResult.sError
                             CS_Stop = True
 
                     End Select
@@ -339,7 +339,7 @@ Public Class CsEuTpeUtils
                         Case sdResult.Canceled
                             CS_Stop = True
 
-                        Case sdResult.Exception
+                        Case sdResult.sError
                             CS_Stop = True
 
                     End Select
@@ -1057,11 +1057,11 @@ Public Class CsEuTpeUtils
                     Blk_Ref.Layer = Blk.Layer
                     Blk_Ref.Rotation = MelviBex.CsAcFunctions.DegToRad(Pts.Angle)
                     Blk_Ref.ScaleFactors = New Scale3d(UnionScaleFactor)
-                    Blk_Ref.BlockUnit = UnitsValue.Millimeters
+                    ' (BlockUnit is read-only: the block definition's units) Blk_Ref.BlockUnit = UnitsValue.Millimeters
 
                     Blk_Def.AppendEntity(Blk_Ref)
                     Trans.AddNewlyCreatedDBObject(Blk_Ref, True)
-                    Dim SymInfos As SymInformations = CsSymInformations.SetInfosItem(TpeUnion.InfosItem)
+                    Dim SymInfos As ArrayList = CsSymInformations.SetInfosItem(TpeUnion.InfosItem)
                     CsXrecord.SetXrecord("SS_SYM_XRECORD", Blk_Ref, SymInfos)
                     Pts.AsUnion = True
                     Pts.UnionId = Blk_Ref.ObjectId

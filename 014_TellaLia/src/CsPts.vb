@@ -709,9 +709,9 @@ Public Class CsPts
                                     ' Distance and angle are measured from the origin of the block
                                     ' definition, not from the insertion point in the drawing.
                                     m_PtsDistanceOrigin = Math.Abs(OriginePt.DistanceTo(BlkPtsRef.Position))
-                                    m_PtsAngleOrigin = GetAngle(OriginePt, BlkPtsRef.Position, AglResult.Degré)
+                                    m_PtsAngleOrigin = GetAngle(OriginePt, BlkPtsRef.Position, AglResult.Degres)
                                     m_Angle = GetPtsAngle(BlkPtsRef, BlkRef)
-                                    Dim AngleOrigin As Double = GetAngle(OriginePt, BlkPtsRef.Position, AglResult.Degré)
+                                    Dim AngleOrigin As Double = GetAngle(OriginePt, BlkPtsRef.Position, AglResult.Degres)
                                     Dim AngleAbsolut As Double = Math.Round(m_Angle - AngleOrigin, m_Luprec)
 
                                     With m_PtsItem

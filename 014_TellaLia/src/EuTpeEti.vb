@@ -151,8 +151,8 @@ Public Class CsEuTpeEti
           With New CsEtiInformations()
             ' For any other pipe type EtiType keeps its default value.
             Select Case CsAppEuPe.ObjEuTpeInsert.TypePe
-              Case EuPeTypePe.Pe : .EtiType = SSEtiType.PeEtiquette
-              Case EuPeTypePe.PeSilent : .EtiType = SSEtiType.PeSilent
+              Case EuPeTypePe.Pe : .EtiType = SSEtiType.ETI_EUTUPE
+              Case EuPeTypePe.PeSilent : .EtiType = SSEtiType.ETI_EUTUSILENT
             End Select
 
             .HandleEti = CsAppEuPe.MleaderObjId.Handle.Value

@@ -6,6 +6,7 @@ Imports Autodesk.AutoCAD.EditorInput
 Imports Autodesk.AutoCAD.Geometry
 Imports Autodesk.AutoCAD.Runtime
 Imports Autodesk.AutoCAD.Colors
+Imports Exception = System.Exception
 
 Imports MelviBex.CsComVB
 
@@ -230,6 +231,32 @@ Public Class CsDatasPrTpe
         Else
             Return False
         End If
+    End Function
+    ' Sleeve (manchon) article number and drawing by diameter, as the pipe lookups above (written for
+    ' the build: CsEuTpeUnion calls them).
+    Public Function GetMpeNoArticle(ByVal Diamètre As Double, ByVal DefautValue As String) As String
+        Return GetMpeValue(Me.TblPrMpe, Diamètre, "NoArticle", DefautValue)
+    End Function
+    Public Function GetMpeDwgName(ByVal Diamètre As Double, ByVal DefautValue As String) As String
+        Return GetMpeValue(Me.TblPrMpe, Diamètre, "DwgName", DefautValue)
+    End Function
+    Public Function GetMpeSilentNoArticle(ByVal Diamètre As Double, ByVal DefautValue As String) As String
+        Return GetMpeValue(Me.TblPrMpeSilent, Diamètre, "NoArticle", DefautValue)
+    End Function
+    Public Function GetMpeSilentDwgName(ByVal Diamètre As Double, ByVal DefautValue As String) As String
+        Return GetMpeValue(Me.TblPrMpeSilent, Diamètre, "DwgName", DefautValue)
+    End Function
+    Private Function GetMpeValue(ByVal Tbl As DataTable, ByVal Diamètre As Double, ByVal ColumnName As String, ByVal DefautValue As String) As String
+        GetMpeValue = DefautValue
+        Diamètre = Math.Round(Diamètre, m_Luprec)
+        Try
+            Dim ItemFind As DataRow() = Tbl.Select("Diamètre ='" & Diamètre.ToString & "'")
+            If ItemFind.Length > 0 AndAlso Not IsDBNull(ItemFind(0)(ColumnName)) Then
+                GetMpeValue = CStr(ItemFind(0)(ColumnName))
+            End If
+        Catch ex As Exception
+
+        End Try
     End Function
 End Class
 

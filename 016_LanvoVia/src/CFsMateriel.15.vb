@@ -255,7 +255,7 @@ Partial Public Class CFsMateriel
     ''' Gives a new number to every header row with an empty NoSortie.
     ''' </summary>
     Public Function CtrlMatEntete() As TelreNex.CtrlDataResult
-        CtrlMatEntete = CtrlDataResult.Valid
+        CtrlMatEntete = CtrlDataResult.Success
 
         StatusBar.Panels("Status").Text = "Veuillez patienter, Contrôle les entêtes ..."
         Try
@@ -293,7 +293,7 @@ Partial Public Class CFsMateriel
             End If
 
         Catch ex As Exception
-            CtrlMatEntete = CtrlDataResult.ErrCtrl
+            CtrlMatEntete = CtrlDataResult.ErrorControle
         End Try
 
         StatusBar.Panels("Status").Text = ""
@@ -305,7 +305,7 @@ Partial Public Class CFsMateriel
     ''' the Deleted panel.
     ''' </summary>
     Public Function CtrlMatReference() As TelreNex.CtrlDataResult
-        CtrlMatReference = CtrlDataResult.Valid
+        CtrlMatReference = CtrlDataResult.Success
 
         StatusBar.Panels("Status").Text = "Veuillez patienter, Contrôle les Références de symboles ..."
         Try
@@ -343,7 +343,7 @@ Partial Public Class CFsMateriel
             End If
 
         Catch ex As Exception
-            CtrlMatReference = CtrlDataResult.ErrCtrl
+            CtrlMatReference = CtrlDataResult.ErrorControle
         End Try
 
         StatusBar.Panels("Status").Text = ""
@@ -353,7 +353,7 @@ Partial Public Class CFsMateriel
     ''' Deletes material rows that have no matching header.
     ''' </summary>
     Public Function CtrlMatMateriel() As TelreNex.CtrlDataResult
-        CtrlMatMateriel = CtrlDataResult.Valid
+        CtrlMatMateriel = CtrlDataResult.Success
 
         StatusBar.Panels("Status").Text = "Veuillez patienter, Contrôle la liste de Materiel ..."
         Try
@@ -390,7 +390,7 @@ Partial Public Class CFsMateriel
             End If
 
         Catch ex As Exception
-            CtrlMatMateriel = CtrlDataResult.ErrCtrl
+            CtrlMatMateriel = CtrlDataResult.ErrorControle
         End Try
 
         StatusBar.Panels("Status").Text = ""
@@ -400,7 +400,7 @@ Partial Public Class CFsMateriel
     ''' Deletes prefabrication rows that have no matching header.
     ''' </summary>
     Public Function CtrlMatPrefabrication() As TelreNex.CtrlDataResult
-        CtrlMatPrefabrication = CtrlDataResult.Valid
+        CtrlMatPrefabrication = CtrlDataResult.Success
 
         StatusBar.Panels("Status").Text = "Veuillez patienter, Contrôle la liste de Préfabrication ..."
         Try
@@ -433,7 +433,7 @@ Partial Public Class CFsMateriel
             End If
 
         Catch ex As Exception
-            CtrlMatPrefabrication = CtrlDataResult.ErrCtrl
+            CtrlMatPrefabrication = CtrlDataResult.ErrorControle
         End Try
 
         StatusBar.Panels("Status").Text = ""
@@ -443,7 +443,7 @@ Partial Public Class CFsMateriel
     ''' Deletes cutting rows that have no matching header.
     ''' </summary>
     Public Function CtrlMatDebitage() As TelreNex.CtrlDataResult
-        CtrlMatDebitage = CtrlDataResult.Valid
+        CtrlMatDebitage = CtrlDataResult.Success
 
         StatusBar.Panels("Status").Text = "Veuillez patienter, Contrôle la liste de Débitage ..."
         Try
@@ -476,7 +476,7 @@ Partial Public Class CFsMateriel
             End If
 
         Catch ex As Exception
-            CtrlMatDebitage = CtrlDataResult.ErrCtrl
+            CtrlMatDebitage = CtrlDataResult.ErrorControle
         End Try
 
         StatusBar.Panels("Status").Text = ""

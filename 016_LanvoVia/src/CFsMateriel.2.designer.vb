@@ -608,7 +608,6 @@ Partial Class CFsMateriel
     Me.GridPrefabrication.UseOsThemes = Infragistics.Win.DefaultableBoolean.[False]
     Me.BdsPrefabrication.DataMember = "sMat_EnteteToPrefabrication"
     Me.BdsPrefabrication.DataSource = Me.BdsEntete
-    Me.BdsPrefabrication.Sort = "NoSortie"
     Me.UltraTabPageControl5.Controls.Add(Me.OptDebitageRegroup)
     Me.UltraTabPageControl5.Controls.Add(Me.GridDebitageRegroup)
     Me.UltraTabPageControl5.Controls.Add(Me.GrpDebitageSort)

@@ -387,9 +387,9 @@ Partial Public Class CFsMateriel
     ''' </summary>
     Private Sub Binding_AddingNew(ByVal sender As Object, ByVal e As System.ComponentModel.AddingNewEventArgs) Handles BdsEntete.AddingNew
         Try
-            ' creates the DataRowView for a new record
-            Dim NewRecord As System.Data.DataRowView = CType(BdsEntete.List, System.Data.DataView).AddNew
-            Dim NewRow As sMat_EnteteRow = CType(NewRecord.Row, sMat_EnteteRow)
+            ' creates the new record in the table: on Mono, a DataView.AddNew row is cancelled by
+            ' the grid bound to the same list (GridObjets) as soon as it becomes current
+            Dim NewRow As sMat_EnteteRow = Ds_Datas.sMat_Entete.NewsMat_EnteteRow
 
             With NewRow
                 .NoSortie = GetNewNoSortie()
@@ -397,7 +397,7 @@ Partial Public Class CFsMateriel
             End With
 
             ' takes note of the new row
-            e.NewObject = NewRecord
+            Ds_Datas.sMat_Entete.AddsMat_EnteteRow(NewRow)
 
             With BdsEntete
                 .MoveLast()
@@ -581,6 +581,9 @@ Partial Public Class CFsMateriel
                 End If
             Case "BdnAddNewItem"
                 Try
+                    ' The new header is made here rather than by the navigator's AddNew: Mono's
+                    ' BindingSource cannot take back a row that AddingNew already added to its view.
+                    Binding_AddingNew(BdsEntete, New System.ComponentModel.AddingNewEventArgs())
                     ChpNoSortie.Select()
                     EnableLoad(True)
 

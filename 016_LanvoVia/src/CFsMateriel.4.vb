@@ -8,14 +8,12 @@ Imports VB = Microsoft.VisualBasic
 Imports Infragistics.Win.UltraWinGrid
 Imports Infragistics.Win.UltraWinEditors
 Imports Infragistics.Win.UltraWinTabControl
-Imports MelviBex.CsHandleValidation
+Imports LanvoVia.CsHandleValidation
 Imports TelreNex.CsDsCatalogue
 
 Partial Public Class CFsMateriel
     Inherits System.Windows.Forms.Form
 
-    Public Property NoSortie As String
-    Public Property Tarif As String
 
     ''' <summary>
     ''' Applies a total or sort option to its grid, chosen by the option set's control name. Nothing

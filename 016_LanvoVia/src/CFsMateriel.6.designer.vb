@@ -298,11 +298,10 @@ Partial Class CFsMateriel
         '
         Me.BdsTarifToTexte.DataMember = "TarifToTexte"
         Me.BdsTarifToTexte.DataSource = Me.BdsTarif
-        Me.BdsTarifToTexte.Sort = "NoArticle"
         '
         'BdnMateriel
         '
-        Me.BdnMateriel.AddNewItem = Me.BdnAddNewItem
+        Me.BdnMateriel.AddNewItem = Nothing
         Me.BdnMateriel.BindingSource = Me.BdsEntete
         Me.BdnMateriel.CountItem = Me.BdnCountItem
         Me.BdnMateriel.DeleteItem = Me.BdnDeleteItem

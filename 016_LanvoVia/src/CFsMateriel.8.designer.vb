@@ -581,7 +581,6 @@ Partial Class CFsMateriel
         Me.BdsTarif.AllowNew = False
         Me.BdsTarif.DataMember = "Article Tarifs"
         Me.BdsTarif.DataSource = Me.Ds_Catalogue
-        Me.BdsTarif.Sort = "Tarif"
         '
         'CbTarif
         '

@@ -6,4 +6,5 @@ Public Enum BsInOrientation
     Nord_Ouest = 1
     Sud_Ouest = 2
     Sud_Est = 3
+    SO = Sud_Ouest ' the short name the command's registry default uses
 End Enum

@@ -171,7 +171,7 @@ Partial Public Class CFChSolDefProperties
         InitializeComponent()
 
         ' Ajoutez une initialisation quelconque après l'appel InitializeComponent().
-        ObjAcDatasServer = New TelreNex.CsAcDatasOleDbServer(TelreNex.sTypeDatas.sType_ACCESS, False, True)
+        ObjAcDatasServer = New TelreNex.CsAcDatasOleDbServer(TelreNex.sTypeDatas.OleDb, False, True)
         ObjCatalogueServer = New TelreNex.CsCatalogueOleDbServer(False, True)
         Ds_AcDatas = ObjAcDatasServer.DataSetDatas
         Ds_AcLyIsol = ObjAcDatasServer.DataSetLyIsol

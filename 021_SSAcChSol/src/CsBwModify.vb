@@ -2,6 +2,7 @@ Option Compare Text
 
 Imports SSAcShared.CsOutilsDessin
 Imports LorbeNia
+Imports CsAcFunctions = LorbeNia.CsAcFunctions
 Imports SSAcShared.CsRayon
 Imports SSAcShared.CsPolyline
 Imports MelviBex

@@ -25,7 +25,7 @@ Public Class CsBwArticle
     Private m_Diamètre As Integer
 
     Public Sub New()
-        m_DatasServer = New TelreNex.CsAcDatasOleDbServer(TelreNex.sTypeDatas.AcDatas, False, True)
+        m_DatasServer = New TelreNex.CsAcDatasOleDbServer(TelreNex.sTypeDatas.OleDb, False, True)
         ' If loading fails, the error is only shown in a message box and both row arrays stay
         ' Nothing. Callers of ObjectTypeRows and CalibrageRows must handle Nothing.
         Try

@@ -503,7 +503,7 @@ Partial Public Class CFInsertSym
                     item.Appearance = Me.LvwFiles.Appearances(appearanceKey)
 
                 Else
-                    Dim newAppearance As New Appearance()
+                    Dim newAppearance As New Infragistics.Win.Appearance()
                     newAppearance.Image = CsGetAssociateIcon.IconFromFileExtension(extension, SizeOfIcon)
                     Dim index As Integer = Me.LvwFiles.Appearances.Add(newAppearance)
                     item.Appearance = Me.LvwFiles.Appearances(index)

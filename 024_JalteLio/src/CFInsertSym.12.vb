@@ -10,8 +10,6 @@ Imports Infragistics.Win.UltraWinToolbars
 Partial Public Class CFInsertSym
     Inherits Form
 
-    Public Property DataSource As String
-    Public Property DataSourceCatalogue As String
 
 #Region "Sort Columns ListView"
     ''' <summary>

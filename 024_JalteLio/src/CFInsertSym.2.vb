@@ -48,12 +48,6 @@ Partial Public Class CFInsertSym
     Private m_OldFileExplorerPath As String = ""
 
     ''' <summary>
-    ''' This auto-property has its own backing field. It is separate from m_LayerColl and starts as
-    ''' Nothing.
-    ''' </summary>
-    Public Property LayerColl As MelviBex.LayerColl
-
-    ''' <summary>
     ''' The designer-declared controls above stay Nothing until InitializeComponent creates them.
     ''' Any code touching them must run after this call.
     ''' </summary>

@@ -13,14 +13,6 @@ Partial Public Class CFInsertSym
     ''' m_ReturnDialogue and m_ReturnDialogue1 hold the last values typed in a dialog; the AddingNew
     ''' handlers read them, so they must be set before AddNew is called on a binding source.
     ''' </summary>
-    Private m_CurCFC As String,
-            m_CurMateriel As String,
-            m_CurType As String,
-            m_CurTypeSymbole As String,
-            m_CurFiltreSymbole As String,
-            m_CurFolderPath As String,
-            m_ReturnDialogue As String,
-            m_ReturnDialogue1 As String
 
 #End Region 'Declarations
 

@@ -20,6 +20,9 @@ End Enum
 Public Enum ShowModes
     Normal = 0
     Flottant = 1
+    ' Other spellings used by callers (013 CRTE_Modeless, CFInsertSym.5.vb desmodal): the window
+    ' that is not floating, as the default of both callers' registry reads (0).
+    CRTE_Modeless = Normal : desmodal = Normal
 End Enum
 ''' <summary>
 ''' Size of large icons = 32 * 32

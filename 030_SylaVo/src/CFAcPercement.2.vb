@@ -3,10 +3,6 @@ Imports LorbeNia
 Partial Public Class CFAcPercement
     Inherits System.Windows.Forms.Form
 
-    Public Sub New()
-        MyBase.New()
-        InitializeComponent()
-    End Sub
 
     'Form remplace la méthode Dispose pour nettoyer la liste de composants.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -23,7 +19,6 @@ Partial Public Class CFAcPercement
 
    Private m_ScaleFactor As Double = 1
    Private m_ShowStatus As PshowStatus = PshowStatus.Normal
-   Private m_TypePer As TypePer = TypePer.None
    Private m_DwgLayerColl As MelviBex.LayerColl = New MelviBex.LayerColl
    Private Gd As BellaRel.CsDwgThumbnail = New BellaRel.CsDwgThumbnail
 End Class

@@ -1,7 +1,7 @@
 Option Compare Text
 Imports Autodesk.AutoCAD.DatabaseServices
 Imports Infragistics.Win
-Imports BriviToShared
+Imports LorbeNia
 Public Class CFAcXrecord
     Private m_SelId As ObjectId
     Private m_Select As Boolean

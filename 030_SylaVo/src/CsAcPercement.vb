@@ -10,6 +10,7 @@ Imports Autodesk.AutoCAD.Colors
 
 Imports MelviBex
 Imports LorbeNia
+Imports CsAcFunctions = LorbeNia.CsAcFunctions
 Imports GarriVia
 Imports MelviBex.CsRegistre
 Imports SSAcTools.CsAcCadNormes

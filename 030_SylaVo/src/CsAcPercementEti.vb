@@ -1,6 +1,7 @@
 Option Compare Text
 
 Imports LorbeNia
+Imports CsAcFunctions = LorbeNia.CsAcFunctions
 Imports GarriVia
 Imports MelviBex
 Imports Autodesk.AutoCAD.ApplicationServices.Core

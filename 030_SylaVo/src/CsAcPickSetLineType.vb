@@ -35,7 +35,7 @@ Public Class CsAcPickSetLineType
     ''' empty.
     ''' </summary>
     <CommandMethod("SSLISTFILESLT")> Public Sub ListFilesTypeLine()
-        If IsValidLicence() Then
+        If CsAcAppUtils.AcLicence.IsValidLicence() Then
             Dim cDoc As Document = Application.DocumentManager.MdiActiveDocument
             Dim oEditor As Editor = cDoc.Editor
             Dim ltColl As LineTypeColl = GetLineTypeFile()
@@ -54,7 +54,7 @@ Public Class CsAcPickSetLineType
     ''' chosen before the command.
     ''' </summary>
     <CommandMethod("SSLINETYPESET", CommandFlags.UsePickSet Or CommandFlags.Redraw)> Public Sub LayerSetOn()
-        If IsValidLicence() Then
+        If CsAcAppUtils.AcLicence.IsValidLicence() Then
             Dim cDoc As Document = Application.DocumentManager.MdiActiveDocument
             Dim oEditor As Editor = cDoc.Editor
             Dim cAcDb As Database = HostApplicationServices.WorkingDatabase

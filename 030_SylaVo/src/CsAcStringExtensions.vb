@@ -1,6 +1,7 @@
 Option Compare Text
 
 Friend Module CsAcStringExtensions
+    <System.Runtime.CompilerServices.Extension()>
     Public Function AddDwgExtention(Value As String) As String
         If Value <> String.Empty Then
             ' Case-insensitive, so "Plan.DWG" stays as it is; an empty or Nothing value never
@@ -10,6 +11,7 @@ Friend Module CsAcStringExtensions
         Return Value
     End Function
 
+    <System.Runtime.CompilerServices.Extension()>
     Public Function RemoveDwgExtention(Value As String) As String
         If Value <> String.Empty Then
             ' Drops the last four characters, so "Plan.Dwg" gives "Plan".

@@ -24,7 +24,7 @@ Public Class CsAcSymbole
     ''' documents must then be locked by hand before writing, as done further down.
     ''' </summary>
     <CommandMethod("SSCSYMBOLE", CommandFlags.Session)> Public Sub Csymbole()
-        If IsValidLicence() Then
+        If CsAcAppUtils.AcLicence.IsValidLicence() Then
             Dim cAcDb As Database = HostApplicationServices.WorkingDatabase
             Dim cDoc As Document = Core.Application.DocumentManager.MdiActiveDocument
             Dim oEditor As Editor = cDoc.Editor
@@ -60,7 +60,7 @@ Public Class CsAcSymbole
                         ' move.
                         Dim UserPoint As New Point3d(0, 0, 0)
                         Select Case .SaveIn
-                            Case CFAcSymbole.acsSaveIn.File
+                            Case acsSaveIn.File
                                 ' SAVE SYMBOLE FICHIER
                                 Dim OSymboleFile As String = .SymbolPath & .SymbolName & ".dwg"
                                 Dim OActiveDoc As Document = Core.Application.DocumentManager.MdiActiveDocument

@@ -8,4 +8,5 @@ Public Enum PshowStatus
     Normal = 0      'création ou dimensionnement
     Edit = 1        'edition d'un objet existant
     Options = 2     'edition des options
+    Simple = Normal ' spelling used by 034's CFAcPercement (SetValues)
 End Enum

@@ -2,6 +2,7 @@ Option Compare Text
 
 Imports MelviBex
 Imports LorbeNia
+Imports CsAcFunctions = LorbeNia.CsAcFunctions
 
 Imports Autodesk.AutoCAD.DatabaseServices
 Imports Autodesk.AutoCAD.Runtime

@@ -435,11 +435,11 @@ Public Class AcCommands
             ' differ from CadNorm.
             If CsAcCadNormes.GetLayersNoMatch(NoMatch, False) = True Then
                 Select Case MessageBox.Show("Des calques n'ont pas les mêmes propriétés que ceux inscrit dans CadNorm !." & vbCrLf & "Voulez-vous synchroniser les calques du dessin avec les Alias de CadNorm ?.", "Contrôle les calques CadNorm", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
-                    Case Windows.Forms.DialogResult.Yes
+                    Case System.Windows.Forms.DialogResult.Yes
                         ' Lance la synchronisation des calques
                         ed.WriteMessage(vbCrLf & "Veuillez patientez, synchronisation des calques avec CadNorm...")
                         CsAcCadNormes.SyncDbLayersCadNorm()
-                    Case Windows.Forms.DialogResult.No
+                    Case System.Windows.Forms.DialogResult.No
                 End Select
             End If
             ed.WriteMessage(vbCrLf)
@@ -467,24 +467,24 @@ Public Class AcCommands
                 ' Demande de mettre à jour les calques
                 If NbCalques = 1 Then
                     Select Case MessageBox.Show(NbCalques.ToString & " calque n'a pas les mêmes propriétés que celui inscrit dans CadNorm !." & vbCrLf & "Voulez-vous mettre à jour le calque du dessin avec l'Alias de CadNorm ?.", "Met à jour les calques avec CadNorm", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
-                        Case Windows.Forms.DialogResult.Yes
+                        Case System.Windows.Forms.DialogResult.Yes
                             ' Met à jour d'un calque
                             ed.WriteMessage(vbCrLf & "Veuillez patientez, mise à jour des calques avec CadNorm...")
                             LayersNoMatch(LcCadNorm, LcDwg, True)
                             ed.WriteMessage(vbCrLf & NbCalques.ToString & " calque(s) mise à jour...")
-                        Case Windows.Forms.DialogResult.No
+                        Case System.Windows.Forms.DialogResult.No
                     End Select
                 End If
 
                 ' Demande de mettre à jour les calques
                 If NbCalques > 1 Then
                     Select Case MessageBox.Show(NbCalques.ToString & " calques n'ont pas les mêmes propriétés que ceux inscrit dans CadNorm !." & vbCrLf & "Voulez-vous mettre à jour les calques du dessin avec les Alias de CadNorm ?.", "Met à jour les calques avec CadNorm", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
-                        Case Windows.Forms.DialogResult.Yes
+                        Case System.Windows.Forms.DialogResult.Yes
                             ' Met à jour des calques
                             ed.WriteMessage(vbCrLf & "Veuillez patientez, mise à jour des calques avec CadNorm...")
                             LayersNoMatch(LcCadNorm, LcDwg, True)
                             ed.WriteMessage(vbCrLf & NbCalques.ToString & " calque(s) mise à jour...")
-                        Case Windows.Forms.DialogResult.No
+                        Case System.Windows.Forms.DialogResult.No
                     End Select
                 End If
 
@@ -503,7 +503,7 @@ Public Class AcCommands
 
         ' Synchronisationn des alias des calques du dessin avec CadNorm
         Select Case MessageBox.Show("Voulez-vous synchroniser les calques du dessin avec les Alias de CadNorm ?.", "Synchronisation", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
-            Case Windows.Forms.DialogResult.Yes
+            Case System.Windows.Forms.DialogResult.Yes
                 ' Lance la synchronisation des calques
                 ed.WriteMessage(vbCrLf & "Veuillez patientez, synchronisation des calques avec CadNorm...")
                 ' SyncDbLayersCadNorm returns the number of aliases added, and it is shown as is,
@@ -511,7 +511,7 @@ Public Class AcCommands
                 Dim AliasAdd As Integer = SyncDbLayersCadNorm()
                 ed.WriteMessage(vbCrLf & AliasAdd.ToString & " Alias additionné(s)...")
 
-            Case Windows.Forms.DialogResult.No
+            Case System.Windows.Forms.DialogResult.No
         End Select
     End Sub
 
@@ -556,10 +556,10 @@ Public Class AcCommands
                 ' overwritten just below with ObjAcDatasServer.DataType, so the server's value
                 ' always wins.
                 If m_TypeLicence = TypeLicence.sDotNetRuntime Then
-                    .DataType = sTypeDatas.sXml
+                    .DataType = sTypeDatas.Xml
                     .DataSetDb = ObjAcDatasServer.DataSetCadNorm
                 Else
-                    .DataType = sTypeDatas.sOleDb
+                    .DataType = sTypeDatas.OleDb
                     .DataSetDb = ObjAcDatasServer.DataSetCadNorm : .DataConnection = ObjAcDatasServer.Connection
                 End If
                 .DataType = ObjAcDatasServer.DataType
@@ -603,16 +603,16 @@ Public Class AcCommands
         Dim ErrSys As UpdateDataEndStatus = Nothing
         Try
             Select Case ObjAcDatasServer.DataType
-                Case sTypeDatas.sOleDb
+                Case sTypeDatas.OleDb
                     ' Mise à jour de la Base de donnée via OleDB
                     ObjAcDatasServer.DataSetCadNorm.Merge(e.DataSetChange)
                     ErrSys = ObjAcDatasServer.UpdateDb_CadNorm()
-                Case sTypeDatas.sXml
+                Case sTypeDatas.Xml
                     ' Mise à jour du fichier Xml via StreamWrite
                     ObjAcDatasServer.DataSetCadNorm.Merge(e.DataSetChange)
                     ErrSys = ObjAcDatasServer.UpdateXml_CadNorm()
                 ' With sNone nothing is merged or written, and ErrSys keeps its initial value.
-                Case sTypeDatas.sNone
+                Case sTypeDatas.None
                     ' Aucune Action
             End Select
 
@@ -764,7 +764,7 @@ Public Class AcCommands
 
         ' No is the default button, so Enter keeps the layouts.
         Select Case MessageBox.Show("Voulez-vous vraiment supprimer toutes les présentations ?.", "Supprimer les présentations", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
-            Case Windows.Forms.DialogResult.Yes
+            Case System.Windows.Forms.DialogResult.Yes
 
                 Try
                     ' Model space is made current before any layout is created or erased, so none
@@ -786,7 +786,7 @@ Public Class AcCommands
                     MessageBox.Show("Erreur lors de la suppression de présentations !." & vbCrLf & ex.Message, "SSERASELAYOUTS", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
-            Case Windows.Forms.DialogResult.No
+            Case System.Windows.Forms.DialogResult.No
 
         End Select
 
@@ -813,11 +813,11 @@ Public Class AcCommands
             With ObjAcLayersConverter
                 ' Declaration des variables de la classe CFAcLayersConverter
                 If m_TypeLicence = TypeLicence.sDotNetRuntime Then
-                    .DataType = sTypeDatas.sXml
+                    .DataType = sTypeDatas.Xml
                     .DataSetDatas = ObjAcDatasServer.DataSetLyConvert
                     .DataSetCadNorm = ObjAcDatasServer.DataSetCadNorm
                 Else
-                    .DataType = sTypeDatas.sOleDb
+                    .DataType = sTypeDatas.OleDb
                     .DataSetDatas = ObjAcDatasServer.DataSetLyConvert
                     .DataSetCadNorm = ObjAcDatasServer.DataSetCadNorm : .DataConnection = ObjAcDatasServer.Connection
                 End If
@@ -854,15 +854,15 @@ Public Class AcCommands
         Dim ErrSys As UpdateDataEndStatus = Nothing
         Try
             Select Case ObjAcDatasServer.DataType
-                Case sTypeDatas.sOleDb
+                Case sTypeDatas.OleDb
                     ' Mise à jour de la Base de donnée via OleDB
                     ObjAcDatasServer.DataSetLyConvert.Merge(e.DataSetChange)
                     ErrSys = ObjAcDatasServer.UpdateDb_LyConvert()
-                Case sTypeDatas.sXml
+                Case sTypeDatas.Xml
                     ' Mise à jour du fichier Xml via StreamWrite
                     ObjAcDatasServer.DataSetLyConvert.Merge(e.DataSetChange)
                     ErrSys = ObjAcDatasServer.UpdateXml_LyConvert()
-                Case sTypeDatas.sNone
+                Case sTypeDatas.None
                     ' Aucune Action
             End Select
 
@@ -900,9 +900,9 @@ Public Class AcCommands
                     IsMajLayer = True
                 Else
                     Select Case MessageBox.Show("Voulez-vous actualiser les couleurs, Types de lignes etc... des Calques existants ?.", "Actualise/Mise à jour des Calques", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-                        Case Windows.Forms.DialogResult.Yes
+                        Case System.Windows.Forms.DialogResult.Yes
                             IsMajLayer = True
-                        Case Windows.Forms.DialogResult.No
+                        Case System.Windows.Forms.DialogResult.No
                     End Select
                 End If
 
@@ -1273,11 +1273,11 @@ Public Class AcCommands
                 ' Declaration des variables de la classe CFLayerIsol
                 .FormShowMode = frmShowMode.Dialog
                 If m_TypeLicence = TypeLicence.sDotNetRuntime Then
-                    .DataType = sTypeDatas.sXml
+                    .DataType = sTypeDatas.Xml
                     .DataSetDatas = ObjAcDatasServer.DataSetLyIsol
                     .DataSetCadNorm = ObjAcDatasServer.DataSetCadNorm
                 Else
-                    .DataType = sTypeDatas.sOleDb
+                    .DataType = sTypeDatas.OleDb
                     .DataSetDatas = ObjAcDatasServer.DataSetLyIsol : .DataSetCadNorm = ObjAcDatasServer.DataSetCadNorm : .DataConnection = ObjAcDatasServer.Connection
                 End If
                 .DataType = ObjAcDatasServer.DataType
@@ -1311,15 +1311,15 @@ Public Class AcCommands
         Dim ErrSys As UpdateDataEndStatus = Nothing
         Try
             Select Case ObjAcDatasServer.DataType
-                Case sTypeDatas.sOleDb
+                Case sTypeDatas.OleDb
                     ' Mise à jour de la Base de donnée via OleDB
                     ObjAcDatasServer.DataSetLyIsol.Merge(e.DataSetChange)
                     ErrSys = ObjAcDatasServer.UpdateDb_LyIsol()
-                Case sTypeDatas.sXml
+                Case sTypeDatas.Xml
                     ' Mise à jour du fichier Xml via StreamWrite
                     ObjAcDatasServer.DataSetLyIsol.Merge(e.DataSetChange)
                     ErrSys = ObjAcDatasServer.UpdateXml_LyIsol()
-                Case sTypeDatas.sNone
+                Case sTypeDatas.None
                     ' Aucune Action
             End Select
 
@@ -1721,7 +1721,7 @@ Public Class AcCommands
                                             ' all use the same factor. When IsConvertUnits is set,
                                             ' ConvertInsUnits then replaces the INSUNITS written
                                             ' above.
-                                            CsAcFunctions.SetScaleFactor(.ScaleFactor)
+                                            LorbeNia.CsAcFunctions.SetScaleFactor(.ScaleFactor)
                                             CsDimStyle.ScaleDimStyles(.ScaleFactor)
                                             CsLineType.ScaleLtGlobaleScale(.ScaleFactor)
                                             If .IsConvertUnits Then acCurDb.Insunits = .ConvertInsUnits
@@ -2034,7 +2034,7 @@ Public Class AcCommands
         Dim BlkDefColl As New BlockDefinitionColl
 
 
-        If AcFileDia.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        If AcFileDia.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             ' Recupère la liste des Blocs
             BlkDefColl = CsBlocks.GetListBlocExt(AcFileDia.Filename)
 
@@ -2264,7 +2264,7 @@ Public Class AcCommands
         Dim TypeName As String = ""
         Dim LngStart, LngEnd, LngTotal, LngHorz As Double
         ' Echelle du Dessin    
-        Dim Scale As Double = CsAcFunctions.GetScaleFactor()
+        Dim Scale As Double = LorbeNia.CsAcFunctions.GetScaleFactor()
 
         Try
             ' Démarre la sélection
@@ -2286,7 +2286,7 @@ Public Class AcCommands
                         ' aborts the transaction. With properties present but an empty collection,
                         ' every stored length stays 0 and shows as 0.00 m.
                         If PrpsColl.Count > 0 Then
-                            Dim ObjType As SymbolType = ObjProps.ObjectType     ' Le type d'Objet SELREVEL
+                            Dim ObjType As String = ObjProps.ObjectType     ' Le type d'Objet SELREVEL
                             TypeName = ObjProps.TypeName                        ' Le libelle du type d'objet SELREVEL
                             ' Longueur de départ
                             LngStart = CDbl(PrpsColl(100).Data)

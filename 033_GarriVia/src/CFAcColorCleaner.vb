@@ -138,7 +138,7 @@ Public Class CFAcColorCleaner
         m_HoldColorRgb = System.Drawing.Color.FromArgb(255, 0, 0, 0)
         ' SetNewColor paints the swatch from m_NewColorRgb, so it has to be computed before that
         ' call.
-        m_NewColorRgb = BriviToShared.CsColor.AciToColor(m_NewColorIndex)
+        m_NewColorRgb = LorbeNia.CsColor.AciToColor(m_NewColorIndex)
         SetNewColor()
         m_FormLoaded = True
     End Sub
@@ -147,7 +147,7 @@ Public Class CFAcColorCleaner
         ' Pending messages are processed so the form is drawn before the AutoCAD queries below
         ' run.
         System.Windows.Forms.Application.DoEvents()
-        m_ScaleFactor = BriviToShared.CsAcFunctions.GetScaleFactor()
+        m_ScaleFactor = LorbeNia.CsAcFunctions.GetScaleFactor()
         Dim units = Autodesk.AutoCAD.DatabaseServices.HostApplicationServices.WorkingDatabase.Insunits.ToString
         Me.Text = " Nettoyer les Couleurs"
         GetRegValues()
@@ -186,10 +186,10 @@ Public Class CFAcColorCleaner
         If Cd.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             ' A non-ACI result is ignored and leaves the current choice unchanged.
             If Cd.Color.IsByAci = True Then
-                DlgNewColorIndex.BackColor = BriviToShared.CsColor.AciToColor(Cd.Color.ColorIndex)
+                DlgNewColorIndex.BackColor = LorbeNia.CsColor.AciToColor(Cd.Color.ColorIndex)
                 DlgNewColorIndex.Tag = Cd.Color.ColorIndex
                 m_NewColorIndex = Cd.Color.ColorIndex
-                m_NewColorRgb = BriviToShared.CsColor.AciToColor(m_NewColorIndex)
+                m_NewColorRgb = LorbeNia.CsColor.AciToColor(m_NewColorIndex)
                 SetNewColor()
             End If
         End If

@@ -358,7 +358,7 @@ Partial Public Class CFAcDwgConfigure
             m_TextHeigth = .TextSize
             m_TextVertical = .IsVertical
             ' ObliquingAngle is in radians; the field shows degrees.
-            m_TextAngle = CsAcFunctions.RadToDeg(.ObliquingAngle)
+            m_TextAngle = MelviBex.CsAcFunctions.RadToDeg(.ObliquingAngle)
             m_TextExpand = .XScale
 
             '*** Bits indiquant si le texte est d'orientation verticale, inversé ou réfléchi
@@ -495,7 +495,7 @@ Partial Public Class CFAcDwgConfigure
             m_CurBigFontFileName = .BigFontFileName
             m_TextFlagBits = .FlagBits
             m_TextVertical = .IsVertical
-            m_TextAngle = CsAcFunctions.RadToDeg(.ObliquingAngle)
+            m_TextAngle = MelviBex.CsAcFunctions.RadToDeg(.ObliquingAngle)
             m_TextHeigth = .TextSize
             m_TextExpand = .XScale
 

@@ -26,20 +26,6 @@ Imports ACAD_APP = Autodesk.AutoCAD.ApplicationServices
 Partial Public Class CFAcDwgConfigure
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents CbFILEDIA As Infragistics.Win.UltraWinEditors.UltraComboEditor
-    Friend WithEvents CbCMDDIA As Infragistics.Win.UltraWinEditors.UltraComboEditor
-    Friend WithEvents CbATTDIA As Infragistics.Win.UltraWinEditors.UltraComboEditor
-    Friend WithEvents CbAUPREC As Infragistics.Win.UltraWinEditors.UltraComboEditor
-    Friend WithEvents CbLUPREC As Infragistics.Win.UltraWinEditors.UltraComboEditor
-    Friend WithEvents CbAUNITS As Infragistics.Win.UltraWinEditors.UltraComboEditor
-    Friend WithEvents CbLUNITS As Infragistics.Win.UltraWinEditors.UltraComboEditor
-    Friend WithEvents CbCOORDS As Infragistics.Win.UltraWinEditors.UltraComboEditor
-    Friend WithEvents CbPDMODE As Infragistics.Win.UltraWinEditors.UltraComboEditor
-    Friend WithEvents ImageList_Nodal As ImageList
-    Friend WithEvents OptPDSIZE As Infragistics.Win.UltraWinEditors.UltraOptionSet
-    Friend WithEvents CbMIRRTEXT As Infragistics.Win.UltraWinEditors.UltraComboEditor
-    Friend WithEvents CbQTEXTMODE As Infragistics.Win.UltraWinEditors.UltraComboEditor
-    Friend WithEvents CbTEXTFILL As Infragistics.Win.UltraWinEditors.UltraComboEditor
 
 #Region "-  COMBOS"
 

@@ -14,8 +14,6 @@ Imports TelreNex
 Partial Public Class CFAcLayersConverter
     Inherits System.Windows.Forms.Form
 
-    Public Delegate Sub DataUpdatedEventHandler(ByVal sender As Object,
-                                                ByVal e As System.EventArgs)
 
     '------------------------------------------------------------------------------------------
     ' Formulaire de gestion du Cadnorm.
@@ -95,7 +93,7 @@ Partial Public Class CFAcLayersConverter
                     GridLayers.DisplayLayout.Bands(0).Columns("LineType").DefaultCellValue = "Continuous"
                 End If
 
-                If m_DataLyConvertType = sTypeDatas.DataBase Then
+                If m_DataLyConvertType = sTypeDatas.OleDb Then
                     ' Gestion des informations de la base de données.
                     ChpFileXmlData.Text = CsAcDatasOleDbServer.SharedAcDatasServer.DataBaseName
                     ' Deleting needs at least one model. The database and XML branches differ only
@@ -510,7 +508,7 @@ Partial Public Class CFAcLayersConverter
 
                             ' Recherche le code de l'alias name.
                             oLayerItem = CsAcCadNormes.GetAliasLayer(AliasName,
-                                                       "0", Acad.ACI.acWhite,
+                                                       "0", 7,
                                                        MelviBex.TypeCadNorm.Normes_NF,
                                                        False)
 

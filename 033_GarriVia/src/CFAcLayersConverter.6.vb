@@ -656,7 +656,7 @@ Partial Public Class CFAcLayersConverter
     ''' a warning is shown and the user stays in the cell.
     ''' </summary>
     Private Sub Grids_BeforeExitEditMode(ByVal sender As Object,
-                                         ByVal e As BeforeExitEditModeEventArgs) _
+                                         ByVal e As Infragistics.Win.UltraWinGrid.BeforeExitEditModeEventArgs) _
                                          Handles GridLayers.BeforeExitEditMode
         Dim _oGridSender As UltraGrid
         Dim szMsg As String

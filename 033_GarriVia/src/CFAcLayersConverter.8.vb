@@ -31,7 +31,7 @@ Partial Public Class CFAcLayersConverter
             Case sTypeDatas.None
                CFInfosDataBase.FileName = "Aucune information"
                CFInfosDataBase.VersionDataBase = "Aucune information"
-            Case sTypeDatas.DataBase
+            Case sTypeDatas.OleDb
                CFInfosDataBase.FileName = .DataBaseName
                CFInfosDataBase.VersionDataBase = .VersionDataBase
             Case sTypeDatas.xml

@@ -134,11 +134,6 @@ Partial Public Class CFAcLayersConverter
     Private m_PurgeLayers As Boolean
     Private m_IncludeLayer_0 As Boolean
 
-    ''' <summary>
-    ''' This auto-property starts as Nothing and is separate from m_LayerColl and m_cLayerColl,
-    ''' which are created together with the form.
-    ''' </summary>
-    Public Property LayerColl As MelviBex.LayerColl
 
     ''' <summary>
     ''' RaiseEvent on an event with no attached handler does nothing and does not throw.

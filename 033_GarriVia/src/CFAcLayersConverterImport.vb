@@ -231,7 +231,7 @@ Public Class CFAcLayersConverterImport
     ''' Keeps the row count in the grid caption in step with additions and removals in either
     ''' binding source.
     ''' </summary>
-    Private Sub Bds_ListChanged(ByVal sender As Object, ByVal e As ListChangedEventArgs) Handles BdsModelToListLayers.ListChanged, BdsModel.ListChanged
+    Private Sub Bds_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles BdsModelToListLayers.ListChanged, BdsModel.ListChanged
         GridLayers.Text = "Liste des noms de Calques à convertir (" & GridLayers.Rows.Count.ToString & ")"
     End Sub
 

@@ -72,7 +72,7 @@ Partial Public Class CFAcRedefBlock
                                         ' image.
                                         If File.Exists(sfExtFileName) = True Then
                                             Dim RtnStatus As ErrorStatus
-                                            If oBlockStyle = TypeBlock.bloc_externe Then
+                                            If oBlockStyle = TypeBlock.File Then
                                                 RtnStatus = CsBlocks.ReplaceExtBlock(sfExtFileName, sBlockName)
                                             Else
                                                 RtnStatus = CsBlocks.ReplaceIntBlock(sfExtFileName, sBlockName)

@@ -114,7 +114,7 @@ Public Class CFAcSymCleaner
         ' In Temporary mode the layer lists and saved options are not loaded, so the in-memory
         ' choices are kept and the mode is switched to Permanent.
         Select Case m_SelResult
-            Case LorbeNia.AcSelResult.Permanent
+            Case LorbeNia.AcSelResult.None
                 TabLayers = LorbeNia.CsLayers.LstLayers(False, False)
                 If TabLayers.Count > 0 Then
                     wLayer = New LayerItem
@@ -133,8 +133,8 @@ Public Class CFAcSymCleaner
                 GetRgValues()
                 GetValues()
 
-            Case LorbeNia.AcSelResult.Temporary
-                m_SelResult = LorbeNia.AcSelResult.Permanent
+            Case LorbeNia.AcSelResult.eCancel
+                m_SelResult = LorbeNia.AcSelResult.None
         End Select
 
         If m_ObjectIdColl.Count = 0 Then

@@ -94,7 +94,7 @@ Public Class CFAcDwgCleaner
         ' lists are read.
         Application.DoEvents()
         Select Case m_SelResult
-            Case LorbeNia.AcSelResult.Ok
+            Case LorbeNia.AcSelResult.None
                 m_InitForm = True
                 ' Index 0 fires LstProfil_SelectionChanged, which reads the registry and pushes
                 ' the stored options onto the controls. It does not build DwgCleanerItem.
@@ -106,8 +106,8 @@ Public Class CFAcDwgCleaner
 
             ' A failed selection leaves the controls at their designer or earlier values and only
             ' resets SelResult to Ok.
-            Case LorbeNia.AcSelResult.Failed
-                m_SelResult = LorbeNia.AcSelResult.Ok
+            Case LorbeNia.AcSelResult.eCancel
+                m_SelResult = LorbeNia.AcSelResult.None
         End Select
 
     End Sub

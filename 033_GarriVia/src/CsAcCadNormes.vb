@@ -87,7 +87,7 @@ Public Class CsAcCadNormes
 
         Try
 
-            lstLayersXref = LstLayers(False, False, True)
+            lstLayersXref = LorbeNia.CsLayers.LstLayers(False, False, True)
             Dim objCadNormesData As DsAcCadNorm.CadNorm_AliasDataTable = DwgDataSetCadNorm.CadNorm_Alias
             If objCadNormesData.Rows.Count = 0 Then
                 LoadDwgDatasCadNorm(True)
@@ -285,7 +285,7 @@ Public Class CsAcCadNormes
 
         Try
 
-            lstLayersXref = LstLayers(False, False, True)
+            lstLayersXref = LorbeNia.CsLayers.LstLayers(False, False, True)
             Dim objCadNormesData As DsAcCadNorm.CadNorm_AliasDataTable = DwgDataSetCadNorm.CadNorm_Alias
             If objCadNormesData.Rows.Count = 0 Then
                 LoadDwgDatasCadNorm(True)
@@ -356,7 +356,7 @@ Public Class CsAcCadNormes
 
         Try
 
-            lstLayersXref = LstLayers(False, False, True)
+            lstLayersXref = LorbeNia.CsLayers.LstLayers(False, False, True)
             ' Without a drawing dataset, only drawing layers already tied to the alias are
             ' checked.
             If DwgDataSetCadNorm IsNot Nothing Then
@@ -545,7 +545,7 @@ Public Class CsAcCadNormes
 
         Try
 
-            lstLayersXref = LstLayers(False, False, True)
+            lstLayersXref = LorbeNia.CsLayers.LstLayers(False, False, True)
             Dim objCadNormesData As DsAcCadNorm.CadNorm_AliasDataTable = DwgDataSetCadNorm.CadNorm_Alias
             If objCadNormesData.Rows.Count = 0 Then
                 LoadDwgDatasCadNorm(True)
@@ -1569,7 +1569,7 @@ Public Class CsAcCadNormes
         'Class:Module de gestion des Alias
         'Method: Sub GetLayersAliasId
         '############################################################
-        Dim i As Object = LstLayers(False, False)
+        Dim i As Object = LorbeNia.CsLayers.LstLayers(False, False)
 
     End Function
 

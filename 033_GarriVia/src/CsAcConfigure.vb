@@ -21,7 +21,7 @@ Public Class CsAcConfigure
             Exit Sub
         End If
         'Récupère le facteur d'échelle
-        Call GetScaleFactor()
+        Call LorbeNia.CsAcFunctions.GetScaleFactor()
         'Création du modèle de données
         Dim WithConfigure As New CFAcDwgConfigure
         Dim pt3d As Point3d
@@ -72,7 +72,7 @@ Public Class CsAcConfigure
                 Try
                     ' Writing happens only when IsModelSpace is true. Otherwise nothing is written
                     ' and only the warning is shown.
-                    If IsModelSpace() Then
+                    If LorbeNia.CsAcFunctions.IsModelSpace() Then
                         ' Variables are written one by one with no rollback. If one
                         ' SetSystemVariable throws, the ones before it stay applied and the rest
                         ' are skipped.
@@ -107,10 +107,10 @@ Public Class CsAcConfigure
                         ' The style is updated when its name already exists and created otherwise,
                         ' keyed on TextStyle.Name. TextStyle must not be Nothing here. A
                         ' NullReferenceException is not caught by the handler below.
-                        If ExistTextStyle(.TextStyle.Name) Then
-                            SetTextStyle(.TextStyle, True)
+                        If LorbeNia.CsTextStyle.ExistTextStyle(.TextStyle.Name) Then
+                            LorbeNia.CsTextStyle.SetTextStyle(.TextStyle, True)
                         Else
-                            CreateTextStyle(.TextStyle, True)
+                            LorbeNia.CsTextStyle.CreateTextStyle(.TextStyle, True)
                         End If
                         ' SendStringToExecute queues the command, so the regen runs after this
                         ' command returns rather than immediately. The underscore selects the

@@ -237,7 +237,7 @@ Public Class CsAcDwgCleaner
                             ' The pick replaces ObjectIdColl and the loop shows the dialog again
                             ' with it.
                             .ObjectIdColl = CsGetEntity.GetSelection("Choix des objets :")
-                            .SelResult = AcSelResult.OK
+                            .SelResult = AcSelResult.None
 
                     End Select
 
@@ -310,7 +310,7 @@ Public Class CsAcDwgCleaner
 
                 '*********************** Calque par défaut ************************************
                 If .ModColorByLayer Then
-                    Ent.ColorIndex = CType(AcColorIndex.ByLayer, Short)
+                    Ent.ColorIndex = CType(AcColorIndex.AcByLayer, Short)
                 End If
 
                 '******************************************************************************
@@ -359,8 +359,8 @@ Public Class CsAcDwgCleaner
                         ' An inline \C code overrides the entity colour, so the contents are
                         ' rewritten first. Otherwise the text would keep its colours after the
                         ' entity goes ByLayer.
-                        Mtxt.Contents = SetColorContents(Mtxt.Contents, AcColorIndex.ByLayer)
-                        Mtxt.ColorIndex = CType(AcColorIndex.ByLayer, Short)
+                        Mtxt.Contents = SetColorContents(Mtxt.Contents, AcColorIndex.AcByLayer)
+                        Mtxt.ColorIndex = CType(AcColorIndex.AcByLayer, Short)
                     End If
 
                     If .ModTextStyle Then
@@ -385,7 +385,7 @@ Public Class CsAcDwgCleaner
                             If Not Attref Is Nothing Then
                                 With Attref
                                     If DwgCleanerItem.ModColorByLayer Then
-                                        .ColorIndex = CType(AcColorIndex.ByLayer, Short)
+                                        .ColorIndex = CType(AcColorIndex.AcByLayer, Short)
                                     End If
                                 End With
                             End If

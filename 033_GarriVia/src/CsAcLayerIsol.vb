@@ -150,8 +150,8 @@ Public Class CsAcLayerIsol
       End If
       oTr.Commit()
       oEd.Regen()
-    Catch ex As Runtime.Exception
-      Dim e As Runtime.Exception = ex
+    Catch ex As Autodesk.AutoCAD.Runtime.Exception
+      Dim e As Autodesk.AutoCAD.Runtime.Exception = ex
       ' A failure discards all layer changes without any message.
       oTr.Abort()
     Finally
@@ -258,8 +258,8 @@ Public Class CsAcLayerIsol
       End If
       oTr.Commit()
       oEd.Regen()
-    Catch ex As Runtime.Exception
-      Dim e As Runtime.Exception = ex
+    Catch ex As Autodesk.AutoCAD.Runtime.Exception
+      Dim e As Autodesk.AutoCAD.Runtime.Exception = ex
       ' The transaction is disposed in Finally without Commit, so a failure discards the layer
       ' changes.
       oEd.WriteMessage(vbCrLf & "*Error LayerFilterOff*")
@@ -328,8 +328,8 @@ Public Class CsAcLayerIsol
         End If
       End If
 
-    Catch ex As Runtime.Exception
-      Dim e As Runtime.Exception = ex
+    Catch ex As Autodesk.AutoCAD.Runtime.Exception
+      Dim e As Autodesk.AutoCAD.Runtime.Exception = ex
       oEd.WriteMessage("*Error GetFilterLayers*")
     End Try
 
@@ -388,8 +388,8 @@ Public Class CsAcLayerIsol
         'Ajout simple du Nom de calques
         TmpArrayList.Add(tmp_LayerName)
       End If
-    Catch ex As Runtime.Exception
-      Dim e As Runtime.Exception = ex
+    Catch ex As Autodesk.AutoCAD.Runtime.Exception
+      Dim e As Autodesk.AutoCAD.Runtime.Exception = ex
       ' On error, the names gathered so far are still returned.
       MessageBox.Show("Une Erreur c'est produite lors de l'obtension du Nom d'un Calque !.", "Error GetLayerNameIsol", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
@@ -437,8 +437,8 @@ Public Class CsAcLayerIsol
           End If
         Next
       End If
-    Catch ex As Runtime.Exception
-      Dim e As Runtime.Exception = ex
+    Catch ex As Autodesk.AutoCAD.Runtime.Exception
+      Dim e As Autodesk.AutoCAD.Runtime.Exception = ex
       MessageBox.Show("Une Erreur c'est produite lors de l'obtension de l'Alias !.", "Error GetAliasNameIsol", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
     Return TmpArrayList
@@ -492,8 +492,8 @@ Public Class CsAcLayerIsol
           Next
         End If
       End If
-    Catch ex As Runtime.Exception
-      Dim e As Runtime.Exception = ex
+    Catch ex As Autodesk.AutoCAD.Runtime.Exception
+      Dim e As Autodesk.AutoCAD.Runtime.Exception = ex
       Call MessageBox.Show("Une Erreur c'est produite lors de l'obtension du groupe d'Alias !.", "Error GetAliasGroupeNameIsol", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Try
     Return TmpArrayList
@@ -518,8 +518,8 @@ Public Class CsAcLayerIsol
         tbl = adp.GetData()
       End If
 
-    Catch ex As Runtime.Exception
-      Dim e As Runtime.Exception = ex
+    Catch ex As Autodesk.AutoCAD.Runtime.Exception
+      Dim e As Autodesk.AutoCAD.Runtime.Exception = ex
       oEd.WriteMessage("*Error GetGroupesName*")
     Finally
       If cn.DataBaseIsValid Then

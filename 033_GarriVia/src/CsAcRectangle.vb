@@ -130,9 +130,9 @@ Public Class CsAcRectangle
                             For i As Integer = 0 To rectangles.Count - 1
                                 ids.SetValue(rectangles(i), i)
                             Next
-                            AcRotate(SelectionSet.FromObjectIds(ids), pt, 0, "Rotation", False, 1)
+                            LorbeNia.CsAcCmd.AcRotate(SelectionSet.FromObjectIds(ids), pt, 0, "Rotation", False, 1)
                         Else
-                            AcRotate(rectangles(0), pt, 0, "Rotation", False, 1)
+                            LorbeNia.CsAcCmd.AcRotate(rectangles(0), pt, 0, "Rotation", False, 1)
                         End If
                     End If
 

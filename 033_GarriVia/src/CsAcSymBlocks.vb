@@ -68,7 +68,7 @@ Public Class CsAcSymBlocks
 				VarObjectIds.SetValue(_cObjectIds(I), I)
 			Next
 			' Rotates the symbol just drawn about its picked centre.
-			AcRotate(SelectionSet.FromObjectIds(VarObjectIds), m_cPoint, 0, "Rotation", False, 1)
+			LorbeNia.CsAcCmd.AcRotate(SelectionSet.FromObjectIds(VarObjectIds), m_cPoint, 0, "Rotation", False, 1)
 		End If
 	End Sub
 
@@ -194,7 +194,7 @@ Public Class CsAcSymBlocks
 			For I As Integer = 0 To _cObjectIds.Count - 1
 				VarObjectIds.SetValue(_cObjectIds(I), I)
 			Next
-			AcRotate(SelectionSet.FromObjectIds(VarObjectIds), m_cPoint, 0, "Rotation", False, 1)
+			LorbeNia.CsAcCmd.AcRotate(SelectionSet.FromObjectIds(VarObjectIds), m_cPoint, 0, "Rotation", False, 1)
 		End If
 	End Sub
 
@@ -296,7 +296,7 @@ Public Class CsAcSymBlocks
 			For I As Integer = 0 To _cObjectIds.Count - 1
 				VarObjectIds.SetValue(_cObjectIds(I), I)
 			Next
-			AcRotate(SelectionSet.FromObjectIds(VarObjectIds), m_cPoint, 0, "Rotation", False, 1)
+			LorbeNia.CsAcCmd.AcRotate(SelectionSet.FromObjectIds(VarObjectIds), m_cPoint, 0, "Rotation", False, 1)
 		End If
 	End Sub
 

@@ -230,7 +230,7 @@ Public Class CsAcSymCleaner
                     Case DialogResult.Retry
 
                         .ObjectIdColl = CsGetEntity.GetSelection("Choix des objets :")
-                        .SelResult = AcSelResult.FromCancel
+                        .SelResult = AcSelResult.eCancel
 
                 End Select
             Loop Until .DialogResult = DialogResult.OK Or .DialogResult = DialogResult.Cancel

@@ -177,13 +177,13 @@ Public Class CsAcSymParametric
                     Case DialogResult.Retry
                         Dim Errmsg As String = String.Empty
                         Select Case .PickButton
-                            Case PkcButton.PickAngle
+                            Case PkcButton.Angle
                                 Try
                                     Errmsg = "Valeur de l'Angle incorrect !."
                                     Dim PrDoubleResult As LorbeNia.PrDoubleResult = New LorbeNia.PrDoubleResult
                                     ' GetAngle is asked for radians, and its value goes into
                                     ' .Angle as it is returned.
-                                    PrDoubleResult = LorbeNia.CsGeometrie.GetAngle(LorbeNia.PickAglOptions.SansCalque,
+                                    PrDoubleResult = LorbeNia.CsGeometrie.GetAngle(LorbeNia.PickAglOptions.Poind3D,
                                                                         LorbeNia.AglResult.Radians)
                                     If PrDoubleResult.Status = PromptStatus.OK Then
                                         .Angle = PrDoubleResult.Value
@@ -192,9 +192,9 @@ Public Class CsAcSymParametric
                                     MessageBox.Show(Errmsg, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                     ' After an AutoCAD error during a pick, PickButton is reset to
                                     ' Nothing before the dialog comes back.
-                                    .PickButton = PkcButton.Nothing
+                                    .PickButton = PkcButton.None
                                 End Try
-                            Case PkcButton.PickDiam
+                            Case PkcButton.Diamètre
                                 Try
                                     Errmsg = "Valeur du Diamètre incorrect !."
                                     ' LDist is shared by every pick. Because GetPickPoint leaves
@@ -203,18 +203,18 @@ Public Class CsAcSymParametric
                                     If GetPickPoint(LDist) Then .Diamètre = LDist
                                 Catch Err As Autodesk.AutoCAD.Runtime.Exception
                                     MessageBox.Show(Errmsg, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                                    .PickButton = PkcButton.Nothing
+                                    .PickButton = PkcButton.None
                                 End Try
-                            Case PkcButton.PickRayon
+                            Case PkcButton.Rayon
                                 Try
                                     Errmsg = "Valeur du Rayon incorrect !."
                                     If GetPickPoint(LDist) Then .Rayon = LDist
                                 Catch Err As Autodesk.AutoCAD.Runtime.Exception
                                     MessageBox.Show(Errmsg, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                                    .PickButton = PkcButton.Nothing
+                                    .PickButton = PkcButton.None
                                 End Try
                             Case Else
-                                .PickButton = PkcButton.Nothing
+                                .PickButton = PkcButton.None
                         End Select
                     Case DialogResult.Abort
                     Case DialogResult.Cancel
@@ -414,7 +414,7 @@ Public Class CsAcSymParametric
                 Dim BlockName As String = GetBlockName(DEF_COUDE_BLOCKNAME)
                 ' The block definition is built from entities already appended to model space in
                 ' this transaction, with PtBase as base point and millimetre units.
-                Dim BlockId As ObjectId = CreateBlockSym(ObjectIdCollection, BlockName, PtBase, UnitsValue.Millimeters, "")
+                Dim BlockId As ObjectId = LorbeNia.CsBlocks.CreateBlockSym(ObjectIdCollection, BlockName, PtBase, UnitsValue.Millimeters, "")
                 ' The model-space entities are erased only once a valid definition exists. If
                 ' CreateBlockSym returns an invalid id, they stay in the drawing when the
                 ' transaction commits.
@@ -468,11 +468,11 @@ Public Class CsAcSymParametric
                     Case DialogResult.Retry
                         Dim Errmsg As String = String.Empty
                         Select Case .PickButton
-                            Case PkeButton.PickAngle
+                            Case PkeButton.Angle
                                 Try
                                     Errmsg = "Valeur de l'Angle incorrect !."
                                     Dim PrDoubleResult As LorbeNia.PrDoubleResult = New LorbeNia.PrDoubleResult
-                                    PrDoubleResult = LorbeNia.CsGeometrie.GetAngle(LorbeNia.PickAglOptions.SansCalque,
+                                    PrDoubleResult = LorbeNia.CsGeometrie.GetAngle(LorbeNia.PickAglOptions.Poind3D,
                                                                         LorbeNia.AglResult.Radians)
                                     If PrDoubleResult.Status = PromptStatus.OK Then
                                         .Angle = PrDoubleResult.Value
@@ -480,59 +480,59 @@ Public Class CsAcSymParametric
 
                                 Catch Err As Autodesk.AutoCAD.Runtime.Exception
                                     MessageBox.Show(Errmsg, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                                    .PickButton = PkeButton.Nothing
+                                    .PickButton = PkeButton.None
                                 End Try
-                            Case PkeButton.PickDiam
+                            Case PkeButton.Diamètre
                                 Try
                                     Errmsg = "Valeur du Diamètre incorrect !."
                                     If GetPickPoint(LDist) Then .Diamètre = LDist
 
                                 Catch Err As Autodesk.AutoCAD.Runtime.Exception
                                     MessageBox.Show(Errmsg, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                                    .PickButton = PkeButton.Nothing
+                                    .PickButton = PkeButton.None
                                 End Try
-                            Case PkeButton.PickDiam1
+                            Case PkeButton.Diamètre1
                                 Try
                                     Errmsg = "Valeur du Diamètre 1 incorrect !."
                                     If GetPickPoint(LDist) Then .Diamètre1 = LDist
                                 Catch Err As Autodesk.AutoCAD.Runtime.Exception
                                     MessageBox.Show(Errmsg, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                                    .PickButton = PkeButton.Nothing
+                                    .PickButton = PkeButton.None
                                 End Try
-                            Case PkeButton.PickHaut
+                            Case PkeButton.Hauteur
                                 Try
                                     Errmsg = "Valeur de la Hauteur incorrect !."
                                     If GetPickPoint(LDist) Then .Hauteur = LDist
                                 Catch Err As Autodesk.AutoCAD.Runtime.Exception
                                     MessageBox.Show(Errmsg, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                                    .PickButton = PkeButton.Nothing
+                                    .PickButton = PkeButton.None
                                 End Try
-                            Case PkeButton.PickX1
+                            Case PkeButton.X1
                                 Try
                                     Errmsg = "Valeur de X1 incorrect !."
                                     If GetPickPoint(LDist) Then .X1 = LDist
                                 Catch Err As Autodesk.AutoCAD.Runtime.Exception
                                     MessageBox.Show(Errmsg, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                                    .PickButton = PkeButton.Nothing
+                                    .PickButton = PkeButton.None
                                 End Try
-                            Case PkeButton.PickX2
+                            Case PkeButton.X2
                                 Try
                                     Errmsg = "Valeur de X2 incorrect !."
                                     If GetPickPoint(LDist) Then .X2 = LDist
                                 Catch Err As Autodesk.AutoCAD.Runtime.Exception
                                     MessageBox.Show(Errmsg, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                                    .PickButton = PkeButton.Nothing
+                                    .PickButton = PkeButton.None
                                 End Try
-                            Case PkeButton.PickX3
+                            Case PkeButton.X3
                                 Try
                                     Errmsg = "Valeur de X3 incorrect !."
                                     If GetPickPoint(LDist) Then .X3 = LDist
                                 Catch Err As Autodesk.AutoCAD.Runtime.Exception
                                     MessageBox.Show(Errmsg, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                                    .PickButton = PkeButton.Nothing
+                                    .PickButton = PkeButton.None
                                 End Try
                             Case Else
-                                .PickButton = PkeButton.Nothing
+                                .PickButton = PkeButton.None
                         End Select
                     Case DialogResult.Abort
                     Case DialogResult.Cancel
@@ -685,7 +685,7 @@ Public Class CsAcSymParametric
                 End If
 
                 Dim BlockName As String = GetBlockName(DEF_EMBRANCHEMENT_BLOCKNAME)
-                Dim BlockId As ObjectId = CreateBlockSym(ObjectIdCollection, BlockName, PtBase, UnitsValue.Millimeters, "")
+                Dim BlockId As ObjectId = LorbeNia.CsBlocks.CreateBlockSym(ObjectIdCollection, BlockName, PtBase, UnitsValue.Millimeters, "")
                 If BlockId.IsValid Then
                     For Each Sym As ObjectId In ObjectIdCollection
                         CType(OpenedTransaction.GetObject(Sym, OpenMode.ForWrite), Entity).Erase()
@@ -732,33 +732,33 @@ Public Class CsAcSymParametric
                     Case DialogResult.Retry
                         Dim Errmsg As String = String.Empty
                         Select Case .PickButton
-                            Case PkdButton.PickDiam
+                            Case PkdButton.Diamètre
                                 Try
                                     Errmsg = "Valeur du Diamètre incorrect !."
                                     If GetPickPoint(LDist) Then .Diamètre = LDist
 
                                 Catch Err As Autodesk.AutoCAD.Runtime.Exception
                                     MessageBox.Show(Errmsg, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                                    .PickButton = PkdButton.Nothing
+                                    .PickButton = PkdButton.None
                                 End Try
-                            Case PkdButton.PickDiam1
+                            Case PkdButton.Diamètre1
                                 Try
                                     Errmsg = "Valeur du Diamètre 1 incorrect !."
                                     If GetPickPoint(LDist) Then .Diamètre1 = LDist
                                 Catch Err As Autodesk.AutoCAD.Runtime.Exception
                                     MessageBox.Show(Errmsg, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                                    .PickButton = PkdButton.Nothing
+                                    .PickButton = PkdButton.None
                                 End Try
-                            Case PkdButton.PickX2
+                            Case PkdButton.X2
                                 Try
                                     Errmsg = "Valeur de X2 incorrect !."
                                     If GetPickPoint(LDist) Then .X2 = LDist
                                 Catch Err As Autodesk.AutoCAD.Runtime.Exception
                                     MessageBox.Show(Errmsg, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                                    .PickButton = PkdButton.Nothing
+                                    .PickButton = PkdButton.None
                                 End Try
                             Case Else
-                                .PickButton = PkdButton.Nothing
+                                .PickButton = PkdButton.None
                         End Select
                     Case DialogResult.Abort
                     Case DialogResult.Cancel
@@ -926,7 +926,7 @@ Public Class CsAcSymParametric
                 End If
 
                 Dim BlockName As String = GetBlockName(DEF_DEMBRANCHEMENT_BLOCKNAME)
-                Dim BlockId As ObjectId = CreateBlockSym(ObjectIdCollection, BlockName, PtBase, UnitsValue.Millimeters, "")
+                Dim BlockId As ObjectId = LorbeNia.CsBlocks.CreateBlockSym(ObjectIdCollection, BlockName, PtBase, UnitsValue.Millimeters, "")
                 If BlockId.IsValid Then
                     For Each Sym As ObjectId In ObjectIdCollection
                         CType(OpenedTransaction.GetObject(Sym, OpenMode.ForWrite), Entity).Erase()
@@ -971,57 +971,57 @@ Public Class CsAcSymParametric
                     Case System.Windows.Forms.DialogResult.Retry
                         Dim Errmsg As String = String.Empty
                         Select Case .PickButton
-                            Case PkrButton.PickDiam
+                            Case PkrButton.Diamètre
                                 Try
                                     Errmsg = "Valeur du Diamètre incorrect !."
                                     If GetPickPoint(LDist) Then .Diamètre = LDist
 
                                 Catch Err As Autodesk.AutoCAD.Runtime.Exception
                                     MessageBox.Show(Errmsg, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                                    .PickButton = PkrButton.Nothing
+                                    .PickButton = PkrButton.None
                                 End Try
-                            Case PkrButton.PickDiam1
+                            Case PkrButton.Diamètre1
                                 Try
                                     Errmsg = "Valeur du Diamètre 1 incorrect !."
                                     If GetPickPoint(LDist) Then .Diamètre1 = LDist
                                 Catch Err As Autodesk.AutoCAD.Runtime.Exception
                                     MessageBox.Show(Errmsg, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                                    .PickButton = PkrButton.Nothing
+                                    .PickButton = PkrButton.None
                                 End Try
-                            Case PkrButton.PickHaut
+                            Case PkrButton.H0
                                 Try
                                     Errmsg = "Valeur de la Hauteur incorrect !."
                                     If GetPickPoint(LDist) Then .H0 = LDist
                                 Catch Err As Autodesk.AutoCAD.Runtime.Exception
                                     MessageBox.Show(Errmsg, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                                    .PickButton = PkrButton.Nothing
+                                    .PickButton = PkrButton.None
                                 End Try
-                            Case PkrButton.Ph
+                            Case PkrButton.h
                                 Try
                                     Errmsg = "Valeur de X1 incorrect !."
                                     If GetPickPoint(LDist) Then .h = LDist
                                 Catch Err As Autodesk.AutoCAD.Runtime.Exception
                                     MessageBox.Show(Errmsg, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                                    .PickButton = PkrButton.Nothing
+                                    .PickButton = PkrButton.None
                                 End Try
-                            Case PkrButton.Ph1
+                            Case PkrButton.h1
                                 Try
                                     Errmsg = "Valeur de X2 incorrect !."
                                     If GetPickPoint(LDist) Then .h1 = LDist
                                 Catch Err As Autodesk.AutoCAD.Runtime.Exception
                                     MessageBox.Show(Errmsg, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                                    .PickButton = PkrButton.Nothing
+                                    .PickButton = PkrButton.None
                                 End Try
-                            Case PkrButton.PA
+                            Case PkrButton.A
                                 Try
                                     Errmsg = "Valeur de X3 incorrect !."
                                     If GetPickPoint(LDist) Then .A = LDist
                                 Catch Err As Autodesk.AutoCAD.Runtime.Exception
                                     MessageBox.Show(Errmsg, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                                    .PickButton = PkrButton.Nothing
+                                    .PickButton = PkrButton.None
                                 End Try
                             Case Else
-                                .PickButton = PkrButton.Nothing
+                                .PickButton = PkrButton.None
                         End Select
 
                     Case System.Windows.Forms.DialogResult.Cancel
@@ -1217,7 +1217,7 @@ Public Class CsAcSymParametric
                 Dim BlockName As String = GetBlockName(DEF_REDUCTION_BLOCKNAME)
                 ' This block is based on PtOrg, not on the shifted PtBase, so the mark point at
                 ' the origin coincides with the insertion point.
-                Dim BlockId As ObjectId = CreateBlockSym(ObjectIdCollection, BlockName, PtOrg, UnitsValue.Millimeters, "")
+                Dim BlockId As ObjectId = LorbeNia.CsBlocks.CreateBlockSym(ObjectIdCollection, BlockName, PtOrg, UnitsValue.Millimeters, "")
                 If BlockId.IsValid Then
                     For Each Sym As ObjectId In ObjectIdCollection
                         CType(OpenedTransaction.GetObject(Sym, OpenMode.ForWrite), Entity).Erase()

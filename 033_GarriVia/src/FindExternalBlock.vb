@@ -58,10 +58,10 @@ Public Class FindExternalBlock
             Dim c2 As Integer
             For c2 = 0 To DwgList.Length - 1
                 'Write block Name
-                Dim col As BlockDefinitionColl = GetListBlocExt(DwgList(c2))
+                Dim col As LorbeNia.BlockDefinitionColl = GetListBlocExt(DwgList(c2))
 
                 If col.Count > 0 Then
-                    For Each Block As BlockDefinitionItem In col
+                    For Each Block As LorbeNia.BlockDefinitionItem In col
                         Dim b1 As New FindBlockItem(DwgList(c2))
                         With b1
                             .InternalBlockName = Block.BlockName
@@ -81,10 +81,10 @@ Public Class FindExternalBlock
         Return FindList
     End Function
 
-    Private Shared Function GetListBlocExt(ByVal DwgFileName As String) As BlockDefinitionColl
+    Private Shared Function GetListBlocExt(ByVal DwgFileName As String) As LorbeNia.BlockDefinitionColl
 
         ' Return a collection with block definition
-        Dim RetCol As New BlockDefinitionColl
+        Dim RetCol As New LorbeNia.BlockDefinitionColl
         ' This runs outside the Try, so a missing active document raises to the caller.
         Dim Ed As Editor = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor
 
@@ -93,7 +93,7 @@ Public Class FindExternalBlock
         If System.IO.File.Exists(DwgFileName) Then
 
             Dim currdb As Database = HostApplicationServices.WorkingDatabase
-            Dim tmpdb As Database = CsBlocks.GetDatabaseFromFile(DwgFileName)
+            Dim tmpdb As Database = LorbeNia.CsBlocks.GetDatabaseFromFile(DwgFileName)
             Try
                 Using tmpTrans As Autodesk.AutoCAD.DatabaseServices.Transaction = _
                 tmpdb.TransactionManager.StartTransaction()
@@ -108,7 +108,7 @@ Public Class FindExternalBlock
                         ' blocks, not user blocks.
                         If btr.Name.StartsWith("*") = False Then
 
-                            Dim NewBlock As New BlockDefinitionItem
+                            Dim NewBlock As New LorbeNia.BlockDefinitionItem
                             NewBlock.DwgFileName = DwgFileName
                             NewBlock.BlockName = btr.Name
                             NewBlock.IsDynamic = btr.IsDynamicBlock

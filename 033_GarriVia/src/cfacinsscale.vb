@@ -11,8 +11,8 @@ Imports MelviBex
 ''' </summary>
 Public Class CFAcInsScale
 
-    Private m_InsUnits As SSInsUnits = SSInsUnits.Millimeter
-    Private m_ConvertInsUnits As SSInsUnits = SSInsUnits.Millimeter
+    Private m_InsUnits As SSInsUnits = SSInsUnits.Milimeter
+    Private m_ConvertInsUnits As SSInsUnits = SSInsUnits.Milimeter
 
     Private m_ScaleFactor As Double = 1.0
     Private m_DimStyleScale As Double = 1.0
@@ -44,10 +44,10 @@ Public Class CFAcInsScale
         Set(ByVal Value As SSInsUnits)
             ' Anything outside Const_Unités..Meter falls back to Millimeter, so the value can
             ' always be used as an index into LstInsUnits.
-            If Value >= SSInsUnits.Const_Unités And Value <= SSInsUnits.Meter Then
+            If Value >= SSInsUnits.None And Value <= SSInsUnits.Meter Then
                 m_InsUnits = Value
             Else
-                m_InsUnits = SSInsUnits.Millimeter
+                m_InsUnits = SSInsUnits.Milimeter
             End If
         End Set
     End Property
@@ -166,7 +166,7 @@ Public Class CFAcInsScale
     End Sub
 
     Private Sub BtnDefUnits_Click(sender As System.Object, e As System.EventArgs) Handles BtnDefUnits.Click
-        m_InsUnits = CType(CsRegistre.GetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSAPPLICATION", "DefInsUnits", SSInsUnits.Millimeter, False), SSInsUnits)
+        m_InsUnits = CType(CsRegistre.GetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSAPPLICATION", "DefInsUnits", SSInsUnits.Milimeter, False), SSInsUnits)
         LstInsUnits.SelectedIndex = CInt(m_InsUnits)
     End Sub
 
@@ -224,10 +224,10 @@ Public Class CFAcInsScale
 
         Select Case m_InsUnits
             ' Unitless drawings are labelled as millimetres.
-            Case SSInsUnits.Const_Unités
+            Case SSInsUnits.None
                 LblScaleFactor.Text = "mm"
 
-            Case SSInsUnits.Millimeter
+            Case SSInsUnits.Milimeter
                 LblScaleFactor.Text = "mm"
             Case SSInsUnits.Centimeter
                 LblScaleFactor.Text = "cm"
@@ -295,11 +295,11 @@ Public Class CFAcInsScale
     Private Sub InitLgList()
         With Me.LstInsUnits
             .Items.Clear()
-            .Items.Add(CInt(SSInsUnits.Const_Unités), "Sans Unité")
+            .Items.Add(CInt(SSInsUnits.None), "Sans Unité")
             .Items.Add(CInt(SSInsUnits.Inches), "Pouces")
             .Items.Add(CInt(SSInsUnits.Feet), "Pieds")
             .Items.Add(CInt(SSInsUnits.Miles), "Miles")
-            .Items.Add(CInt(SSInsUnits.Millimeter), "Millimètres")
+            .Items.Add(CInt(SSInsUnits.Milimeter), "Millimètres")
             .Items.Add(CInt(SSInsUnits.Centimeter), "Centimètres")
             .Items.Add(CInt(SSInsUnits.Meter), "Mètres")
             .SelectedIndex = CInt(m_InsUnits)
@@ -307,7 +307,7 @@ Public Class CFAcInsScale
 
         With Me.LstConvertInsUnits
             .Items.Clear()
-            .Items.Add(CInt(SSInsUnits.Millimeter), "Millimètres")
+            .Items.Add(CInt(SSInsUnits.Milimeter), "Millimètres")
             .Items.Add(CInt(SSInsUnits.Centimeter), "Centimètres")
             .Items.Add(CInt(SSInsUnits.Meter), "Mètres")
             ' Conversion target starts on Millimeter, the first item.

@@ -810,7 +810,7 @@ System.ComponentModel.DesignerSerializationVisibility.Hidden)>
 		End Select
 	End Sub
 
-	Private Sub OptInsEtiquette_CheckedChanged(sender As Object, e As EventArgs)
+	Private Sub OptInsEtiquette_CheckedChanged(sender As Object, e As EventArgs) Handles OptInsEtiquette.CheckedChanged
 		m_OptInsEtiquette = OptInsEtiquette.Checked
 	End Sub
 

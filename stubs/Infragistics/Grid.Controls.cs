@@ -659,7 +659,12 @@ namespace Infragistics.Win.UltraWinGrid
             {
                 view.DataSource = null;
                 SyncColumns();
-                if (manager != null) { view.DataMember = DataMember; view.DataSource = DataSource; }
+                if (manager != null)
+                {
+                    view.DataMember = DataMember; view.DataSource = DataSource;
+                    // after the inner grid has seen a row added with AddNew, that row stays the list's current one
+                    if (manager.List is IBindingList bl) { bl.ListChanged -= KeepNewRowCurrent; bl.ListChanged += KeepNewRowCurrent; }
+                }
             }
             finally { syncing = false; }
         }
@@ -941,7 +946,30 @@ namespace Infragistics.Win.UltraWinGrid
             Raise(Error, a);
             if (!a.Cancel) MessageBox.Show(a.ErrorText ?? "", "", MessageBoxButtons.OK, MessageBoxIcon.Warning);
         }
-        protected override void OnPositionChanged(object sender, EventArgs e) { }
+        /// <summary>Follows the bound list's position (a row added through the BindingSource becomes the current one,
+        /// as the list expects; Mono's grid keeps its old row and so the list's EndEdit would commit another row).</summary>
+        protected override void OnPositionChanged(object sender, EventArgs e)
+        {
+            if (manager == null || following) return;
+            int p = manager.Position;
+            if (p < 0 || p >= view.Rows.Count || view.CurrentCell?.RowIndex == p) return;
+            following = true;
+            try
+            {
+                int col = view.CurrentCell != null && view.Columns[view.CurrentCell.ColumnIndex].Visible ? view.CurrentCell.ColumnIndex : FirstVisibleColumn();
+                if (col >= 0 && view.Rows[p].Visible) view.CurrentCell = view.Rows[p].Cells[col];
+            }
+            catch (Exception) { }
+            finally { following = false; }
+        }
+        bool following;
+        void KeepNewRowCurrent(object sender, ListChangedEventArgs e)
+        {
+            if (e.ListChangedType != ListChangedType.ItemAdded || manager == null || sender != manager.List) return;
+            if (e.NewIndex < 0 || e.NewIndex >= manager.Count || !(manager.List[e.NewIndex] is DataRowView v) || !v.IsNew) return;
+            if (manager.Position != e.NewIndex) { try { manager.Position = e.NewIndex; } catch (Exception) { } }
+            OnPositionChanged(manager, EventArgs.Empty);
+        }
 
         /// <summary>The grid element under a point: its row, cell or column header.</summary>
         sealed class GridElement : UltraGridUIElement

@@ -278,7 +278,7 @@ namespace Infragistics.Win.UltraWinEditors
         CurrencyManager manager; IBindingList hooked;
         public UltraComboEditor()
         { SetStyle(ControlStyles.SupportsTransparentBackColor, true); 
-            valueList.ValueListItems.Changed += (s, e) => RefreshItems();
+            valueList.ValueListItems.Changed += (s, e) => RefreshShownItems();
             base.DropDownStyle = ComboBoxStyle.DropDown;
             ButtonsRight = new EditorButtonsCollection { Changed = ShowButtons };
             ButtonsLeft = new EditorButtonsCollection { Changed = ShowButtons };
@@ -376,7 +376,7 @@ namespace Infragistics.Win.UltraWinEditors
         }
         public void Clear() { if (manager == null) Items.Clear(); base.Text = ""; }
 
-        void RefreshItems()
+        void RefreshShownItems()
         {
             object v = base.SelectedItem;
             bool s = syncing; syncing = true;
@@ -448,7 +448,7 @@ namespace Infragistics.Win.UltraWinEditors
         public bool IsItemInList() => SelectedIndex >= 0;
         public bool IsItemInList(string text) => FindStringExact(text) >= 0;
         public void BeginInit() { init++; }
-        public void EndInit() { if (init > 0) init--; if (init == 0) { if (dataSource != null) Rebind(); else RefreshItems(); } }
+        public void EndInit() { if (init > 0) init--; if (init == 0) { if (dataSource != null) Rebind(); else RefreshShownItems(); } }
         public void ToggleDropdown() => DroppedDown = !DroppedDown;
     }
 
@@ -577,6 +577,8 @@ namespace Infragistics.Win.UltraWinEditors
         public TextRenderingMode TextRenderingMode { get; set; }
         public Color BackColorInternal { get => BackColor; set { try { BackColor = value; } catch (ArgumentException) { } } }
         public new UIElementBorderStyle BorderStyle { get; set; }
+        /// <summary>Horizontal and vertical padding as a Size (the radiator dialog's hover sets it).</summary>
+        public new Size Padding { get => new Size(base.Padding.Left, base.Padding.Top); set => base.Padding = new Padding(value.Width, value.Height, value.Width, value.Height); }
         public bool AutoSize2 { get; set; }
         public HAlign ImageHAlign2 { get; set; }
         public ScaleImage ScaleImage { get => SizeMode == PictureBoxSizeMode.Zoom ? ScaleImage.Always : ScaleImage.Never; set => SizeMode = value == ScaleImage.Never ? PictureBoxSizeMode.CenterImage : PictureBoxSizeMode.Zoom; }

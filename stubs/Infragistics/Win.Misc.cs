@@ -63,6 +63,8 @@ namespace Infragistics.Win.Misc
         public Color ImageTransparentColor { get; set; }
         public DefaultableBoolean UseFlatMode { get; set; }
         public Color BackColorInternal { get => BackColor; set { try { BackColor = value; } catch (ArgumentException) { } } }
+        /// <summary>Horizontal and vertical padding as a Size, as the label's designer sets it.</summary>
+        public new Size Padding { get => new Size(base.Padding.Left, base.Padding.Top); set => base.Padding = new Padding(value.Width, value.Height, value.Width, value.Height); }
         void ApplyAppearance()
         {
             if (appearance == null) return;

@@ -2,6 +2,7 @@ Option Compare Text
 
 Imports MelviBex
 Imports LorbeNia
+Imports CsAcFunctions = LorbeNia.CsAcFunctions
 Imports RenteNor
 Imports GarriVia
 Imports System
@@ -601,7 +602,7 @@ Namespace SSAcChSol
             With BwDefaultProperties
                 .Tarif = CsRegistre.GetRegSZ(RegRootKey.UserMachine, "SSCHSOL", "Tarif", SS_REGVAL_APPNAME, False)
                 .NoArticle = CsRegistre.GetRegSZ(RegRootKey.UserMachine, "SSCHSOL", "NoArticle", "PEMD16", False)
-                .Diametre = CsRegistre.GetRegDouble(RegRootKey.UserMachine, "SSCHSOL", "NoArticle", 16.0, False)
+                .Diametre = CsRegistre.GetRegDouble(RegRootKey.UserMachine, "SSCHSOL", "Diametre", 16.0, False)
                 .TypeName = CsRegistre.GetRegSZ(RegRootKey.UserMachine, "SSCHSOL", "TypeName", SS_PROP_TYPENAME, False)
                 .InsUnits = Db.Insunits
                 .ScaleFactor = CsAcFunctions.GetScaleFactor

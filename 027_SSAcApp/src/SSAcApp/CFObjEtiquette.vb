@@ -129,11 +129,11 @@ Public Class CFObjEtiquette
             ChpTextHeight.Value = CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, SECTION, "HauteurTexte", 75, False)
 
             ' True selects index 0, Oui. False selects index 1, Non.
-            LstCache.SelectedIndex = IIf(CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, SECTION, "TexteCaché", True, False), 0, 1)
-            LstFrame.SelectedIndex = IIf(CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, SECTION, "TexteEncadré", True, False), 0, 1)
+            LstCache.SelectedIndex = IIf(CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, SECTION, "TexteCaché", True), 0, 1)
+            LstFrame.SelectedIndex = IIf(CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, SECTION, "TexteEncadré", True), 0, 1)
 
             ' True selects index 1, Spline, which matches the inverted mapping used when saving.
-            Dim LineTypeSpline = CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, SECTION, "LTypeSpline", False, False)
+            Dim LineTypeSpline = CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, SECTION, "LTypeSpline", False)
 
             If LineTypeSpline Then
                 LstTypeLine.SelectedIndex = 1

@@ -735,7 +735,7 @@ Namespace SSAcApp
                 If LcRet.Status = PromptStatus.OK Then
                     ' Names are upper-cased, so lookups ignore the case typed.
                     Dim StrName As String = LcRet.StringResult.ToUpper
-                    Dim xVar As CsXrdVariable = CsXrdVariable.GetVar(StrName)
+                    Dim xVar As TypedValue = CsXrdVariable.GetVar(StrName)
                     LcEd.WriteMessage(String.Format("{0}", xVar.Value))
                 Else
                     Exit Sub
@@ -753,7 +753,7 @@ Namespace SSAcApp
                 LcRet = LcEd.GetString(LcPt)
                 If LcRet.Status = PromptStatus.OK Then
                     Dim StrName As String = LcRet.StringResult.ToUpper
-                    Dim xVar As CsXrdVariable = CsXrdVariable.SetVar(StrName, Nothing)
+                    Dim xVar As TypedValue = CsXrdVariable.SetVar(StrName, Nothing)
                     LcEd.WriteMessage(String.Format("{0}", xVar.Value))
                 Else
                     Exit Sub
@@ -776,7 +776,7 @@ Namespace SSAcApp
                 LcRetVal = LcEd.GetString(LcPtVal)
                 If LcRetVal.Status = PromptStatus.OK Then
                     Dim StrName As String = LcRet.StringResult.ToUpper
-                    Dim xVar As CsXrdVariable = CsXrdVariable.SetVar(StrName, LcRetVal.StringResult)
+                    Dim xVar As TypedValue = CsXrdVariable.SetVar(StrName, LcRetVal.StringResult)
                     LcEd.WriteMessage(String.Format("{0}", xVar.Value))
 
                 End If
@@ -814,7 +814,7 @@ Namespace SSAcApp
                 Debug.WriteLine("FilterObjModified.Count : " & FilterObjAppended.Count.ToString)
                 If FilterObjAppended.Count > 0 Then
                     Dim TypeEti(0) As SSEtiType
-                    TypeEti(0) = SSEtiType.SSPlineLoc
+                    TypeEti(0) = SSEtiType.ETI_OBJECT
                     ' Labels are searched in the full appended list, not in the filtered one. The
                     ' filter keeps symbol objects, while labels are MLeaders, which it would drop.
                     Dim EtiColl As SSObjectColl = GetFilterEti(AppendedObjIds, TypeEti)

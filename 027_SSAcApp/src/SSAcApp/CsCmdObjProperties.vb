@@ -286,7 +286,7 @@ Public Class CsCmdObjProperties
 
                             Dim InfoEti As New CsEtiInformations
                             With InfoEti
-                                .EtiType = SSEtiType.EtiMultiLdr
+                                .EtiType = SSEtiType.ETI_OBJECT
                                 ' Handles are stored rather than ObjectIds because an ObjectId is
                                 ' valid only for the current session, while a handle stays the
                                 ' same when the drawing is reopened.

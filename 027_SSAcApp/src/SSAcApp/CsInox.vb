@@ -8,6 +8,7 @@ Imports Autodesk.AutoCAD.EditorInput
 Imports LorbeNia
 Imports Autodesk.AutoCAD.Runtime
 Imports MelviBex
+Imports CsAcFunctions = LorbeNia.CsAcFunctions
 Imports SylaVo.CsAcAppUtils
 
 #End Region 'Imports
@@ -60,7 +61,7 @@ Public Class CsInox
         Next
         ' Exit Sub ensures the "none found" message appears only when the count is zero.
         If SymList.Count > 0 Then
-            ed.WriteMessage(vbCrLf & SymList.Count.ToString & ControlChars.Space & "Tube(s) Inox trouvé(s) !.")
+            ed.WriteMessage(vbCrLf & SymList.Count.ToString & " " & "Tube(s) Inox trouvé(s) !.")
             For Each ent As ObjectId In SymList
             Next
             Exit Sub
@@ -104,7 +105,7 @@ Public Class CsInox
                     psr = ed.GetSelection(pso)
                 Else
                     'Vide la sélection
-                    ed.SetImpliedSelection(Nothing)
+                    ed.SetImpliedSelection(New ObjectId() {})
                 End If
                 ' A cancelled or empty prompt skips the loop. The transaction is still committed,
                 ' and neither count is reported.
@@ -158,7 +159,7 @@ Public Class CsInox
                     psr = ed.GetSelection(pso)
                 Else
                     'Vide la sélection
-                    ed.SetImpliedSelection(Nothing)
+                    ed.SetImpliedSelection(New ObjectId() {})
                 End If
                 If psr.Status = PromptStatus.OK Then
                     'Traite les entités sélectionnées
@@ -206,7 +207,7 @@ Public Class CsInox
                     psr = ed.GetSelection(pso)
                 Else
                     'Vide la sélection
-                    ed.SetImpliedSelection(Nothing)
+                    ed.SetImpliedSelection(New ObjectId() {})
                 End If
                 If psr.Status = PromptStatus.OK Then
                     'Traite les entités sélectionnées
@@ -254,7 +255,7 @@ Public Class CsInox
                     psr = ed.GetSelection(pso)
                 Else
                     'Vide la sélection
-                    ed.SetImpliedSelection(Nothing)
+                    ed.SetImpliedSelection(New ObjectId() {})
                 End If
                 If psr.Status = PromptStatus.OK Then
                     'Traite les entités sélectionnées
@@ -302,7 +303,7 @@ Public Class CsInox
                     psr = ed.GetSelection(pso)
                 Else
                     'Vide la sélection
-                    ed.SetImpliedSelection(Nothing)
+                    ed.SetImpliedSelection(New ObjectId() {})
                 End If
                 If psr.Status = PromptStatus.OK Then
                     'Traite les entités sélectionnées
@@ -350,7 +351,7 @@ Public Class CsInox
                     psr = ed.GetSelection(pso)
                 Else
                     'Vide la sélection
-                    ed.SetImpliedSelection(Nothing)
+                    ed.SetImpliedSelection(New ObjectId() {})
                 End If
                 If psr.Status = PromptStatus.OK Then
                     'Traite les entités sélectionnées
@@ -398,7 +399,7 @@ Public Class CsInox
                     psr = ed.GetSelection(pso)
                 Else
                     'Vide la sélection
-                    ed.SetImpliedSelection(Nothing)
+                    ed.SetImpliedSelection(New ObjectId() {})
                 End If
                 If psr.Status = PromptStatus.OK Then
                     'Traite les entités sélectionnées

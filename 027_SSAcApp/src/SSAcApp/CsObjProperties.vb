@@ -1,6 +1,7 @@
 Option Compare Text
 
 Imports MelviBex
+Imports CsAcFunctions = LorbeNia.CsAcFunctions
 Imports Autodesk.AutoCAD.ApplicationServices
 Imports Autodesk.AutoCAD.DatabaseServices
 Imports Autodesk.AutoCAD.EditorInput
@@ -268,7 +269,7 @@ Public Class CsObjProperties
             ' Couleur
             Select Case CsRegistre.GetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSOBJPROPERTIES\ETIQUETTE", "Color", 0, False)
                 Case 0 ' Layer
-                    CsColor.SetEntColor(ObjIdCible, AcColorIndex.ByLayer)
+                    CsColor.SetEntColor(ObjIdCible, AcColorIndex.AcByLayer)
                 Case 1 ' Etiquette
                     CsColor.SetEntColorToColor(ObjIdSource, ObjIdCible)
             End Select

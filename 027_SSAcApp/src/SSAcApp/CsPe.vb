@@ -6,6 +6,7 @@ Imports Autodesk.AutoCAD.DatabaseServices
 Imports Autodesk.AutoCAD.EditorInput
 Imports LorbeNia
 Imports MelviBex
+Imports CsAcFunctions = LorbeNia.CsAcFunctions
 
 Imports SylaVo.CsAcAppUtils
 

@@ -199,7 +199,7 @@ Public Class CsPex
                     .AppName = "SELREVEL"
                     ' AppVersion comes from the user registry settings, with an empty string as
                     ' the default.
-                    .AppVersion = GetRegUserApplication_Value("AppVersion", eCustom, String.Empty.ToString).ToString
+                    .AppVersion = GetRegUserApplication_Value("AppVersion", T_String, String.Empty.ToString).ToString
                     .AppGroupe = ""
                     .AppModule = ""
                     .AppMacro = ""
@@ -312,7 +312,7 @@ Public Class CsPex
                     With Informations
                         .Handle = objId.Handle.Value
                         .AppName = "SELREVEL"
-                        .AppVersion = GetRegUserApplication_Value("AppVersion", eCustom, String.Empty.ToString).ToString
+                        .AppVersion = GetRegUserApplication_Value("AppVersion", T_String, String.Empty.ToString).ToString
                         .AppGroupe = ""
                         .AppModule = ""
                         .AppMacro = ""

@@ -26,7 +26,7 @@ Namespace SSAcApp
         Public ReadOnly Property Name() As String
             Get
                 ' Worked out from the stored path on every read, never cached.
-                Return FileSystemUtilities.RemovePath(Me._fullyQualifiedName)
+                Return JalteLio.FileSystemUtilities.RemovePath(Me._fullyQualifiedName)
             End Get
         End Property
     End Class

@@ -19,5 +19,8 @@ Public Enum ObpBtnResult
     None
     AddUR
     RemoveUR
+    ' Named by 027's CsObjProperties dialog loop (an empty Case).
+    Edit
+    Insert
 End Enum
 End Namespace

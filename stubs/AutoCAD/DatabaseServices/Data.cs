@@ -210,8 +210,10 @@ namespace Autodesk.AutoCAD.DatabaseServices
         public ResultBuffer Data
         {
             get => data.Count == 0 ? null : new ResultBuffer(data.ToArray());
-            set { data = value == null ? new List<TypedValue>() : value.AsArray().ToList(); }
+            // a text item written without a value is stored as an empty text, as the drawing holds it
+            set { data = value == null ? new List<TypedValue>() : value.AsArray().Select(t => t.Value == null && IsText(t.TypeCode) ? new TypedValue(t.TypeCode, "") : t).ToList(); }
         }
+        static bool IsText(short c) => (c >= 1 && c <= 9) || (c >= 300 && c <= 309) || (c >= 1000 && c <= 1003);
         public bool XlateReferences { get; set; } = true;
         public Cloning MergeStyle { get; set; }
         public ResultBuffer GetFromRbList() => Data;

@@ -1,0 +1,291 @@
+Imports System.Windows.Forms
+Imports Microsoft.Win32
+Imports TelreNex
+Imports ObnoTia
+
+''' <summary>
+''' The suite's databases made from 020_TelreNex/Data/*.sql in a temp folder (SELREVEL.accdb, the
+''' default catalogue SSCVSE.accdb, and the catalogue template SSDBCAT.mdg in the application
+''' folder), with the SSAPPLICATION settings pointed at them; Dispose puts the settings back.
+''' </summary>
+Friend NotInheritable Class SelrevelTestData
+    Implements IDisposable
+
+    Private Const SelrevelKey As String = "SOFTWARE\SELRILIN\SELREVEL\"
+    Private ReadOnly Saved As New Dictionary(Of String, Object)
+    Public ReadOnly Root As String = Path.Combine(Path.GetTempPath(), "selrevel-" & Guid.NewGuid().ToString("N"))
+
+    Public ReadOnly Property DataBase As String
+        Get
+            Return Path.Combine(Root, "Data", "SELREVEL.accdb")
+        End Get
+    End Property
+
+    Public ReadOnly Property CatalogueDir As String
+        Get
+            Return Path.Combine(Root, "Catalogues")
+        End Get
+    End Property
+
+    Public ReadOnly Property Catalogue As String
+        Get
+            Return Path.Combine(CatalogueDir, "SSCVSE.accdb")
+        End Get
+    End Property
+
+    Public Sub New()
+        MakeDb(DataBase, "SELREVEL.sql")
+        MakeDb(Catalogue, "SSDBCAT.sql", "SSCVSE.sql")
+        ' CFNewCatalogue copies the template from the application folder (where MelviBex lies).
+        Dim Template As String = Path.Combine(MelviBex.CsFileFolder.GetAppPath(), "SSDBCAT.mdg")
+        If Not File.Exists(Template) Then MakeDb(Template, "SSDBCAT.sql")
+        Dim Cn As String = "Provider=Microsoft.ACE.OLEDB.12.0;Password=;User ID=Admin;Data Source="
+        SetApp("AppSupportLocal", Root)
+        SetApp("DataDir", Path.Combine(Root, "Data"))
+        SetApp("CatalogueDir", CatalogueDir)
+        SetApp("OledbProvider", "Microsoft.ACE.OLEDB.12.0")
+        SetApp("OleDbDataConnectionString", Cn & DataBase)
+        SetApp("OleDbCatalogueConnectionString", Cn & Catalogue)
+    End Sub
+
+    Private Sub SetApp(Name As String, Value As String)
+        SetValue("SSAPPLICATION", Name, Value)
+    End Sub
+
+    ''' <summary>Sets a value of HKCU\SOFTWARE\SELRILIN\SELREVEL\Section, put back by Dispose.</summary>
+    Public Sub SetValue(Section As String, Name As String, Value As String)
+        Using Key = Registry.CurrentUser.CreateSubKey(SelrevelKey & Section)
+            If Not Saved.ContainsKey(Section & "\" & Name) Then Saved(Section & "\" & Name) = Key.GetValue(Name)
+            Key.SetValue(Name, Value)
+        End Using
+    End Sub
+
+    ''' <summary>Runs the scripts of 020_TelreNex/Data into a new SQLite file (as setup.sh does).</summary>
+    Public Shared Sub MakeDb(Target As String, ParamArray Scripts As String())
+        Directory.CreateDirectory(Path.GetDirectoryName(Target))
+        Dim Dir As String = Path.GetDirectoryName(New Uri(GetType(SelrevelTestData).Assembly.CodeBase).LocalPath)
+        Do Until Directory.Exists(Path.Combine(Dir, "020_TelreNex"))
+            Dir = Path.GetDirectoryName(Dir)
+        Loop
+        Dim Info As New ProcessStartInfo("sqlite3", "-bail """ & Target & """") With {.RedirectStandardInput = True, .UseShellExecute = False}
+        Using P As Process = Process.Start(Info)
+            For Each Script As String In Scripts
+                P.StandardInput.Write(File.ReadAllText(Path.Combine(Dir, "020_TelreNex", "Data", Script)))
+            Next
+            P.StandardInput.Close()
+            P.WaitForExit()
+        End Using
+    End Sub
+
+    ''' <summary>The first value of a query on a database file, through the OleDb stand-in.</summary>
+    Public Shared Function Scalar(DataBaseFile As String, Sql As String, ParamArray Values As Object()) As Object
+        Using Cn As New OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & DataBaseFile)
+            Cn.Open()
+            Using Cmd As New OleDb.OleDbCommand(Sql, Cn)
+                For Each V As Object In Values
+                    Cmd.Parameters.AddWithValue("?", V)
+                Next
+                Return Cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>Runs Action on the first open form of type T as soon as a modal loop shows it.</summary>
+    Public Shared Function OnDialog(Of T As Form)(Action As Action(Of T)) As Timer
+        Dim Tm As New Timer With {.Interval = 50}
+        Dim Done As Boolean
+        Dim Started As Date = Date.Now
+        AddHandler Tm.Tick, Sub()
+                                For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                    If TypeOf F Is T AndAlso F.Visible Then
+                                        If Not Done Then
+                                            Done = True
+                                            Action(DirectCast(F, T))
+                                        ElseIf (Date.Now - Started).TotalSeconds > 10 Then
+                                            F.Close() ' the action did not close it: end the modal loop, the test fails
+                                        End If
+                                        Exit For
+                                    End If
+                                Next
+                            End Sub
+        Tm.Start()
+        Return Tm
+    End Function
+
+    ''' <summary>Lets the window process its pending messages (Load, Shown...).</summary>
+    Public Shared Sub Pump()
+        For i As Integer = 1 To 5
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Next
+    End Sub
+
+    Public Shared Function Find(Of T As Class)(Parent As Control, Name As String) As T
+        Return TryCast(Parent.Controls.Find(Name, True).FirstOrDefault(), T)
+    End Function
+
+    Public Shared Sub Click(Parent As Control, ToolStripName As String, ItemName As String)
+        Find(Of ToolStrip)(Parent, ToolStripName).Items(ItemName).PerformClick()
+    End Sub
+
+    ''' <summary>A click on a tool strip item as its strip reports it (ItemClicked), as a mouse click does.</summary>
+    Public Shared Sub ItemClicked(Parent As Control, ToolStripName As String, ItemName As String)
+        Dim Strip = Find(Of ToolStrip)(Parent, ToolStripName)
+        GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Strip, {New ToolStripItemClickedEventArgs(Strip.Items(ItemName))})
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each Item In Saved
+            Dim Section As String = Item.Key.Substring(0, Item.Key.IndexOf("\"c))
+            Dim Name As String = Item.Key.Substring(Section.Length + 1)
+            Using Key = Registry.CurrentUser.CreateSubKey(SelrevelKey & Section)
+                If Item.Value Is Nothing Then Key.DeleteValue(Name, False) Else Key.SetValue(Name, Item.Value)
+            End Using
+        Next
+        Try
+            Directory.Delete(Root, True)
+        Catch ex As IOException
+        End Try
+    End Sub
+End Class
+
+''' <summary>005_ObnoTia: the catalogue editor, the new-catalogue dialog and the pickers.</summary>
+<Collection("SSAPPLICATION")>
+Public Class ObnoTiaTests
+
+    ''' <summary>The catalogue window as SSCATALOGUE opens it, with 027's save handler.</summary>
+    Private Shared Function OpenCatalogue(Server As CsCatalogueOleDbServer) As CFCatalogue
+        Dim Frm As New CFCatalogue
+        AddHandler Frm.DataUpdated, Sub(sender, e)
+                                        Server.DataSetCatalogue.Merge(e.DataSetChange)
+                                        Dim Status As UpdateDataEndStatus = Server.UpdateCatalogue
+                                        e.UpdateError = Status.UpdateError
+                                        e.DatasAdded = Status.DatasAdded
+                                    End Sub
+        Frm.DataSet_Catalogue = Server.DataSetCatalogue
+        Frm.Tarif = Server.Tarif
+        Frm.Show()
+        SelrevelTestData.Pump()
+        Return Frm
+    End Function
+
+    Private Shared Function LoadServer() As CsCatalogueOleDbServer
+        Dim Server As New CsCatalogueOleDbServer(True, False)
+        Assert.True(Server.DataLoaded)
+        Return Server
+    End Function
+
+    <Fact>
+    Public Sub J005_1_ArticleEditedInCatalogue_IsSavedToTheTariffDatabase()
+        Using Data As New SelrevelTestData()
+            SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "A-100", "Tube")
+            Dim Server = LoadServer()
+            Using Frm = OpenCatalogue(Server)
+                ' The article's designation changed in the window's data, then saved with the toolbar's Save.
+                Frm.DataSet_Catalogue.Article_Texte.FindByTarifNoArticle("SELREVEL", "A-100").Désignation = "Tube acier 1/2"""
+                SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
+                Assert.False(Frm.DataSet_Catalogue.HasChanges)
+            End Using
+            Assert.Equal("Tube acier 1/2""", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Désignation] FROM [Article Texte] WHERE [Tarif] = ? AND [NoArticle] = ?", "SELREVEL", "A-100"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J005_2_NewCatalogue_IsCopiedFromTheTemplateWithItsTariff()
+        Using Data As New SelrevelTestData()
+            Dim NewBase As String
+            Using Dlg As New ObnoTia.CFNewCatalogue With {.TypeNewCatalogue = TypeCatalogue.Catalogue}
+                Dlg.Show()
+                SelrevelTestData.Pump()
+                SelrevelTestData.Find(Of Control)(Dlg, "ChpNoTarif").Text = "T99"
+                SelrevelTestData.Find(Of Control)(Dlg, "ChpTarif").Text = "TARIF99"
+                SelrevelTestData.Find(Of Control)(Dlg, "ChpInformation").Text = "Tarif de test"
+                NewBase = SelrevelTestData.Find(Of Control)(Dlg, "ChpNewDbName").Text.Replace("\", "/")
+                SelrevelTestData.Find(Of Button)(Dlg, "BtnOk").PerformClick()
+                Assert.True(Dlg.CatalogueCreated)
+            End Using
+            Assert.True(File.Exists(NewBase))
+            Assert.Equal("Tarif de test", SelrevelTestData.Scalar(NewBase, "SELECT [Information] FROM [Article Tarifs] WHERE [Tarif] = ?", "TARIF99"))
+            Assert.Equal("T99", SelrevelTestData.Scalar(NewBase, "SELECT [NoTarif] FROM [Article Tarifs] WHERE [Tarif] = ?", "TARIF99"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J005_2_NewTariff_KeepsItsInformationInPlace()
+        Using Data As New SelrevelTestData()
+            Using Frm = OpenCatalogue(LoadServer())
+                Using SelrevelTestData.OnDialog(Of ObnoTia.CFNewCatalogue)(Sub(Dlg)
+                                                                       SelrevelTestData.Find(Of Control)(Dlg, "ChpTarif").Text = "NOUVEAU"
+                                                                       SelrevelTestData.Find(Of Control)(Dlg, "ChpInformation").Text = "Nouveau tarif"
+                                                                       SelrevelTestData.Find(Of Button)(Dlg, "BtnOk").PerformClick()
+                                                                   End Sub)
+                    SelrevelTestData.Click(Frm, "ToolStrip", "MnuNewTarif")
+                End Using
+                Dim Row = Frm.DataSet_Catalogue.Article_Tarifs.FindByTarif("NOUVEAU")
+                Assert.Equal("Nouveau tarif", Row.Information)
+                Assert.Equal("", Row.NoTarif)
+                Assert.NotNull(Frm.DataSet_Catalogue.TblListCatalogue.FindByTarif("NOUVEAU"))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J005_3_TabelleAddedInItsDialog_IsTakenIntoTheCatalogue()
+        Using Data As New SelrevelTestData()
+            Using Frm = OpenCatalogue(LoadServer())
+                Using SelrevelTestData.OnDialog(Of CFDlgTabelle)(Sub(Dlg)
+                                                                     Dim T = Dlg.DataSet_Datas.Article_Tabelles
+                                                                     Dim Row = T.NewArticle_TabellesRow()
+                                                                     Row.NoTabelle = 7
+                                                                     T.AddArticle_TabellesRow(Row)
+                                                                     SelrevelTestData.Find(Of Button)(Dlg, "BtnOk").PerformClick()
+                                                                 End Sub)
+                    SelrevelTestData.Click(Frm, "ToolStrip", "MnuDlgTabelles")
+                End Using
+                Dim Added = Frm.DataSet_Catalogue.Article_Tabelles.FindByTarifNoTabelle("SELREVEL", 7)
+                Assert.NotNull(Added)
+                Assert.Equal(DataRowState.Added, Added.RowState)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J005_4_TariffPicked_IsHandedBackWithItsDatabase()
+        Using Data As New SelrevelTestData()
+            Using Lst As New CFCatalogueList
+                Using SelrevelTestData.OnDialog(Of CFCatalogueList)(Sub(Dlg) SelrevelTestData.Find(Of Button)(Dlg, "BtnOk").PerformClick())
+                    Lst.ShowDialog()
+                End Using
+                Assert.True(Lst.Selected)
+                Assert.Equal("SELREVEL", Lst.Tarif)
+                Assert.Equal("Catalogue SELREVEL", Lst.Information)
+                Assert.Equal(Data.Catalogue, Lst.DataBaseName)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J005_4_ArticlePicked_IsHandedBack()
+        Using Data As New SelrevelTestData()
+            Dim Ds As New DsCatalogue
+            Ds.Article_Tarifs.AddArticle_TarifsRow("SELREVEL", "", "", "", 0, 2025)
+            For Each No As String In {"A-1", "A-2"}
+                Dim Row = Ds.Article_Texte.NewArticle_TexteRow()
+                Row.Tarif = "SELREVEL" : Row.NoArticle = No
+                Ds.Article_Texte.AddArticle_TexteRow(Row)
+            Next
+            Using Dlg As New CFDlgArticle With {.Tarif = "SELREVEL"}
+                Dlg.DataSetCatalogue = Ds
+                Dlg.Show()
+                SelrevelTestData.Pump()
+                Dim Grid = SelrevelTestData.Find(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Dlg, "GridArticles")
+                Grid.Rows(1).Activate()
+                Grid.Rows(1).Selected = True
+                Application.DoEvents()
+                SelrevelTestData.Find(Of Button)(Dlg, "BtnOk").PerformClick()
+                Assert.Equal("A-2", Dlg.NoArticle)
+            End Using
+        End Using
+    End Sub
+
+End Class

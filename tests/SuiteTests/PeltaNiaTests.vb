@@ -1,0 +1,122 @@
+Imports System.Windows.Forms
+Imports TelreNex
+Imports PeltaNia
+
+''' <summary>004_PeltaNia: the client window (clients, postal codes, import, printed list).</summary>
+<Collection("SSAPPLICATION")>
+Public Class PeltaNiaTests
+
+    Private Shared Sub AddClient(DataBase As String, NoClient As Integer, Nom As String)
+        SelrevelTestData.Scalar(DataBase, "INSERT INTO [sCom_Client] ([NoClient], [EntryID], [Nom], [Catégorie]) VALUES (?, ?, ?, 'Client')", NoClient, Guid.NewGuid().ToString(), Nom)
+    End Sub
+
+    ''' <summary>The client window as SSCLIENT opens it, with 027's save handler.</summary>
+    Private Shared Function OpenClients(Server As CsDatasOleDbServer) As CFClient
+        Dim Frm As New CFClient
+        AddHandler Frm.DataUpdated, Sub(sender, e)
+                                        Server.DataSetDatas.Merge(e.DataSetChange)
+                                        Dim Status As UpdateDataEndStatus = Server.UpdatesComDatas
+                                        e.UpdateError = Status.UpdateError
+                                        e.DatasModified = Status.DatasModified
+                                    End Sub
+        Frm.DataSet_Datas = Server.DataSetDatas
+        Frm.Show()
+        SelrevelTestData.Pump()
+        Return Frm
+    End Function
+
+    Private Shared Function LoadServer(Data As SelrevelTestData) As CsDatasOleDbServer
+        Dim Server As New CsDatasOleDbServer(sTypeDatas.OleDb, True, Data.DataBase, False)
+        Assert.True(Server.DataLoaded)
+        Return Server
+    End Function
+
+    <Fact>
+    Public Sub J004_1_ClientEditedInTheWindow_IsSavedAndReadBack()
+        Using Data As New SelrevelTestData()
+            AddClient(Data.DataBase, 1, "Dupont")
+            Using Frm = OpenClients(LoadServer(Data))
+                ' The client picked in the list, its name typed in its field, then saved.
+                Dim Grid = SelrevelTestData.Find(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridClient")
+                Grid.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(r) CInt(r.Cells("NoClient").Value) = 1).Activate()
+                SelrevelTestData.Pump()
+                Dim Nom = SelrevelTestData.Find(Of TextBox)(Frm, "ChpNom")
+                Nom.Text = "Dupont-Favre"
+                Frm.ValidateChildren()
+                SelrevelTestData.ItemClicked(Frm, "BdnClient", "BdnSaveItem")
+                Assert.False(Frm.DataSet_Datas.HasChanges)
+            End Using
+            Assert.Equal("Dupont-Favre", SelrevelTestData.Scalar(Data.DataBase, "SELECT [Nom] FROM [sCom_Client] WHERE [NoClient] = ?", 1))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J004_1_PostalCodeTyped_FillsTownAndCanton()
+        Using Data As New SelrevelTestData()
+            AddClient(Data.DataBase, 1, "Dupont")
+            SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [sCom_CodePostal] ([CodePostal], [Ville], [Canton], [Pays]) VALUES ('1400', 'Yverdon-les-Bains', 'VD', 'CH')")
+            Using Frm = OpenClients(LoadServer(Data))
+                Dim Cp = SelrevelTestData.Find(Of TextBox)(Frm, "ChpCodePostal")
+                Cp.Text = "1400"
+                Cp.Modified = True
+                Frm.ValidateChildren()
+                Assert.Equal("Yverdon-les-Bains", SelrevelTestData.Find(Of Control)(Frm, "ChpVille").Text)
+                Assert.Equal("VD", SelrevelTestData.Find(Of Control)(Frm, "ChpCanton").Text)
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>Waits until the dialog offers the button (the import dialog checks its databases first), then closes it.</summary>
+    Private Shared Sub CloseWhenOffered(Dlg As Form, Name As String)
+        Dim Btn = SelrevelTestData.Find(Of Button)(Dlg, Name)
+        Dim Until As Date = Date.Now.AddSeconds(5)
+        Do Until (Btn.Visible AndAlso Btn.Enabled) OrElse Date.Now > Until
+            SelrevelTestData.Pump()
+        Loop
+        Dlg.Close()
+    End Sub
+
+    <Fact>
+    Public Sub J004_2_ImportButton_OpensTheImportOfClientsOnTheBackupDatabase()
+        Using Data As New SelrevelTestData()
+            Dim Source As String = Path.Combine(Data.Root, "Data", "Backup", "SELREVEL.accdb")
+            SelrevelTestData.MakeDb(Source, "SELREVEL.sql")
+            AddClient(Source, 7, "Muller")
+            Data.SetValue("SSIMPORTDATAS", "DataSource", Source)
+            Data.SetValue("SSIMPORTDATAS", "DataCible", Data.DataBase)
+            Dim Items As New List(Of String)
+            Dim SourceName As String = Nothing
+            Using Frm = OpenClients(LoadServer(Data))
+                Using SelrevelTestData.OnDialog(Of CFImportDatas)(Sub(Dlg)
+                                                                     CloseWhenOffered(Dlg, "BtnImport") ' the databases are checked: Import offered
+                                                                     For i As Integer = 0 To Dlg.ImportColl.Count - 1
+                                                                         Items.Add(Dlg.ImportColl(i).ImportName)
+                                                                     Next
+                                                                     SourceName = Dlg.DbSourceName
+                                                                 End Sub)
+                    SelrevelTestData.Click(Frm, "BdnClient", "BdnImporte")
+                End Using
+            End Using
+            Assert.Equal({"Client"}, Items)
+            Assert.Equal(Source, SourceName)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J004_3_ClientListPrinted_ShowsEveryListedClient()
+        Using Data As New SelrevelTestData()
+            AddClient(Data.DataBase, 1, "Dupont")
+            AddClient(Data.DataBase, 2, "Muller")
+            Using Frm = OpenClients(LoadServer(Data))
+                SelrevelTestData.ItemClicked(Frm, "BdnClient", "BdnImprime")
+                SelrevelTestData.Pump()
+                Using Report = Application.OpenForms.OfType(Of RpwClients)().Single()
+                    Dim Grid = SelrevelTestData.Find(Of DataGridView)(Report, "Grid_sComClients")
+                    Assert.Equal(CInt(SelrevelTestData.Scalar(Data.DataBase, "SELECT COUNT(*) FROM [sCom_Client]")), Grid.Rows.Count)
+                    Assert.Equal("Liste des Clients", SelrevelTestData.Find(Of Label)(Report, "ReportTitle").Text)
+                End Using
+            End Using
+        End Using
+    End Sub
+
+End Class
