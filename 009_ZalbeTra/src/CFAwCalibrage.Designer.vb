@@ -777,7 +777,6 @@ Partial Class CFAwCalibrage
         Me.BdsTarif.AllowNew = False
         Me.BdsTarif.DataMember = "Article Tarifs"
         Me.BdsTarif.DataSource = Me.Ds_Catalogue
-        Me.BdsTarif.Sort = "Tarif"
         '
         'CFAwCalibrage
         '
@@ -824,6 +823,8 @@ Partial Class CFAwCalibrage
         CType(Me.BdsTypes, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.Ds_AcDatas, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BdsTarif, System.ComponentModel.ISupportInitialize).EndInit()
+        ' Set after EndInit: Mono's BindingSource checks a sort while it is initialising and rejects it.
+        Me.BdsTarif.Sort = "Tarif"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

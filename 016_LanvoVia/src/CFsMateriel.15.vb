@@ -45,7 +45,7 @@ Partial Public Class CFsMateriel
             Next
         Else
             ' Used when the grid has no sort, so the report still has a stable order.
-            m_Critère = "Troncon,Tarif,  Désignation, NoArticle"
+            m_Critère = "NoTroncon,Tarif,  Désignation, NoArticle"
         End If
 
         'Mise en place de la requete d'affichage des reports

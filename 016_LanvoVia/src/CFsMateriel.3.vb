@@ -21,6 +21,12 @@ Partial Public Class CFsMateriel
     ''' moving to the last header.
     ''' </summary>
     Private Sub CFAcMateriel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Each showing starts from None, as .NET's ShowDialog does: Mono's keeps the Retry of the
+        ' previous pick, so closing after it would send the host's loop round again.
+        Me.DialogResult = DialogResult.None
+        ' Mono raises Shown only at the first showing; the host's Retry loop needs it at each one.
+        m_ShownPending = True
+        If m_FormLoaded Then BeginInvoke(New MethodInvoker(Sub() Form_Shown(Me, EventArgs.Empty)))
         If m_FormLoaded = False Then
             Try
                 SetDualScreen()
@@ -175,7 +181,11 @@ Partial Public Class CFsMateriel
         GridsRefresh()
     End Sub
 
+    Private m_ShownPending As Boolean
+
     Private Sub Form_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        If Not m_ShownPending Then Exit Sub
+        m_ShownPending = False
         Try
             Application.DoEvents()
 

@@ -305,6 +305,12 @@ Partial Class CFCadNorm
         Me.GridDwgAlias.DataSource = Me.BdsDwgAlias
         Me.GridDbGroupeToAlias.DataSource = Me.BdsDbGroupeToAlias
         Me.GridDwgGroupeToAlias.DataSource = Me.BdsDwgGroupeToAlias
+        ' The group grids show the values of each alias (filled in by RefreshGroupeAlias) in unbound columns.
+        For Each GroupeGrid As Infragistics.Win.UltraWinGrid.UltraGrid In {Me.GridDbGroupeToAlias, Me.GridDwgGroupeToAlias}
+            For Each Key As String In {"LayerName", "CadNorm", "Description", "ColorIndex", "Freeze", "Lock", "LayerOn", "LineType", "LineWeight"}
+                GroupeGrid.DisplayLayout.Bands(0).Columns.Add(Key).DataType = If(Key = "Freeze" OrElse Key = "Lock" OrElse Key = "LayerOn", GetType(Boolean), GetType(String))
+            Next
+        Next
         Me.LstDbGroupe.DataSource = Me.BdsDbGroupe
         Me.LstDbGroupe.DisplayMember = "GroupeName"
         Me.LstDbGroupe.ValueMember = "GroupeName"

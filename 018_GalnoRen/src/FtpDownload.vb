@@ -96,8 +96,8 @@ Public Class FtpDownload
       ChpStatus.Text = "Identification du poste..." + m_Ident + vbCrLf + "Cliquez sur rechercher..."
     End If
 
-    Dim mListVersion As List(Of String) = MelviBex.CsRegistreAppInstalled.GetProgramInstalled("Autodesk AutoCAD 2025 -", False)
-    Dim mMsg As List(Of String) = MelviBex.CsRegistreAppInstalled.GetProgramInstalled("SELREVEL NET", True)
+    Dim mListVersion As List(Of MelviBex.CsRegistreAppInstalled.InfoApp) = MelviBex.CsRegistreAppInstalled.GetProgramInstalled("Autodesk AutoCAD 2025 -", False)
+    Dim mMsg As List(Of MelviBex.CsRegistreAppInstalled.InfoApp) = MelviBex.CsRegistreAppInstalled.GetProgramInstalled("SELREVEL NET", True)
     Btn2025.Visible = mListVersion.Count > 0
   End Sub
 

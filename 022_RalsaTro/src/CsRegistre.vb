@@ -7,6 +7,7 @@ Imports System.Windows.Forms
 Imports Microsoft.Win32
 Imports MelviBex
 Public Class CsRegistre
+    Inherits MelviBex.CsRegistre
     Public Const REG_SECTION_BRIROREN_APPLICATION As String = "PCTAPPLICATION"
     Public Const REG_SECTION_BRIROREN_PROFIL As String = "PCTPROFIL"
     Public Const REG_SECTION_BRIROREN_SERRU As String = "PCTSERRU"

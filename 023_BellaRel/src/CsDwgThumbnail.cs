@@ -310,9 +310,7 @@ namespace BellaRel
                                 msFileBmp.Read(arrbyFileHeader, 0, arrbyFileHeader.Length);
                                 // Decodes from the in-memory copy. PreservePixelFormat keeps
                                 // indexed formats indexed, so the palette swap below can apply.
-                                PngBitmapDecoder pngBitmapDecoder = new PngBitmapDecoder(msFileBmp, BitmapCreateOptions.PreservePixelFormat, BitmapCacheOption.Default);
-                                BitmapSource iPngSource = pngBitmapDecoder.Frames[0];
-                                Bitmap iPngBmp = BitmapFromSource(iPngSource);
+                                Bitmap iPngBmp = BitmapFromPng(msFileBmp);
                                 Color cPxl = iPngBmp.GetPixel(0, 0);
                                 // The black and white swap is applied whenever a palette exists,
                                 // whatever InvBackColor says. Palette is reassigned because GDI+
@@ -350,6 +348,15 @@ namespace BellaRel
                 m_Status = PreviewStatus.DwgFileError;
                 return null;;
             }
+        }
+
+        /// <summary>The PNG preview decoded with WPF, in a method of its own so that GetDwgThumbnail also runs
+        /// where WPF's PresentationCore is missing (Mono) for the drawings without a PNG preview.</summary>
+        private Bitmap BitmapFromPng(Stream msFileBmp)
+        {
+            PngBitmapDecoder pngBitmapDecoder = new PngBitmapDecoder(msFileBmp, BitmapCreateOptions.PreservePixelFormat, BitmapCacheOption.Default);
+            BitmapSource iPngSource = pngBitmapDecoder.Frames[0];
+            return BitmapFromSource(iPngSource);
         }
 
         /// <summary>   

@@ -246,6 +246,12 @@ Partial Public Class CFInsertSym
             CtrlDatas()
             BdsMateriel.ResumeBinding()
             BdsMateriel.RaiseListChangedEvents = True
+            ' Mono's BindingSource drops the DataMember of a source whose parent list had no row when
+            ' InitializeComponent wired it: wired again now that the rows are there.
+            BdsMateriel.ResetBindings(False)
+            BdsTypeSymbole.DataMember = "pIns_TypeToTypeSymbole"
+            BdsTypeToOptions.DataMember = "pIns_TypeToOptions"
+            BdsTypeSymboleToOptions.DataMember = "pIns_TypeSymboleToOptions"
             Return True
         Catch Ex As Exception
             MessageBox.Show("Erreur lors du chargement des données !." & vbCrLf & Ex.Message, "SetDatas", MessageBoxButtons.OK, MessageBoxIcon.Error)

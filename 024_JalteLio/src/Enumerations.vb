@@ -20,9 +20,10 @@ End Enum
 Public Enum ShowModes
     Normal = 0
     Flottant = 1
-    ' Other spellings used by callers (013 CRTE_Modeless, CFInsertSym.5.vb desmodal): the window
-    ' that is not floating, as the default of both callers' registry reads (0).
-    CRTE_Modeless = Normal : desmodal = Normal
+    ' Other spellings used by callers: 013 CRTE_Modeless, the window that is not floating, as the
+    ' default of the callers' registry reads (0); CFInsertSym.5.vb desmodal (modeless), the window
+    ' that hides after an insertion as Flottant does in the other handlers.
+    CRTE_Modeless = Normal : desmodal = Flottant
 End Enum
 ''' <summary>
 ''' Size of large icons = 32 * 32

@@ -56,8 +56,8 @@ Public Class TextBoxPlus
         ' Other spellings used by the designers of other parts
         None = FmText : PERCENT = FmPercent : FOLDER = FmFolder
         cmAff = FmCustom : Custom = FmCustom : Cust = FmCustom : ClassicNum = FmCustom : DecimalNumber = FmCustom : FloatingNumber = FmCustom : FormatNum = FmCustom : NUM = FmCustom : NumDecimal = FmCustom
-        Num_CustomText = FmCustom : Number = FmCustom : NumberFormat = FmCustom : RealNumber = FmCustom : WithDecimals = FmCustom
-        NumDecimax = FmNumeric : NumbType = FmNumeric : NumericOnly = FmNumeric : TypeNumerique = FmNumeric : EnterLeave = FmNumeric
+        Num_CustomText = FmCustom : NumberFormat = FmCustom : RealNumber = FmCustom : WithDecimals = FmCustom
+        NumDecimax = FmNumeric : Number = FmNumeric : NumbType = FmNumeric : NumericOnly = FmNumeric : TypeNumerique = FmNumeric : EnterLeave = FmNumeric
     End Enum
     Public Enum NumType
         NtGeneral

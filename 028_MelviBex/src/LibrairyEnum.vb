@@ -4,9 +4,14 @@ Public Enum frmShowMode
 	Dialogue = 2
 	' Other spellings used by callers
 	FormMode = Windows : ModeActivex = Windows : frmShowIsMDIChild = Windows : MdiChild = Windows : smMDI = Windows : OpenMDI = Windows : AsForm = Windows : CRTE_FormFloat = Windows : FormLoad = Windows : ShowBar = Windows
-	sscad = Autocad : DwgMode = Autocad : ModeAutoCad = Autocad : Modeless = Autocad : AllView = Autocad : ShowDoIdle = Autocad : NodeSelect = Autocad : ShowMenu = Autocad : OpenForm = Autocad : Form = Autocad
+	DwgMode = Autocad : ModeAutoCad = Autocad : ShowDoIdle = Autocad : ShowMenu = Autocad : OpenForm = Autocad : Form = Autocad
 	Modal = Dialogue : Dialog = Dialogue : ShowModal = Dialogue : frmShowIsModal = Dialogue : ModalDialog = Dialogue : ModalDialogue = Dialogue : AsDialog = Dialogue : frmModal = Dialogue : DialogMode = Dialogue
-	ShowSelectMode = Dialogue : smPopUp = Dialogue : Process = Dialogue
+	ShowSelectMode = Dialogue : smPopUp = Dialogue
+	' The symbol browser (024) has two modes in each of its Select Cases: in the CAD host, where symbols are
+	' inserted (the host opens it Modeless, 031 AllView), and stand-alone (Windows); its host spellings are one value.
+	sscad = Dialogue : Modeless = Dialogue : AllView = Dialogue : NodeSelect = Dialogue
+	' 024 compares its ShowModes (Normal 0 / Flottant 1) with Process where its other handlers test Flottant.
+	Process = Autocad
 End Enum
 
 ''' <summary>

@@ -334,7 +334,8 @@ System.ComponentModel.DesignerSerializationVisibility.Hidden)>
 	''' programmatic close (reason None) saves them only for OK.
 	''' </summary>
 	Private Sub Form_Closing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-		Select Case e.CloseReason
+		' Mono reports a close by a button's DialogResult as UserClosing (the .NET Framework: None); only the window's close box leaves it None.
+		Select Case If(e.CloseReason = CloseReason.UserClosing AndAlso Me.DialogResult <> System.Windows.Forms.DialogResult.None, CloseReason.None, e.CloseReason)
 			Case CloseReason.None
 				Select Case Me.DialogResult
 					Case System.Windows.Forms.DialogResult.Abort

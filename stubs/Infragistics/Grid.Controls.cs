@@ -84,6 +84,11 @@ namespace Infragistics.Win.UltraWinGrid
             if (manager != null) manager.PositionChanged -= OnPositionChanged;
             manager = null;
             rowCache.Clear();
+            // Mono's BindingSource forgets a DataMember set before its DataSource (designer order; .NET keeps it while
+            // initializing): the designer's root band still names the list, so the BindingSource gets it back.
+            if (dataSource is BindingSource bs && bs.DataMember.Length == 0 && bs.DataSource is BindingSource parent
+                && DisplayLayout.B[0].Key is string key && parent.GetItemProperties(null).Find(key, false) is PropertyDescriptor rel && typeof(IList).IsAssignableFrom(rel.PropertyType))
+                bs.DataMember = key;
             if (dataSource != null)
             {
                 var ctx = base.BindingContext;
@@ -92,12 +97,13 @@ namespace Infragistics.Win.UltraWinGrid
                 catch (ArgumentException) { manager = null; }
             }
             var band = DisplayLayout.B[0];
+            band.Placeholder = false; // the bound list's band: a child band added below must not take its place
             if (manager != null)
             {
                 hooked = manager.List as IBindingList;
                 if (hooked != null) hooked.ListChanged += OnListChanged;
                 manager.PositionChanged += OnPositionChanged;
-                var props = manager.GetItemProperties();
+                var props = ItemProperties(manager);
                 foreach (UltraGridColumn c in band.Columns) if (!c.IsUnbound) c.PropertyDescriptor = null;
                 // columns that came from a former list and are not in this one go (designer and unbound columns stay)
                 foreach (var c in new List<UltraGridColumn>(band.Columns)) if (c.FromData && props.Find(c.Key, false) == null) band.Columns.List.Remove(c);
@@ -129,6 +135,16 @@ namespace Infragistics.Win.UltraWinGrid
             SyncView();
         }
         internal List<PropertyDescriptor> ChildProperties = new List<PropertyDescriptor>();
+        /// <summary>The properties of the list's items. A BindingSource on a relation whose parent list has no current row
+        /// holds a stand-in list on Mono (of the relation's IBindingList type): the relation's child table gives them then.</summary>
+        static PropertyDescriptorCollection ItemProperties(CurrencyManager cm)
+        {
+            if (cm.List is BindingSource bs && !(bs.List is ITypedList) && bs.DataMember.Length > 0
+                && (bs.DataSource is BindingSource p ? p.List : ListBindingHelper.GetList(bs.DataSource)) is DataView parent
+                && parent.Table?.ChildRelations[bs.DataMember] is DataRelation rel)
+                return ((ITypedList)rel.ChildTable.DefaultView).GetItemProperties(null);
+            return cm.GetItemProperties();
+        }
 
         internal ChildBandsCollection GetChildBands(UltraGridRow row)
         {
@@ -492,7 +508,8 @@ namespace Infragistics.Win.UltraWinGrid
                 try { if (view.Rows[i].Visible) view.CurrentCell = view.Rows[i].Cells[col]; } catch (Exception) { }
             }
         }
-        int FirstVisibleColumn() { var c = view.Columns.GetFirstColumn(DataGridViewElementStates.Visible); return c?.Index ?? -1; }
+        // (Mono's column State reports Visible also for hidden columns, and GetFirstColumn then finds none: Visible is read.)
+        int FirstVisibleColumn() { DataGridViewColumn f = null; foreach (DataGridViewColumn c in view.Columns) if (c.Visible && (f == null || c.DisplayIndex < f.DisplayIndex)) f = c; return f?.Index ?? -1; }
         internal override UltraGridCell ActiveCellInternal
         {
             get { var cr = view.CurrentCell; return cr == null ? null : CellAt(cr.RowIndex, cr.ColumnIndex); }
@@ -1014,6 +1031,17 @@ namespace Infragistics.Win.UltraWinGrid
             readonly UltraGrid owner;
             public GridView(UltraGrid owner) { this.owner = owner; }
             internal bool VScrollVisible => VerticalScrollBar != null && VerticalScrollBar.Visible;
+            // Mono's DataGridView adds an item to the bound list (OnUserAddedRow -> AddNew) as soon as its current cell
+            // lands on the add-row, also when code moves the list position; Infragistics' add-row makes a row only when
+            // the user edits it. So the add-row becomes current only by a click or a key of the user (not on a list reset).
+            int keying;
+            protected override bool ProcessDataGridViewKey(KeyEventArgs e) { keying++; try { return base.ProcessDataGridViewKey(e); } finally { keying--; } }
+            protected override bool ProcessDialogKey(Keys keyData) { keying++; try { return base.ProcessDialogKey(keyData); } finally { keying--; } }
+            protected override bool SetCurrentCellAddressCore(int columnIndex, int rowIndex, bool setAnchorCellAddress, bool validateCurrentCell, bool throughMouseClick)
+            {
+                if (AllowUserToAddRows && rowIndex >= 0 && rowIndex == NewRowIndex && !throughMouseClick && keying == 0) return false;
+                return base.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick);
+            }
         }
     }
 

@@ -905,7 +905,8 @@ namespace Infragistics.Win.UltraWinGrid
         public bool Contains(UltraGridRow row) => L.Contains(row);
         public UltraGridRow[] All => L.ToArray();
         public void Sort() { }
-        public IEnumerator<UltraGridRow> GetEnumerator() => L.GetEnumerator();
+        public RowEnumerator GetEnumerator() => new RowEnumerator(L.GetEnumerator());
+        IEnumerator<UltraGridRow> IEnumerable<UltraGridRow>.GetEnumerator() => L.GetEnumerator();
         IEnumerator IEnumerable.GetEnumerator() => L.GetEnumerator();
     }
     public class SelectedCellsCollection : IEnumerable<UltraGridCell>

@@ -447,6 +447,8 @@ namespace Infragistics.Win.UltraWinEditors
         }
         public bool IsItemInList() => SelectedIndex >= 0;
         public bool IsItemInList(string text) => FindStringExact(text) >= 0;
+        /// <summary>An index set while the list is still empty is ignored (the ComboBox would throw).</summary>
+        public override int SelectedIndex { get => base.SelectedIndex; set { if (value >= 0 && base.Items.Count == 0) return; base.SelectedIndex = value; } }
         public void BeginInit() { init++; }
         public void EndInit() { if (init > 0) init--; if (init == 0) { if (dataSource != null) Rebind(); else RefreshShownItems(); } }
         public void ToggleDropdown() => DroppedDown = !DroppedDown;

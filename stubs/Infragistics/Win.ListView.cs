@@ -385,7 +385,7 @@ namespace Infragistics.Win.UltraWinListView
         internal void Attach(UltraListViewItem it)
         {
             it.owner = this; it.SubItems.Attach();
-            var lvi = new ListViewItem { Tag = it };
+            var lvi = new ListViewItem { Tag = it, Checked = it.CheckState == CheckState.Checked }; // read before lvi is set: the getter then reads lvi
             it.lvi = lvi;
             building = true; base.Items.Add(lvi); building = false;
             Show(it);

@@ -48,7 +48,7 @@ Public Class RenteNorTests
     End Function
 
     ''' <summary>J017.1: an alias added to the database list reaches the host through DataUpdated on Appliquer.</summary>
-    <Fact(Skip:="Open: the grid stand-in gives the CadNorm group-to-alias grids no columns while the group list is empty, and the designer's grids then stop on an error box")>
+    <Fact>
     Public Sub CadNorm_Appliquer_SendsTheNewAliasToTheHost()
         Using Frm As New CFCadNorm With {.FormShowMode = frmShowMode.OpenForm}
             Frm.DataSetDb = CadNormData("CH", "EU")
@@ -67,14 +67,14 @@ Public Class RenteNorTests
     End Sub
 
     ''' <summary>J017.2: find/replace renames the layers of the database list through CFCadNormReplace.</summary>
-    <Fact(Skip:="Open: the grid stand-in gives the CadNorm group-to-alias grids no columns while the group list is empty, and the designer's grids then stop on an error box")>
+    <Fact>
     Public Sub CadNorm_FindReplace_RenamesTheLayerPrefix()
         Using Frm As New CFCadNorm With {.FormShowMode = frmShowMode.OpenForm}
             Frm.DataSetDb = CadNormData("CH", "EU")
             Drive(Frm, Sub() Click(Find(Of Button)(Frm, "BtnDbFindReplace")), DialogResult.OK,
                   Sub(Box)
                       Dim Dlg = TryCast(Box, CFCadNormReplace)
-                      If Dlg IsNot Nothing Then Dlg.FindText = "A-" : Dlg.ReplaceText = "B-" : Dlg.Options = 0
+                      If Dlg IsNot Nothing Then Dlg.FindText = "A-" : Dlg.ReplaceText = "B-" : Dlg.Options = 0 : Dlg.SelectedRows = False ' the whole list, not only the selected aliases (checked by default)
                   End Sub)
             Assert.Equal({"B-CH", "B-EU"}, Frm.DataSetDb.CadNorm_Alias.Select(Function(R) R.LayerName).OrderBy(Function(N) N).ToArray())
         End Using
@@ -110,7 +110,7 @@ Public Class RenteNorTests
     End Sub
 
     ''' <summary>J017.3: "apply filter" hands the host the group's layers, wildcards expanded against the drawing's layers.</summary>
-    <Fact(Skip:="Open: the grid stand-in adds a group row by itself when the list is reset (DataGridView new-row), so the group's layers are not shown")>
+    <Fact>
     Public Sub LayerIsol_ApplyFilter_ExpandsTheGroupWildcards()
         Dim Data As New DsAcLyIsol
         Data.LyIsol_GroupeName.AddLyIsol_GroupeNameRow("G1", "USER", "", "", False, False, Date.Today, "1")

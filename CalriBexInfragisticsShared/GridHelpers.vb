@@ -1,4 +1,4 @@
-' Stands in for the shared Infragistics grid helper library (CalriBexInfragisticsShared): the
+' The suite's shared grid helpers (CalriBexInfragisticsShared), written from their callers: the
 ' appearance, French strings, column-state and window-position helpers the screens call.
 Imports System.IO
 Imports System.Xml.Serialization

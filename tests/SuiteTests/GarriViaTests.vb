@@ -1,0 +1,669 @@
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.Geometry
+Imports MelviBex
+Imports GarriVia
+Imports System.Reflection
+Imports WinForms = System.Windows.Forms
+
+' 033_GarriVia (SSAcTools24r3.dll, with what only 011 held): the tools plug-in loaded into the host stand-in
+' in-process. Its start stops at the licence (the WPF licence manager cannot work out the ident from its blank
+' key table), so the commands that check the licence stop; the tests run the commands that do not check it
+' and, for the others, begin behind the check with the code the commands call, on the stand-in's drawing.
+<Collection("SSAPPLICATION")>
+Public Class GarriViaTests
+
+    Private Shared LoadOutput As String
+    Private Shared Loaded As Boolean
+
+    ''' <summary>Loads the plug-in once, as the host does (commands, then Initialize).</summary>
+    Private Shared Sub EnsureLoaded()
+        If Core.Application.DocumentManager.MdiActiveDocument Is Nothing Then AcStandIn.HostSession.NewDrawing()
+        If Loaded Then Return
+        Loaded = True
+        Dim Out As New StringWriter(), Previous = AcStandIn.HostSession.Output
+        AcStandIn.HostSession.Output = Out
+        Try
+            AcStandIn.HostSession.LoadExtension(GetType(CsAcAppTools).Assembly.Location)
+        Finally
+            AcStandIn.HostSession.Output = Previous
+        End Try
+        LoadOutput = Out.ToString()
+    End Sub
+
+    Private Shared ReadOnly Property Db As Database
+        Get
+            Return HostApplicationServices.WorkingDatabase
+        End Get
+    End Property
+
+    Private Shared Function Run(Name As String) As String
+        Dim Out As New StringWriter()
+        AcStandIn.HostSession.Output = Out
+        AcStandIn.HostSession.LineReader = Function() Nothing
+        Try
+            Assert.True(AcStandIn.HostSession.RunCommand(Name))
+        Finally
+            AcStandIn.HostSession.Output = TextWriter.Null
+        End Try
+        Return Out.ToString()
+    End Function
+
+    Private Shared Function AddLayer(Name As String, Color As Short) As ObjectId
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Lt As LayerTable = Tr.GetObject(Db.LayerTableId, OpenMode.ForWrite)
+            If Lt.Has(Name) Then Return Lt(Name)
+            Dim Ly As New LayerTableRecord With {.Name = Name}
+            Ly.Color = Autodesk.AutoCAD.Colors.Color.FromColorIndex(Autodesk.AutoCAD.Colors.ColorMethod.ByAci, Color)
+            Dim Id As ObjectId = Lt.Add(Ly)
+            Tr.AddNewlyCreatedDBObject(Ly, True)
+            Tr.Commit()
+            Return Id
+        End Using
+    End Function
+
+    ''' <summary>The axis linetype SSAXE, which the commands otherwise load from SELREVEL.lin (a message box when the file is missing).</summary>
+    Private Shared Sub AddAxeLinetype()
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Lt As LinetypeTable = Tr.GetObject(Db.LinetypeTableId, OpenMode.ForWrite)
+            If Not Lt.Has("SSAXE") Then
+                Dim Axe As New LinetypeTableRecord With {.Name = "SSAXE"}
+                Lt.Add(Axe) : Tr.AddNewlyCreatedDBObject(Axe, True)
+            End If
+            Tr.Commit()
+        End Using
+    End Sub
+
+    Private Shared Function LayerOf(Name As String) As LayerTableRecord
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Lt As LayerTable = Tr.GetObject(Db.LayerTableId, OpenMode.ForRead)
+            Return Tr.GetObject(Lt(Name), OpenMode.ForRead)
+        End Using
+    End Function
+
+    ''' <summary>J033.1: the start registers the 72 commands, then stops at the licence: no manager is left,
+    ''' so the commands that check it stop too.</summary>
+    <Fact>
+    Public Sub Start_RegistersTheCommandsAndStopsAtTheLicence()
+        EnsureLoaded()
+        Assert.Contains("ArgumentOutOfRangeException", LoadOutput)
+        Assert.Null(CsAcAppTools.AcLicenceManager)
+        For Each Name In {"SSCADNORM", "SSLAYERSCONVERTER", "SSLAYERISOL", "SSMAJREFBLOCKS", "SSDWGCLEANER", "SSCONFIGURE", "SSCOUDE", "SSUPGRADERDLG", "SSPREFERENCE"}
+            Assert.True(AcStandIn.HostSession.Commands.ContainsKey(Name), Name)
+        Next
+        Assert.Contains("NullReferenceException", Run("SSLAYERSET"))
+    End Sub
+
+    ''' <summary>J033.15: SSETBLOCKSUNIT puts every named block whose units are undefined in millimetres and
+    ''' keeps the units a block already has.</summary>
+    <Fact>
+    Public Sub SetBlocksUnit_GivesMillimetresOnlyToBlocksWithoutUnits()
+        EnsureLoaded()
+        Dim Bare, Metric As ObjectId
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForWrite)
+            Dim B1 As New BlockTableRecord With {.Name = "GV_" & Guid.NewGuid().ToString("N").Substring(0, 6)}
+            Dim B2 As New BlockTableRecord With {.Name = "GV_" & Guid.NewGuid().ToString("N").Substring(0, 6), .Units = UnitsValue.Meters}
+            Bare = Bt.Add(B1) : Tr.AddNewlyCreatedDBObject(B1, True)
+            Metric = Bt.Add(B2) : Tr.AddNewlyCreatedDBObject(B2, True)
+            Tr.Commit()
+        End Using
+
+        Dim Out As String = Run("SSETBLOCKSUNIT")
+
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Assert.Equal(UnitsValue.Millimeters, CType(Tr.GetObject(Bare, OpenMode.ForRead), BlockTableRecord).Units)
+            Assert.Equal(UnitsValue.Meters, CType(Tr.GetObject(Metric, OpenMode.ForRead), BlockTableRecord).Units)
+        End Using
+        Assert.Contains("New Bloc Unit = Millimeters", Out)
+    End Sub
+
+    ''' <summary>J033.18: SSPURGEDOC purges the registered applications that nothing uses and reports the count;
+    ''' one still used by an object's extended data stays.</summary>
+    <Fact>
+    Public Sub PurgeDoc_RemovesUnusedRegisteredApplications()
+        EnsureLoaded()
+        Dim Suffix As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim Unused As String = "GV_UNUSED_" & Suffix, Used As String = "GV_USED_" & Suffix
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Ra As RegAppTable = Tr.GetObject(Db.RegAppTableId, OpenMode.ForWrite)
+            For Each Name In {Unused, Used}
+                Dim R As New RegAppTableRecord With {.Name = Name}
+                Ra.Add(R) : Tr.AddNewlyCreatedDBObject(R, True)
+            Next
+            Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+            Dim Ln As New Line(Point3d.Origin, New Point3d(10, 0, 0))
+            Ms.AppendEntity(Ln) : Tr.AddNewlyCreatedDBObject(Ln, True)
+            Ln.XData = New ResultBuffer(New TypedValue(DxfCode.ExtendedDataRegAppName, Used), New TypedValue(DxfCode.ExtendedDataAsciiString, "x"))
+            Tr.Commit()
+        End Using
+
+        Dim Out As String = Run("SSPURGEDOC")
+
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Ra As RegAppTable = Tr.GetObject(Db.RegAppTableId, OpenMode.ForRead)
+            Assert.False(Ra.Has(Unused))
+            Assert.True(Ra.Has(Used))
+        End Using
+        Assert.Contains("""" & Unused & """", Out)
+        Assert.Matches("Purged [1-9][0-9]* objects? from the current database", Out)
+    End Sub
+
+    ''' <summary>J033.9 (behind the licence check of SSETLAYERISOL / SSETLAYERISOLOFF): isolating a group turns
+    ''' every other layer off and keeps the current layer on; switching a group off turns only its layers off.</summary>
+    <Fact>
+    Public Sub LayerFilter_IsolatesAGroupAndSwitchesItOff()
+        EnsureLoaded()
+        Dim Suffix As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim Kept As String = "GV_WALL_" & Suffix, Other As String = "GV_PIPE_" & Suffix
+        AddLayer(Kept, 1) : AddLayer(Other, 2)
+
+        CsAcLayerIsol.LayerFilterOn(New ArrayList From {Kept}, "0")
+        Assert.False(LayerOf(Kept).IsOff)
+        Assert.True(LayerOf(Other).IsOff)
+        Assert.False(LayerOf("0").IsOff)
+
+        CsAcLayerIsol.LayerFilterOn(New ArrayList From {Kept, Other}, "0")
+        CsAcLayerIsol.LayerFilterOff(New ArrayList From {Kept}, "0")
+        Assert.True(LayerOf(Kept).IsOff)
+        Assert.False(LayerOf(Other).IsOff)
+    End Sub
+
+    ''' <summary>J033.4 (what SSCTRLCADNORM and SSMAJLAYERSFROMCADNORM rest on): a standard layer is reported
+    ''' when its drawing layer (found by name or by alias) differs in colour, lineweight or linetype, and with
+    ''' MajLayers the drawing layer takes the standard's colour; a layer that matches is not reported.</summary>
+    <Fact>
+    Public Sub LayersNoMatch_ReportsAndUpdatesLayersThatDifferFromTheStandard()
+        EnsureLoaded()
+        Dim Suffix As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim Wall As String = "GV_MUR_" & Suffix, Door As String = "GV_PORTE_" & Suffix
+        AddLayer(Wall, 1) : AddLayer(Door, 4)
+        Dim Standard As New LayerColl
+        Standard.add(New LayerItem With {.LayerName = Wall, .AliasName = "MUR", .ColorIndex = 5, .LineType = "Continuous", .LineWeight = -3})
+        Standard.add(New LayerItem With {.LayerName = Door, .AliasName = "PORTE", .ColorIndex = 4, .LineType = "Continuous", .LineWeight = -3})
+        Dim Drawing As New LayerColl
+        Drawing.add(New LayerItem With {.LayerName = Wall, .ColorIndex = 1, .LineType = "Continuous", .LineWeight = -3})
+        Drawing.add(New LayerItem With {.LayerName = Door, .ColorIndex = 4, .LineType = "Continuous", .LineWeight = -3})
+
+        Dim NoMatch As LayerColl = CsAcCadNormes.LayersNoMatch(Standard, Drawing, True)
+
+        Assert.Equal(1, NoMatch.Count)
+        Assert.True(NoMatch.ExistLayerName(Wall))
+        Assert.Equal(5, LayerOf(Wall).Color.ColorIndex)
+        Assert.Equal(4, LayerOf(Door).Color.ColorIndex)
+    End Sub
+
+    ''' <summary>J033.6 (how SSLAYERSETALIAS names a layer): a standard name starting with "%" takes the drawing's
+    ''' prefix, else the default prefix of the settings, or the category prefix when that option is on; other names
+    ''' stay as they are.</summary>
+    <Fact>
+    Public Sub AddCadnormPrefix_ReplacesThePercentByThePrefix()
+        EnsureLoaded()
+        Dim Saved As String = CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "DefaultPreFixLayer", String.Empty, False)
+        Dim SavedCat As Boolean = CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UseCatPreFixLayer", False)
+        Dim SavedUse As Boolean = CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UsePreFixLayer", True)
+        Dim SavedDwg As String = LorbeNia.CsXrdVariable.DwgGetVar(Of String)("DwgPrefix", String.Empty)
+        Try
+            LorbeNia.CsXrdVariable.DwgSetVar("DwgPrefix", String.Empty)
+            CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UsePreFixLayer", True)
+            CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "DefaultPreFixLayer", "ABC_")
+            CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UseCatPreFixLayer", False)
+            Assert.Equal("ABC_MUR", CsAcCadNormes.AddCadnormPrefix("%MUR", "XREF"))
+            Assert.Equal("MUR", CsAcCadNormes.AddCadnormPrefix("MUR", "XREF"))
+            LorbeNia.CsXrdVariable.DwgSetVar("DwgPrefix", "LEP_")
+            Assert.Equal("LEP_MUR", CsAcCadNormes.AddCadnormPrefix("%MUR", "XREF"))
+            CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UseCatPreFixLayer", True)
+            Assert.Equal("XREF_MUR", CsAcCadNormes.AddCadnormPrefix("%MUR", "XREF"))
+        Finally
+            CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "DefaultPreFixLayer", Saved)
+            CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UseCatPreFixLayer", SavedCat)
+            CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UsePreFixLayer", SavedUse)
+            LorbeNia.CsXrdVariable.DwgSetVar("DwgPrefix", SavedDwg)
+        End Try
+    End Sub
+
+    ''' <summary>J033.22: SSUPGRADERDLG opens the upgrade dialog (008); with the drawings of a folder listed and
+    ''' the upgrade confirmed, the upgrade (the part 011 held) opens each drawing, gives its blocks without units
+    ''' the chosen unit and saves it again.</summary>
+    <Fact>
+    Public Sub UpgraderDlg_UpgradesTheDrawingsOfTheFolder()
+        EnsureLoaded()
+        Dim Root As String = Path.Combine(Path.GetTempPath(), "GarriViaUpg_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Root)
+        Dim Dwg As String = Path.Combine(Root, "sym.dwg")
+        Using Side As New Database(True, True)
+            Using Tr As Transaction = Side.TransactionManager.StartTransaction()
+                Dim Bt As BlockTable = Tr.GetObject(Side.BlockTableId, OpenMode.ForWrite)
+                Dim B As New BlockTableRecord With {.Name = "VANNE"}
+                Bt.Add(B) : Tr.AddNewlyCreatedDBObject(B, True)
+                Tr.Commit()
+            End Using
+            Side.SaveAs(Dwg, DwgVersion.Current)
+        End Using
+        Dim Settings As New Dictionary(Of String, Boolean) From {{"IncludeSubFolder", False}, {"BackupFile", False}, {"PurgeAll", False},
+            {"PurgeLayers", False}, {"PurgeBlocks", False}, {"DeleteLayouts", False}, {"ModBlockUnit", True}, {"CibleEqualSource", True}}
+        Dim Saved As New Dictionary(Of String, Boolean)
+        For Each S In Settings
+            Saved(S.Key) = CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", S.Key, False)
+            CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", S.Key, S.Value, False)
+        Next
+        Dim SavedPath As String = CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathSourceFiles", "", False)
+        CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathSourceFiles", Root, False)
+        CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathCibleFiles", Root, False)
+        Dim Active As Document = Core.Application.DocumentManager.MdiActiveDocument
+        Dim Clicked As Boolean, Out As String = ""
+        Try
+            ' One timer answers the confirmation box while the other, which pressed the buttons, waits in it.
+            Using Driver As New System.Windows.Forms.Timer With {.Interval = 100}, Closer As New System.Windows.Forms.Timer With {.Interval = 100}
+                AddHandler Closer.Tick, Sub()
+                                            For Each F As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().ToList()
+                                                If F.Modal AndAlso Not F.InvokeRequired AndAlso Not TypeOf F Is BelnoTia.CFUpgrader Then F.DialogResult = System.Windows.Forms.DialogResult.Yes
+                                            Next
+                                        End Sub
+                AddHandler Driver.Tick, Sub()
+                                            Dim Frm = System.Windows.Forms.Application.OpenForms.OfType(Of BelnoTia.CFUpgrader)().FirstOrDefault(Function(F) F.Modal AndAlso Not F.InvokeRequired)
+                                            If Frm Is Nothing OrElse Clicked Then Return
+                                            Clicked = True
+                                            Dim Find = Function(N As String) CType(Frm.Controls.Find(N, True)(0), System.Windows.Forms.Button)
+                                            Find("BtnRechercheFiles").PerformClick()
+                                            Find("BtnUpgradeFiles").PerformClick()
+                                        End Sub
+                Driver.Start() : Closer.Start()
+                Out = Run("SSUPGRADERDLG")
+                Driver.Stop() : Closer.Stop()
+            End Using
+            Assert.True(Clicked)
+            Assert.Contains("Nombre de blocs (Unité de bloc) changé  = : 1", Out)
+            Using Back As New Database(False, True)
+                Back.ReadDwgFile(Dwg, FileOpenMode.OpenForReadAndAllShare, True, "")
+                Using Tr As Transaction = Back.TransactionManager.StartTransaction()
+                    Dim Bt As BlockTable = Tr.GetObject(Back.BlockTableId, OpenMode.ForRead)
+                    Assert.Equal(UnitsValue.Millimeters, CType(Tr.GetObject(Bt("VANNE"), OpenMode.ForRead), BlockTableRecord).Units)
+                End Using
+            End Using
+        Finally
+            For Each S In Saved
+                CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", S.Key, S.Value, False)
+            Next
+            CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathSourceFiles", SavedPath, False)
+            If Active IsNot Nothing AndAlso Core.Application.DocumentManager.MdiActiveDocument IsNot Active Then Core.Application.DocumentManager.MdiActiveDocument = Active
+            Directory.Delete(Root, True)
+        End Try
+    End Sub
+
+    ''' <summary>J033.20: SSREPLACETUYAUK replaces each SSTuyauK reference (X scale = length, Y scale = width) by
+    ''' a closed outline around its axis and the axis line itself, and erases the reference.</summary>
+    <Fact>
+    Public Sub ReplaceTuyauK_DrawsTheOutlineAndTheAxis()
+        EnsureLoaded()
+        AddAxeLinetype()
+        Dim RefId As ObjectId
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForWrite)
+            Dim Def As ObjectId
+            If Bt.Has("SSTuyauK") Then
+                Def = Bt("SSTuyauK")
+            Else
+                Dim B As New BlockTableRecord With {.Name = "SSTuyauK"}
+                Def = Bt.Add(B) : Tr.AddNewlyCreatedDBObject(B, True)
+            End If
+            Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+            Dim R As New BlockReference(New Point3d(1000, 500, 0), Def) With {.ScaleFactors = New Scale3d(100, 20, 1)}
+            RefId = Ms.AppendEntity(R) : Tr.AddNewlyCreatedDBObject(R, True)
+            Tr.Commit()
+        End Using
+
+        Run("SSREPLACETUYAUK")
+
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Assert.True(RefId.IsErased)
+            Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForRead)
+            Dim Ents = Ms.Cast(Of ObjectId)().Select(Function(Id) Tr.GetObject(Id, OpenMode.ForRead)).ToList()
+            Dim Outline As Polyline = Ents.OfType(Of Polyline)().Single(Function(P) P.Closed AndAlso P.NumberOfVertices = 4 AndAlso P.GetPoint2dAt(3).IsEqualTo(New Point2d(1000, 510)))
+            Assert.Equal({New Point2d(1000, 490), New Point2d(1100, 490), New Point2d(1100, 510), New Point2d(1000, 510)},
+                         Enumerable.Range(0, 4).Select(Function(I) Outline.GetPoint2dAt(I)).ToArray())
+            Assert.Contains(Ents.OfType(Of Line)(), Function(L) L.StartPoint.IsEqualTo(New Point3d(1000, 500, 0)) AndAlso L.EndPoint.IsEqualTo(New Point3d(1100, 500, 0)) AndAlso L.Linetype = "SSAXE")
+        End Using
+    End Sub
+
+    ''' <summary>J033.13 (behind the licence check of SSCTRLZPOS): the model-space pass brings lines, texts and
+    ''' block references onto Z=0 and counts what it changed; an entity already at 0 is left as it is.</summary>
+    <Fact>
+    Public Sub CtrlZEntities_BringsModelSpaceOntoZero()
+        EnsureLoaded()
+        Dim LineId, TextId, FlatId As ObjectId
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+            Dim Ln As New Line(New Point3d(0, 0, 12), New Point3d(10, 0, 7))
+            Dim Tx As New DBText With {.TextString = "Z", .Position = New Point3d(5, 5, 3), .Height = 2.5}
+            Dim Flat As New Line(New Point3d(0, 20, 0), New Point3d(10, 20, 0))
+            LineId = Ms.AppendEntity(Ln) : Tr.AddNewlyCreatedDBObject(Ln, True)
+            TextId = Ms.AppendEntity(Tx) : Tr.AddNewlyCreatedDBObject(Tx, True)
+            FlatId = Ms.AppendEntity(Flat) : Tr.AddNewlyCreatedDBObject(Flat, True)
+            Tr.Commit()
+        End Using
+
+        Dim Changed As Integer = New CsCtrlPosition().CtrlZEntities()
+
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Ln As Line = Tr.GetObject(LineId, OpenMode.ForRead)
+            Assert.Equal(New Point3d(0, 0, 0), Ln.StartPoint)
+            Assert.Equal(New Point3d(10, 0, 0), Ln.EndPoint)
+            Assert.Equal(0.0, CType(Tr.GetObject(TextId, OpenMode.ForRead), DBText).Position.Z)
+        End Using
+        Assert.True(Changed >= 2, Changed.ToString())
+    End Sub
+
+    ''' <summary>J033.17 (behind the licence check of SSDDIAMETRE): the diameter symbol is an arc of the given
+    ''' percentage of the circle, centred on the left side, and two axis lines through the picked centre, each
+    ''' AxeFactor times the radius out from it, drawn in the SSAXE linetype; the diameter is kept for the next time.</summary>
+    <Fact>
+    Public Sub DDiametre_DrawsTheArcAndTheAxes()
+        EnsureLoaded()
+        Dim Saved As String = CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSELEMENTS", "DDiamètre", "100", False)
+        AddAxeLinetype()
+        Dim Answers As New Queue(Of String)({"200", "50,60"})
+        AcStandIn.HostSession.LineReader = Function() If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+        AcStandIn.HostSession.Output = TextWriter.Null
+        Try
+            Dim Ids As ObjectIdCollection = New CsAcSymBlocks().SetDDiametre(25, 1.2, 0.1)
+
+            Assert.Equal(3, Ids.Count)
+            Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                Dim A As Arc = Tr.GetObject(Ids(0), OpenMode.ForRead)
+                Assert.Equal(New Point3d(50, 60, 0), A.Center)
+                Assert.Equal(100.0, A.Radius, 6)
+                Assert.Equal(0.75 * Math.PI, A.StartAngle, 6)
+                Assert.Equal(1.25 * Math.PI, A.EndAngle, 6)
+                Dim Vertical As Line = Tr.GetObject(Ids(1), OpenMode.ForRead)
+                Assert.Equal(New Point3d(50, 180, 0), Vertical.StartPoint)
+                Assert.Equal(New Point3d(50, -60, 0), Vertical.EndPoint)
+                Dim Horizontal As Line = Tr.GetObject(Ids(2), OpenMode.ForRead)
+                Assert.Equal(New Point3d(170, 60, 0), Horizontal.StartPoint)
+                Assert.Equal(New Point3d(-70, 60, 0), Horizontal.EndPoint)
+                Assert.Equal("SSAXE", Horizontal.Linetype)
+                Assert.Equal(0.1, Horizontal.LinetypeScale, 6)
+            End Using
+            Assert.Equal("200", CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSELEMENTS", "DDiamètre", "", False))
+        Finally
+            CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSELEMENTS", "DDiamètre", Saved, False)
+        End Try
+    End Sub
+
+    Private Shared Function Suffix() As String
+        Return Guid.NewGuid().ToString("N").Substring(0, 6).ToUpperInvariant()
+    End Function
+
+    ''' <summary>A layer (made if missing) with a line on it, so that a purge keeps it.</summary>
+    Private Shared Function AddLine(Layer As String) As ObjectId
+        AddLayer(Layer, 7)
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+            Dim Ln As New Line(Point3d.Origin, New Point3d(10, 10, 0)) With {.Layer = Layer}
+            Dim Id As ObjectId = Ms.AppendEntity(Ln) : Tr.AddNewlyCreatedDBObject(Ln, True)
+            Tr.Commit()
+            Return Id
+        End Using
+    End Function
+
+    Private Shared Function AddAlias(Table As TelreNex.DsAcCadNorm.CadNorm_AliasDataTable, AliasName As String, LayerName As String, Color As Short) As TelreNex.DsAcCadNorm.CadNorm_AliasRow
+        Dim R = Table.NewCadNorm_AliasRow()
+        R.AliasName = AliasName : R.LayerName = LayerName : R.ColorIndex = Color : R.Categorie = "" : R.CadNorm = "" : R.Description = ""
+        R.LineType = "Continuous" : R.LineWeight = -3 : R.Freeze = False : R.Lock = False : R.LayerOn = True : R.Id = Guid.NewGuid().ToString()
+        Table.AddCadNorm_AliasRow(R)
+        Return R
+    End Function
+
+    ''' <summary>Answers every message box with Answer and keeps its text.</summary>
+    Private Shared Function Answering(Answer As WinForms.DialogResult, Texts As List(Of String)) As WinForms.Timer
+        Dim Tm As New WinForms.Timer With {.Interval = 50}
+        AddHandler Tm.Tick, Sub()
+                                For Each F In WinForms.Application.OpenForms.Cast(Of WinForms.Form)().Where(Function(X) X.Modal AndAlso X.GetType().Name = "MessageBoxForm").ToList()
+                                    Texts.Add(CStr(F.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(F)))
+                                    F.DialogResult = Answer
+                                Next
+                            End Sub
+        Tm.Start()
+        Return Tm
+    End Function
+
+    ''' <summary>The suite's data base, with the data step of the start (InitDbDatas) run on it: the shared data
+    ''' server is made anew for Body and put back afterwards.</summary>
+    Private Shared Sub WithData(Body As Action(Of SelrevelTestData))
+        Dim SharedField = GetType(TelreNex.CsAcDatasOleDbServer).GetField("_SharedAcDatasServer", BindingFlags.NonPublic Or BindingFlags.Static)
+        Dim Own = GetType(CsAcAppTools).GetProperty("ObjAcDatasServer", BindingFlags.NonPublic Or BindingFlags.Static)
+        Dim SavedShared = SharedField.GetValue(Nothing), SavedOwn = Own.GetValue(Nothing)
+        Using Data As New SelrevelTestData()
+            Try
+                SharedField.SetValue(Nothing, Nothing) : Own.SetValue(Nothing, Nothing)
+                Assert.True(CsAcAppTools.InitDbDatas())
+                Body(Data)
+            Finally
+                SharedField.SetValue(Nothing, SavedShared) : Own.SetValue(Nothing, SavedOwn)
+            End Try
+        End Using
+    End Sub
+
+    Private Shared Function Handler(Name As String) As MethodInfo
+        Return GetType(AcCommands).GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Static)
+    End Function
+
+    ''' <summary>J033.4 (SSCTRLCADNORM and SSMAJLAYERSFROMCADNORM check no licence): with the drawing's CadNorm list
+    ''' read from its Xrecord, a layer whose colour differs from its alias makes SSCTRLCADNORM ask to synchronise, and
+    ''' SSMAJLAYERSFROMCADNORM, answered Yes, gives the layer the standard's colour.</summary>
+    <Fact>
+    Public Sub CtrlCadNorm_ReportsAndUpdatesTheLayerThatDiffers()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        Dim Wall As String = "GV_CTRL_" & Suffix()
+        AddLayer(Wall, 1)
+        Dim Ds As New TelreNex.DsAcCadNorm
+        AddAlias(Ds.CadNorm_Alias, "CTRL_" & Wall, Wall, 5)
+        Assert.True(New CsAcCadNormXrd().WriteXrdCadNorm(Ds))
+        Assert.True(CsAcAppTools.LoadDwgDatasCadNorm(False))
+
+        Dim Boxes As New List(Of String)
+        Using Answering(WinForms.DialogResult.No, Boxes)
+            Run("SSCTRLCADNORM")
+        End Using
+        Assert.Contains(Boxes, Function(B) B.Contains("Voulez-vous synchroniser"))
+        Assert.Equal(1, LayerOf(Wall).Color.ColorIndex)
+
+        Dim Out As String
+        Using Answering(WinForms.DialogResult.Yes, Boxes)
+            Out = Run("SSMAJLAYERSFROMCADNORM")
+        End Using
+        Assert.Equal(5, LayerOf(Wall).Color.ColorIndex)
+        Assert.Contains("1 calque(s) mise à jour", Out)
+    End Sub
+
+    ''' <summary>J033.4 (SSYNCLAYERSCADNORM, SSLSTCADNORM): answered Yes, the sync adds to the drawing's list the
+    ''' standard's alias of each layer the drawing has (the new layer, and layer 0, the default layer of the data
+    ''' base's default XREF aliases), writes them into the drawing and marks the layer's description; the listing
+    ''' then counts them.</summary>
+    <Fact>
+    Public Sub SyncLayersCadNorm_AddsTheAliasOfADrawingLayer()
+        EnsureLoaded()
+        WithData(Sub(Data)
+                     AcStandIn.HostSession.NewDrawing()
+                     Dim Name As String = "GV_SYNC_" & Suffix()
+                     AddLayer(Name, 3)
+                     AddAlias(TelreNex.CsAcDatasOleDbServer.SharedAcDatasServer.DataSetCadNorm.CadNorm_Alias, "S_" & Name, Name, 3)
+                     Dim Out As String
+                     Using Answering(WinForms.DialogResult.Yes, New List(Of String))
+                         Out = Run("SSYNCLAYERSCADNORM")
+                     End Using
+                     Assert.Contains("2 Alias additionné(s)", Out)
+                     Assert.Equal("[ALIAS!S_" & Name & "]", LayerOf(Name).Description)
+                     Assert.NotNull(New CsAcCadNormXrd().ReadXrdCadNorm().CadNorm_Alias.FindByAliasName("S_" & Name))
+                     Assert.Contains("Liste Cadnorm : 2", Run("SSLSTCADNORM"))
+                 End Sub)
+    End Sub
+
+    ''' <summary>J033.5: a drawing without CadNorm data gets, when its data is loaded, the Xrecord SS_CADNORM_XRECORD
+    ''' stamped with the data base's version and holding the standard's aliases of its layers.</summary>
+    <Fact>
+    Public Sub LoadDwgDatasCadNorm_WritesTheDrawingXrecordFromTheDataBase()
+        EnsureLoaded()
+        WithData(Sub(Data)
+                     AcStandIn.HostSession.NewDrawing()
+                     Dim Name As String = "GV_LOAD_" & Suffix()
+                     AddLayer(Name, 2)
+                     Dim Server = TelreNex.CsAcDatasOleDbServer.SharedAcDatasServer
+                     AddAlias(Server.DataSetCadNorm.CadNorm_Alias, "L_" & Name, Name, 2)
+                     Dim Xrd As New CsAcCadNormXrd()
+                     Assert.False(Xrd.AsXrdCadNorm())
+
+                     Assert.True(CsAcAppTools.LoadDwgDatasCadNorm(False))
+
+                     Assert.True(Xrd.AsXrdCadNorm())
+                     Assert.Equal(Name, Xrd.ReadXrdCadNorm().CadNorm_Alias.FindByAliasName("L_" & Name).LayerName)
+                     Assert.Equal(Server.VersionDataBase, Xrd.VersionDataBase)
+                 End Sub)
+    End Sub
+
+    ''' <summary>J033.7: SSRENAMELAYERS renames SSCHASSIS… to BRIROREN_CHASSIS… and SS… to the drawing's prefix (the
+    ''' entities follow their layer), then purges the layers nothing uses.</summary>
+    <Fact>
+    Public Sub RenameLayers_RenamesTheSSLayersAndPurges()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        LorbeNia.CsXrdVariable.DwgSetVar("DwgPrefix", "LEP_")
+        Dim S As String = Suffix()
+        Dim Chassis As ObjectId = AddLine("SSCHASSIS_" & S), Pipe As ObjectId = AddLine("SSGV_" & S)
+        AddLayer("GV_EMPTY_" & S, 4)
+
+        Run("SSRENAMELAYERS")
+
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Lt As LayerTable = Tr.GetObject(Db.LayerTableId, OpenMode.ForRead)
+            Assert.False(Lt.Has("SSCHASSIS_" & S) OrElse Lt.Has("SSGV_" & S) OrElse Lt.Has("GV_EMPTY_" & S))
+            Assert.Equal("BRIROREN_CHASSIS_" & S, CType(Tr.GetObject(Chassis, OpenMode.ForRead), Entity).Layer)
+            Assert.Equal("LEP_GV_" & S, CType(Tr.GetObject(Pipe, OpenMode.ForRead), Entity).Layer)
+            Assert.True(Lt.Has("BRIROREN_CHASSIS_" & S) AndAlso Lt.Has("LEP_GV_" & S))
+        End Using
+    End Sub
+
+    ''' <summary>J033.8 (what the converter's Appliquer runs): the layers of the model are renamed, take the model's
+    ''' colour, keep their entities, and the success is shown.</summary>
+    <Fact>
+    Public Sub LayersConverter_Appliquer_RenamesAndRecoloursTheLayers()
+        EnsureLoaded()
+        WithData(Sub(Data)
+                     AcStandIn.HostSession.NewDrawing()
+                     Dim S As String = Suffix()
+                     Dim OldName As String = "GV_OLD_" & S, NewName As String = "GV_NEW_" & S
+                     Dim LineId As ObjectId = AddLine(OldName)
+                     Dim Form As New CFAcLayersConverter With {.MajLayers = True, .PurgeLayers = True}
+                     Form.LayerCollToConvert.add(New LayerItem With {.LayerName = OldName, .LayerNewName = NewName, .ColorIndex = 6, .LineType = "Continuous", .LineWeight = -3, .LayerOn = True})
+                     Dim Boxes As New List(Of String)
+                     Using Answering(WinForms.DialogResult.OK, Boxes)
+                         Handler("ObjAcLayersConverter_Appliquer").Invoke(Nothing, {Form, False})
+                     End Using
+                     Assert.Contains(Boxes, Function(B) B.Contains("succès"))
+                     Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                         Dim Lt As LayerTable = Tr.GetObject(Db.LayerTableId, OpenMode.ForRead)
+                         Assert.False(Lt.Has(OldName))
+                         Assert.Equal(NewName, CType(Tr.GetObject(LineId, OpenMode.ForRead), Entity).Layer)
+                     End Using
+                     Assert.Equal(6, LayerOf(NewName).Color.ColorIndex)
+                 End Sub)
+    End Sub
+
+    ''' <summary>J033.10 (the handler of 017 CFLayerIsol's DataUpdated): the groups the dialog added are merged into the
+    ''' data server and written to the LyIsol_ tables.</summary>
+    <Fact>
+    Public Sub LayerIsol_DataUpdated_WritesTheGroupToTheDataBase()
+        EnsureLoaded()
+        WithData(Sub(Data)
+                     Dim Group As String = "GV_GRP_" & Suffix()
+                     Dim Changes As New TelreNex.DsAcLyIsol
+                     Dim R = Changes.LyIsol_GroupeName.NewLyIsol_GroupeNameRow()
+                     R.GroupeName = Group : R.Description = "Essai" : R.Id = Guid.NewGuid().ToString()
+                     Changes.LyIsol_GroupeName.AddLyIsol_GroupeNameRow(R)
+                     Dim E As New TelreNex.UpdateDataEndEventArgs(Changes, Changes, 0, 0, 0, False)
+
+                     Handler("ObjAwLayerIsol_DataUpdated").Invoke(Nothing, {Nothing, E})
+
+                     Assert.False(E.UpdateError)
+                     Assert.Equal(1, E.DatasAdded)
+                     Assert.Equal(1L, CLng(SelrevelTestData.Scalar(Data.DataBase, "SELECT COUNT(*) FROM LyIsol_GroupeName WHERE GroupeName = ?", Group)))
+                 End Sub)
+    End Sub
+
+    ''' <summary>J033.11: SSNEWDEFAUTLAYOUT makes the default layout Présentation1; SSERASELAYOUTS, answered Yes, makes
+    ''' a new default layout and deletes the others but the kept names.</summary>
+    <Fact>
+    Public Sub EraseLayouts_KeepsOnlyTheDefaultLayouts()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        LayoutManager.Current.CreateLayout("GV_PLAN")
+        Run("SSNEWDEFAUTLAYOUT")
+        Assert.Equal("Présentation1", LayoutManager.Current.CurrentLayout)
+
+        Using Answering(WinForms.DialogResult.Yes, New List(Of String))
+            Run("SSERASELAYOUTS")
+        End Using
+
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Dict As DBDictionary = Tr.GetObject(Db.LayoutDictionaryId, OpenMode.ForRead)
+            Assert.Equal({"Model", "Présentation1", "Présentation2"}, Dict.Cast(Of DBDictionaryEntry)().Select(Function(E) E.Key).OrderBy(Function(K) K).ToArray())
+        End Using
+    End Sub
+
+    ''' <summary>J033.16: SSPREFERENCE starts SSWpfPreference.exe from the modules' folder (GetAppPath); the program
+    ''' lies there, beside the tools module (bin/SSWpfPreference.exe). The WPF process itself is not started here.</summary>
+    <Fact>
+    Public Sub Preference_StartsTheWpfPreferenceBesideTheModules()
+        Dim Computed As String = Path.Combine(MelviBex.CsFileFolder.GetAppPath(), "SSWpfPreference.exe")
+        Dim ModuleFolder As String = Path.GetDirectoryName(New Uri(GetType(CsAcAppTools).Assembly.CodeBase).LocalPath)
+        Assert.Equal(Path.GetDirectoryName(GetType(MelviBex.CsFileFolder).Assembly.Location), Path.GetDirectoryName(Computed))
+        Assert.True(File.Exists(Path.Combine(ModuleFolder, Path.GetFileName(Computed))))
+    End Sub
+
+    ''' <summary>J033.21 (what SSCOUDE runs once its dialog, 007 CFCoude, says OK): the elbow's inner, outer and axis
+    ''' arcs (radius ∓ half the diameter) over the given angle become the block SSCOUDE__0.</summary>
+    <Fact>
+    Public Sub SetCoude_MakesTheElbowBlockFromItsDimensions()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        AddAxeLinetype()
+        Dim Coude As New JallaVan.CFCoude(True) With {.Diamètre = 100, .Rayon = 200, .Angle = 90, .EchTlAxe = 1, .OptBloc = True}
+        Dim Answers As New Queue(Of String)({"500,500"})
+        AcStandIn.HostSession.LineReader = Function() If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+        AcStandIn.HostSession.Output = TextWriter.Null
+
+        GetType(CsAcSymParametric).GetMethod("SetCoude", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(New CsAcSymParametric(), {Coude})
+
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForRead)
+            Assert.True(Bt.Has("SSCOUDE__0"))
+            Dim Arcs = CType(Tr.GetObject(Bt("SSCOUDE__0"), OpenMode.ForRead), BlockTableRecord).Cast(Of ObjectId)().Select(Function(Id) Tr.GetObject(Id, OpenMode.ForRead)).OfType(Of Arc)().ToList()
+            Assert.Equal({150.0, 250.0, 200.0}, Arcs.Select(Function(A) Math.Round(A.Radius, 6)).ToArray())
+            Assert.All(Arcs, Sub(A)
+                                 Assert.Equal(Math.PI, A.StartAngle, 6)
+                                 Assert.Equal(1.5 * Math.PI, A.EndAngle, 6)
+                             End Sub)
+        End Using
+    End Sub
+
+    ''' <summary>J033.23: SSDetachXref detaches the xref named XrefTest from the active drawing (SSAttachXref works
+    ''' on fixed D:\XrefTest paths and is not run).</summary>
+    <Fact>
+    Public Sub DetachXref_DetachesXrefTest()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        Dim Xref As String = Path.Combine(Path.GetTempPath(), "XrefTest_" & Suffix() & ".dwg")
+        Using Side As New Database(True, True)
+            Side.SaveAs(Xref, DwgVersion.Current)
+        End Using
+        Try
+            Dim Id As ObjectId = Db.AttachXref(Xref, "XrefTest")
+            Assert.False(Id.IsErased)
+            Run("SSDetachXref")
+            Assert.True(Id.IsErased)
+        Finally
+            File.Delete(Xref)
+        End Try
+    End Sub
+End Class

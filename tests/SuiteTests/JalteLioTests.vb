@@ -1,0 +1,230 @@
+Imports System.Windows.Forms
+Imports Microsoft.Win32
+Imports Infragistics.Win.UltraWinGrid
+Imports MelviBex
+Imports TelreNex
+Imports JalteLio
+
+''' <summary>
+''' 024_JalteLio: the symbol library browser (CFInsertSym) as SSINSERTSYM (027) opens it, on the
+''' small library of setup.sh (020_TelreNex/Data/Symboles.sql and two drawings in the CAD
+''' stand-in's format under the registry's BiblioDir), with 027's save handler (DataUpdated merges
+''' into the Pinsert server and writes the database).
+''' </summary>
+<Collection("SSAPPLICATION")>
+Public Class JalteLioTests
+    Implements IDisposable
+
+    Private Const AppKey As String = "SOFTWARE\SELRILIN\SELREVEL\SSAPPLICATION"
+    Private Const InsertKey As String = "SOFTWARE\SELRILIN\SELREVEL\SSINSERT"
+    Private ReadOnly Data As New SelrevelTestData()
+    Private ReadOnly SavedBiblio As Object
+    Private ReadOnly Library As String
+    Private ReadOnly Server As CsPinsertOleDbServer
+    Private ReadOnly Frm As New CFInsertSym
+    Private ReadOnly Inserted As New List(Of InsertEventArgs)
+    ''' <summary>The message boxes the browser showed (each answered by Closer, so that none waits).</summary>
+    Private ReadOnly Messages As New List(Of String)
+    Private ReadOnly Closer As New Timer With {.Interval = 50}
+
+    Public Sub New()
+        SelrevelTestData.MakeDb(Data.DataBase, "Symboles.sql")
+        Dim Biblio As String = Path.Combine(Data.Root, "Bibliothèque")
+        Library = Path.Combine(Biblio, "Sanitaire", "Coudes")
+        For Each Sym As String In {"Coude 88.5 DN50", "Coude 45 DN50"}
+            Using Db As New Autodesk.AutoCAD.DatabaseServices.Database(True, True)
+                Db.SaveAs(Path.Combine(Library, Sym & ".dwg"), Autodesk.AutoCAD.DatabaseServices.DwgVersion.Current)
+            End Using
+        Next
+        Using Key = Registry.CurrentUser.CreateSubKey(AppKey)
+            SavedBiblio = Key.GetValue("BiblioDir")
+            Key.SetValue("BiblioDir", Biblio)
+        End Using
+        Registry.CurrentUser.DeleteSubKeyTree(InsertKey, False)
+        ' The last selections kept per level (SSINSERTSYM writes the materiel's, the browser the others).
+        For Each Level As String() In {({"SS_S", "GEBERIT PE"}), ({"SS_S\GEBERIT PE", "Coudes"}), ({"SS_S\GEBERIT PE\Coudes", "Coudes PE"})}
+            Using Key = Registry.CurrentUser.CreateSubKey(InsertKey & "\" & Level(0))
+                Key.SetValue("LastSelected", Level(1))
+            End Using
+        Next
+        Server = New CsPinsertOleDbServer(True, False)
+        ' 027 CsInsertSymbole: the host merges the changes and writes them.
+        AddHandler Frm.DataUpdated, Sub(sender, e)
+                                        Server.DataSetPinsert.Merge(e.DataSetChange)
+                                        Dim Status As UpdateDataEndStatus = Server.UpdateAllsDatas
+                                        e.UpdateError = Status.UpdateError
+                                    End Sub
+        AddHandler Frm.BtnInsert, Sub(sender, e) Inserted.Add(e)
+        AddHandler Closer.Tick, Sub()
+                                    For Each Box In Application.OpenForms.Cast(Of Form)().Where(Function(F) F.Modal AndAlso F.GetType.Name = "MessageBoxForm").ToList()
+                                        Messages.Add(Box.Text & ": " & CStr(Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(Box)))
+                                        ' The question whether to save the references is answered Yes.
+                                        If Box.Text = "Références de symbole" Then Box.DialogResult = DialogResult.Yes Else Box.Close()
+                                    Next
+                                End Sub
+        Closer.Start()
+    End Sub
+
+    ''' <summary>Opens the browser as SSINSERTSYM does (modeless, CFC SS_S).</summary>
+    Private Sub OpenBrowser(Optional Mode As frmShowMode = frmShowMode.Modeless)
+        With Frm
+            .DataSet_Datas = Server.DataSetPinsert
+            .DataSource = Server.Connection.DataSource
+            .DataSet_CadNorm = New DsAcCadNorm
+            .CFC = "SS_S"
+            .ShowMode = ShowModes.Flottant
+            .FormShowMode = Mode
+            Dim Layers As New LayerColl
+            Layers.add(New LayerItem With {.LayerName = "0"})
+            Layers.add(New LayerItem With {.LayerName = "SAN_PE"})
+            .LayerColl = Layers
+            .Show()
+        End With
+        Application.DoEvents()
+    End Sub
+
+    Private Function Files() As UltraGrid
+        Return SelrevelTestData.Find(Of UltraGrid)(Frm, "GridFiles")
+    End Function
+
+    Private Function FileRow(DwgName As String) As UltraGridRow
+        For Each Row As UltraGridRow In Files.Rows
+            If Row.Cells("DwgName").Text = DwgName Then Return Row
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>Selects one symbol of the list as a click does (row selected and activated).</summary>
+    Private Sub SelectFile(DwgName As String)
+        Dim Row As UltraGridRow = FileRow(DwgName)
+        Files.Selected.Rows.Clear()
+        Row.Selected = True
+        Files.ActiveRow = Row
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Runs an item of the context menu of a grid of the browser.</summary>
+    Private Sub ClickMenu(Name As String, Optional Grid As String = "GridFiles")
+        SelrevelTestData.Find(Of Control)(Frm, Grid).ContextMenuStrip.Items(Name).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub J024_1_Browser_ListsTheSymbolsOfTheSelectedSymbolTypeWithTheirReferences()
+        OpenBrowser()
+        Assert.Equal(2, Files.Rows.Count)
+        Dim Row As UltraGridRow = FileRow("Coude 88.5 DN50.dwg")
+        Assert.True(CBool(Row.Cells("AsRef").Value))
+        Assert.Equal("..\Sanitaire\Coudes", Row.Cells("FolderPath").Text)
+        Assert.StartsWith("Coude 88.5° PE / DN50", Row.Cells("Désignation").Text)
+        Assert.False(CBool(FileRow("Coude 45 DN50.dwg").Cells("AsRef").Value))
+        ' A keyword of the first filter keeps the symbols whose designation holds it.
+        SelrevelTestData.Find(Of Control)(Frm, "ChpFiltre1").Text = "coude"
+        SelrevelTestData.Find(Of Infragistics.Win.Misc.UltraButton)(Frm, "BtnActualise").PerformClick()
+        Assert.Equal(1, Files.Rows.Count)
+        Assert.Equal("Coude 88.5 DN50.dwg", Files.Rows(0).Cells("DwgName").Text)
+    End Sub
+
+    <Fact>
+    Public Sub J024_2_Insert_RaisesBtnInsertWithTheFileAndItsStoredOptions()
+        OpenBrowser()
+        SelectFile("Coude 88.5 DN50.dwg")
+        ClickMenu("CtxLstFilesInsert")
+        Dim e As InsertEventArgs = Assert.Single(Inserted)
+        Assert.Equal("BtnInsertSym", e.BtnName)
+        Assert.False(e.OpenDwg)
+        Assert.Equal("Coude 88.5 DN50.dwg", e.FileName)
+        Assert.Equal("..\Sanitaire\Coudes", e.FileShortPath)
+        Assert.Equal(Path.Combine(Library, "Coude 88.5 DN50.dwg"), Path.GetFullPath(e.SelectedDwgFiles.Single().Replace("\", "/")))
+        ' The options of pIns_Opt_ListInsert: layer SAN_PE, rotate, no mirror, polar angle 45.
+        Assert.True(e.InsToLayer)
+        Assert.Equal("SAN_PE", e.InsItemName)
+        Assert.True(e.RotateSym)
+        Assert.False(e.MirrorSym)
+        Assert.Equal(45.0, e.POLARANG)
+        Assert.True(e.AsReference)
+        Assert.Equal("361.050", e.SymInformations.NoArticle)
+        ' A floating window hides after the insertion, so the drawing gets the focus.
+        Assert.False(Frm.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub J024_2_Open_RaisesTheEventAsAnOpening()
+        OpenBrowser()
+        SelectFile("Coude 45 DN50.dwg")
+        ClickMenu("CtxLstFilesOpen")
+        Dim e As InsertEventArgs = Assert.Single(Inserted)
+        Assert.True(e.OpenDwg)
+        Assert.Equal("Coude 45 DN50.dwg", e.FileName)
+        ' No option row: the defaults (rotate and mirror, OSMODE 4133).
+        Assert.True(e.MirrorSym)
+        Assert.Equal(4133, e.OSMODE)
+        Assert.False(e.AsReference)
+    End Sub
+
+
+    <Fact>
+    Public Sub J024_3_NewMateriel_IsSavedWithItsTypeAndSymbolType()
+        OpenBrowser()
+        Using SelrevelTestData.OnDialog(Of CFInsDlgMateriel)(Sub(D)
+                                                                 SelrevelTestData.Find(Of Control)(D, "ChpMateriel").Text = "VALSIR PP"
+                                                                 SelrevelTestData.Find(Of Infragistics.Win.Misc.UltraButton)(D, "BtnOk").PerformClick()
+                                                             End Sub)
+            ClickMenu("CtxMatNouv", "LstMateriel")
+        End Using
+        Assert.Empty(Messages)
+        ' 027's DataUpdated handler wrote the new materiel, its "*Tous" type and symbol type.
+        Assert.Equal(1, CInt(SelrevelTestData.Scalar(Data.DataBase, "SELECT COUNT(*) FROM [pIns_Materiel] WHERE [CFC] = ? AND [Materiel] = ?", "SS_S", "VALSIR PP")))
+        Assert.Equal("*Tous", SelrevelTestData.Scalar(Data.DataBase, "SELECT [Type] FROM [pIns_Type] WHERE [Materiel] = ?", "VALSIR PP"))
+        Assert.Equal("*", SelrevelTestData.Scalar(Data.DataBase, "SELECT [FilterSymbole] FROM [pIns_TypeSymbole] WHERE [Materiel] = ?", "VALSIR PP"))
+    End Sub
+
+    <Fact>
+    Public Sub J024_4_OptionsOfASymbol_AreSavedAsItsOptionRow()
+        OpenBrowser()
+        SelectFile("Coude 45 DN50.dwg")
+        Using SelrevelTestData.OnDialog(Of CFOptInsert)(Sub(D)
+                                                            CType(SelrevelTestData.Find(Of Control)(D, "CkMirror"), CheckBox).Checked = False
+                                                            CType(SelrevelTestData.Find(Of Control)(D, "ChpPOLARANG"), NumericUpDown).Value = 30
+                                                            CType(SelrevelTestData.Find(Of Control)(D, "BtnOk"), Button).PerformClick()
+                                                        End Sub)
+            ClickMenu("CtxOptInsert")
+        End Using
+        Assert.Empty(Messages)
+        Const Where As String = " FROM [pIns_Opt_ListInsert] WHERE [FolderPath] = ? AND [DwgName] = ?"
+        Assert.Equal(30.0, CDbl(SelrevelTestData.Scalar(Data.DataBase, "SELECT [POLARANG]" & Where, "..\Sanitaire\Coudes", "Coude 45 DN50.dwg")))
+        Assert.False(CBool(SelrevelTestData.Scalar(Data.DataBase, "SELECT [OptMirror]" & Where, "..\Sanitaire\Coudes", "Coude 45 DN50.dwg")))
+    End Sub
+
+    <Fact(Skip:="Mono's BindingSource: CFRefArticles' designer sets BdsTarifToTexte (DataMember TarifToTexte, Sort NoArticle) on BdsTarif before BdsTarif has its DataSource; Mono drops the DataMember and its Sort setter then throws ArgumentException inside BeginInit/EndInit, so the form cannot be created yet")>
+    Public Sub J024_5_ArticleAddedFromTheCatalogue_IsSavedAsReferenceOfTheSymbol()
+        SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "361.045", "Coude 45° PE")
+        OpenBrowser()
+        SelectFile("Coude 45 DN50.dwg")
+        Using SelrevelTestData.OnDialog(Of CFRefArticles)(Sub(D)
+                                                              Dim Catalogue = SelrevelTestData.Find(Of UltraGrid)(D, "GridCatalogue")
+                                                              Dim Article = Catalogue.Rows.Cast(Of UltraGridRow).Single(Function(R) R.Cells("NoArticle").Text = "361.045")
+                                                              Catalogue.Selected.Rows.Clear()
+                                                              Article.Selected = True
+                                                              Catalogue.ContextMenuStrip.Items("CtxCatAddArticle").PerformClick()
+                                                              D.DialogResult = DialogResult.OK
+                                                          End Sub)
+            ClickMenu("CtxReference")
+        End Using
+        Assert.Equal({"Références de symbole: Des Modifications ont été apportées aux Références de symbole !." & vbCrLf & "Voulez-vous les sauvegardées ?."}, Messages)
+        Const Where As String = " FROM [pIns_Reference_Article] WHERE [FolderPath] = ? AND [DwgName] = ? AND [NoArticle] = ?"
+        Assert.Equal("SELREVEL", SelrevelTestData.Scalar(Data.DataBase, "SELECT [Tarif]" & Where, "..\Sanitaire\Coudes", "Coude 45 DN50.dwg", "361.045"))
+        ' The first article of a symbol is its main one.
+        Assert.True(CBool(SelrevelTestData.Scalar(Data.DataBase, "SELECT [NoPrincipal]" & Where, "..\Sanitaire\Coudes", "Coude 45 DN50.dwg", "361.045")))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Closer.Dispose()
+        Frm.Dispose()
+        Registry.CurrentUser.DeleteSubKeyTree(InsertKey, False)
+        Using Key = Registry.CurrentUser.CreateSubKey(AppKey)
+            If SavedBiblio Is Nothing Then Key.DeleteValue("BiblioDir", False) Else Key.SetValue("BiblioDir", SavedBiblio)
+        End Using
+        Data.Dispose()
+    End Sub
+End Class

@@ -1,0 +1,370 @@
+Imports System.Windows.Forms
+Imports Microsoft.Win32
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.Geometry
+Imports DorriRia
+Imports SylaVo
+
+' 030_SylaVo with 034's CFAcPercement (SylaVo24r3.dll): the openings plug-in loaded into the host stand-in
+' in-process. Its commands check the licence (006, built with no holder data, whose machine ident needs
+' WMI); here the licence manager holds holder data without keys in its trial days, so the check runs and
+' lets the commands through. The opening dialog is answered from a timer, as a user would.
+<Collection("SSAPPLICATION")>
+Public Class SylaVoTests
+    Implements IDisposable
+
+    Private Const AppKey As String = "SOFTWARE\SELRILIN\SELREVEL\SSAPPLICATION"
+    Private Const TrialKey As String = "CLSID\{E84E32CD-D9AC-4B11-81DD-1A9321CDE8DE}"
+    Private Shared ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "SylaVoTests_" & Guid.NewGuid().ToString("N"))
+    Private Shared Loaded As Boolean
+    Private ReadOnly SavedValues As New List(Of Tuple(Of String, Object))
+    Private ReadOnly TrialBefore As Object = Registry.GetValue("HKEY_CLASSES_ROOT\" & TrialKey, "ProgId", Nothing)
+
+    Public Sub New()
+        ' The support folder (CkLocal: the local one), with the opening library in its Bibliothèque\Percement.
+        SetUserValue("CkLocal", 1)
+        SetUserValue("AppSupportLocal", Dir)
+        SetUserValue("PercementDir", Path.Combine(Dir, "Bibliothèque", "Percement"))
+        Dim DataBase As String = Path.Combine(Dir, "Data", "SELREVEL.accdb")
+        SetUserValue("OleDbDataConnectionString", "Provider=Microsoft.ACE.OLEDB.12.0;Password=;User ID=Admin;Data Source=" & DataBase)
+        If Core.Application.DocumentManager.MdiActiveDocument Is Nothing Then AcStandIn.HostSession.NewDrawing()
+        If Not Loaded Then
+            Loaded = True
+            MakeDataBase(DataBase)
+            AcStandIn.HostSession.Output = TextWriter.Null
+            AcStandIn.HostSession.LoadExtension(GetType(CsAcAppUtils).Assembly.Location)
+            ' The tools module (033), which the start loads beside this one, stops at its own licence
+            ' before its data step; that step is run here, as its start would.
+            GarriVia.CsAcAppTools.InitDbDatas()
+            MakeOpeningLibrary(Path.Combine(Dir, "Bibliothèque", "Percement", "SSPERDYN_HV.dwg"))
+        End If
+        Using Key = Registry.ClassesRoot.CreateSubKey(TrialKey)
+            Key.SetValue("ProgId", Date.Today.AddDays(-1).ToFileTime())
+        End Using
+        CsAcAppUtils.AcLicence.PropLicence = New PropLicenceItem With {.Ident = "ABCD 1234 EFGH", .Key_1 = "", .Key_2 = "", .Key_3 = "", .Key_4 = ""}
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each Saved In SavedValues
+            Using k = Registry.CurrentUser.CreateSubKey(AppKey)
+                If Saved.Item2 Is Nothing Then k.DeleteValue(Saved.Item1, False) Else k.SetValue(Saved.Item1, Saved.Item2)
+            End Using
+        Next
+        Registry.ClassesRoot.DeleteSubKeyTree(TrialKey, False)
+        If TrialBefore IsNot Nothing Then Registry.SetValue("HKEY_CLASSES_ROOT\" & TrialKey, "ProgId", TrialBefore)
+    End Sub
+
+    Private Sub SetUserValue(Name As String, Value As Object)
+        Using k = Registry.CurrentUser.CreateSubKey(AppKey)
+            SavedValues.Add(Tuple.Create(Name, k.GetValue(Name)))
+            k.SetValue(Name, Value)
+        End Using
+    End Sub
+
+    ''' <summary>The main database from the schema in 020_TelreNex/Data, made with sqlite3 as setup.sh does.</summary>
+    Private Shared Sub MakeDataBase(Target As String)
+        Dim d = Path.GetDirectoryName(New Uri(GetType(SylaVoTests).Assembly.CodeBase).LocalPath)
+        Do Until Directory.Exists(Path.Combine(d, "020_TelreNex", "Data"))
+            d = Path.GetDirectoryName(d)
+        Loop
+        Directory.CreateDirectory(Path.GetDirectoryName(Target))
+        Dim Info As New Diagnostics.ProcessStartInfo("sqlite3", "-bail """ & Target & """") With {.UseShellExecute = False, .RedirectStandardInput = True}
+        Using p = Diagnostics.Process.Start(Info)
+            p.StandardInput.Write(File.ReadAllText(Path.Combine(d, "020_TelreNex", "Data", "SELREVEL.sql")))
+            p.StandardInput.Close()
+            p.WaitForExit()
+        End Using
+    End Sub
+
+    ''' <summary>The opening library drawing, as setup.sh makes it: each block a Solid and its dynamic properties.</summary>
+    Private Shared Sub MakeOpeningLibrary(File As String)
+        Using LibDb As New Database(True, True)
+            Using Tr As Transaction = LibDb.TransactionManager.StartTransaction()
+                Dim Bt As BlockTable = Tr.GetObject(LibDb.BlockTableId, OpenMode.ForWrite)
+                For Each Name In {"SSPERDYN_H", "SSPERDYN_V"}
+                    Dim B As New BlockTableRecord With {.Name = Name}
+                    Bt.Add(B) : Tr.AddNewlyCreatedDBObject(B, True)
+                    Dim S As New Solid(New Point3d(0, 0, 0), New Point3d(1, 0, 0), New Point3d(0, 1, 0), New Point3d(1, 1, 0))
+                    B.AppendEntity(S) : Tr.AddNewlyCreatedDBObject(S, True)
+                    For Each Prp In {"LONGUEUR", "LARGEUR"}
+                        Dim D As New BlockPropertyDefinition With {.PropertyName = Prp, .DefaultValue = "1"}
+                        B.AppendEntity(D) : Tr.AddNewlyCreatedDBObject(D, True)
+                    Next
+                    Dim St As New BlockPropertyDefinition With {.PropertyName = "Style", .PropertyTypeCode = 0}
+                    B.AppendEntity(St) : Tr.AddNewlyCreatedDBObject(St, True)
+                Next
+                Tr.Commit()
+            End Using
+            LibDb.SaveAs(File, DwgVersion.Current)
+        End Using
+    End Sub
+
+    Private Shared ReadOnly Property Db As Database
+        Get
+            Return HostApplicationServices.WorkingDatabase
+        End Get
+    End Property
+
+    ''' <summary>Runs a command with the given answers to its prompts; Answer runs on the first open form
+    ''' of type T once it has settled (then the form must be closed by Answer).</summary>
+    Private Shared Function Run(Name As String, Answers As String(), Optional Answer As Action(Of Form) = Nothing, Optional FormName As String = Nothing) As String
+        Dim Queue As New Queue(Of String)(Answers)
+        Dim Out As New StringWriter()
+        AcStandIn.HostSession.Output = Out
+        AcStandIn.HostSession.LineReader = Function() If(Queue.Count > 0, Queue.Dequeue(), Nothing)
+        Dim Seen As Integer = 0
+        Dim Tick As New Timer With {.Interval = 200}
+        AddHandler Tick.Tick, Sub()
+                                  Dim Open = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToList()
+                                  ' A message box is answered (and its text kept), so that no window is left waiting.
+                                  For Each Box In Open.Where(Function(x) x.GetType().Name = "MessageBoxForm")
+                                      Out.Write(vbLf & "[message] " & Box.Text & ": " & String.Join(" ", Box.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
+                                      Dim First = Box.Controls.OfType(Of Button)().FirstOrDefault()
+                                      If First IsNot Nothing Then First.PerformClick() Else Box.Close()
+                                  Next
+                                  Dim F = Open.FirstOrDefault(Function(x) x.GetType().Name = FormName)
+                                  If F Is Nothing OrElse Answer Is Nothing Then Return
+                                  Seen += 1
+                                  If Seen < 3 Then Return
+                                  Seen = 0
+                                  Answer(F)
+                              End Sub
+        Tick.Start()
+        Try
+            Assert.True(AcStandIn.HostSession.RunCommand(Name))
+        Finally
+            Tick.Dispose()
+            AcStandIn.HostSession.Output = TextWriter.Null
+        End Try
+        Return Out.ToString()
+    End Function
+
+    ''' <summary>Types the text into the field, as a user replaces its content.</summary>
+    Private Shared Sub SetText(F As Form, Name As String, Text As String)
+        Dim C As TextBoxBase = F.Controls.Find(Name, True).Single()
+        C.SelectAll()
+        C.SelectedText = Text
+    End Sub
+
+    Private Shared Sub Click(F As Form, Name As String)
+        CType(F.Controls.Find(Name, True).Single(), Button).PerformClick()
+    End Sub
+
+    Private Shared Function Openings() As List(Of ObjectId)
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForRead)
+            Return Ms.Cast(Of ObjectId)().Where(Function(Id) TypeOf Tr.GetObject(Id, OpenMode.ForRead) Is BlockReference AndAlso
+                                                    CType(Tr.GetObject(Id, OpenMode.ForRead), BlockReference).Name = CsAcPercement.PERSYM_H_BLOCNAME).ToList()
+        End Using
+    End Function
+
+    Private Shared Function DynValue(Id As ObjectId, Name As String) As Object
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim B As BlockReference = Tr.GetObject(Id, OpenMode.ForRead)
+            Return B.DynamicBlockReferencePropertyCollection.Cast(Of DynamicBlockReferenceProperty)().First(Function(p) p.PropertyName = Name).Value
+        End Using
+    End Function
+
+    ''' <summary>J030.13: the start registers the 44 commands of the 12 command classes and loads the data servers.</summary>
+    <Fact>
+    Public Sub Start_RegistersTheCommands()
+        For Each Name In {"SSPERCEMENT", "SSEDITPERCEMENT", "SSOPTIONSPERCEMENT", "SSINSERTPERETI", "SSETIQUETTE", "SSCSYMBOLE", "SSYMLAYDLG",
+                          "SSCALIBRAGE", "SSELEVATION", "SSGETDLGXRD", "SSLINETYPESET", "SSTUBESOUPLE", "LISTDIMSTYLE", "SSGETVIEWPORT", "PFT"}
+            Assert.True(AcStandIn.HostSession.Commands.ContainsKey(Name), Name)
+        Next
+        Assert.NotNull(CsAcAppUtils.AcLicence)
+    End Sub
+
+    ''' <summary>J030.1: SSPERCEMENT with the dialog's values (OD 120x80) inserts the opening block from the
+    ''' library at the picked point, with its dynamic sizes and its data; SSEDITPERCEMENT changes the length,
+    ''' and the data read back hold the new one.</summary>
+    <Fact>
+    Public Sub Percement_InsertsTheOpening_AndEditChangesItsData()
+        Dim Before = Openings().Count
+        Dim Log = Run("SSPERCEMENT", {"100,50", "0", "", ""},
+            Sub(F)
+                Dim P As CFAcPercement = F
+                P.TypeSIA = "OD" : P.TypePer = TypePer.Horizontal
+                P.InsertPoint = CsAcPercement.PtInsertPoint.PtBasGauche : P.OptionInsEtiquette = False
+                SetText(F, "ChpLongueur", "120") : SetText(F, "ChpLargeur", "80")
+                Click(F, "BtnOk")
+            End Sub, "CFAcPercement")
+
+        Dim Added = Openings()
+        Assert.True(Before + 1 = Added.Count, Log)
+        Dim Id = Added.Last()
+        Dim Scale As Double = LorbeNia.CsAcFunctions.GetScaleFactor()
+        Assert.Equal(120 * Scale, CDbl(DynValue(Id, "LONGUEUR")), 6)
+        Dim Infos = CsAcPerXrecord.GetXrdPerInfos(Id)
+        Assert.Equal("OD", Infos.TypeSIA)
+        Assert.Equal(TypePer.Horizontal, Infos.TypePer)
+        Assert.Equal(120.0, Infos.Longueur)
+        Assert.Equal(Id.Handle.Value, Infos.HandlePer)
+        Assert.Equal("OD 12/8cm", Infos.GenreDimension)
+
+        Run("SSEDITPERCEMENT", {Id.Handle.ToString(), "", ""},
+            Sub(F)
+                SetText(F, "ChpLongueur", "200") : SetText(F, "ChpLargeur", "80")
+                Click(F, "BtnOk")
+            End Sub, "CFAcPercement")
+
+        Dim Edited = CsAcPerXrecord.GetXrdPerInfos(Id)
+        Assert.Equal(200.0, Edited.Longueur)
+        Assert.Equal("OD 20/8cm", Edited.GenreDimension)
+        Assert.Equal(200 * Scale, CDbl(DynValue(Id, "LONGUEUR")), 6)
+    End Sub
+
+    ''' <summary>J030.2: SSSETPERHTRANS gives the opening definition transparency 70, which SSGETPERHTRANS reports.</summary>
+    <Fact>
+    Public Sub SetPerHTrans_IsReportedBack()
+        LorbeNia.CsDynBlocks.GetDynBlocExt(Path.Combine(Dir, "Bibliothèque", "Percement"), "SSPERDYN_HV", CsAcPercement.PERSYM_H_BLOCNAME, False, False)
+        Run("SSSETPERHTRANS", {})
+        Assert.Contains("SSPERDYN_H =70", Run("SSGETPERHTRANS", {}))
+    End Sub
+
+    ''' <summary>J030.6: SSYMLAYDEF sets the symbol layers to their saved defaults, SSYMLAYON thaws
+    ''' them all, SSFLIPLAYERFROZEN freezes the named one.</summary>
+    <Fact>
+    Public Sub SymbolLayers_DefaultsOnAndFlip()
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Lt As LayerTable = Tr.GetObject(Db.LayerTableId, OpenMode.ForWrite)
+            For Each Name In {"SSYM_AXES", "SSYM_COTE"}
+                If Not Lt.Has(Name) Then
+                    Dim L As New LayerTableRecord With {.Name = Name}
+                    Lt.Add(L) : Tr.AddNewlyCreatedDBObject(L, True)
+                End If
+            Next
+            Tr.Commit()
+        End Using
+        Run("SSYMLAYDEF", {})
+        Run("SSYMLAYON", {})
+        Assert.False(Layer("SSYM_COTE").IsFrozen)
+        Run("SSFLIPLAYERFROZEN", {"SSYM_COTE"})
+        Assert.True(Layer("SSYM_COTE").IsFrozen)
+    End Sub
+
+    Private Shared Function Layer(Name As String) As LayerTableRecord
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Return Tr.GetObject(CType(Tr.GetObject(Db.LayerTableId, OpenMode.ForRead), LayerTable)(Name), OpenMode.ForRead)
+        End Using
+    End Function
+
+    ''' <summary>J030.3/J030.13: the label link record (CsEtiInformations) written on a label reads back; the
+    ''' reactors find the labels of the opening type by it.</summary>
+    <Fact>
+    Public Sub LabelLink_RoundTrip()
+        Dim LeaderId As ObjectId
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+            Dim M As New MLeader()
+            LeaderId = Ms.AppendEntity(M) : Tr.AddNewlyCreatedDBObject(M, True)
+            Tr.Commit()
+        End Using
+        Dim Link As New LorbeNia.CsEtiInformations With {.EtiType = LorbeNia.SSEtiType.PER, .HandleEti = LeaderId.Handle.Value, .HandleObject = 4242}
+        Assert.True(Link.SetAt(LeaderId))
+        Dim Back As New LorbeNia.CsEtiInformations
+        Assert.True(Back.GetAt(LeaderId))
+        Assert.Equal(LorbeNia.SSEtiType.ETI_PERCEMENT, Back.EtiType)
+        Assert.Equal(4242L, Back.HandleObject)
+    End Sub
+
+    ''' <summary>J030.12: SSRESTOREWCS and LISTDIMSTYLE run without the licence and list the drawing's dimension styles.</summary>
+    <Fact>
+    Public Sub ListDimStyle_ListsTheStyles()
+        Run("SSRESTOREWCS", {})
+        Dim Current As String
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Current = CType(Tr.GetObject(Db.Dimstyle, OpenMode.ForRead), DimStyleTableRecord).Name
+        End Using
+        Assert.Contains(Current, Run("LISTDIMSTYLE", {}))
+    End Sub
+
+    ''' <summary>J030.10: SSLINETYPESET with ByLayer and nothing selected makes ByLayer the current linetype and
+    ''' keeps the name for the next time.</summary>
+    <Fact>
+    Public Sub LineTypeSet_ByLayerBecomesCurrent()
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Db.Celtype = CType(Tr.GetObject(Db.LinetypeTableId, OpenMode.ForRead), LinetypeTable)("Continuous")
+            Tr.Commit()
+        End Using
+        Run("SSLINETYPESET", {"BYLAYER"})
+        Assert.Equal(Db.ByLayerLinetype, Db.Celtype)
+        Assert.Equal("DUCALQUE", MelviBex.CsRegistre.GetRegSZ(MelviBex.RegRootKey.HKEY_LOCAL_MACHINE, "SSLINETYPE", "DefLtName", "", False))
+    End Sub
+
+    ''' <summary>J030.9: SSGETDLGXRD on an object opens the Xrecord viewer (CFAcXrecord) with its records.</summary>
+    <Fact>
+    Public Sub GetDlgXrd_ShowsTheObjectsRecords()
+        Dim LineId As ObjectId
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+            Dim L As New Line(Point3d.Origin, New Point3d(5, 0, 0))
+            LineId = Ms.AppendEntity(L) : Tr.AddNewlyCreatedDBObject(L, True)
+            Tr.Commit()
+        End Using
+        LorbeNia.CsXrecord.SetXrecord("SS_SYM_XRECORD", LineId, New ArrayList From {"SELREVEL", "1"})
+        Dim Shown As Form = Nothing
+        Run("SSGETDLGXRD", {LineId.Handle.ToString(), ""}, Sub(F)
+                                                              Shown = F
+                                                              F.Close()
+                                                          End Sub, "CFAcXrecord")
+        Assert.IsType(Of CFAcXrecord)(Shown)
+    End Sub
+
+    ''' <summary>J030.11: SSTUBESOUPLE (no licence check) draws the flexible tube's spline through the picked
+    ''' points and gives back the object snap settings it changed.</summary>
+    <Fact>
+    Public Sub TubeSouple_DrawsASplineAndRestoresOsnap()
+        Core.Application.SetSystemVariable("OSMODE", 1)
+        Dim Before = CountOf(Of Spline)()
+        Run("SSTUBESOUPLE", {"0,0", "10,10", "", "30,0", "4", "", ""})
+        Assert.Equal(Before + 1, CountOf(Of Spline)())
+        Assert.Equal(1, CInt(Core.Application.GetSystemVariable("OSMODE")))
+    End Sub
+
+    Private Shared Function CountOf(Of T As Entity)() As Integer
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForRead)
+            Return Ms.Cast(Of ObjectId)().Count(Function(Id) TypeOf Tr.GetObject(Id, OpenMode.ForRead) Is T)
+        End Using
+    End Function
+
+    ''' <summary>J030.2: SSLAYERSETPERH Etiquette makes the openings' label layer (CadNorm alias of SSPERCEMENT_ETI)
+    ''' current.</summary>
+    <Fact>
+    Public Sub LayerSetPerH_MakesTheLabelLayerCurrent()
+        Run("SSLAYERSETPERH", {"Etiquette"})
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Name As String = CType(Tr.GetObject(Db.Clayer, OpenMode.ForRead), LayerTableRecord).Name
+            Assert.Contains("ETI", Name.ToUpperInvariant())
+            Assert.False(CType(Tr.GetObject(Db.Clayer, OpenMode.ForRead), LayerTableRecord).IsOff)
+        End Using
+    End Sub
+
+    ''' <summary>J030.4: SSETIQUETTE with a typed text, the arrow point and the jig's landing point adds an MLeader
+    ''' holding the text.</summary>
+    <Fact>
+    Public Sub Etiquette_AddsAnMLeaderWithTheText()
+        Run("SSETIQUETTE", {"Texte d'essai 42", "100,100", "400,300"})
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForRead)
+            Dim Leaders = Ms.Cast(Of ObjectId)().Select(Function(Id) TryCast(Tr.GetObject(Id, OpenMode.ForRead), MLeader)).Where(Function(M) M IsNot Nothing AndAlso M.MText IsNot Nothing)
+            Assert.Contains(Leaders, Function(M) M.MText.Contents.Contains("Texte d'essai 42"))
+        End Using
+    End Sub
+
+    ''' <summary>J030.8: SSELEVATION: a row added to the elevation table in the dialog and saved with Ok is written
+    ''' to Prp_Elevation.</summary>
+    <Fact>
+    Public Sub Elevation_SavesTheAddedRow()
+        Run("SSELEVATION", {},
+            Sub(F)
+                Dim Tbl As DataTable = F.GetType().GetField("TblElevation", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(F)
+                Tbl.Rows.Add("Niveau essai", 3.25)
+                Click(F, "BtnOk")
+                If F.Visible Then F.Close()
+            End Sub, "CFAcElevation")
+        Assert.Equal(3.25, CDbl(SelrevelTestData.Scalar(Path.Combine(Dir, "Data", "SELREVEL.accdb"), "SELECT DataValue FROM Prp_Elevation WHERE DisplayTexte = 'Niveau essai'")))
+    End Sub
+End Class
