@@ -5,7 +5,8 @@ cd "$(dirname "$0")"
 export MONO_IOMAP=all
 # The licence code checks the connection by pinging the address of the machine setting InternetCheckHost:
 # here it points at this machine.
-csharp -e 'Microsoft.Win32.Registry.LocalMachine.CreateSubKey(@"SOFTWARE\SELRILIN\Network").SetValue("InternetCheckHost", "127.0.0.1");'
+# The machine keys of the suite exist on an installed machine (Mono reports a read under a missing one as an error).
+csharp -e 'var m = Microsoft.Win32.Registry.LocalMachine; m.CreateSubKey(@"SOFTWARE\SELRILIN\Network").SetValue("InternetCheckHost", "127.0.0.1"); m.CreateSubKey(@"SOFTWARE\SELRILIN\Licence").Close(); m.CreateSubKey(@"SOFTWARE\SELRILIN\SELREVEL\SSAPPLICATION").Close();'
 dotnet build SelRevel.sln -nologo -v q
 xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/SuiteTests/SuiteTests.vbproj --no-build -nologo --blame-hang-timeout 10m \
   --logger "trx;LogFileName=results.trx" --results-directory bin/TestResults | tee bin/test.log
