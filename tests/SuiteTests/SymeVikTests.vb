@@ -1,4 +1,6 @@
+Imports System.Diagnostics
 Imports System.Windows.Forms
+Imports System.Xml.Linq
 Imports TelreNex
 
 ''' <summary>
@@ -63,6 +65,102 @@ Public Class SymeVikTests
             Assert.Contains(Boxes, Function(B) B.Contains("sauvegarder"))
             Assert.True("Muller".Equals(SelrevelTestData.Scalar(Data.DataBase, "SELECT [Nom] FROM [sCom_Client] WHERE [NoClient] = 7")), String.Join(" | ", Boxes))
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Runs bin/SymeVik.exe with an argument as a process, with a user and a machine registry of its
+    ''' own (Mono's files under Home), until it ends (Ended) or prints Marker; it is then ended (the
+    ''' program's last message box, after the import, is closed this way). Returns its output.
+    ''' </summary>
+    Private Shared Function RunProgram(Home As String, Arg As String, Marker As String, Optional ByRef Ended As Boolean = False) As String
+        Dim Psi As New ProcessStartInfo("mono", """" & Path.Combine(AcHostTests.BinFolder, "SymeVik.exe") & """ " & Arg) With {
+            .WorkingDirectory = AcHostTests.BinFolder, .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        Psi.EnvironmentVariables("HOME") = Home
+        Psi.EnvironmentVariables("MONO_REGISTRY_PATH") = Path.Combine(Home, "machine")
+        Psi.EnvironmentVariables("MONO_IOMAP") = "all"
+        Dim Output As New Text.StringBuilder()
+        Using P As Process = Process.Start(Psi)
+            AddHandler P.OutputDataReceived, Sub(s, e)
+                                                 SyncLock Output : Output.AppendLine(e.Data) : End SyncLock
+                                             End Sub
+            P.BeginOutputReadLine()
+            Dim Errors = P.StandardError.ReadToEndAsync()
+            Dim Started As Date = Date.Now
+            Do Until P.WaitForExit(200)
+                SyncLock Output
+                    If Output.ToString().Contains(Marker) Then Exit Do
+                End SyncLock
+                If (Date.Now - Started).TotalSeconds > 90 Then Exit Do
+            Loop
+            Ended = P.HasExited
+            If Not Ended Then P.Kill()
+            P.WaitForExit()
+            SyncLock Output
+                Return Output.ToString() & Errors.Result
+            End SyncLock
+        End Using
+    End Function
+
+    ''' <summary>Writes a value into a registry file of Mono (CurrentUser under Home/.mono, LocalMachine under Home/machine).</summary>
+    Private Shared Sub SetRegValue(Home As String, Hive As String, Key As String, Name As String, Type As String, Value As String)
+        Dim Root As String = If(Hive = "LocalMachine", Path.Combine(Home, "machine", Hive), Path.Combine(Home, ".mono", "registry", Hive))
+        Dim KeyDir As String = Path.Combine(Root, Key.ToLowerInvariant().Replace("\"c, Path.DirectorySeparatorChar))
+        Directory.CreateDirectory(KeyDir)
+        Dim ValuesFile As String = Path.Combine(KeyDir, "values.xml")
+        Dim Values As XElement = If(File.Exists(ValuesFile), XElement.Load(ValuesFile), New XElement("values"))
+        Values.Add(New XElement("value", New XAttribute("name", Name), New XAttribute("type", Type), Value))
+        Values.Save(ValuesFile)
+    End Sub
+
+    ''' <summary>A run's folder: the target database in Data, the user's data settings, the licence type.</summary>
+    Private Shared Function NewRun(TypeLicence As Integer) As String
+        Dim Home As String = Path.Combine(Path.GetTempPath(), "symevik-" & Guid.NewGuid().ToString("N"))
+        Dim Target As String = Path.Combine(Home, "Data", "SELREVEL.accdb")
+        SelrevelTestData.MakeDb(Target, "SELREVEL.sql")
+        Const App As String = "SOFTWARE\SELRILIN\SELREVEL\SSAPPLICATION"
+        SetRegValue(Home, "CurrentUser", App, "DataDir", "string", Path.Combine(Home, "Data"))
+        SetRegValue(Home, "CurrentUser", App, "OledbProvider", "string", "Microsoft.ACE.OLEDB.12.0")
+        SetRegValue(Home, "CurrentUser", App, "OleDbDataConnectionString", "string", "Provider=Microsoft.ACE.OLEDB.12.0;Password=;User ID=Admin;Data Source=" & Target)
+        SetRegValue(Home, "CurrentUser", "SOFTWARE\SELRILIN\Licence\SELREVEL", "TypeLicence", "int", CStr(TypeLicence))
+        Return Home
+    End Function
+
+    <Fact>
+    Public Sub J012_1_Old_ImportsTheOldDatabaseAtOnce_IntoTheDataFolder()
+        ' Licence type 1 (DemoXL): the old database named under the machine's SSIMPORTDATAS goes into
+        ' <data folder>/SELREVEL.accdb as soon as the dialog shows, with no question.
+        Dim Home As String = NewRun(1)
+        Try
+            Dim Source As String = Path.Combine(Home, "Old", "SELREVEL.mdb")
+            SelrevelTestData.MakeDb(Source, "SELREVEL.sql")
+            SelrevelTestData.Scalar(Source, "INSERT INTO [sCom_Client] ([NoClient], [EntryID], [Nom], [Catégorie]) VALUES (7, 'E7', 'Muller', 'Client')")
+            SetRegValue(Home, "LocalMachine", "SOFTWARE\SELRILIN\SELREVEL\SSIMPORTDATAS", "ImportDataSource", "string", Source)
+
+            Dim Output As String = RunProgram(Home, "/Old", "Importation succès")
+
+            Assert.Contains("Import Old Datas", Output)
+            Assert.Contains("Importation succès", Output)
+            Assert.Equal("Muller", SelrevelTestData.Scalar(Path.Combine(Home, "Data", "SELREVEL.accdb"), "SELECT [Nom] FROM [sCom_Client] WHERE [NoClient] = 7"))
+        Finally
+            Directory.Delete(Home, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J012_1_Old_WithoutTheDemoLicenceType_EndsWithoutImport()
+        ' No licence type: no old database is looked for, the dialog is not shown and the program ends.
+        Dim Home As String = NewRun(0)
+        Try
+            Dim Ended As Boolean
+            Dim Output As String = RunProgram(Home, "/Old", "Importation", Ended)
+
+            Assert.True(Ended, Output)
+
+            Assert.Contains("Import Old Datas", Output)
+            Assert.DoesNotContain("Importation", Output)
+        Finally
+            Directory.Delete(Home, True)
+        End Try
     End Sub
 
 End Class
