@@ -157,7 +157,11 @@ namespace Autodesk.AutoCAD.ApplicationServices
             var d = new Document(db, name);
             DocumentToBeCreated?.Invoke(this, EventArgs.Empty);
             docs.Add(d);
-            DocumentCreated?.Invoke(this, new DocumentCollectionEventArgs(d));
+            // As in the host, the new drawing is the working database while DocumentCreated runs.
+            var working = DatabaseServices.HostApplicationServices.WorkingDatabaseIsNull;
+            DatabaseServices.HostApplicationServices.WorkingDatabase = db;
+            try { DocumentCreated?.Invoke(this, new DocumentCollectionEventArgs(d)); }
+            finally { DatabaseServices.HostApplicationServices.WorkingDatabase = working; }
             MdiActiveDocument = d;
             return d;
         }

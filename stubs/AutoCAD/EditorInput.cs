@@ -535,12 +535,36 @@ namespace Autodesk.AutoCAD.EditorInput
                 if (s == null) return new PromptPointResult(PromptStatus.Cancel, "", Point3d.Origin);
                 if (s.Trim().Length == 0) { if (allowNone || kw.Default != null) return kw.Default != null ? new PromptPointResult(PromptStatus.Keyword, kw.Default, Point3d.Origin) : new PromptPointResult(PromptStatus.None, "", Point3d.Origin); continue; }
                 var k = kw.Find(s.Trim()); if (k != null) return new PromptPointResult(PromptStatus.Keyword, k.GlobalName, Point3d.Origin);
+                var snap = s.Trim().TrimStart('_').ToUpperInvariant();
+                if (snap == "CEN" || snap == "END" || snap == "ENDP" || snap == "INT")
+                {
+                    // an object snap typed at the prompt: the point asked next is taken to the nearest such point of the drawing
+                    var of = Ask("\nof ");
+                    if (of == null) return new PromptPointResult(PromptStatus.Cancel, "", Point3d.Origin);
+                    if (TryParsePoint(of, out var pick) && SnapPoint(snap, pick) is Point3d sp) { last = sp; AcStandIn.HostSession.LastPoint = sp; return new PromptPointResult(PromptStatus.OK, "", sp); }
+                    WriteMessage("\nNo " + snap + " point found.");
+                    continue;
+                }
                 if (TryParsePoint(s, out var p)) { last = p; AcStandIn.HostSession.LastPoint = p; return new PromptPointResult(PromptStatus.OK, "", p); }
                 if (basePoint.HasValue && double.TryParse(s, NumberStyles.Float, CultureInfo.InvariantCulture, out var dist))
                 { p = basePoint.Value + Vector3d.XAxis * dist; last = p; return new PromptPointResult(PromptStatus.OK, "", p); }
                 if (arbitrary) return new PromptPointResult(PromptStatus.Keyword, s, Point3d.Origin);
                 WriteMessage("\nPoint or option keyword required.");
             }
+        }
+
+        /// <summary>CEN: the center of the circle or arc whose curve passes nearest; END(P): the nearest curve end;
+        /// INT: the nearest crossing of two entities.</summary>
+        Point3d? SnapPoint(string mode, Point3d pick)
+        {
+            var ents = SpaceEntities().Where(e => !e.IsErased).ToList();
+            if (mode == "CEN")
+                return ents.OfType<Circle>().Select(c => (c.Center, c.Radius)).Concat(ents.OfType<Arc>().Select(a => (a.Center, a.Radius)))
+                    .OrderBy(c => Math.Abs(c.Center.DistanceTo(pick) - c.Radius)).Select(c => (Point3d?)c.Center).FirstOrDefault();
+            var pts = new Point3dCollection();
+            if (mode == "INT") { for (int i = 0; i < ents.Count; i++) for (int j = i + 1; j < ents.Count; j++) ents[i].IntersectWith(ents[j], Intersect.OnBothOperands, pts, IntPtr.Zero, IntPtr.Zero); }
+            else foreach (var c in ents.OfType<Curve>()) { pts.Add(c.StartPoint); pts.Add(c.EndPoint); }
+            return pts.OrderBy(q => q.DistanceTo(pick)).Select(q => (Point3d?)q).FirstOrDefault();
         }
 
         public PromptDoubleResult GetDouble(string message) => GetDouble(new PromptDoubleOptions(message));

@@ -1,0 +1,127 @@
+// Stands in for AutoCAD: the few host commands and Lisp functions that plug-ins send (PLINE; setvar, princ,
+// command / vl-cmdf) - the host's own command set is not rebuilt.
+using System;
+using System.Collections.Generic;
+using System.Globalization;
+using System.Linq;
+using System.Text;
+using Autodesk.AutoCAD.ApplicationServices;
+using Autodesk.AutoCAD.DatabaseServices;
+using Autodesk.AutoCAD.EditorInput;
+using Autodesk.AutoCAD.Geometry;
+
+namespace AcStandIn
+{
+    internal static class HostCommands
+    {
+        static readonly Dictionary<string, Action> commands = new Dictionary<string, Action>(StringComparer.OrdinalIgnoreCase) { ["PLINE"] = Pline };
+
+        internal static bool TryGet(string name, out Action work) => commands.TryGetValue(name, out work);
+
+        /// <summary>PLINE: a start point, then next points until Enter; a polyline of straight segments in the current space.</summary>
+        static void Pline()
+        {
+            var doc = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument;
+            var ed = doc.Editor;
+            var r = ed.GetPoint(new PromptPointOptions("\nSpecify start point: "));
+            if (r.Status != PromptStatus.OK) return;
+            var pts = new List<Point3d> { r.Value };
+            for (; ; )
+            {
+                var o = new PromptPointOptions("\nSpecify next point: ") { AllowNone = true, UseBasePoint = true, BasePoint = pts[pts.Count - 1] };
+                r = ed.GetPoint(o);
+                if (r.Status != PromptStatus.OK) break;
+                pts.Add(r.Value);
+            }
+            if (pts.Count < 2) return;
+            var db = doc.Database;
+            using (var tr = db.TransactionManager.StartTransaction())
+            {
+                var space = (BlockTableRecord)tr.GetObject(db.CurrentSpaceId, OpenMode.ForWrite);
+                var pl = new Polyline();
+                pl.SetDatabaseDefaults(db);
+                for (int i = 0; i < pts.Count; i++) pl.AddVertexAt(i, new Point2d(pts[i].X, pts[i].Y), 0, 0, 0);
+                pl.Elevation = pts[0].Z;
+                space.AppendEntity(pl); tr.AddNewlyCreatedDBObject(pl, true);
+                tr.Commit();
+            }
+        }
+
+        // ------------------------------------------------------------ Lisp
+        /// <summary>Evaluates the expressions of a Lisp line (the functions plug-ins send).</summary>
+        internal static void Lisp(string text)
+        {
+            var doc = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument;
+            doc?.RaiseLispWillStart(text);
+            try
+            {
+                int i = 0;
+                for (; ; )
+                {
+                    while (i < text.Length && char.IsWhiteSpace(text[i])) i++;
+                    if (i >= text.Length) break;
+                    Eval(Read(text, ref i));
+                }
+            }
+            catch (LispError e) { HostSession.Write("\n; error: " + e.Message + "\n"); }
+            doc?.RaiseLispEnded();
+        }
+
+        sealed class LispError : System.Exception { public LispError(string m) : base(m) { } }
+        sealed class Symbol { public Symbol(string n) { Name = n; } public string Name { get; } }
+
+        static object Read(string s, ref int i)
+        {
+            while (i < s.Length && char.IsWhiteSpace(s[i])) i++;
+            if (i >= s.Length) throw new LispError("malformed list on input");
+            if (s[i] == '(')
+            {
+                i++; var list = new List<object>();
+                for (; ; )
+                {
+                    while (i < s.Length && char.IsWhiteSpace(s[i])) i++;
+                    if (i >= s.Length) throw new LispError("malformed list on input");
+                    if (s[i] == ')') { i++; return list; }
+                    list.Add(Read(s, ref i));
+                }
+            }
+            if (s[i] == '"')
+            {
+                var sb = new StringBuilder(); i++;
+                while (i < s.Length && s[i] != '"') { if (s[i] == '\\' && i + 1 < s.Length) i++; sb.Append(s[i++]); }
+                i++; return sb.ToString();
+            }
+            int start = i;
+            while (i < s.Length && !char.IsWhiteSpace(s[i]) && s[i] != '(' && s[i] != ')') i++;
+            var atom = s.Substring(start, i - start);
+            if (int.TryParse(atom, NumberStyles.Integer, CultureInfo.InvariantCulture, out var n)) return n;
+            if (double.TryParse(atom, NumberStyles.Float, CultureInfo.InvariantCulture, out var d)) return d;
+            return new Symbol(atom);
+        }
+
+        static object Eval(object x)
+        {
+            if (!(x is List<object> list)) return x is Symbol s && s.Name.Equals("nil", StringComparison.OrdinalIgnoreCase) ? null : x;
+            if (list.Count == 0) return null;
+            var name = (list[0] as Symbol)?.Name.ToLowerInvariant();
+            var args = list.Skip(1).Select(Eval).ToList();
+            switch (name)
+            {
+                case "setvar":
+                    Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable(Convert.ToString(args[0]), args[1]);
+                    return args[1];
+                case "princ":
+                    if (args.Count > 0 && args[0] != null) HostSession.Write(Convert.ToString(args[0], CultureInfo.InvariantCulture));
+                    return args.Count > 0 ? args[0] : null;
+                case "command":
+                case "vl-cmdf":
+                    HostSession.RunTokens(args.Select(a => a is IList<object> p && p.Count >= 2
+                        ? string.Join(",", p.Select(c => Convert.ToString(c, CultureInfo.InvariantCulture)))
+                        : Convert.ToString(a, CultureInfo.InvariantCulture)).ToList());
+                    return null;
+                default:
+                    throw new LispError("no function definition: " + (name ?? "nil").ToUpperInvariant());
+            }
+        }
+    }
+}
