@@ -1135,6 +1135,7 @@ Partial Public Class CFInsertSym
         Me.ChpFiltre.Size = New System.Drawing.Size(160, 22)
         Me.ChpFiltre.TabIndex = 0
         Me.ChpFiltre.Text = "*.dwg"
+        Me.ChpFiltre.Tag = "*.dwg"
         '
         'LvwFiles
         '

@@ -40,6 +40,7 @@ Public Class TorroRioTests
                                     Next
                                 End Sub
         Closer.Start()
+        SelrevelTestData.MakeDb(Data.DataBase, "Symboles.sql") ' the symbol library rows that setup.sh puts in the base
         Mdi = New TorroRio.CFMDI()
         Mdi.Show()
         SelrevelTestData.Pump()
@@ -93,7 +94,7 @@ Public Class TorroRioTests
         CloseChild(Tool(Of LanvoVia.CFsMateriel)("TsMateriel"))
     End Sub
 
-    <Fact(Skip:="024 CFInsertSym shows load errors under the grid stand-in and stays open")>
+    <Fact>
     Public Sub J013_2_SymbolLibrary_OpensInWindowsMode()
         Dim Sym = Tool(Of JalteLio.CFInsertSym)("TsSymboles")
         Assert.Equal(MelviBex.frmShowMode.Windows, Sym.FormShowMode)
