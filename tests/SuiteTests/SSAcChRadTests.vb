@@ -56,6 +56,7 @@ Public Class SSAcChRadTests
         Dim Out As New StringWriter()
         Dim Queue As New Queue(Of String)(Answers)
         Dim Shown As Integer
+        Dim Loaded = GetType(SolreLin.CFRadiateur).GetField("m_FormIsLoaded", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Dim Tm As New Timer With {.Interval = 50}
         AddHandler Tm.Tick, Sub()
                                 ' A message box (an error of the dialog) is answered OK and noted in the output.
@@ -64,10 +65,15 @@ Public Class SSAcChRadTests
                                     Box.DialogResult = DialogResult.OK
                                 Next
                                 Dim Dlg = System.Windows.Forms.Application.OpenForms.OfType(Of SolreLin.CFRadiateur)().FirstOrDefault(Function(F) F.Visible)
-                                If Dlg Is Nothing OrElse Dlg.Tag IsNot Nothing Then Return
+                                ' The dialog loads its values and sizes in its Shown handler, which lets events run
+                                ' first: it is driven once that load is over.
+                                If Dlg Is Nothing OrElse Dlg.Tag IsNot Nothing OrElse Not CBool(Loaded.GetValue(Dlg)) Then Return
                                 Dlg.Tag = "driven"
-                                If Shown < Actions.Length Then Actions(Shown)(Dlg) Else Dlg.Close()
+                                ' Driven after the tick: Mono runs no tick while one is running, so a message box
+                                ' that the action opens is answered by the next tick.
+                                Dim Act As Action(Of SolreLin.CFRadiateur) = If(Shown < Actions.Length, Actions(Shown), Sub(D) D.Close())
                                 Shown += 1
+                                Dlg.BeginInvoke(Sub() Act(Dlg))
                             End Sub
         AcStandIn.HostSession.Output = Out
         AcStandIn.HostSession.LineReader = Function() If(Queue.Count > 0, Queue.Dequeue(), Nothing)
@@ -102,7 +108,7 @@ Public Class SSAcChRadTests
 
     ''' <summary>J015.1: SSRADIATEUR, OK on the dialog, inserts SSDYNSYMRAD with the dialog's
     ''' sizes as dynamic properties and its designation and dimension as attributes.</summary>
-    <Fact(Skip:="Hangs in the full run under Mono: the dialog driven from the timer stays open (passes alone)")>
+    <Fact>
     Public Sub Radiateur_InsertsTheDynamicBlock()
         Dim Before = Radiators()
         Dim Out = RunRadiateur({Sub(Dlg) Click(Dlg, "BtnOk")}, "100,200", "0", "")
@@ -123,7 +129,7 @@ Public Class SSAcChRadTests
     End Sub
 
     ''' <summary>J015.1: Cancel inserts nothing.</summary>
-    <Fact(Skip:="Hangs on a machine whose registry has no SSRADIATEUR values yet: the dialog shows an error box (Value cannot be null) that the timer does not answer")>
+    <Fact>
     Public Sub Radiateur_CancelInsertsNothing()
         Dim Before = Radiators().Count
         RunRadiateur({Sub(Dlg) Click(Dlg, "BtnAnnuler")})

@@ -33,7 +33,7 @@ Public Class SolreLinTests
 
     ''' <summary>J003.1: the dialog shows the saved sizes and the dimension text in the chosen format; a connection
     ''' picture and OK store the values under HKCU SSRADIATEUR and reach the block.</summary>
-    <Fact(Skip:="Hangs on a machine whose registry has no SSRADIATEUR values yet: the dialog shows an error box (Value cannot be null) that the timer does not answer")>
+    <Fact>
     Public Sub Dialog_ShowsAndStoresTheValues()
         Dim Shown As String = Nothing
         SSAcChRadTests.RunRadiateur({Sub(Dlg)
@@ -53,13 +53,13 @@ Public Class SolreLinTests
     End Sub
 
     ''' <summary>J003.2: "save the sizes" adds the current sizes as a row of mRad_Cotes in the database.</summary>
-    <Fact(Skip:="J003.2 not finished: the grid gets its new row but no row reaches mRad_Cotes yet (see the 015/003 report)")>
+    <Fact(Skip:="J003.2 not finished: in the grid stand-in the row that Bands(0).AddNew adds is not the add row (IsAddRow False) by the time BtnSaveCotes fills it, so the code skips the fill and a blank row (zeros) reaches mRad_Cotes")>
     Public Sub SaveCotes_AddsARowToTheDatabase()
-        SSAcChRadTests.RunRadiateur({Sub(Dlg)
+        Dim Out = SSAcChRadTests.RunRadiateur({Sub(Dlg)
                                          SelrevelTestData.Pump()
                                          SelrevelTestData.Find(Of Button)(Dlg, "BtnSaveCotes").PerformClick()
                                          SSAcChRadTests.Click(Dlg, "BtnAnnuler")
                                      End Sub})
-        Assert.Equal(1L, CLng(SelrevelTestData.Scalar(Data.DataBase, "SELECT COUNT(*) FROM mRad_Cotes WHERE Longueur = 800 AND Profondeur = 70 AND Hauteur = 500 AND DistanceMur = 25")))
+        Assert.True(1L = CLng(SelrevelTestData.Scalar(Data.DataBase, "SELECT COUNT(*) FROM mRad_Cotes WHERE Longueur = 800 AND Profondeur = 70 AND Hauteur = 500 AND DistanceMur = 25 AND Rtype = 12")), Out)
     End Sub
 End Class
