@@ -93,6 +93,13 @@ Public Class PropertiesColl
         End Set
     End Property
 
+    ' By its label, as 021 (CsBwModify) reads it: the item of Key.
+    Public Default ReadOnly Property Item(ByVal sKey As String) As PropertiesItem
+        Get
+            Return Key(sKey)
+        End Get
+    End Property
+
     '------------------------ KEY
     Public ReadOnly Property Key(ByVal sKey As String) As PropertiesItem
         Get
