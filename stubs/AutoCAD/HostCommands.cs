@@ -12,7 +12,7 @@ using Autodesk.AutoCAD.Geometry;
 
 namespace AcStandIn
 {
-    internal static class HostCommands
+    public static partial class HostCommands
     {
         static readonly Dictionary<string, Action> commands = new Dictionary<string, Action>(StringComparer.OrdinalIgnoreCase) { ["PLINE"] = Pline };
 
