@@ -220,14 +220,6 @@ Public Class SSAcAppTests
         End Using
     End Sub
 
-    ''' <summary>A tube type for the PE pipes (the tube-property rows are empty in the shipped schema).</summary>
-    Private Shared Sub SeedTubeType(Data As SelrevelTestData)
-        SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [Prp_ObjectsTypes] ([ObjectType]) VALUES (?)", "SSTBEUPE")
-        SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [Prp_ObjectType] ([TypeName], [ObjectType], [Prefix], [FirstDiamètre], [Unité], [Tarif]) VALUES (?, ?, ?, ?, ?, ?)", "TUBE PE", "SSTBEUPE", "PE", "110", "m", "SSCVSE")
-        SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [Prp_Calibrage] ([TypeName], [Diamètre], [Débit], [NoArticle]) VALUES (?, ?, ?, ?)", "TUBE PE", "110", 0, "")
-        Data.SetValue("SSOBJPROPERTIES", "TypeName", "TUBE PE")
-    End Sub
-
     ''' <summary>Runs a command whose dialog Answer handles; an exception in Answer closes the dialog and fails the test.</summary>
     Private Shared Function RunDialog(Name As String, Answers As String(), FormName As String, Answer As Action(Of Form)) As String
         Dim Failure As Exception = Nothing
@@ -364,5 +356,32 @@ Public Class SSAcAppTests
                                                                                        End Sub)
                    Assert.Equal(2, Shown)
                End Sub)
+    End Sub
+    ''' <summary>J027.5: SSOBJECT on a polyline opens the tube properties (CFObjProperties) on the default type
+    ''' that ships (PrpObjectType.sql); its OK writes the properties and the information of the tube; once the
+    ''' polyline is longer, SSUPDOBJECT (Tous, answered Yes) refreshes its length.</summary>
+    <Fact>
+    Public Sub ObjectProperties_OkWritesTheTube_AndUpdateRefreshesTheLength()
+        OnData(Sub(Data)
+                   Dim Ids = NewPolylines(1)
+                   RunDialog("SSOBJECT", {"", HandleList(Ids)}, "CFObjProperties", Sub(Frm)
+                                                                                      Ctl(Of Control)(Frm, "ChpLongdépart").Text = "0.5"
+                                                                                      Ctl(Of Infragistics.Win.UltraWinGrid.UltraCombo)(Frm, "LstDiametre").Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(r) CStr(r.Cells("Diamètre").Value) = "20").Selected = True
+                                                                                      Press(Frm, "BtnOk")
+                                                                                  End Sub)
+                   Dim Infos = CsSymInformations.GetInformations(Ids(0))
+                   Assert.Equal("SSTBPEX", Infos.ObjectType)
+                   Assert.Equal("20", Infos.PrpDiamètre)
+                   Assert.Equal(1.05, Infos.PrpLongueur, 2)
+                   Assert.Equal(0.5, Infos.PrpHdépart, 2)
+                   Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                       CType(Tr.GetObject(Ids(0), OpenMode.ForWrite), Polyline).SetPointAt(2, New Point2d(1000, 1000))
+                       Tr.Commit()
+                   End Using
+                   Dim Log = Run("SSUPDOBJECT", {"Tous"})
+                   Assert.Contains("Object(s) sur", Log)
+                   Assert.Equal(2.0, CsSymInformations.GetInformations(Ids(0)).PrpLongueur, 2)
+               End Sub,
+               Sub(Data) SelrevelTestData.MakeDb(Data.DataBase, "PrpObjectType.sql"))
     End Sub
 End Class
