@@ -384,4 +384,29 @@ Public Class SSAcAppTests
                End Sub,
                Sub(Data) SelrevelTestData.MakeDb(Data.DataBase, "PrpObjectType.sql"))
     End Sub
+    ''' <summary>J027.6: SSOMLEADER labels a PEX pipe with an MLeader placed by the jig (the pipe's text, with the
+    ''' prefix of its type, linked to the pipe); SSPMLEADER saves the label settings typed in CFObjEtiquette;
+    ''' SSUMLEADER (Tous, answered Yes) applies them to the label.</summary>
+    <Fact>
+    Public Sub Labels_ArePlaced_AndUpdatedFromTheirSettings()
+        OnData(Sub(Data)
+                   Dim Ids = NewPolylines(1)
+                   Run("SSPEXSET16", {HandleList(Ids), ""})
+                   Run("SSOMLEADER", {HandleList(Ids), "500,500"})
+                   Dim Labels = New CsSymDependency().GetIdColDependency(Ids(0))
+                   Assert.Equal(1, Labels.Count)
+                   Data.SetValue("SSOBJPROPERTIES\ETIQUETTE", "HauteurTexte", "50")
+                   RunDialog("SSPMLEADER", {}, "CFObjEtiquette", Sub(Frm)
+                                                                   Ctl(Of Infragistics.Win.UltraWinEditors.UltraNumericEditor)(Frm, "ChpTextHeight").Value = 80
+                                                                   Press(Frm, "BtnOk")
+                                                               End Sub)
+                   Run("SSUMLEADER", {"Tous"})
+                   Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                       Dim Label As MLeader = Tr.GetObject(Labels(0), OpenMode.ForRead)
+                       Assert.Equal("PEX 16mm", Label.MText.Contents)
+                       Assert.Equal(80.0, Label.TextHeight)
+                   End Using
+               End Sub,
+               Sub(Data) SelrevelTestData.MakeDb(Data.DataBase, "PrpObjectType.sql"))
+    End Sub
 End Class
