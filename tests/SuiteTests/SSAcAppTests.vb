@@ -409,4 +409,68 @@ Public Class SSAcAppTests
                End Sub,
                Sub(Data) SelrevelTestData.MakeDb(Data.DataBase, "PrpObjectType.sql"))
     End Sub
+    ''' <summary>The block references of model space, in the order they were made.</summary>
+    Private Shared Function BlockRefs() As List(Of BlockReference)
+        Return ModelSpace(Of BlockReference)()
+    End Function
+
+    ''' <summary>A symbol drawing (a circle in model space) in a folder of its own.</summary>
+    Private Shared Function SymbolDrawing(Name As String) As String
+        Dim File As String = Path.Combine(Path.GetTempPath(), "SSAcAppSym" & Guid.NewGuid().ToString("N"), Name & ".dwg")
+        Using Sym As New Database(True, True)
+            Using Tr As Transaction = Sym.TransactionManager.StartTransaction()
+                Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Sym.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+                Dim C As New Circle(Point3d.Origin, Vector3d.ZAxis, 5.0)
+                Ms.AppendEntity(C) : Tr.AddNewlyCreatedDBObject(C, True)
+                Tr.Commit()
+            End Using
+            Sym.SaveAs(File, DwgVersion.Current)
+        End Using
+        Return File
+    End Function
+
+    ''' <summary>J027.7: SSINSERTEXT inserts the block of a typed drawing file at the point and angle given and
+    ''' queues it; SSINSERT inserts the queued block again (rotated, the mirror prompt left empty).</summary>
+    <Fact>
+    Public Sub InsertSymbols_FromAFile_AndFromTheQueue()
+        Dim File = SymbolDrawing("Coude 45 DN50")
+        Try
+            Dim Before = BlockRefs().Count
+            Dim Log = Run("SSINSERTEXT", {File, "", "", "100,100", "0"})
+            Dim Refs = BlockRefs()
+            Assert.True(Before + 1 = Refs.Count, Log)
+            Assert.Equal("Coude 45 DN50", Refs.Last().Name)
+            Assert.Equal(New Point3d(100, 100, 0), Refs.Last().Position)
+            Run("SSINSERT", {"300,300", "90", ""})
+            Refs = BlockRefs()
+            Assert.Equal(Before + 2, Refs.Count)
+            Assert.Equal("Coude 45 DN50", Refs.Last().Name)
+            Assert.Equal(New Point3d(300, 300, 0), Refs.Last().Position)
+            Assert.Equal(Math.PI / 2, Refs.Last().Rotation, 6)
+        Finally
+            Directory.Delete(Path.GetDirectoryName(File), True)
+        End Try
+    End Sub
+    ''' <summary>J027.8: SSINSERTSRCEENSYM inserts again the symbol picked on screen (same block, same layer)
+    ''' and queues it; SSREPLACESYM moves and turns a picked symbol to the point and angle given.</summary>
+    <Fact>
+    Public Sub ReuseSymbols_PickedOnScreen_AndReplaced()
+        Dim File = SymbolDrawing("Coude 88.5 DN50")
+        Try
+            Run("SSINSERTEXT", {File, "", "", "100,100", "0"})
+            Dim Source = BlockRefs().Last()
+            Run("SSINSERTSRCEENSYM", {Source.Handle.ToString(), "500,500", "0", ""})
+            Dim Copy = BlockRefs().Last()
+            Assert.NotEqual(Source.ObjectId, Copy.ObjectId)
+            Assert.Equal("Coude 88.5 DN50", Copy.Name)
+            Assert.Equal(Source.Layer, Copy.Layer)
+            Assert.Equal(New Point3d(500, 500, 0), Copy.Position)
+            Dim Log = Run("SSREPLACESYM", {Copy.Handle.ToString(), "700,700", "90", ""})
+            Dim Placed = BlockRefs().Where(Function(B) B.Visible AndAlso B.Name = "Coude 88.5 DN50").ToList()
+            Assert.True(Placed.Any(Function(B) B.Position = New Point3d(700, 700, 0) AndAlso Math.Abs(B.Rotation - Math.PI / 2) < 0.000001), Log)
+            Assert.DoesNotContain(Placed, Function(B) B.Position = New Point3d(500, 500, 0))
+        Finally
+            Directory.Delete(Path.GetDirectoryName(File), True)
+        End Try
+    End Sub
 End Class
