@@ -294,6 +294,7 @@ Public Class CsSymInformations
 								MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End Try
 		End If
+		Return ObjectId
 	End Function
 
 #Region ""

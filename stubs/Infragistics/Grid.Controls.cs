@@ -93,7 +93,9 @@ namespace Infragistics.Win.UltraWinGrid
             {
                 var ctx = base.BindingContext;
                 if (ctx == null) ctx = ownContext ?? (ownContext = new BindingContext()); else ownContext = null;
-                try { manager = (CurrencyManager)ctx[dataSource, dataMember]; }
+                // a DataSet without a member binds to its first table (its relations give the child bands)
+                var member = dataMember.Length == 0 && dataSource is DataSet ds && ds.Tables.Count > 0 ? ds.Tables[0].TableName : dataMember;
+                try { manager = (CurrencyManager)ctx[dataSource, member]; }
                 catch (ArgumentException) { manager = null; }
             }
             var band = DisplayLayout.B[0];
@@ -109,12 +111,22 @@ namespace Infragistics.Win.UltraWinGrid
                 foreach (var c in new List<UltraGridColumn>(band.Columns)) if (c.FromData && props.Find(c.Key, false) == null) band.Columns.List.Remove(c);
                 band.Columns.Reindex();
                 int bandIndex = 1;
+                // a designer's child band that names no relation of the bound list goes, as the list's relations make the bands
+                var relations = new List<string>();
+                foreach (PropertyDescriptor pd in props) if (typeof(IList).IsAssignableFrom(pd.PropertyType) && pd.PropertyType != typeof(byte[])) relations.Add(pd.Name);
+                if (relations.Count > 0)
+                    foreach (var b in new List<UltraGridBand>(DisplayLayout.B))
+                        if (b != band && !b.Placeholder && !relations.Exists(r => string.Equals(r, b.Key, StringComparison.OrdinalIgnoreCase))) DisplayLayout.B.Remove(b);
                 foreach (PropertyDescriptor pd in props)
                 {
                     if (typeof(IList).IsAssignableFrom(pd.PropertyType) && pd.PropertyType != typeof(byte[]))
                     {
                         var child = DisplayLayout.B.Find(pd.Name) ?? DisplayLayout.B.Add(new UltraGridBand(pd.Name, 0));
                         child.Index = Math.Max(child.Index, bandIndex++);
+                        // the child band's columns are those of the relation's child list, before any row is read
+                        if (manager.List is ITypedList typed)
+                            foreach (PropertyDescriptor cp in typed.GetItemProperties(new[] { pd }))
+                                if (!typeof(IList).IsAssignableFrom(cp.PropertyType) && child.Columns.Find(cp.Name) == null) child.Columns.AddColumn(new UltraGridColumn(cp.Name));
                         continue;
                     }
                     var col = band.Columns.Find(pd.Name);
@@ -240,6 +252,7 @@ namespace Infragistics.Win.UltraWinGrid
         internal void FireInitializeRow(UltraGridRow row, bool reInitialize) { if (row != null) Raise(InitializeRow, new InitializeRowEventArgs(row, reInitialize)); }
         internal virtual bool FireBeforeCellUpdate(UltraGridCell cell, object newValue) => true;
         internal virtual void FireAfterCellUpdate(UltraGridCell cell) { }
+        internal virtual void FireAfterRowUpdate(UltraGridRow row) { }
 
         internal void LayoutChanged() { if (suspendSync == 0 && initCount == 0) SyncView(); }
         /// <summary>Puts the layout (columns, overrides) on the shown control.</summary>
@@ -923,6 +936,7 @@ namespace Infragistics.Win.UltraWinGrid
             var a = new BeforeCellUpdateEventArgs(cell, newValue); BeforeCellUpdate(this, a); return !a.Cancel;
         }
         internal override void FireAfterCellUpdate(UltraGridCell cell) => Raise(AfterCellUpdate, new CellEventArgs(cell));
+        internal override void FireAfterRowUpdate(UltraGridRow row) => Raise(AfterRowUpdate, new RowEventArgs(row));
         UltraGridRow lastActive; UltraGridCell lastCell;
         void View_CurrentCellChanged(object sender, EventArgs e)
         {

@@ -744,7 +744,8 @@ namespace Infragistics.Win.UltraWinGrid
         /// <summary>Deletes the row from the bound list (asks first when displayPrompt is True).</summary>
         public bool Delete() => Delete(true);
         public bool Delete(bool displayPrompt) => grid != null && grid.DeleteRows(new[] { this }, displayPrompt);
-        public bool Update() { if (ListObject is IEditableObject e) { try { e.EndEdit(); } catch (Exception) { return false; } } grid?.EndCurrentEdit(); DataChanged = false; return true; }
+        /// <summary>Commits the row's edits; a row that had changes raises AfterRowUpdate.</summary>
+        public bool Update() { if (ListObject is IEditableObject e) { try { e.EndEdit(); } catch (Exception) { return false; } } grid?.EndCurrentEdit(); bool changed = DataChanged; DataChanged = false; if (changed) grid?.FireAfterRowUpdate(this); return true; }
         public void CancelUpdate() { if (ListObject is IEditableObject e) e.CancelEdit(); DataChanged = false; grid?.InvalidateRow(this); }
         public void Refresh() => grid?.InvalidateRow(this);
         public void Refresh(RefreshRow action) { if (action == RefreshRow.FireInitializeRow || action == RefreshRow.ReloadData) grid?.FireInitializeRow(this, true); grid?.InvalidateRow(this); }

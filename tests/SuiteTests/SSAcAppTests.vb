@@ -473,4 +473,30 @@ Public Class SSAcAppTests
             Directory.Delete(Path.GetDirectoryName(File), True)
         End Try
     End Sub
+    ''' <summary>J027.9: SSGETREFERENCE lists the picked SELREVEL objects in the reference grid (CFAcReference);
+    ''' a designation edited there is written back to the object on OK. SSETSYMINFOS opens the grid on the
+    ''' object it writes its information on.</summary>
+    <Fact>
+    Public Sub ReferenceGrid_ListsTheObjects_AndWritesTheEditsBack()
+        Dim Ids = NewPolylines(2)
+        Run("SSPE110", {HandleList(Ids), ""})
+        Dim Listed As Integer = -1
+        RunDialog("SSGETREFERENCE", {HandleList(Ids), ""}, "CFAcReference", Sub(Frm)
+                                                                           Dim Grid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridReference")
+                                                                           Listed = Grid.Rows.Count
+                                                                           Dim Row = Grid.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(r) CLng(r.Cells("Handle").Value) = Ids(1).Handle.Value)
+                                                                           Row.Cells("Désignation").Value = "Tube PE cuisine"
+                                                                           Row.Update()
+                                                                           Press(Frm, "BtnOK")
+                                                                       End Sub)
+        Assert.Equal(2, Listed)
+        Assert.Equal("Tube PE cuisine", CsSymInformations.GetXrdInformations(Ids(1)).Désignation)
+        Assert.NotEqual("Tube PE cuisine", CsSymInformations.GetXrdInformations(Ids(0)).Désignation)
+        Listed = -1
+        RunDialog("SSETSYMINFOS", {HandleList(Ids.Take(1))}, "CFAcReference", Sub(Frm)
+                                                                             Listed = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridReference").Rows.Count
+                                                                             Press(Frm, "BtnAnnuler")
+                                                                         End Sub)
+        Assert.Equal(1, Listed)
+    End Sub
 End Class

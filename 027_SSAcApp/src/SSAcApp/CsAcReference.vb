@@ -53,6 +53,7 @@ Public Class CsAcReference
                 ' Lets the command-line message appear before the modal dialog blocks the UI
                 ' thread.
                 System.Windows.Forms.Application.DoEvents()
+                Ds_Reference = CType(DataSetRef, DsReference)
                 ObjCFAcReference = New CFAcReference
                 With ObjCFAcReference
                     .DataSource = CType(DataSetRef, DsReference)
