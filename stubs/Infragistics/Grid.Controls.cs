@@ -124,8 +124,8 @@ namespace Infragistics.Win.UltraWinGrid
                         var child = DisplayLayout.B.Find(pd.Name) ?? DisplayLayout.B.Add(new UltraGridBand(pd.Name, 0));
                         child.Index = Math.Max(child.Index, bandIndex++);
                         // the child band's columns are those of the relation's child list, before any row is read
-                        if (manager.List is ITypedList typed)
-                            foreach (PropertyDescriptor cp in typed.GetItemProperties(new[] { pd }))
+                        if (manager.List is DataView typed)
+                            foreach (PropertyDescriptor cp in ((ITypedList)typed).GetItemProperties(new[] { pd }))
                                 if (!typeof(IList).IsAssignableFrom(cp.PropertyType) && child.Columns.Find(cp.Name) == null) child.Columns.AddColumn(new UltraGridColumn(cp.Name));
                         continue;
                     }
