@@ -220,14 +220,6 @@ Public Class SSAcAppTests
         End Using
     End Sub
 
-    ''' <summary>A tube type for the PE pipes (the tube-property rows are empty in the shipped schema).</summary>
-    Private Shared Sub SeedTubeType(Data As SelrevelTestData)
-        SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [Prp_ObjectsTypes] ([ObjectType]) VALUES (?)", "SSTBEUPE")
-        SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [Prp_ObjectType] ([TypeName], [ObjectType], [Prefix], [FirstDiamètre], [Unité], [Tarif]) VALUES (?, ?, ?, ?, ?, ?)", "TUBE PE", "SSTBEUPE", "PE", "110", "m", "SSCVSE")
-        SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [Prp_Calibrage] ([TypeName], [Diamètre], [Débit], [NoArticle]) VALUES (?, ?, ?, ?)", "TUBE PE", "110", 0, "")
-        Data.SetValue("SSOBJPROPERTIES", "TypeName", "TUBE PE")
-    End Sub
-
     ''' <summary>Runs a command whose dialog Answer handles; an exception in Answer closes the dialog and fails the test.</summary>
     Private Shared Function RunDialog(Name As String, Answers As String(), FormName As String, Answer As Action(Of Form)) As String
         Dim Failure As Exception = Nothing
@@ -364,5 +356,147 @@ Public Class SSAcAppTests
                                                                                        End Sub)
                    Assert.Equal(2, Shown)
                End Sub)
+    End Sub
+    ''' <summary>J027.5: SSOBJECT on a polyline opens the tube properties (CFObjProperties) on the default type
+    ''' that ships (PrpObjectType.sql); its OK writes the properties and the information of the tube; once the
+    ''' polyline is longer, SSUPDOBJECT (Tous, answered Yes) refreshes its length.</summary>
+    <Fact>
+    Public Sub ObjectProperties_OkWritesTheTube_AndUpdateRefreshesTheLength()
+        OnData(Sub(Data)
+                   Dim Ids = NewPolylines(1)
+                   RunDialog("SSOBJECT", {"", HandleList(Ids)}, "CFObjProperties", Sub(Frm)
+                                                                                      Ctl(Of Control)(Frm, "ChpLongdépart").Text = "0.5"
+                                                                                      Ctl(Of Infragistics.Win.UltraWinGrid.UltraCombo)(Frm, "LstDiametre").Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(r) CStr(r.Cells("Diamètre").Value) = "20").Selected = True
+                                                                                      Press(Frm, "BtnOk")
+                                                                                  End Sub)
+                   Dim Infos = CsSymInformations.GetInformations(Ids(0))
+                   Assert.Equal("SSTBPEX", Infos.ObjectType)
+                   Assert.Equal("20", Infos.PrpDiamètre)
+                   Assert.Equal(1.05, Infos.PrpLongueur, 2)
+                   Assert.Equal(0.5, Infos.PrpHdépart, 2)
+                   Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                       CType(Tr.GetObject(Ids(0), OpenMode.ForWrite), Polyline).SetPointAt(2, New Point2d(1000, 1000))
+                       Tr.Commit()
+                   End Using
+                   Dim Log = Run("SSUPDOBJECT", {"Tous"})
+                   Assert.Contains("Object(s) sur", Log)
+                   Assert.Equal(2.0, CsSymInformations.GetInformations(Ids(0)).PrpLongueur, 2)
+               End Sub,
+               Sub(Data) SelrevelTestData.MakeDb(Data.DataBase, "PrpObjectType.sql"))
+    End Sub
+    ''' <summary>J027.6: SSOMLEADER labels a PEX pipe with an MLeader placed by the jig (the pipe's text, with the
+    ''' prefix of its type, linked to the pipe); SSPMLEADER saves the label settings typed in CFObjEtiquette;
+    ''' SSUMLEADER (Tous, answered Yes) applies them to the label.</summary>
+    <Fact>
+    Public Sub Labels_ArePlaced_AndUpdatedFromTheirSettings()
+        OnData(Sub(Data)
+                   Dim Ids = NewPolylines(1)
+                   Run("SSPEXSET16", {HandleList(Ids), ""})
+                   Run("SSOMLEADER", {HandleList(Ids), "500,500"})
+                   Dim Labels = New CsSymDependency().GetIdColDependency(Ids(0))
+                   Assert.Equal(1, Labels.Count)
+                   Data.SetValue("SSOBJPROPERTIES\ETIQUETTE", "HauteurTexte", "50")
+                   RunDialog("SSPMLEADER", {}, "CFObjEtiquette", Sub(Frm)
+                                                                   Ctl(Of Infragistics.Win.UltraWinEditors.UltraNumericEditor)(Frm, "ChpTextHeight").Value = 80
+                                                                   Press(Frm, "BtnOk")
+                                                               End Sub)
+                   Run("SSUMLEADER", {"Tous"})
+                   Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                       Dim Label As MLeader = Tr.GetObject(Labels(0), OpenMode.ForRead)
+                       Assert.Equal("PEX 16mm", Label.MText.Contents)
+                       Assert.Equal(80.0, Label.TextHeight)
+                   End Using
+               End Sub,
+               Sub(Data) SelrevelTestData.MakeDb(Data.DataBase, "PrpObjectType.sql"))
+    End Sub
+    ''' <summary>The block references of model space, in the order they were made.</summary>
+    Private Shared Function BlockRefs() As List(Of BlockReference)
+        Return ModelSpace(Of BlockReference)()
+    End Function
+
+    ''' <summary>A symbol drawing (a circle in model space) in a folder of its own.</summary>
+    Private Shared Function SymbolDrawing(Name As String) As String
+        Dim File As String = Path.Combine(Path.GetTempPath(), "SSAcAppSym" & Guid.NewGuid().ToString("N"), Name & ".dwg")
+        Using Sym As New Database(True, True)
+            Using Tr As Transaction = Sym.TransactionManager.StartTransaction()
+                Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Sym.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+                Dim C As New Circle(Point3d.Origin, Vector3d.ZAxis, 5.0)
+                Ms.AppendEntity(C) : Tr.AddNewlyCreatedDBObject(C, True)
+                Tr.Commit()
+            End Using
+            Sym.SaveAs(File, DwgVersion.Current)
+        End Using
+        Return File
+    End Function
+
+    ''' <summary>J027.7: SSINSERTEXT inserts the block of a typed drawing file at the point and angle given and
+    ''' queues it; SSINSERT inserts the queued block again (rotated, the mirror prompt left empty).</summary>
+    <Fact>
+    Public Sub InsertSymbols_FromAFile_AndFromTheQueue()
+        Dim File = SymbolDrawing("Coude 45 DN50")
+        Try
+            Dim Before = BlockRefs().Count
+            Dim Log = Run("SSINSERTEXT", {File, "", "", "100,100", "0"})
+            Dim Refs = BlockRefs()
+            Assert.True(Before + 1 = Refs.Count, Log)
+            Assert.Equal("Coude 45 DN50", Refs.Last().Name)
+            Assert.Equal(New Point3d(100, 100, 0), Refs.Last().Position)
+            Run("SSINSERT", {"300,300", "90", ""})
+            Refs = BlockRefs()
+            Assert.Equal(Before + 2, Refs.Count)
+            Assert.Equal("Coude 45 DN50", Refs.Last().Name)
+            Assert.Equal(New Point3d(300, 300, 0), Refs.Last().Position)
+            Assert.Equal(Math.PI / 2, Refs.Last().Rotation, 6)
+        Finally
+            Directory.Delete(Path.GetDirectoryName(File), True)
+        End Try
+    End Sub
+    ''' <summary>J027.8: SSINSERTSRCEENSYM inserts again the symbol picked on screen (same block, same layer)
+    ''' and queues it; SSREPLACESYM moves and turns a picked symbol to the point and angle given.</summary>
+    <Fact>
+    Public Sub ReuseSymbols_PickedOnScreen_AndReplaced()
+        Dim File = SymbolDrawing("Coude 88.5 DN50")
+        Try
+            Run("SSINSERTEXT", {File, "", "", "100,100", "0"})
+            Dim Source = BlockRefs().Last()
+            Run("SSINSERTSRCEENSYM", {Source.Handle.ToString(), "500,500", "0", ""})
+            Dim Copy = BlockRefs().Last()
+            Assert.NotEqual(Source.ObjectId, Copy.ObjectId)
+            Assert.Equal("Coude 88.5 DN50", Copy.Name)
+            Assert.Equal(Source.Layer, Copy.Layer)
+            Assert.Equal(New Point3d(500, 500, 0), Copy.Position)
+            Dim Log = Run("SSREPLACESYM", {Copy.Handle.ToString(), "700,700", "90", ""})
+            Dim Placed = BlockRefs().Where(Function(B) B.Visible AndAlso B.Name = "Coude 88.5 DN50").ToList()
+            Assert.True(Placed.Any(Function(B) B.Position = New Point3d(700, 700, 0) AndAlso Math.Abs(B.Rotation - Math.PI / 2) < 0.000001), Log)
+            Assert.DoesNotContain(Placed, Function(B) B.Position = New Point3d(500, 500, 0))
+        Finally
+            Directory.Delete(Path.GetDirectoryName(File), True)
+        End Try
+    End Sub
+    ''' <summary>J027.9: SSGETREFERENCE lists the picked SELREVEL objects in the reference grid (CFAcReference);
+    ''' a designation edited there is written back to the object on OK. SSETSYMINFOS opens the grid on the
+    ''' object it writes its information on.</summary>
+    <Fact>
+    Public Sub ReferenceGrid_ListsTheObjects_AndWritesTheEditsBack()
+        Dim Ids = NewPolylines(2)
+        Run("SSPE110", {HandleList(Ids), ""})
+        Dim Listed As Integer = -1
+        RunDialog("SSGETREFERENCE", {HandleList(Ids), ""}, "CFAcReference", Sub(Frm)
+                                                                           Dim Grid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridReference")
+                                                                           Listed = Grid.Rows.Count
+                                                                           Dim Row = Grid.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(r) CLng(r.Cells("Handle").Value) = Ids(1).Handle.Value)
+                                                                           Row.Cells("Désignation").Value = "Tube PE cuisine"
+                                                                           Row.Update()
+                                                                           Press(Frm, "BtnOK")
+                                                                       End Sub)
+        Assert.Equal(2, Listed)
+        Assert.Equal("Tube PE cuisine", CsSymInformations.GetXrdInformations(Ids(1)).Désignation)
+        Assert.NotEqual("Tube PE cuisine", CsSymInformations.GetXrdInformations(Ids(0)).Désignation)
+        Listed = -1
+        RunDialog("SSETSYMINFOS", {HandleList(Ids.Take(1))}, "CFAcReference", Sub(Frm)
+                                                                             Listed = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridReference").Rows.Count
+                                                                             Press(Frm, "BtnAnnuler")
+                                                                         End Sub)
+        Assert.Equal(1, Listed)
     End Sub
 End Class
