@@ -381,13 +381,14 @@ Partial Class CFAwCalibrage
         '
         'BdsCalibrage
         '
-        Me.BdsCalibrage.DataMember = "TypeToCalibrage"
+        ' DataSource before DataMember (here and in BdsType): Mono's BindingSource drops a DataMember that its DataSource does not list yet.
         Me.BdsCalibrage.DataSource = Me.BdsType
+        Me.BdsCalibrage.DataMember = "TypeToCalibrage"
         '
         'BdsType
         '
-        Me.BdsType.DataMember = "TypesToType"
         Me.BdsType.DataSource = Me.BdsTypes
+        Me.BdsType.DataMember = "TypesToType"
         '
         'GridObjectType
         '

@@ -43,10 +43,10 @@ namespace Infragistics.Win.UltraWinGrid
         public bool UseFlatMode { get; set; }
         public UpdateMode UpdateMode { get; set; }
         public bool SyncWithCurrencyManager { get; set; } = true;
-        public object DataSource { get => dataSource; set { dataSource = value; RequestBind(); } }
+        public object DataSource { get => dataSource; set { dataSource = value; Watch(); RequestBind(); } }
         public string DataMember { get => dataMember; set { dataMember = value ?? ""; RequestBind(); } }
         public bool IsInitializing => initCount > 0;
-        public void SetDataBinding(object dataSource, string dataMember) { this.dataSource = dataSource; this.dataMember = dataMember ?? ""; RequestBind(); }
+        public void SetDataBinding(object dataSource, string dataMember) { this.dataSource = dataSource; this.dataMember = dataMember ?? ""; Watch(); RequestBind(); }
         public void SetDataBinding(object dataSource, string dataMember, bool hideNewColumns) => SetDataBinding(dataSource, dataMember);
         public void SetDataBinding(object dataSource, string dataMember, bool hideNewColumns, bool hideNewBands) => SetDataBinding(dataSource, dataMember);
         public void DataBind() => Bind();
@@ -76,6 +76,16 @@ namespace Infragistics.Win.UltraWinGrid
         }
 
         IBindingList hooked;
+        /// <summary>Mono's BindingSource drops a DataMember that its parent source does not list yet (a relation of a parent
+        /// that has no row, or that is initializing; .NET keeps it): the last one the bound source had is kept here.</summary>
+        BindingSource watched; string watchedMember = "";
+        void Watch()
+        {
+            if (watched != null) watched.DataMemberChanged -= OnWatchedMember;
+            watched = dataSource as BindingSource; watchedMember = watched?.DataMember ?? "";
+            if (watched != null) watched.DataMemberChanged += OnWatchedMember;
+        }
+        void OnWatchedMember(object sender, EventArgs e) { if (watched.DataMember.Length > 0) watchedMember = watched.DataMember; }
         /// <summary>Binds to (DataSource, DataMember): builds the band's columns from the list's properties, raises InitializeLayout and InitializeRow.</summary>
         protected void Bind()
         {
@@ -86,9 +96,9 @@ namespace Infragistics.Win.UltraWinGrid
             rowCache.Clear();
             // Mono's BindingSource forgets a DataMember set before its DataSource (designer order; .NET keeps it while
             // initializing): the designer's root band still names the list, so the BindingSource gets it back.
-            if (dataSource is BindingSource bs && bs.DataMember.Length == 0 && bs.DataSource is BindingSource parent
-                && DisplayLayout.B[0].Key is string key && parent.GetItemProperties(null).Find(key, false) is PropertyDescriptor rel && typeof(IList).IsAssignableFrom(rel.PropertyType))
-                bs.DataMember = key;
+            if (dataSource is BindingSource bs && bs.DataMember.Length == 0 && bs.DataSource is BindingSource parent)
+                foreach (var key in new[] { DisplayLayout.B[0].Key, watchedMember })
+                    if (key != null && parent.GetItemProperties(null).Find(key, false) is PropertyDescriptor rel && typeof(IList).IsAssignableFrom(rel.PropertyType)) { bs.DataMember = key; break; }
             if (dataSource != null)
             {
                 var ctx = base.BindingContext;
@@ -103,7 +113,7 @@ namespace Infragistics.Win.UltraWinGrid
                 hooked = manager.List as IBindingList;
                 if (hooked != null) hooked.ListChanged += OnListChanged;
                 manager.PositionChanged += OnPositionChanged;
-                var props = ItemProperties(manager);
+                var props = ItemProperties(manager, watchedMember);
                 foreach (UltraGridColumn c in band.Columns) if (!c.IsUnbound) c.PropertyDescriptor = null;
                 // columns that came from a former list and are not in this one go (designer and unbound columns stay)
                 foreach (var c in new List<UltraGridColumn>(band.Columns)) if (c.FromData && props.Find(c.Key, false) == null) band.Columns.List.Remove(c);
@@ -136,14 +146,22 @@ namespace Infragistics.Win.UltraWinGrid
         }
         internal List<PropertyDescriptor> ChildProperties = new List<PropertyDescriptor>();
         /// <summary>The properties of the list's items. A BindingSource on a relation whose parent list has no current row
-        /// holds a stand-in list on Mono (of the relation's IBindingList type): the relation's child table gives them then.</summary>
-        static PropertyDescriptorCollection ItemProperties(CurrencyManager cm)
+        /// holds a stand-in list on Mono (of the relation's IBindingList type), and so do the sources below it; one whose
+        /// DataMember Mono dropped lists its parent: the table that the chain of sources and relations names gives them then.</summary>
+        static PropertyDescriptorCollection ItemProperties(CurrencyManager cm, string dropped)
         {
-            if (cm.List is BindingSource bs && !(bs.List is ITypedList) && bs.DataMember.Length > 0
-                && (bs.DataSource is BindingSource p ? p.List : ListBindingHelper.GetList(bs.DataSource)) is DataView parent
-                && parent.Table?.ChildRelations[bs.DataMember] is DataRelation rel)
-                return ((ITypedList)rel.ChildTable.DefaultView).GetItemProperties(null);
+            if (cm.List is BindingSource bs && (!(bs.List is ITypedList) || bs.List is BindingSource && bs.DataMember.Length == 0 && dropped.Length > 0)
+                && TableOf(bs.DataSource, bs.DataMember.Length > 0 ? bs.DataMember : dropped) is DataTable t)
+                return ((ITypedList)t.DefaultView).GetItemProperties(null);
             return cm.GetItemProperties();
+        }
+        /// <summary>The table of (source, member): a table of a DataSet, or the child table of a relation of the source's table.</summary>
+        static DataTable TableOf(object source, string member)
+        {
+            var table = source is BindingSource b ? TableOf(b.DataSource, b.DataMember) : source is DataView v ? v.Table : source as DataTable;
+            if (string.IsNullOrEmpty(member)) return table;
+            if (source is DataSet ds) return ds.Tables.Contains(member) ? ds.Tables[member] : null;
+            return table != null && table.ChildRelations.Contains(member) ? table.ChildRelations[member].ChildTable : null;
         }
 
         internal ChildBandsCollection GetChildBands(UltraGridRow row)
@@ -361,6 +379,9 @@ namespace Infragistics.Win.UltraWinGrid
     {
         internal readonly GridView view;
         bool syncing, editOnClick;
+        /// <summary>Set while the code activates a row or cell: the grid's selection follows the current cell, but an
+        /// activation raises no AfterSelectChange.</summary>
+        bool activating;
         public UltraGrid()
         {
             view = new GridView(this) { ShowCellToolTips = false, Dock = DockStyle.Fill, AutoGenerateColumns = false, AllowUserToAddRows = false, AllowUserToResizeRows = false, RowHeadersWidth = 24, BackgroundColor = SystemColors.Window, BorderStyle = BorderStyle.None };
@@ -385,7 +406,7 @@ namespace Infragistics.Win.UltraWinGrid
             view.CurrentCellDirtyStateChanged += (s, e) => { if (!syncing && view.IsCurrentCellDirty && ActiveCell != null) { if (view.CurrentCell is DataGridViewCheckBoxCell) view.CommitEdit(DataGridViewDataErrorContexts.Commit); Raise(CellChange, new CellEventArgs(ActiveCell)); } };
             view.EditingControlShowing += (s, e) => { var c = ActiveCell; if (c == null) return; e.Control.TextChanged -= EditText_Changed; e.Control.TextChanged += EditText_Changed; };
             view.CurrentCellChanged += View_CurrentCellChanged;
-            view.SelectionChanged += (s, e) => { if (!syncing) Raise(AfterSelectChange, new AfterSelectChangeEventArgs(typeof(UltraGridRow))); };
+            view.SelectionChanged += (s, e) => { if (!syncing && !activating) Raise(AfterSelectChange, new AfterSelectChangeEventArgs(typeof(UltraGridRow))); };
             view.CellContentClick += View_CellContentClick;
             view.CellClick += (s, e) => { if (editOnClick && Ok(e.RowIndex, e.ColumnIndex) && !view.Columns[e.ColumnIndex].ReadOnly && !(view.Columns[e.ColumnIndex] is DataGridViewCheckBoxColumn) && !(view.Columns[e.ColumnIndex] is DataGridViewButtonColumn)) view.BeginEdit(true); };
             view.CellClick += (s, e) => { if (!syncing && Ok(e.RowIndex, e.ColumnIndex)) Raise(ClickCell, new ClickCellEventArgs(CellAt(e.RowIndex, e.ColumnIndex))); };
@@ -505,7 +526,8 @@ namespace Infragistics.Win.UltraWinGrid
                 int i = value.Index; if (i < 0 || i >= view.Rows.Count) return;
                 var col = view.CurrentCell != null && view.Columns[view.CurrentCell.ColumnIndex].Visible ? view.CurrentCell.ColumnIndex : FirstVisibleColumn();
                 if (col < 0) { base.ActiveRowInternal = value; return; }
-                try { if (view.Rows[i].Visible) view.CurrentCell = view.Rows[i].Cells[col]; } catch (Exception) { }
+                activating = true;
+                try { if (view.Rows[i].Visible) view.CurrentCell = view.Rows[i].Cells[col]; } catch (Exception) { } finally { activating = false; }
             }
         }
         // (Mono's column State reports Visible also for hidden columns, and GetFirstColumn then finds none: Visible is read.)
@@ -519,7 +541,8 @@ namespace Infragistics.Win.UltraWinGrid
         {
             int i = cell.Row.Index; var vc = ViewColumn(cell.Column);
             if (i < 0 || i >= view.Rows.Count || vc == null || !vc.Visible) { ActiveRowInternal = cell.Row; return; }
-            try { view.CurrentCell = view.Rows[i].Cells[vc.Index]; } catch (Exception) { }
+            activating = true;
+            try { view.CurrentCell = view.Rows[i].Cells[vc.Index]; } catch (Exception) { } finally { activating = false; }
         }
         internal override bool IsCellInEditMode(UltraGridCell cell) => view.IsCurrentCellInEditMode && ActiveCellInternal == cell;
         internal override bool IsRowSelected(UltraGridRow row) { int i = row.Index; return i >= 0 && i < view.Rows.Count && view.Rows[i].Selected; }

@@ -111,7 +111,7 @@ Public Class TorroRioTests
         CloseChild(LayerIsol)
     End Sub
 
-    <Fact(Skip:="009 CFAwCalibrage: grid layout asks for column ObjectType that the stand-in has not bound yet")>
+    <Fact>
     Public Sub J013_4_ElevationAdded_IsSaved_CalibrationAndPreferencesOpen()
         Dim Elevation = Tool(Of TorroRio.CFAwElevation)("TsElevation")
         Elevation.DataSet_Datas.Prp_Elevation.AddPrp_ElevationRow("+1.20", 1.2)
