@@ -134,6 +134,35 @@ PERCS
   rm -f "$PER_SCRIPT"
   echo "made   $PER (opening library)"
 fi
+# The opening labels (030) in the openings folder, SSPERHETI.dwg and SSPERVETI.dwg (each the block of an opening's
+# MLeader label: the attributes CVS, GENRE and REFERENCE that the label fills), and the symbol drawing template
+# SSymbole.dwt (SSNEWSYM) in the support folder and the application folder (bin/): a drawing with the SSYM_* symbol
+# layers. Plainest form, in the CAD stand-in's format.
+if [ -e bin/AcStandIn.dll ] && [ ! -e "$PER/SSPERHETI.dwg" ]; then
+  ETI_SCRIPT="$(mktemp --suffix=.cs)"
+  cat > "$ETI_SCRIPT" <<'ETICS'
+using Autodesk.AutoCAD.DatabaseServices; using Autodesk.AutoCAD.Geometry;
+foreach (var f in System.Environment.GetEnvironmentVariable("ETI_DWGS").Split('|')) {
+  var db = new Database(true, true); var tr = db.TransactionManager.StartTransaction();
+  var bt = (BlockTable)tr.GetObject(db.BlockTableId, OpenMode.ForRead);
+  if (f.EndsWith(".dwt")) {
+    var lt = (LayerTable)tr.GetObject(db.LayerTableId, OpenMode.ForWrite);
+    foreach (var n in new[] { "SSYM_AXES", "SSYM_COTE", "SSYM_MARQUES", "SSYM_REFPOINTS", "SSYM_TEXTE" }) { var l = new LayerTableRecord { Name = n }; lt.Add(l); tr.AddNewlyCreatedDBObject(l, true); }
+  } else {
+    var ms = (BlockTableRecord)tr.GetObject(bt[BlockTableRecord.ModelSpace], OpenMode.ForWrite);
+    var tags = new[] { "CVS", "GENRE", "REFERENCE" };
+    for (int i = 0; i < tags.Length; i++) {
+      var a = new AttributeDefinition(new Point3d(0, -4 * i, 0), "", tags[i], tags[i], ObjectId.Null) { Height = 2.5 };
+      ms.AppendEntity(a); tr.AddNewlyCreatedDBObject(a, true);
+    }
+  }
+  tr.Commit(); tr.Dispose(); db.SaveAs(f, DwgVersion.Current);
+}
+ETICS
+  ETI_DWGS="$PER/SSPERHETI.dwg|$PER/SSPERVETI.dwg|$ROOT/SSymbole.dwt|bin/SSymbole.dwt" csharp -r:bin/AcStandIn.dll "$ETI_SCRIPT" >/dev/null
+  rm -f "$ETI_SCRIPT"
+  echo "made   $PER/SSPERHETI.dwg, SSPERVETI.dwg, $ROOT/SSymbole.dwt (also bin/)"
+fi
 # The radiator (015) and underfloor-heating loop (021) modules' drawings in the support folder, in their plainest
 # form in the CAD stand-in's format: SSDYNSYM_RAD.dwg with the dynamic radiator block SSDYNSYMRAD (a rectangle, the
 # dynamic properties and the attributes SSRADIATEUR sets), and the loop label SSEtiChSol_Standard.dwg (attributes

@@ -174,6 +174,9 @@ namespace Autodesk.AutoCAD.ApplicationServices
         public Document Add(string templateFileName)
         {
             Database db;
+            // A template named without its folder is looked for in the support folders, as the host does.
+            if (!string.IsNullOrEmpty(templateFileName) && !File.Exists(templateFileName))
+                try { templateFileName = DatabaseServices.HostApplicationServices.Current.FindFile(templateFileName, null, DatabaseServices.FindFileHint.Default); } catch (Runtime.Exception) { }
             if (!string.IsNullOrEmpty(templateFileName) && File.Exists(templateFileName) && DwgText.IsDrawing(templateFileName)) { db = new Database(false, false); db.ReadDwgFile(templateFileName, FileOpenMode.OpenForReadAndAllShare, true, null); db.Filename = ""; }
             else db = new Database(true, false);
             return AddDocument(db, "Drawing" + untitled++ + ".dwg");

@@ -379,9 +379,9 @@ namespace Infragistics.Win.UltraWinGrid
     {
         internal readonly GridView view;
         bool syncing, editOnClick;
-        /// <summary>Set while the code activates a row or cell: the grid's selection follows the current cell, but an
-        /// activation raises no AfterSelectChange.</summary>
-        bool activating;
+        /// <summary>Set during AfterSelectChange: the grid's selection follows the current cell, and a row that the handler
+        /// activates raises no AfterSelectChange again.</summary>
+        bool selectChanging;
         public UltraGrid()
         {
             view = new GridView(this) { ShowCellToolTips = false, Dock = DockStyle.Fill, AutoGenerateColumns = false, AllowUserToAddRows = false, AllowUserToResizeRows = false, RowHeadersWidth = 24, BackgroundColor = SystemColors.Window, BorderStyle = BorderStyle.None };
@@ -406,7 +406,7 @@ namespace Infragistics.Win.UltraWinGrid
             view.CurrentCellDirtyStateChanged += (s, e) => { if (!syncing && view.IsCurrentCellDirty && ActiveCell != null) { if (view.CurrentCell is DataGridViewCheckBoxCell) view.CommitEdit(DataGridViewDataErrorContexts.Commit); Raise(CellChange, new CellEventArgs(ActiveCell)); } };
             view.EditingControlShowing += (s, e) => { var c = ActiveCell; if (c == null) return; e.Control.TextChanged -= EditText_Changed; e.Control.TextChanged += EditText_Changed; };
             view.CurrentCellChanged += View_CurrentCellChanged;
-            view.SelectionChanged += (s, e) => { if (!syncing && !activating) Raise(AfterSelectChange, new AfterSelectChangeEventArgs(typeof(UltraGridRow))); };
+            view.SelectionChanged += (s, e) => { if (!syncing && !selectChanging) { selectChanging = true; try { Raise(AfterSelectChange, new AfterSelectChangeEventArgs(typeof(UltraGridRow))); } finally { selectChanging = false; } } };
             view.CellContentClick += View_CellContentClick;
             view.CellClick += (s, e) => { if (editOnClick && Ok(e.RowIndex, e.ColumnIndex) && !view.Columns[e.ColumnIndex].ReadOnly && !(view.Columns[e.ColumnIndex] is DataGridViewCheckBoxColumn) && !(view.Columns[e.ColumnIndex] is DataGridViewButtonColumn)) view.BeginEdit(true); };
             view.CellClick += (s, e) => { if (!syncing && Ok(e.RowIndex, e.ColumnIndex)) Raise(ClickCell, new ClickCellEventArgs(CellAt(e.RowIndex, e.ColumnIndex))); };
@@ -526,8 +526,7 @@ namespace Infragistics.Win.UltraWinGrid
                 int i = value.Index; if (i < 0 || i >= view.Rows.Count) return;
                 var col = view.CurrentCell != null && view.Columns[view.CurrentCell.ColumnIndex].Visible ? view.CurrentCell.ColumnIndex : FirstVisibleColumn();
                 if (col < 0) { base.ActiveRowInternal = value; return; }
-                activating = true;
-                try { if (view.Rows[i].Visible) view.CurrentCell = view.Rows[i].Cells[col]; } catch (Exception) { } finally { activating = false; }
+                try { if (view.Rows[i].Visible) view.CurrentCell = view.Rows[i].Cells[col]; } catch (Exception) { }
             }
         }
         // (Mono's column State reports Visible also for hidden columns, and GetFirstColumn then finds none: Visible is read.)
@@ -541,8 +540,7 @@ namespace Infragistics.Win.UltraWinGrid
         {
             int i = cell.Row.Index; var vc = ViewColumn(cell.Column);
             if (i < 0 || i >= view.Rows.Count || vc == null || !vc.Visible) { ActiveRowInternal = cell.Row; return; }
-            activating = true;
-            try { view.CurrentCell = view.Rows[i].Cells[vc.Index]; } catch (Exception) { } finally { activating = false; }
+            try { view.CurrentCell = view.Rows[i].Cells[vc.Index]; } catch (Exception) { }
         }
         internal override bool IsCellInEditMode(UltraGridCell cell) => view.IsCurrentCellInEditMode && ActiveCellInternal == cell;
         internal override bool IsRowSelected(UltraGridRow row) { int i = row.Index; return i >= 0 && i < view.Rows.Count && view.Rows[i].Selected; }

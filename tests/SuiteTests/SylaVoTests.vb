@@ -367,4 +367,71 @@ Public Class SylaVoTests
             End Sub, "CFAcElevation")
         Assert.Equal(3.25, CDbl(SelrevelTestData.Scalar(Path.Combine(Dir, "Data", "SELREVEL.accdb"), "SELECT DataValue FROM Prp_Elevation WHERE DisplayTexte = 'Niveau essai'")))
     End Sub
+    ''' <summary>A drawing made in the CAD stand-in's format, as setup.sh makes the opening labels (model space: the
+    ''' label's attributes) and the symbol template (its symbol layers).</summary>
+    Private Shared Sub MakeDrawing(File As String, Tags As String(), Layers As String())
+        Directory.CreateDirectory(Path.GetDirectoryName(File))
+        Using D As New Database(True, True)
+            Using Tr As Transaction = D.TransactionManager.StartTransaction()
+                Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(D.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+                For i As Integer = 0 To Tags.Length - 1
+                    Dim A As New AttributeDefinition(New Point3d(0, -4 * i, 0), "", Tags(i), Tags(i), ObjectId.Null) With {.Height = 2.5}
+                    Ms.AppendEntity(A) : Tr.AddNewlyCreatedDBObject(A, True)
+                Next
+                Dim Lt As LayerTable = Tr.GetObject(D.LayerTableId, OpenMode.ForWrite)
+                For Each Name In Layers
+                    Dim L As New LayerTableRecord With {.Name = Name}
+                    Lt.Add(L) : Tr.AddNewlyCreatedDBObject(L, True)
+                Next
+                Tr.Commit()
+            End Using
+            D.SaveAs(File, DwgVersion.Current)
+        End Using
+    End Sub
+
+    ''' <summary>J030.3: SSINSERTPERETI on an opening adds its MLeader label (style SSPERH) holding the label block
+    ''' SSPERHETI loaded from the openings folder, and the opening's data keep the label's handle.</summary>
+    <Fact>
+    Public Sub InsertPerEti_LabelsTheOpening()
+        MakeDrawing(Path.Combine(Dir, "Bibliothèque", "Percement", "SSPERHETI.dwg"), {"CVS", "GENRE", "REFERENCE"}, {})
+        Run("SSPERCEMENT", {"300,50", "0", "", ""},
+            Sub(F)
+                Dim P As CFAcPercement = F
+                P.TypeSIA = "OD" : P.TypePer = TypePer.Horizontal
+                P.InsertPoint = CsAcPercement.PtInsertPoint.PtBasGauche : P.OptionInsEtiquette = False
+                SetText(F, "ChpLongueur", "60") : SetText(F, "ChpLargeur", "40")
+                Click(F, "BtnOk")
+            End Sub, "CFAcPercement")
+        Dim Id = Openings().Last()
+        Dim Log = Run("SSINSERTPERETI", {Id.Handle.ToString(), "350,120", "", ""})
+        Dim Infos = CsAcPerXrecord.GetXrdPerInfos(Id)
+        Assert.True(Infos.HandleEti <> 0, Log)
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Leader As MLeader = Tr.GetObject(Db.GetObjectId(False, New Handle(Infos.HandleEti), 0), OpenMode.ForRead)
+            Assert.Equal("SSPERHETI", CType(Tr.GetObject(Leader.BlockContentId, OpenMode.ForRead), BlockTableRecord).Name)
+            Assert.Equal("SSPERH", LorbeNia.CsMleader.GetMleaderStyleName(Leader.MLeaderStyle))
+        End Using
+    End Sub
+
+    ''' <summary>J030.5: SSNEWSYM opens a new drawing from the symbol template SSymbole.dwt, found in the support
+    ''' folders, with its symbol layers.</summary>
+    <Fact>
+    Public Sub NewSym_OpensADrawingFromTheSymbolTemplate()
+        Dim Support = Path.Combine(Dir, "Support")
+        MakeDrawing(Path.Combine(Support, "SSymbole.dwt"), {}, {"SSYM_AXES", "SSYM_TEXTE"})
+        Dim Before = Core.Application.DocumentManager.MdiActiveDocument
+        Dim SavedPrefix = Core.Application.GetSystemVariable("ACADPREFIX")
+        Core.Application.SetSystemVariable("ACADPREFIX", Support)
+        Try
+            Run("SSNEWSYM", {})
+            Dim Doc = Core.Application.DocumentManager.MdiActiveDocument
+            Assert.NotSame(Before, Doc)
+            Using Tr As Transaction = Doc.Database.TransactionManager.StartTransaction()
+                Assert.True(CType(Tr.GetObject(Doc.Database.LayerTableId, OpenMode.ForRead), LayerTable).Has("SSYM_TEXTE"))
+            End Using
+        Finally
+            Core.Application.SetSystemVariable("ACADPREFIX", SavedPrefix)
+            Core.Application.DocumentManager.MdiActiveDocument = Before
+        End Try
+    End Sub
 End Class
