@@ -647,6 +647,374 @@ Public Class GarriViaTests
         End Using
     End Sub
 
+    Private Shared ReadOnly DrivingErrors As New List(Of Exception)
+
+    ''' <summary>Drives each modal form of type T once it shows (on the UI thread, as a click would).</summary>
+    Private Shared Function Driving(Of T As WinForms.Form)(Body As Action(Of T)) As WinForms.Timer
+        Dim Tm As New WinForms.Timer With {.Interval = 100}
+        Dim Done As New List(Of WinForms.Form)
+        AddHandler Tm.Tick, Sub()
+                                Dim Frm = WinForms.Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(F) F.Modal AndAlso F.Visible AndAlso Not Done.Contains(F))
+                                If Frm Is Nothing Then Return
+                                Done.Add(Frm)
+                                ' a form shown again (a loop of ShowDialog) is driven again
+                                AddHandler Frm.VisibleChanged, Sub() If Not Frm.Visible Then Done.Remove(Frm)
+                                Tm.Stop()
+                                Try
+                                    Body(Frm)
+                                Catch Ex As Exception
+                                    ' an error in a tick would wait in Mono's exception dialog: the form is cancelled and the error kept
+                                    DrivingErrors.Add(Ex)
+                                    Frm.DialogResult = WinForms.DialogResult.Cancel
+                                Finally
+                                    Tm.Start()
+                                End Try
+                            End Sub
+        Tm.Start()
+        Return Tm
+    End Function
+
+    Private Shared Function Ctl(Of T As WinForms.Control)(Frm As WinForms.Form, Name As String) As T
+        Return CType(Frm.Controls.Find(Name, True)(0), T)
+    End Function
+
+    ''' <summary>J033.2 (behind the licence checks of SSAXE and SSLINETYPESET, their steps in order): SSAXE loads the
+    ''' axis linetype from SELREVEL.lin of the support folder; SSLINETYPESET finds a linetype the drawing lacks in the
+    ''' .lin files of the support path and loads it, then gives it and the scale to the picked entities; with no pick
+    ''' set it makes the linetype current.</summary>
+    <Fact>
+    Public Sub LineTypeSet_LoadsTheLinetypeAndGivesItToThePickSet()
+        EnsureLoaded()
+        Dim SavedPrefix = Core.Application.GetSystemVariable("ACADPREFIX")
+        Dim Boxes As New List(Of String)
+        Using Data As New SelrevelTestData(), Boxer = Answering(WinForms.DialogResult.OK, Boxes)
+            Try
+                AcStandIn.HostSession.NewDrawing()
+                Data.SetValue("SSAPPLICATION", "CkLocal", "1")
+                File.WriteAllLines(Path.Combine(Data.Root, "SELREVEL.lin"), {"*SSAXE,Axe ____ _ ____", "A,12.7,-2.54,2.54,-2.54", "*GV_TIRET,Tiret __ __", "A,5,-2.5"})
+                Core.Application.SetSystemVariable("ACADPREFIX", Data.Root)
+                Dim Ed = Core.Application.DocumentManager.MdiActiveDocument.Editor
+
+                ' SSAXE
+                If LorbeNia.CsLineType.ExistLineType(AcCommands.SSDEFLTAXE) = False Then LorbeNia.CsLineType.LoadLineType(AcCommands.SSDEFLTAXE, "SELREVEL")
+                Assert.True(LorbeNia.CsLineType.ExistLineType("SSAXE"), String.Join("|", Boxes))
+
+                ' SSLINETYPESET with a line picked first
+                Dim LineId As ObjectId = AddLine("0")
+                Ed.SetImpliedSelection({LineId})
+                Dim LtId As ObjectId = LorbeNia.CsLineType.ExistLineType("GV_TIRET", False)
+                Assert.False(LtId.IsValid)
+                LtId = LorbeNia.CsLineType.LoadLineType("GV_TIRET", "")
+                Assert.True(LtId.IsValid)
+                Dim Res = Ed.SelectImplied()
+                Assert.Equal(Autodesk.AutoCAD.EditorInput.PromptStatus.OK, Res.Status)
+                Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                    For Each Id As ObjectId In Res.Value.GetObjectIds()
+                        Dim Ent As Entity = Tr.GetObject(Id, OpenMode.ForWrite)
+                        Ent.LinetypeId = LtId
+                        Ent.LinetypeScale = 2.5
+                    Next
+                    Tr.Commit()
+                End Using
+                Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                    Dim Ln As Line = Tr.GetObject(LineId, OpenMode.ForRead)
+                    Assert.Equal("GV_TIRET", Ln.Linetype)
+                    Assert.Equal(2.5, Ln.LinetypeScale)
+                End Using
+
+                ' without a pick set
+                Ed.SetImpliedSelection(New ObjectId() {})
+                Assert.Equal(Autodesk.AutoCAD.EditorInput.PromptStatus.Error, Ed.SelectImplied().Status)
+                LorbeNia.CsLineType.SetCurLineTypeId(LtId)
+                Assert.Equal(LtId, Db.Celtype)
+            Finally
+                Core.Application.SetSystemVariable("ACADPREFIX", SavedPrefix)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>J033.3 (behind the licence check of SSLWLENGTH, its steps in order): the picked polyline's length is
+    ''' shown in metres (drawing units / scale / 1000, rounded to LUPREC) when it has no SELREVEL properties.</summary>
+    <Fact>
+    Public Sub LwLength_GivesThePolylineLengthInMetres()
+        EnsureLoaded()
+        Dim PlId As ObjectId
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+            Dim Pl As New Polyline()
+            Pl.AddVertexAt(0, New Point2d(0, 0), 0, 0, 0)
+            Pl.AddVertexAt(1, New Point2d(1234.6, 0), 0, 0, 0)
+            Pl.AddVertexAt(2, New Point2d(1234.6, 1000), 0, 0, 0)
+            PlId = Ms.AppendEntity(Pl) : Tr.AddNewlyCreatedDBObject(Pl, True)
+            Tr.Commit()
+        End Using
+        Dim Answers As New Queue(Of String)({PlId.Handle.ToString()})
+        AcStandIn.HostSession.LineReader = Function() If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+        AcStandIn.HostSession.Output = TextWriter.Null
+        Core.Application.SetSystemVariable("LUPREC", 2)
+
+        Dim LuPrec As Integer = CInt(Core.Application.GetSystemVariable("LUPREC"))
+        Dim Scale As Double = LorbeNia.CsAcFunctions.GetScaleFactor()
+        Dim EntId As ObjectId = LorbeNia.CsGetEntity.GetPolyOrSpline("Sélectionnez un Objet SELREVEL ,une Polyligne ou une Spline : ", True)
+        Assert.Equal(PlId, EntId)
+        Assert.False(New LorbeNia.CsSymProperties().AsProperties(EntId))
+        Dim Longueur As Double
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Longueur = Math.Round(LorbeNia.CsPolyline.GetLwLength(Tr.GetObject(EntId, OpenMode.ForRead)) / Scale / 1000, LuPrec)
+        End Using
+        Assert.Equal(2.23, Longueur)
+    End Sub
+
+    ''' <summary>J033.12 (behind the licence check of SSMSCALE, its loop in order): Retry measures a distance in the
+    ''' drawing, shown again as the measure; with the real distance typed, the unit chosen and OK, INSUNITS takes the
+    ''' unit and, answered Yes, the drawing, the dimension styles and LTSCALE are scaled by real / measured.</summary>
+    <Fact>
+    Public Sub InsScale_MeasuresThenScalesTheDrawing()
+        EnsureLoaded()
+        DrivingErrors.Clear()
+        Dim SavedUnits = Db.Insunits, SavedLtScale = Db.Ltscale
+        Dim LineId As ObjectId = AddLine("0")
+        Db.Ltscale = 2
+        Try
+        Dim Answers As New Queue(Of String)({"2"})
+        AcStandIn.HostSession.LineReader = Function() If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+        AcStandIn.HostSession.Output = TextWriter.Null
+        Dim Shown As Integer, Measure As String = ""
+        Dim Boxes As New List(Of String)
+
+        Dim FrmScl As New CFAcInsScale
+        Dim Ed = Core.Application.DocumentManager.MdiActiveDocument.Editor
+        Dim Drive = Sub(F As CFAcInsScale)
+                        Shown += 1
+                        If Shown = 1 Then
+                            Ctl(Of WinForms.Button)(F, "BtnAddUR").PerformClick()
+                        Else
+                            Measure = Ctl(Of WinForms.Control)(F, "ChpMesure").Text
+                            CallByName(Ctl(Of WinForms.Control)(F, "LstInsUnits"), "SelectedIndex", CallType.Let, CInt(LorbeNia.SSInsUnits.Centimeter))
+                            Ctl(Of WinForms.Control)(F, "ChpDistance").Text = "100"
+                            Ctl(Of WinForms.Button)(F, "BtnOk").PerformClick()
+                        End If
+                    End Sub
+        Using Boxer = Answering(WinForms.DialogResult.Yes, Boxes), Driver = Driving(Drive)
+            Dim Trans As Transaction = Db.TransactionManager.StartTransaction()
+            Try
+                With FrmScl
+                    .InsUnits = Db.Insunits
+                    .Digits = CInt(Core.Application.GetSystemVariable("LUPREC"))
+                    Do
+                        .DialogResult = WinForms.DialogResult.None
+                        Autodesk.AutoCAD.ApplicationServices.Application.ShowModalDialog(FrmScl)
+                        Select Case .DialogResult
+                            Case WinForms.DialogResult.OK
+                                Db.Insunits = .InsUnits
+                                If .ScaleFactor <> 1 Then
+                                    If WinForms.MessageBox.Show("Le Facteur d'échelle mesuré est différent de 1 !.", "Mise à l'échelle du dessin", WinForms.MessageBoxButtons.YesNo) = WinForms.DialogResult.Yes Then
+                                        LorbeNia.CsAcFunctions.SetScaleFactor(.ScaleFactor)
+                                        LorbeNia.CsDimStyle.ScaleDimStyles(.ScaleFactor)
+                                        LorbeNia.CsLineType.ScaleLtGlobaleScale(.ScaleFactor)
+                                    End If
+                                End If
+                            Case WinForms.DialogResult.Retry
+                                Dim DiscR = Ed.GetDistance(New Autodesk.AutoCAD.EditorInput.PromptDistanceOptions("Distance, Spécifiez le premier Point"))
+                                .Distance = If(DiscR.Status = Autodesk.AutoCAD.EditorInput.PromptStatus.OK, DiscR.Value, 0)
+                        End Select
+                    Loop Until .DialogResult = WinForms.DialogResult.OK Or .DialogResult = WinForms.DialogResult.Cancel
+                    .Dispose()
+                End With
+                Trans.Commit()
+            Finally
+                Trans.Dispose()
+            End Try
+        End Using
+
+        Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors))
+        Assert.Equal(2, Shown)
+        Assert.Equal("2", Measure)
+        Assert.Equal(50.0, FrmScl.ScaleFactor)
+        Assert.Equal(UnitsValue.Centimeters, Db.Insunits)
+        Assert.Equal(100.0, Db.Ltscale, 6)
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Assert.Equal(New Point3d(500, 500, 0), CType(Tr.GetObject(LineId, OpenMode.ForRead), Line).EndPoint)
+        End Using
+        Finally
+            Db.Insunits = SavedUnits : Db.Ltscale = SavedLtScale
+        End Try
+    End Sub
+
+    ''' <summary>A drawing file saved by the stand-in: Fill adds to its model space and block table.</summary>
+    Private Shared Sub SaveDwg(FileName As String, Fill As Action(Of Database, Transaction))
+        Using Side As New Database(True, True)
+            Using Tr As Transaction = Side.TransactionManager.StartTransaction()
+                Fill(Side, Tr)
+                Tr.Commit()
+            End Using
+            Side.SaveAs(FileName, DwgVersion.Current)
+        End Using
+    End Sub
+
+    ''' <summary>A block definition holding one entity.</summary>
+    Private Shared Function AddBlock(Target As Database, Tr As Transaction, Name As String, Content As Entity) As ObjectId
+        Dim Bt As BlockTable = Tr.GetObject(Target.BlockTableId, OpenMode.ForWrite)
+        Dim B As New BlockTableRecord With {.Name = Name}
+        Dim Id As ObjectId = Bt.Add(B) : Tr.AddNewlyCreatedDBObject(B, True)
+        B.AppendEntity(Content) : Tr.AddNewlyCreatedDBObject(Content, True)
+        Return Id
+    End Function
+
+    ''' <summary>J033.14 (behind the licence checks of SSMAJREFBLOCKS and SSLSTEXTREFBLOCKS, their steps): the
+    ''' redefinition dialog, given the drawing's blocks, finds in the library folder the drawing named as a block
+    ''' (search), maps it to the block and redefines the block from it; a block without a library drawing is left as
+    ''' it is. The block list of a DWG shows the blocks it defines.</summary>
+    <Fact>
+    Public Sub RedefBlock_RedefinesTheBlockFromTheLibraryDrawing()
+        EnsureLoaded()
+        DrivingErrors.Clear()
+        Using Data As New SelrevelTestData()
+            AcStandIn.HostSession.NewDrawing()
+            AcStandIn.HostSession.Output = TextWriter.Null
+            Dim S As String = Suffix()
+            Dim A As String = "GVA_" & S, B As String = "GVB_" & S
+            Data.SetValue("SSAPPLICATION", "CkLocal", "1")
+            Dim LibDir As String = Path.Combine(Data.Root, "Blocs")
+            Directory.CreateDirectory(LibDir)
+            Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                AddBlock(Db, Tr, A, New Line(Point3d.Origin, New Point3d(1, 0, 0)))
+                AddBlock(Db, Tr, B, New Line(Point3d.Origin, New Point3d(2, 0, 0)))
+                Tr.Commit()
+            End Using
+            SaveDwg(Path.Combine(LibDir, A & ".dwg"), Sub(Side, Tr)
+                                                       Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Side.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+                                                       Dim C As New Circle(Point3d.Origin, Vector3d.ZAxis, 7)
+                                                       Ms.AppendEntity(C) : Tr.AddNewlyCreatedDBObject(C, True)
+                                                   End Sub)
+            Data.SetValue("SSREDEFBLOCKS", "PathBlockFiles", LibDir)
+            Dim SavedOpts = {"OptFolderPath", "OptIncludeSearchList"}.ToDictionary(Function(N) N, Function(N) CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSREDEFBLOCKS", N, True))
+            For Each N In SavedOpts.Keys
+                CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSREDEFBLOCKS", N, False, False)
+            Next
+
+            ' SSMAJREFBLOCKS
+            Dim Clicked As Boolean, Rows As New List(Of String)
+            Using Boxer = Answering(WinForms.DialogResult.OK, New List(Of String)),
+                  Driver = Driving(Sub(F As CFAcRedefBlock)
+                              ' the search button lies on a tab page not shown: clicked as a click raises it
+                              Dim Click = Sub(N As String) GetType(WinForms.Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ctl(Of WinForms.Button)(F, N), {EventArgs.Empty})
+                              Click("BtnFindExtBlocks")
+                              Click("BtnRechercher")
+                              Clicked = True
+                              For Each Itm In CObj(Ctl(Of WinForms.Control)(F, "LwMain")).Items
+                                  Rows.Add(CStr(Itm.Text) & ":" & CStr(Itm.SubItems("FoundFileBlock").Text) & ":" & CStr(Itm.SubItems("BlockType").Text) & ":" & CStr(Itm.SubItems("Status").Text))
+                              Next
+                              F.DialogResult = WinForms.DialogResult.Cancel
+                          End Sub)
+                Dim ObjFrmRefBlock As New CFAcRedefBlock With {.BlocksColl = LorbeNia.CsBlocks.ListRefBlock()}
+                ObjFrmRefBlock.ShowDialog()
+            End Using
+            Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors))
+            Assert.True(Clicked)
+            ' search and map: the library drawing named as the block is found for it, none for the other
+            Assert.Equal(2, Rows.Count)
+            Assert.Contains(Rows, Function(R) R.StartsWith(A & ":") AndAlso R.Contains(A & ".dwg"))
+            Assert.Contains(B & ":::", Rows)
+            ' the redefinition the third press runs for a "File" row (MajBlocks stops on the list stand-in: see the report)
+            Assert.Equal(Autodesk.AutoCAD.Runtime.ErrorStatus.OK, LorbeNia.CsBlocks.ReplaceExtBlock(Path.Combine(LibDir, A & ".dwg"), A))
+            Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForRead)
+                Dim Content = Function(Name As String) CType(Tr.GetObject(Bt(Name), OpenMode.ForRead), BlockTableRecord).Cast(Of ObjectId)().Select(Function(Id) Tr.GetObject(Id, OpenMode.ForRead)).ToList()
+                Assert.Equal(7.0, Content(A).OfType(Of Circle)().Single().Radius)
+                Assert.Empty(Content(A).OfType(Of Line)())
+                Assert.Equal(2.0, Content(B).OfType(Of Line)().Single().Length)
+            End Using
+
+            ' SSLSTEXTREFBLOCKS on a drawing defining two blocks
+            Dim Lot As String = Path.Combine(Data.Root, "Lot.dwg")
+            SaveDwg(Lot, Sub(Side, Tr)
+                             AddBlock(Side, Tr, "VANNE", New Line(Point3d.Origin, New Point3d(1, 1, 0)))
+                             AddBlock(Side, Tr, "PURGE", New Line(Point3d.Origin, New Point3d(1, 2, 0)))
+                         End Sub)
+            Dim Listed As New List(Of String)
+            Dim BlkDefColl As LorbeNia.BlockDefinitionColl = LorbeNia.CsBlocks.GetListBlocExt(Lot)
+            Assert.True(BlkDefColl.Count > 0)
+            Using Driving(Sub(F As CFAcListExtBlock)
+                              For Each Itm In CObj(Ctl(Of WinForms.Control)(F, "Lw")).Items
+                                  Listed.Add(CStr(Itm.Text))
+                              Next
+                              Ctl(Of WinForms.Button)(F, "BtnOk").PerformClick()
+                          End Sub)
+                Dim ObjFrmLstXrefBlock As New CFAcListExtBlock With {.BlockDefinitionColl = BlkDefColl}
+                ObjFrmLstXrefBlock.ShowDialog()
+            End Using
+            Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors))
+            Assert.Equal({"PURGE", "VANNE"}, Listed.OrderBy(Function(N) N).ToArray())
+            For Each N In SavedOpts
+                CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSREDEFBLOCKS", N.Key, N.Value, False)
+            Next
+        End Using
+    End Sub
+
+    ''' <summary>J033.19 (behind the licence check of SSCONFIGURE, its steps in order): the drawing's system variables
+    ''' are shown in the configuration dialog; the values edited there are written back to the drawing on OK, with the
+    ''' text style of the dialog made in the drawing.</summary>
+    <Fact>
+    Public Sub Configure_WritesTheEditedSystemVariables()
+        EnsureLoaded()
+        DrivingErrors.Clear()
+        AcStandIn.HostSession.NewDrawing()
+        AcStandIn.HostSession.Output = TextWriter.Null
+        Dim Get_ = Function(N As String) Core.Application.GetSystemVariable(N)
+        Dim Shown As String = ""
+
+        LorbeNia.CsAcFunctions.GetScaleFactor()
+        Dim W As New CFAcDwgConfigure
+        With W
+            .CMDDIA = Get_("CMDDIA") : .FILEDIA = Get_("FILEDIA") : .COORDS = Get_("COORDS") : .LUNITS = Get_("LUNITS")
+            .AUNITS = Get_("AUNITS") : .LUPREC = Get_("LUPREC") : .AUPREC = Get_("AUPREC")
+            Dim P2 As Point2d = Get_("GRIDUNIT") : .GRIDUNITX = P2.X : .GRIDUNITY = P2.Y
+            P2 = Get_("SNAPUNIT") : .SNAPUNITX = P2.X : .SNAPUNITY = P2.Y
+            P2 = Get_("LIMMIN") : .LIMMINX = P2.X : .LIMMINY = P2.Y
+            P2 = Get_("LIMMAX") : .LIMMAXX = P2.X : .LIMMAXY = P2.Y
+            Dim P3 As Point3d = Get_("INSBASE") : .INSBASEX = P3.X : .INSBASEY = P3.Y : .INSBASEZ = P3.Z
+            .LTSCALE = Get_("LTSCALE") : .PDMODE = Get_("PDMODE") : .PDSIZE = Get_("PDSIZE") : .TEXTFILL = Get_("TEXTFILL")
+            .QTEXTMODE = Get_("QTEXTMODE") : .MIRRTEXT = Get_("MIRRTEXT") : .TEXTQLTY = Get_("TEXTQLTY") : .CurTextStyle = Get_("TEXTSTYLE")
+
+            Using Boxer = Answering(WinForms.DialogResult.OK, New List(Of String)),
+                  Driver = Driving(Sub(F As CFAcDwgConfigure)
+                              Shown = Ctl(Of WinForms.Control)(F, "ChpLTSCALE").Text
+                              Ctl(Of WinForms.Control)(F, "ChpLTSCALE").Text = "2.5"
+                              Ctl(Of WinForms.Control)(F, "ChpLIMMAXX").Text = "840"
+                              Ctl(Of WinForms.Button)(F, "BtnOk").PerformClick()
+                          End Sub)
+                Autodesk.AutoCAD.ApplicationServices.Application.ShowModalDialog(W)
+            End Using
+            Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors))
+            Assert.Equal(WinForms.DialogResult.OK, .DialogResult)
+            Assert.True(LorbeNia.CsAcFunctions.IsModelSpace())
+            Core.Application.SetSystemVariable("ATTDIA", .ATTDIA) : Core.Application.SetSystemVariable("FILEDIA", .FILEDIA)
+            Core.Application.SetSystemVariable("COORDS", .COORDS) : Core.Application.SetSystemVariable("LUNITS", .LUNITS)
+            Core.Application.SetSystemVariable("AUNITS", .AUNITS) : Core.Application.SetSystemVariable("LUPREC", .LUPREC)
+            Core.Application.SetSystemVariable("AUPREC", .AUPREC)
+            Core.Application.SetSystemVariable("GRIDUNIT", New Point2d(.GRIDUNITX, .GRIDUNITY))
+            Core.Application.SetSystemVariable("SNAPUNIT", New Point2d(.SNAPUNITX, .SNAPUNITY))
+            Core.Application.SetSystemVariable("LIMMIN", New Point2d(.LIMMINX, .LIMMINY))
+            Core.Application.SetSystemVariable("LIMMAX", New Point2d(.LIMMAXX, .LIMMAXY))
+            Core.Application.SetSystemVariable("INSBASE", New Point3d(.INSBASEX, .INSBASEY, .INSBASEZ))
+            Core.Application.SetSystemVariable("PDMODE", .PDMODE) : Core.Application.SetSystemVariable("PDSIZE", .PDSIZE)
+            Core.Application.SetSystemVariable("LTSCALE", .LTSCALE) : Core.Application.SetSystemVariable("TEXTFILL", .TEXTFILL)
+            Core.Application.SetSystemVariable("QTEXTMODE", .QTEXTMODE) : Core.Application.SetSystemVariable("MIRRTEXT", .MIRRTEXT)
+            Core.Application.SetSystemVariable("TEXTQLTY", .TEXTQLTY) : Core.Application.SetSystemVariable("TEXTSTYLE", .CurTextStyle)
+            If LorbeNia.CsTextStyle.ExistTextStyle(.TextStyle.Name) Then
+                LorbeNia.CsTextStyle.SetTextStyle(.TextStyle, True)
+            Else
+                LorbeNia.CsTextStyle.CreateTextStyle(.TextStyle, True)
+            End If
+            Assert.True(LorbeNia.CsTextStyle.ExistTextStyle(.TextStyle.Name))
+        End With
+
+        Assert.Equal(1.0, CDbl(Shown))
+        Assert.Equal(2.5, CDbl(Get_("LTSCALE")))
+        Assert.Equal(840.0, CType(Get_("LIMMAX"), Point2d).X)
+    End Sub
+
     ''' <summary>J033.23: SSDetachXref detaches the xref named XrefTest from the active drawing (SSAttachXref works
     ''' on fixed D:\XrefTest paths and is not run).</summary>
     <Fact>
