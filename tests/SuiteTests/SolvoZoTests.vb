@@ -7,6 +7,11 @@ Imports Autodesk.AutoCAD.Interop
 Imports Autodesk.AutoCAD.Runtime
 Imports Microsoft.Win32
 
+' The test assembly loaded as a plug-in names its one command class and application, as a plug-in may: else the
+' host reads every test class, and their references load the real modules before the start's own.
+<Assembly: CommandClass(GetType(SolvoZoHostProbe))>
+<Assembly: ExtensionApplication(GetType(SolvoZoHostProbe))>
+
 ' 029_SolvoZo, the start: the host program (bin/AcHost.exe) loads SolvoZo24r3.dll as the CAD host
 ' does. Each test runs it as a process from a folder of its own (the start loads its modules from
 ' its own folder: here small module files made by the test) with a user registry of its own (HOME),
