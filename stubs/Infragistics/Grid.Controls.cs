@@ -84,6 +84,11 @@ namespace Infragistics.Win.UltraWinGrid
             if (manager != null) manager.PositionChanged -= OnPositionChanged;
             manager = null;
             rowCache.Clear();
+            // Mono's CurrencyManager leaves the position at -1 when a list filled while its binding was suspended
+            // (.NET's ResumeBinding moves it to the first row): the bound BindingSources, outermost first, get it back.
+            var chain = new List<BindingSource>();
+            for (var b = dataSource as BindingSource; b != null; b = b.DataSource as BindingSource) chain.Insert(0, b);
+            foreach (var b in chain) if (b.Position == -1 && b.Count > 0 && !b.IsBindingSuspended) b.Position = 0;
             // Mono's BindingSource forgets a DataMember set before its DataSource (designer order; .NET keeps it while
             // initializing): the designer's root band still names the list, so the BindingSource gets it back.
             if (dataSource is BindingSource bs && bs.DataMember.Length == 0 && bs.DataSource is BindingSource parent

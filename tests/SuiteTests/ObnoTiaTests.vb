@@ -175,18 +175,27 @@ Public Class ObnoTiaTests
         Return Server
     End Function
 
-    <Fact(Skip:="Hangs in the full run under Mono: the grid stand-in and the catalogue window wait on each other (passes alone)")>
+    ''' <summary>J005.1: SSCATALOGUE shows the tariff's article in its detail fields; the designation typed
+    ''' there and saved with the toolbar's Save goes through 027's handler (UpdateCatalogue) to the tariff database.</summary>
+    <Fact>
     Public Sub J005_1_ArticleEditedInCatalogue_IsSavedToTheTariffDatabase()
-        Using Data As New SelrevelTestData()
-            SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "A-100", "Tube")
-            Dim Server = LoadServer()
-            Using Frm = OpenCatalogue(Server)
-                ' The article's designation changed in the window's data, then saved with the toolbar's Save.
-                Frm.DataSet_Catalogue.Article_Texte.FindByTarifNoArticle("SELREVEL", "A-100").Désignation = "Tube acier 1/2"""
-                SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
-                Assert.False(Frm.DataSet_Catalogue.HasChanges)
-            End Using
-            Assert.Equal("Tube acier 1/2""", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Désignation] FROM [Article Texte] WHERE [Tarif] = ? AND [NoArticle] = ?", "SELREVEL", "A-100"))
+        Using App As New SSAcAppTests()
+            SSAcAppTests.OnData(Sub(Data)
+                                    Dim Shown As String = Nothing
+                                    SSAcAppTests.RunDialog("SSCATALOGUE", {}, "CFCatalogue", Sub(Frm)
+                                                                                             SelrevelTestData.Find(Of TabControl)(Frm, "Tab").SelectedIndex = 1 ' the tab "Détail Article"
+                                                                                             SelrevelTestData.Pump()
+                                                                                             Dim Des = SelrevelTestData.Find(Of Control)(Frm, "ChpDésignation")
+                                                                                             Shown = Des.Text
+                                                                                             Des.Text = "Tube acier 1/2"""
+                                                                                             Frm.ValidateChildren()
+                                                                                             SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
+                                                                                             Frm.DialogResult = DialogResult.Cancel
+                                                                                         End Sub)
+                                    Assert.Equal("Tube", Shown)
+                                    Assert.Equal("Tube acier 1/2""", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Désignation] FROM [Article Texte] WHERE [Tarif] = ? AND [NoArticle] = ?", "SELREVEL", "A-100"))
+                                End Sub,
+                                Sub(Data) SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "A-100", "Tube"))
         End Using
     End Sub
 

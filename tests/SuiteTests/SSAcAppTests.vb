@@ -56,7 +56,7 @@ Public Class SSAcAppTests
 
     ''' <summary>Runs a command with the given answers; message boxes are answered OK (their text goes to the
     ''' output); Answer runs on the first visible form of type FormName once it has settled.</summary>
-    Private Shared Function Run(Name As String, Answers As String(), Optional FormName As String = Nothing, Optional Answer As Action(Of Form) = Nothing) As String
+    Friend Shared Function Run(Name As String, Answers As String(), Optional FormName As String = Nothing, Optional Answer As Action(Of Form) = Nothing) As String
         Dim Queue As New Queue(Of String)(Answers)
         Dim Out As New StringWriter()
         AcStandIn.HostSession.Output = Out
@@ -203,7 +203,7 @@ Public Class SSAcAppTests
 
     ''' <summary>Runs Body with 027's data servers made afresh on the test's databases (Seed fills them first) by
     ''' CsApplication.InitDatas, as its start does; the servers held before are put back afterwards.</summary>
-    Private Shared Sub OnData(Body As Action(Of SelrevelTestData), Optional Seed As Action(Of SelrevelTestData) = Nothing)
+    Friend Shared Sub OnData(Body As Action(Of SelrevelTestData), Optional Seed As Action(Of SelrevelTestData) = Nothing)
         Using Data As New SelrevelTestData()
             Seed?.Invoke(Data)
             Dim SavedFields = ServerFields.Select(Function(F) F.GetValue(Nothing)).ToArray()
@@ -229,7 +229,7 @@ Public Class SSAcAppTests
     End Sub
 
     ''' <summary>Runs a command whose dialog Answer handles; an exception in Answer closes the dialog and fails the test.</summary>
-    Private Shared Function RunDialog(Name As String, Answers As String(), FormName As String, Answer As Action(Of Form)) As String
+    Friend Shared Function RunDialog(Name As String, Answers As String(), FormName As String, Answer As Action(Of Form)) As String
         Dim Failure As Exception = Nothing
         Dim Log = Run(Name, Answers, FormName, Sub(Frm)
                                                    Try
@@ -248,7 +248,7 @@ Public Class SSAcAppTests
         Return SelrevelTestData.Find(Of T)(Frm, Name)
     End Function
 
-    Private Shared Sub Press(Frm As Form, Name As String)
+    Friend Shared Sub Press(Frm As Form, Name As String)
         Dim B = Ctl(Of Control)(Frm, Name)
         B.GetType().GetMethod("PerformClick", Type.EmptyTypes).Invoke(B, Nothing)
     End Sub
