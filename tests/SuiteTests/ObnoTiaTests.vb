@@ -220,7 +220,7 @@ Public Class ObnoTiaTests
     End Sub
 
     <Fact>
-    Public Sub J005_2_NewTariff_KeepsItsInformationInPlace()
+    Public Sub J005_2_NewTariff_IsSavedWithItsInformation()
         Using Data As New SelrevelTestData()
             Using Frm = OpenCatalogue(LoadServer())
                 Using SelrevelTestData.OnDialog(Of ObnoTia.CFNewCatalogue)(Sub(Dlg)
@@ -234,12 +234,14 @@ Public Class ObnoTiaTests
                 Assert.Equal("Nouveau tarif", Row.Information)
                 Assert.Equal("", Row.NoTarif)
                 Assert.NotNull(Frm.DataSet_Catalogue.TblListCatalogue.FindByTarif("NOUVEAU"))
+                SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
             End Using
+            Assert.Equal("Nouveau tarif", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Information] FROM [Article Tarifs] WHERE [Tarif] = ?", "NOUVEAU"))
         End Using
     End Sub
 
     <Fact>
-    Public Sub J005_3_TabelleAddedInItsDialog_IsTakenIntoTheCatalogue()
+    Public Sub J005_3_TabelleAddedInItsDialog_IsSavedWithTheCatalogue()
         Using Data As New SelrevelTestData()
             Using Frm = OpenCatalogue(LoadServer())
                 Using SelrevelTestData.OnDialog(Of CFDlgTabelle)(Sub(Dlg)
@@ -251,10 +253,43 @@ Public Class ObnoTiaTests
                                                                  End Sub)
                     SelrevelTestData.Click(Frm, "ToolStrip", "MnuDlgTabelles")
                 End Using
-                Dim Added = Frm.DataSet_Catalogue.Article_Tabelles.FindByTarifNoTabelle("SELREVEL", 7)
-                Assert.NotNull(Added)
-                Assert.Equal(DataRowState.Added, Added.RowState)
+                Assert.NotNull(Frm.DataSet_Catalogue.Article_Tabelles.FindByTarifNoTabelle("SELREVEL", 7))
+                SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
             End Using
+            Assert.Equal(1L, CLng(SelrevelTestData.Scalar(Data.Catalogue, "SELECT COUNT(*) FROM [Article Tabelles] WHERE [Tarif] = ? AND [NoTabelle] = ?", "SELREVEL", 7)))
+        End Using
+    End Sub
+
+    ''' <summary>Answers each message box that a modal loop shows: Yes where offered, else OK.</summary>
+    Private Shared Function AnswerBoxes() As Timer
+        Dim Tm As New Timer With {.Interval = 50}
+        AddHandler Tm.Tick, Sub()
+                                For Each F As Form In Application.OpenForms.Cast(Of Form)().Where(Function(Fm) Fm.Visible).ToList()
+                                    If F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) IsNot Nothing Then
+                                        F.DialogResult = If(F.Controls.OfType(Of Button)().Any(Function(B) B.Text.Replace("&", "") = "Yes"), DialogResult.Yes, DialogResult.OK)
+                                    End If
+                                Next
+                            End Sub
+        Tm.Start()
+        Return Tm
+    End Function
+
+    ''' <summary>J005.3: the Options tab's "Recalcule tous les Prix" sets each price of the tariff to net price ×
+    ''' material factor + hourly rate × assembly time; saved, the gross price is read back from the database.</summary>
+    <Fact>
+    Public Sub J005_3_RecalculePrix_SavesTheGrossPriceOfEachPrice()
+        Using Data As New SelrevelTestData()
+            SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "A-100", "Tube")
+            SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Prix] ([Tarif], [NoArticle], [EDV], [PrixNet], [FacteurMatériel], [PrixHeure], [TempsMontage], [PrixBrut]) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", "SELREVEL", "A-100", 1, 10, 1.5, 80, 0.25, 0)
+            Using Frm = OpenCatalogue(LoadServer())
+                SelrevelTestData.Find(Of TabControl)(Frm, "Tab").SelectedIndex = 2 ' the tab "Options"
+                SelrevelTestData.Pump()
+                Using AnswerBoxes()
+                    SelrevelTestData.Find(Of Button)(Frm, "BtnRecalculePrix").PerformClick()
+                End Using
+                SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
+            End Using
+            Assert.Equal(35.0, CDbl(SelrevelTestData.Scalar(Data.Catalogue, "SELECT [PrixBrut] FROM [Article Prix] WHERE [Tarif] = ? AND [NoArticle] = ?", "SELREVEL", "A-100")), 3)
         End Using
     End Sub
 
