@@ -66,18 +66,41 @@ Public Class PeltaNiaTests
         End Using
     End Sub
 
-    ''' <summary>Waits until the dialog offers the button (the import dialog checks its databases first), then closes it.</summary>
-    Private Shared Sub CloseWhenOffered(Dlg As Form, Name As String)
-        Dim Btn = SelrevelTestData.Find(Of Button)(Dlg, Name)
-        Dim Until As Date = Date.Now.AddSeconds(5)
-        Do Until (Btn.Visible AndAlso Btn.Enabled) OrElse Date.Now > Until
-            SelrevelTestData.Pump()
-        Loop
-        Dlg.Close()
+    ''' <summary>Once the dialog's Shown handler has checked both databases (bar at 100) and offers Import,
+    ''' clicks Import, answers its question Yes, and closes the dialog.</summary>
+    Private Shared Sub ImportWhenOffered(Dlg As Form)
+        Dim Btn = SelrevelTestData.Find(Of Button)(Dlg, "BtnImport")
+        Dim Bar = SelrevelTestData.Find(Of Control)(Dlg, "ProgressBar")
+        Dim Tm As New Timer With {.Interval = 50}
+        AddHandler Tm.Tick, Sub()
+                                If Not (Btn.Visible AndAlso Btn.Enabled AndAlso CInt(CallByName(Bar, "Value", CallType.Get)) = 100) Then Return
+                                Tm.Dispose()
+                                Using AnswerBoxes()
+                                    Btn.PerformClick()
+                                End Using
+                                Dlg.Close()
+                            End Sub
+        Tm.Start()
     End Sub
 
+    ''' <summary>Answers each message box that a modal loop shows: Yes where offered, else OK.</summary>
+    Private Shared Function AnswerBoxes() As Timer
+        Dim Tm As New Timer With {.Interval = 50}
+        AddHandler Tm.Tick, Sub()
+                                For Each F As Form In Application.OpenForms.Cast(Of Form)().Where(Function(Fm) Fm.Visible).ToList()
+                                    If F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) IsNot Nothing Then
+                                        F.DialogResult = If(F.Controls.OfType(Of Button)().Any(Function(B) B.Text.Replace("&", "") = "Yes"), DialogResult.Yes, DialogResult.OK)
+                                    End If
+                                Next
+                            End Sub
+        Tm.Start()
+        Return Tm
+    End Function
+
+    ''' <summary>J004.2: the client window's Import opens 020's import dialog on the item "Client" with the backup
+    ''' database as source; its Import, with the save answered Yes, copies the source's clients into the database.</summary>
     <Fact>
-    Public Sub J004_2_ImportButton_OpensTheImportOfClientsOnTheBackupDatabase()
+    Public Sub J004_2_ImportButton_CopiesTheClientsOfTheBackupDatabase()
         Using Data As New SelrevelTestData()
             Dim Source As String = Path.Combine(Data.Root, "Data", "Backup", "SELREVEL.accdb")
             SelrevelTestData.MakeDb(Source, "SELREVEL.sql")
@@ -85,20 +108,18 @@ Public Class PeltaNiaTests
             Data.SetValue("SSIMPORTDATAS", "DataSource", Source)
             Data.SetValue("SSIMPORTDATAS", "DataCible", Data.DataBase)
             Dim Items As New List(Of String)
-            Dim SourceName As String = Nothing
             Using Frm = OpenClients(LoadServer(Data))
                 Using SelrevelTestData.OnDialog(Of CFImportDatas)(Sub(Dlg)
-                                                                     CloseWhenOffered(Dlg, "BtnImport") ' the databases are checked: Import offered
                                                                      For i As Integer = 0 To Dlg.ImportColl.Count - 1
                                                                          Items.Add(Dlg.ImportColl(i).ImportName)
                                                                      Next
-                                                                     SourceName = Dlg.DbSourceName
+                                                                     ImportWhenOffered(Dlg)
                                                                  End Sub)
                     SelrevelTestData.Click(Frm, "BdnClient", "BdnImporte")
                 End Using
             End Using
             Assert.Equal({"Client"}, Items)
-            Assert.Equal(Source, SourceName)
+            Assert.Equal("Muller", SelrevelTestData.Scalar(Data.DataBase, "SELECT [Nom] FROM [sCom_Client] WHERE [NoClient] = ?", 7))
         End Using
     End Sub
 
