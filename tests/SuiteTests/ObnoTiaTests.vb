@@ -175,18 +175,27 @@ Public Class ObnoTiaTests
         Return Server
     End Function
 
-    <Fact(Skip:="Hangs in the full run under Mono: the grid stand-in and the catalogue window wait on each other (passes alone)")>
+    ''' <summary>J005.1: SSCATALOGUE shows the tariff's article in its detail fields; the designation typed
+    ''' there and saved with the toolbar's Save goes through 027's handler (UpdateCatalogue) to the tariff database.</summary>
+    <Fact>
     Public Sub J005_1_ArticleEditedInCatalogue_IsSavedToTheTariffDatabase()
-        Using Data As New SelrevelTestData()
-            SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "A-100", "Tube")
-            Dim Server = LoadServer()
-            Using Frm = OpenCatalogue(Server)
-                ' The article's designation changed in the window's data, then saved with the toolbar's Save.
-                Frm.DataSet_Catalogue.Article_Texte.FindByTarifNoArticle("SELREVEL", "A-100").Désignation = "Tube acier 1/2"""
-                SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
-                Assert.False(Frm.DataSet_Catalogue.HasChanges)
-            End Using
-            Assert.Equal("Tube acier 1/2""", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Désignation] FROM [Article Texte] WHERE [Tarif] = ? AND [NoArticle] = ?", "SELREVEL", "A-100"))
+        Using App As New SSAcAppTests()
+            SSAcAppTests.OnData(Sub(Data)
+                                    Dim Shown As String = Nothing
+                                    SSAcAppTests.RunDialog("SSCATALOGUE", {}, "CFCatalogue", Sub(Frm)
+                                                                                             SelrevelTestData.Find(Of TabControl)(Frm, "Tab").SelectedIndex = 1 ' the tab "Détail Article"
+                                                                                             SelrevelTestData.Pump()
+                                                                                             Dim Des = SelrevelTestData.Find(Of Control)(Frm, "ChpDésignation")
+                                                                                             Shown = Des.Text
+                                                                                             Des.Text = "Tube acier 1/2"""
+                                                                                             Frm.ValidateChildren()
+                                                                                             SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
+                                                                                             Frm.DialogResult = DialogResult.Cancel
+                                                                                         End Sub)
+                                    Assert.Equal("Tube", Shown)
+                                    Assert.Equal("Tube acier 1/2""", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Désignation] FROM [Article Texte] WHERE [Tarif] = ? AND [NoArticle] = ?", "SELREVEL", "A-100"))
+                                End Sub,
+                                Sub(Data) SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "A-100", "Tube"))
         End Using
     End Sub
 
@@ -211,7 +220,7 @@ Public Class ObnoTiaTests
     End Sub
 
     <Fact>
-    Public Sub J005_2_NewTariff_KeepsItsInformationInPlace()
+    Public Sub J005_2_NewTariff_IsSavedWithItsInformation()
         Using Data As New SelrevelTestData()
             Using Frm = OpenCatalogue(LoadServer())
                 Using SelrevelTestData.OnDialog(Of ObnoTia.CFNewCatalogue)(Sub(Dlg)
@@ -225,12 +234,14 @@ Public Class ObnoTiaTests
                 Assert.Equal("Nouveau tarif", Row.Information)
                 Assert.Equal("", Row.NoTarif)
                 Assert.NotNull(Frm.DataSet_Catalogue.TblListCatalogue.FindByTarif("NOUVEAU"))
+                SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
             End Using
+            Assert.Equal("Nouveau tarif", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Information] FROM [Article Tarifs] WHERE [Tarif] = ?", "NOUVEAU"))
         End Using
     End Sub
 
     <Fact>
-    Public Sub J005_3_TabelleAddedInItsDialog_IsTakenIntoTheCatalogue()
+    Public Sub J005_3_TabelleAddedInItsDialog_IsSavedWithTheCatalogue()
         Using Data As New SelrevelTestData()
             Using Frm = OpenCatalogue(LoadServer())
                 Using SelrevelTestData.OnDialog(Of CFDlgTabelle)(Sub(Dlg)
@@ -242,10 +253,43 @@ Public Class ObnoTiaTests
                                                                  End Sub)
                     SelrevelTestData.Click(Frm, "ToolStrip", "MnuDlgTabelles")
                 End Using
-                Dim Added = Frm.DataSet_Catalogue.Article_Tabelles.FindByTarifNoTabelle("SELREVEL", 7)
-                Assert.NotNull(Added)
-                Assert.Equal(DataRowState.Added, Added.RowState)
+                Assert.NotNull(Frm.DataSet_Catalogue.Article_Tabelles.FindByTarifNoTabelle("SELREVEL", 7))
+                SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
             End Using
+            Assert.Equal(1L, CLng(SelrevelTestData.Scalar(Data.Catalogue, "SELECT COUNT(*) FROM [Article Tabelles] WHERE [Tarif] = ? AND [NoTabelle] = ?", "SELREVEL", 7)))
+        End Using
+    End Sub
+
+    ''' <summary>Answers each message box that a modal loop shows: Yes where offered, else OK.</summary>
+    Private Shared Function AnswerBoxes() As Timer
+        Dim Tm As New Timer With {.Interval = 50}
+        AddHandler Tm.Tick, Sub()
+                                For Each F As Form In Application.OpenForms.Cast(Of Form)().Where(Function(Fm) Fm.Visible).ToList()
+                                    If F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) IsNot Nothing Then
+                                        F.DialogResult = If(F.Controls.OfType(Of Button)().Any(Function(B) B.Text.Replace("&", "") = "Yes"), DialogResult.Yes, DialogResult.OK)
+                                    End If
+                                Next
+                            End Sub
+        Tm.Start()
+        Return Tm
+    End Function
+
+    ''' <summary>J005.3: the Options tab's "Recalcule tous les Prix" sets each price of the tariff to net price ×
+    ''' material factor + hourly rate × assembly time; saved, the gross price is read back from the database.</summary>
+    <Fact>
+    Public Sub J005_3_RecalculePrix_SavesTheGrossPriceOfEachPrice()
+        Using Data As New SelrevelTestData()
+            SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "A-100", "Tube")
+            SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Prix] ([Tarif], [NoArticle], [EDV], [PrixNet], [FacteurMatériel], [PrixHeure], [TempsMontage], [PrixBrut]) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", "SELREVEL", "A-100", 1, 10, 1.5, 80, 0.25, 0)
+            Using Frm = OpenCatalogue(LoadServer())
+                SelrevelTestData.Find(Of TabControl)(Frm, "Tab").SelectedIndex = 2 ' the tab "Options"
+                SelrevelTestData.Pump()
+                Using AnswerBoxes()
+                    SelrevelTestData.Find(Of Button)(Frm, "BtnRecalculePrix").PerformClick()
+                End Using
+                SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
+            End Using
+            Assert.Equal(35.0, CDbl(SelrevelTestData.Scalar(Data.Catalogue, "SELECT [PrixBrut] FROM [Article Prix] WHERE [Tarif] = ? AND [NoArticle] = ?", "SELREVEL", "A-100")), 3)
         End Using
     End Sub
 
