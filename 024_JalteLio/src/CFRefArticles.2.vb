@@ -81,6 +81,8 @@ Partial Public Class CFRefArticles
             ' Merge adds to what Ds_Catalogue already holds, so each assignment accumulates rows
             ' instead of replacing them.
             Me.Ds_Catalogue.Merge(Value)
+            ' Sorted once the tariffs are there (a related list of an empty tariff list takes no sort).
+            Me.BdsTarifToTexte.Sort = "NoArticle"
         End Set
     End Property
 

@@ -612,13 +612,8 @@ Partial Public Class CFRefArticles
         Try
             'Add New Atache File
             Dim dv As DataView = CType(Me.BdsInsertToReference.List, DataView)
-            ' The row comes from the bound DataView, so it has the pIns_Reference_ArticleRow type
-            ' and belongs to the table behind the list.
-            Dim drv As DataRowView = dv.AddNew()
-            Dim Row As DsPinsert.pIns_Reference_ArticleRow = CType(drv.Row, DsPinsert.pIns_Reference_ArticleRow)
-            ' The DataRowView is handed back so the BindingSource adds this row instead of
-            ' creating its own.
-            e.NewObject = drv
+            ' The row comes from the bound DataView: the BindingSource calls its AddNew when no
+            ' object is handed back (one handed back would be added to the view a second time).
 
             Me.BdsInsertToReference.EndEdit()
 
@@ -703,7 +698,7 @@ Partial Public Class CFRefArticles
         'Get the new current BindingSource
         Dim BindingSource As BindingSource = CType(sender, BindingSource)
         'Check The Count Rows and get current Row
-        If BindingSource.Count > 0 Then
+        If BindingSource.Position >= 0 Then
             Dim Row As DataRowView = CType(BindingSource.Current, DataRowView)
             m_CurArticleRow = CType(Row.Row, DsPinsert.pIns_Reference_ArticleRow)
 

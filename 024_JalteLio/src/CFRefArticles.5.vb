@@ -497,6 +497,8 @@ Partial Public Class CFRefArticles
             Me.BdsListInsert.RaiseListChangedEvents = True
             Me.BdsInsertToReference.ResumeBinding()
             Me.BdsInsertToReference.RaiseListChangedEvents = True
+            ' The first symbol becomes current, so that the related list of its references follows it.
+            Me.BdsListInsert.Position = 0
 
             Return True
 

@@ -1095,13 +1095,11 @@ Partial Class CFRefArticles
         '
         Me.BdsTarifToTexte.DataMember = "TarifToTexte"
         Me.BdsTarifToTexte.DataSource = Me.BdsTarif
-        Me.BdsTarifToTexte.Sort = "NoArticle"
         '
         'BdsTarif
         '
         Me.BdsTarif.DataMember = "Article Tarifs"
         Me.BdsTarif.DataSource = Me.Ds_Catalogue
-        Me.BdsTarif.Sort = "Tarif"
         '
         'BdnListInsert
         '
@@ -1376,6 +1374,7 @@ Partial Class CFRefArticles
         Me.MnuStripGridCatalogue.ResumeLayout(False)
         CType(Me.BdsTarifToTexte, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.BdsTarif, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.BdsTarif.Sort = "Tarif"
         CType(Me.BdnListInsert, System.ComponentModel.ISupportInitialize).EndInit()
         Me.BdnListInsert.ResumeLayout(False)
         Me.BdnListInsert.PerformLayout()

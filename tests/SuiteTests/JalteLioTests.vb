@@ -196,7 +196,7 @@ Public Class JalteLioTests
         Assert.False(CBool(SelrevelTestData.Scalar(Data.DataBase, "SELECT [OptMirror]" & Where, "..\Sanitaire\Coudes", "Coude 45 DN50.dwg")))
     End Sub
 
-    <Fact(Skip:="Mono's BindingSource and CurrencyManager: CFRefArticles' designer sets a Sort (BdsTarif, BdsTarifToTexte) inside BeginInit/EndInit, which Mono refuses (ArgumentException); a related source (BdsInsertToReference, BdsTarifToTexte) whose parent is empty when it is wired keeps a BindingList(Of IBindingList), because Mono's CurrencyManager stays at position -1 after the merge and raises no CurrentChanged from -1; and the AddingNew handler's row is refused by Mono's DataView.Add (external object). Mending these one by one in the form was not finished")>
+    <Fact>
     Public Sub J024_5_ArticleAddedFromTheCatalogue_IsSavedAsReferenceOfTheSymbol()
         SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "361.045", "Coude 45° PE")
         OpenBrowser()
