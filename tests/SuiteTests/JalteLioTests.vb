@@ -180,6 +180,32 @@ Public Class JalteLioTests
     End Sub
 
     <Fact>
+    Public Sub J024_3_DwgFilesDroppedOnTheList_AreCopiedIntoTheSymbolFolder()
+        OpenBrowser()
+        Dim Outside As String = Path.Combine(Data.Root, "Import")
+        Directory.CreateDirectory(Outside)
+        Dim Dwg As String = Path.Combine(Outside, "Coude 30 DN50.dwg")
+        Using Db As New Autodesk.AutoCAD.DatabaseServices.Database(True, True)
+            Db.SaveAs(Dwg, Autodesk.AutoCAD.DatabaseServices.DwgVersion.Current)
+        End Using
+        Dim Text As String = Path.Combine(Outside, "Notes.txt")
+        File.WriteAllText(Text, "")
+        ' The files dragged from the file manager, dropped on the list as the grid raises it.
+        SelectFile("Coude 45 DN50.dwg")
+        Dim Dropped As New DataObject(DataFormats.FileDrop, New String() {Dwg, Text})
+        Dim e As New DragEventArgs(Dropped, 0, 10, 10, DragDropEffects.Copy Or DragDropEffects.Move, DragDropEffects.Move)
+        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Files, {e})
+        Application.DoEvents()
+        Assert.True(File.Exists(Path.Combine(Library, "Coude 30 DN50.dwg")))
+        Assert.True(File.Exists(Dwg))
+        ' Only drawings are taken.
+        Assert.False(File.Exists(Path.Combine(Library, "Notes.txt")))
+        Assert.Equal(3, Files.Rows.Count)
+        Assert.NotNull(FileRow("Coude 30 DN50.dwg"))
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
     Public Sub J024_4_OptionsOfASymbol_AreSavedAsItsOptionRow()
         OpenBrowser()
         SelectFile("Coude 45 DN50.dwg")
@@ -194,6 +220,42 @@ Public Class JalteLioTests
         Const Where As String = " FROM [pIns_Opt_ListInsert] WHERE [FolderPath] = ? AND [DwgName] = ?"
         Assert.Equal(30.0, CDbl(SelrevelTestData.Scalar(Data.DataBase, "SELECT [POLARANG]" & Where, "..\Sanitaire\Coudes", "Coude 45 DN50.dwg")))
         Assert.False(CBool(SelrevelTestData.Scalar(Data.DataBase, "SELECT [OptMirror]" & Where, "..\Sanitaire\Coudes", "Coude 45 DN50.dwg")))
+    End Sub
+
+    <Fact>
+    Public Sub J024_4_CheckOfTheReferences_DeletesThoseOfMissingDrawingsInTheMaterielFolder()
+        ' References kept in the library-rooted form of the folder ("\Sanitaire\"), which the check reads.
+        Using Db As New Autodesk.AutoCAD.DatabaseServices.Database(True, True)
+            Db.SaveAs(Path.Combine(Data.Root, "Bibliothèque", "Sanitaire", "Siphon DN50.dwg"), Autodesk.AutoCAD.DatabaseServices.DwgVersion.Current)
+        End Using
+        Const Insert As String = "INSERT INTO [pIns_Reference_Article] ([FolderPath], [DwgName], [Tarif], [NoArticle], [Qte], [NoPrincipal]) VALUES (?, ?, 'SELREVEL', ?, 1, 1)"
+        SelrevelTestData.Scalar(Data.DataBase, Insert, "\Sanitaire\", "Siphon DN50.dwg", "362.050")
+        SelrevelTestData.Scalar(Data.DataBase, Insert, "\Sanitaire\", "Siphon DN40.dwg", "362.040")
+        ' The check works on the shared Pinsert server, which 027's InitDatas makes and fills (here on the test's database).
+        Dim Shared_ As Reflection.FieldInfo = GetType(CsPinsertOleDbServer).GetField("_SharedPinsertServer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim Saved As Object = Shared_.GetValue(Nothing)
+        Shared_.SetValue(Nothing, Nothing)
+        Try
+            CsPinsertOleDbServer.SharedPinsertServer.FillDatas(True, False)
+            OpenBrowser()
+            Using SelrevelTestData.OnDialog(Of CFCtrlOptionsInsert)(Sub(D)
+                                                                        SelrevelTestData.Find(Of Infragistics.Win.Misc.UltraButton)(D, "BtnRecFiles").PerformClick()
+                                                                        SelrevelTestData.Find(Of Infragistics.Win.Misc.UltraButton)(D, "BtnStart").PerformClick()
+                                                                        D.Close()
+                                                                    End Sub)
+                CType(SelrevelTestData.Find(Of Control)(Frm, "LstMateriel").ContextMenuStrip.Items("CtxContrôle"), ToolStripMenuItem).DropDownItems("CtxCtrlOptions").PerformClick()
+                Application.DoEvents()
+            End Using
+            Dim State = Function(Folder As String, Dwg As String) CsPinsertOleDbServer.SharedDsPinsert.pIns_Reference_Article.Cast(Of DataRow).
+                Single(Function(R) CStr(R("FolderPath", DataRowVersion.Original)) = Folder AndAlso CStr(R("DwgName", DataRowVersion.Original)) = Dwg).RowState
+            Assert.Equal(DataRowState.Deleted, State("\Sanitaire\", "Siphon DN40.dwg"))
+            Assert.Equal(DataRowState.Unchanged, State("\Sanitaire\", "Siphon DN50.dwg"))
+            ' The references of other folders are left as they are.
+            Assert.Equal(DataRowState.Unchanged, State("..\Sanitaire\Coudes", "Coude 88.5 DN50.dwg"))
+            Assert.Empty(Messages)
+        Finally
+            Shared_.SetValue(Nothing, Saved)
+        End Try
     End Sub
 
     <Fact>
