@@ -282,6 +282,8 @@ Public Class JalteLioTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Closer.Dispose()
+        ' The reference window that the browser keeps for its next opening.
+        For Each F As Form In Application.OpenForms.OfType(Of CFRefArticles)().ToList() : F.Dispose() : Next
         Frm.Dispose()
         Registry.CurrentUser.DeleteSubKeyTree(InsertKey, False)
         Using Key = Registry.CurrentUser.CreateSubKey(AppKey)
