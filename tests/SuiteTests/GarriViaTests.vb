@@ -863,8 +863,8 @@ Public Class GarriViaTests
 
     ''' <summary>J033.14 (behind the licence checks of SSMAJREFBLOCKS and SSLSTEXTREFBLOCKS, their steps): the
     ''' redefinition dialog, given the drawing's blocks, finds in the library folder the drawing named as a block
-    ''' (search), maps it to the block and redefines the block from it; a block without a library drawing is left as
-    ''' it is. The block list of a DWG shows the blocks it defines.</summary>
+    ''' (search), maps it to the block and redefines the block from it (the presses of its search button); a block
+    ''' without a library drawing is left as it is. The block list of a DWG shows the blocks it defines.</summary>
     <Fact>
     Public Sub RedefBlock_RedefinesTheBlockFromTheLibraryDrawing()
         EnsureLoaded()
@@ -888,9 +888,9 @@ Public Class GarriViaTests
                                                        Ms.AppendEntity(C) : Tr.AddNewlyCreatedDBObject(C, True)
                                                    End Sub)
             Data.SetValue("SSREDEFBLOCKS", "PathBlockFiles", LibDir)
-            Dim SavedOpts = {"OptFolderPath", "OptIncludeSearchList"}.ToDictionary(Function(N) N, Function(N) CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSREDEFBLOCKS", N, True))
+            Dim SavedOpts = {"OptFolderPath", "OptIncludeSearchList", "OptIncludeBlockInFile"}.ToDictionary(Function(N) N, Function(N) CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSREDEFBLOCKS", N, True))
             For Each N In SavedOpts.Keys
-                CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSREDEFBLOCKS", N, False, False)
+                CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSREDEFBLOCKS", N, N = "OptIncludeBlockInFile", False)
             Next
 
             ' SSMAJREFBLOCKS
@@ -901,6 +901,7 @@ Public Class GarriViaTests
                               Dim Click = Sub(N As String) GetType(WinForms.Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ctl(Of WinForms.Button)(F, N), {EventArgs.Empty})
                               Click("BtnFindExtBlocks")
                               Click("BtnRechercher")
+                              Click("BtnRechercher")
                               Clicked = True
                               For Each Itm In CObj(Ctl(Of WinForms.Control)(F, "LwMain")).Items
                                   Rows.Add(CStr(Itm.Text) & ":" & CStr(Itm.SubItems("FoundFileBlock").Text) & ":" & CStr(Itm.SubItems("BlockType").Text) & ":" & CStr(Itm.SubItems("Status").Text))
@@ -910,14 +911,12 @@ Public Class GarriViaTests
                 Dim ObjFrmRefBlock As New CFAcRedefBlock With {.BlocksColl = LorbeNia.CsBlocks.ListRefBlock()}
                 ObjFrmRefBlock.ShowDialog()
             End Using
-            Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors))
+            Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors.Select(Function(E) E.ToString())))
             Assert.True(Clicked)
-            ' search and map: the library drawing named as the block is found for it, none for the other
+            ' search, map and redefine: the library drawing named as the block is found for it and redefines it, none for the other
             Assert.Equal(2, Rows.Count)
-            Assert.Contains(Rows, Function(R) R.StartsWith(A & ":") AndAlso R.Contains(A & ".dwg"))
+            Assert.Contains(A & ":" & Path.Combine(LibDir, A & ".dwg") & ":File:Redéfini", Rows)
             Assert.Contains(B & ":::", Rows)
-            ' the redefinition the third press runs for a "File" row (MajBlocks stops on the list stand-in: see the report)
-            Assert.Equal(Autodesk.AutoCAD.Runtime.ErrorStatus.OK, LorbeNia.CsBlocks.ReplaceExtBlock(Path.Combine(LibDir, A & ".dwg"), A))
             Using Tr As Transaction = Db.TransactionManager.StartTransaction()
                 Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForRead)
                 Dim Content = Function(Name As String) CType(Tr.GetObject(Bt(Name), OpenMode.ForRead), BlockTableRecord).Cast(Of ObjectId)().Select(Function(Id) Tr.GetObject(Id, OpenMode.ForRead)).ToList()
