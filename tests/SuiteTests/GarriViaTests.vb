@@ -765,6 +765,77 @@ Public Class GarriViaTests
         Assert.Equal(2.23, Longueur)
     End Sub
 
+    ''' <summary>J033.3 (behind the licence checks of SSFILETPOLYLINE and SSRACPOLYLINE, their steps in order): each
+    ''' selected polyline goes through the host's FILLET with the Polyline option ("P", "_P") and the radius typed, or
+    ''' the stored one on Enter; FILLETRAD is put back and the radius stored as the next default.</summary>
+    <Fact>
+    Public Sub FiletPolyline_FilletsThePolylinesThroughTheHostFillet()
+        EnsureLoaded()
+        Dim Ed = Core.Application.DocumentManager.MdiActiveDocument.Editor
+        Dim NewPl = Function(Y As Double) As ObjectId
+                        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                            Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+                            Dim Pl As New Polyline()
+                            Pl.AddVertexAt(0, New Point2d(0, Y), 0, 0, 0)
+                            Pl.AddVertexAt(1, New Point2d(1000, Y), 0, 0, 0)
+                            Pl.AddVertexAt(2, New Point2d(1000, Y + 1000), 0, 0, 0)
+                            Dim Id As ObjectId = Ms.AppendEntity(Pl) : Tr.AddNewlyCreatedDBObject(Pl, True)
+                            Tr.Commit()
+                            Return Id
+                        End Using
+                    End Function
+        Dim Fillet = Sub(PlId As ObjectId, PolyOption As String, Typed As String)
+                         Dim Answers As New Queue(Of String)({PlId.Handle.ToString(), Typed})
+                         AcStandIn.HostSession.LineReader = Function() If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+                         Dim SelSet = Ed.SelectImplied()
+                         If SelSet.Status = Autodesk.AutoCAD.EditorInput.PromptStatus.Error Then
+                             SelSet = Ed.GetSelection(New Autodesk.AutoCAD.EditorInput.PromptSelectionOptions With {.MessageForAdding = vbLf & "Sélectionnez des Polylignes : "})
+                         End If
+                         Assert.Equal(Autodesk.AutoCAD.EditorInput.PromptStatus.OK, SelSet.Status)
+                         Dim oPrDr As New Autodesk.AutoCAD.EditorInput.PromptDoubleOptions(vbCrLf & "Rayon :") With {
+                             .DefaultValue = CsRegistre.GetRegDouble(RegRootKey.CurrentUser, "SSPOLYLINE", "DefRacPolyline", 50, False),
+                             .UseDefaultValue = True, .AllowZero = True, .AllowNegative = False, .AllowNone = True}
+                         Dim oRdbr = Ed.GetDouble(oPrDr)
+                         Assert.Equal(Autodesk.AutoCAD.EditorInput.PromptStatus.OK, oRdbr.Status)
+                         Dim DefaultRayonSv As Double = CDbl(Core.Application.GetSystemVariable("FILLETRAD"))
+                         Core.Application.SetSystemVariable("FILLETRAD", oRdbr.Value)
+                         For Each EntId As ObjectId In SelSet.Value.GetObjectIds()
+                             Ed.Command("_FILLET", PolyOption, EntId)
+                         Next
+                         Core.Application.SetSystemVariable("FILLETRAD", DefaultRayonSv)
+                         CsRegistre.SetRegDouble(RegRootKey.CurrentUser, "SSPOLYLINE", "DefRacPolyline", oRdbr.Value, False)
+                     End Sub
+        Dim SavedDefault = CsRegistre.GetRegDouble(RegRootKey.CurrentUser, "SSPOLYLINE", "DefRacPolyline", 50, False)
+        Dim SavedRadius = Core.Application.GetSystemVariable("FILLETRAD")
+        Dim Out As New StringWriter()
+        AcStandIn.HostSession.Output = Out
+        Try
+            Core.Application.SetSystemVariable("FILLETRAD", 5.0)
+            Dim PlA As ObjectId = NewPl(0), PlB As ObjectId = NewPl(2000)
+            Fillet(PlA, "P", "100")         ' SSFILETPOLYLINE, radius typed
+            Fillet(PlB, "_P", "")           ' SSRACPOLYLINE, the stored radius
+            Assert.Equal(5.0, CDbl(Core.Application.GetSystemVariable("FILLETRAD")))
+            Assert.Equal(100.0, CsRegistre.GetRegDouble(RegRootKey.CurrentUser, "SSPOLYLINE", "DefRacPolyline", 50, False))
+            Assert.Equal(2, System.Text.RegularExpressions.Regex.Matches(Out.ToString(), "1 lines were filleted").Count)
+            Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                For Each Id In {PlA, PlB}
+                    Dim Pl As Polyline = Tr.GetObject(Id, OpenMode.ForRead)
+                    Dim Y As Double = Pl.GetPoint2dAt(0).Y
+                    Dim Expected = {New Point2d(0, Y), New Point2d(900, Y), New Point2d(1000, Y + 100), New Point2d(1000, Y + 1000)}
+                    Assert.Equal(Expected.Length, Pl.NumberOfVertices)
+                    For I As Integer = 0 To Expected.Length - 1
+                        Assert.True(Pl.GetPoint2dAt(I).IsEqualTo(Expected(I)), Pl.GetPoint2dAt(I).ToString())
+                    Next
+                    Assert.Equal(Math.Tan(Math.PI / 8), Pl.GetBulgeAt(1), 9)
+                Next
+            End Using
+        Finally
+            AcStandIn.HostSession.Output = TextWriter.Null
+            Core.Application.SetSystemVariable("FILLETRAD", SavedRadius)
+            CsRegistre.SetRegDouble(RegRootKey.CurrentUser, "SSPOLYLINE", "DefRacPolyline", SavedDefault, False)
+        End Try
+    End Sub
+
     ''' <summary>J033.12 (behind the licence check of SSMSCALE, its loop in order): Retry measures a distance in the
     ''' drawing, shown again as the measure; with the real distance typed, the unit chosen and OK, INSUNITS takes the
     ''' unit and, answered Yes, the drawing, the dimension styles and LTSCALE are scaled by real / measured.</summary>
