@@ -765,6 +765,77 @@ Public Class GarriViaTests
         Assert.Equal(2.23, Longueur)
     End Sub
 
+    ''' <summary>J033.3 (behind the licence checks of SSFILETPOLYLINE and SSRACPOLYLINE, their steps in order): each
+    ''' selected polyline goes through the host's FILLET with the Polyline option ("P", "_P") and the radius typed, or
+    ''' the stored one on Enter; FILLETRAD is put back and the radius stored as the next default.</summary>
+    <Fact>
+    Public Sub FiletPolyline_FilletsThePolylinesThroughTheHostFillet()
+        EnsureLoaded()
+        Dim Ed = Core.Application.DocumentManager.MdiActiveDocument.Editor
+        Dim NewPl = Function(Y As Double) As ObjectId
+                        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                            Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+                            Dim Pl As New Polyline()
+                            Pl.AddVertexAt(0, New Point2d(0, Y), 0, 0, 0)
+                            Pl.AddVertexAt(1, New Point2d(1000, Y), 0, 0, 0)
+                            Pl.AddVertexAt(2, New Point2d(1000, Y + 1000), 0, 0, 0)
+                            Dim Id As ObjectId = Ms.AppendEntity(Pl) : Tr.AddNewlyCreatedDBObject(Pl, True)
+                            Tr.Commit()
+                            Return Id
+                        End Using
+                    End Function
+        Dim Fillet = Sub(PlId As ObjectId, PolyOption As String, Typed As String)
+                         Dim Answers As New Queue(Of String)({PlId.Handle.ToString(), Typed})
+                         AcStandIn.HostSession.LineReader = Function() If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+                         Dim SelSet = Ed.SelectImplied()
+                         If SelSet.Status = Autodesk.AutoCAD.EditorInput.PromptStatus.Error Then
+                             SelSet = Ed.GetSelection(New Autodesk.AutoCAD.EditorInput.PromptSelectionOptions With {.MessageForAdding = vbLf & "Sélectionnez des Polylignes : "})
+                         End If
+                         Assert.Equal(Autodesk.AutoCAD.EditorInput.PromptStatus.OK, SelSet.Status)
+                         Dim oPrDr As New Autodesk.AutoCAD.EditorInput.PromptDoubleOptions(vbCrLf & "Rayon :") With {
+                             .DefaultValue = CsRegistre.GetRegDouble(RegRootKey.CurrentUser, "SSPOLYLINE", "DefRacPolyline", 50, False),
+                             .UseDefaultValue = True, .AllowZero = True, .AllowNegative = False, .AllowNone = True}
+                         Dim oRdbr = Ed.GetDouble(oPrDr)
+                         Assert.Equal(Autodesk.AutoCAD.EditorInput.PromptStatus.OK, oRdbr.Status)
+                         Dim DefaultRayonSv As Double = CDbl(Core.Application.GetSystemVariable("FILLETRAD"))
+                         Core.Application.SetSystemVariable("FILLETRAD", oRdbr.Value)
+                         For Each EntId As ObjectId In SelSet.Value.GetObjectIds()
+                             Ed.Command("_FILLET", PolyOption, EntId)
+                         Next
+                         Core.Application.SetSystemVariable("FILLETRAD", DefaultRayonSv)
+                         CsRegistre.SetRegDouble(RegRootKey.CurrentUser, "SSPOLYLINE", "DefRacPolyline", oRdbr.Value, False)
+                     End Sub
+        Dim SavedDefault = CsRegistre.GetRegDouble(RegRootKey.CurrentUser, "SSPOLYLINE", "DefRacPolyline", 50, False)
+        Dim SavedRadius = Core.Application.GetSystemVariable("FILLETRAD")
+        Dim Out As New StringWriter()
+        AcStandIn.HostSession.Output = Out
+        Try
+            Core.Application.SetSystemVariable("FILLETRAD", 5.0)
+            Dim PlA As ObjectId = NewPl(0), PlB As ObjectId = NewPl(2000)
+            Fillet(PlA, "P", "100")         ' SSFILETPOLYLINE, radius typed
+            Fillet(PlB, "_P", "")           ' SSRACPOLYLINE, the stored radius
+            Assert.Equal(5.0, CDbl(Core.Application.GetSystemVariable("FILLETRAD")))
+            Assert.Equal(100.0, CsRegistre.GetRegDouble(RegRootKey.CurrentUser, "SSPOLYLINE", "DefRacPolyline", 50, False))
+            Assert.Equal(2, System.Text.RegularExpressions.Regex.Matches(Out.ToString(), "1 lines were filleted").Count)
+            Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                For Each Id In {PlA, PlB}
+                    Dim Pl As Polyline = Tr.GetObject(Id, OpenMode.ForRead)
+                    Dim Y As Double = Pl.GetPoint2dAt(0).Y
+                    Dim Expected = {New Point2d(0, Y), New Point2d(900, Y), New Point2d(1000, Y + 100), New Point2d(1000, Y + 1000)}
+                    Assert.Equal(Expected.Length, Pl.NumberOfVertices)
+                    For I As Integer = 0 To Expected.Length - 1
+                        Assert.True(Pl.GetPoint2dAt(I).IsEqualTo(Expected(I)), Pl.GetPoint2dAt(I).ToString())
+                    Next
+                    Assert.Equal(Math.Tan(Math.PI / 8), Pl.GetBulgeAt(1), 9)
+                Next
+            End Using
+        Finally
+            AcStandIn.HostSession.Output = TextWriter.Null
+            Core.Application.SetSystemVariable("FILLETRAD", SavedRadius)
+            CsRegistre.SetRegDouble(RegRootKey.CurrentUser, "SSPOLYLINE", "DefRacPolyline", SavedDefault, False)
+        End Try
+    End Sub
+
     ''' <summary>J033.12 (behind the licence check of SSMSCALE, its loop in order): Retry measures a distance in the
     ''' drawing, shown again as the measure; with the real distance typed, the unit chosen and OK, INSUNITS takes the
     ''' unit and, answered Yes, the drawing, the dimension styles and LTSCALE are scaled by real / measured.</summary>
@@ -863,8 +934,8 @@ Public Class GarriViaTests
 
     ''' <summary>J033.14 (behind the licence checks of SSMAJREFBLOCKS and SSLSTEXTREFBLOCKS, their steps): the
     ''' redefinition dialog, given the drawing's blocks, finds in the library folder the drawing named as a block
-    ''' (search), maps it to the block and redefines the block from it; a block without a library drawing is left as
-    ''' it is. The block list of a DWG shows the blocks it defines.</summary>
+    ''' (search), maps it to the block and redefines the block from it (the presses of its search button); a block
+    ''' without a library drawing is left as it is. The block list of a DWG shows the blocks it defines.</summary>
     <Fact>
     Public Sub RedefBlock_RedefinesTheBlockFromTheLibraryDrawing()
         EnsureLoaded()
@@ -888,9 +959,9 @@ Public Class GarriViaTests
                                                        Ms.AppendEntity(C) : Tr.AddNewlyCreatedDBObject(C, True)
                                                    End Sub)
             Data.SetValue("SSREDEFBLOCKS", "PathBlockFiles", LibDir)
-            Dim SavedOpts = {"OptFolderPath", "OptIncludeSearchList"}.ToDictionary(Function(N) N, Function(N) CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSREDEFBLOCKS", N, True))
+            Dim SavedOpts = {"OptFolderPath", "OptIncludeSearchList", "OptIncludeBlockInFile"}.ToDictionary(Function(N) N, Function(N) CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSREDEFBLOCKS", N, True))
             For Each N In SavedOpts.Keys
-                CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSREDEFBLOCKS", N, False, False)
+                CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSREDEFBLOCKS", N, N = "OptIncludeBlockInFile", False)
             Next
 
             ' SSMAJREFBLOCKS
@@ -901,6 +972,7 @@ Public Class GarriViaTests
                               Dim Click = Sub(N As String) GetType(WinForms.Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ctl(Of WinForms.Button)(F, N), {EventArgs.Empty})
                               Click("BtnFindExtBlocks")
                               Click("BtnRechercher")
+                              Click("BtnRechercher")
                               Clicked = True
                               For Each Itm In CObj(Ctl(Of WinForms.Control)(F, "LwMain")).Items
                                   Rows.Add(CStr(Itm.Text) & ":" & CStr(Itm.SubItems("FoundFileBlock").Text) & ":" & CStr(Itm.SubItems("BlockType").Text) & ":" & CStr(Itm.SubItems("Status").Text))
@@ -910,14 +982,12 @@ Public Class GarriViaTests
                 Dim ObjFrmRefBlock As New CFAcRedefBlock With {.BlocksColl = LorbeNia.CsBlocks.ListRefBlock()}
                 ObjFrmRefBlock.ShowDialog()
             End Using
-            Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors))
+            Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors.Select(Function(E) E.ToString())))
             Assert.True(Clicked)
-            ' search and map: the library drawing named as the block is found for it, none for the other
+            ' search, map and redefine: the library drawing named as the block is found for it and redefines it, none for the other
             Assert.Equal(2, Rows.Count)
-            Assert.Contains(Rows, Function(R) R.StartsWith(A & ":") AndAlso R.Contains(A & ".dwg"))
+            Assert.Contains(A & ":" & Path.Combine(LibDir, A & ".dwg") & ":File:Redéfini", Rows)
             Assert.Contains(B & ":::", Rows)
-            ' the redefinition the third press runs for a "File" row (MajBlocks stops on the list stand-in: see the report)
-            Assert.Equal(Autodesk.AutoCAD.Runtime.ErrorStatus.OK, LorbeNia.CsBlocks.ReplaceExtBlock(Path.Combine(LibDir, A & ".dwg"), A))
             Using Tr As Transaction = Db.TransactionManager.StartTransaction()
                 Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForRead)
                 Dim Content = Function(Name As String) CType(Tr.GetObject(Bt(Name), OpenMode.ForRead), BlockTableRecord).Cast(Of ObjectId)().Select(Function(Id) Tr.GetObject(Id, OpenMode.ForRead)).ToList()
