@@ -511,6 +511,10 @@ Partial Class CFClient
                         ChpCanton.Text = ""
                     End If
 
+                    ' Mono's BindingSource.EndEdit (UpdateDatas) does not pull the editors written here, as .NET's does: they are pushed now.
+                    ChpVille.DataBindings("Value").WriteValue()
+                    ChpCanton.DataBindings("Value").WriteValue()
+
                     ChpVille.EventManager.AllEventsEnabled = True
                     ' A postal code is always accepted, even when it matches nothing.
                     OK = True

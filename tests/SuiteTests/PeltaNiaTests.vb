@@ -50,19 +50,37 @@ Public Class PeltaNiaTests
         End Using
     End Sub
 
+    ''' <summary>J004.1: a contact and a job (affaire) edited in their lists and the town and canton that the
+    ''' postal-code lookup fills in are saved together with the client's Save.</summary>
     <Fact>
-    Public Sub J004_1_PostalCodeTyped_FillsTownAndCanton()
+    Public Sub J004_1_ContactJobAndPostalCode_AreSavedWithTheClient()
         Using Data As New SelrevelTestData()
             AddClient(Data.DataBase, 1, "Dupont")
+            SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [sCom_Contact] ([NoClient], [Nom], [Prenom]) VALUES (?, ?, ?)", 1, "Martin", "Paul")
+            SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [sCom_Objet] ([NoAffaire], [NoClient], [Objet]) VALUES (?, ?, ?)", "AF-1", 1, "Villa")
             SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [sCom_CodePostal] ([CodePostal], [Ville], [Canton], [Pays]) VALUES ('1400', 'Yverdon-les-Bains', 'VD', 'CH')")
             Using Frm = OpenClients(LoadServer(Data))
+                Dim Grid = SelrevelTestData.Find(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridClient")
+                Grid.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(r) CInt(r.Cells("NoClient").Value) = 1).Activate()
+                SelrevelTestData.Pump()
                 Dim Cp = SelrevelTestData.Find(Of TextBox)(Frm, "ChpCodePostal")
                 Cp.Text = "1400"
                 Cp.Modified = True
                 Frm.ValidateChildren()
-                Assert.Equal("Yverdon-les-Bains", SelrevelTestData.Find(Of Control)(Frm, "ChpVille").Text)
-                Assert.Equal("VD", SelrevelTestData.Find(Of Control)(Frm, "ChpCanton").Text)
+                CType(SelrevelTestData.Find(Of ToolStrip)(Frm, "BdnClient").Items("TsOptListClients"), ToolStripDropDownItem).DropDownItems("TsContacts").PerformClick()
+                Dim Contact = SelrevelTestData.Find(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridContacts").Rows(0)
+                Contact.Cells("Tel").Value = "024 123 45 67"
+                Contact.Update()
+                CType(SelrevelTestData.Find(Of ToolStrip)(Frm, "BdnClient").Items("TsOptListClients"), ToolStripDropDownItem).DropDownItems("TsAffaires").PerformClick()
+                Dim Job = SelrevelTestData.Find(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridObjet").Rows(0)
+                Job.Cells("Objet").Value = "Villa Martin"
+                Job.Update()
+                SelrevelTestData.ItemClicked(Frm, "BdnClient", "BdnSaveItem")
+                Assert.False(Frm.DataSet_Datas.HasChanges)
             End Using
+            Assert.Equal("024 123 45 67", SelrevelTestData.Scalar(Data.DataBase, "SELECT [Tel] FROM [sCom_Contact] WHERE [NoClient] = ? AND [Nom] = ?", 1, "Martin"))
+            Assert.Equal("Villa Martin", SelrevelTestData.Scalar(Data.DataBase, "SELECT [Objet] FROM [sCom_Objet] WHERE [NoAffaire] = ?", "AF-1"))
+            Assert.Equal("1400 Yverdon-les-Bains VD", SelrevelTestData.Scalar(Data.DataBase, "SELECT [CodePostal] || ' ' || [Ville] || ' ' || [Canton] FROM [sCom_Client] WHERE [NoClient] = ?", 1))
         End Using
     End Sub
 
