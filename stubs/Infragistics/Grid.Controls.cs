@@ -426,6 +426,9 @@ namespace Infragistics.Win.UltraWinGrid
             view.CurrentCellChanged += View_CurrentCellChanged;
             view.SelectionChanged += (s, e) => { if (!syncing && !selectChanging) { selectChanging = true; try { Raise(AfterSelectChange, new AfterSelectChangeEventArgs(typeof(UltraGridRow))); } finally { selectChanging = false; } } };
             view.CellContentClick += View_CellContentClick;
+            // An EditButton cell shows a button at its right end (as wide as its row is high); a click on it raises ClickCellButton.
+            view.CellPainting += (s, e) => { var c = Ok(e.RowIndex, e.ColumnIndex) ? CellAt(e.RowIndex, e.ColumnIndex) : null; if (c == null || c.StyleResolved != ColumnStyle.EditButton) return; e.Paint(e.CellBounds, DataGridViewPaintParts.All); var b = new Rectangle(e.CellBounds.Right - e.CellBounds.Height, e.CellBounds.Top, e.CellBounds.Height, e.CellBounds.Height); ControlPaint.DrawButton(e.Graphics, b, ButtonState.Normal); TextRenderer.DrawText(e.Graphics, "...", view.Font, b, SystemColors.ControlText); e.Handled = true; };
+            view.CellMouseClick += (s, e) => { var c = e.Button == MouseButtons.Left && Ok(e.RowIndex, e.ColumnIndex) ? CellAt(e.RowIndex, e.ColumnIndex) : null; if (c != null && c.StyleResolved == ColumnStyle.EditButton && e.X >= view.Columns[e.ColumnIndex].Width - view.Rows[e.RowIndex].Height) Raise(ClickCellButton, new CellEventArgs(c)); };
             view.CellClick += (s, e) => { if (editOnClick && Ok(e.RowIndex, e.ColumnIndex) && !view.Columns[e.ColumnIndex].ReadOnly && !(view.Columns[e.ColumnIndex] is DataGridViewCheckBoxColumn) && !(view.Columns[e.ColumnIndex] is DataGridViewButtonColumn)) view.BeginEdit(true); };
             view.CellClick += (s, e) => { if (!syncing && Ok(e.RowIndex, e.ColumnIndex)) Raise(ClickCell, new ClickCellEventArgs(CellAt(e.RowIndex, e.ColumnIndex))); };
             view.CellDoubleClick += View_CellDoubleClick;

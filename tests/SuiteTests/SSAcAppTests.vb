@@ -499,4 +499,58 @@ Public Class SSAcAppTests
                                                                          End Sub)
         Assert.Equal(1, Listed)
     End Sub
+
+    ''' <summary>J005.4 from a caller: on SSGETMATERIEL's reference list (016) the No Article cell's button opens
+    ''' 005's article list (CFDlgArticle) on the row's tariff; the article picked there goes into the cell.</summary>
+    <Fact>
+    Public Sub Materiel_ArticlePickedInTheList_IsHandedBackToTheRow()
+        OnData(Sub(Data)
+                   Dim Ids = NewPolylines(1)
+                   Run("SSPE110", {HandleList(Ids), ""})
+                   ' The tube's article reference, as an insertion leaves it on the object.
+                   Dim Refs As New MelviBex.ReferenceColl
+                   Refs.Add(New MelviBex.ReferenceItem With {.Tarif = "SELREVEL", .NoArticle = "A-100", .Qte = 1})
+                   CsSymReference.SetXrdReference(Ids(0), Refs)
+                   Dim Shown As Integer = 0
+                   Dim Tarif As String = Nothing, Picked As String = Nothing
+                   RunDialog("SSGETMATERIEL", {HandleList(Ids), ""}, "CFsMateriel", Sub(Frm)
+                                                                                 Shown += 1
+                                                                                 If Shown = 1 Then
+                                                                                     Press(Frm, "BtnSelect")
+                                                                                     Return
+                                                                                 End If
+                                                                                 Dim Grid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridAcReference")
+                                                                                 ' The window adds the picked references once it is shown (its Shown handler pumps messages itself).
+                                                                                 Dim Until = Date.Now.AddSeconds(5)
+                                                                                 Do While Grid.Rows.Count = 0 AndAlso Date.Now < Until
+                                                                                     SelrevelTestData.Pump()
+                                                                                 Loop
+                                                                                 Tarif = Grid.Rows(0).Cells("Tarif").Text
+                                                                                 ' A click on the button at the right end of the No Article cell; the list's A-200 row picked with OK.
+                                                                                 Dim View = Grid.Controls.OfType(Of DataGridView)().Single()
+                                                                                 Dim Col = View.Columns("NoArticle")
+                                                                                 Using SelrevelTestData.OnDialog(Of ObnoTia.CFDlgArticle)(Sub(Dlg)
+                                                                                                                                             Dim List = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Dlg, "GridArticles")
+                                                                                                                                             Dim R = List.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(x) x.Cells("NoArticle").Text = "A-200")
+                                                                                                                                             R.Activate()
+                                                                                                                                             R.Selected = True
+                                                                                                                                             SelrevelTestData.Pump()
+                                                                                                                                             Press(Dlg, "BtnOk")
+                                                                                                                                         End Sub)
+                                                                                     GetType(DataGridView).GetMethod("OnCellMouseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(View, {New DataGridViewCellMouseEventArgs(Col.Index, 0, Col.Width - 3, 3, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
+                                                                                 End Using
+                                                                                 Picked = Grid.Rows(0).Cells("NoArticle").Text
+                                                                                 Frm.DialogResult = DialogResult.Cancel
+                                                                             End Sub)
+                   Assert.Equal(2, Shown)
+                   Assert.Equal("SELREVEL", Tarif)
+                   Assert.Equal("A-200", Picked)
+               End Sub,
+               Sub(Data)
+                   SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [sMat_Entete] ([NoSortie], [Date], [Objet]) VALUES (?, ?, ?)", "S1", Date.Today, "Chaufferie")
+                   For Each No In {"A-100", "A-200"}
+                       SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", No, "Tube " & No)
+                   Next
+               End Sub)
+    End Sub
 End Class
