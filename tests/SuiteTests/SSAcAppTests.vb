@@ -338,10 +338,11 @@ Public Class SSAcAppTests
                Sub(Data) SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "A-100", "Tube"))
     End Sub
 
-    ''' <summary>J027.10: SSGETMATERIEL opens the material slips (016); its pick button (Retry) hands the
-    ''' window back to the command, which collects the picked objects and shows it again.</summary>
+    ''' <summary>J027.10: SSGETMATERIEL opens the material slips (016) on the slip saved before; the pick button
+    ''' (Retry) hands the window back to the command, which collects the picked pipe's reference and writes the
+    ''' drawing's name into the slip's header; saved from the window shown again, both reach the database.</summary>
     <Fact>
-    Public Sub Materiel_RetryLoopPicksInTheDrawing()
+    Public Sub Materiel_PickHandsTheReferenceAndTheDrawingBackToTheSlip()
         OnData(Sub(Data)
                    Dim Ids = NewPolylines(1)
                    Run("SSPE110", {HandleList(Ids), ""})
@@ -351,11 +352,17 @@ Public Class SSAcAppTests
                                                                                            If Shown = 1 Then
                                                                                                Press(Frm, "BtnSelect")
                                                                                            Else
+                                                                                               Dim Strip = Ctl(Of ToolStrip)(Frm, "BdnMateriel")
+                                                                                               GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Strip, {New ToolStripItemClickedEventArgs(Strip.Items("BdnSaveItem"))})
+                                                                                               SelrevelTestData.Pump()
                                                                                                Frm.DialogResult = DialogResult.Cancel
                                                                                            End If
                                                                                        End Sub)
-                   Assert.Equal(2, Shown)
-               End Sub)
+                   Assert.True(Shown = 2, Log)
+                   Assert.Equal(Core.Application.DocumentManager.MdiActiveDocument.Name, SelrevelTestData.Scalar(Data.DataBase, "SELECT [DwgName] FROM [sMat_Entete] WHERE [NoSortie] = ?", "S1"))
+                   Assert.Equal(CLng(Ids(0).Handle.Value), CLng(SelrevelTestData.Scalar(Data.DataBase, "SELECT [Handle] FROM [sMat_Reference] WHERE [NoSortie] = ?", "S1")))
+               End Sub,
+               Sub(Data) SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [sMat_Entete] ([NoSortie], [Date], [Objet]) VALUES (?, ?, ?)", "S1", Date.Today, "Chaufferie"))
     End Sub
     ''' <summary>J027.5: SSOBJECT on a polyline opens the tube properties (CFObjProperties) on the default type
     ''' that ships (PrpObjectType.sql); its OK writes the properties and the information of the tube; once the
