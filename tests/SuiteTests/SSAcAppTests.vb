@@ -57,6 +57,11 @@ Public Class SSAcAppTests
     ''' <summary>Runs a command with the given answers; message boxes are answered OK (their text goes to the
     ''' output); Answer runs on the first visible form of type FormName once it has settled.</summary>
     Private Shared Function Run(Name As String, Answers As String(), Optional FormName As String = Nothing, Optional Answer As Action(Of Form) = Nothing) As String
+        Return Drive(Sub() Assert.True(AcStandIn.HostSession.RunCommand(Name)), Answers, FormName, Answer)
+    End Function
+
+    ''' <summary>Runs Work as Run runs a command: the prompts it reaches take the answers, message boxes are answered.</summary>
+    Private Shared Function Drive(Work As Action, Answers As String(), Optional FormName As String = Nothing, Optional Answer As Action(Of Form) = Nothing) As String
         Dim Queue As New Queue(Of String)(Answers)
         Dim Out As New StringWriter()
         AcStandIn.HostSession.Output = Out
@@ -79,7 +84,7 @@ Public Class SSAcAppTests
                               End Sub
         Tick.Start()
         Try
-            Assert.True(AcStandIn.HostSession.RunCommand(Name))
+            Work()
         Finally
             Tick.Dispose()
             AcStandIn.HostSession.Output = TextWriter.Null
@@ -457,6 +462,48 @@ Public Class SSAcAppTests
         Finally
             Directory.Delete(Path.GetDirectoryName(File), True)
         End Try
+    End Sub
+    ''' <summary>J027.7: SSINSERTSYM (CFC Sanitaire, the material by default) opens the symbol library (024) on
+    ''' 027's data; a symbol inserted from its list (the floating browser then hides) comes back to 027, which loads its block and queues SSINSERT:
+    ''' the symbol is placed at the point given, with its information from the library.</summary>
+    <Fact>
+    Public Sub InsertSym_BrowserHandsTheSymbolBackToSsInsert()
+        OnData(Sub(Data)
+                   Dim Library = Path.Combine(Data.Root, "Bibliothèque")
+                   Directory.CreateDirectory(Path.Combine(Library, "Sanitaire", "Coudes"))
+                   Using Sym As New Database(True, True)
+                       Sym.SaveAs(Path.Combine(Library, "Sanitaire", "Coudes", "Coude 88.5 DN50.dwg"), DwgVersion.Current)
+                   End Using
+                   Data.SetValue("SSAPPLICATION", "BiblioDir", Library)
+                   ' A floating browser hides after an insertion (docked, it gives the focus back to the drawing
+                   ' window through user32, which Mono lacks).
+                   Data.SetValue("SSINSERT", "OptFloatWindow", "1")
+                   Data.SetValue("SSINSERT\SS_S\GEBERIT PE", "LastSelected", "Coudes")
+                   Data.SetValue("SSINSERT\SS_S\GEBERIT PE\Coudes", "LastSelected", "Coudes PE")
+                   Dim Before = BlockRefs().Count
+                   Run("SSINSERTSYM", {"Sanitaire", ""})
+                   Dim Browser = CsInsertSymbole.ObjCFInsertSym
+                   Assert.True(Browser IsNot Nothing AndAlso Browser.Visible)
+                   Try
+                       Dim Files = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Browser, "GridFiles")
+                       Dim Row = Files.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(r) r.Cells("DwgName").Text = "Coude 88.5 DN50.dwg")
+                       Row.Selected = True
+                       Files.ActiveRow = Row
+                       System.Windows.Forms.Application.DoEvents()
+                       Dim Log = Drive(Sub()
+                                           Files.ContextMenuStrip.Items("CtxLstFilesInsert").PerformClick()
+                                           Assert.True(AcStandIn.HostSession.Step())
+                                       End Sub, {"200,200", "0", ""})
+                       Dim Refs = BlockRefs()
+                       Assert.True(Before + 1 = Refs.Count, Log)
+                       Assert.Equal("Coude 88.5 DN50", Refs.Last().Name)
+                       Assert.Equal(New Point3d(200, 200, 0), Refs.Last().Position)
+                       Assert.Equal("361.050", CsSymInformations.GetInformations(Refs.Last().ObjectId).NoArticle)
+                   Finally
+                       Browser.Close()
+                   End Try
+               End Sub,
+               Sub(Data) SelrevelTestData.MakeDb(Data.DataBase, "Symboles.sql"))
     End Sub
     ''' <summary>J027.8: SSINSERTSRCEENSYM inserts again the symbol picked on screen (same block, same layer)
     ''' and queues it; SSREPLACESYM moves and turns a picked symbol to the point and angle given.</summary>
