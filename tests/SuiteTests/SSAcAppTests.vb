@@ -170,10 +170,18 @@ Public Class SSAcAppTests
         Assert.Contains("1 Tube(s) Inox trouvé(s)", Run("SSINOXSELECT", {""}))
     End Sub
 
-    ''' <summary>J027.14: SSINTLISP sets a drawing variable (kept in the drawing's SELREVEL_APPLICATION
+    ''' <summary>J027.14: SSNEWVAR makes the variables' dictionary of a new drawing (the names' Xrecord); SSINTLISP sets a drawing variable (kept in the drawing's SELREVEL_APPLICATION
     ''' Xrecords), SSGETVAR reads it back, SSETVAR changes it; an unknown name echoes nothing.</summary>
     <Fact>
     Public Sub Variables_AreWrittenAndReadBack()
+        Assert.False(CsXrdVariable.ExistDicNod())
+        Run("SSNEWVAR", {})
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Nod As DBDictionary = Tr.GetObject(Db.NamedObjectsDictionaryId, OpenMode.ForRead)
+            Dim Vars As DBDictionary = Tr.GetObject(Nod.GetAt(CsXrdVariable.XRD_VAR_NOD_NAME), OpenMode.ForRead)
+            Dim Names As Xrecord = Tr.GetObject(Vars.GetAt(CsXrdVariable.XRD_VAR_VARNAME), OpenMode.ForRead)
+            Assert.Equal({"APPNAME", "VERSION", "DWGPREFIX"}, Names.Data.AsArray().Take(3).Select(Function(V) CStr(V.Value)).ToArray())
+        End Using
         Assert.Contains("ABC", Run("SSINTLISP", {"DWGPREFIX", "ABC"}))
         Assert.Contains("ABC", Run("SSGETVAR", {"dwgprefix"}))
         Assert.Contains("XYZ", Run("SSETVAR", {"DWGPREFIX", "XYZ"}))
@@ -339,6 +347,21 @@ Public Class SSAcAppTests
                                                            End Sub)
                    Assert.False(String.IsNullOrEmpty(Tarif))
                    Assert.Equal("Tube", Article)
+               End Sub,
+               Sub(Data) SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "A-100", "Tube"))
+    End Sub
+
+    ''' <summary>J027.12: SSGESTARTICLE opens the same catalogue window; an article edited there and saved comes
+    ''' back to 027's handler, which merges it into its catalogue server and writes the tariff database.</summary>
+    <Fact>
+    Public Sub GestArticle_EditIsSavedThroughTheApplication()
+        OnData(Sub(Data)
+                   RunDialog("SSGESTARTICLE", {}, "CFCatalogue", Sub(Frm)
+                                                                 CType(Frm, ObnoTia.CFCatalogue).DataSet_Catalogue.Article_Texte.FindByTarifNoArticle("SELREVEL", "A-100").Désignation = "Tube acier"
+                                                                 SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
+                                                                 Frm.DialogResult = DialogResult.Cancel
+                                                             End Sub)
+                   Assert.Equal("Tube acier", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Désignation] FROM [Article Texte] WHERE [Tarif] = ? AND [NoArticle] = ?", "SELREVEL", "A-100"))
                End Sub,
                Sub(Data) SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "A-100", "Tube"))
     End Sub
