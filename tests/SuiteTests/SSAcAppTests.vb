@@ -419,6 +419,19 @@ Public Class SSAcAppTests
                End Sub,
                Sub(Data) SelrevelTestData.MakeDb(Data.DataBase, "PrpObjectType.sql"))
     End Sub
+    ''' <summary>J027.5: SSOBJECTS takes the type from the registry without a prompt; a type that does not exist
+    ''' there is put back to the default one, which the tube then gets.</summary>
+    <Fact>
+    Public Sub Objects_UnknownRegistryType_FallsBackToTheDefaultType()
+        OnData(Sub(Data)
+                   Data.SetValue("SSOBJPROPERTIES", "TypeName", "TUBE INCONNU")
+                   Dim Ids = NewPolylines(1)
+                   RunDialog("SSOBJECTS", {HandleList(Ids)}, "CFObjProperties", Sub(Frm) Press(Frm, "BtnOk"))
+                   Assert.Equal("TUBE PEX SSIGE", Registry.CurrentUser.OpenSubKey("SOFTWARE\SELRILIN\SELREVEL\SSOBJPROPERTIES").GetValue("TypeName"))
+                   Assert.Equal("SSTBPEX", CsSymInformations.GetInformations(Ids(0)).ObjectType)
+               End Sub,
+               Sub(Data) SelrevelTestData.MakeDb(Data.DataBase, "PrpObjectType.sql"))
+    End Sub
     ''' <summary>J027.6: SSOMLEADER labels a PEX pipe with an MLeader placed by the jig (the pipe's text, with the
     ''' prefix of its type, linked to the pipe); SSPMLEADER saves the label settings typed in CFObjEtiquette;
     ''' SSUMLEADER (Tous, answered Yes) applies them to the label.</summary>
