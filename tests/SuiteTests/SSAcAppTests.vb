@@ -57,6 +57,11 @@ Public Class SSAcAppTests
     ''' <summary>Runs a command with the given answers; message boxes are answered OK (their text goes to the
     ''' output); Answer runs on the first visible form of type FormName once it has settled.</summary>
     Friend Shared Function Run(Name As String, Answers As String(), Optional FormName As String = Nothing, Optional Answer As Action(Of Form) = Nothing) As String
+        Return Drive(Sub() Assert.True(AcStandIn.HostSession.RunCommand(Name)), Answers, FormName, Answer)
+    End Function
+
+    ''' <summary>Runs Work as Run runs a command: the prompts it reaches take the answers, message boxes are answered.</summary>
+    Private Shared Function Drive(Work As Action, Answers As String(), Optional FormName As String = Nothing, Optional Answer As Action(Of Form) = Nothing) As String
         Dim Queue As New Queue(Of String)(Answers)
         Dim Out As New StringWriter()
         AcStandIn.HostSession.Output = Out
@@ -79,7 +84,7 @@ Public Class SSAcAppTests
                               End Sub
         Tick.Start()
         Try
-            Assert.True(AcStandIn.HostSession.RunCommand(Name))
+            Work()
         Finally
             Tick.Dispose()
             AcStandIn.HostSession.Output = TextWriter.Null
@@ -165,10 +170,18 @@ Public Class SSAcAppTests
         Assert.Contains("1 Tube(s) Inox trouvé(s)", Run("SSINOXSELECT", {""}))
     End Sub
 
-    ''' <summary>J027.14: SSINTLISP sets a drawing variable (kept in the drawing's SELREVEL_APPLICATION
+    ''' <summary>J027.14: SSNEWVAR makes the variables' dictionary of a new drawing (the names' Xrecord); SSINTLISP sets a drawing variable (kept in the drawing's SELREVEL_APPLICATION
     ''' Xrecords), SSGETVAR reads it back, SSETVAR changes it; an unknown name echoes nothing.</summary>
     <Fact>
     Public Sub Variables_AreWrittenAndReadBack()
+        Assert.False(CsXrdVariable.ExistDicNod())
+        Run("SSNEWVAR", {})
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Nod As DBDictionary = Tr.GetObject(Db.NamedObjectsDictionaryId, OpenMode.ForRead)
+            Dim Vars As DBDictionary = Tr.GetObject(Nod.GetAt(CsXrdVariable.XRD_VAR_NOD_NAME), OpenMode.ForRead)
+            Dim Names As Xrecord = Tr.GetObject(Vars.GetAt(CsXrdVariable.XRD_VAR_VARNAME), OpenMode.ForRead)
+            Assert.Equal({"APPNAME", "VERSION", "DWGPREFIX"}, Names.Data.AsArray().Take(3).Select(Function(V) CStr(V.Value)).ToArray())
+        End Using
         Assert.Contains("ABC", Run("SSINTLISP", {"DWGPREFIX", "ABC"}))
         Assert.Contains("ABC", Run("SSGETVAR", {"dwgprefix"}))
         Assert.Contains("XYZ", Run("SSETVAR", {"DWGPREFIX", "XYZ"}))
@@ -338,10 +351,26 @@ Public Class SSAcAppTests
                Sub(Data) SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "A-100", "Tube"))
     End Sub
 
-    ''' <summary>J027.10: SSGETMATERIEL opens the material slips (016); its pick button (Retry) hands the
-    ''' window back to the command, which collects the picked objects and shows it again.</summary>
+    ''' <summary>J027.12: SSGESTARTICLE opens the same catalogue window; an article edited there and saved comes
+    ''' back to 027's handler, which merges it into its catalogue server and writes the tariff database.</summary>
     <Fact>
-    Public Sub Materiel_RetryLoopPicksInTheDrawing()
+    Public Sub GestArticle_EditIsSavedThroughTheApplication()
+        OnData(Sub(Data)
+                   RunDialog("SSGESTARTICLE", {}, "CFCatalogue", Sub(Frm)
+                                                                 CType(Frm, ObnoTia.CFCatalogue).DataSet_Catalogue.Article_Texte.FindByTarifNoArticle("SELREVEL", "A-100").Désignation = "Tube acier"
+                                                                 SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
+                                                                 Frm.DialogResult = DialogResult.Cancel
+                                                             End Sub)
+                   Assert.Equal("Tube acier", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Désignation] FROM [Article Texte] WHERE [Tarif] = ? AND [NoArticle] = ?", "SELREVEL", "A-100"))
+               End Sub,
+               Sub(Data) SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "A-100", "Tube"))
+    End Sub
+
+    ''' <summary>J027.10: SSGETMATERIEL opens the material slips (016) on the slip saved before; the pick button
+    ''' (Retry) hands the window back to the command, which collects the picked pipe's reference and writes the
+    ''' drawing's name into the slip's header; saved from the window shown again, both reach the database.</summary>
+    <Fact>
+    Public Sub Materiel_PickHandsTheReferenceAndTheDrawingBackToTheSlip()
         OnData(Sub(Data)
                    Dim Ids = NewPolylines(1)
                    Run("SSPE110", {HandleList(Ids), ""})
@@ -351,11 +380,17 @@ Public Class SSAcAppTests
                                                                                            If Shown = 1 Then
                                                                                                Press(Frm, "BtnSelect")
                                                                                            Else
+                                                                                               Dim Strip = Ctl(Of ToolStrip)(Frm, "BdnMateriel")
+                                                                                               GetType(ToolStrip).GetMethod("OnItemClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Strip, {New ToolStripItemClickedEventArgs(Strip.Items("BdnSaveItem"))})
+                                                                                               SelrevelTestData.Pump()
                                                                                                Frm.DialogResult = DialogResult.Cancel
                                                                                            End If
                                                                                        End Sub)
-                   Assert.Equal(2, Shown)
-               End Sub)
+                   Assert.True(Shown = 2, Log)
+                   Assert.Equal(Core.Application.DocumentManager.MdiActiveDocument.Name, SelrevelTestData.Scalar(Data.DataBase, "SELECT [DwgName] FROM [sMat_Entete] WHERE [NoSortie] = ?", "S1"))
+                   Assert.Equal(CLng(Ids(0).Handle.Value), CLng(SelrevelTestData.Scalar(Data.DataBase, "SELECT [Handle] FROM [sMat_Reference] WHERE [NoSortie] = ?", "S1")))
+               End Sub,
+               Sub(Data) SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [sMat_Entete] ([NoSortie], [Date], [Objet]) VALUES (?, ?, ?)", "S1", Date.Today, "Chaufferie"))
     End Sub
     ''' <summary>J027.5: SSOBJECT on a polyline opens the tube properties (CFObjProperties) on the default type
     ''' that ships (PrpObjectType.sql); its OK writes the properties and the information of the tube; once the
@@ -381,6 +416,19 @@ Public Class SSAcAppTests
                    Dim Log = Run("SSUPDOBJECT", {"Tous"})
                    Assert.Contains("Object(s) sur", Log)
                    Assert.Equal(2.0, CsSymInformations.GetInformations(Ids(0)).PrpLongueur, 2)
+               End Sub,
+               Sub(Data) SelrevelTestData.MakeDb(Data.DataBase, "PrpObjectType.sql"))
+    End Sub
+    ''' <summary>J027.5: SSOBJECTS takes the type from the registry without a prompt; a type that does not exist
+    ''' there is put back to the default one, which the tube then gets.</summary>
+    <Fact>
+    Public Sub Objects_UnknownRegistryType_FallsBackToTheDefaultType()
+        OnData(Sub(Data)
+                   Data.SetValue("SSOBJPROPERTIES", "TypeName", "TUBE INCONNU")
+                   Dim Ids = NewPolylines(1)
+                   RunDialog("SSOBJECTS", {HandleList(Ids)}, "CFObjProperties", Sub(Frm) Press(Frm, "BtnOk"))
+                   Assert.Equal("TUBE PEX SSIGE", Registry.CurrentUser.OpenSubKey("SOFTWARE\SELRILIN\SELREVEL\SSOBJPROPERTIES").GetValue("TypeName"))
+                   Assert.Equal("SSTBPEX", CsSymInformations.GetInformations(Ids(0)).ObjectType)
                End Sub,
                Sub(Data) SelrevelTestData.MakeDb(Data.DataBase, "PrpObjectType.sql"))
     End Sub
@@ -450,6 +498,48 @@ Public Class SSAcAppTests
         Finally
             Directory.Delete(Path.GetDirectoryName(File), True)
         End Try
+    End Sub
+    ''' <summary>J027.7: SSINSERTSYM (CFC Sanitaire, the material by default) opens the symbol library (024) on
+    ''' 027's data; a symbol inserted from its list (the floating browser then hides) comes back to 027, which loads its block and queues SSINSERT:
+    ''' the symbol is placed at the point given, with its information from the library.</summary>
+    <Fact>
+    Public Sub InsertSym_BrowserHandsTheSymbolBackToSsInsert()
+        OnData(Sub(Data)
+                   Dim Library = Path.Combine(Data.Root, "Bibliothèque")
+                   Directory.CreateDirectory(Path.Combine(Library, "Sanitaire", "Coudes"))
+                   Using Sym As New Database(True, True)
+                       Sym.SaveAs(Path.Combine(Library, "Sanitaire", "Coudes", "Coude 88.5 DN50.dwg"), DwgVersion.Current)
+                   End Using
+                   Data.SetValue("SSAPPLICATION", "BiblioDir", Library)
+                   ' A floating browser hides after an insertion (docked, it gives the focus back to the drawing
+                   ' window through user32, which Mono lacks).
+                   Data.SetValue("SSINSERT", "OptFloatWindow", "1")
+                   Data.SetValue("SSINSERT\SS_S\GEBERIT PE", "LastSelected", "Coudes")
+                   Data.SetValue("SSINSERT\SS_S\GEBERIT PE\Coudes", "LastSelected", "Coudes PE")
+                   Dim Before = BlockRefs().Count
+                   Run("SSINSERTSYM", {"Sanitaire", ""})
+                   Dim Browser = CsInsertSymbole.ObjCFInsertSym
+                   Assert.True(Browser IsNot Nothing AndAlso Browser.Visible)
+                   Try
+                       Dim Files = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Browser, "GridFiles")
+                       Dim Row = Files.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(r) r.Cells("DwgName").Text = "Coude 88.5 DN50.dwg")
+                       Row.Selected = True
+                       Files.ActiveRow = Row
+                       System.Windows.Forms.Application.DoEvents()
+                       Dim Log = Drive(Sub()
+                                           Files.ContextMenuStrip.Items("CtxLstFilesInsert").PerformClick()
+                                           Assert.True(AcStandIn.HostSession.Step())
+                                       End Sub, {"200,200", "0", ""})
+                       Dim Refs = BlockRefs()
+                       Assert.True(Before + 1 = Refs.Count, Log)
+                       Assert.Equal("Coude 88.5 DN50", Refs.Last().Name)
+                       Assert.Equal(New Point3d(200, 200, 0), Refs.Last().Position)
+                       Assert.Equal("361.050", CsSymInformations.GetInformations(Refs.Last().ObjectId).NoArticle)
+                   Finally
+                       Browser.Close()
+                   End Try
+               End Sub,
+               Sub(Data) SelrevelTestData.MakeDb(Data.DataBase, "Symboles.sql"))
     End Sub
     ''' <summary>J027.8: SSINSERTSRCEENSYM inserts again the symbol picked on screen (same block, same layer)
     ''' and queues it; SSREPLACESYM moves and turns a picked symbol to the point and angle given.</summary>
