@@ -78,4 +78,28 @@ Public Class RenmeToTests
         Assert.False(Exists("b.tmp"))
     End Sub
 
+    <Fact>
+    Public Sub J026_1_Start_CleansTheStoredFolder_AfterYes_AndStoresItsOptionsOnClose()
+        ' RenmeTo.exe started with a registry of its own whose stored options are the test's folder
+        ' with its sub-folders: Défaut, Nettoyer, Yes to the confirmation, then Fermer (which stores
+        ' the options) ends it.
+        Const Section As String = "SOFTWARE\SELRILIN\SELREVEL\SSFILECLEANER"
+        Using Child As New ChildProgram()
+            Child.SetRegValue("CurrentUser", Section, "RootFolder", "string", Root)
+            Child.SetRegValue("CurrentUser", Section, "CkIncludeSubFolder", "int", "1")
+            Child.Start(Path.Combine(AcHostTests.BinFolder, "RenmeTo.exe"))
+            Dim Frm = Child.WaitWindow("Nettoyeur de fichiers")
+            Child.Click(Frm, "^&D.+faut$")
+            Child.Click(Frm, "^&Nettoyer$")
+            Child.Click(Child.WaitWindow("^Nettoyage$"), "^Yes$")
+            Child.Click(Frm, "^&Fermer$")
+            Assert.True(Child.WaitForExit(), Child.Printed)
+
+            ' The files of the Default patterns are gone, in the sub-folder too; the others stay.
+            Assert.Equal({"Sub/d.txt", "keep.dwg"}, Directory.GetFiles(Root, "*", SearchOption.AllDirectories).Select(Function(f) f.Substring(Root.Length + 1).Replace(Path.DirectorySeparatorChar, "/"c)).OrderBy(Function(f) f, StringComparer.Ordinal))
+            ' Fermer stored the options, the one not stored before as shown (unticked).
+            Assert.Equal("0", Child.RegValue("CurrentUser", Section, "CkCheckBoxFrom"))
+        End Using
+    End Sub
+
 End Class

@@ -182,4 +182,28 @@ Public Class TorroRioTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub J013_Start_ShowsTheMdiWindowOnItsDatabase()
+        ' TorroRio.exe started with a registry of its own pointed at new databases (as setup.sh
+        ' makes them): its start creates CFMDI, whose title names the database once the data loaded.
+        Using Child As New ChildProgram()
+            Dim Base As String = Path.Combine(Child.Home, "Data", "SELREVEL.accdb")
+            Dim Catalogue As String = Path.Combine(Child.Home, "Catalogues", "SSCVSE.accdb")
+            SelrevelTestData.MakeDb(Base, "SELREVEL.sql")
+            SelrevelTestData.MakeDb(Catalogue, "SSDBCAT.sql", "SSCVSE.sql")
+            Const App As String = "SOFTWARE\SELRILIN\SELREVEL\SSAPPLICATION"
+            Dim Cn As String = "Provider=Microsoft.ACE.OLEDB.12.0;Password=;User ID=Admin;Data Source="
+            Child.SetRegValue("CurrentUser", App, "AppSupportLocal", "string", Child.Home)
+            Child.SetRegValue("CurrentUser", App, "DataDir", "string", Path.GetDirectoryName(Base))
+            Child.SetRegValue("CurrentUser", App, "CatalogueDir", "string", Path.GetDirectoryName(Catalogue))
+            Child.SetRegValue("CurrentUser", App, "OledbProvider", "string", "Microsoft.ACE.OLEDB.12.0")
+            Child.SetRegValue("CurrentUser", App, "OleDbDataConnectionString", "string", Cn & Base)
+            Child.SetRegValue("CurrentUser", App, "OleDbCatalogueConnectionString", "string", Cn & Catalogue)
+
+            Child.Start(Path.Combine(AcHostTests.BinFolder, "TorroRio.exe"))
+
+            Assert.Equal(" SELREVEL Application dans > " & Base, Child.WaitWindow("SELREVEL Application dans").Value)
+        End Using
+    End Sub
+
 End Class
