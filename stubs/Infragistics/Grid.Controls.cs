@@ -398,6 +398,8 @@ namespace Infragistics.Win.UltraWinGrid
             view.RowValidated += (s, e) => { var r = RowAt(e.RowIndex); if (r != null && r.DataChanged) { r.DataChanged = false; Raise(AfterRowUpdate, new RowEventArgs(r)); } };
             view.ColumnHeaderMouseClick += (s, e) => { if (view.Columns[e.ColumnIndex].SortMode == DataGridViewColumnSortMode.Automatic) BeginInvoke((Action)SortFromView); };
             view.DataBindingComplete += (s, e) => { if (!syncing) RestoreRowStates(); };
+            // a row being added stays the active row when the grid is shown (Mono's grid drops its current cell then)
+            view.VisibleChanged += (s, e) => { if (view.Visible && view.CurrentCell == null && manager?.Current is DataRowView v && v.IsNew) OnPositionChanged(manager, EventArgs.Empty); };
             // the grid's own mouse and key events come from the view
             view.MouseDown += (s, e) => OnMouseDown(Translate(e));
             view.MouseUp += (s, e) => OnMouseUp(Translate(e));

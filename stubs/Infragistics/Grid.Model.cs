@@ -731,7 +731,8 @@ namespace Infragistics.Win.UltraWinGrid
                     if (!t.IsInstanceOfType(v) && v is IConvertible) { try { v = Convert.ChangeType(v, t, CultureInfo.CurrentCulture); } catch (Exception) { } }
                 }
                 column.PropertyDescriptor.SetValue(ListObject, v);
-                if (ListObject is DataRowView drv && drv.IsEdit) { try { drv.EndEdit(); } catch (Exception) { } }
+                // a value of a row being added stays in that add row until Update (or leaving it) commits it
+                if (ListObject is DataRowView drv && drv.IsEdit && !drv.IsNew) { try { drv.EndEdit(); } catch (Exception) { } }
             }
             else unbound[column] = value;
             if (!cell.DataChanged) { cell.OriginalValue = old; }

@@ -53,13 +53,14 @@ Public Class SolreLinTests
     End Sub
 
     ''' <summary>J003.2: "save the sizes" adds the current sizes as a row of mRad_Cotes in the database.</summary>
-    <Fact(Skip:="J003.2 not finished: in the grid stand-in the row that Bands(0).AddNew adds is not the add row (IsAddRow False) by the time BtnSaveCotes fills it, so the code skips the fill and a blank row (zeros) reaches mRad_Cotes")>
+    <Fact>
     Public Sub SaveCotes_AddsARowToTheDatabase()
         Dim Out = SSAcChRadTests.RunRadiateur({Sub(Dlg)
                                          SelrevelTestData.Pump()
                                          SelrevelTestData.Find(Of Button)(Dlg, "BtnSaveCotes").PerformClick()
                                          SSAcChRadTests.Click(Dlg, "BtnAnnuler")
                                      End Sub})
-        Assert.True(1L = CLng(SelrevelTestData.Scalar(Data.DataBase, "SELECT COUNT(*) FROM mRad_Cotes WHERE Longueur = 800 AND Profondeur = 70 AND Hauteur = 500 AND DistanceMur = 25 AND Rtype = 12")), Out)
+        ' the sizes of the dialog, read back from the database (the only saved row)
+        Assert.Equal("800.0x500.0x70.0 25.0 12", CStr(SelrevelTestData.Scalar(Data.DataBase, "SELECT group_concat(Longueur || 'x' || Hauteur || 'x' || Profondeur || ' ' || DistanceMur || ' ' || Rtype, ';') FROM mRad_Cotes")) & Out.Replace("[dialog Construction d'un Radiateur]", "").Trim())
     End Sub
 End Class
