@@ -398,8 +398,8 @@ namespace Infragistics.Win.UltraWinGrid
             view.RowValidated += (s, e) => { var r = RowAt(e.RowIndex); if (r != null && r.DataChanged) { r.DataChanged = false; Raise(AfterRowUpdate, new RowEventArgs(r)); } };
             view.ColumnHeaderMouseClick += (s, e) => { if (view.Columns[e.ColumnIndex].SortMode == DataGridViewColumnSortMode.Automatic) BeginInvoke((Action)SortFromView); };
             view.DataBindingComplete += (s, e) => { if (!syncing) RestoreRowStates(); };
-            // a row being added stays the active row when the grid is shown (Mono's grid drops its current cell then)
-            view.VisibleChanged += (s, e) => { if (view.Visible && view.CurrentCell == null && manager?.Current is DataRowView v && v.IsNew) OnPositionChanged(manager, EventArgs.Empty); };
+            // a row added by AddNew while the grid is hidden stays the active row when it is shown (Mono's grid drops its current cell then)
+            view.VisibleChanged += (s, e) => { var r = hiddenAddRow; if (!view.Visible || r == null) return; hiddenAddRow = null; if (view.CurrentCell == null && r.IsAddRow) ActiveRowInternal = r; };
             // the grid's own mouse and key events come from the view
             view.MouseDown += (s, e) => OnMouseDown(Translate(e));
             view.MouseUp += (s, e) => OnMouseUp(Translate(e));
@@ -599,7 +599,7 @@ namespace Infragistics.Win.UltraWinGrid
             Raise(BeforeRowInsert, e);
             if (e.Cancel) return null;
             var r = base.AddNewRow();
-            if (r != null) { ActiveRowInternal = r; Raise(AfterRowInsert, new RowEventArgs(r)); }
+            if (r != null) { ActiveRowInternal = r; if (!view.Visible) hiddenAddRow = r; Raise(AfterRowInsert, new RowEventArgs(r)); }
             return r;
         }
         /// <summary>Performs a keyboard action of the grid (edit mode, row moves, undo...).</summary>
@@ -982,6 +982,7 @@ namespace Infragistics.Win.UltraWinGrid
             finally { following = false; }
         }
         bool following;
+        UltraGridRow hiddenAddRow;
         void KeepNewRowCurrent(object sender, ListChangedEventArgs e)
         {
             if (e.ListChangedType != ListChangedType.ItemAdded || manager == null || sender != manager.List) return;
