@@ -18,6 +18,7 @@ Partial Public Class CFReduction
                                                                                             ChpDiamètre1.Validated, _
                                                                                             ChpDiamètre.Validated, _
                                                                                             ChpH0.Validated, _
+                                                                                            Chph.Validated, _
                                                                                             Chph1.Validated
 
         Dim Chp As GaldaNex.TextBoxPlus = sender

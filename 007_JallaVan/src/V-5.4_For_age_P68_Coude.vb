@@ -425,7 +425,7 @@ Partial Public Class CFReduction
     ''' Validation is cancelled on every error, so focus stays on the field until its value is
     ''' accepted.
     ''' </summary>
-    Private Sub Chp_OnValidated(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ChpDiamètre1.OnValidated, ChpH0.OnValidated, ChpScaleAxe.OnValidated, ChpA.OnValidated, ChpDiamètre.OnValidated, Chph1.OnValidated
+    Private Sub Chp_OnValidated(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ChpDiamètre1.OnValidated, ChpH0.OnValidated, ChpScaleAxe.OnValidated, ChpA.OnValidated, ChpDiamètre.OnValidated, Chph.OnValidated, Chph1.OnValidated
         Dim tmptb As GaldaNex.TextBoxPlus = CType(sender, GaldaNex.TextBoxPlus)
 
         Try

@@ -611,14 +611,109 @@ Public Class GarriViaTests
         End Using
     End Sub
 
-    ''' <summary>J033.16: SSPREFERENCE starts SSWpfPreference.exe from the modules' folder (GetAppPath); the program
-    ''' lies there, beside the tools module (bin/SSWpfPreference.exe). The WPF process itself is not started here.</summary>
+    ''' <summary>J033.16: SSPREFERENCE, run in the host, starts SSWpfPreference.exe from the modules' folder (GetAppPath),
+    ''' where the program lies (the test runner copies the modules apart: the program is put beside them as in bin/).
+    ''' The started runtime is told (MONO_LOG_DEST, inherited by the child process) to write the assemblies it loads to
+    ''' a file: the program it runs is the one beside the modules. WPF itself cannot run here.</summary>
     <Fact>
     Public Sub Preference_StartsTheWpfPreferenceBesideTheModules()
-        Dim Computed As String = Path.Combine(MelviBex.CsFileFolder.GetAppPath(), "SSWpfPreference.exe")
-        Dim ModuleFolder As String = Path.GetDirectoryName(New Uri(GetType(CsAcAppTools).Assembly.CodeBase).LocalPath)
-        Assert.Equal(Path.GetDirectoryName(GetType(MelviBex.CsFileFolder).Assembly.Location), Path.GetDirectoryName(Computed))
-        Assert.True(File.Exists(Path.Combine(ModuleFolder, Path.GetFileName(Computed))))
+        EnsureLoaded()
+        Dim Program As String = Path.Combine(MelviBex.CsFileFolder.GetAppPath(), "SSWpfPreference.exe")
+        Dim Built As String = Path.Combine(Path.GetDirectoryName(New Uri(GetType(CsAcAppTools).Assembly.CodeBase).LocalPath), "SSWpfPreference.exe")
+        If Not File.Exists(Program) Then File.Copy(Built, Program)
+        Dim Log As String = Path.Combine(Path.GetTempPath(), "GV_PREF_" & Suffix() & ".log")
+        Dim Vars As New Dictionary(Of String, String) From {{"MONO_LOG_LEVEL", "info"}, {"MONO_LOG_MASK", "asm"}, {"MONO_LOG_DEST", Log}}
+        Dim Saved = Vars.Keys.ToDictionary(Function(K) K, Function(K) Environment.GetEnvironmentVariable(K))
+        Dim Boxes As New List(Of String)
+        Using Answering(WinForms.DialogResult.OK, Boxes)
+            Try
+                For Each V In Vars : Environment.SetEnvironmentVariable(V.Key, V.Value) : Next
+                Run("SSPREFERENCE")
+            Finally
+                For Each V In Saved : Environment.SetEnvironmentVariable(V.Key, V.Value) : Next
+            End Try
+        End Using
+        Assert.Empty(Boxes)
+        Dim Text As String = ""
+        Dim Until As Date = Date.Now.AddSeconds(30)
+        Do While Not Text.Contains("SSWpfPreference.exe") AndAlso Date.Now < Until
+            Threading.Thread.Sleep(100)
+            If File.Exists(Log) Then
+                Using R As New StreamReader(New FileStream(Log, FileMode.Open, FileAccess.Read, FileShare.ReadWrite Or FileShare.Delete))
+                    Text = R.ReadToEnd()
+                End Using
+            End If
+        Loop
+        Assert.Contains("-> " & Path.GetFullPath(Program), Text)
+        File.Delete(Log)
+    End Sub
+
+    ''' <summary>J033.6: SSLISTALIASLAYERS, run in the host, prints each layer of the drawing with the alias its
+    ''' description holds ([ALIAS!name]), and an empty alias for a layer without one.</summary>
+    <Fact>
+    Public Sub ListAliasLayers_PrintsEachLayerWithItsAlias()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        Dim Wall As String = "GV_ALIAS_" & Suffix()
+        Dim Id As ObjectId = AddLayer(Wall, 3)
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            CType(Tr.GetObject(Id, OpenMode.ForWrite), LayerTableRecord).Description = "[ALIAS!MUR_EXT] murs"
+            Tr.Commit()
+        End Using
+
+        Dim Out As String = Run("SSLISTALIASLAYERS")
+
+        Assert.Contains("Nom : " & Wall & " Alias : MUR_EXT", Out)
+        Assert.Contains("Nom : 0 Alias : ", Out.Split({vbCr, vbLf}, StringSplitOptions.None))
+    End Sub
+
+    ''' <summary>J033.9: SSLISTPAN, run in the host, lists the status-bar panes that the start adds (InitLyIsolPane,
+    ''' after the licence check) with their tool tips; their texts are " LY " and " XREF_LY ", not the "LY" and
+    ''' "XREF_LY" it looks for, so it leaves their style as it is.</summary>
+    <Fact>
+    Public Sub ListPan_ListsTheIsolationPanesOfTheStart()
+        EnsureLoaded()
+        Dim Panes As Autodesk.AutoCAD.Windows.PaneCollection = Autodesk.AutoCAD.ApplicationServices.Application.StatusBar.Panes
+        Dim Before = Panes.Cast(Of Autodesk.AutoCAD.Windows.Pane)().ToList()
+        Try
+            GetType(CsAcAppTools).GetMethod("InitLyIsolPane", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(New CsAcAppTools(), Nothing)
+            Dim Added = Panes.Cast(Of Autodesk.AutoCAD.Windows.Pane)().Except(Before).ToList()
+            Assert.Equal(2, Added.Count)
+            Dim Styles = Added.Select(Function(P) P.Style).ToList()
+
+            Dim Out As String = Run("SSLISTPAN")
+
+            For Each P In Added
+                Assert.Contains("Text: " & P.Text & "  ToolTipText: " & P.ToolTipText, Out)
+            Next
+            Assert.Contains("Text:  LY   ToolTipText: Isole le groupe de calque(s)", Out)
+            Assert.Equal(Styles, Added.Select(Function(P) P.Style).ToList())
+        Finally
+            For Each P In Panes.Cast(Of Autodesk.AutoCAD.Windows.Pane)().Except(Before).ToList()
+                Panes.Remove(P)
+            Next
+        End Try
+    End Sub
+
+    ''' <summary>J033.18: SSPURGELAYERS, run in the host, erases the layers that nothing uses and keeps a layer that
+    ''' an entity is on, and layer 0.</summary>
+    <Fact>
+    Public Sub PurgeLayers_ErasesOnlyTheUnusedLayers()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        Dim Unused As String = "GV_PURGE_" & Suffix(), Used As String = "GV_KEEP_" & Suffix()
+        Dim UnusedId As ObjectId = AddLayer(Unused, 2)
+        AddLine(Used)
+
+        Run("SSPURGELAYERS")
+
+        Assert.True(UnusedId.IsErased)
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Lt As LayerTable = Tr.GetObject(Db.LayerTableId, OpenMode.ForRead)
+            Assert.False(Lt.Has(Unused))
+            Assert.True(Lt.Has(Used))
+            Assert.True(Lt.Has("0"))
+        End Using
     End Sub
 
     ''' <summary>J033.21 (what SSCOUDE runs once its dialog, 007 CFCoude, says OK): the elbow's inner, outer and axis
@@ -645,6 +740,115 @@ Public Class GarriViaTests
                                  Assert.Equal(1.5 * Math.PI, A.EndAngle, 6)
                              End Sub)
         End Using
+    End Sub
+
+    ''' <summary>Types each value into its field as a user would: the field takes the focus, its text is replaced, and
+    ''' the focus moves on, which validates it; the last one is validated by focusing Leave.</summary>
+    Private Shared Sub TypeIn(Frm As WinForms.Form, Leave As String, ParamArray NameValue() As String)
+        For I As Integer = 0 To NameValue.Length - 1 Step 2
+            Dim Fld = Ctl(Of WinForms.TextBox)(Frm, NameValue(I))
+            Fld.Focus() : Fld.SelectAll() : Fld.SelectedText = NameValue(I + 1)
+            Ctl(Of WinForms.Control)(Frm, If(I + 2 < NameValue.Length, NameValue(I + 2), Leave)).Focus()
+        Next
+    End Sub
+
+    ''' <summary>Shows Frm as the command does, drives it with Body (then OK), and when it closes with OK runs the
+    ''' fitting's drawing routine of CsAcSymParametric on it, inserting the block at 500,500.</summary>
+    Private Shared Sub DrawFitting(Of T As WinForms.Form)(Frm As T, Routine As String, Body As Action(Of T))
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        AddAxeLinetype()
+        DrivingErrors.Clear()
+        Dim Boxes As New List(Of String)
+        Using Boxer = Answering(WinForms.DialogResult.OK, Boxes), Driver = Driving(Of T)(Sub(F)
+                                                                                              Body(F)
+                                                                                              Ctl(Of WinForms.Button)(F, "BtnOk").PerformClick()
+                                                                                          End Sub)
+            Frm.ShowDialog()
+        End Using
+        Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors) & String.Join("|", Boxes))
+        Assert.Equal(WinForms.DialogResult.OK, Frm.DialogResult)
+        Dim Answers As New Queue(Of String)({"500,500"})
+        AcStandIn.HostSession.LineReader = Function() If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+        AcStandIn.HostSession.Output = TextWriter.Null
+        GetType(CsAcSymParametric).GetMethod(Routine, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(New CsAcSymParametric(), {Frm})
+        Frm.Dispose()
+    End Sub
+
+    ''' <summary>The entities of a block definition, read in a transaction of their own.</summary>
+    Private Shared Function BlockContent(Name As String) As List(Of Entity)
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForRead)
+            Assert.True(Bt.Has(Name), Name)
+            Return CType(Tr.GetObject(Bt(Name), OpenMode.ForRead), BlockTableRecord).Cast(Of ObjectId)().Select(Function(Id) CType(Tr.GetObject(Id, OpenMode.ForRead), Entity)).ToList()
+        End Using
+    End Function
+
+    Private Shared Function Vertices(Pl As Polyline) As Point2d()
+        Return Enumerable.Range(0, Pl.NumberOfVertices).Select(Function(I) New Point2d(Math.Round(Pl.GetPoint2dAt(I).X, 3) + 0.0, Math.Round(Pl.GetPoint2dAt(I).Y, 3) + 0.0)).ToArray()
+    End Function
+
+    ''' <summary>J007.1 / J033.21 (SSEMBRANCHEMENT behind its licence read): 007's CFEmbranchement is shown, an angle of 0
+    ''' and a branch length X2 of 100 are typed, OK; the tee drawn from the dialog's outline and axes, turned a quarter
+    ''' turn, becomes the block SSEMB__0: the closed outline of the run (D 110, X1 90 above and X3 180 below the branch
+    ''' axis) and the branch axis ending X2 out.</summary>
+    <Fact>
+    Public Sub SetEmbranchement_MakesTheTeeBlockFromTheTypedDimensions()
+        Const Section As String = JallaVan.CFEmbranchement.REGNET_SECTION_V_COUDE
+        For Each V In {("Diamètre", 110.0), ("Diamètre1", 56.0), ("Angle", 45.0), ("X1", 90.0), ("X2", 180.0), ("X3", 180.0), ("Hauteur", 270.0)}
+            CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, V.Item1, V.Item2)
+        Next
+        CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, Section, "OptFermé", True)
+        CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, Section, "OptBloc", True)
+
+        DrawFitting(New JallaVan.CFEmbranchement(True), "SetEmbranchement", Sub(F) TypeIn(F, "ChpDiamètre", "ChpAngle", "0", "ChpX2", "100"))
+
+        Dim Lines = BlockContent("SSEMB__0").OfType(Of Polyline)().ToList()
+        Dim Outline = Lines.Single(Function(P) P.Closed)
+        Assert.Equal({New Point2d(-90, 55), New Point2d(-90, -55), New Point2d(180, -55), New Point2d(180, 55), New Point2d(28, 55), New Point2d(28, 100), New Point2d(-28, 100), New Point2d(-28, 55)}, Vertices(Outline))
+        Assert.Contains(Lines, Function(P) P.Linetype = "SSAXE" AndAlso Vertices(P).SequenceEqual({New Point2d(0, 0), New Point2d(0, 100)}))
+        Assert.Contains(Lines, Function(P) P.Linetype = "SSAXE" AndAlso Vertices(P).SequenceEqual({New Point2d(-90, 0), New Point2d(180, 0)}))
+    End Sub
+
+    ''' <summary>J007.1 / J033.21 (SSDEMBRANCHEMENT behind its licence read): 007's CFDEmbranchement is shown, d1 60 and
+    ''' X2 200 are typed, OK; the block SSDEMB__0 holds the circle of the run (D 100) and the branch outline from where
+    ''' d1 meets the circle (x = 40) out to X2.</summary>
+    <Fact>
+    Public Sub SetDEmbranchement_MakesTheBranchBlockFromTheTypedDimensions()
+        Const Section As String = JallaVan.CFDEmbranchement.REGNET_SECTION_V_COUDE
+        For Each V In {("Diamètre", 100.0), ("Diamètre1", 56.0), ("Angle", 0.0), ("X2", 90.0)}
+            CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, V.Item1, V.Item2)
+        Next
+        CsRegistre.SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, Section, "OptX2Angle", 0)
+        CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, Section, "OptFermé", True)
+        CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, Section, "OptBloc", True)
+
+        DrawFitting(New JallaVan.CFDEmbranchement(True), "SetDEmbranchement", Sub(F) TypeIn(F, "ChpDiamètre", "ChpDiamètre1", "60", "ChpX2", "200"))
+
+        Dim Content = BlockContent("SSDEMB__0")
+        Assert.Equal(50.0, Content.OfType(Of Circle)().Single().Radius, 6)
+        Assert.Contains(Content.OfType(Of Polyline)(), Function(P) Vertices(P).SequenceEqual({New Point2d(40, -30), New Point2d(200, -30), New Point2d(200, 30), New Point2d(40, 30)}))
+    End Sub
+
+    ''' <summary>J007.1 / J033.21 (SSREDUCTION behind its licence read): 007's CFReduction is shown, h (the first
+    ''' straight length) 20 and d1 60 are typed, OK; the block SSRED__0 holds the closed outline (D 100 to d1 60 over
+    ''' H0 100, h1 30) centred on its axis, and the cross line where the cone starts, h along.</summary>
+    <Fact>
+    Public Sub SetReduction_MakesTheReducerBlockFromTheTypedDimensions()
+        Const Section As String = JallaVan.CFReduction.REGNET_SECTION_V_COUDE
+        For Each V In {("Diamètre", 100.0), ("Diamètre1", 56.0), ("H0", 100.0), ("h", 37.0), ("h1", 30.0), ("A", 0.0)}
+            CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, V.Item1, V.Item2)
+        Next
+        CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, Section, "OptFermé", True)
+        CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, Section, "OptBloc", True)
+
+        DrawFitting(New JallaVan.CFReduction(True), "SetReduction", Sub(F) TypeIn(F, "ChpDiamètre", "Chph", "20", "ChpDiamètre1", "60"))
+
+        Dim Lines = BlockContent("SSRED__0").OfType(Of Polyline)().ToList()
+        Dim Outline = Lines.Single(Function(P) P.Closed)
+        Assert.Equal({New Point2d(0, 50), New Point2d(0, -50), New Point2d(20, -50), New Point2d(70, -30), New Point2d(100, -30), New Point2d(100, 30), New Point2d(70, 30), New Point2d(20, 50)}, Vertices(Outline))
+        Assert.Contains(Lines, Function(P) Vertices(P).SequenceEqual({New Point2d(20, -50), New Point2d(20, 50)}))
+        Assert.Contains(Lines, Function(P) P.Linetype = "SSAXE" AndAlso Vertices(P).SequenceEqual({New Point2d(0, 0), New Point2d(20, 0), New Point2d(70, 0), New Point2d(100, 0)}))
     End Sub
 
     Private Shared ReadOnly DrivingErrors As New List(Of Exception)
