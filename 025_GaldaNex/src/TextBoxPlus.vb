@@ -55,9 +55,9 @@ Public Class TextBoxPlus
         FmFile
         ' Other spellings used by the designers of other parts
         None = FmText : PERCENT = FmPercent : FOLDER = FmFolder
-        cmAff = FmCustom : Custom = FmCustom : ClassicNum = FmCustom : FloatingNumber = FmCustom : FormatNum = FmCustom : NUM = FmCustom : NumDecimal = FmCustom
+        cmAff = FmCustom : Custom = FmCustom : FloatingNumber = FmCustom : FormatNum = FmCustom : NUM = FmCustom : NumDecimal = FmCustom
         RealNumber = FmCustom : WithDecimals = FmCustom
-        Cust = FmNumeric : DecimalNumber = FmNumeric : Num_CustomText = FmNumeric : NumberFormat = FmNumeric : NumDecimax = FmNumeric : Number = FmNumeric : NumbType = FmNumeric : NumericOnly = FmNumeric : TypeNumerique = FmNumeric : EnterLeave = FmNumeric
+        ClassicNum = FmNumeric : Cust = FmNumeric : DecimalNumber = FmNumeric : Num_CustomText = FmNumeric : NumberFormat = FmNumeric : NumDecimax = FmNumeric : Number = FmNumeric : NumbType = FmNumeric : NumericOnly = FmNumeric : TypeNumerique = FmNumeric : EnterLeave = FmNumeric
     End Enum
     Public Enum NumType
         NtGeneral

@@ -851,6 +851,153 @@ Public Class GarriViaTests
         Assert.Contains(Lines, Function(P) P.Linetype = "SSAXE" AndAlso Vertices(P).SequenceEqual({New Point2d(0, 0), New Point2d(20, 0), New Point2d(70, 0), New Point2d(100, 0)}))
     End Sub
 
+    ''' <summary>J033.17 (SSRECTANGLE behind its licence check): 033's CFAcRectangle is shown as the command shows it, a
+    ''' length of 40 and a width of 20 are typed, the bottom-left anchor and the polyline are chosen, OK; the base point
+    ''' is then asked for (100,50) and the rectangle drawn from that corner is a closed polyline.</summary>
+    <Fact>
+    Public Sub Rectangle_DrawsThePolylineFromTheTypedSizeAndAnchor()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        Const Section As String = CFAcRectangle.REGNET_SECTION_RECTANGLE
+        CsRegistre.SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, Section, "OptTypeLine", rTypeLine.Ligne)
+        CsRegistre.SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, Section, "InsertPoint", rInsertPoint.PtCentre)
+        CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, Section, "OptInsBase", True)
+        CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, Section, "OptFenêtre", False)
+        DrivingErrors.Clear()
+        Dim Frm As New CFAcRectangle
+        Using Driver = Driving(Of CFAcRectangle)(Sub(F)
+                                                      TypeIn(F, "ChpLongueur", "ChpLongueur", "40", "ChpLargeur", "20")
+                                                      Ctl(Of WinForms.RadioButton)(F, "OptBG").Checked = True
+                                                      Ctl(Of WinForms.RadioButton)(F, "OptPolyLine").Checked = True
+                                                      Ctl(Of WinForms.Button)(F, "BtnOk").PerformClick()
+                                                  End Sub)
+            Autodesk.AutoCAD.ApplicationServices.Application.ShowModalDialog(Frm)
+        End Using
+        Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors))
+        Assert.Equal(WinForms.DialogResult.OK, Frm.DialogResult)
+        Assert.True(Frm.OptionInsBase)
+        Dim Answers As New Queue(Of String)({"100,50"})
+        AcStandIn.HostSession.LineReader = Function() If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+        AcStandIn.HostSession.Output = TextWriter.Null
+        Dim Cmd As New CsAcRectangle()
+        Dim Pt = CType(GetType(CsAcRectangle).GetMethod("GetPointBase", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Cmd, {Frm.InsertPoint}), Autodesk.AutoCAD.EditorInput.PromptPointResult).Value
+        Dim Ids As ObjectIdCollection = GetType(CsAcRectangle).GetMethod("SetRectangle", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Cmd, {Frm.Longueur, Frm.Largeur, Pt, Frm.InsertPoint, Frm.OptionLigne})
+        Frm.Dispose()
+
+        Assert.Equal(1, Ids.Count)
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Pl As Polyline = Tr.GetObject(Ids(0), OpenMode.ForRead)
+            Assert.True(Pl.Closed)
+            Assert.Equal({New Point2d(100, 70), New Point2d(140, 70), New Point2d(140, 50), New Point2d(100, 50)}, Vertices(Pl))
+        End Using
+    End Sub
+
+    ''' <summary>J033.17 (SSDOPTION behind its licence check): 033's CFAcOptElements is shown as the command shows it, the
+    ''' arc percentage and axis factor of the diameter symbol are typed, OK: they are kept in HKCU SSELEMENTS, where
+    ''' SSDDIAMETRE reads them.</summary>
+    <Fact>
+    Public Sub OptElements_KeepsTheTypedDiameterSymbolOptions()
+        EnsureLoaded()
+        Const Section As String = "SSELEMENTS"
+        Dim Keys = {"DDPercentArc", "DDAxeFactor"}
+        Dim Saved = Keys.Select(Function(K) CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, Section, K, "", False)).ToArray()
+        DrivingErrors.Clear()
+        Try
+            CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DDPercentArc", 50)
+            CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DDAxeFactor", 1.2)
+            Using Frm As New CFAcOptElements, Driver = Driving(Of CFAcOptElements)(Sub(F)
+                                                                                        TypeIn(F, "ChpDLtScale", "ChpPercentArc", "30", "ChpDDAxeFactor", "1.5")
+                                                                                        Ctl(Of WinForms.Button)(F, "BtnOk").PerformClick()
+                                                                                    End Sub)
+                Autodesk.AutoCAD.ApplicationServices.Application.ShowModalDialog(Frm)
+                Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors))
+                Assert.Equal(WinForms.DialogResult.OK, Frm.DialogResult)
+            End Using
+            Assert.Equal(30.0, CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DDPercentArc", 0, False))
+            Assert.Equal(1.5, CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DDAxeFactor", 0, False))
+        Finally
+            For I As Integer = 0 To Keys.Length - 1
+                If Saved(I) <> "" Then CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, Section, Keys(I), Saved(I), False)
+            Next
+        End Try
+    End Sub
+
+    ''' <summary>J033.15 (SSXPLODE behind its licence check, its steps on the reference it picks): the reference is
+    ''' exploded into model space: what the block holds on layer 0 goes to the reference's layer, ByBlock colour becomes
+    ''' ByLayer, a dimension is left out, and the reference is erased.</summary>
+    <Fact>
+    Public Sub Xplode_ExplodesTheReferenceOntoItsLayer()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        Dim RefLayer As String = "GV_XPL_" & Suffix()
+        AddLayer(RefLayer, 5)
+        Dim RefId As ObjectId
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Def As New Line(Point3d.Origin, New Point3d(10, 0, 0)) With {.Layer = "0", .ColorIndex = 0}
+            Dim Dimension As New AlignedDimension(Point3d.Origin, New Point3d(10, 0, 0), New Point3d(5, 5, 0), "", ObjectId.Null)
+            Dim BlockId As ObjectId = AddBlock(Db, Tr, "GV_XPL_" & Suffix(), Def)
+            CType(Tr.GetObject(BlockId, OpenMode.ForWrite), BlockTableRecord).AppendEntity(Dimension)
+            Tr.AddNewlyCreatedDBObject(Dimension, True)
+            Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+            Dim R As New BlockReference(New Point3d(100, 100, 0), BlockId) With {.Layer = RefLayer}
+            RefId = Ms.AppendEntity(R) : Tr.AddNewlyCreatedDBObject(R, True)
+            Tr.Commit()
+        End Using
+
+        Using Trans As Transaction = Db.TransactionManager.StartTransaction()
+            Dim RefBlock As BlockReference = Trans.GetObject(RefId, OpenMode.ForWrite, False)
+            Assert.True(CBool(GetType(AcCommands).GetMethod("XplodeBlock", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(New AcCommands(), {RefBlock, RefBlock.Layer, True})))
+            Trans.Commit()
+        End Using
+
+        Assert.True(RefId.IsErased)
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForRead)
+            Dim Ents = Ms.Cast(Of ObjectId)().Select(Function(Id) Tr.GetObject(Id, OpenMode.ForRead)).ToList()
+            Dim Ln As Line = Ents.OfType(Of Line)().Single()
+            Assert.Equal(New Point3d(100, 100, 0), Ln.StartPoint)
+            Assert.Equal(New Point3d(110, 100, 0), Ln.EndPoint)
+            Assert.Equal(RefLayer, Ln.Layer)
+            Assert.Equal(256S, Ln.ColorIndex)
+            Assert.Empty(Ents.OfType(Of Dimension)())
+        End Using
+    End Sub
+
+    ''' <summary>J033.15 (SSCATTR then SSPATTR behind their licence checks): the attribute values of the picked block are
+    ''' kept, then given by tag to the attributes of the second block picked.</summary>
+    <Fact>
+    Public Sub CopyPasteAttributes_GivesTheValuesByTag()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        Dim Refs As New List(Of ObjectId)
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim BlockId As ObjectId = AddBlock(Db, Tr, "GV_ATT_" & Suffix(), New Line(Point3d.Origin, New Point3d(10, 0, 0)))
+            Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+            For Each Values In {({"DN110", "PE"}), ({"DN50", "PP"})}
+                Dim R As New BlockReference(New Point3d(Refs.Count * 50, 0, 0), BlockId)
+                Refs.Add(Ms.AppendEntity(R)) : Tr.AddNewlyCreatedDBObject(R, True)
+                For Each Att In {("DIAMETRE", Values(0)), ("MATIERE", Values(1))}
+                    Dim A As New AttributeReference With {.Tag = Att.Item1, .TextString = Att.Item2}
+                    R.AttributeCollection.AppendAttribute(A) : Tr.AddNewlyCreatedDBObject(A, True)
+                Next
+            Next
+            Tr.Commit()
+        End Using
+        Dim Answers As New Queue(Of String)({Refs(0).Handle.ToString(), Refs(1).Handle.ToString()})
+        AcStandIn.HostSession.LineReader = Function() If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+        AcStandIn.HostSession.Output = TextWriter.Null
+
+        CsAcAppTools.ArrayAttribute = LorbeNia.CsBlockAttribute.GetBlockAttribute()
+        LorbeNia.CsBlockAttribute.SetBlockAttribute(CsAcAppTools.ArrayAttribute)
+
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Target As BlockReference = Tr.GetObject(Refs(1), OpenMode.ForRead)
+            Dim Got = Target.AttributeCollection.Cast(Of ObjectId)().Select(Function(Id) CType(Tr.GetObject(Id, OpenMode.ForRead), AttributeReference)).ToDictionary(Function(A) A.Tag, Function(A) A.TextString)
+            Assert.Equal("DN110", Got("DIAMETRE"))
+            Assert.Equal("PE", Got("MATIERE"))
+        End Using
+    End Sub
+
     Private Shared ReadOnly DrivingErrors As New List(Of Exception)
 
     ''' <summary>Drives each modal form of type T once it shows (on the UI thread, as a click would).</summary>
