@@ -256,7 +256,7 @@ Partial Public Class CFReduction
     ''' restore it. The Case strings must match the designer control names. A name that matches no
     ''' case leaves both fields as they were.
     ''' </summary>
-    Private Sub BtnPick_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnPickD.Click, BtnPickd1.Click, BtnPickH0.Click, BtnPickH0.Click, BtnPickh1.Click
+    Private Sub BtnPick_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnPickD.Click, BtnPickd1.Click, BtnPickH0.Click, BtnPickh.Click, BtnPickh1.Click
         Select Case CType(sender, Infragistics.Win.Misc.UltraButton).Name
             Case "BtnPickD"
                 m_PickButton = PkrButton.Diamètre
@@ -264,7 +264,7 @@ Partial Public Class CFReduction
             Case "BtnPickd1"
                 m_PickButton = PkrButton.Diamètre1
                 m_PickHoldValue = m_Diamètre1
-            Case "BtnPickH"
+            Case "BtnPickH0"
                 m_PickButton = PkrButton.H0
                 m_PickHoldValue = m_H0
             Case "BtnPickh"

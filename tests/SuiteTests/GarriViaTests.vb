@@ -998,6 +998,98 @@ Public Class GarriViaTests
         End Using
     End Sub
 
+    ''' <summary>J033.20 (SSPURGESYM behind its licence check, its steps in order): a manufacturer's symbol drawing is
+    ''' cleaned: layer 0 is made current, the symbol settings are written (PDMODE 34), unused layers are purged, the old
+    ''' SSPC_COTE layer becomes SSYM_COTE, and each entity of model space goes to layer 0 in ByBlock colour, a
+    ''' dimension to SSYM_COTE in ByLayer colour.</summary>
+    <Fact>
+    Public Sub PurgeSym_CleansTheSymbolDrawing()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        AddAxeLinetype()
+        Dim Unused As String = "GV_UNUSED_" & Suffix()
+        Dim UnusedId As ObjectId = AddLayer(Unused, 4)
+        Dim LineId As ObjectId = AddLine("GV_MANUF_" & Suffix())
+        AddLayer("SSPC_COTE", 3)
+        Dim DimId As ObjectId
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+            CType(Tr.GetObject(LineId, OpenMode.ForWrite), Entity).ColorIndex = 1
+            Dim Dm As New AlignedDimension(Point3d.Origin, New Point3d(10, 0, 0), New Point3d(5, 5, 0), "", ObjectId.Null) With {.Layer = "SSPC_COTE", .ColorIndex = 2}
+            DimId = Ms.AppendEntity(Dm) : Tr.AddNewlyCreatedDBObject(Dm, True)
+            Tr.Commit()
+        End Using
+        AcStandIn.HostSession.Output = TextWriter.Null
+
+        Using Answering(WinForms.DialogResult.OK, New List(Of String))
+            LorbeNia.CsLayers.SetCurLayerName("0", 7)
+            LorbeNia.CsSymCommun.SetComVariables()
+            SSAcAppInterop.SSAcInterop.CsAcApplication.SetComPurgeAll(True)
+            LorbeNia.CsSymCommun.SetComLayers()
+            LorbeNia.CsSymCommun.SetComLineType()
+            LorbeNia.CsSymCommun.SetComBlocks()
+            LorbeNia.CsSymCommun.SetComAllEntity(True, True, True, True)
+        End Using
+
+        Assert.Equal(34, CInt(Core.Application.GetSystemVariable("PDMODE")))
+        Assert.Equal("0", Core.Application.GetSystemVariable("CLAYER"))
+        Assert.True(UnusedId.IsErased)
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Lt As LayerTable = Tr.GetObject(Db.LayerTableId, OpenMode.ForRead)
+            Assert.False(Lt.Has("SSPC_COTE"))
+            Dim Ln As Line = Tr.GetObject(LineId, OpenMode.ForRead)
+            Assert.Equal("0", Ln.Layer)
+            Assert.Equal(0S, Ln.ColorIndex)
+            Dim Dm As Dimension = Tr.GetObject(DimId, OpenMode.ForRead)
+            Assert.Equal("SSYM_COTE", Dm.Layer)
+            Assert.Equal(256S, Dm.ColorIndex)
+        End Using
+    End Sub
+
+    ''' <summary>J007.1 / J033.21 (SSREDUCTION's pick loop behind its licence read): in 007's CFReduction the pick button of
+    ''' h closes the dialog with Retry and names h; the length then given on screen (20) becomes h, the dialog comes back
+    ''' and OK draws the reducer with its cone starting 20 along.</summary>
+    <Fact>
+    Public Sub SetReduction_TakesTheLengthPickedOnScreen()
+        Const Section As String = JallaVan.CFReduction.REGNET_SECTION_V_COUDE
+        For Each V In {("Diamètre", 100.0), ("Diamètre1", 60.0), ("H0", 100.0), ("h", 37.0), ("h1", 30.0), ("A", 0.0)}
+            CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, V.Item1, V.Item2)
+        Next
+        CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, Section, "OptFermé", True)
+        CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, Section, "OptBloc", True)
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        AddAxeLinetype()
+        DrivingErrors.Clear()
+        Dim Answers As New Queue(Of String)({"20", "500,500"})
+        AcStandIn.HostSession.LineReader = Function() If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+        AcStandIn.HostSession.Output = TextWriter.Null
+        Dim Cmd As New CsAcSymParametric()
+        Dim Frm As New JallaVan.CFReduction(True)
+        Dim Shown As Integer, Picked As New List(Of JallaVan.PkrButton)
+        Using Boxer = Answering(WinForms.DialogResult.OK, New List(Of String)), Driver = Driving(Of JallaVan.CFReduction)(Sub(F)
+                                                                                                                               Shown += 1
+                                                                                                                               Ctl(Of WinForms.Button)(F, If(Shown = 1, "BtnPickh", "BtnOk")).PerformClick()
+                                                                                                                           End Sub)
+            Do
+                Frm.ShowDialog()
+                If Frm.DialogResult = WinForms.DialogResult.Retry Then
+                    Picked.Add(Frm.PickButton)
+                    Dim Args() As Object = {0.0}
+                    If Frm.PickButton = JallaVan.PkrButton.h AndAlso CBool(GetType(CsAcSymParametric).GetMethod("GetPickPoint", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Cmd, Args)) Then Frm.h = CDbl(Args(0))
+                End If
+            Loop Until Frm.DialogResult = WinForms.DialogResult.OK Or Frm.DialogResult = WinForms.DialogResult.Cancel Or Shown > 2
+        End Using
+        Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors))
+        Assert.Equal({JallaVan.PkrButton.h}, Picked.ToArray())
+        Assert.Equal(WinForms.DialogResult.OK, Frm.DialogResult)
+        GetType(CsAcSymParametric).GetMethod("SetReduction", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Cmd, {Frm})
+        Frm.Dispose()
+
+        Dim Lines = BlockContent("SSRED__0").OfType(Of Polyline)().ToList()
+        Assert.Contains(Lines, Function(P) Vertices(P).SequenceEqual({New Point2d(20, -50), New Point2d(20, 50)}))
+    End Sub
+
     Private Shared ReadOnly DrivingErrors As New List(Of Exception)
 
     ''' <summary>Drives each modal form of type T once it shows (on the UI thread, as a click would).</summary>
