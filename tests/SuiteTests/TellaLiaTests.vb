@@ -327,8 +327,18 @@ Public Class TellaLiaTests
     Public Sub GetPts_PrintsThePiecesReferencePoint()
         Dim A As ObjectId = InsertPiece(New Point3d(7000, 0, 0))
         Assert.Contains("USCPoint : 7050,0,0", Run("SSGETPTS", Hex(A) & " 7050,0"))
-        ' SSMOVE (A's point onto B's) stops with eNotOpenForWrite here: the CAD stand-in drops the write-open of
-        ' A when a nested transaction (the second pick) opens it for read; not tested.
+    End Sub
+
+    ''' <summary>J014.9: SSMOVE moves the first picked piece so that its reference point lands on the second
+    ''' piece's (the first stays open for write in the command's transaction while the second pick reads).</summary>
+    <Fact>
+    Public Sub Move_PutsThePointOnTheOther()
+        Dim A As ObjectId = InsertPiece(New Point3d(7000, 1000, 0))
+        Dim B As ObjectId = InsertPiece(New Point3d(8000, 1300, 0))
+        Dim Out As String = Run("SSMOVE", Hex(A) & " 7050,1000", Hex(B) & " 8050,1300")
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Assert.True(New Point3d(8000, 1300, 0) = CType(Tr.GetObject(A, OpenMode.ForRead), BlockReference).Position, Out)
+        End Using
     End Sub
 
     ''' <summary>J014.10: SSOPTPRTPE: a Prp_EuTpe row edited in the dialog and saved with Ok is written back to

@@ -199,7 +199,8 @@ namespace Autodesk.AutoCAD.DatabaseServices
                 tr?.Journal(o);
                 o.database.RaiseOpenedForModify(o);
             }
-            o.openMode = mode;
+            // as the host: an object that an open transaction holds for write stays so when it is opened again for read
+            if (!(mode == OpenMode.ForRead && o.openMode == OpenMode.ForWrite && tr != null && tr.TransactionManager.HoldsForWrite(o))) o.openMode = mode;
             return o;
         }
 
@@ -439,7 +440,8 @@ namespace Autodesk.AutoCAD.DatabaseServices
                 foreach (var kv in journal) if (!parent.journal.ContainsKey(kv.Key) && !parent.created.Contains(kv.Key)) parent.journal[kv.Key] = kv.Value;
                 parent.created.AddRange(created);
             }
-            foreach (var o in journal.Keys.Concat(created)) { o.isNew = false; o.openMode = OpenMode.ForRead; o.RaiseModified(); }
+            // the objects of a nested transaction pass to the outer one, still open for write
+            foreach (var o in journal.Keys.Concat(created)) { o.isNew = false; o.openMode = parent != null ? OpenMode.ForWrite : OpenMode.ForRead; o.RaiseModified(); }
             mgr.RaiseEnded();
         }
         public virtual void Abort()
@@ -447,7 +449,7 @@ namespace Autodesk.AutoCAD.DatabaseServices
             if (done) return;
             done = true;
             mgr.Pop(this);
-            foreach (var kv in journal) { Snapshot.Restore(kv.Key, kv.Value); kv.Key.openMode = OpenMode.ForRead; }
+            foreach (var kv in journal) { Snapshot.Restore(kv.Key, kv.Value); kv.Key.openMode = mgr.HoldsForWrite(kv.Key) ? OpenMode.ForWrite : OpenMode.ForRead; }
             foreach (var o in created) { o.database?.RemoveObject(o); }
             mgr.RaiseAborted();
         }
@@ -468,6 +470,7 @@ namespace Autodesk.AutoCAD.DatabaseServices
         public Transaction StartTransaction() { var t = new Transaction(this); stack.Add(t); return t; }
         public OpenCloseTransaction StartOpenCloseTransaction() { var t = new OpenCloseTransaction(this); stack.Add(t); return t; }
         public Transaction TopTransaction => stack.Count == 0 ? null : stack[stack.Count - 1];
+        internal bool HoldsForWrite(DBObject o) => stack.Any(t => t.journal.ContainsKey(o) || t.created.Contains(o));
         public int NumberOfActiveTransactions => stack.Count;
         internal Transaction Pop(Transaction t)
         {
