@@ -55,9 +55,9 @@ Public Class TextBoxPlus
         FmFile
         ' Other spellings used by the designers of other parts
         None = FmText : PERCENT = FmPercent : FOLDER = FmFolder
-        cmAff = FmCustom : Custom = FmCustom : Cust = FmCustom : ClassicNum = FmCustom : DecimalNumber = FmCustom : FloatingNumber = FmCustom : FormatNum = FmCustom : NUM = FmCustom : NumDecimal = FmCustom
+        cmAff = FmCustom : Custom = FmCustom : Cust = FmCustom : ClassicNum = FmCustom : DecimalNumber = FmCustom : FormatNum = FmCustom : NUM = FmCustom : NumDecimal = FmCustom
         Num_CustomText = FmCustom : NumberFormat = FmCustom : RealNumber = FmCustom : WithDecimals = FmCustom
-        NumDecimax = FmNumeric : Number = FmNumeric : NumbType = FmNumeric : NumericOnly = FmNumeric : TypeNumerique = FmNumeric : EnterLeave = FmNumeric
+        NumDecimax = FmNumeric : FloatingNumber = FmNumeric : Number = FmNumeric : NumbType = FmNumeric : NumericOnly = FmNumeric : TypeNumerique = FmNumeric : EnterLeave = FmNumeric
     End Enum
     Public Enum NumType
         NtGeneral

@@ -39,7 +39,13 @@ Public Class TellaLiaTests
         WriteDwg(Path.Combine(Data.Root, "SSEtiEuPe.dwg"), Nothing)
         WriteDwg(Path.Combine(MelviBex.CsFileFolder.GetAppPath(), "SSRefPoint.dwg"), Nothing)
         Run(Nothing)
+        ' The start makes its data server on this class's databases, as in a new session (another class may
+        ' hold the shared one on its own); the one held before is put back for the others.
+        Dim SharedServer = GetType(TelreNex.CsAcDatasOleDbServer).GetField("_SharedAcDatasServer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim Before As Object = SharedServer.GetValue(Nothing)
+        SharedServer.SetValue(Nothing, Nothing)
         AcStandIn.HostSession.LoadExtension(GetType(CsAppEuPe).Assembly.Location)
+        If Before IsNot Nothing Then SharedServer.SetValue(Nothing, Before)
         ' The tools module (033, CadNorm layers), loaded beside this one, stops at its own licence before its
         ' data step; that step is run here, as its start would (else the first CadNorm refresh fails).
         GarriVia.CsAcAppTools.InitDbDatas()
@@ -202,22 +208,33 @@ Public Class TellaLiaTests
         End Using
     End Sub
 
-    ''' <summary>Runs a command whose dialog (FormName) is answered from a timer by Answer once it has settled;
-    ''' a message box is answered Yes (else OK), so that no window is left waiting.</summary>
+    ''' <summary>Runs a command whose dialog (FormName) is answered once by Answer at each showing, when it has settled; a
+    ''' message box, the dialog's own included, is answered Yes (else OK) from the timer, so that no window
+    ''' is left waiting.</summary>
     Private Shared Function RunDialog(Name As String, FormName As String, Answer As Action(Of Form), ParamArray Answers As String()) As String
         Dim Seen As Integer = 0
         Dim Tick As New Timer With {.Interval = 200}
         AddHandler Tick.Tick, Sub()
                                   Dim Open = System.Windows.Forms.Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible).ToList()
                                   For Each Box In Open.Where(Function(x) x.GetType().Name = "MessageBoxForm")
+                                      AcStandIn.HostSession.Write(vbLf & "[answered " & Box.Text & ": " & CStr(Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(Box)) & "]" & vbLf)
                                       Box.DialogResult = If(Box.Controls.OfType(Of Button)().Any(Function(B) B.Text.Replace("&", "") = "Yes"), DialogResult.Yes, DialogResult.OK)
                                   Next
                                   Dim F = Open.FirstOrDefault(Function(x) x.GetType().Name = FormName)
-                                  If F Is Nothing Then Return
+                                  If F Is Nothing Then Seen = 0 : Return
+                                  If Seen < 0 Then Return
                                   Seen += 1
                                   If Seen < 3 Then Return
-                                  Seen = 0
-                                  Answer(F)
+                                  Seen = -1
+                                  ' Answered once, after this tick: a message box that the answer opens is answered by the next ticks.
+                                  F.BeginInvoke(Sub()
+                                                    Try
+                                                        Answer(F)
+                                                    Catch Ex As Exception
+                                                        AcStandIn.HostSession.Write(vbLf & "[answer failed: " & Ex.ToString() & "]" & vbLf)
+                                                        F.Close()
+                                                    End Try
+                                                End Sub)
                               End Sub
         Tick.Start()
         Try
@@ -343,16 +360,18 @@ Public Class TellaLiaTests
 
     ''' <summary>J014.10: SSOPTPRTPE: a Prp_EuTpe row edited in the dialog and saved with Ok is written back to
     ''' the database (DataUpdated -> Update_Prp_EUTpe).</summary>
-    <Fact(Skip:="Hangs in the full run under Mono: its message box is not answered (passes alone)")>
+    <Fact>
     Public Sub OptPrTpe_WritesTheEditedRow()
-        RunDialog("SSOPTPRTPE", "CFOptPrTpe",
+        ' The dialog and its boxes are answered here alone: the probe would close the dialog before its answer.
+        Probe.Terminate()
+        Dim Out As String = RunDialog("SSOPTPRTPE", "CFOptPrTpe",
                   Sub(F)
                       Dim Ds As DataSet = Member(F, "Ds_AcDatas")
                       Ds.Tables("Prp_EuTpe").Select("Diamètre = 125")(0)("NoArticle") = "363.999"
                       Member(F, "BtnOk").PerformClick()
                       If F.Visible Then F.Close()
                   End Sub)
-        Assert.Equal("363.999", SelrevelTestData.Scalar(Data.DataBase, "SELECT NoArticle FROM Prp_EuTpe WHERE Diamètre = 125"))
+        Assert.True("363.999" = SelrevelTestData.Scalar(Data.DataBase, "SELECT NoArticle FROM Prp_EuTpe WHERE Diamètre = 125"), Out)
     End Sub
 
     ''' <summary>J014.11: SSLAYERSETPRFEU Etiquette makes the network's label layer (CadNorm) and sets it
@@ -366,5 +385,72 @@ Public Class TellaLiaTests
             Assert.True(Name = CType(Tr.GetObject(Db.Clayer, OpenMode.ForRead), LayerTableRecord).Name, Out)
         End Using
         Assert.True(Db.Cecolor.IsByLayer)
+    End Sub
+
+    ''' <summary>The reference points (SSRefPoint) of model space, in drawing order.</summary>
+    Private Shared Function RefPoints() As List(Of ObjectId)
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForRead)
+            Return Ms.Cast(Of ObjectId)().Where(Function(Id) Not Id.IsErased AndAlso TypeOf Tr.GetObject(Id, OpenMode.ForRead) Is BlockReference AndAlso CType(Tr.GetObject(Id, OpenMode.ForRead), BlockReference).Name = "SSRefPoint").ToList()
+        End Using
+    End Function
+
+    ''' <summary>J014.9: SSETPTS writes the data typed in CFPts (diameter, K label upper-cased, K value) into the
+    ''' record of the picked reference point.</summary>
+    <Fact>
+    Public Sub SetPts_WritesTheDialogsDataToThePoint()
+        Run("SSINSTPS", "9000,9000", "0", "")
+        Dim Pt As ObjectId = RefPoints().Last()
+        Probe.Terminate()
+        Dim Out As String = RunDialog("SSETPTS", "CFPts",
+                  Sub(F)
+                      Member(F, "ChpDiamètre").Text = "125"
+                      Member(F, "ChpKlabel").Text = "k1"
+                      Member(F, "ChpKvalue").Text = "40"
+                      Member(F, "BtnOk").PerformClick()
+                  End Sub, Hex(Pt) & " 9000,9000")
+        Dim Item As PtsItem = New CsPts().GetXrdPts(Pt)
+        Assert.True(125.0 = Item.Diamètre, Out)
+        Assert.Equal("K1", Item.Klabel)
+        Assert.Equal(40.0, Item.Kvalue)
+    End Sub
+
+    ''' <summary>J014.9: SSPROPPTS shows the picked piece's reference point in CFPropPts and puts a marker point
+    ''' in the drawing while it is open (KChange); the marker is erased when the dialog closes.</summary>
+    <Fact>
+    Public Sub PropPts_ShowsThePointWithAMarker()
+        Dim Piece As ObjectId = InsertPiece(New Point3d(9500, 2000, 0))
+        Dim Before As Integer = RefPoints().Count
+        Dim Shown As Double = 0, Markers As Integer = 0
+        Probe.Terminate()
+        Dim Out As String = RunDialog("SSPROPPTS", "CFPropPts",
+                  Sub(F)
+                      Shown = CDbl(CType(Member(F, "ChpUcsPositionX"), Control).Text)
+                      Markers = RefPoints().Count
+                      Member(F, "BtnOk").PerformClick()
+                  End Sub, Hex(Piece) & " 9550,2000")
+        Assert.True(9550.0 = Shown, Out)
+        Assert.Equal(Before + 1, Markers)
+        Assert.Equal(Before, RefPoints().Count)
+    End Sub
+
+    ''' <summary>J014.6: SSCOUPEETI labels the cut side of a piece whose point has data: an MLeader linked to the
+    ''' piece (ETI_PCECOUPE), the piece's object type set to SSPCEUPE.</summary>
+    <Fact>
+    Public Sub CoupeEti_LabelsTheCutPiece()
+        Dim Piece As ObjectId = InsertPiece(New Point3d(11000, 2000, 0))
+        Dim Nested As ObjectId
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Def As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Piece, OpenMode.ForRead), BlockReference).BlockTableRecord, OpenMode.ForRead)
+            Nested = Def.Cast(Of ObjectId)().First()
+        End Using
+        Assert.True(New CsPts().SetXrdPts(Nested, New PtsItem With {.Diamètre = 110, .Klabel = "K1", .Kvalue = 30}))
+        Dim Out As String = Run("SSCOUPEETI", Hex(Piece) & " 11050,2000", "11300,2300")
+        Assert.True(LorbeNia.CsSymInformations.GetInformations(Piece).ObjectType = "SSPCEUPE", Out)
+        Dim Eti As ObjectId = CsAppEuPe.MleaderObjId
+        Dim Link As New LorbeNia.CsEtiInformations
+        Assert.True(Link.GetAt(Eti))
+        Assert.Equal(LorbeNia.SSEtiType.ETI_PCECOUPE, Link.EtiType)
+        Assert.Equal(Piece.Handle.Value, Link.HandleObject)
     End Sub
 End Class
