@@ -226,6 +226,7 @@ Public Class TellaLiaTests
                                   Seen += 1
                                   If Seen < 3 Then Return
                                   Seen = -1
+                                  AddHandler F.VisibleChanged, Sub() If Not F.Visible Then Seen = 0
                                   ' Answered once, after this tick: a message box that the answer opens is answered by the next ticks.
                                   F.BeginInvoke(Sub()
                                                     Try
@@ -452,5 +453,42 @@ Public Class TellaLiaTests
         Assert.True(Link.GetAt(Eti))
         Assert.Equal(LorbeNia.SSEtiType.ETI_PCECOUPE, Link.EtiType)
         Assert.Equal(Piece.Handle.Value, Link.HandleObject)
+    End Sub
+
+    ''' <summary>J014.7: SSGETLSTPRTPE: the select button hides CFAcEtiEu for a selection; shown again, it lists
+    ''' the selected SSTuyauPe pipes from their records (section number, length rounded, pipe id).</summary>
+    <Fact>
+    Public Sub GetLstPrTpe_ListsTheSelectedPipes()
+        Dim Pipe As ObjectId
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForWrite)
+            If Not Bt.Has("SSTuyauPe") Then
+                Dim Def As New BlockTableRecord With {.Name = "SSTuyauPe"}
+                Bt.Add(Def) : Tr.AddNewlyCreatedDBObject(Def, True)
+            End If
+            Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+            Dim Br As New BlockReference(New Point3d(12000, 2000, 0), Bt("SSTuyauPe"))
+            Pipe = Ms.AppendEntity(Br) : Tr.AddNewlyCreatedDBObject(Br, True)
+            Tr.Commit()
+        End Using
+        Dim Record As New ArrayList(Enumerable.Repeat("", 65).ToArray())
+        Record(60) = "7" : Record(61) = "1234.567" : Record(63) = "4242"
+        LorbeNia.CsXrecord.SetXrecord("SS_SYM_XRECORD", Pipe, Record)
+        Dim Rows As New List(Of Object())
+        Probe.Terminate()
+        Dim Out As String = RunDialog("SSGETLSTPRTPE", "CFAcEtiEu",
+                  Sub(F)
+                      Dim Ds As Infragistics.Win.UltraWinDataSource.UltraDataSource = Member(F, "DsEtiquette")
+                      If Ds.Rows.Count = 0 Then
+                          Member(F, "BtnSelect").PerformClick()
+                      Else
+                          Rows.AddRange(Ds.Rows.Select(Function(R) R.ItemArray))
+                          Member(F, "BtnOk").PerformClick()
+                      End If
+                  End Sub, Hex(Pipe), "")
+        Assert.True(Rows.Count = 1, Out)
+        Assert.Equal(7, CInt(Rows(0)(0)))
+        Assert.Equal(1234.57, CDbl(Rows(0)(1)))
+        Assert.Equal(4242L, CLng(Rows(0)(2)))
     End Sub
 End Class
