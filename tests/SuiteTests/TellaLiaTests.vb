@@ -491,4 +491,20 @@ Public Class TellaLiaTests
         Assert.Equal(1234.57, CDbl(Rows(0)(1)))
         Assert.Equal(4242L, CLng(Rows(0)(2)))
     End Sub
+
+    ''' <summary>J014.12: the command reactors: at the end of SSCHANGETRONCON (CommandEnded) the modified pipe is
+    ''' refreshed from the current settings (here the tariff), its new number kept.</summary>
+    <Fact>
+    Public Sub ChangeTroncon_End_RefreshesThePipe()
+        Dim Pipe As ObjectId = InsertPipe(0, 1000, 6000)
+        Data.SetValue("SSTBEUPE\CATALOGUE", "Tarif", "TARIF REACTEUR")
+        Try
+            Dim Out As String = Run("SSCHANGETRONCON", Hex(Pipe), "612")
+            Dim Infos As TpeInfosItem = CsEuTpeXrecord.GetXrdTpeInfos(Pipe)
+            Assert.True(Infos.Tarif = "TARIF REACTEUR", Out)
+            Assert.Equal(612, Infos.NoTroncon)
+        Finally
+            Data.SetValue("SSTBEUPE\CATALOGUE", "Tarif", "GEBERIT PE")
+        End Try
+    End Sub
 End Class
