@@ -522,6 +522,40 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
+    ''' <summary>J033.5 (behind SSCADNORM's check, the form set up as the command sets it): the form's Appliquer
+    ''' hands the new alias to the module's DataUpdated handler, which writes it to the data base; the module's
+    ''' Appliquer handler writes the drawing's list to its Xrecord and gives the drawing's layer the alias's colour.</summary>
+    <Fact>
+    Public Sub CadNorm_DataUpdatedAndAppliquer_WriteTheDataBaseAndTheLayers()
+        EnsureLoaded()
+        WithData(Sub(Data)
+                     AcStandIn.HostSession.NewDrawing()
+                     Dim Name As String = "GV_CN_" & Suffix()
+                     AddLayer(Name, 1)
+                     Using Frm As New RenteNor.CFCadNorm With {.FormShowMode = frmShowMode.Dialog}
+                         Frm.DataSetDb = TelreNex.CsAcDatasOleDbServer.SharedAcDatasServer.DataSetCadNorm
+                         Frm.DataSetDwg = New TelreNex.DsAcCadNorm
+                         AcCommands.ObjAwCadNorm = Frm
+                         Try
+                             AddAlias(Frm.DataSetDb.CadNorm_Alias, "CN_" & Name, Name, 4)
+                             AddAlias(Frm.DataSetDwg.CadNorm_Alias, "CN_" & Name, Name, 4)
+                             Frm.Show()
+                             WinForms.Application.DoEvents()
+                             Using Answering(WinForms.DialogResult.Yes, New List(Of String))
+                                 RenteNorTests.Click(Frm.Controls.Find("BtnAppliquer", True)(0))
+                             End Using
+                             Assert.Equal(1L, CLng(SelrevelTestData.Scalar(Data.DataBase, "SELECT COUNT(*) FROM CadNorm_Alias WHERE AliasName = ?", "CN_" & Name)))
+
+                             Handler("ObjAwCadNorm_Appliquer").Invoke(Nothing, {Frm, False})
+                         Finally
+                             AcCommands.ObjAwCadNorm = Nothing
+                         End Try
+                     End Using
+                     Assert.Equal(4, LayerOf(Name).Color.ColorIndex)
+                     Assert.NotNull(New CsAcCadNormXrd().ReadXrdCadNorm().CadNorm_Alias.FindByAliasName("CN_" & Name))
+                 End Sub)
+    End Sub
+
     ''' <summary>J033.7: SSRENAMELAYERS renames SSCHASSIS… to BRIROREN_CHASSIS… and SS… to the drawing's prefix (the
     ''' entities follow their layer), then purges the layers nothing uses.</summary>
     <Fact>
