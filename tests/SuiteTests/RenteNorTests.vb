@@ -132,4 +132,70 @@ Public Class RenteNorTests
             Assert.Equal({"A1", "A2", "C1"}, Filter.Cast(Of String)().OrderBy(Function(N) N).ToArray())
         End Using
     End Sub
+
+    ''' <summary>Answers the file dialog that Box shows (a file dialog's modal form) as a user does: types FileName and presses its Open/Save button.</summary>
+    Private Shared Sub AnswerFileDialog(Box As Form, FileName As String)
+        Dim Dlg = TryCast(Box.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)?.GetValue(Box), FileDialog)
+        If Dlg Is Nothing Then Return
+        Dim Field = Function(Name As String) GetType(FileDialog).GetField(Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Dlg)
+        CType(Field("fileNameComboBox"), ComboBox).Text = FileName
+        CType(Field("openSaveButton"), Button).PerformClick()
+    End Sub
+
+    ''' <summary>J017.2: the drawing's list exported (Exporter) to a .cdm file is imported (Importer, merge) into the database list.</summary>
+    <Fact>
+    Public Sub CadNorm_ExportThenImport_CarriesTheListThroughACdmFile()
+        Dim Dir As String = Path.Combine(Path.GetTempPath(), "RenteNorCdm_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Dir)
+        Dim FileName As String = Path.Combine(Dir, "liste.cdm")
+        Try
+            Using Frm As New CFCadNorm With {.FormShowMode = frmShowMode.OpenForm}
+                Frm.DataSetDb = CadNormData("CH")
+                Frm.DataSetDwg = CadNormData("EU")
+                Drive(Frm, Sub()
+                               Find(Of Control)(Frm, "ChpImportePath").Text = Dir
+                               Find(Of Infragistics.Win.UltraWinEditors.UltraOptionSet)(Frm, "OptImporte").CheckedIndex = 0
+                               Click(Find(Of Control)(Frm, "BtnExporte"))
+                               Find(Of Infragistics.Win.UltraWinEditors.UltraOptionSet)(Frm, "OptImporte").CheckedIndex = 1
+                               Find(Of Infragistics.Win.UltraWinEditors.UltraOptionSet)(Frm, "OptImporteMode").CheckedIndex = 2
+                               Click(Find(Of Control)(Frm, "BtnImporte"))
+                           End Sub, DialogResult.OK, Sub(Box) AnswerFileDialog(Box, FileName))
+                Assert.True(File.Exists(FileName))
+                Assert.Equal({"CH", "EU"}, Frm.DataSetDb.CadNorm_Alias.Select(Function(R) R.AliasName).OrderBy(Function(N) N).ToArray())
+            End Using
+        Finally
+            Directory.Delete(Dir, True)
+        End Try
+    End Sub
+
+    ''' <summary>J017.3: "import layers" adds to the current group the drawing's layers (on, not frozen) whose name
+    ''' begins with the typed prefix, and "save" writes the groups to an .ily file.</summary>
+    <Fact>
+    Public Sub LayerIsol_ImportByPrefix_ThenSavesTheGroupsToAnIlyFile()
+        Dim Dir As String = Path.Combine(Path.GetTempPath(), "RenteNorIly_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Dir)
+        Dim FileName As String = Path.Combine(Dir, "groupes.ily")
+        Dim Data As New DsAcLyIsol
+        Data.LyIsol_GroupeName.AddLyIsol_GroupeNameRow("G1", "USER", "", "", False, False, Date.Today, "1")
+        Data.AcceptChanges()
+        Dim Layers As New LayerColl
+        For Each Item In {New LayerItem With {.LayerName = "MUR_EXT"}, New LayerItem With {.LayerName = "mur_int"},
+                          New LayerItem With {.LayerName = "MUR_GEL", .Freeze = True}, New LayerItem With {.LayerName = "A_MUR"}}
+            Layers.add(Item)
+        Next
+        Try
+            Using Frm As New CFLayerIsol With {.FormShowMode = frmShowMode.OpenForm, .LayerColl = Layers}
+                Drive(Frm, Sub()
+                               Find(Of Control)(Frm, "ChpFiltre").Text = "MUR"
+                               Click(Find(Of Control)(Frm, "BtnImpLayers"))
+                               SelrevelTestData.ItemClicked(Frm, "BdnGroupe", "BdnSaveFileItem")
+                           End Sub, DialogResult.OK, Sub(Box) AnswerFileDialog(Box, FileName), Load:=Sub() Frm.DataSetDatas = Data)
+            End Using
+            Dim Saved As New DsAcLyIsol
+            Saved.ReadXml(FileName)
+            Assert.Equal({"MUR_EXT", "mur_int"}, Saved.LyIsol_LayersName.Where(Function(R) R.GroupeName = "G1").Select(Function(R) R.LayerName).OrderBy(Function(N) N, StringComparer.Ordinal).ToArray())
+        Finally
+            Directory.Delete(Dir, True)
+        End Try
+    End Sub
 End Class
