@@ -556,6 +556,88 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
+    ''' <summary>Adds Ent to model space, or to the block definition Block (made if missing).</summary>
+    Private Shared Function AddEntity(Ent As Entity, Optional Block As String = Nothing) As ObjectId
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForWrite)
+            If Block IsNot Nothing AndAlso Not Bt.Has(Block) Then
+                Dim B As New BlockTableRecord With {.Name = Block}
+                Bt.Add(B) : Tr.AddNewlyCreatedDBObject(B, True)
+            End If
+            Dim Owner As BlockTableRecord = Tr.GetObject(Bt(If(Block, BlockTableRecord.ModelSpace)), OpenMode.ForWrite)
+            Dim Id As ObjectId = Owner.AppendEntity(Ent) : Tr.AddNewlyCreatedDBObject(Ent, True)
+            Tr.Commit()
+            Return Id
+        End Using
+    End Function
+
+    Private Shared Function Read(Of T As DBObject)(Id As ObjectId) As T
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Return CType(Tr.GetObject(Id, OpenMode.ForRead), T)
+        End Using
+    End Function
+
+    ''' <summary>Shows Frm as the command does (a modal dialog of the host) and presses its OK button.</summary>
+    Private Shared Sub ShowAndOk(Of T As WinForms.Form)(Frm As T)
+        DrivingErrors.Clear()
+        Using Driver = Driving(Of T)(Sub(F) Ctl(Of WinForms.Button)(F, "BtnOk").PerformClick())
+            Autodesk.AutoCAD.ApplicationServices.Application.ShowModalDialog(Frm)
+        End Using
+        Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors))
+        Assert.Equal(WinForms.DialogResult.OK, Frm.DialogResult)
+    End Sub
+
+    Private Shared Function Step_(Of T)(Name As String) As MethodInfo
+        Return GetType(T).GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
+    End Function
+
+    ''' <summary>J033.18 SSCOLORCLEANER (behind its check, its OK branch): the black entities of model space and of the
+    ''' block definitions, and the black colour codes of MTexts, take the chosen colour; other colours stay.</summary>
+    <Fact>
+    Public Sub ColorCleaner_GivesTheBlackEntitiesTheNewColour()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        AcStandIn.HostSession.Output = TextWriter.Null
+        Dim Black = Autodesk.AutoCAD.Colors.Color.FromRgb(0, 0, 0)
+        Dim Outer As ObjectId = AddEntity(New Line(Point3d.Origin, New Point3d(5, 0, 0)) With {.Color = Black})
+        Dim Red As ObjectId = AddEntity(New Line(Point3d.Origin, New Point3d(0, 5, 0)) With {.ColorIndex = 1})
+        Dim Txt As ObjectId = AddEntity(New MText With {.Contents = "\C0;Note", .ColorIndex = 3})
+        Dim Inner As ObjectId = AddEntity(New Line(Point3d.Origin, New Point3d(1, 1, 0)) With {.Color = Black}, "GV_CC_" & Suffix())
+
+        Dim Frm As New CFAcColorCleaner With {.NewColorIndex = 252}
+        ShowAndOk(Frm)
+        Dim Cmd As New CsAcColorCleaner
+        If Frm.ModEntity Then Step_(Of CsAcColorCleaner)("ModEntity").Invoke(Cmd, {Step_(Of CsAcColorCleaner)("GetAllsEntitiesIds").Invoke(Cmd, Nothing), Frm.NewColorIndex})
+        If Frm.ModRefBlocks Then Cmd.ModRefBlock(Frm.NewColorIndex)
+        Frm.Dispose()
+
+        Assert.Equal(252, Read(Of Entity)(Outer).ColorIndex)
+        Assert.Equal(252, Read(Of Entity)(Inner).ColorIndex)
+        Assert.Equal(1, Read(Of Entity)(Red).ColorIndex)
+        Assert.Equal("\C252;Note", Read(Of MText)(Txt).Contents)
+    End Sub
+
+    ''' <summary>J033.18 SSTEXTCLEANER (behind its check, its OK branch): the MTexts of model space and of the block
+    ''' definitions lose their formatting codes.</summary>
+    <Fact>
+    Public Sub TextCleaner_StripsTheFormattingOfTheMTexts()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        AcStandIn.HostSession.Output = TextWriter.Null
+        Dim Outer As ObjectId = AddEntity(New MText With {.Contents = "{\fArial|b0;\C1;Note}"})
+        Dim Inner As ObjectId = AddEntity(New MText With {.Contents = "{\H2.5;Cote}"}, "GV_TC_" & Suffix())
+
+        Dim Frm As New CFAcTextCleaner
+        ShowAndOk(Frm)
+        Dim Cmd As New CsAcTextCleaner
+        If Frm.ModEntity Then Step_(Of CsAcTextCleaner)("ModEntity").Invoke(Cmd, {Step_(Of CsAcTextCleaner)("GetAllsEntitiesIds").Invoke(Cmd, Nothing)})
+        If Frm.ModRefBlocks Then Cmd.ModRefBlock()
+        Frm.Dispose()
+
+        Assert.Equal("Note", Read(Of MText)(Outer).Contents)
+        Assert.Equal("Cote", Read(Of MText)(Inner).Contents)
+    End Sub
+
     ''' <summary>J033.7: SSRENAMELAYERS renames SSCHASSIS… to BRIROREN_CHASSIS… and SS… to the drawing's prefix (the
     ''' entities follow their layer), then purges the layers nothing uses.</summary>
     <Fact>
