@@ -638,6 +638,29 @@ Public Class GarriViaTests
         Assert.Equal("Cote", Read(Of MText)(Inner).Contents)
     End Sub
 
+    ''' <summary>J033.18 SSDWGCLEANER (behind its check, its OK branch on the whole drawing with the dialog's default
+    ''' options): the entities go ByLayer and the layers take the grey of the options.</summary>
+    <Fact>
+    Public Sub DwgCleaner_PutsTheEntitiesByLayerAndGreysTheLayers()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        AcStandIn.HostSession.Output = TextWriter.Null
+        Dim Layer As String = "GV_DC_" & Suffix()
+        AddLayer(Layer, 1)
+        Dim Red As ObjectId = AddEntity(New Line(Point3d.Origin, New Point3d(5, 0, 0)) With {.Layer = Layer, .ColorIndex = 1})
+
+        Dim Frm As New CFAcDwgCleaner With {.AllDrawing = True, .SelResult = LorbeNia.AcSelResult.None, .LayerColl = LorbeNia.CsLayers.LstLayers(False, False)}
+        ShowAndOk(Frm)
+        Dim Cmd As New CsAcDwgCleaner
+        Dim Ids = Step_(Of CsAcDwgCleaner)("GetAllsEntitiesIds").Invoke(Cmd, Nothing)
+        If Frm.ModEntity Then Step_(Of CsAcDwgCleaner)("ModEntity").Invoke(Cmd, {Ids, Frm.DwgCleanerItem})
+        If Frm.ModLayersColor Then GetType(CsAcDwgCleaner).GetMethod("ModLayerColor", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(Short)}, Nothing).Invoke(Cmd, {Frm.LayerColorIndex})
+        Frm.Dispose()
+
+        Assert.Equal(256, Read(Of Entity)(Red).ColorIndex)
+        Assert.Equal(252, LayerOf(Layer).Color.ColorIndex)
+    End Sub
+
     ''' <summary>J033.7: SSRENAMELAYERS renames SSCHASSIS… to BRIROREN_CHASSIS… and SS… to the drawing's prefix (the
     ''' entities follow their layer), then purges the layers nothing uses.</summary>
     <Fact>
