@@ -49,4 +49,27 @@ Public Class BelnoTiaTests
             Assert.Equal(Root, CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathSourceFiles", "", False))
         End Using
     End Sub
+
+    ''' <summary>J008.1: with the Dwt type chosen, the search lists the templates of the folder instead of the drawings.</summary>
+    <Fact>
+    Public Sub Upgrader_WithTheDwtType_ListsTheTemplates()
+        CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathSourceFiles", Root, False)
+        CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "IncludeSubFolder", True, False)
+        Using Closer As New Timer With {.Interval = 100}, Frm As New CFUpgrader
+            AddHandler Closer.Tick, Sub()
+                                        For Each Box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(F) F IsNot Frm AndAlso F.Modal).ToList()
+                                            Box.DialogResult = DialogResult.Yes
+                                        Next
+                                    End Sub
+            Closer.Start()
+            Frm.Show()
+            Application.DoEvents()
+            CType(Frm.Controls.Find("RbDWT", True)(0), RadioButton).Checked = True
+            CType(Frm.Controls.Find("BtnRechercheFiles", True)(0), Button).PerformClick()
+            CType(Frm.Controls.Find("BtnUpgradeFiles", True)(0), Button).PerformClick()
+            Closer.Stop()
+
+            Assert.Equal({"b.dwt"}, Frm.FilesToUpgrade.Select(Function(F) F.Name).ToArray())
+        End Using
+    End Sub
 End Class
