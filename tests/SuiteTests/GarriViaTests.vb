@@ -661,6 +661,22 @@ Public Class GarriViaTests
         Assert.Equal(252, LayerOf(Layer).Color.ColorIndex)
     End Sub
 
+    ''' <summary>J033.13 (behind SSMOVEINSBASE's check, its step): every entity of the drawing is moved by the vector
+    ''' from the picked point to the origin.</summary>
+    <Fact>
+    Public Sub MoveInsBase_MovesThePickedPointToTheOrigin()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        AcStandIn.HostSession.Output = TextWriter.Null
+        Dim LineId As ObjectId = AddEntity(New Line(New Point3d(2600, 1300, 0), New Point3d(2700, 1300, 0)))
+        Dim TextId As ObjectId = AddEntity(New DBText With {.Position = New Point3d(2500, 1250, 0), .TextString = "A"})
+
+        Handler("PointBaseDisplacement").Invoke(Nothing, {LorbeNia.CsGetEntity.GetAllEntities(), New Point3d(2500, 1200, 0)})
+
+        Assert.Equal(New Point3d(100, 100, 0), Read(Of Line)(LineId).StartPoint)
+        Assert.Equal(New Point3d(0, 50, 0), Read(Of DBText)(TextId).Position)
+    End Sub
+
     ''' <summary>J033.7: SSRENAMELAYERS renames SSCHASSIS… to BRIROREN_CHASSIS… and SS… to the drawing's prefix (the
     ''' entities follow their layer), then purges the layers nothing uses.</summary>
     <Fact>
