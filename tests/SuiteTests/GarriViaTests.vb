@@ -677,6 +677,28 @@ Public Class GarriViaTests
         Assert.Equal(New Point3d(0, 50, 0), Read(Of DBText)(TextId).Position)
     End Sub
 
+    ''' <summary>J033.6 (behind SSLAYXREFALIAS's check, its alias look-up: standard type, xref aliases): an alias of the
+    ''' XREF category in the drawing's CadNorm list gives its layer (the standard type is the drawing's) and colour; an
+    ''' alias of another category gives the default layer 0.</summary>
+    <Fact>
+    Public Sub LayXrefAlias_ResolvesOnlyTheXrefAliases()
+        EnsureLoaded()
+        WithData(Sub(Data)
+                     AcStandIn.HostSession.NewDrawing()
+                     Dim S As String = Suffix()
+                     Dim Ds As New TelreNex.DsAcCadNorm
+                     AddAlias(Ds.CadNorm_Alias, "XR_" & S, "GV_XR_" & S, 3).Categorie = "XREF"
+                     AddAlias(Ds.CadNorm_Alias, "PL_" & S, "GV_PL_" & S, 4)
+                     Assert.True(New CsAcCadNormXrd().WriteXrdCadNorm(Ds))
+                     Assert.True(CsAcAppTools.LoadDwgDatasCadNorm(False))
+
+                     Dim Xref As LayerItem = CsAcCadNormes.GetAliasLayer("XR_" & S, "0", 7, TypeCadNorm.Standard, True)
+                     Assert.Equal("GV_XR_" & S, Xref.LayerName)
+                     Assert.Equal(3S, Xref.ColorIndex)
+                     Assert.Equal("0", CsAcCadNormes.GetAliasLayer("PL_" & S, "0", 7, TypeCadNorm.Standard, True).LayerName)
+                 End Sub)
+    End Sub
+
     ''' <summary>J033.7: SSRENAMELAYERS renames SSCHASSIS… to BRIROREN_CHASSIS… and SS… to the drawing's prefix (the
     ''' entities follow their layer), then purges the layers nothing uses.</summary>
     <Fact>
