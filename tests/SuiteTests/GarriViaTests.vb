@@ -699,6 +699,57 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
+    ''' <summary>J033.9 (behind SSLAYERISOLDLG's check, its OK branch): the group picked in the dialog and applied gives
+    ''' its layers, which are isolated: the group's layer stays on, the others are switched off.</summary>
+    <Fact>
+    Public Sub LayerIsolDlg_IsolatesTheLayersOfThePickedGroup()
+        EnsureLoaded()
+        WithData(Sub(Data)
+                     AcStandIn.HostSession.NewDrawing()
+                     AcStandIn.HostSession.Output = TextWriter.Null
+                     Dim S As String = Suffix()
+                     Dim Group As String = "GV_ISO_" & S, Kept As String = "GV_KEEP_" & S, Other As String = "GV_OTHER_" & S
+                     AddLayer(Kept, 1) : AddLayer(Other, 2)
+                     Dim Ly = TelreNex.CsAcDatasOleDbServer.SharedDsAcLyIsol
+                     Ly.LyIsol_GroupeName.AddLyIsol_GroupeNameRow(Group, "USER", "", "", False, False, Date.Today, S)
+                     Dim Row = Ly.LyIsol_LayersName.NewLyIsol_LayersNameRow()
+                     Row.GroupeName = Group : Row.Id = S : Row.LayerName = Kept : Row.ItemUse = 0
+                     Ly.LyIsol_LayersName.AddLyIsol_LayersNameRow(Row)
+                     CsRegistre.SetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSLAYERISOL", "LyIsolFlag", False, False)
+
+                     Dim Frm As New CFAcLayerIsolDlg With {.DsAcLyIsol = Ly}
+                     DrivingErrors.Clear()
+                     ' the groups are listed once the dialog's Shown has run: the pick waits for it
+                     Using Driver = Driving(Of CFAcLayerIsolDlg)(Sub(F) F.BeginInvoke(New Action(Sub()
+                                                                                                  Try
+                                                                                                      Dim Lw = Ctl(Of Infragistics.Win.UltraWinListView.UltraListView)(F, "LwGroupe")
+                                                                                                      Lw.Items.Cast(Of Infragistics.Win.UltraWinListView.UltraListViewItem)().First(Function(I) CStr(I.Key) = Group).CheckState = WinForms.CheckState.Checked
+                                                                                                      Dim Apply = Ctl(Of WinForms.Button)(F, "BtnAppliquerFiltre")
+                                                                                                      If Not Apply.Enabled Then Throw New InvalidOperationException("no group selected")
+                                                                                                      Apply.PerformClick()
+                                                                                                  Catch Ex As Exception
+                                                                                                      DrivingErrors.Add(Ex)
+                                                                                                      F.DialogResult = WinForms.DialogResult.Cancel
+                                                                                                  End Try
+                                                                                              End Sub)))
+                         Autodesk.AutoCAD.ApplicationServices.Application.ShowModalDialog(Frm)
+                     End Using
+                     Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors))
+                     Assert.Equal(WinForms.DialogResult.OK, Frm.DialogResult)
+                     Assert.True(Frm.ApplyFilter)
+                     CsAcAppTools.m_LyIsolFlag = Frm.LyIsolFlag
+                     Dim Layers As New ArrayList
+                     For Each Name As String In Frm.ListLayers
+                         Layers.AddRange(CsAcLayerIsol.GetFilterLayers(Name))
+                     Next
+                     Frm.Dispose()
+                     AcCommands.SetListLayerIsol(Layers)
+
+                     Assert.False(LayerOf(Kept).IsOff)
+                     Assert.True(LayerOf(Other).IsOff)
+                 End Sub)
+    End Sub
+
     ''' <summary>J033.7: SSRENAMELAYERS renames SSCHASSIS… to BRIROREN_CHASSIS… and SS… to the drawing's prefix (the
     ''' entities follow their layer), then purges the layers nothing uses.</summary>
     <Fact>
