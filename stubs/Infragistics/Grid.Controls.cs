@@ -95,10 +95,16 @@ namespace Infragistics.Win.UltraWinGrid
             manager = null;
             rowCache.Clear();
             // Mono's BindingSource forgets a DataMember set before its DataSource (designer order; .NET keeps it while
-            // initializing): the designer's root band still names the list, so the BindingSource gets it back.
+            // initializing): the designer's root band still names the list, so the BindingSource gets it back. While the
+            // parent's list is being reset (a DataSet merge), Mono can't read its current row: the bind waits until the
+            // rows are read or the control is shown.
             if (dataSource is BindingSource bs && bs.DataMember.Length == 0 && bs.DataSource is BindingSource parent)
                 foreach (var key in new[] { DisplayLayout.B[0].Key, watchedMember })
-                    if (key != null && parent.GetItemProperties(null).Find(key, false) is PropertyDescriptor rel && typeof(IList).IsAssignableFrom(rel.PropertyType)) { bs.DataMember = key; break; }
+                    if (key != null && parent.GetItemProperties(null).Find(key, false) is PropertyDescriptor rel && typeof(IList).IsAssignableFrom(rel.PropertyType))
+                    {
+                        try { bs.DataMember = key; } catch (IndexOutOfRangeException) { bindPending = true; return; }
+                        break;
+                    }
             if (dataSource != null)
             {
                 var ctx = base.BindingContext;

@@ -434,4 +434,44 @@ Public Class SylaVoTests
             Core.Application.DocumentManager.MdiActiveDocument = Before
         End Try
     End Sub
+
+    ''' <summary>J030.7/J009.1: SSCALIBRAGE opens CFAwCalibrage on the data of a material type; a calibre edited in
+    ''' its grid and saved with Ok is written to Prp_Calibrage through the host's Update_Prp_Calibrage.</summary>
+    <Fact>
+    Public Sub Calibrage_SavesTheEditedCalibre()
+        ' The data server is the process's shared one (made by the first module that started): its database gets the type.
+        Dim Server = TelreNex.CsAcDatasOleDbServer.SharedAcDatasServer
+        Dim Base = Server.Connection.DataSource
+        SelrevelTestData.Scalar(Base, "INSERT INTO Prp_ObjectsTypes (ObjectType) VALUES (?)", "Tube")
+        SelrevelTestData.Scalar(Base, "INSERT INTO Prp_ObjectType (TypeName, ObjectType, Prefix, Unité) VALUES (?, ?, ?, ?)", "PE-Essai", "Tube", "PE", "UR")
+        SelrevelTestData.Scalar(Base, "INSERT INTO Prp_Calibrage (TypeName, Diamètre, Débit, NoArticle) VALUES (?, ?, ?, ?)", "PE-Essai", "110", 1.5, "")
+        Server.FillPrpObjectType(True)
+        Server.FillPrpCalibrage(True)
+        Dim Edited As Boolean, Opened As Integer() = Nothing
+        Dim Log = Run("SSCALIBRAGE", {},
+            Sub(F)
+                If Edited Then
+                    F.Close()
+                    Return
+                End If
+                Edited = True
+                ' On opening, the calibre grid lists the calibres of the active type row.
+                Dim Cal As ZalbeTra.CFAwCalibrage = F
+                Dim Active = CType(F.Controls.Find("GridObjectType", True).Single(), Infragistics.Win.UltraWinGrid.UltraGrid).ActiveRow
+                Opened = {If(Active Is Nothing, 0, Cal.DataSet_Datas.Prp_Calibrage.AsEnumerable().Count(Function(C) C.TypeName = CStr(Active.Cells("TypeName").Value))),
+                          CType(F.Controls.Find("GridCalibre", True).Single(), Infragistics.Win.UltraWinGrid.UltraGrid).Rows.Count}
+                ' The material type in the list, then its type row, then the calibre in the calibre grid.
+                Dim Types As Infragistics.Win.UltraWinGrid.UltraCombo = F.Controls.Find("CbTypes", True).Single()
+                Types.SelectedRow = Types.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(R) CStr(R.Cells("ObjectType").Value) = "Tube")
+                Dim TypeGrid As Infragistics.Win.UltraWinGrid.UltraGrid = F.Controls.Find("GridObjectType", True).Single()
+                TypeGrid.ActiveRow = TypeGrid.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(R) CStr(R.Cells("TypeName").Value) = "PE-Essai")
+                Dim Grid As Infragistics.Win.UltraWinGrid.UltraGrid = F.Controls.Find("GridCalibre", True).Single()
+                Dim Row = Grid.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(R) CStr(R.Cells("Diamètre").Value) = "110")
+                Row.Cells("Débit").Value = 2.75
+                ' Ok is clicked after this tick returns: the save prompt that Mono's close raises first is then answered (Yes).
+                F.BeginInvoke(New Action(Sub() Click(F, "BtnOk")))
+            End Sub, "CFAwCalibrage")
+        Assert.Equal(Opened(0), Opened(1))
+        Assert.True(2.75 = CDbl(SelrevelTestData.Scalar(Base, "SELECT Débit FROM Prp_Calibrage WHERE TypeName = ? AND Diamètre = ?", "PE-Essai", "110")), Log)
+    End Sub
 End Class
