@@ -474,4 +474,45 @@ Public Class SylaVoTests
         Assert.Equal(Opened(0), Opened(1))
         Assert.True(2.75 = CDbl(SelrevelTestData.Scalar(Base, "SELECT Débit FROM Prp_Calibrage WHERE TypeName = ? AND Diamètre = ?", "PE-Essai", "110")), Log)
     End Sub
+
+    ''' <summary>J030.13: after the host's COPY of an opening with its label, the reactor links the copied label to the
+    ''' copied opening (the opening's data and the label's link record); the original pair keeps its link.</summary>
+    <Fact>
+    Public Sub Copy_LinksTheCopiedLabelToTheCopiedOpening()
+        MakeDrawing(Path.Combine(Dir, "Bibliothèque", "Percement", "SSPERHETI.dwg"), {"CVS", "GENRE", "REFERENCE"}, {})
+        Run("SSPERCEMENT", {"500,50", "0", "", ""},
+            Sub(F)
+                Dim P As CFAcPercement = F
+                P.TypeSIA = "OD" : P.TypePer = TypePer.Horizontal
+                P.InsertPoint = CsAcPercement.PtInsertPoint.PtBasGauche : P.OptionInsEtiquette = False
+                SetText(F, "ChpLongueur", "60") : SetText(F, "ChpLargeur", "40")
+                Click(F, "BtnOk")
+            End Sub, "CFAcPercement")
+        Dim Id = Openings().Last()
+        Run("SSINSERTPERETI", {Id.Handle.ToString(), "550,120", "", ""})
+        Dim LabelId = Db.GetObjectId(False, New Handle(CsAcPerXrecord.GetXrdPerInfos(Id).HandleEti), 0)
+
+        ' The host's COPY: deep clones in model space, moved by an offset.
+        Dim Map As New IdMapping()
+        AcStandIn.HostSession.RunHostCommand("COPY",
+            Sub()
+                Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                    Dim Ms = CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace)
+                    Db.DeepCloneObjects(New ObjectIdCollection({Id, LabelId}), Ms, Map, False)
+                    For Each Original In {Id, LabelId}
+                        CType(Tr.GetObject(Map(Original).Value, OpenMode.ForWrite), Entity).TransformBy(Matrix3d.Displacement(New Vector3d(0, 400, 0)))
+                    Next
+                    Tr.Commit()
+                End Using
+            End Sub)
+
+        Dim NewId = Map(Id).Value, NewLabelId = Map(LabelId).Value
+        Dim Copied = CsAcPerXrecord.GetXrdPerInfos(NewId)
+        Assert.Equal(NewLabelId.Handle.Value, Copied.HandleEti)
+        Assert.Equal(NewId.Handle.Value, Copied.HandlePer)
+        Dim Link As New LorbeNia.CsEtiInformations
+        Assert.True(Link.GetAt(NewLabelId))
+        Assert.Equal(NewId.Handle.Value, Link.HandleObject)
+        Assert.Equal(LabelId.Handle.Value, CsAcPerXrecord.GetXrdPerInfos(Id).HandleEti)
+    End Sub
 End Class
