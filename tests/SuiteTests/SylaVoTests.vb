@@ -515,4 +515,30 @@ Public Class SylaVoTests
         Assert.Equal(NewId.Handle.Value, Link.HandleObject)
         Assert.Equal(LabelId.Handle.Value, CsAcPerXrecord.GetXrdPerInfos(Id).HandleEti)
     End Sub
+
+    ''' <summary>J030.1: SSOPTIONSPERCEMENT opens the opening dialog on its options tab; the separate horizontal/vertical
+    ''' layers option ticked there and saved with Ok is kept under SSPERCEMENT (034's SetRegValues writes the machine key).</summary>
+    <Fact>
+    Public Sub OptionsPercement_SavesTheOptions()
+        Dim Key = "SOFTWARE\SELRILIN\SELREVEL\SSPERCEMENT"
+        Dim Before = Registry.LocalMachine.CreateSubKey(Key).GetValue("OptHVLayers")
+        Try
+            Dim Shown As String = Nothing, Ticked As Boolean
+            Run("SSOPTIONSPERCEMENT", {},
+                Sub(F)
+                    Shown = F.Text
+                    Dim Ck As CheckBox = F.Controls.Find("OptHVLayers", True).Single()
+                    Ck.Checked = Not Ck.Checked
+                    Ticked = Ck.Checked
+                    Click(F, "BtnOk")
+                    If F.Visible Then F.Close()
+                End Sub, "CFAcPercement")
+            Assert.Equal("Options de percements", Shown)
+            Assert.Equal(Ticked, MelviBex.CsRegistre.GetRegBOOL(MelviBex.RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptHVLayers", Not Ticked))
+        Finally
+            Using k = Registry.LocalMachine.CreateSubKey(Key)
+                If Before Is Nothing Then k.DeleteValue("OptHVLayers", False) Else k.SetValue("OptHVLayers", Before)
+            End Using
+        End Try
+    End Sub
 End Class
