@@ -541,4 +541,54 @@ Public Class SylaVoTests
             End Using
         End Try
     End Sub
+
+    ''' <summary>J030.3: SSNEWSTYLETIPER makes the two label styles; SSECHETIPER gives the openings' labels the typed scale;
+    ''' SSMAJPERETI puts the label block named in the settings into the selected label.</summary>
+    <Fact>
+    Public Sub LabelStyles_ScaleAndBlockUpdate()
+        MakeDrawing(Path.Combine(Dir, "Bibliothèque", "Percement", "SSPERHETI.dwg"), {"CVS", "GENRE", "REFERENCE"}, {})
+        Run("SSNEWSTYLETIPER", {})
+        Assert.True(LorbeNia.CsMleader.ExistMleaderStyle("SSPERH"))
+        Assert.True(LorbeNia.CsMleader.ExistMleaderStyle("SSPERV"))
+
+        Run("SSPERCEMENT", {"700,50", "0", "", ""},
+            Sub(F)
+                Dim P As CFAcPercement = F
+                P.TypeSIA = "OD" : P.TypePer = TypePer.Horizontal
+                P.InsertPoint = CsAcPercement.PtInsertPoint.PtBasGauche : P.OptionInsEtiquette = False
+                SetText(F, "ChpLongueur", "60") : SetText(F, "ChpLargeur", "40")
+                Click(F, "BtnOk")
+            End Sub, "CFAcPercement")
+        Dim Id = Openings().Last()
+        Run("SSINSERTPERETI", {Id.Handle.ToString(), "750,120", "", ""})
+        Dim LabelId = Db.GetObjectId(False, New Handle(CsAcPerXrecord.GetXrdPerInfos(Id).HandleEti), 0)
+
+        Dim Key = "SOFTWARE\SELRILIN\SELREVEL\SSPERCEMENT"
+        Dim Saved = {"LastEtiScale", "EtiName_H"}.ToDictionary(Function(n) n, Function(n) Registry.LocalMachine.CreateSubKey(Key).GetValue(n))
+        Try
+            Assert.Contains("étiquette(s) mis à jour", Run("SSECHETIPER", {"5"}))
+            ' Another label block in the drawing, named in the settings.
+            Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForWrite)
+                If Not Bt.Has("SSPERHETI_B") Then
+                    Dim B As New BlockTableRecord With {.Name = "SSPERHETI_B"}
+                    Bt.Add(B) : Tr.AddNewlyCreatedDBObject(B, True)
+                End If
+                Tr.Commit()
+            End Using
+            Registry.LocalMachine.CreateSubKey(Key).SetValue("EtiName_H", "SSPERHETI_B.dwg")
+            Run("SSMAJPERETI", {LabelId.Handle.ToString(), ""})
+            Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                Dim Leader As MLeader = Tr.GetObject(LabelId, OpenMode.ForRead)
+                Assert.Equal(5.0, Leader.Scale)
+                Assert.Equal("SSPERHETI_B", CType(Tr.GetObject(Leader.BlockContentId, OpenMode.ForRead), BlockTableRecord).Name)
+            End Using
+        Finally
+            Using k = Registry.LocalMachine.CreateSubKey(Key)
+                For Each Pair In Saved
+                    If Pair.Value Is Nothing Then k.DeleteValue(Pair.Key, False) Else k.SetValue(Pair.Key, Pair.Value)
+                Next
+            End Using
+        End Try
+    End Sub
 End Class
