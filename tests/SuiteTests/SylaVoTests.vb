@@ -591,4 +591,27 @@ Public Class SylaVoTests
             End Using
         End Try
     End Sub
+
+    ''' <summary>J030.5: SSCSYMBOLE saves the whole drawing as a symbol file (a drawing file) under the name and folder given
+    ''' in its dialog (CFAcSymbole).</summary>
+    <Fact>
+    Public Sub CSymbole_SavesTheDrawingAsASymbolFile()
+        Dim Folder = Path.Combine(Dir, "Symboles") & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(Folder)
+        Dim Log = Run("SSCSYMBOLE", {},
+            Sub(F)
+                F.Controls.Find("LstDossier", True).Single().Text = Folder
+                F.Controls.Find("ChpSymbolName", True).Single().Text = "SYM_ESSAI"
+                CType(F.Controls.Find("OptSave", True).Single(), Infragistics.Win.UltraWinEditors.UltraOptionSet).CheckedIndex = 1
+                CType(F.Controls.Find("OptAlls", True).Single(), Infragistics.Win.UltraWinEditors.UltraCheckEditor).Checked = True
+                Click(F, "BtnOk")
+                If F.Visible Then F.Close()
+            End Sub, "CFAcSymbole")
+        Dim Saved = Path.Combine(Folder, "SYM_ESSAI.dwg")
+        Assert.True(File.Exists(Saved), Log)
+        Using Back As New Database(False, True)
+            Back.ReadDwgFile(Saved, FileOpenMode.OpenForReadAndAllShare, True, "")
+            Assert.NotEqual(ObjectId.Null, Back.BlockTableId)
+        End Using
+    End Sub
 End Class
