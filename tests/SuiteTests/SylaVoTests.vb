@@ -614,4 +614,20 @@ Public Class SylaVoTests
             Assert.NotEqual(ObjectId.Null, Back.BlockTableId)
         End Using
     End Sub
+
+    ''' <summary>J030.5: SSQSAVE saves a new drawing under the typed name, with the .dwg extension added (through the host's QSAVE).</summary>
+    <Fact>
+    Public Sub QSave_SavesUnderTheTypedName()
+        Dim Before = Core.Application.DocumentManager.MdiActiveDocument
+        Dim Target = Path.Combine(Dir, "Symboles", "QSAVE_ESSAI")
+        Directory.CreateDirectory(Path.GetDirectoryName(Target))
+        AcStandIn.HostSession.NewDrawing()
+        Try
+            Dim Log = Run("SSQSAVE", {Target})
+            Assert.True(File.Exists(Target & ".dwg"), Log)
+            Assert.Equal(Target & ".dwg", Db.Filename)
+        Finally
+            Core.Application.DocumentManager.MdiActiveDocument = Before
+        End Try
+    End Sub
 End Class
