@@ -546,6 +546,17 @@ Public Class SylaVoTests
     ''' SSMAJPERETI puts the label block named in the settings into the selected label.</summary>
     <Fact>
     Public Sub LabelStyles_ScaleAndBlockUpdate()
+        ' A drawing of its own: SSECHETIPER goes through every label of model space.
+        Dim Before = Core.Application.DocumentManager.MdiActiveDocument
+        AcStandIn.HostSession.NewDrawing()
+        Try
+            LabelStylesScaleAndBlockUpdate()
+        Finally
+            Core.Application.DocumentManager.MdiActiveDocument = Before
+        End Try
+    End Sub
+
+    Private Sub LabelStylesScaleAndBlockUpdate()
         MakeDrawing(Path.Combine(Dir, "Bibliothèque", "Percement", "SSPERHETI.dwg"), {"CVS", "GENRE", "REFERENCE"}, {})
         Run("SSNEWSTYLETIPER", {})
         Assert.True(LorbeNia.CsMleader.ExistMleaderStyle("SSPERH"))
