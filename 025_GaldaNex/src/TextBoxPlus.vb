@@ -55,8 +55,8 @@ Public Class TextBoxPlus
         FmFile
         ' Other spellings used by the designers of other parts
         None = FmText : PERCENT = FmPercent : FOLDER = FmFolder
-        cmAff = FmCustom : Custom = FmCustom
-        FormatNum = FmNumeric : NUM = FmNumeric : NumDecimal = FmNumeric : RealNumber = FmNumeric : WithDecimals = FmNumeric
+        cmAff = FmCustom : Custom = FmCustom : FormatNum = FmCustom : NUM = FmCustom : NumDecimal = FmCustom
+        RealNumber = FmCustom : WithDecimals = FmCustom
         ClassicNum = FmNumeric : Cust = FmNumeric : DecimalNumber = FmNumeric : FloatingNumber = FmNumeric : Num_CustomText = FmNumeric : NumberFormat = FmNumeric : NumDecimax = FmNumeric : Number = FmNumeric : NumbType = FmNumeric : NumericOnly = FmNumeric : TypeNumerique = FmNumeric : EnterLeave = FmNumeric
     End Enum
     Public Enum NumType
