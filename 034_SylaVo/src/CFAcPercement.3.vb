@@ -375,33 +375,33 @@ Partial Public Class CFAcPercement
    End Function
 
    ''' <summary>
-   ''' This writes every option to HKEY_LOCAL_MACHINE, which is shared by all users of the machine.
+   ''' This writes every option to HKEY_CURRENT_USER, where GetRegValues and the commands read them.
    ''' Most values come from the m_ fields, so those must be updated from the controls before this
    ''' runs. OptUseCadNorm and the selected tab are read from the controls directly.
    ''' </summary>
    Private Sub SetRegValues()
       ' application percement
-      SetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "Longueur", m_HldLongueur, False)
-      SetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "Largeur", m_HldLargeur, False)
-      SetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "Hauteur", m_HldHauteur, False)
-      SetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "DiamTM", m_HldDiamTM, False)
-      SetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LongueurTM", m_HldLongueurTM, False)
-      SetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "DiamPBOX", m_HldDiamPbox, False)
-      SetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LongueurPBOX", m_HldLongueurPbox, False)
+      SetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "Longueur", m_HldLongueur, False)
+      SetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "Largeur", m_HldLargeur, False)
+      SetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "Hauteur", m_HldHauteur, False)
+      SetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "DiamTM", m_HldDiamTM, False)
+      SetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LongueurTM", m_HldLongueurTM, False)
+      SetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "DiamPBOX", m_HldDiamPbox, False)
+      SetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LongueurPBOX", m_HldLongueurPbox, False)
 
       ' definieme la version du bloque a inserer origine ou encombrement
-      SetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptInsBase", m_OptInsBase, False)
-      SetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "InsertPoint", m_InsertPoint, False)
+      SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptInsBase", m_OptInsBase, False)
+      SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "InsertPoint", m_InsertPoint, False)
 
-      SetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptSIA", m_OptSIA, False)
-      SetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptColor", m_OptColor, False)
+      SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptSIA", m_OptSIA, False)
+      SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptColor", m_OptColor, False)
       ' TypePer is stored as its integer value. Reordering or renumbering the enum would change
       ' the meaning of values already in the registry. The same applies to m_InsertPoint on the
       ' InsertPoint key.
-      SetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "TypePercement", CType(m_TypePer, Integer), False)
+      SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "TypePercement", CType(m_TypePer, Integer), False)
 
       ' definieme le niveau de transparence
-      SetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "TransparencyDefault", m_TransparencyDefault, False)
+      SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "TransparencyDefault", m_TransparencyDefault, False)
 
 
       ' Only the transparency of the selected tab is saved. Index 0 saves Transparency_H and index
@@ -409,94 +409,94 @@ Partial Public Class CFAcPercement
       ' edit made on the other tab is not written.
       Select Case TabType.SelectedTab.Index
          Case 0
-            SetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "Transparency_H", m_Transparency_H, False)
+            SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "Transparency_H", m_Transparency_H, False)
          Case 1
-            SetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "Transparency_V", m_Transparency_V, False)
+            SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "Transparency_V", m_Transparency_V, False)
       End Select
 
       ' definition des genres
-      SetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptTypeH", m_OptTypeH, False)
-      SetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptTypeV", m_OptTypeV, False)
-      SetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "TabTypeIndex", m_TabTypeIndex, False)
-      SetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "PboxIndex", m_CbPboxIndex, False)
+      SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptTypeH", m_OptTypeH, False)
+      SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptTypeV", m_OptTypeV, False)
+      SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "TabTypeIndex", m_TabTypeIndex, False)
+      SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "PboxIndex", m_CbPboxIndex, False)
 
 
       ' definition des references de niveau
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "Genre", m_Genre, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "GenreDim", m_GenreDim, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "DefReference", m_DefRefSol, False)
-      SetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "RefSolValue", m_RefSolValue, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "RefSolText", m_RefSolText, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "PrefixRefSol", m_PrefixRefSol, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "Genre", m_Genre, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "GenreDim", m_GenreDim, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "DefReference", m_DefRefSol, False)
+      SetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "RefSolValue", m_RefSolValue, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "RefSolText", m_RefSolText, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "PrefixRefSol", m_PrefixRefSol, False)
 
       ' PercementDir is written under both SSAPPLICATION and SSPERCEMENT. The two must keep the
       ' same prefixed path.
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSAPPLICATION", "PercementDir", PathToPrefix(m_PercementPath), False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "PercementDir", PathToPrefix(m_PercementPath), False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "PercementFile", m_FileDefaut, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSAPPLICATION", "PercementDir", PathToPrefix(m_PercementPath), False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "PercementDir", PathToPrefix(m_PercementPath), False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "PercementFile", m_FileDefaut, False)
 
       ' definition des calques
-      SetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptHVLayers", m_OptHVLayers, False)
-      SetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptSetColor", m_OptSetColor, False)
+      SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptHVLayers", m_OptHVLayers, False)
+      SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptSetColor", m_OptSetColor, False)
       ' The CAD norm option is saved straight from the checkbox, not from a field.
-      SetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptUseCadNorm", OptUseCadNorm.Checked, False)
+      SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptUseCadNorm", OptUseCadNorm.Checked, False)
 
-      SetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptInsLayerPer", m_OptInsLayerPer, False)
-      SetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptInsLayerEti", m_OptInsLayerEti, False)
+      SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptInsLayerPer", m_OptInsLayerPer, False)
+      SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptInsLayerEti", m_OptInsLayerEti, False)
 
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerPer_HV", m_LayerNamePer_HV, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerEti_HV", m_LayerNameEti_HV, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerCot_HV", m_LayerNameCot_HV, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerPer_HV", m_LayerNamePer_HV, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerEti_HV", m_LayerNameEti_HV, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerCot_HV", m_LayerNameCot_HV, False)
 
-      SetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerColorPer_HV", m_LayerColorPer_HV, False)
-      SetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerColorEti_HV", m_LayerColorEti_HV, False)
-      SetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerColorCot_HV", m_LayerColorCot_HV, False)
+      SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerColorPer_HV", m_LayerColorPer_HV, False)
+      SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerColorEti_HV", m_LayerColorEti_HV, False)
+      SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerColorCot_HV", m_LayerColorCot_HV, False)
 
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerPer_H", m_LayerNamePer_H, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerEti_H", m_LayerNameEti_H, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerCot_H", m_LayerNameCot_H, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerPer_H", m_LayerNamePer_H, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerEti_H", m_LayerNameEti_H, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerCot_H", m_LayerNameCot_H, False)
 
-      SetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerColorPer_H", m_LayerColorPer_H, False)
-      SetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerColorEti_H", m_LayerColorEti_H, False)
-      SetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerColorCot_H", m_LayerColorCot_H, False)
+      SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerColorPer_H", m_LayerColorPer_H, False)
+      SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerColorEti_H", m_LayerColorEti_H, False)
+      SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerColorCot_H", m_LayerColorCot_H, False)
 
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerPer_V", m_LayerNamePer_V, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerEti_V", m_LayerNameEti_V, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerCot_V", m_LayerNameCot_V, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerPer_V", m_LayerNamePer_V, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerEti_V", m_LayerNameEti_V, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerCot_V", m_LayerNameCot_V, False)
 
-      SetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerColorPer_V", m_LayerColorPer_V, False)
-      SetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerColorEti_V", m_LayerColorEti_V, False)
-      SetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerColorCot_V", m_LayerColorCot_V, False)
+      SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerColorPer_V", m_LayerColorPer_V, False)
+      SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerColorEti_V", m_LayerColorEti_V, False)
+      SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerColorCot_V", m_LayerColorCot_V, False)
 
 
       ' definition des layers
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "AliasNamePer", m_AliasNamePer, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "AliasNameEti", m_AliasNameEti, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "AliasNameCot", m_AliasNameCot, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "AliasNamePer", m_AliasNamePer, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "AliasNameEti", m_AliasNameEti, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "AliasNameCot", m_AliasNameCot, False)
 
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "AliasNamePer_HV", m_AliasNamePer_HV, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "AliasNameEti_HV", m_AliasNameEti_HV, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "AliasNameCot_HV", m_AliasNameCot_HV, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "AliasNamePer_HV", m_AliasNamePer_HV, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "AliasNameEti_HV", m_AliasNameEti_HV, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "AliasNameCot_HV", m_AliasNameCot_HV, False)
 
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "AliasNamePer_H", m_AliasNamePer_H, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "AliasNameEti_H", m_AliasNameEti_H, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "AliasNameCot_H", m_AliasNameCot_H, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "AliasNamePer_H", m_AliasNamePer_H, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "AliasNameEti_H", m_AliasNameEti_H, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "AliasNameCot_H", m_AliasNameCot_H, False)
 
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "AliasNamePer_V", m_AliasNamePer_V, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "AliasNameEti_V", m_AliasNameEti_V, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "AliasNameCot_V", m_AliasNameCot_V, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "AliasNamePer_V", m_AliasNamePer_V, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "AliasNameEti_V", m_AliasNameEti_V, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "AliasNameCot_V", m_AliasNameCot_V, False)
 
       ' definition des Transformateurs de mesure
-      SetRegDWORD(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "StyleTMIndex", m_StyleTMIndex, False)
+      SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "StyleTMIndex", m_StyleTMIndex, False)
 
       ' definition etiquette
-      SetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptInsEtiquette", m_OptInsEtiquette, False)
-      SetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiScale", m_EtiScale, False)
-      SetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiArrowSize", m_EtiArrowSize, False)
-      SetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiBreakSize", m_EtiBreakSize, False)
-      SetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiDoglegLength", m_EtiDoglegLength, False)
-      SetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiLandingGap", m_EtiLandingGap, False)
-      SetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiTextHeight", m_EtiTextHeight, False)
+      SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptInsEtiquette", m_OptInsEtiquette, False)
+      SetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiScale", m_EtiScale, False)
+      SetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiArrowSize", m_EtiArrowSize, False)
+      SetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiBreakSize", m_EtiBreakSize, False)
+      SetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiDoglegLength", m_EtiDoglegLength, False)
+      SetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiLandingGap", m_EtiLandingGap, False)
+      SetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiTextHeight", m_EtiTextHeight, False)
 
    End Sub
 

@@ -517,13 +517,13 @@ Public Class SylaVoTests
     End Sub
 
     ''' <summary>J030.1: SSOPTIONSPERCEMENT opens the opening dialog on its options tab; the separate horizontal/vertical
-    ''' layers option ticked there and saved with Ok is kept under SSPERCEMENT (034's SetRegValues writes the machine key).</summary>
+    ''' layers option ticked there and saved with Ok is shown again at the next opening.</summary>
     <Fact>
     Public Sub OptionsPercement_SavesTheOptions()
         Dim Key = "SOFTWARE\SELRILIN\SELREVEL\SSPERCEMENT"
-        Dim Before = Registry.LocalMachine.CreateSubKey(Key).GetValue("OptHVLayers")
+        Dim Before = Registry.CurrentUser.CreateSubKey(Key).GetValue("OptHVLayers")
         Try
-            Dim Shown As String = Nothing, Ticked As Boolean
+            Dim Shown As String = Nothing, Ticked As Boolean, ReadBack As Boolean
             Run("SSOPTIONSPERCEMENT", {},
                 Sub(F)
                     Shown = F.Text
@@ -534,9 +534,16 @@ Public Class SylaVoTests
                     If F.Visible Then F.Close()
                 End Sub, "CFAcPercement")
             Assert.Equal("Options de percements", Shown)
-            Assert.Equal(Ticked, MelviBex.CsRegistre.GetRegBOOL(MelviBex.RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptHVLayers", Not Ticked))
+            ' The next opening shows the saved option.
+            Run("SSOPTIONSPERCEMENT", {},
+                Sub(F)
+                    ReadBack = CType(F.Controls.Find("OptHVLayers", True).Single(), CheckBox).Checked
+                    Click(F, "BtnAnnuler")
+                    If F.Visible Then F.Close()
+                End Sub, "CFAcPercement")
+            Assert.Equal(Ticked, ReadBack)
         Finally
-            Using k = Registry.LocalMachine.CreateSubKey(Key)
+            Using k = Registry.CurrentUser.CreateSubKey(Key)
                 If Before Is Nothing Then k.DeleteValue("OptHVLayers", False) Else k.SetValue("OptHVLayers", Before)
             End Using
         End Try
