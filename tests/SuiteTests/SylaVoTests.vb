@@ -435,6 +435,45 @@ Public Class SylaVoTests
         End Try
     End Sub
 
+    ''' <summary>J030.5: SSPASTENEWSYM opens a new drawing from the symbol template and pastes the clipboard into it at 0,0
+    ''' (the host's PASTECLIP, after a COPYCLIP in the drawing); the SSCVIEW it sends after is 033's.</summary>
+    <Fact>
+    Public Sub PasteNewSym_PastesTheClipboardIntoTheNewDrawing()
+        Dim Support = Path.Combine(Dir, "Support")
+        MakeDrawing(Path.Combine(Support, "SSymbole.dwt"), {}, {"SSYM_AXES", "SSYM_TEXTE"})
+        Dim Before = Core.Application.DocumentManager.MdiActiveDocument
+        Dim SavedPrefix = Core.Application.GetSystemVariable("ACADPREFIX")
+        Core.Application.SetSystemVariable("ACADPREFIX", Support)
+        Try
+            Dim Picked As New List(Of String)
+            Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                Dim Ms As BlockTableRecord = Tr.GetObject(Db.CurrentSpaceId, OpenMode.ForWrite)
+                For Each E As Entity In {New Line(New Point3d(100, 50, 0), New Point3d(160, 50, 0)), New Circle(New Point3d(130, 80, 0), Vector3d.ZAxis, 10)}
+                    Ms.AppendEntity(E) : Tr.AddNewlyCreatedDBObject(E, True)
+                    Picked.Add(E.Handle.ToString())
+                Next
+                Tr.Commit()
+            End Using
+            Run("COPYCLIP", {String.Join(" ", Picked)})
+            Dim Log = Run("SSPASTENEWSYM", {})
+            While AcStandIn.HostSession.Step()
+            End While
+            Dim Doc = Core.Application.DocumentManager.MdiActiveDocument
+            Assert.NotSame(Before, Doc)
+            Using Tr As Transaction = Doc.Database.TransactionManager.StartTransaction()
+                Assert.True(CType(Tr.GetObject(Doc.Database.LayerTableId, OpenMode.ForRead), LayerTable).Has("SSYM_TEXTE"))
+                Dim Ms As BlockTableRecord = Tr.GetObject(Doc.Database.CurrentSpaceId, OpenMode.ForRead)
+                Dim Pasted = Ms.Cast(Of ObjectId)().Select(Function(Id) Tr.GetObject(Id, OpenMode.ForRead)).ToList()
+                ' The copied objects' lower-left corner (100,50) lands on 0,0.
+                Assert.Equal(New Point3d(0, 0, 0), Pasted.OfType(Of Line)().Single().StartPoint)
+                Assert.Equal(New Point3d(30, 30, 0), Pasted.OfType(Of Circle)().Single().Center)
+            End Using
+        Finally
+            Core.Application.SetSystemVariable("ACADPREFIX", SavedPrefix)
+            Core.Application.DocumentManager.MdiActiveDocument = Before
+        End Try
+    End Sub
+
     ''' <summary>J030.7/J009.1: SSCALIBRAGE opens CFAwCalibrage on the data of a material type; a calibre edited in
     ''' its grid and saved with Ok is written to Prp_Calibrage through the host's Update_Prp_Calibrage.</summary>
     <Fact>
