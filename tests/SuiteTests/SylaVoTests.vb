@@ -445,6 +445,7 @@ Public Class SylaVoTests
         Dim SavedPrefix = Core.Application.GetSystemVariable("ACADPREFIX")
         Core.Application.SetSystemVariable("ACADPREFIX", Support)
         Try
+            AcStandIn.HostSession.NewDrawing()
             Dim Picked As New List(Of String)
             Using Tr As Transaction = Db.TransactionManager.StartTransaction()
                 Dim Ms As BlockTableRecord = Tr.GetObject(Db.CurrentSpaceId, OpenMode.ForWrite)
@@ -455,7 +456,7 @@ Public Class SylaVoTests
                 Tr.Commit()
             End Using
             Run("COPYCLIP", {String.Join(" ", Picked)})
-            Dim Log = Run("SSPASTENEWSYM", {})
+            Run("SSPASTENEWSYM", {})
             While AcStandIn.HostSession.Step()
             End While
             Dim Doc = Core.Application.DocumentManager.MdiActiveDocument
