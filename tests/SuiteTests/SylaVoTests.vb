@@ -434,4 +434,258 @@ Public Class SylaVoTests
             Core.Application.DocumentManager.MdiActiveDocument = Before
         End Try
     End Sub
+
+    ''' <summary>J030.5: SSPASTENEWSYM opens a new drawing from the symbol template and pastes the clipboard into it at 0,0
+    ''' (the host's PASTECLIP, after a COPYCLIP in the drawing); the SSCVIEW it sends after is 033's.</summary>
+    <Fact>
+    Public Sub PasteNewSym_PastesTheClipboardIntoTheNewDrawing()
+        Dim Support = Path.Combine(Dir, "Support")
+        MakeDrawing(Path.Combine(Support, "SSymbole.dwt"), {}, {"SSYM_AXES", "SSYM_TEXTE"})
+        Dim Before = Core.Application.DocumentManager.MdiActiveDocument
+        Dim SavedPrefix = Core.Application.GetSystemVariable("ACADPREFIX")
+        Core.Application.SetSystemVariable("ACADPREFIX", Support)
+        Try
+            AcStandIn.HostSession.NewDrawing()
+            Dim Picked As New List(Of String)
+            Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                Dim Ms As BlockTableRecord = Tr.GetObject(Db.CurrentSpaceId, OpenMode.ForWrite)
+                For Each E As Entity In {New Line(New Point3d(100, 50, 0), New Point3d(160, 50, 0)), New Circle(New Point3d(130, 80, 0), Vector3d.ZAxis, 10)}
+                    Ms.AppendEntity(E) : Tr.AddNewlyCreatedDBObject(E, True)
+                    Picked.Add(E.Handle.ToString())
+                Next
+                Tr.Commit()
+            End Using
+            Run("COPYCLIP", {String.Join(" ", Picked)})
+            Run("SSPASTENEWSYM", {})
+            While AcStandIn.HostSession.Step()
+            End While
+            Dim Doc = Core.Application.DocumentManager.MdiActiveDocument
+            Assert.NotSame(Before, Doc)
+            Using Tr As Transaction = Doc.Database.TransactionManager.StartTransaction()
+                Assert.True(CType(Tr.GetObject(Doc.Database.LayerTableId, OpenMode.ForRead), LayerTable).Has("SSYM_TEXTE"))
+                Dim Ms As BlockTableRecord = Tr.GetObject(Doc.Database.CurrentSpaceId, OpenMode.ForRead)
+                Dim Pasted = Ms.Cast(Of ObjectId)().Select(Function(Id) Tr.GetObject(Id, OpenMode.ForRead)).ToList()
+                ' The copied objects' lower-left corner (100,50) lands on 0,0.
+                Assert.Equal(New Point3d(0, 0, 0), Pasted.OfType(Of Line)().Single().StartPoint)
+                Assert.Equal(New Point3d(30, 30, 0), Pasted.OfType(Of Circle)().Single().Center)
+            End Using
+        Finally
+            Core.Application.SetSystemVariable("ACADPREFIX", SavedPrefix)
+            Core.Application.DocumentManager.MdiActiveDocument = Before
+        End Try
+    End Sub
+
+    ''' <summary>J030.7/J009.1: SSCALIBRAGE opens CFAwCalibrage on the data of a material type; a calibre edited in
+    ''' its grid and saved with Ok is written to Prp_Calibrage through the host's Update_Prp_Calibrage.</summary>
+    <Fact>
+    Public Sub Calibrage_SavesTheEditedCalibre()
+        ' The data server is the process's shared one (made by the first module that started): its database gets the type.
+        Dim Server = TelreNex.CsAcDatasOleDbServer.SharedAcDatasServer
+        Dim Base = Server.Connection.DataSource
+        SelrevelTestData.Scalar(Base, "INSERT INTO Prp_ObjectsTypes (ObjectType) VALUES (?)", "Tube")
+        SelrevelTestData.Scalar(Base, "INSERT INTO Prp_ObjectType (TypeName, ObjectType, Prefix, Unité) VALUES (?, ?, ?, ?)", "PE-Essai", "Tube", "PE", "UR")
+        SelrevelTestData.Scalar(Base, "INSERT INTO Prp_Calibrage (TypeName, Diamètre, Débit, NoArticle) VALUES (?, ?, ?, ?)", "PE-Essai", "110", 1.5, "")
+        Server.FillPrpObjectType(True)
+        Server.FillPrpCalibrage(True)
+        Dim Edited As Boolean, Opened As Integer() = Nothing
+        Dim Log = Run("SSCALIBRAGE", {},
+            Sub(F)
+                If Edited Then
+                    F.Close()
+                    Return
+                End If
+                Edited = True
+                ' On opening, the calibre grid lists the calibres of the active type row.
+                Dim Cal As ZalbeTra.CFAwCalibrage = F
+                Dim Active = CType(F.Controls.Find("GridObjectType", True).Single(), Infragistics.Win.UltraWinGrid.UltraGrid).ActiveRow
+                Opened = {If(Active Is Nothing, 0, Cal.DataSet_Datas.Prp_Calibrage.AsEnumerable().Count(Function(C) C.TypeName = CStr(Active.Cells("TypeName").Value))),
+                          CType(F.Controls.Find("GridCalibre", True).Single(), Infragistics.Win.UltraWinGrid.UltraGrid).Rows.Count}
+                ' The material type in the list, then its type row, then the calibre in the calibre grid.
+                Dim Types As Infragistics.Win.UltraWinGrid.UltraCombo = F.Controls.Find("CbTypes", True).Single()
+                Types.SelectedRow = Types.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(R) CStr(R.Cells("ObjectType").Value) = "Tube")
+                Dim TypeGrid As Infragistics.Win.UltraWinGrid.UltraGrid = F.Controls.Find("GridObjectType", True).Single()
+                TypeGrid.ActiveRow = TypeGrid.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(R) CStr(R.Cells("TypeName").Value) = "PE-Essai")
+                Dim Grid As Infragistics.Win.UltraWinGrid.UltraGrid = F.Controls.Find("GridCalibre", True).Single()
+                Dim Row = Grid.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(R) CStr(R.Cells("Diamètre").Value) = "110")
+                Row.Cells("Débit").Value = 2.75
+                ' Ok is clicked after this tick returns: the save prompt that Mono's close raises first is then answered (Yes).
+                F.BeginInvoke(New Action(Sub() Click(F, "BtnOk")))
+            End Sub, "CFAwCalibrage")
+        Assert.Equal(Opened(0), Opened(1))
+        Assert.True(2.75 = CDbl(SelrevelTestData.Scalar(Base, "SELECT Débit FROM Prp_Calibrage WHERE TypeName = ? AND Diamètre = ?", "PE-Essai", "110")), Log)
+    End Sub
+
+    ''' <summary>J030.13: after the host's COPY of an opening with its label, the reactor links the copied label to the
+    ''' copied opening (the opening's data and the label's link record); the original pair keeps its link.</summary>
+    <Fact>
+    Public Sub Copy_LinksTheCopiedLabelToTheCopiedOpening()
+        MakeDrawing(Path.Combine(Dir, "Bibliothèque", "Percement", "SSPERHETI.dwg"), {"CVS", "GENRE", "REFERENCE"}, {})
+        Run("SSPERCEMENT", {"500,50", "0", "", ""},
+            Sub(F)
+                Dim P As CFAcPercement = F
+                P.TypeSIA = "OD" : P.TypePer = TypePer.Horizontal
+                P.InsertPoint = CsAcPercement.PtInsertPoint.PtBasGauche : P.OptionInsEtiquette = False
+                SetText(F, "ChpLongueur", "60") : SetText(F, "ChpLargeur", "40")
+                Click(F, "BtnOk")
+            End Sub, "CFAcPercement")
+        Dim Id = Openings().Last()
+        Run("SSINSERTPERETI", {Id.Handle.ToString(), "550,120", "", ""})
+        Dim LabelId = Db.GetObjectId(False, New Handle(CsAcPerXrecord.GetXrdPerInfos(Id).HandleEti), 0)
+
+        ' The host's COPY: deep clones in model space, moved by an offset.
+        Dim Map As New IdMapping()
+        AcStandIn.HostSession.RunHostCommand("COPY",
+            Sub()
+                Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                    Dim Ms = CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace)
+                    Db.DeepCloneObjects(New ObjectIdCollection({Id, LabelId}), Ms, Map, False)
+                    For Each Original In {Id, LabelId}
+                        CType(Tr.GetObject(Map(Original).Value, OpenMode.ForWrite), Entity).TransformBy(Matrix3d.Displacement(New Vector3d(0, 400, 0)))
+                    Next
+                    Tr.Commit()
+                End Using
+            End Sub)
+
+        Dim NewId = Map(Id).Value, NewLabelId = Map(LabelId).Value
+        Dim Copied = CsAcPerXrecord.GetXrdPerInfos(NewId)
+        Assert.Equal(NewLabelId.Handle.Value, Copied.HandleEti)
+        Assert.Equal(NewId.Handle.Value, Copied.HandlePer)
+        Dim Link As New LorbeNia.CsEtiInformations
+        Assert.True(Link.GetAt(NewLabelId))
+        Assert.Equal(NewId.Handle.Value, Link.HandleObject)
+        Assert.Equal(LabelId.Handle.Value, CsAcPerXrecord.GetXrdPerInfos(Id).HandleEti)
+    End Sub
+
+    ''' <summary>J030.1: SSOPTIONSPERCEMENT opens the opening dialog on its options tab; the separate horizontal/vertical
+    ''' layers option ticked there and saved with Ok is shown again at the next opening.</summary>
+    <Fact>
+    Public Sub OptionsPercement_SavesTheOptions()
+        Dim Key = "SOFTWARE\SELRILIN\SELREVEL\SSPERCEMENT"
+        Dim Before = Registry.CurrentUser.CreateSubKey(Key).GetValue("OptHVLayers")
+        Try
+            Dim Shown As String = Nothing, Ticked As Boolean, ReadBack As Boolean
+            Run("SSOPTIONSPERCEMENT", {},
+                Sub(F)
+                    Shown = F.Text
+                    Dim Ck As CheckBox = F.Controls.Find("OptHVLayers", True).Single()
+                    Ck.Checked = Not Ck.Checked
+                    Ticked = Ck.Checked
+                    Click(F, "BtnOk")
+                    If F.Visible Then F.Close()
+                End Sub, "CFAcPercement")
+            Assert.Equal("Options de percements", Shown)
+            ' The next opening shows the saved option.
+            Run("SSOPTIONSPERCEMENT", {},
+                Sub(F)
+                    ReadBack = CType(F.Controls.Find("OptHVLayers", True).Single(), CheckBox).Checked
+                    Click(F, "BtnAnnuler")
+                    If F.Visible Then F.Close()
+                End Sub, "CFAcPercement")
+            Assert.Equal(Ticked, ReadBack)
+        Finally
+            Using k = Registry.CurrentUser.CreateSubKey(Key)
+                If Before Is Nothing Then k.DeleteValue("OptHVLayers", False) Else k.SetValue("OptHVLayers", Before)
+            End Using
+        End Try
+    End Sub
+
+    ''' <summary>J030.3: SSNEWSTYLETIPER makes the two label styles; SSECHETIPER gives the openings' labels the typed scale;
+    ''' SSMAJPERETI puts the label block named in the settings into the selected label.</summary>
+    <Fact>
+    Public Sub LabelStyles_ScaleAndBlockUpdate()
+        ' A drawing of its own: SSECHETIPER goes through every label of model space.
+        Dim Before = Core.Application.DocumentManager.MdiActiveDocument
+        AcStandIn.HostSession.NewDrawing()
+        Try
+            LabelStylesScaleAndBlockUpdate()
+        Finally
+            Core.Application.DocumentManager.MdiActiveDocument = Before
+        End Try
+    End Sub
+
+    Private Sub LabelStylesScaleAndBlockUpdate()
+        MakeDrawing(Path.Combine(Dir, "Bibliothèque", "Percement", "SSPERHETI.dwg"), {"CVS", "GENRE", "REFERENCE"}, {})
+        Run("SSNEWSTYLETIPER", {})
+        Assert.True(LorbeNia.CsMleader.ExistMleaderStyle("SSPERH"))
+        Assert.True(LorbeNia.CsMleader.ExistMleaderStyle("SSPERV"))
+
+        Run("SSPERCEMENT", {"700,50", "0", "", ""},
+            Sub(F)
+                Dim P As CFAcPercement = F
+                P.TypeSIA = "OD" : P.TypePer = TypePer.Horizontal
+                P.InsertPoint = CsAcPercement.PtInsertPoint.PtBasGauche : P.OptionInsEtiquette = False
+                SetText(F, "ChpLongueur", "60") : SetText(F, "ChpLargeur", "40")
+                Click(F, "BtnOk")
+            End Sub, "CFAcPercement")
+        Dim Id = Openings().Last()
+        Run("SSINSERTPERETI", {Id.Handle.ToString(), "750,120", "", ""})
+        Dim LabelId = Db.GetObjectId(False, New Handle(CsAcPerXrecord.GetXrdPerInfos(Id).HandleEti), 0)
+
+        Dim Key = "SOFTWARE\SELRILIN\SELREVEL\SSPERCEMENT"
+        Dim Saved = {"LastEtiScale", "EtiName_H"}.ToDictionary(Function(n) n, Function(n) Registry.LocalMachine.CreateSubKey(Key).GetValue(n))
+        Try
+            Assert.Contains("étiquette(s) mis à jour", Run("SSECHETIPER", {"5"}))
+            ' Another label block in the drawing, named in the settings.
+            Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForWrite)
+                If Not Bt.Has("SSPERHETI_B") Then
+                    Dim B As New BlockTableRecord With {.Name = "SSPERHETI_B"}
+                    Bt.Add(B) : Tr.AddNewlyCreatedDBObject(B, True)
+                End If
+                Tr.Commit()
+            End Using
+            Registry.LocalMachine.CreateSubKey(Key).SetValue("EtiName_H", "SSPERHETI_B.dwg")
+            Run("SSMAJPERETI", {LabelId.Handle.ToString(), ""})
+            Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                Dim Leader As MLeader = Tr.GetObject(LabelId, OpenMode.ForRead)
+                Assert.Equal(5.0, Leader.Scale)
+                Assert.Equal("SSPERHETI_B", CType(Tr.GetObject(Leader.BlockContentId, OpenMode.ForRead), BlockTableRecord).Name)
+            End Using
+        Finally
+            Using k = Registry.LocalMachine.CreateSubKey(Key)
+                For Each Pair In Saved
+                    If Pair.Value Is Nothing Then k.DeleteValue(Pair.Key, False) Else k.SetValue(Pair.Key, Pair.Value)
+                Next
+            End Using
+        End Try
+    End Sub
+
+    ''' <summary>J030.5: SSCSYMBOLE saves the whole drawing as a symbol file (a drawing file) under the name and folder given
+    ''' in its dialog (CFAcSymbole).</summary>
+    <Fact>
+    Public Sub CSymbole_SavesTheDrawingAsASymbolFile()
+        Dim Folder = Path.Combine(Dir, "Symboles") & Path.DirectorySeparatorChar
+        Directory.CreateDirectory(Folder)
+        Dim Log = Run("SSCSYMBOLE", {},
+            Sub(F)
+                F.Controls.Find("LstDossier", True).Single().Text = Folder
+                F.Controls.Find("ChpSymbolName", True).Single().Text = "SYM_ESSAI"
+                CType(F.Controls.Find("OptSave", True).Single(), Infragistics.Win.UltraWinEditors.UltraOptionSet).CheckedIndex = 1
+                CType(F.Controls.Find("OptAlls", True).Single(), Infragistics.Win.UltraWinEditors.UltraCheckEditor).Checked = True
+                Click(F, "BtnOk")
+                If F.Visible Then F.Close()
+            End Sub, "CFAcSymbole")
+        Dim Saved = Path.Combine(Folder, "SYM_ESSAI.dwg")
+        Assert.True(File.Exists(Saved), Log)
+        Using Back As New Database(False, True)
+            Back.ReadDwgFile(Saved, FileOpenMode.OpenForReadAndAllShare, True, "")
+            Assert.NotEqual(ObjectId.Null, Back.BlockTableId)
+        End Using
+    End Sub
+
+    ''' <summary>J030.5: SSQSAVE saves a new drawing under the typed name, with the .dwg extension added (through the host's QSAVE).</summary>
+    <Fact>
+    Public Sub QSave_SavesUnderTheTypedName()
+        Dim Before = Core.Application.DocumentManager.MdiActiveDocument
+        Dim Target = Path.Combine(Dir, "Symboles", "QSAVE_ESSAI")
+        Directory.CreateDirectory(Path.GetDirectoryName(Target))
+        AcStandIn.HostSession.NewDrawing()
+        Try
+            Dim Log = Run("SSQSAVE", {Target})
+            Assert.True(File.Exists(Target & ".dwg"), Log)
+            Assert.Equal(Target & ".dwg", Db.Filename)
+        Finally
+            Core.Application.DocumentManager.MdiActiveDocument = Before
+        End Try
+    End Sub
 End Class
