@@ -750,6 +750,22 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
+    ''' <summary>J033.9 (behind SSNAMEDLAYERISOL's check, the isolation it runs on the typed prefix): the layers whose
+    ''' name begins with the prefix, whatever the case, stay on; every other layer is switched off.</summary>
+    <Fact>
+    Public Sub NamedLayerIsol_KeepsOnlyTheLayersOfThePrefix()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        Dim S As String = Suffix()
+        AddLayer("GV_NI_" & S & "_A", 1) : AddLayer("gv_ni_" & S & "_b", 2) : AddLayer("GV_OTHER_" & S, 3)
+
+        LorbeNia.CsLayers.IsolLayers("gv_ni_" & S, False)
+
+        Assert.False(LayerOf("GV_NI_" & S & "_A").IsOff)
+        Assert.False(LayerOf("gv_ni_" & S & "_b").IsOff)
+        Assert.True(LayerOf("GV_OTHER_" & S).IsOff)
+    End Sub
+
     ''' <summary>J033.7: SSRENAMELAYERS renames SSCHASSIS… to BRIROREN_CHASSIS… and SS… to the drawing's prefix (the
     ''' entities follow their layer), then purges the layers nothing uses.</summary>
     <Fact>
