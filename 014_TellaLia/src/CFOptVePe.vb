@@ -261,32 +261,32 @@ Public Class CFOptVePe
     ''' </summary>
     Private Sub SetRegValues()
 
-        CsRegistre.SetRegDWORD(RegRootKey.HKCU, "SSEGPE", "OptTypeCadNorm", CInt(IIf(OptUseCadNorm.Checked, TypeCadNorm.CadNorm, TypeCadNorm.Standard)), False)
+        CsRegistre.SetRegDWORD(RegRootKey.HKCU, "SSVEPE", "OptTypeCadNorm", CInt(IIf(OptUseCadNorm.Checked, TypeCadNorm.CadNorm, TypeCadNorm.Standard)), False)
         If OptUseCadNorm.Checked Then
-            CsRegistre.SetRegSZ(RegRootKey.HKCU, "SSEGPE", "AliasNameTpe_Eg", LstLayerTpe.Text, False)
-            CsRegistre.SetRegSZ(RegRootKey.HKCU, "SSEGPE", "AliasNameEti_Eg", LstLayerEti.Text, False)
-            CsRegistre.SetRegSZ(RegRootKey.HKCU, "SSEGPE", "AliasNameCot_Eg", LstLayerCot.Text, False)
+            CsRegistre.SetRegSZ(RegRootKey.HKCU, "SSVEPE", "AliasNameTpe_Eg", LstLayerTpe.Text, False)
+            CsRegistre.SetRegSZ(RegRootKey.HKCU, "SSVEPE", "AliasNameEti_Eg", LstLayerEti.Text, False)
+            CsRegistre.SetRegSZ(RegRootKey.HKCU, "SSVEPE", "AliasNameCot_Eg", LstLayerCot.Text, False)
         Else
-            CsRegistre.SetRegSZ(RegRootKey.HKCU, "SSEGPE", "LayerNameTpe_Eg", LstLayerTpe.Text, False)
-            CsRegistre.SetRegSZ(RegRootKey.HKCU, "SSEGPE", "LayerNameEti_Eg", LstLayerEti.Text, False)
-            CsRegistre.SetRegSZ(RegRootKey.HKCU, "SSEGPE", "LayerNameCot_Eg", LstLayerCot.Text, False)
-            CsRegistre.SetRegDWORD(RegRootKey.HKCU, "SSEGPE", "LayerColorTpe_Eg", m_LayerColorTpe, False)
-            CsRegistre.SetRegDWORD(RegRootKey.HKCU, "SSEGPE", "LayerColorEti_Eg", m_LayerColorEti, False)
-            CsRegistre.SetRegDWORD(RegRootKey.HKCU, "SSEGPE", "LayerColorCot_Eg", m_LayerColorCot, False)
+            CsRegistre.SetRegSZ(RegRootKey.HKCU, "SSVEPE", "LayerNameTpe_Eg", LstLayerTpe.Text, False)
+            CsRegistre.SetRegSZ(RegRootKey.HKCU, "SSVEPE", "LayerNameEti_Eg", LstLayerEti.Text, False)
+            CsRegistre.SetRegSZ(RegRootKey.HKCU, "SSVEPE", "LayerNameCot_Eg", LstLayerCot.Text, False)
+            CsRegistre.SetRegDWORD(RegRootKey.HKCU, "SSVEPE", "LayerColorTpe_Eg", m_LayerColorTpe, False)
+            CsRegistre.SetRegDWORD(RegRootKey.HKCU, "SSVEPE", "LayerColorEti_Eg", m_LayerColorEti, False)
+            CsRegistre.SetRegDWORD(RegRootKey.HKCU, "SSVEPE", "LayerColorCot_Eg", m_LayerColorCot, False)
         End If
 
-        CsRegistre.SetRegBOOL(RegRootKey.HKCU, "SSEGPE", "OptLayer", OptLayerEu.Checked, False)
-        CsRegistre.SetRegBOOL(RegRootKey.HKCU, "SSEGPE", "OptLayerEti", OptLayerEtiq.Checked, False)
-        CsRegistre.SetRegBOOL(RegRootKey.HKCU, "SSEGPE", "OptSetColor", OptSetColor.Checked, False)
+        CsRegistre.SetRegBOOL(RegRootKey.HKCU, "SSVEPE", "OptLayer", OptLayerEu.Checked, False)
+        CsRegistre.SetRegBOOL(RegRootKey.HKCU, "SSVEPE", "OptLayerEti", OptLayerEtiq.Checked, False)
+        CsRegistre.SetRegBOOL(RegRootKey.HKCU, "SSVEPE", "OptSetColor", OptSetColor.Checked, False)
 
-        CsRegistre.SetRegSZ(RegRootKey.HKCU, "SSEGPE", "GrpLyIsolName", CbGrpIsol.Text, False)
+        CsRegistre.SetRegSZ(RegRootKey.HKCU, "SSVEPE", "GrpLyIsolName", CbGrpIsol.Text, False)
 
     End Sub
 
     Private Sub GetRegValues()
         'OptTypeCadNorm
 
-        m_TypeCadNorm = CsRegistre.GetRegDWORD(RegRootKey.HKCU, "SSEGPE", "OptTypeCadNorm", TypeCadNorm.CadNorm, False)
+        m_TypeCadNorm = CsRegistre.GetRegDWORD(RegRootKey.HKCU, "SSVEPE", "OptTypeCadNorm", TypeCadNorm.CadNorm, False)
         Select Case m_TypeCadNorm
             Case 0
                 OptUseCadNorm.Checked = False
@@ -317,12 +317,12 @@ Public Class CFOptVePe
 
         CadNorm = Nothing
 
-        OptLayerEu.Checked = CsRegistre.GetRegBOOL(RegRootKey.HKCU, "SSEGPE", "OptLayer", True)
-        OptLayerEtiq.Checked = CsRegistre.GetRegBOOL(RegRootKey.HKCU, "SSEGPE", "OptLayerEti", True)
-        OptSetColor.Checked = CsRegistre.GetRegBOOL(RegRootKey.HKCU, "SSEGPE", "OptSetColor", True)
+        OptLayerEu.Checked = CsRegistre.GetRegBOOL(RegRootKey.HKCU, "SSVEPE", "OptLayer", True)
+        OptLayerEtiq.Checked = CsRegistre.GetRegBOOL(RegRootKey.HKCU, "SSVEPE", "OptLayerEti", True)
+        OptSetColor.Checked = CsRegistre.GetRegBOOL(RegRootKey.HKCU, "SSVEPE", "OptSetColor", True)
 
         ' "PRFEG" when no group was saved; this replaces the designer text.
-        CbGrpIsol.Text = CsRegistre.GetRegSZ(RegRootKey.HKCU, "SSEGPE", "GrpLyIsolName", "PRFEG", False)
+        CbGrpIsol.Text = CsRegistre.GetRegSZ(RegRootKey.HKCU, "SSVEPE", "GrpLyIsolName", "PRFEG", False)
     End Sub
 
     ''' <summary>

@@ -546,4 +546,60 @@ Public Class TellaLiaTests
         Assert.True(Link.GetAt(Eti))
         Assert.Equal(Pipe.Handle.Value, Link.HandleObject)
     End Sub
+
+    ''' <summary>Runs Work and then puts HKCU\SOFTWARE\SELRILIN\SELREVEL\Section back as it was.</summary>
+    Private Shared Sub KeepSection(Section As String, Work As Action)
+        Dim Path As String = "SOFTWARE\SELRILIN\SELREVEL\" & Section
+        Dim Before As New Dictionary(Of String, Object)
+        Using Key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Path)
+            For Each Name In Key.GetValueNames() : Before(Name) = Key.GetValue(Name) : Next
+        End Using
+        Try
+            Work()
+        Finally
+            Using Key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Path)
+                For Each Name In Key.GetValueNames().Where(Function(N) Not Before.ContainsKey(N)) : Key.DeleteValue(Name) : Next
+                For Each Item In Before : Key.SetValue(Item.Key, Item.Value) : Next
+            End Using
+        End Try
+    End Sub
+
+    ''' <summary>Runs a network's options command: in its dialog, layer names instead of CadNorm aliases, the
+    ''' pipe layer name typed, Ok. Returns what it wrote.</summary>
+    Private Function RunOptNetwork(Command As String, FormName As String, Layer As String) As String
+        Probe.Terminate()
+        Return RunDialog(Command, FormName,
+                      Sub(F)
+                          CType(Member(F, "OptUseCadNorm"), CheckBox).Checked = False
+                          CType(Member(F, "LstLayerTpe"), Control).Text = Layer
+                          Member(F, "BtnOk").PerformClick()
+                          If F.Visible Then F.Close()
+                      End Sub)
+    End Function
+
+    ''' <summary>J014.11: SSOPTEUTPE (CFOptEuPe): the layer mode and the pipe layer name typed are saved in the
+    ''' network's section (SSEUPE).</summary>
+    <Fact>
+    Public Sub OptEuTpe_SavesTheTypedLayer()
+        KeepSection("SSEUPE",
+            Sub()
+                Dim Out As String = RunOptNetwork("SSOPTEUTPE", "CFOptEuPe", "PRF_EU_TEST")
+                Using Key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\SELRILIN\SELREVEL\SSEUPE")
+                    Assert.True("PRF_EU_TEST" = CStr(Key?.GetValue("LayerNameTpe_Eu")), Out)
+                    Assert.Equal(CInt(MelviBex.TypeCadNorm.CsAtNorm), CInt(Key.GetValue("OptTypeCadNorm")))
+                End Using
+            End Sub)
+    End Sub
+
+    ''' <summary>J014.11: SSOPTVETPE (CFOptVePe) saves in the ventilation section (SSVEPE), where the network's
+    ''' layers are read from (CsAcCadNormEu VE), and leaves the grease-water section (SSEGPE) alone.</summary>
+    <Fact>
+    Public Sub OptVeTpe_SavesInTheVentilationSection()
+        KeepSection("SSVEPE", Sub() KeepSection("SSEGPE",
+            Sub()
+                Dim Out As String = RunOptNetwork("SSOPTVETPE", "CFOptVePe", "PRF_VE_TEST")
+                Assert.True("PRF_VE_TEST" = New GarriVia.CsAcCadNormEu(GarriVia.PrfType.VE).LayerNameTpe, Out)
+                Assert.NotEqual("PRF_VE_TEST", New GarriVia.CsAcCadNormEu(GarriVia.PrfType.EG).LayerNameTpe)
+            End Sub))
+    End Sub
 End Class
