@@ -252,18 +252,18 @@ Public Class TellaLiaTests
 
     ''' <summary>A piece as the library's parts are: a block holding a reference point (SSRefPoint, nested at
     ''' 50,0), inserted at Position.</summary>
-    Private Shared Function InsertPiece(Position As Point3d) As ObjectId
+    Private Shared Function InsertPiece(Position As Point3d, Optional Name As String = "SSTESTPCE") As ObjectId
         Dim RefPt As ObjectId = LorbeNia.CsBlocks.GetBlockFile(MelviBex.CsFileFolder.GetAppPath(), "SSRefPoint")
         Using Tr As Transaction = Db.TransactionManager.StartTransaction()
             Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForWrite)
-            If Not Bt.Has("SSTESTPCE") Then
-                Dim Def As New BlockTableRecord With {.Name = "SSTESTPCE"}
+            If Not Bt.Has(Name) Then
+                Dim Def As New BlockTableRecord With {.Name = Name}
                 Bt.Add(Def) : Tr.AddNewlyCreatedDBObject(Def, True)
                 Dim Pt As New BlockReference(New Point3d(50, 0, 0), RefPt)
                 Def.AppendEntity(Pt) : Tr.AddNewlyCreatedDBObject(Pt, True)
             End If
             Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
-            Dim Br As New BlockReference(Position, Bt("SSTESTPCE"))
+            Dim Br As New BlockReference(Position, Bt(Name))
             Dim Id As ObjectId = Ms.AppendEntity(Br) : Tr.AddNewlyCreatedDBObject(Br, True)
             Tr.Commit()
             Return Id
@@ -601,5 +601,40 @@ Public Class TellaLiaTests
                 Assert.True("PRF_VE_TEST" = New GarriVia.CsAcCadNormEu(GarriVia.PrfType.VE).LayerNameTpe, Out)
                 Assert.NotEqual("PRF_VE_TEST", New GarriVia.CsAcCadNormEu(GarriVia.PrfType.EG).LayerNameTpe)
             End Sub))
+    End Sub
+
+    ''' <summary>A piece (its own block Name) whose reference point has the data given, inserted at Position.</summary>
+    Private Shared Function InsertPiece(Position As Point3d, Name As String, Item As PtsItem) As ObjectId
+        Dim Piece As ObjectId = InsertPiece(Position, Name), Pt As ObjectId
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Def As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Piece, OpenMode.ForRead), BlockReference).BlockTableRecord, OpenMode.ForRead)
+            Pt = Def.Cast(Of ObjectId)().First()
+        End Using
+        Assert.True(New CsPts().SetXrdPts(Pt, Item))
+        Return Piece
+    End Function
+
+    ''' <summary>J014.2: SSINSTPEAUTO between a Pe piece and a Pe Silent piece (weld points picked on the pieces)
+    ''' asks the pipe type in CFOptTypePe; the type chosen there (Silent) is the inserted pipe's.</summary>
+    <Fact>
+    Public Sub InsertPeAuto_TakesTheTypeChosenInTheDialog()
+        Dim A As ObjectId = InsertPiece(New Point3d(20000, 0, 0), "SSTESTPCEPE", New PtsItem With {.Diamètre = 110, .PtsTypePe = EuPeTypePe.Pe})
+        Dim B As ObjectId = InsertPiece(New Point3d(21000, 0, 0), "SSTESTPCESILENT", New PtsItem With {.Diamètre = 110, .PtsTypePe = EuPeTypePe.PeSilent})
+        Dim Before As List(Of ObjectId) = Pipes()
+        Probe.Terminate()
+        Data.SetValue("SSPRFPE", "OptPTS", "1")
+        Dim Out As String
+        Try
+            Out = RunDialog("SSINSTPEAUTO", "CFOptTypePe",
+                  Sub(F)
+                      Member(F, "OptTypePe").CheckedIndex = 1
+                      Member(F, "BtnOk").PerformClick()
+                  End Sub, Hex(A) & " 20050,0", Hex(B) & " 21050,0", "", "", "20500,300")
+        Finally
+            Data.SetValue("SSPRFPE", "OptPTS", "0")
+        End Try
+        Dim Added = Pipes().Except(Before).ToList()
+        Assert.True(Added.Count = 1, Out)
+        Assert.True(EuPeTypePe.PeSilent = CType(CsEuTpeXrecord.GetXrdTpeInfos(Added(0)).TypePe, EuPeTypePe), Out)
     End Sub
 End Class
