@@ -302,7 +302,7 @@ Public Class CFOptVePe
         'AliasNameCot
         Dim CadNorm As CsAcCadNormEu = New CsAcCadNormEu(GarriVia.PrfType.VE)
 
-        ' Names, aliases and colours come from CsAcCadNormEu for the ventilation type, not from
+        ' Names, aliases and colours come from CsAcCadNormEu for the ventilation type, which reads
         ' the keys written by SetRegValues.
         m_LayerNameTpe = CadNorm.LayerNameTpe
         m_LayerNameEti = CadNorm.LayerNameEti
