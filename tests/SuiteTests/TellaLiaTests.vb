@@ -252,18 +252,18 @@ Public Class TellaLiaTests
 
     ''' <summary>A piece as the library's parts are: a block holding a reference point (SSRefPoint, nested at
     ''' 50,0), inserted at Position.</summary>
-    Private Shared Function InsertPiece(Position As Point3d) As ObjectId
+    Private Shared Function InsertPiece(Position As Point3d, Optional Name As String = "SSTESTPCE") As ObjectId
         Dim RefPt As ObjectId = LorbeNia.CsBlocks.GetBlockFile(MelviBex.CsFileFolder.GetAppPath(), "SSRefPoint")
         Using Tr As Transaction = Db.TransactionManager.StartTransaction()
             Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForWrite)
-            If Not Bt.Has("SSTESTPCE") Then
-                Dim Def As New BlockTableRecord With {.Name = "SSTESTPCE"}
+            If Not Bt.Has(Name) Then
+                Dim Def As New BlockTableRecord With {.Name = Name}
                 Bt.Add(Def) : Tr.AddNewlyCreatedDBObject(Def, True)
                 Dim Pt As New BlockReference(New Point3d(50, 0, 0), RefPt)
                 Def.AppendEntity(Pt) : Tr.AddNewlyCreatedDBObject(Pt, True)
             End If
             Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
-            Dim Br As New BlockReference(Position, Bt("SSTESTPCE"))
+            Dim Br As New BlockReference(Position, Bt(Name))
             Dim Id As ObjectId = Ms.AppendEntity(Br) : Tr.AddNewlyCreatedDBObject(Br, True)
             Tr.Commit()
             Return Id
@@ -506,5 +506,135 @@ Public Class TellaLiaTests
         Finally
             Data.SetValue("SSTBEUPE\CATALOGUE", "Tarif", "GEBERIT PE")
         End Try
+    End Sub
+
+    ''' <summary>J014.12: after the host's COPY (deep clone + move) of a pipe with its label, the reactors (CmdEnded
+    ''' COPY -> SetObjAppended) link the copied label to the copied pipe, give the copy the next free section
+    ''' number, and leave the original pair as it was.</summary>
+    <Fact>
+    Public Sub Copy_RelinksTheCopiedLabelToTheCopiedPipe()
+        Dim Pipe As ObjectId = InsertPipe(0, 1000, 6500)
+        Run("SSCHANGETRONCON", Hex(Pipe), "950")
+        Dim Eti As ObjectId = LorbeNia.CsObjectId.HandleToObjectId(CsEuTpeXrecord.GetXrdTpeInfos(Pipe).HandleEti)
+        Dim Map As New IdMapping()
+        Dim Out As New StringWriter()
+        AcStandIn.HostSession.Output = Out
+        Try
+            AcStandIn.HostSession.RunHostCommand("COPY", Sub()
+                                                             Db.DeepCloneObjects(New ObjectIdCollection({Pipe, Eti}), Db.CurrentSpaceId, Map, False)
+                                                             Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                                                                 For Each Id In {Pipe, Eti}
+                                                                     CType(Tr.GetObject(Map(Id).Value, OpenMode.ForWrite), Entity).TransformBy(Matrix3d.Displacement(New Vector3d(0, 400, 0)))
+                                                                 Next
+                                                                 Tr.Commit()
+                                                             End Using
+                                                         End Sub)
+        Finally
+            AcStandIn.HostSession.Output = TextWriter.Null
+        End Try
+        Dim NewPipe As ObjectId = Map(Pipe).Value, NewEti As ObjectId = Map(Eti).Value
+        Dim Infos As TpeInfosItem = CsEuTpeXrecord.GetXrdTpeInfos(NewPipe)
+        Assert.True(NewEti.Handle.Value = Infos.HandleEti, Out.ToString())
+        Assert.Equal(NewPipe.Handle.Value, Infos.HandleTpe)
+        Assert.True(Infos.NoTroncon > 950)
+        Dim Link As New LorbeNia.CsEtiInformations
+        Assert.True(Link.GetAt(NewEti))
+        Assert.Equal(NewPipe.Handle.Value, Link.HandleObject)
+        Assert.Equal(NewEti.Handle.Value, Link.HandleEti)
+        Assert.Equal(Eti.Handle.Value, CsEuTpeXrecord.GetXrdTpeInfos(Pipe).HandleEti)
+        Assert.Equal(950, CsEuTpeXrecord.GetXrdTpeInfos(Pipe).NoTroncon)
+        Assert.True(Link.GetAt(Eti))
+        Assert.Equal(Pipe.Handle.Value, Link.HandleObject)
+    End Sub
+
+    ''' <summary>Runs Work and then puts HKCU\SOFTWARE\SELRILIN\SELREVEL\Section back as it was.</summary>
+    Private Shared Sub KeepSection(Section As String, Work As Action)
+        Dim Path As String = "SOFTWARE\SELRILIN\SELREVEL\" & Section
+        Dim Before As New Dictionary(Of String, Object)
+        Using Key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Path)
+            For Each Name In Key.GetValueNames() : Before(Name) = Key.GetValue(Name) : Next
+        End Using
+        Try
+            Work()
+        Finally
+            Using Key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(Path)
+                For Each Name In Key.GetValueNames().Where(Function(N) Not Before.ContainsKey(N)) : Key.DeleteValue(Name) : Next
+                For Each Item In Before : Key.SetValue(Item.Key, Item.Value) : Next
+            End Using
+        End Try
+    End Sub
+
+    ''' <summary>Runs a network's options command: in its dialog, layer names instead of CadNorm aliases, the
+    ''' pipe layer name typed, Ok. Returns what it wrote.</summary>
+    Private Function RunOptNetwork(Command As String, FormName As String, Layer As String) As String
+        Probe.Terminate()
+        Return RunDialog(Command, FormName,
+                      Sub(F)
+                          CType(Member(F, "OptUseCadNorm"), CheckBox).Checked = False
+                          CType(Member(F, "LstLayerTpe"), Control).Text = Layer
+                          Member(F, "BtnOk").PerformClick()
+                          If F.Visible Then F.Close()
+                      End Sub)
+    End Function
+
+    ''' <summary>J014.11: SSOPTEUTPE (CFOptEuPe): the layer mode and the pipe layer name typed are saved in the
+    ''' network's section (SSEUPE).</summary>
+    <Fact>
+    Public Sub OptEuTpe_SavesTheTypedLayer()
+        KeepSection("SSEUPE",
+            Sub()
+                Dim Out As String = RunOptNetwork("SSOPTEUTPE", "CFOptEuPe", "PRF_EU_TEST")
+                Using Key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\SELRILIN\SELREVEL\SSEUPE")
+                    Assert.True("PRF_EU_TEST" = CStr(Key?.GetValue("LayerNameTpe_Eu")), Out)
+                    Assert.Equal(CInt(MelviBex.TypeCadNorm.CsAtNorm), CInt(Key.GetValue("OptTypeCadNorm")))
+                End Using
+            End Sub)
+    End Sub
+
+    ''' <summary>J014.11: SSOPTVETPE (CFOptVePe) saves in the ventilation section (SSVEPE), where the network's
+    ''' layers are read from (CsAcCadNormEu VE), and leaves the grease-water section (SSEGPE) alone.</summary>
+    <Fact>
+    Public Sub OptVeTpe_SavesInTheVentilationSection()
+        KeepSection("SSVEPE", Sub() KeepSection("SSEGPE",
+            Sub()
+                Dim Out As String = RunOptNetwork("SSOPTVETPE", "CFOptVePe", "PRF_VE_TEST")
+                Assert.True("PRF_VE_TEST" = New GarriVia.CsAcCadNormEu(GarriVia.PrfType.VE).LayerNameTpe, Out)
+                Assert.NotEqual("PRF_VE_TEST", New GarriVia.CsAcCadNormEu(GarriVia.PrfType.EG).LayerNameTpe)
+            End Sub))
+    End Sub
+
+    ''' <summary>A piece (its own block Name) whose reference point has the data given, inserted at Position.</summary>
+    Private Shared Function InsertPiece(Position As Point3d, Name As String, Item As PtsItem) As ObjectId
+        Dim Piece As ObjectId = InsertPiece(Position, Name), Pt As ObjectId
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Def As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Piece, OpenMode.ForRead), BlockReference).BlockTableRecord, OpenMode.ForRead)
+            Pt = Def.Cast(Of ObjectId)().First()
+        End Using
+        Assert.True(New CsPts().SetXrdPts(Pt, Item))
+        Return Piece
+    End Function
+
+    ''' <summary>J014.2: SSINSTPEAUTO between a Pe piece and a Pe Silent piece (weld points picked on the pieces)
+    ''' asks the pipe type in CFOptTypePe; the type chosen there (Silent) is the inserted pipe's.</summary>
+    <Fact>
+    Public Sub InsertPeAuto_TakesTheTypeChosenInTheDialog()
+        Dim A As ObjectId = InsertPiece(New Point3d(20000, 0, 0), "SSTESTPCEPE", New PtsItem With {.Diamètre = 110, .PtsTypePe = EuPeTypePe.Pe})
+        Dim B As ObjectId = InsertPiece(New Point3d(21000, 0, 0), "SSTESTPCESILENT", New PtsItem With {.Diamètre = 110, .PtsTypePe = EuPeTypePe.PeSilent})
+        Dim Before As List(Of ObjectId) = Pipes()
+        Probe.Terminate()
+        Data.SetValue("SSPRFPE", "OptPTS", "1")
+        Dim Out As String
+        Try
+            Out = RunDialog("SSINSTPEAUTO", "CFOptTypePe",
+                  Sub(F)
+                      Member(F, "OptTypePe").CheckedIndex = 1
+                      Member(F, "BtnOk").PerformClick()
+                  End Sub, Hex(A) & " 20050,0", Hex(B) & " 21050,0", "", "", "20500,300")
+        Finally
+            Data.SetValue("SSPRFPE", "OptPTS", "0")
+        End Try
+        Dim Added = Pipes().Except(Before).ToList()
+        Assert.True(Added.Count = 1, Out)
+        Assert.True(EuPeTypePe.PeSilent = CType(CsEuTpeXrecord.GetXrdTpeInfos(Added(0)).TypePe, EuPeTypePe), Out)
     End Sub
 End Class
