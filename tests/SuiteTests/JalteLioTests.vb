@@ -58,8 +58,8 @@ Public Class JalteLioTests
         AddHandler Closer.Tick, Sub()
                                     For Each Box In Application.OpenForms.Cast(Of Form)().Where(Function(F) F.Modal AndAlso F.GetType.Name = "MessageBoxForm").ToList()
                                         Messages.Add(Box.Text & ": " & CStr(Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)?.GetValue(Box)))
-                                        ' The question whether to save the references is answered Yes.
-                                        If Box.Text = "Références de symbole" Then Box.DialogResult = DialogResult.Yes Else Box.Close()
+                                        ' The questions whether to save the references, delete or rename symbols are answered Yes.
+                                        If Box.Text = "Références de symbole" OrElse Box.Text = "Renommer" OrElse Box.Text.StartsWith("Supression de") Then Box.DialogResult = DialogResult.Yes Else Box.Close()
                                     Next
                                 End Sub
         Closer.Start()
@@ -256,6 +256,129 @@ Public Class JalteLioTests
         Finally
             Shared_.SetValue(Nothing, Saved)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub J024_1_AdvancedFilter_ListsTheMatchingDrawingsOfTheStartFolderAndItsSubfolders()
+        Using Db As New Autodesk.AutoCAD.DatabaseServices.Database(True, True)
+            Db.SaveAs(Path.Combine(Data.Root, "Bibliothèque", "Chauffage", "Coude 45 DN40.dwg"), Autodesk.AutoCAD.DatabaseServices.DwgVersion.Current)
+        End Using
+        OpenBrowser()
+        ' The start folder is the library (the dialog's default); the file filter gets "*.dwg".
+        Using SelrevelTestData.OnDialog(Of CFFiltre)(Sub(D)
+                                                         SelrevelTestData.Find(Of Control)(D, "ChpFiltre").Text = "Coude 45"
+                                                         SelrevelTestData.Find(Of Infragistics.Win.Misc.UltraButton)(D, "BtnOk").PerformClick()
+                                                     End Sub)
+            ' The button is in the filter group, which the user expands.
+            SelrevelTestData.Find(Of Infragistics.Win.Misc.UltraExpandableGroupBox)(Frm, "ExpGrpOptFiltre").Expanded = True
+            SelrevelTestData.Find(Of Infragistics.Win.Misc.UltraButton)(Frm, "BtnAdvanceFiltre").PerformClick()
+            Application.DoEvents()
+        End Using
+        Assert.Equal({"Coude 45 DN40.dwg", "Coude 45 DN50.dwg"}, Files.Rows.Cast(Of UltraGridRow).Select(Function(R) R.Cells("DwgName").Text).OrderBy(Function(N) N))
+        ' The filter is kept among the recent ones.
+        Assert.Contains("Coude 45", CsRegistre.GetRegRecent("SSINSERT\RecentFlt0").Cast(Of String))
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub J024_2_Souder_RaisesBtnInsertAsAWeldForAWeldingMateriel()
+        OpenBrowser()
+        SelectFile("Coude 88.5 DN50.dwg")
+        ' GEBERIT PE is a welding materiel: the button is offered.
+        SelrevelTestData.Find(Of Infragistics.Win.Misc.UltraButton)(Frm, "BtnSouder").PerformClick()
+        Dim e As InsertEventArgs = Assert.Single(Inserted)
+        Assert.Equal("BtnSouder", e.BtnName)
+        Assert.False(e.OpenDwg)
+        Assert.Equal("Coude 88.5 DN50.dwg", e.FileName)
+        Assert.Equal(Path.Combine(Library, "Coude 88.5 DN50.dwg"), Path.GetFullPath(e.SelectedDwgFiles.Single().Replace("\", "/")))
+        Assert.False(Frm.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub J024_3_RenameOfASymbol_MovesItsFileAndRelistsIt()
+        OpenBrowser()
+        SelectFile("Coude 45 DN50.dwg")
+        Using SelrevelTestData.OnDialog(Of CFDlgInsert)(Sub(D)
+                                                            SelrevelTestData.Find(Of Control)(D, "ChpDialogue1").Text = "Coude 45 DN56"
+                                                            SelrevelTestData.Find(Of Infragistics.Win.Misc.UltraButton)(D, "BtnOk").PerformClick()
+                                                        End Sub)
+            ClickMenu("CtxRenommer")
+        End Using
+        Assert.False(File.Exists(Path.Combine(Library, "Coude 45 DN50.dwg")))
+        Assert.True(File.Exists(Path.Combine(Library, "Coude 45 DN56.dwg")))
+        Assert.Null(FileRow("Coude 45 DN50.dwg"))
+        Assert.NotNull(FileRow("Coude 45 DN56.dwg"))
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub J024_3_DeleteOfASymbol_RemovesItsFileAfterTheQuestion()
+        OpenBrowser()
+        SelectFile("Coude 45 DN50.dwg")
+        ClickMenu("CtxSupprimer")
+        Assert.Equal({"Supression de <Coude 45 DN50.dwg>: Voulez-vous vraiment Supprimer ce Symbole ?."}, Messages)
+        Assert.False(File.Exists(Path.Combine(Library, "Coude 45 DN50.dwg")))
+        Assert.True(File.Exists(Path.Combine(Library, "Coude 88.5 DN50.dwg")))
+        Assert.Equal(1, Files.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub J024_3_ReplaceInTheFolderTab_RenamesTheSelectedFiles()
+        ' The folder tab opens on the last folder it showed.
+        Using Key = Registry.CurrentUser.CreateSubKey(InsertKey)
+            Key.SetValue("FileExplorerPath", Library)
+        End Using
+        OpenBrowser()
+        CType(SelrevelTestData.Find(Of Control)(Frm, "Tab"), Infragistics.Win.UltraWinTabControl.UltraTabControl).Tabs("Dossiers").Selected = True
+        Dim List = SelrevelTestData.Find(Of Infragistics.Win.UltraWinListView.UltraListView)(Frm, "LvwFiles")
+        Assert.Equal(2, List.Items.Count)
+        For Each Item In List.Items.All : List.SelectedItems.Add(Item) : Next
+        Application.DoEvents()
+        SelrevelTestData.Find(Of Control)(Frm, "ChpHldString").Text = "DN50"
+        SelrevelTestData.Find(Of Control)(Frm, "ChpNewString").Text = "DN56"
+        SelrevelTestData.Find(Of Infragistics.Win.Misc.UltraButton)(Frm, "BtnReplace").PerformClick()
+        Application.DoEvents()
+        Assert.Equal({"Renommer: Voulez-vous vraiment Renommer les Fichiers listés ?."}, Messages)
+        Assert.Equal({"Coude 45 DN56.dwg", "Coude 88.5 DN56.dwg"}, Directory.GetFiles(Library).Select(Function(F) Path.GetFileName(F)).OrderBy(Function(N) N))
+        ' The symbol list is read again.
+        Assert.NotNull(FileRow("Coude 45 DN56.dwg"))
+        Assert.Null(FileRow("Coude 45 DN50.dwg"))
+    End Sub
+
+    <Fact>
+    Public Sub J024_4_DynamicBlockOfASymbol_IsSavedAsItsOptionRow()
+        ' The symbol's drawing holds one block.
+        Using Db As New Autodesk.AutoCAD.DatabaseServices.Database(True, True)
+            Using Tr = Db.TransactionManager.StartTransaction()
+                Dim Table = CType(Tr.GetObject(Db.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite), Autodesk.AutoCAD.DatabaseServices.BlockTable)
+                Dim Block As New Autodesk.AutoCAD.DatabaseServices.BlockTableRecord With {.Name = "COUDE45"}
+                Table.Add(Block)
+                Tr.AddNewlyCreatedDBObject(Block, True)
+                Tr.Commit()
+            End Using
+            Db.SaveAs(Path.Combine(Library, "Coude 45 DN50.dwg"), Autodesk.AutoCAD.DatabaseServices.DwgVersion.Current)
+        End Using
+        ' 027 CsInsertSymbole: the host lists the blocks of the drawing.
+        AddHandler Frm.DynBlockList, Sub(sender, e)
+                                         If File.Exists(e.FullFolderPath) Then Frm.ListDynBlock = LorbeNia.CsDynBlocks.GetListDynBloc(e.FullFolderPath)
+                                     End Sub
+        OpenBrowser()
+        SelectFile("Coude 45 DN50.dwg")
+        Dim Offered As New List(Of String)
+        Using SelrevelTestData.OnDialog(Of CFDynamicBloc)(Sub(D)
+                                                              ' All the blocks of the drawing, not only the dynamic ones.
+                                                              SelrevelTestData.Find(Of Infragistics.Win.UltraWinEditors.UltraCheckEditor)(D, "OptBlockDynamic").Checked = False
+                                                              Offered.AddRange(SelrevelTestData.Find(Of Infragistics.Win.UltraWinEditors.UltraComboEditor)(D, "CbDynBlockName").Items.Select(Function(I) I.DisplayText))
+                                                              SelrevelTestData.Find(Of Infragistics.Win.Misc.UltraButton)(D, "BtnOk").PerformClick()
+                                                          End Sub)
+            ClickMenu("CtxOptBlocDynamic")
+        End Using
+        Assert.Equal({"COUDE45"}, Offered)
+        Assert.Empty(Messages)
+        Const Where As String = " FROM [pIns_Opt_ListInsert] WHERE [FolderPath] = ? AND [DwgName] = ?"
+        Assert.Equal("COUDE45", SelrevelTestData.Scalar(Data.DataBase, "SELECT [DynBlockName]" & Where, "..\Sanitaire\Coudes", "Coude 45 DN50.dwg"))
+        Assert.True(CBool(SelrevelTestData.Scalar(Data.DataBase, "SELECT [IsDynamic]" & Where, "..\Sanitaire\Coudes", "Coude 45 DN50.dwg")))
+        Assert.Equal("COUDE45", FileRow("Coude 45 DN50.dwg").Cells("DynBlockName").Text)
     End Sub
 
     <Fact>
