@@ -54,9 +54,9 @@ Public Class CsAcPercementEti
 
         ' The registry value carries the .dwg file name, but the block definition is looked up by
         ' name without the extension, e.g. "SSPERHETI.dwg" becomes "SSPERHETI".
-        Dim EtiName_H As String = CsAcStringExtensions.RemoveDwgExtention(CsRegistre.GetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiName_H", "SSPERHETI.dwg", False))
+        Dim EtiName_H As String = CsAcStringExtensions.RemoveDwgExtention(CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiName_H", "SSPERHETI.dwg", False))
         Dim BlockId_H As ObjectId
-        Dim EtiName_V As String = CsAcStringExtensions.RemoveDwgExtention(CsRegistre.GetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiName_V", "SSPERVETI.dwg", False))
+        Dim EtiName_V As String = CsAcStringExtensions.RemoveDwgExtention(CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiName_V", "SSPERVETI.dwg", False))
 
         ' The block is only looked up in the drawing, never loaded from file. If it is absent,
         ' BlockId_H stays ObjectId.Null and tags of style SSPERH are left unchanged.
@@ -158,10 +158,10 @@ Public Class CsAcPercementEti
                 Dim EtiLayerName As String = GetPerEtiLayer()
                 ' Final tag scale is the drawing scale factor times the registry EtiScale, e.g. 2
                 ' × 1.5 = 3.
-                Dim EtiScaleFactor As Double = CsRegistre.GetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiScale", 1, False)
+                Dim EtiScaleFactor As Double = CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiScale", 1, False)
                 ' With OptPointEti the user picks the arrowhead location; otherwise the arrowhead
                 ' is set at CsGetEntity.PikedPoint, taken from the opening selection.
-                If CsRegistre.GetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptPointEti", False) = True Then
+                If CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptPointEti", False) = True Then
                     MleaderObjId = SetPerMleader(EtiAttColl, ObjPerInfos.TypePer, EtiLayerName, ScaleFactor * EtiScaleFactor)
                 Else
                     MleaderObjId = SetPerMleader(CsGetEntity.PikedPoint, EtiAttColl, ObjPerInfos.TypePer, EtiLayerName, ScaleFactor * EtiScaleFactor)
@@ -207,28 +207,28 @@ Public Class CsAcPercementEti
 
         Dim EtiLayername As String = String.Empty
 
-        If CsRegistre.GetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptUseCadNorm", False) = False Then
+        If CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptUseCadNorm", False) = False Then
 
             Select Case ObjPerInfos.TypePer
 
                 Case SylaVo.TypePer.Horizontal, SylaVo.TypePer.None
 
-                    If CsRegistre.GetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptLayerEti_H", True) = True Then
-                        If CsRegistre.GetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptHVLayers", True) = True Then
-                            EtiLayername = CsRegistre.GetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerEti_H", "SSPERCEMENT_H_ETI", False)
+                    If CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptLayerEti_H", True) = True Then
+                        If CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptHVLayers", True) = True Then
+                            EtiLayername = CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerEti_H", "SSPERCEMENT_H_ETI", False)
                         Else
-                            EtiLayername = CsRegistre.GetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerEti_HV", "SSPERCEMENT_H_ETI", False)
+                            EtiLayername = CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerEti_HV", "SSPERCEMENT_H_ETI", False)
                         End If
 
                     End If
 
                 Case SylaVo.TypePer.Vertical
 
-                    If CsRegistre.GetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptLayerEti_V", True) = True Then
-                        If CsRegistre.GetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptHVLayers", True) = True Then
-                            EtiLayername = CsRegistre.GetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerEti_V", "SSPERCEMENT_V_ETI", False)
+                    If CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptLayerEti_V", True) = True Then
+                        If CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptHVLayers", True) = True Then
+                            EtiLayername = CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerEti_V", "SSPERCEMENT_V_ETI", False)
                         Else
-                            EtiLayername = CsRegistre.GetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LayerEti_HV", "SSPERCEMENT_H_ETI", False)
+                            EtiLayername = CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LayerEti_HV", "SSPERCEMENT_H_ETI", False)
                         End If
 
                     End If
@@ -239,21 +239,21 @@ Public Class CsAcPercementEti
             Select Case ObjPerInfos.TypePer
                 Case SylaVo.TypePer.Horizontal, SylaVo.TypePer.None
 
-                    If CsRegistre.GetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptLayerEti_H", True) = True Then
-                        If CsRegistre.GetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptHVLayers", True) = True Then
-                            EtiLayername = CsAcCadNormes.GetAliasLayer(CsRegistre.GetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "AliasNameEti_H", "SSPERCEMENT_H_ETI", False), TypeCadNorm.Layer)
+                    If CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptLayerEti_H", True) = True Then
+                        If CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptHVLayers", True) = True Then
+                            EtiLayername = CsAcCadNormes.GetAliasLayer(CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "AliasNameEti_H", "SSPERCEMENT_H_ETI", False), TypeCadNorm.Layer)
                         Else
-                            EtiLayername = CsAcCadNormes.GetAliasLayer(CsRegistre.GetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "AliasNameEti_HV", "SSPERCEMENT_H_ETI", False), TypeCadNorm.Layer)
+                            EtiLayername = CsAcCadNormes.GetAliasLayer(CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "AliasNameEti_HV", "SSPERCEMENT_H_ETI", False), TypeCadNorm.Layer)
                         End If
                     End If
 
                 Case SylaVo.TypePer.Vertical
 
-                    If CsRegistre.GetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptLayerEti_V", True) = True Then
-                        If CsRegistre.GetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptHVLayers", True) = True Then
-                            EtiLayername = CsAcCadNormes.GetAliasLayer(CsRegistre.GetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "AliasNameEti_V", "SSPERCEMENT_H_ETI", False), TypeCadNorm.Layer)
+                    If CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptLayerEti_V", True) = True Then
+                        If CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptHVLayers", True) = True Then
+                            EtiLayername = CsAcCadNormes.GetAliasLayer(CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "AliasNameEti_V", "SSPERCEMENT_H_ETI", False), TypeCadNorm.Layer)
                         Else
-                            EtiLayername = CsAcCadNormes.GetAliasLayer(CsRegistre.GetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "AliasNameEti_HV", "SSPERCEMENT_H_ETI", False), TypeCadNorm.Layer)
+                            EtiLayername = CsAcCadNormes.GetAliasLayer(CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "AliasNameEti_HV", "SSPERCEMENT_H_ETI", False), TypeCadNorm.Layer)
                         End If
                     End If
 
@@ -344,7 +344,7 @@ Public Class CsAcPercementEti
             .AllowNone = True
             .AllowZero = False
             ' The default is the last scale used, falling back to EtiScale, then to 2.
-            .DefaultValue = CsRegistre.GetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LastEtiScale", CsRegistre.GetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiScale", 2, False), False)
+            .DefaultValue = CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LastEtiScale", CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiScale", 2, False), False)
         End With
 
         Dim PrDblRes As PromptDoubleResult = AcEd.GetDouble(PrDblOpts)
@@ -360,7 +360,7 @@ Public Class CsAcPercementEti
 
             Dim ObjIdColl As ObjectIdCollection = MajMleaderPer(EtiScale)
             ' The entered scale becomes the next default even when no tag was updated.
-            CsRegistre.SetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "LastEtiScale", EtiScale, False)
+            CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "LastEtiScale", EtiScale, False)
 
             If ObjIdColl.Count > 0 Then
                 AcEd.WriteMessage(vbCrLf & ObjIdColl.Count.ToString & " étiquette(s) mis à jour...")
@@ -560,7 +560,7 @@ Public Class CsAcPercementEti
 
         Dim AcEd As Editor = AcApp.DocumentManager.MdiActiveDocument.Editor
         Dim PerPath As String = CsFileFolder.GetPercementPath
-        Dim EtiName As String = CsRegistre.GetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiName_H", "SSPERHETI.dwg", False)
+        Dim EtiName As String = CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiName_H", "SSPERHETI.dwg", False)
         Dim BlockId As ObjectId = CsBlocks.GetBlockId(EtiName)
 
         If Not (BlockId.IsValid And Not BlockId.IsErased) Then
@@ -578,7 +578,7 @@ Public Class CsAcPercementEti
 
         Dim AcEd As Editor = AcApp.DocumentManager.MdiActiveDocument.Editor
         Dim PerPath As String = CsFileFolder.GetPercementPath
-        Dim EtiName As String = CsRegistre.GetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiName_V", "SSPERVETI.dwg", False)
+        Dim EtiName As String = CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiName_V", "SSPERVETI.dwg", False)
         Dim BlockId As ObjectId = CsBlocks.GetBlockId(EtiName)
 
         If Not (BlockId.IsValid And Not BlockId.IsErased) Then
@@ -611,7 +611,7 @@ Public Class CsAcPercementEti
                 .LeaderLineWeight = LineWeight.ByLayer
                 ' ACI index 256 is ByLayer, so the leader takes the colour of the tag's layer.
                 .LeaderLineColor = AcColor.FromColorIndex(ColorMethod.ByAci, 256)
-                .ArrowSize = Math.Round(CsRegistre.GetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiArrowSize", 40, False), 2)
+                .ArrowSize = Math.Round(CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiArrowSize", 40, False), 2)
 
                 Select Case Style
                     Case TypePer.Vertical
@@ -636,25 +636,25 @@ Public Class CsAcPercementEti
                 ' Because the style is annotative, displayed tag size follows the annotation
                 ' scale.
                 .Annotative = AnnotativeStates.True
-                .BreakSize = Math.Round(CsRegistre.GetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiBreakSize", 20, False), 2)
+                .BreakSize = Math.Round(CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiBreakSize", 20, False), 2)
                 .DefaultMText = New MText
                 .EnableDogleg = True
-                .DoglegLength = Math.Round(CsRegistre.GetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiDoglegLength", 50, False), 2)
+                .DoglegLength = Math.Round(CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiDoglegLength", 50, False), 2)
                 .EnableLanding = False
-                .LandingGap = Math.Round(CsRegistre.GetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiLandingGap", 10, False), 2)
+                .LandingGap = Math.Round(CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiLandingGap", 10, False), 2)
                 .EnableBlockRotation = False
                 .EnableBlockScale = True
                 .EnableFrameText = False
                 .FirstSegmentAngleConstraint = AngleConstraint.None
                 ' Two points means the leader is a single straight segment.
                 .MaxLeaderSegmentsPoints = 2
-                .Scale = Math.Round(CsRegistre.GetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiScale", 1, False), 2)
+                .Scale = Math.Round(CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiScale", 1, False), 2)
                 .SecondSegmentAngleConstraint = AngleConstraint.None
                 .TextAlignmentType = TextAlignmentType.CenterAlignment
                 .TextAngleType = TextAngleType.HorizontalAngle
                 .TextAttachmentType = TextAttachmentType.AttachmentBottomOfTop
                 .TextColor = AcColor.FromColorIndex(ColorMethod.ByAci, 256)
-                .TextHeight = Math.Round(CsRegistre.GetRegDouble(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiTextHeight", 50, False), 2)
+                .TextHeight = Math.Round(CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiTextHeight", 50, False), 2)
 
                 Select Case Style
                     Case TypePer.Vertical

@@ -147,6 +147,20 @@ Friend NotInheritable Class SelrevelTestData
         Catch ex As IOException
         End Try
     End Sub
+
+    ''' <summary>Answers each message box that a modal loop shows: Yes where offered, else OK.</summary>
+    Friend Shared Function AnswerBoxes() As Timer
+        Dim Tm As New Timer With {.Interval = 50}
+        AddHandler Tm.Tick, Sub()
+                                For Each F As Form In Application.OpenForms.Cast(Of Form)().Where(Function(Fm) Fm.Visible).ToList()
+                                    If F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) IsNot Nothing Then
+                                        F.DialogResult = If(F.Controls.OfType(Of Button)().Any(Function(B) B.Text.Replace("&", "") = "Yes"), DialogResult.Yes, DialogResult.OK)
+                                    End If
+                                Next
+                            End Sub
+        Tm.Start()
+        Return Tm
+    End Function
 End Class
 
 ''' <summary>005_ObnoTia: the catalogue editor, the new-catalogue dialog and the pickers.</summary>
@@ -260,20 +274,6 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
-    ''' <summary>Answers each message box that a modal loop shows: Yes where offered, else OK.</summary>
-    Private Shared Function AnswerBoxes() As Timer
-        Dim Tm As New Timer With {.Interval = 50}
-        AddHandler Tm.Tick, Sub()
-                                For Each F As Form In Application.OpenForms.Cast(Of Form)().Where(Function(Fm) Fm.Visible).ToList()
-                                    If F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) IsNot Nothing Then
-                                        F.DialogResult = If(F.Controls.OfType(Of Button)().Any(Function(B) B.Text.Replace("&", "") = "Yes"), DialogResult.Yes, DialogResult.OK)
-                                    End If
-                                Next
-                            End Sub
-        Tm.Start()
-        Return Tm
-    End Function
-
     ''' <summary>J005.3: the Options tab's "Recalcule tous les Prix" sets each price of the tariff to net price ×
     ''' material factor + hourly rate × assembly time; saved, the gross price is read back from the database.</summary>
     <Fact>
@@ -284,7 +284,7 @@ Public Class ObnoTiaTests
             Using Frm = OpenCatalogue(LoadServer())
                 SelrevelTestData.Find(Of TabControl)(Frm, "Tab").SelectedIndex = 2 ' the tab "Options"
                 SelrevelTestData.Pump()
-                Using AnswerBoxes()
+                Using SelrevelTestData.AnswerBoxes()
                     SelrevelTestData.Find(Of Button)(Frm, "BtnRecalculePrix").PerformClick()
                 End Using
                 SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")

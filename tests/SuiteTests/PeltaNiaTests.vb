@@ -93,27 +93,13 @@ Public Class PeltaNiaTests
         AddHandler Tm.Tick, Sub()
                                 If Not (Btn.Visible AndAlso Btn.Enabled AndAlso CInt(CallByName(Bar, "Value", CallType.Get)) = 100) Then Return
                                 Tm.Dispose()
-                                Using AnswerBoxes()
+                                Using SelrevelTestData.AnswerBoxes()
                                     Btn.PerformClick()
                                 End Using
                                 Dlg.Close()
                             End Sub
         Tm.Start()
     End Sub
-
-    ''' <summary>Answers each message box that a modal loop shows: Yes where offered, else OK.</summary>
-    Private Shared Function AnswerBoxes() As Timer
-        Dim Tm As New Timer With {.Interval = 50}
-        AddHandler Tm.Tick, Sub()
-                                For Each F As Form In Application.OpenForms.Cast(Of Form)().Where(Function(Fm) Fm.Visible).ToList()
-                                    If F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) IsNot Nothing Then
-                                        F.DialogResult = If(F.Controls.OfType(Of Button)().Any(Function(B) B.Text.Replace("&", "") = "Yes"), DialogResult.Yes, DialogResult.OK)
-                                    End If
-                                Next
-                            End Sub
-        Tm.Start()
-        Return Tm
-    End Function
 
     ''' <summary>J004.2: the client window's Import opens 020's import dialog on the item "Client" with the backup
     ''' database as source; its Import, with the save answered Yes, copies the source's clients into the database.</summary>

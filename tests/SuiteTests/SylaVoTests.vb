@@ -622,7 +622,7 @@ Public Class SylaVoTests
         Dim LabelId = Db.GetObjectId(False, New Handle(CsAcPerXrecord.GetXrdPerInfos(Id).HandleEti), 0)
 
         Dim Key = "SOFTWARE\SELRILIN\SELREVEL\SSPERCEMENT"
-        Dim Saved = {"LastEtiScale", "EtiName_H"}.ToDictionary(Function(n) n, Function(n) Registry.LocalMachine.CreateSubKey(Key).GetValue(n))
+        Dim Saved = {"LastEtiScale", "EtiName_H"}.ToDictionary(Function(n) n, Function(n) Registry.CurrentUser.CreateSubKey(Key).GetValue(n))
         Try
             Assert.Contains("étiquette(s) mis à jour", Run("SSECHETIPER", {"5"}))
             ' Another label block in the drawing, named in the settings.
@@ -634,7 +634,7 @@ Public Class SylaVoTests
                 End If
                 Tr.Commit()
             End Using
-            Registry.LocalMachine.CreateSubKey(Key).SetValue("EtiName_H", "SSPERHETI_B.dwg")
+            Registry.CurrentUser.CreateSubKey(Key).SetValue("EtiName_H", "SSPERHETI_B.dwg")
             Run("SSMAJPERETI", {LabelId.Handle.ToString(), ""})
             Using Tr As Transaction = Db.TransactionManager.StartTransaction()
                 Dim Leader As MLeader = Tr.GetObject(LabelId, OpenMode.ForRead)
@@ -642,7 +642,7 @@ Public Class SylaVoTests
                 Assert.Equal("SSPERHETI_B", CType(Tr.GetObject(Leader.BlockContentId, OpenMode.ForRead), BlockTableRecord).Name)
             End Using
         Finally
-            Using k = Registry.LocalMachine.CreateSubKey(Key)
+            Using k = Registry.CurrentUser.CreateSubKey(Key)
                 For Each Pair In Saved
                     If Pair.Value Is Nothing Then k.DeleteValue(Pair.Key, False) Else k.SetValue(Pair.Key, Pair.Value)
                 Next
