@@ -8,8 +8,17 @@ export MONO_IOMAP=all
 # The machine keys of the suite exist on an installed machine (Mono reports a read under a missing one as an error).
 csharp -e 'var m = Microsoft.Win32.Registry.LocalMachine; m.CreateSubKey(@"SOFTWARE\SELRILIN\Network").SetValue("InternetCheckHost", "127.0.0.1"); m.CreateSubKey(@"SOFTWARE\SELRILIN\Licence").Close(); m.CreateSubKey(@"SOFTWARE\SELRILIN\SELREVEL\SSAPPLICATION").Close();'
 dotnet build SelRevel.sln -nologo -v q
-xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/SuiteTests/SuiteTests.vbproj --no-build -nologo --blame-hang-timeout 10m \
-  --logger "trx;LogFileName=results.trx" --results-directory bin/TestResults | tee bin/test.log
+run_tests() {
+  xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/SuiteTests/SuiteTests.vbproj --no-build -nologo --blame-hang-timeout 10m \
+    --logger "trx;LogFileName=results.trx" --results-directory bin/TestResults | tee bin/test.log
+}
+# Mono's runtime now and then crashes the test host at the end of a run (double free in its native code): the
+# run is made again once then; a test that fails, fails again.
+if ! run_tests; then
+  grep -q "Test host process crashed" bin/test.log || exit 1
+  echo "The test host crashed: the tests run again."
+  run_tests
+fi
 # The plain closing line: N passed, N failed.
 python3 - <<'PY'
 import re,glob
