@@ -389,12 +389,10 @@ Public Class SylaVoTests
         End Using
     End Sub
 
-    ''' <summary>J030.3: SSINSERTPERETI on an opening adds its MLeader label (style SSPERH) holding the label block
-    ''' SSPERHETI loaded from the openings folder, and the opening's data keep the label's handle.</summary>
-    <Fact>
-    Public Sub InsertPerEti_LabelsTheOpening()
-        MakeDrawing(Path.Combine(Dir, "Bibliothèque", "Percement", "SSPERHETI.dwg"), {"CVS", "GENRE", "REFERENCE"}, {})
-        Run("SSPERCEMENT", {"300,50", "0", "", ""},
+    ''' <summary>SSPERCEMENT inserts a horizontal opening of 60 x 40 at X,50 (no label), then SSINSERTPERETI labels it
+    ''' at LabelAt; returns the opening, and the label command's output in Log.</summary>
+    Private Function LabelledOpening(X As Integer, LabelAt As String, ByRef Log As String) As ObjectId
+        Run("SSPERCEMENT", {X & ",50", "0", "", ""},
             Sub(F)
                 Dim P As CFAcPercement = F
                 P.TypeSIA = "OD" : P.TypePer = TypePer.Horizontal
@@ -403,7 +401,17 @@ Public Class SylaVoTests
                 Click(F, "BtnOk")
             End Sub, "CFAcPercement")
         Dim Id = Openings().Last()
-        Dim Log = Run("SSINSERTPERETI", {Id.Handle.ToString(), "350,120", "", ""})
+        Log = Run("SSINSERTPERETI", {Id.Handle.ToString(), LabelAt, "", ""})
+        Return Id
+    End Function
+
+    ''' <summary>J030.3: SSINSERTPERETI on an opening adds its MLeader label (style SSPERH) holding the label block
+    ''' SSPERHETI loaded from the openings folder, and the opening's data keep the label's handle.</summary>
+    <Fact>
+    Public Sub InsertPerEti_LabelsTheOpening()
+        MakeDrawing(Path.Combine(Dir, "Bibliothèque", "Percement", "SSPERHETI.dwg"), {"CVS", "GENRE", "REFERENCE"}, {})
+        Dim Log As String = Nothing
+        Dim Id = LabelledOpening(300, "350,120", Log)
         Dim Infos = CsAcPerXrecord.GetXrdPerInfos(Id)
         Assert.True(Infos.HandleEti <> 0, Log)
         Using Tr As Transaction = Db.TransactionManager.StartTransaction()
@@ -520,16 +528,7 @@ Public Class SylaVoTests
     <Fact>
     Public Sub Copy_LinksTheCopiedLabelToTheCopiedOpening()
         MakeDrawing(Path.Combine(Dir, "Bibliothèque", "Percement", "SSPERHETI.dwg"), {"CVS", "GENRE", "REFERENCE"}, {})
-        Run("SSPERCEMENT", {"500,50", "0", "", ""},
-            Sub(F)
-                Dim P As CFAcPercement = F
-                P.TypeSIA = "OD" : P.TypePer = TypePer.Horizontal
-                P.InsertPoint = CsAcPercement.PtInsertPoint.PtBasGauche : P.OptionInsEtiquette = False
-                SetText(F, "ChpLongueur", "60") : SetText(F, "ChpLargeur", "40")
-                Click(F, "BtnOk")
-            End Sub, "CFAcPercement")
-        Dim Id = Openings().Last()
-        Run("SSINSERTPERETI", {Id.Handle.ToString(), "550,120", "", ""})
+        Dim Id = LabelledOpening(500, "550,120", Nothing)
         Dim LabelId = Db.GetObjectId(False, New Handle(CsAcPerXrecord.GetXrdPerInfos(Id).HandleEti), 0)
 
         ' The host's COPY: deep clones in model space, moved by an offset.
@@ -609,16 +608,7 @@ Public Class SylaVoTests
         Assert.True(LorbeNia.CsMleader.ExistMleaderStyle("SSPERH"))
         Assert.True(LorbeNia.CsMleader.ExistMleaderStyle("SSPERV"))
 
-        Run("SSPERCEMENT", {"700,50", "0", "", ""},
-            Sub(F)
-                Dim P As CFAcPercement = F
-                P.TypeSIA = "OD" : P.TypePer = TypePer.Horizontal
-                P.InsertPoint = CsAcPercement.PtInsertPoint.PtBasGauche : P.OptionInsEtiquette = False
-                SetText(F, "ChpLongueur", "60") : SetText(F, "ChpLargeur", "40")
-                Click(F, "BtnOk")
-            End Sub, "CFAcPercement")
-        Dim Id = Openings().Last()
-        Run("SSINSERTPERETI", {Id.Handle.ToString(), "750,120", "", ""})
+        Dim Id = LabelledOpening(700, "750,120", Nothing)
         Dim LabelId = Db.GetObjectId(False, New Handle(CsAcPerXrecord.GetXrdPerInfos(Id).HandleEti), 0)
 
         Dim Key = "SOFTWARE\SELRILIN\SELREVEL\SSPERCEMENT"
