@@ -22,10 +22,9 @@ Public Class SSAcAppReactorTests
 
     Public Sub New()
         AcStandIn.HostSession.Output = TextWriter.Null
-        ' a new drawing; the modules are loaded once in the process (a second load of the same assembly does nothing)
+        ' a new drawing; the modules are loaded once in the process, as SSAcAppTests loads them
         AcStandIn.HostSession.NewDrawing()
-        AcStandIn.HostSession.LoadExtension(GetType(CsApplication).Assembly.Location)
-        AcStandIn.HostSession.LoadExtension(GetType(SylaVo.CsAcAppUtils).Assembly.Location)
+        SSAcAppTests.LoadModules()
         Using Key = Registry.ClassesRoot.CreateSubKey(TrialKey)
             Key.SetValue("ProgId", Date.Today.AddDays(-1).ToFileTime())
         End Using

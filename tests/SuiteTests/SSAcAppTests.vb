@@ -22,18 +22,26 @@ Public Class SSAcAppTests
 
     Public Sub New()
         AcStandIn.HostSession.NewDrawing()
-        If Not Loaded Then
-            Loaded = True
-            AcStandIn.HostSession.Output = TextWriter.Null
-            AcStandIn.HostSession.LoadExtension(GetType(CsApplication).Assembly.Location)
-            AcStandIn.HostSession.LoadExtension(GetType(SylaVo.CsAcAppUtils).Assembly.Location)
-        End If
+        LoadModules()
         Using Key = Registry.ClassesRoot.CreateSubKey(TrialKey)
             Key.SetValue("ProgId", Date.Today.AddDays(-1).ToFileTime())
         End Using
         Dim Holder = Function() New PropLicenceItem With {.Ident = "ABCD 1234 EFGH", .Key_1 = "", .Key_2 = "", .Key_3 = "", .Key_4 = ""}
         SylaVo.CsAcAppUtils.AcLicence.PropLicence = Holder()
         AppLicence.PropLicence = Holder()
+    End Sub
+
+    ''' <summary>Loads 027 and 030 once in the process. 027's start (Initialize) loads its data servers (InitDatas) from
+    ''' the SSAPPLICATION settings: it runs on the suite's databases, as on an installed machine (without them it
+    ''' shows a box that the database is missing, and its commands find no servers).</summary>
+    Friend Shared Sub LoadModules()
+        If Loaded Then Return
+        Loaded = True
+        AcStandIn.HostSession.Output = TextWriter.Null
+        Using Data As New SelrevelTestData(), Boxes = SelrevelTestData.AnswerBoxes()
+            AcStandIn.HostSession.LoadExtension(GetType(CsApplication).Assembly.Location)
+            AcStandIn.HostSession.LoadExtension(GetType(SylaVo.CsAcAppUtils).Assembly.Location)
+        End Using
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
