@@ -1,4 +1,4 @@
-// Stands in for AutoCAD: the few host commands and Lisp functions that plug-ins send (PLINE; setvar, princ,
+// Stands in for AutoCAD: the host command PLINE and the Lisp functions that plug-ins send (setvar, princ,
 // command / vl-cmdf) - the host's own command set is not rebuilt.
 using System;
 using System.Collections.Generic;
@@ -14,12 +14,9 @@ namespace AcStandIn
 {
     public static partial class HostCommands
     {
-        static readonly Dictionary<string, Action> commands = new Dictionary<string, Action>(StringComparer.OrdinalIgnoreCase) { ["PLINE"] = Pline };
-
-        internal static bool TryGet(string name, out Action work) => commands.TryGetValue(name, out work);
-
         /// <summary>PLINE: a start point, then next points until Enter; a polyline of straight segments in the current space.</summary>
-        static void Pline()
+        [Autodesk.AutoCAD.Runtime.CommandMethod("PLINE")]
+        public static void Pline()
         {
             var doc = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument;
             var ed = doc.Editor;

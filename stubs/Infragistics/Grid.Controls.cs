@@ -140,7 +140,7 @@ namespace Infragistics.Win.UltraWinGrid
                         if (b != band && !b.Placeholder && !relations.Exists(r => string.Equals(r, b.Key, StringComparison.OrdinalIgnoreCase))) DisplayLayout.B.Remove(b);
                 foreach (PropertyDescriptor pd in props)
                 {
-                    if (typeof(IList).IsAssignableFrom(pd.PropertyType) && pd.PropertyType != typeof(byte[]))
+                    if (relations.Contains(pd.Name))
                     {
                         var child = DisplayLayout.B.Find(pd.Name) ?? DisplayLayout.B.Add(new UltraGridBand(pd.Name, 0));
                         child.Index = Math.Max(child.Index, bandIndex++);
