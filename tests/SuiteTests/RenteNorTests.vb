@@ -66,12 +66,25 @@ Public Class RenteNorTests
         End Using
     End Sub
 
-    ''' <summary>J017.2: find/replace renames the layers of the database list through CFCadNormReplace.</summary>
+    ''' <summary>A right-click of the mouse (xdotool) at X, Y of the control's window: it reaches the control under the pointer.</summary>
+    Private Shared Sub RightClick(Ctl As Control, X As Integer, Y As Integer)
+        Using P As Process = Process.Start(New ProcessStartInfo("xdotool", $"mousemove --window {Ctl.Handle} {X} {Y} click 3") With {.UseShellExecute = False})
+            Do Until P.HasExited : Application.DoEvents() : Threading.Thread.Sleep(10) : Loop
+        End Using
+        SelrevelTestData.Pump()
+    End Sub
+
+    ''' <summary>J017.2: a right-click on the database list and its menu's "Rechercher/Remplacer" rename the
+    ''' layers of the list through CFCadNormReplace.</summary>
     <Fact>
     Public Sub CadNorm_FindReplace_RenamesTheLayerPrefix()
         Using Frm As New CFCadNorm With {.FormShowMode = frmShowMode.OpenForm}
             Frm.DataSetDb = CadNormData("CH", "EU")
-            Drive(Frm, Sub() Click(Find(Of Button)(Frm, "BtnDbFindReplace")), DialogResult.OK,
+            Drive(Frm, Sub()
+                           Dim Grid = Find(Of Control)(Frm, "GridDbAlias")
+                           RightClick(Grid, 100, 150)
+                           Grid.ContextMenuStrip.Items.OfType(Of ToolStripMenuItem)().Single(Function(I) I.Text = "Rechercher/Remplacer").PerformClick()
+                       End Sub, DialogResult.OK,
                   Sub(Box)
                       Dim Dlg = TryCast(Box, CFCadNormReplace)
                       If Dlg IsNot Nothing Then Dlg.FindText = "A-" : Dlg.ReplaceText = "B-" : Dlg.Options = 0 : Dlg.SelectedRows = False ' the whole list, not only the selected aliases (checked by default)
