@@ -116,7 +116,7 @@ Public Class CsMain
 
 
             Dim ObjRegistre As AcadRegistreUtils = New AcadRegistreUtils(True)
-
+            ObjRegistre.DeleteRegistreAcApp(True)
 
             frm.Status = "Supprime le dossier SELREVEL"
             frm.UpdateProgress(4)

@@ -82,13 +82,15 @@ Public Class SSAwInitRegUserTests
         Assert.Null(Registry.CurrentUser.OpenSubKey(NewAcadKey & "\Applications\SolvoZo"))
     End Sub
 
+    ''' <summary>J002.2: /Unregistre removes the loader that /Install registered.</summary>
     <Fact>
-    Public Sub Unregistre_ShowsItsProgressAndLeavesTheLoader()
-        Using k = Registry.CurrentUser.CreateSubKey(AcadKey & "\Applications\SolvoZo") : k.SetValue("LOADCTRLS", 2) : End Using
+    Public Sub Unregistre_RemovesTheLoaderThatInstallWrote()
+        Assert.Equal(0, RunProgram("/Install"))
+        Assert.NotNull(UserValue(AcadKey, "Applications\SolvoZo", "LOADER"))
 
         Assert.Equal(0, RunProgram("/Unregistre"))
 
-        Assert.Equal(2, UserValue(AcadKey, "Applications\SolvoZo", "LOADCTRLS"))
+        Assert.Null(Registry.CurrentUser.OpenSubKey(AcadKey & "\Applications\SolvoZo"))
     End Sub
 
     <Fact>
