@@ -1330,7 +1330,12 @@ Public Class CsRegistre
 
         Try
 
-            Reg = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(StrKey, True)
+            Select Case RootKey
+                Case RegRootKey.HKEY_LOCAL_MACHINE
+                    Reg = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(StrKey, True)
+                Case RegRootKey.HKEY_CURRENT_USER
+                    Reg = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(StrKey, True)
+            End Select
 
             If Not Reg Is Nothing Then
 

@@ -93,6 +93,23 @@ Public Class SSAwInitRegUserTests
         Assert.Null(Registry.CurrentUser.OpenSubKey(AcadKey & "\Applications\SolvoZo"))
     End Sub
 
+    ''' <summary>J002.1: /Install on a machine whose SSAPPLICATION settings are not the user's clears the machine's
+    ''' and keeps the user's.</summary>
+    <Fact>
+    Public Sub Install_KeepsTheUsersApplicationSettings()
+        Const AppKey As String = "SOFTWARE\SELRILIN\SELREVEL\SSAPPLICATION"
+        Using Child As New ChildProgram()
+            Child.SetRegValue("LocalMachine", AppKey, "DataDir", "string", "C:\SELREVEL\Data")
+            Child.SetRegValue("CurrentUser", AppKey, "DataDir", "string", "/home/user/SELREVEL/Data")
+
+            Child.Start(Path.Combine(ProgramDir, "SSAwInitRegUser.exe"), "/Install")
+            Assert.True(Child.WaitForExit(), Child.Printed)
+
+            Assert.Equal("/home/user/SELREVEL/Data", Child.RegValue("CurrentUser", AppKey, "DataDir"))
+            Assert.Null(Child.RegValue("LocalMachine", AppKey, "DataDir"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Window_UncheckedVersionGetsItsLoaderUnactivated()
         Using k = Registry.CurrentUser.CreateSubKey(AcadKey & "\Applications\SolvoZo") : k.SetValue("LOADCTRLS", 2) : End Using
