@@ -818,8 +818,9 @@ Public Class CsRegistre
                     Reg = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(FullKeyName, False)
             End Select
             If Not Reg Is Nothing Then
-                ' Only a stored 1 reads as True; 0, 2 and any other number give False.
-                If CInt(Reg.GetValue(sValueName, Valeur)) = 1 Then
+                ' Only a stored 1 reads as True; 0, 2 and any other number give False. A missing
+                ' value reads as DefautValue.
+                If CInt(Reg.GetValue(sValueName, If(DefautValue, 1, 0))) = 1 Then
                     Valeur = True
                 End If
             Else

@@ -97,8 +97,8 @@ Public Class RenmeToTests
 
             ' The files of the Default patterns are gone, in the sub-folder too; the others stay.
             Assert.Equal({"Sub/d.txt", "keep.dwg"}, Directory.GetFiles(Root, "*", SearchOption.AllDirectories).Select(Function(f) f.Substring(Root.Length + 1).Replace(Path.DirectorySeparatorChar, "/"c)).OrderBy(Function(f) f, StringComparer.Ordinal))
-            ' Fermer stored the options, the one not stored before as shown (unticked).
-            Assert.Equal("0", Child.RegValue("CurrentUser", Section, "CkCheckBoxFrom"))
+            ' Fermer stored the options, the one not stored before as shown (its default, ticked).
+            Assert.Equal("1", Child.RegValue("CurrentUser", Section, "CkCheckBoxFrom"))
         End Using
     End Sub
 

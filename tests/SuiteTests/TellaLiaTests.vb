@@ -167,6 +167,16 @@ Public Class TellaLiaTests
         Assert.Equal(Pipe.Handle.Value, EtiInfos.HandleObject)
     End Sub
 
+    ''' <summary>J014.2: SSECHETITPE keeps its scale under SSPRFPE, where the label option was never saved: the option
+    ''' reads as its default (on), and SSINSTPEP labels the pipe.</summary>
+    <Fact>
+    Public Sub InsertPipe_AfterEchEti_LabelsByDefault()
+        Using Key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\SELRILIN\SELREVEL\SSPRFPE") : Key.DeleteValue("OptInsertEti", False) : End Using
+        Run("SSECHETITPE", "2")
+        Dim Pipe As ObjectId = InsertPipe(0, 1000, 7000)
+        Assert.True(LorbeNia.CsObjectId.HandleToObjectId(CsEuTpeXrecord.GetXrdTpeInfos(Pipe).HandleEti).IsValid)
+    End Sub
+
     ''' <summary>J014.3: SSGETTPEINFOS prints the data of the picked pipe.</summary>
     <Fact>
     Public Sub GetTpeInfos_PrintsThePipeData()
