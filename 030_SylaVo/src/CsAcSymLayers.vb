@@ -144,11 +144,11 @@ Public Class CsAcSymLayers
         Try
             ' Only axes fall back to True, so with no saved values the axes are thawed and the
             ' other four layers frozen.
-            LayerFrozenNotFrozen(DEF_LAYERNAME_AXES, Not GetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, REGNET_SECTION_SSYMLAYERS, "DefLayerAxeOn", True), True)
-            LayerFrozenNotFrozen(DEF_LAYERNAME_COTE, Not GetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, REGNET_SECTION_SSYMLAYERS, "DefLayerCotesOn", False), True)
-            LayerFrozenNotFrozen(DEF_LAYERNAME_MARQUES, Not GetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, REGNET_SECTION_SSYMLAYERS, "DefLayerMarquesOn", False), True)
-            LayerFrozenNotFrozen(DEF_LAYERNAME_TEXTE, Not GetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, REGNET_SECTION_SSYMLAYERS, "DefLayerTextesOn", False), True)
-            LayerFrozenNotFrozen(DEF_LAYERNAME_REFPOINTS, Not GetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, REGNET_SECTION_SSYMLAYERS, "DefLayerPtsOn", False), True)
+            LayerFrozenNotFrozen(DEF_LAYERNAME_AXES, Not GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, REGNET_SECTION_SSYMLAYERS, "DefLayerAxeOn", True), True)
+            LayerFrozenNotFrozen(DEF_LAYERNAME_COTE, Not GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, REGNET_SECTION_SSYMLAYERS, "DefLayerCotesOn", False), True)
+            LayerFrozenNotFrozen(DEF_LAYERNAME_MARQUES, Not GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, REGNET_SECTION_SSYMLAYERS, "DefLayerMarquesOn", False), True)
+            LayerFrozenNotFrozen(DEF_LAYERNAME_TEXTE, Not GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, REGNET_SECTION_SSYMLAYERS, "DefLayerTextesOn", False), True)
+            LayerFrozenNotFrozen(DEF_LAYERNAME_REFPOINTS, Not GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, REGNET_SECTION_SSYMLAYERS, "DefLayerPtsOn", False), True)
 
             AcEd.Regen()
         Catch ex As Autodesk.AutoCAD.Runtime.Exception

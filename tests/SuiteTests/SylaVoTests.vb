@@ -223,8 +223,8 @@ Public Class SylaVoTests
         Assert.Contains("SSPERDYN_H =70", Run("SSGETPERHTRANS", {}))
     End Sub
 
-    ''' <summary>J030.6: SSYMLAYDEF sets the symbol layers to their saved defaults, SSYMLAYON thaws
-    ''' them all, SSFLIPLAYERFROZEN freezes the named one.</summary>
+    ''' <summary>J030.6: SSFLIPLAYERFROZEN freezes the named layer, SSYMLAYDEF sets the symbol layers to the
+    ''' defaults ticked on the Défaut tab of SSYMLAYDLG, SSYMLAYON thaws them all.</summary>
     <Fact>
     Public Sub SymbolLayers_DefaultsOnAndFlip()
         Using Tr As Transaction = Db.TransactionManager.StartTransaction()
@@ -237,11 +237,27 @@ Public Class SylaVoTests
             Next
             Tr.Commit()
         End Using
-        Run("SSYMLAYDEF", {})
-        Run("SSYMLAYON", {})
-        Assert.False(Layer("SSYM_COTE").IsFrozen)
-        Run("SSFLIPLAYERFROZEN", {"SSYM_COTE"})
-        Assert.True(Layer("SSYM_COTE").IsFrozen)
+        Dim Key = "SOFTWARE\SELRILIN\SELREVEL\SSYMLAYERS"
+        Dim Before = Registry.CurrentUser.CreateSubKey(Key).GetValue("DefLayerCotesOn")
+        Try
+            Run("SSYMLAYDLG", {},
+                Sub(F)
+                    CType(F.Controls.Find("CdkCotes", True).Single(), CheckBox).Checked = True
+                    Click(F, "BtnOk")
+                    If F.Visible Then F.Close()
+                End Sub, "CFAcSymLayers")
+            Run("SSFLIPLAYERFROZEN", {"SSYM_COTE"})
+            Assert.True(Layer("SSYM_COTE").IsFrozen)
+            Run("SSYMLAYDEF", {})
+            Assert.False(Layer("SSYM_COTE").IsFrozen)
+            Run("SSFLIPLAYERFROZEN", {"SSYM_COTE"})
+            Run("SSYMLAYON", {})
+            Assert.False(Layer("SSYM_COTE").IsFrozen)
+        Finally
+            Using k = Registry.CurrentUser.CreateSubKey(Key)
+                If Before Is Nothing Then k.DeleteValue("DefLayerCotesOn", False) Else k.SetValue("DefLayerCotesOn", Before)
+            End Using
+        End Try
     End Sub
 
     Private Shared Function Layer(Name As String) As LayerTableRecord
