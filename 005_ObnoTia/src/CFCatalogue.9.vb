@@ -164,7 +164,7 @@ Partial Public Class CFCatalogue
                 For Each ArtRow In Ds_Catalogue.Article_Texte.Rows
                     ' Only articles without a price row for their own Tarif and NoArticle get one.
                     ' Existing prices keep their EDV and NoTabelle.
-                    If Not Ds_Catalogue.Article_Prix.Rows.Contains(New Object() {ArtRow.Tarif, ArtRow.NoArticle}) Then
+                    If ArtRow.GetArticle_PrixRows().Length = 0 Then
                         Dim RowInsert As TelreNex.DsCatalogue.Article_PrixRow = CType(Ds_Catalogue.Article_Prix.NewRow, TelreNex.DsCatalogue.Article_PrixRow)
                         RowInsert.Tarif = ArtRow.Tarif
                         RowInsert.NoArticle = ArtRow.NoArticle

@@ -293,6 +293,23 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
+    ''' <summary>J005.3: the Options tab's "Ajoute un prix" gives the article without a price its price row, saved.</summary>
+    <Fact>
+    Public Sub J005_3_AddPrix_SavesAPriceForTheArticleWithout()
+        Using Data As New SelrevelTestData()
+            SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "A-100", "Tube")
+            Using Frm = OpenCatalogue(LoadServer())
+                SelrevelTestData.Find(Of TabControl)(Frm, "Tab").SelectedIndex = 2 ' the tab "Options"
+                SelrevelTestData.Pump()
+                Using SelrevelTestData.AnswerBoxes()
+                    SelrevelTestData.Find(Of Button)(Frm, "BtnAddPrix").PerformClick()
+                End Using
+                SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
+            End Using
+            Assert.Equal(1L, CLng(SelrevelTestData.Scalar(Data.Catalogue, "SELECT COUNT(*) FROM [Article Prix] WHERE [Tarif] = ? AND [NoArticle] = ?", "SELREVEL", "A-100")))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub J005_4_TariffPicked_IsHandedBackWithItsDatabase()
         Using Data As New SelrevelTestData()
