@@ -462,7 +462,7 @@ Public Class CFNewCatalogue
         SetValues()
     End Sub
 
-    Private Sub Chp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChpTarif.TextChanged, ChpInformation.TextChanged, ChpNoTarifSufix.TextChanged
+    Private Sub Chp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChpTarif.TextChanged, ChpInformation.TextChanged, ChpNoTarifSufix.TextChanged, ChpURL.TextChanged
         SetValues()
     End Sub
 

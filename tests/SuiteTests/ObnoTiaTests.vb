@@ -240,6 +240,7 @@ Public Class ObnoTiaTests
                 Using SelrevelTestData.OnDialog(Of ObnoTia.CFNewCatalogue)(Sub(Dlg)
                                                                        SelrevelTestData.Find(Of Control)(Dlg, "ChpTarif").Text = "NOUVEAU"
                                                                        SelrevelTestData.Find(Of Control)(Dlg, "ChpInformation").Text = "Nouveau tarif"
+                                                                       SelrevelTestData.Find(Of Control)(Dlg, "ChpURL").Text = "http://tarif.test"
                                                                        SelrevelTestData.Find(Of Button)(Dlg, "BtnOk").PerformClick()
                                                                    End Sub)
                     SelrevelTestData.Click(Frm, "ToolStrip", "MnuNewTarif")
@@ -251,6 +252,7 @@ Public Class ObnoTiaTests
                 SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
             End Using
             Assert.Equal("Nouveau tarif", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Information] FROM [Article Tarifs] WHERE [Tarif] = ?", "NOUVEAU"))
+            Assert.Equal("http://tarif.test", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [URL] FROM [Article Tarifs] WHERE [Tarif] = ?", "NOUVEAU"))
         End Using
     End Sub
 
