@@ -91,10 +91,11 @@ Partial Public Class CFCatalogue
                     Dim Drw_Tarif As DsCatalogue.TblListCatalogueRow = Drv_Tarif.Row
                     Drw_Tarif.Delete()
                     CbTarif.EventManager.AllEventsEnabled = True
+                    ' Set first, so that a first tarif of another file asks to save before its load.
+                    DataChanged = True
                     ' Requires at least one remaining tarif row. The first one becomes the current
                     ' tarif.
                     CbTarif.Rows(0).Selected = True
-                    DataChanged = True
                 End If
 
             Case "MnuDlgUnité"

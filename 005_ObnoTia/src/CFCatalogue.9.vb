@@ -61,8 +61,10 @@ Partial Public Class CFCatalogue
                 RowInsertList.DataBaseName = m_BaseName
                 Ds_Catalogue.TblListCatalogue.Rows.Add(RowInsertList)
                 CbTarif.Refresh()
-                ' The new tarif becomes the current one used by GetNoArticle and RecalculePrix.
+                ' The new tarif becomes the current one used by GetNoArticle and RecalculePrix,
+                ' and the current row of BdsTarif, which MnuDeleteTarif removes.
                 m_Tarif = Tarif
+                SetBdsTarif(Tarif)
                 SetDefautUnité()
                 ' DataChanged is set only after both rows and the units have been added.
                 DataChanged = True

@@ -256,6 +256,48 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
+    ''' <summary>J005.2: a tariff made and saved, then deleted with the menu while it is shown and saved again: it
+    ''' is removed from the database, and the tariff shown before it stays.</summary>
+    <Fact>
+    Public Sub J005_2_NewTariffDeleted_RemovesThatTariffOnly()
+        Using Data As New SelrevelTestData()
+            Using Frm = OpenCatalogue(LoadServer())
+                Using SelrevelTestData.OnDialog(Of ObnoTia.CFNewCatalogue)(Sub(Dlg)
+                                                                       SelrevelTestData.Find(Of Control)(Dlg, "ChpTarif").Text = "NOUVEAU"
+                                                                       SelrevelTestData.Find(Of Control)(Dlg, "ChpInformation").Text = "Nouveau tarif"
+                                                                       SelrevelTestData.Find(Of Button)(Dlg, "BtnOk").PerformClick()
+                                                                   End Sub)
+                    SelrevelTestData.Click(Frm, "ToolStrip", "MnuNewTarif")
+                End Using
+                SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
+                Using SelrevelTestData.AnswerBoxes()
+                    SelrevelTestData.Click(Frm, "ToolStrip", "MnuDeleteTarif")
+                End Using
+                SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
+            End Using
+            Assert.Equal(0L, CLng(SelrevelTestData.Scalar(Data.Catalogue, "SELECT COUNT(*) FROM [Article Tarifs] WHERE [Tarif] = ?", "NOUVEAU")))
+            Assert.Equal(1L, CLng(SelrevelTestData.Scalar(Data.Catalogue, "SELECT COUNT(*) FROM [Article Tarifs] WHERE [Tarif] = ?", "SELREVEL")))
+        End Using
+    End Sub
+
+    ''' <summary>J005.2: the shown tariff deleted with the menu when the next tariff of the list lives in another
+    ''' catalogue file: the window asks to save before it loads that file, and the deletion is saved.</summary>
+    <Fact>
+    Public Sub J005_2_TariffDeleted_IsSavedBeforeAnotherCatalogueLoads()
+        Using Data As New SelrevelTestData()
+            Data.SetValue("SSCATALOGUE", "Tarif", "SELREVEL")
+            Dim Other As String = Path.Combine(Data.CatalogueDir, "AUTRE.accdb")
+            SelrevelTestData.MakeDb(Other, "SSDBCAT.sql")
+            SelrevelTestData.Scalar(Other, "INSERT INTO [Article Tarifs] ([Tarif], [Information]) VALUES (?, ?)", "AUTRE", "Autre catalogue")
+            Using Frm = OpenCatalogue(LoadServer())
+                Using SelrevelTestData.AnswerBoxes()
+                    SelrevelTestData.Click(Frm, "ToolStrip", "MnuDeleteTarif")
+                End Using
+            End Using
+            Assert.Equal(0L, CLng(SelrevelTestData.Scalar(Data.Catalogue, "SELECT COUNT(*) FROM [Article Tarifs] WHERE [Tarif] = ?", "SELREVEL")))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub J005_3_TabelleAddedInItsDialog_IsSavedWithTheCatalogue()
         Using Data As New SelrevelTestData()
