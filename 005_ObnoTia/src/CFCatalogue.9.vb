@@ -54,10 +54,11 @@ Partial Public Class CFCatalogue
                 RowInsert.IdYear = CShort(Date.Now.Year)
                 Ds_Catalogue.Article_Tarifs.Rows.Add(RowInsert)
                 Dim RowInsertList As TelreNex.DsCatalogue.TblListCatalogueRow = CType(Ds_Catalogue.TblListCatalogue.NewRow, TelreNex.DsCatalogue.TblListCatalogueRow)
-                ' ItemArray copies by column position, so TblListCatalogue must start with the
-                ' Article_Tarifs columns in the same order. DataBaseName is set afterwards so the
-                ' copy cannot overwrite it.
-                RowInsertList.ItemArray = RowInsert.ItemArray
+                ' The Article_Tarifs columns are copied by name: TblListCatalogue holds them in
+                ' another order (DataBaseName third).
+                For Each Col As DataColumn In Ds_Catalogue.Article_Tarifs.Columns
+                    RowInsertList(Col.ColumnName) = RowInsert(Col)
+                Next
                 RowInsertList.DataBaseName = m_BaseName
                 Ds_Catalogue.TblListCatalogue.Rows.Add(RowInsertList)
                 CbTarif.Refresh()

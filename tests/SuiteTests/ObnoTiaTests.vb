@@ -240,10 +240,12 @@ Public Class ObnoTiaTests
                 Using SelrevelTestData.OnDialog(Of ObnoTia.CFNewCatalogue)(Sub(Dlg)
                                                                        SelrevelTestData.Find(Of Control)(Dlg, "ChpTarif").Text = "NOUVEAU"
                                                                        SelrevelTestData.Find(Of Control)(Dlg, "ChpInformation").Text = "Nouveau tarif"
-                                                                       SelrevelTestData.Find(Of Control)(Dlg, "ChpURL").Text = "http://tarif.test"
+                                                                       SelrevelTestData.Find(Of Control)(Dlg, "ChpURL").Text = "http://tarif.example/essai"
                                                                        SelrevelTestData.Find(Of Button)(Dlg, "BtnOk").PerformClick()
                                                                    End Sub)
-                    SelrevelTestData.Click(Frm, "ToolStrip", "MnuNewTarif")
+                    Using SelrevelTestData.AnswerBoxes()
+                        SelrevelTestData.Click(Frm, "ToolStrip", "MnuNewTarif")
+                    End Using
                 End Using
                 Dim Row = Frm.DataSet_Catalogue.Article_Tarifs.FindByTarif("NOUVEAU")
                 Assert.Equal("Nouveau tarif", Row.Information)
@@ -252,7 +254,7 @@ Public Class ObnoTiaTests
                 SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
             End Using
             Assert.Equal("Nouveau tarif", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Information] FROM [Article Tarifs] WHERE [Tarif] = ?", "NOUVEAU"))
-            Assert.Equal("http://tarif.test", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [URL] FROM [Article Tarifs] WHERE [Tarif] = ?", "NOUVEAU"))
+            Assert.Equal("http://tarif.example/essai", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [URL] FROM [Article Tarifs] WHERE [Tarif] = ?", "NOUVEAU"))
         End Using
     End Sub
 
