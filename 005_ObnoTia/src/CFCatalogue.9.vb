@@ -54,15 +54,18 @@ Partial Public Class CFCatalogue
                 RowInsert.IdYear = CShort(Date.Now.Year)
                 Ds_Catalogue.Article_Tarifs.Rows.Add(RowInsert)
                 Dim RowInsertList As TelreNex.DsCatalogue.TblListCatalogueRow = CType(Ds_Catalogue.TblListCatalogue.NewRow, TelreNex.DsCatalogue.TblListCatalogueRow)
-                ' ItemArray copies by column position, so TblListCatalogue must start with the
-                ' Article_Tarifs columns in the same order. DataBaseName is set afterwards so the
-                ' copy cannot overwrite it.
-                RowInsertList.ItemArray = RowInsert.ItemArray
+                ' The Article_Tarifs columns are copied by name: TblListCatalogue holds them in
+                ' another order (DataBaseName third).
+                For Each Col As DataColumn In Ds_Catalogue.Article_Tarifs.Columns
+                    RowInsertList(Col.ColumnName) = RowInsert(Col)
+                Next
                 RowInsertList.DataBaseName = m_BaseName
                 Ds_Catalogue.TblListCatalogue.Rows.Add(RowInsertList)
                 CbTarif.Refresh()
-                ' The new tarif becomes the current one used by GetNoArticle and RecalculePrix.
+                ' The new tarif becomes the current one used by GetNoArticle and RecalculePrix,
+                ' and the current row of BdsTarif, which MnuDeleteTarif removes.
                 m_Tarif = Tarif
+                SetBdsTarif(Tarif)
                 SetDefautUnité()
                 ' DataChanged is set only after both rows and the units have been added.
                 DataChanged = True
@@ -164,7 +167,7 @@ Partial Public Class CFCatalogue
                 For Each ArtRow In Ds_Catalogue.Article_Texte.Rows
                     ' Only articles without a price row for their own Tarif and NoArticle get one.
                     ' Existing prices keep their EDV and NoTabelle.
-                    If Not Ds_Catalogue.Article_Prix.Rows.Contains(New Object() {ArtRow.Tarif, ArtRow.NoArticle}) Then
+                    If ArtRow.GetArticle_PrixRows().Length = 0 Then
                         Dim RowInsert As TelreNex.DsCatalogue.Article_PrixRow = CType(Ds_Catalogue.Article_Prix.NewRow, TelreNex.DsCatalogue.Article_PrixRow)
                         RowInsert.Tarif = ArtRow.Tarif
                         RowInsert.NoArticle = ArtRow.NoArticle
