@@ -879,7 +879,7 @@ Public Class CsEuTpeInsert
                     End If
 
                     ' Demande saisie diamètre 
-                    If m_Diamètre = -1 Then
+                    If m_Diamètre = -1 And Not PrfCancel Then
 
                         PrfCancel = GetDiamètre(vbCrLf & "Spécifiez un diamètre /")
 

@@ -167,6 +167,15 @@ Public Class TellaLiaTests
         Assert.Equal(Pipe.Handle.Value, EtiInfos.HandleObject)
     End Sub
 
+    ''' <summary>J014.2: SSINSTPEP with the two weld points the same shows "Points identiques" and inserts no pipe.</summary>
+    <Fact>
+    Public Sub InsertPipe_IdenticalPoints_InsertsNothing()
+        Dim Before As Integer = Pipes().Count
+        Dim Out As String = Run("SSINSTPEP", "3000,7000", "", "3000,7000", "", "", "3000,7300")
+        Assert.Contains("Points identiques", Out)
+        Assert.True(Before = Pipes().Count, Out)
+    End Sub
+
     ''' <summary>J014.3: SSGETTPEINFOS prints the data of the picked pipe.</summary>
     <Fact>
     Public Sub GetTpeInfos_PrintsThePipeData()
