@@ -74,7 +74,8 @@ db.SaveAs(System.Environment.GetEnvironmentVariable("SYM_DWG"), Autodesk.AutoCAD
 fi
 # The PE pipe module (014) loads its blocks from drawings, here in their plainest form in the CAD stand-in's
 # format: the dynamic pipe block SSDYNTUPE (a line with the dynamic properties the code reads and sets) in
-# SSDYNTPE.dwg and the label block SSEtiEuPe.dwg in the support folder, the reference point SSRefPoint.dwg in
+# SSDYNTPE.dwg and the label block SSEtiEuPe.dwg (the attributes TRONC, LONG and DIAM that the pipe label fills)
+# in the support folder, the reference point SSRefPoint.dwg in
 # the application folder (bin/) and the support folder, the sleeves and unions of PrpEuTpe.sql in the library.
 PE="$ROOT/Bibliothèque/Sanitaire/Geberit Pe"
 if [ -e bin/AcStandIn.dll ] && [ ! -e "$ROOT/SSDYNTPE.dwg" ]; then
@@ -91,6 +92,11 @@ foreach (var item in env) {
   else owner = (BlockTableRecord)tr.GetObject(bt[BlockTableRecord.ModelSpace], OpenMode.ForWrite);
   Entity shape = f.Length > 1 ? (Entity)new Line(Point3d.Origin, new Point3d(1000, 0, 0)) : new Circle(Point3d.Origin, Vector3d.ZAxis, 1.0);
   owner.AppendEntity(shape); tr.AddNewlyCreatedDBObject(shape, true);
+  var tags = f[0].EndsWith("SSEtiEuPe.dwg") ? new[] { "TRONC", "LONG", "DIAM" } : new string[0];
+  for (int i = 0; i < tags.Length; i++) {
+    var a = new AttributeDefinition(new Point3d(0, -4 * i, 0), "", tags[i], tags[i], ObjectId.Null) { Height = 2.5 };
+    owner.AppendEntity(a); tr.AddNewlyCreatedDBObject(a, true);
+  }
   if (f.Length > 1) foreach (var p in new[] { "Diamètre=110", "Longueur=1000", "L1=1000", "D1=110", "COTE=1", "DCOTE=85" }) {
     var d = new BlockPropertyDefinition { PropertyName = p.Split('=')[0], DefaultValue = p.Split('=')[1], UnitsType = DynamicBlockReferencePropertyUnitsType.Distance };
     owner.AppendEntity(d); tr.AddNewlyCreatedDBObject(d, true);

@@ -36,7 +36,7 @@ Public Class TellaLiaTests
         Data.SetValue("SSPRFPE", "OptPTS", "0")
         Data.SetValue("SSPRFPE", "OptInsertEti", "1")
         WriteDwg(Path.Combine(Data.Root, "SSDYNTPE.dwg"), "SSDYNTUPE")
-        WriteDwg(Path.Combine(Data.Root, "SSEtiEuPe.dwg"), Nothing)
+        WriteDwg(Path.Combine(Data.Root, "SSEtiEuPe.dwg"), Nothing, "TRONC", "LONG", "DIAM")
         WriteDwg(Path.Combine(MelviBex.CsFileFolder.GetAppPath(), "SSRefPoint.dwg"), Nothing)
         Run(Nothing)
         ' The start makes its data server on this class's databases, as in a new session (another class may
@@ -63,8 +63,8 @@ Public Class TellaLiaTests
     End Sub
 
     ''' <summary>A drawing as setup.sh writes it: the dynamic pipe block (a line and the properties the code
-    ''' reads) when BlockName is given, else a circle in model space.</summary>
-    Private Shared Sub WriteDwg(File As String, BlockName As String)
+    ''' reads) when BlockName is given, else a circle in model space; the attribute definitions Tags in either.</summary>
+    Private Shared Sub WriteDwg(File As String, BlockName As String, ParamArray Tags As String())
         Using Db As New Database(True, True)
             Using Tr As Transaction = Db.TransactionManager.StartTransaction()
                 Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForWrite)
@@ -83,6 +83,10 @@ Public Class TellaLiaTests
                         Owner.AppendEntity(D) : Tr.AddNewlyCreatedDBObject(D, True)
                     Next
                 End If
+                For i As Integer = 0 To Tags.Length - 1
+                    Dim A As New AttributeDefinition(New Point3d(0, -4 * i, 0), "", Tags(i), Tags(i), ObjectId.Null) With {.Height = 2.5}
+                    Owner.AppendEntity(A) : Tr.AddNewlyCreatedDBObject(A, True)
+                Next
                 Tr.Commit()
             End Using
             Db.SaveAs(File, DwgVersion.Current)
@@ -314,7 +318,7 @@ Public Class TellaLiaTests
     End Sub
 
     ''' <summary>J014.6: SSNEWSTYLETITPE makes the label style SSPRTPE; SSINSERTEUETI replaces the picked pipe's
-    ''' label by a new MLeader linked to it.</summary>
+    ''' label by a new MLeader linked to it, which shows the pipe's section, length and diameter.</summary>
     <Fact>
     Public Sub NewStyle_AndInsertEti_RelinksTheLabel()
         Run("SSNEWSTYLETITPE")
@@ -329,6 +333,12 @@ Public Class TellaLiaTests
         Dim Link As New LorbeNia.CsEtiInformations
         Assert.True(Link.GetAt(LorbeNia.CsObjectId.HandleToObjectId(NewEti)))
         Assert.Equal(Pipe.Handle.Value, Link.HandleObject)
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Leader As MLeader = Tr.GetObject(LorbeNia.CsObjectId.HandleToObjectId(NewEti), OpenMode.ForRead)
+            Dim Texts = CType(Tr.GetObject(Leader.BlockContentId, OpenMode.ForRead), BlockTableRecord).Cast(Of ObjectId)().
+                Where(Function(Id) TypeOf Tr.GetObject(Id, OpenMode.ForRead) Is AttributeDefinition).Select(Function(Id) Leader.GetBlockAttribute(Id).TextString)
+            Assert.Equal({CsEuTpeXrecord.GetXrdTpeInfos(Pipe).NoTroncon.ToString(), "L=101.0", "PE 110"}, Texts)
+        End Using
     End Sub
 
     ''' <summary>J014.8: SSOUDUREROT turns the picked pipe about the weld point given by the angle typed
@@ -374,13 +384,15 @@ Public Class TellaLiaTests
     Public Sub OptPrTpe_WritesTheEditedRow()
         ' The dialog and its boxes are answered here alone: the probe would close the dialog before its answer.
         Probe.Terminate()
-        Dim Out As String = RunDialog("SSOPTPRTPE", "CFOptPrTpe",
+        Dim Out As String = Nothing
+        ' Ok saves the options too (SSPRFPE, the label block's name among them): they are put back for the other tests.
+        KeepSection("SSPRFPE", Sub() Out = RunDialog("SSOPTPRTPE", "CFOptPrTpe",
                   Sub(F)
                       Dim Ds As DataSet = Member(F, "Ds_AcDatas")
                       Ds.Tables("Prp_EuTpe").Select("Diamètre = 125")(0)("NoArticle") = "363.999"
                       Member(F, "BtnOk").PerformClick()
                       If F.Visible Then F.Close()
-                  End Sub)
+                  End Sub))
         Assert.True("363.999" = SelrevelTestData.Scalar(Data.DataBase, "SELECT NoArticle FROM Prp_EuTpe WHERE Diamètre = 125"), Out)
     End Sub
 
