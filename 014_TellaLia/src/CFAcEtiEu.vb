@@ -86,32 +86,31 @@ Public Class CFAcEtiEu
                     ' **************************************
                     If TypeOf CType(oTr.GetObject(oObjId, OpenMode.ForRead, False), Entity) Is BlockReference Then
                         Dim oBlkRef As BlockReference = oTr.GetObject(oObjId, OpenMode.ForRead, False)
-                        Dim oBlkTblRcd As BlockTableRecord = oTr.GetObject(oBlkRef.BlockTableRecord, OpenMode.ForRead, False)
-                        ' Le Bloc appartient au groupe SSTuyauPe
+                        Dim oBlkTblRcd As BlockTableRecord = oTr.GetObject(oBlkRef.DynamicBlockTableRecord, OpenMode.ForRead, False)
+                        ' Le Bloc est un Tuyau Pe (SSDYNTUPE)
                         ' ***************************************
                         If Not oBlkTblRcd.Name.StartsWith("*") Then
                             ' Names starting with "*" are skipped just above; under Option Compare
                             ' Text this match ignores case.
-                            If oBlkTblRcd.Name = "SSTuyauPe" Then
-                                ' A non-empty record must hold at least 65 items, since items 60,
-                                ' 61, 63 and 64 are read.
+                            If oBlkTblRcd.Name = "SSDYNTUPE" Then
                                 Dim ArrXrec As ArrayList = LorbeNia.CsXrecord.GetXrecord("SS_SYM_XRECORD", oObjId)
+                                Dim TpeInfos As TpeInfosItem = CsEuTpeXrecord.GetXrdTpeInfos(oObjId)
                                 ' Lecture des informations du Bloc
                                 ' ********************************
                                 If ArrXrec.Count > 0 Then
                                     Dim LstRow As Infragistics.Win.UltraWinDataSource.UltraDataRow = Me.DsEtiquette.Rows.Add()
                                     ' Numéro du tronçon
                                     ' *****************
-                                    LstRow("No Troncon") = Convert.ToInt32(ArrXrec(60))
+                                    LstRow("No Troncon") = TpeInfos.NoTroncon
                                     ' A stored length of 12.3456 is shown as 12.35.
-                                    LstRow("Longueur") = Math.Round(CType(ArrXrec(61), Double), 2)
-                                    ' An empty value leaves the cell blank.
-                                    If ArrXrec(63).ToString <> "" Then
-                                        LstRow("IdTube") = Convert.ToInt64(ArrXrec(63))
+                                    LstRow("Longueur") = Math.Round(TpeInfos.Longueur, 2)
+                                    ' A handle of 0 (none) leaves the cell blank.
+                                    If TpeInfos.HandleTpe <> 0 Then
+                                        LstRow("IdTube") = TpeInfos.HandleTpe
                                     End If
-                                    If ArrXrec(64).ToString <> "" Then
-                                        LstRow("IdEtiquette") = Convert.ToInt64(ArrXrec(64))
-                                        Dim oIdEu As ObjectId = LorbeNia.CsObjectId.HandleToObjectId(ArrXrec(64).ToString)
+                                    If TpeInfos.HandleEti <> 0 Then
+                                        LstRow("IdEtiquette") = TpeInfos.HandleEti
+                                        Dim oIdEu As ObjectId = LorbeNia.CsObjectId.HandleToObjectId(TpeInfos.HandleEti)
                                         If oIdEu.IsValid And Not oIdEu.IsErased Then
                                             If TypeOf CType(oTr.GetObject(oIdEu, OpenMode.ForRead, False), Entity) Is BlockReference Then
                                                 Dim oBlkRefEu As BlockReference = oTr.GetObject(oIdEu, OpenMode.ForRead, False)

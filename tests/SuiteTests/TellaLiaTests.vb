@@ -476,41 +476,27 @@ Public Class TellaLiaTests
         Assert.Equal(Piece.Handle.Value, Link.HandleObject)
     End Sub
 
-    ''' <summary>J014.7: SSGETLSTPRTPE: the select button hides CFAcEtiEu for a selection; shown again, it lists
-    ''' the selected SSTuyauPe pipes from their records (section number, length rounded, pipe id).</summary>
+    ''' <summary>J014.7: SSGETLSTPRTPE: the select button hides CFAcEtiEu for a selection (ALL); shown again, it lists
+    ''' every pipe of the drawing from its record (section number, length rounded, pipe and label handles).</summary>
     <Fact>
-    Public Sub GetLstPrTpe_ListsTheSelectedPipes()
-        Dim Pipe As ObjectId
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForWrite)
-            If Not Bt.Has("SSTuyauPe") Then
-                Dim Def As New BlockTableRecord With {.Name = "SSTuyauPe"}
-                Bt.Add(Def) : Tr.AddNewlyCreatedDBObject(Def, True)
-            End If
-            Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
-            Dim Br As New BlockReference(New Point3d(12000, 2000, 0), Bt("SSTuyauPe"))
-            Pipe = Ms.AppendEntity(Br) : Tr.AddNewlyCreatedDBObject(Br, True)
-            Tr.Commit()
-        End Using
-        Dim Record As New ArrayList(Enumerable.Repeat("", 65).ToArray())
-        Record(60) = "7" : Record(61) = "1234.567" : Record(63) = "4242"
-        LorbeNia.CsXrecord.SetXrecord("SS_SYM_XRECORD", Pipe, Record)
-        Dim Rows As New List(Of Object())
+    Public Sub GetLstPrTpe_ListsThePipes()
+        Dim Pipe As ObjectId = InsertPipe(0, 1250, 12000)
+        Dim Infos As TpeInfosItem = CsEuTpeXrecord.GetXrdTpeInfos(Pipe)
+        Dim Rows As New List(Of Object()), Selected As Boolean = False
         Probe.Terminate()
         Dim Out As String = RunDialog("SSGETLSTPRTPE", "CFAcEtiEu",
                   Sub(F)
                       Dim Ds As Infragistics.Win.UltraWinDataSource.UltraDataSource = Member(F, "DsEtiquette")
-                      If Ds.Rows.Count = 0 Then
+                      If Not Selected Then
+                          Selected = True
                           Member(F, "BtnSelect").PerformClick()
                       Else
                           Rows.AddRange(Ds.Rows.Select(Function(R) R.ItemArray))
                           Member(F, "BtnOk").PerformClick()
                       End If
-                  End Sub, Hex(Pipe), "")
-        Assert.True(Rows.Count = 1, Out)
-        Assert.Equal(7, CInt(Rows(0)(0)))
-        Assert.Equal(1234.57, CDbl(Rows(0)(1)))
-        Assert.Equal(4242L, CLng(Rows(0)(2)))
+                  End Sub, "ALL", "")
+        Assert.True(Rows.Count = Pipes().Count, Out)
+        Assert.Equal({CObj(Infos.NoTroncon), 126.0, Pipe.Handle.Value, Infos.HandleEti}, Rows.Single(Function(R) Pipe.Handle.Value.Equals(R(2))))
     End Sub
 
     ''' <summary>J014.12: the command reactors: at the end of SSCHANGETRONCON (CommandEnded) the modified pipe is
