@@ -754,6 +754,8 @@ Public Class CsPts
                         ' After sorting, the first item is the nearest point. The class fields
                         ' below are copied from it, so the read-only properties describe that
                         ' point.
+                        ' GetXrdPts sets m_AsInformations from the point it reads: the nearest one is read again.
+                        Me.GetXrdPts(m_PtsColl.Item(0).PtsId)
                         m_PtsItem = m_PtsColl.Item(0)
 
                         Dim PtsItemOrderByDistance As PtsItem = m_PtsItem
@@ -777,6 +779,7 @@ Public Class CsPts
                             m_KcValue = .KcValue
                             m_KOrigin = .KOrigin
                             m_PtsId = .PtsId
+                            m_PtsTypePe = .PtsTypePe
                         End With
                     End If
 

@@ -263,8 +263,8 @@ Public Class TellaLiaTests
         Return F.GetType().GetProperty(Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(F)
     End Function
 
-    ''' <summary>A piece as the library's parts are: a block holding a reference point (SSRefPoint, nested at
-    ''' 50,0), inserted at Position.</summary>
+    ''' <summary>A piece as the library's parts are: a block holding two reference points (SSRefPoint, nested at
+    ''' 50,0 then -50,0), inserted at Position.</summary>
     Private Shared Function InsertPiece(Position As Point3d, Optional Name As String = "SSTESTPCE") As ObjectId
         Dim RefPt As ObjectId = LorbeNia.CsBlocks.GetBlockFile(MelviBex.CsFileFolder.GetAppPath(), "SSRefPoint")
         Using Tr As Transaction = Db.TransactionManager.StartTransaction()
@@ -272,8 +272,10 @@ Public Class TellaLiaTests
             If Not Bt.Has(Name) Then
                 Dim Def As New BlockTableRecord With {.Name = Name}
                 Bt.Add(Def) : Tr.AddNewlyCreatedDBObject(Def, True)
-                Dim Pt As New BlockReference(New Point3d(50, 0, 0), RefPt)
-                Def.AppendEntity(Pt) : Tr.AddNewlyCreatedDBObject(Pt, True)
+                For Each X In {50, -50}
+                    Dim Pt As New BlockReference(New Point3d(X, 0, 0), RefPt)
+                    Def.AppendEntity(Pt) : Tr.AddNewlyCreatedDBObject(Pt, True)
+                Next
             End If
             Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
             Dim Br As New BlockReference(Position, Bt(Name))
@@ -358,12 +360,14 @@ Public Class TellaLiaTests
         End Using
     End Sub
 
-    ''' <summary>J014.9: SSGETPTS prints the reference point of the picked piece (the nested SSRefPoint in
-    ''' drawing coordinates).</summary>
+    ''' <summary>J014.9: SSGETPTS prints the reference point of the picked piece nearest the pick (the nested SSRefPoint in
+    ''' drawing coordinates) and that point's data.</summary>
     <Fact>
     Public Sub GetPts_PrintsThePiecesReferencePoint()
-        Dim A As ObjectId = InsertPiece(New Point3d(7000, 0, 0))
-        Assert.Contains("USCPoint : 7050,0,0", Run("SSGETPTS", Hex(A) & " 7050,0"))
+        Dim A As ObjectId = InsertPiece(New Point3d(7000, 0, 0), "SSTESTPCEPTS", New PtsItem With {.Diamètre = 125, .PtsTypePe = EuPeTypePe.PeSilent})
+        Dim Out As String = Run("SSGETPTS", Hex(A) & " 7050,0")
+        Assert.Contains("USCPoint : 7050,0,0", Out)
+        Assert.Contains("TypePe : PeSilent" & vbLf & "Diamètre : 125", Out.Replace(vbCr, ""))
     End Sub
 
     ''' <summary>J014.9: SSMOVE moves the first picked piece so that its reference point lands on the second
