@@ -1,5 +1,6 @@
 // Stands in for the Infragistics WinForms controls: Infragistics.Win.UltraWinDataSource (an in-memory list of rows,
-// kept in a DataTable and bound through its view) and the calc manager component of Infragistics.Win.UltraWinCalcManager.
+// kept in a DataTable and bound through its view, the list member "Band 0" as the designers name it) and the calc
+// manager component of Infragistics.Win.UltraWinCalcManager.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -86,11 +87,12 @@ namespace Infragistics.Win.UltraWinDataSource
         IEnumerator IEnumerable.GetEnumerator() => rows.GetEnumerator();
     }
 
-    /// <summary>In-memory data source: bind a grid or list to it (its rows live in a DataTable).</summary>
+    /// <summary>In-memory data source: bind a grid or list to it, member "Band 0" (its rows live in a DataTable).</summary>
     public class UltraDataSource : Component, IListSource, ISupportInitialize
     {
         internal readonly DataTable Table = new DataTable("Band 0");
-        public UltraDataSource() { Band = new UltraDataBand(this); Rows = new UltraDataRowsCollection(this); }
+        readonly DataSet bands = new DataSet();
+        public UltraDataSource() { Band = new UltraDataBand(this); Rows = new UltraDataRowsCollection(this); bands.Tables.Add(Table); }
         public UltraDataSource(IContainer container) : this() { container?.Add(this); }
         public UltraDataBand Band { get; }
         public UltraDataRowsCollection Rows { get; }
@@ -106,8 +108,8 @@ namespace Infragistics.Win.UltraWinDataSource
                 else Table.Columns.Add(c.Key, c.DataType);
             }
         }
-        public bool ContainsListCollection => false;
-        public IList GetList() => Table.DefaultView;
+        public bool ContainsListCollection => true;
+        public IList GetList() => bands.DefaultViewManager;
         public void BeginInit() { }
         public void EndInit() { SyncColumns(); }
         public void LoadFromBinary(string file) { }

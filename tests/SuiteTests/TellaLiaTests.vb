@@ -481,7 +481,7 @@ Public Class TellaLiaTests
     End Sub
 
     ''' <summary>J014.7: SSGETLSTPRTPE: the select button hides CFAcEtiEu for a selection (ALL); shown again, it lists
-    ''' every pipe of the drawing from its record (section number, length rounded, pipe and label handles).</summary>
+    ''' every pipe of the drawing in its grid, from the pipe's record (section number, length rounded, pipe and label handles).</summary>
     <Fact>
     Public Sub GetLstPrTpe_ListsThePipes()
         Dim Pipe As ObjectId = InsertPipe(0, 1250, 12000)
@@ -490,12 +490,12 @@ Public Class TellaLiaTests
         Probe.Terminate()
         Dim Out As String = RunDialog("SSGETLSTPRTPE", "CFAcEtiEu",
                   Sub(F)
-                      Dim Ds As Infragistics.Win.UltraWinDataSource.UltraDataSource = Member(F, "DsEtiquette")
+                      Dim Grid As Infragistics.Win.UltraWinGrid.UltraGrid = Member(F, "LstXrecord")
                       If Not Selected Then
                           Selected = True
                           Member(F, "BtnSelect").PerformClick()
                       Else
-                          Rows.AddRange(Ds.Rows.Select(Function(R) R.ItemArray))
+                          Rows.AddRange(Grid.Rows.Select(Function(R) CType(R.ListObject, DataRowView).Row.ItemArray))
                           Member(F, "BtnOk").PerformClick()
                       End If
                   End Sub, "ALL", "")
