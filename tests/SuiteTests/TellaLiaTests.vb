@@ -36,7 +36,7 @@ Public Class TellaLiaTests
         Data.SetValue("SSPRFPE", "OptPTS", "0")
         Data.SetValue("SSPRFPE", "OptInsertEti", "1")
         WriteDwg(Path.Combine(Data.Root, "SSDYNTPE.dwg"), "SSDYNTUPE")
-        WriteDwg(Path.Combine(Data.Root, "SSEtiEuPe.dwg"), Nothing)
+        WriteDwg(Path.Combine(Data.Root, "SSEtiEuPe.dwg"), Nothing, "TRONC", "LONG", "DIAM")
         WriteDwg(Path.Combine(MelviBex.CsFileFolder.GetAppPath(), "SSRefPoint.dwg"), Nothing)
         Run(Nothing)
         ' The start makes its data server on this class's databases, as in a new session (another class may
@@ -63,8 +63,8 @@ Public Class TellaLiaTests
     End Sub
 
     ''' <summary>A drawing as setup.sh writes it: the dynamic pipe block (a line and the properties the code
-    ''' reads) when BlockName is given, else a circle in model space.</summary>
-    Private Shared Sub WriteDwg(File As String, BlockName As String)
+    ''' reads) when BlockName is given, else a circle in model space; the attribute definitions Tags in either.</summary>
+    Private Shared Sub WriteDwg(File As String, BlockName As String, ParamArray Tags As String())
         Using Db As New Database(True, True)
             Using Tr As Transaction = Db.TransactionManager.StartTransaction()
                 Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForWrite)
@@ -83,6 +83,10 @@ Public Class TellaLiaTests
                         Owner.AppendEntity(D) : Tr.AddNewlyCreatedDBObject(D, True)
                     Next
                 End If
+                For i As Integer = 0 To Tags.Length - 1
+                    Dim A As New AttributeDefinition(New Point3d(0, -4 * i, 0), "", Tags(i), Tags(i), ObjectId.Null) With {.Height = 2.5}
+                    Owner.AppendEntity(A) : Tr.AddNewlyCreatedDBObject(A, True)
+                Next
                 Tr.Commit()
             End Using
             Db.SaveAs(File, DwgVersion.Current)
@@ -177,6 +181,15 @@ Public Class TellaLiaTests
         Assert.True(LorbeNia.CsObjectId.HandleToObjectId(CsEuTpeXrecord.GetXrdTpeInfos(Pipe).HandleEti).IsValid)
     End Sub
 
+    ''' <summary>J014.2: SSINSTPEP with the two weld points the same shows "Points identiques" and inserts no pipe.</summary>
+    <Fact>
+    Public Sub InsertPipe_IdenticalPoints_InsertsNothing()
+        Dim Before As Integer = Pipes().Count
+        Dim Out As String = Run("SSINSTPEP", "3000,7000", "", "3000,7000", "", "", "3000,7300")
+        Assert.Contains("Points identiques", Out)
+        Assert.True(Before = Pipes().Count, Out)
+    End Sub
+
     ''' <summary>J014.3: SSGETTPEINFOS prints the data of the picked pipe.</summary>
     <Fact>
     Public Sub GetTpeInfos_PrintsThePipeData()
@@ -260,8 +273,8 @@ Public Class TellaLiaTests
         Return F.GetType().GetProperty(Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(F)
     End Function
 
-    ''' <summary>A piece as the library's parts are: a block holding a reference point (SSRefPoint, nested at
-    ''' 50,0), inserted at Position.</summary>
+    ''' <summary>A piece as the library's parts are: a block holding two reference points (SSRefPoint, nested at
+    ''' 50,0 then -50,0), inserted at Position.</summary>
     Private Shared Function InsertPiece(Position As Point3d, Optional Name As String = "SSTESTPCE") As ObjectId
         Dim RefPt As ObjectId = LorbeNia.CsBlocks.GetBlockFile(MelviBex.CsFileFolder.GetAppPath(), "SSRefPoint")
         Using Tr As Transaction = Db.TransactionManager.StartTransaction()
@@ -269,8 +282,10 @@ Public Class TellaLiaTests
             If Not Bt.Has(Name) Then
                 Dim Def As New BlockTableRecord With {.Name = Name}
                 Bt.Add(Def) : Tr.AddNewlyCreatedDBObject(Def, True)
-                Dim Pt As New BlockReference(New Point3d(50, 0, 0), RefPt)
-                Def.AppendEntity(Pt) : Tr.AddNewlyCreatedDBObject(Pt, True)
+                For Each X In {50, -50}
+                    Dim Pt As New BlockReference(New Point3d(X, 0, 0), RefPt)
+                    Def.AppendEntity(Pt) : Tr.AddNewlyCreatedDBObject(Pt, True)
+                Next
             End If
             Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
             Dim Br As New BlockReference(Position, Bt(Name))
@@ -315,7 +330,7 @@ Public Class TellaLiaTests
     End Sub
 
     ''' <summary>J014.6: SSNEWSTYLETITPE makes the label style SSPRTPE; SSINSERTEUETI replaces the picked pipe's
-    ''' label by a new MLeader linked to it.</summary>
+    ''' label by a new MLeader linked to it, which shows the pipe's section, length and diameter.</summary>
     <Fact>
     Public Sub NewStyle_AndInsertEti_RelinksTheLabel()
         Run("SSNEWSTYLETITPE")
@@ -330,6 +345,12 @@ Public Class TellaLiaTests
         Dim Link As New LorbeNia.CsEtiInformations
         Assert.True(Link.GetAt(LorbeNia.CsObjectId.HandleToObjectId(NewEti)))
         Assert.Equal(Pipe.Handle.Value, Link.HandleObject)
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Leader As MLeader = Tr.GetObject(LorbeNia.CsObjectId.HandleToObjectId(NewEti), OpenMode.ForRead)
+            Dim Texts = CType(Tr.GetObject(Leader.BlockContentId, OpenMode.ForRead), BlockTableRecord).Cast(Of ObjectId)().
+                Where(Function(Id) TypeOf Tr.GetObject(Id, OpenMode.ForRead) Is AttributeDefinition).Select(Function(Id) Leader.GetBlockAttribute(Id).TextString)
+            Assert.Equal({CsEuTpeXrecord.GetXrdTpeInfos(Pipe).NoTroncon.ToString(), "L=101.0", "PE 110"}, Texts)
+        End Using
     End Sub
 
     ''' <summary>J014.8: SSOUDUREROT turns the picked pipe about the weld point given by the angle typed
@@ -349,12 +370,14 @@ Public Class TellaLiaTests
         End Using
     End Sub
 
-    ''' <summary>J014.9: SSGETPTS prints the reference point of the picked piece (the nested SSRefPoint in
-    ''' drawing coordinates).</summary>
+    ''' <summary>J014.9: SSGETPTS prints the reference point of the picked piece nearest the pick (the nested SSRefPoint in
+    ''' drawing coordinates) and that point's data.</summary>
     <Fact>
     Public Sub GetPts_PrintsThePiecesReferencePoint()
-        Dim A As ObjectId = InsertPiece(New Point3d(7000, 0, 0))
-        Assert.Contains("USCPoint : 7050,0,0", Run("SSGETPTS", Hex(A) & " 7050,0"))
+        Dim A As ObjectId = InsertPiece(New Point3d(7000, 0, 0), "SSTESTPCEPTS", New PtsItem With {.Diamètre = 125, .PtsTypePe = EuPeTypePe.PeSilent})
+        Dim Out As String = Run("SSGETPTS", Hex(A) & " 7050,0")
+        Assert.Contains("USCPoint : 7050,0,0", Out)
+        Assert.Contains("TypePe : PeSilent" & vbLf & "Diamètre : 125", Out.Replace(vbCr, ""))
     End Sub
 
     ''' <summary>J014.9: SSMOVE moves the first picked piece so that its reference point lands on the second
@@ -375,13 +398,15 @@ Public Class TellaLiaTests
     Public Sub OptPrTpe_WritesTheEditedRow()
         ' The dialog and its boxes are answered here alone: the probe would close the dialog before its answer.
         Probe.Terminate()
-        Dim Out As String = RunDialog("SSOPTPRTPE", "CFOptPrTpe",
+        Dim Out As String = Nothing
+        ' Ok saves the options too (SSPRFPE, the label block's name among them): they are put back for the other tests.
+        KeepSection("SSPRFPE", Sub() Out = RunDialog("SSOPTPRTPE", "CFOptPrTpe",
                   Sub(F)
                       Dim Ds As DataSet = Member(F, "Ds_AcDatas")
                       Ds.Tables("Prp_EuTpe").Select("Diamètre = 125")(0)("NoArticle") = "363.999"
                       Member(F, "BtnOk").PerformClick()
                       If F.Visible Then F.Close()
-                  End Sub)
+                  End Sub))
         Assert.True("363.999" = SelrevelTestData.Scalar(Data.DataBase, "SELECT NoArticle FROM Prp_EuTpe WHERE Diamètre = 125"), Out)
     End Sub
 
@@ -465,41 +490,27 @@ Public Class TellaLiaTests
         Assert.Equal(Piece.Handle.Value, Link.HandleObject)
     End Sub
 
-    ''' <summary>J014.7: SSGETLSTPRTPE: the select button hides CFAcEtiEu for a selection; shown again, it lists
-    ''' the selected SSTuyauPe pipes from their records (section number, length rounded, pipe id).</summary>
+    ''' <summary>J014.7: SSGETLSTPRTPE: the select button hides CFAcEtiEu for a selection (ALL); shown again, it lists
+    ''' every pipe of the drawing in its grid, from the pipe's record (section number, length rounded, pipe and label handles).</summary>
     <Fact>
-    Public Sub GetLstPrTpe_ListsTheSelectedPipes()
-        Dim Pipe As ObjectId
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForWrite)
-            If Not Bt.Has("SSTuyauPe") Then
-                Dim Def As New BlockTableRecord With {.Name = "SSTuyauPe"}
-                Bt.Add(Def) : Tr.AddNewlyCreatedDBObject(Def, True)
-            End If
-            Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
-            Dim Br As New BlockReference(New Point3d(12000, 2000, 0), Bt("SSTuyauPe"))
-            Pipe = Ms.AppendEntity(Br) : Tr.AddNewlyCreatedDBObject(Br, True)
-            Tr.Commit()
-        End Using
-        Dim Record As New ArrayList(Enumerable.Repeat("", 65).ToArray())
-        Record(60) = "7" : Record(61) = "1234.567" : Record(63) = "4242"
-        LorbeNia.CsXrecord.SetXrecord("SS_SYM_XRECORD", Pipe, Record)
-        Dim Rows As New List(Of Object())
+    Public Sub GetLstPrTpe_ListsThePipes()
+        Dim Pipe As ObjectId = InsertPipe(0, 1250, 12000)
+        Dim Infos As TpeInfosItem = CsEuTpeXrecord.GetXrdTpeInfos(Pipe)
+        Dim Rows As New List(Of Object()), Selected As Boolean = False
         Probe.Terminate()
         Dim Out As String = RunDialog("SSGETLSTPRTPE", "CFAcEtiEu",
                   Sub(F)
-                      Dim Ds As Infragistics.Win.UltraWinDataSource.UltraDataSource = Member(F, "DsEtiquette")
-                      If Ds.Rows.Count = 0 Then
+                      Dim Grid As Infragistics.Win.UltraWinGrid.UltraGrid = Member(F, "LstXrecord")
+                      If Not Selected Then
+                          Selected = True
                           Member(F, "BtnSelect").PerformClick()
                       Else
-                          Rows.AddRange(Ds.Rows.Select(Function(R) R.ItemArray))
+                          Rows.AddRange(Grid.Rows.Select(Function(R) CType(R.ListObject, DataRowView).Row.ItemArray))
                           Member(F, "BtnOk").PerformClick()
                       End If
-                  End Sub, Hex(Pipe), "")
-        Assert.True(Rows.Count = 1, Out)
-        Assert.Equal(7, CInt(Rows(0)(0)))
-        Assert.Equal(1234.57, CDbl(Rows(0)(1)))
-        Assert.Equal(4242L, CLng(Rows(0)(2)))
+                  End Sub, "ALL", "")
+        Assert.True(Rows.Count = Pipes().Count, Out)
+        Assert.Equal({CObj(Infos.NoTroncon), 126.0, Pipe.Handle.Value, Infos.HandleEti}, Rows.Single(Function(R) Pipe.Handle.Value.Equals(R(2))))
     End Sub
 
     ''' <summary>J014.12: the command reactors: at the end of SSCHANGETRONCON (CommandEnded) the modified pipe is
