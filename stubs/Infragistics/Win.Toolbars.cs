@@ -195,11 +195,10 @@ namespace Infragistics.Win.UltraWinToolbars
                 }
                 for (int i = list.Count - 1; i >= 0; i--) a.Controls.Add(list[i]);
                 shown[a] = list;
-                if (a.DockedPosition == DockedPosition.Top || a.DockedPosition == DockedPosition.Bottom)
-                {
-                    int h = 0; foreach (var s in list) h += s.PreferredSize.Height;
-                    a.Height = h;
-                }
+                // each area is as deep as its toolbars (an empty one takes no room)
+                bool side = a.DockedPosition == DockedPosition.Left || a.DockedPosition == DockedPosition.Right;
+                int h = 0; foreach (var s in list) h += side ? s.PreferredSize.Width : s.PreferredSize.Height;
+                if (side) a.Width = h; else a.Height = h;
             }
         }
         void AddItem(ToolStripItemCollection into, ToolBase inst, bool menu, UltraToolbar tb)

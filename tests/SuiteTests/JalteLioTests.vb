@@ -112,6 +112,8 @@ Public Class JalteLioTests
     <Fact>
     Public Sub J024_1_Browser_ListsTheSymbolsOfTheSelectedSymbolTypeWithTheirReferences()
         OpenBrowser()
+        ' The window's content is as wide as designed (no empty toolbar band beside it).
+        Assert.InRange(SelrevelTestData.Find(Of Control)(Frm, "CFInsertSym_Fill_Panel").Width, 684, Frm.ClientSize.Width)
         Assert.Equal(2, Files.Rows.Count)
         Dim Row As UltraGridRow = FileRow("Coude 88.5 DN50.dwg")
         Assert.True(CBool(Row.Cells("AsRef").Value))
