@@ -55,6 +55,9 @@ Microsoft.Win32.Registry.LocalMachine.CreateSubKey(@"SOFTWARE\SELRILIN\Network")
   <Toolbar Name="SELREVEL"><Button Name="A propos" Macro="^C^CSSABOUT " /></Toolbar>
 </CustomizationSection>
 CUIX
+# The suite's linetype file in the support folder (on the host's support path): the axis linetype SSAXE that
+# SSAXE and SSLINETYPESET load from it.
+[ -e "$ROOT/SELREVEL.lin" ] || printf '*SSAXE,Axe ____ _ ____ _ ____\nA,12.7,-2.54,2.54,-2.54\n' > "$ROOT/SELREVEL.lin"
 # The symbol library of Symboles.sql: two drawings in the CAD stand-in's format (needs the build's
 # bin/AcStandIn.dll), each a circle in model space.
 LIB="$ROOT/Bibliothèque/Sanitaire/Coudes"

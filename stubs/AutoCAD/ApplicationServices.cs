@@ -379,7 +379,7 @@ namespace Autodesk.AutoCAD.ApplicationServices.Core
     {
         static readonly Dictionary<string, object> session = new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase)
         {
-            ["ACADVER"] = "24.3s (LMS Tech)", ["_VERNUM"] = "U.152.0.0", ["ACADPREFIX"] = Environment.GetEnvironmentVariable("ACHOST_SUPPORT") ?? "", ["PROGRAM"] = "acad",
+            ["ACADVER"] = "24.3s (LMS Tech)", ["_VERNUM"] = "U.152.0.0", ["PROGRAM"] = "acad",
             ["OSMODE"] = (short)4133, ["AUTOSNAP"] = (short)63, ["ORTHOMODE"] = (short)0, ["SNAPMODE"] = (short)0, ["GRIDMODE"] = (short)0,
             ["POLARANG"] = Math.PI / 4, ["POLARMODE"] = (short)0, ["FILEDIA"] = (short)1, ["CMDDIA"] = (short)1, ["ATTDIA"] = (short)0, ["ATTREQ"] = (short)1,
             ["CMDECHO"] = (short)1, ["EXPERT"] = (short)0, ["PICKFIRST"] = (short)1, ["PICKADD"] = (short)2, ["PICKSTYLE"] = (short)1,
@@ -454,9 +454,17 @@ namespace Autodesk.AutoCAD.ApplicationServices.Core
                 }
             }
             if (session.TryGetValue(name, out var v)) return v;
+            if (name == "ACADPREFIX") return SupportPath();
             throw new Runtime.Exception(ErrorStatus.InvalidInput, "eInvalidInput");
         }
         static DocumentCollection DocumentManager => Application.DocumentManager;
+        /// <summary>The host's support path: it holds the suite's support folder (as the suite's setup registers it), the one
+        /// its SSAPPLICATION settings name (AppSupportLocal, or AppSupportReseau when CkLocal is 0).</summary>
+        static string SupportPath()
+        {
+            using (var k = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(@"SOFTWARE\SELRILIN\SELREVEL\SSAPPLICATION"))
+                return Convert.ToString(k?.GetValue(Convert.ToString(k.GetValue("CkLocal", 1), IC) == "0" ? "AppSupportReseau" : "AppSupportLocal") ?? "", IC);
+        }
 
         internal static void Set(string name, object value)
         {

@@ -1372,51 +1372,45 @@ Public Class GarriViaTests
     <Fact>
     Public Sub LineTypeSet_LoadsTheLinetypeAndGivesItToThePickSet()
         EnsureLoaded()
-        Dim SavedPrefix = Core.Application.GetSystemVariable("ACADPREFIX")
         Dim Boxes As New List(Of String)
         Using Data As New SelrevelTestData(), Boxer = Answering(WinForms.DialogResult.OK, Boxes)
-            Try
-                AcStandIn.HostSession.NewDrawing()
-                Data.SetValue("SSAPPLICATION", "CkLocal", "1")
-                File.WriteAllLines(Path.Combine(Data.Root, "SELREVEL.lin"), {"*SSAXE,Axe ____ _ ____", "A,12.7,-2.54,2.54,-2.54", "*GV_TIRET,Tiret __ __", "A,5,-2.5"})
-                Core.Application.SetSystemVariable("ACADPREFIX", Data.Root)
-                Dim Ed = Core.Application.DocumentManager.MdiActiveDocument.Editor
+            AcStandIn.HostSession.NewDrawing()
+            Data.SetValue("SSAPPLICATION", "CkLocal", "1")
+            File.WriteAllLines(Path.Combine(Data.Root, "SELREVEL.lin"), {"*SSAXE,Axe ____ _ ____", "A,12.7,-2.54,2.54,-2.54", "*GV_TIRET,Tiret __ __", "A,5,-2.5"})
+            Dim Ed = Core.Application.DocumentManager.MdiActiveDocument.Editor
 
-                ' SSAXE
-                If LorbeNia.CsLineType.ExistLineType(AcCommands.SSDEFLTAXE) = False Then LorbeNia.CsLineType.LoadLineType(AcCommands.SSDEFLTAXE, "SELREVEL")
-                Assert.True(LorbeNia.CsLineType.ExistLineType("SSAXE"), String.Join("|", Boxes))
+            ' SSAXE
+            If LorbeNia.CsLineType.ExistLineType(AcCommands.SSDEFLTAXE) = False Then LorbeNia.CsLineType.LoadLineType(AcCommands.SSDEFLTAXE, "SELREVEL")
+            Assert.True(LorbeNia.CsLineType.ExistLineType("SSAXE"), String.Join("|", Boxes))
 
-                ' SSLINETYPESET with a line picked first
-                Dim LineId As ObjectId = AddLine("0")
-                Ed.SetImpliedSelection({LineId})
-                Dim LtId As ObjectId = LorbeNia.CsLineType.ExistLineType("GV_TIRET", False)
-                Assert.False(LtId.IsValid)
-                LtId = LorbeNia.CsLineType.LoadLineType("GV_TIRET", "")
-                Assert.True(LtId.IsValid)
-                Dim Res = Ed.SelectImplied()
-                Assert.Equal(Autodesk.AutoCAD.EditorInput.PromptStatus.OK, Res.Status)
-                Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-                    For Each Id As ObjectId In Res.Value.GetObjectIds()
-                        Dim Ent As Entity = Tr.GetObject(Id, OpenMode.ForWrite)
-                        Ent.LinetypeId = LtId
-                        Ent.LinetypeScale = 2.5
-                    Next
-                    Tr.Commit()
-                End Using
-                Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-                    Dim Ln As Line = Tr.GetObject(LineId, OpenMode.ForRead)
-                    Assert.Equal("GV_TIRET", Ln.Linetype)
-                    Assert.Equal(2.5, Ln.LinetypeScale)
-                End Using
+            ' SSLINETYPESET with a line picked first
+            Dim LineId As ObjectId = AddLine("0")
+            Ed.SetImpliedSelection({LineId})
+            Dim LtId As ObjectId = LorbeNia.CsLineType.ExistLineType("GV_TIRET", False)
+            Assert.False(LtId.IsValid)
+            LtId = LorbeNia.CsLineType.LoadLineType("GV_TIRET", "")
+            Assert.True(LtId.IsValid)
+            Dim Res = Ed.SelectImplied()
+            Assert.Equal(Autodesk.AutoCAD.EditorInput.PromptStatus.OK, Res.Status)
+            Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                For Each Id As ObjectId In Res.Value.GetObjectIds()
+                    Dim Ent As Entity = Tr.GetObject(Id, OpenMode.ForWrite)
+                    Ent.LinetypeId = LtId
+                    Ent.LinetypeScale = 2.5
+                Next
+                Tr.Commit()
+            End Using
+            Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                Dim Ln As Line = Tr.GetObject(LineId, OpenMode.ForRead)
+                Assert.Equal("GV_TIRET", Ln.Linetype)
+                Assert.Equal(2.5, Ln.LinetypeScale)
+            End Using
 
-                ' without a pick set
-                Ed.SetImpliedSelection(New ObjectId() {})
-                Assert.Equal(Autodesk.AutoCAD.EditorInput.PromptStatus.Error, Ed.SelectImplied().Status)
-                LorbeNia.CsLineType.SetCurLineTypeId(LtId)
-                Assert.Equal(LtId, Db.Celtype)
-            Finally
-                Core.Application.SetSystemVariable("ACADPREFIX", SavedPrefix)
-            End Try
+            ' without a pick set
+            Ed.SetImpliedSelection(New ObjectId() {})
+            Assert.Equal(Autodesk.AutoCAD.EditorInput.PromptStatus.Error, Ed.SelectImplied().Status)
+            LorbeNia.CsLineType.SetCurLineTypeId(LtId)
+            Assert.Equal(LtId, Db.Celtype)
         End Using
     End Sub
 

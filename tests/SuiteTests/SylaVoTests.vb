@@ -280,17 +280,14 @@ Public Class SylaVoTests
         Assert.Contains(Current, Run("LISTDIMSTYLE", {}))
     End Sub
 
-    ''' <summary>J030.10: SSLINETYPESET with ByLayer and nothing selected makes ByLayer the current linetype and
-    ''' keeps the name for the next time.</summary>
+    ''' <summary>J030.10: SSLINETYPESET with nothing selected loads the axis linetype from the suite's SELREVEL.lin (found on
+    ''' the host's support path, which holds the support folder), makes it current and keeps the name for the next time.</summary>
     <Fact>
-    Public Sub LineTypeSet_ByLayerBecomesCurrent()
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Db.Celtype = CType(Tr.GetObject(Db.LinetypeTableId, OpenMode.ForRead), LinetypeTable)("Continuous")
-            Tr.Commit()
-        End Using
-        Run("SSLINETYPESET", {"BYLAYER"})
-        Assert.Equal(Db.ByLayerLinetype, Db.Celtype)
-        Assert.Equal("DUCALQUE", MelviBex.CsRegistre.GetRegSZ(MelviBex.RegRootKey.HKEY_LOCAL_MACHINE, "SSLINETYPE", "DefLtName", "", False))
+    Public Sub LineTypeSet_LoadsTheLinetypeAndMakesItCurrent()
+        File.WriteAllLines(Path.Combine(Dir, "SELREVEL.lin"), {"*SSAXE,Axe ____ _ ____", "A,12.7,-2.54,2.54,-2.54"})
+        Run("SSLINETYPESET", {"SSAXE"})
+        Assert.Equal("SSAXE", CType(Db.Celtype.GetObject(OpenMode.ForRead), LinetypeTableRecord).Name)
+        Assert.Equal("SSAXE", MelviBex.CsRegistre.GetRegSZ(MelviBex.RegRootKey.HKEY_LOCAL_MACHINE, "SSLINETYPE", "DefLtName", "", False))
     End Sub
 
     ''' <summary>J030.9: SSGETDLGXRD on an object opens the Xrecord viewer (CFAcXrecord) with its records.</summary>
@@ -425,11 +422,8 @@ Public Class SylaVoTests
     ''' folders, with its symbol layers.</summary>
     <Fact>
     Public Sub NewSym_OpensADrawingFromTheSymbolTemplate()
-        Dim Support = Path.Combine(Dir, "Support")
-        MakeDrawing(Path.Combine(Support, "SSymbole.dwt"), {}, {"SSYM_AXES", "SSYM_TEXTE"})
+        MakeDrawing(Path.Combine(Dir, "SSymbole.dwt"), {}, {"SSYM_AXES", "SSYM_TEXTE"})
         Dim Before = Core.Application.DocumentManager.MdiActiveDocument
-        Dim SavedPrefix = Core.Application.GetSystemVariable("ACADPREFIX")
-        Core.Application.SetSystemVariable("ACADPREFIX", Support)
         Try
             Run("SSNEWSYM", {})
             Dim Doc = Core.Application.DocumentManager.MdiActiveDocument
@@ -438,7 +432,6 @@ Public Class SylaVoTests
                 Assert.True(CType(Tr.GetObject(Doc.Database.LayerTableId, OpenMode.ForRead), LayerTable).Has("SSYM_TEXTE"))
             End Using
         Finally
-            Core.Application.SetSystemVariable("ACADPREFIX", SavedPrefix)
             Core.Application.DocumentManager.MdiActiveDocument = Before
         End Try
     End Sub
@@ -447,11 +440,8 @@ Public Class SylaVoTests
     ''' (the host's PASTECLIP, after a COPYCLIP in the drawing); the SSCVIEW it sends after is 033's.</summary>
     <Fact>
     Public Sub PasteNewSym_PastesTheClipboardIntoTheNewDrawing()
-        Dim Support = Path.Combine(Dir, "Support")
-        MakeDrawing(Path.Combine(Support, "SSymbole.dwt"), {}, {"SSYM_AXES", "SSYM_TEXTE"})
+        MakeDrawing(Path.Combine(Dir, "SSymbole.dwt"), {}, {"SSYM_AXES", "SSYM_TEXTE"})
         Dim Before = Core.Application.DocumentManager.MdiActiveDocument
-        Dim SavedPrefix = Core.Application.GetSystemVariable("ACADPREFIX")
-        Core.Application.SetSystemVariable("ACADPREFIX", Support)
         Try
             AcStandIn.HostSession.NewDrawing()
             Dim Picked As New List(Of String)
@@ -478,7 +468,6 @@ Public Class SylaVoTests
                 Assert.Equal(New Point3d(30, 30, 0), Pasted.OfType(Of Circle)().Single().Center)
             End Using
         Finally
-            Core.Application.SetSystemVariable("ACADPREFIX", SavedPrefix)
             Core.Application.DocumentManager.MdiActiveDocument = Before
         End Try
     End Sub
