@@ -1,4 +1,4 @@
-// Stands in for AutoCAD: the host command PLINE and the Lisp functions that plug-ins send (setvar, princ,
+// Stands in for AutoCAD: the host commands PLINE, POINT and REGEN and the Lisp functions that plug-ins send (setvar, princ,
 // command / vl-cmdf) - the host's own command set is not rebuilt.
 using System;
 using System.Collections.Generic;
@@ -43,6 +43,28 @@ namespace AcStandIn
                 tr.Commit();
             }
         }
+
+        /// <summary>POINT: one point, a point object in the current space (as 030's SSNODAL sends it).</summary>
+        [Autodesk.AutoCAD.Runtime.CommandMethod("POINT")]
+        public static void Point()
+        {
+            var db = HostApplicationServices.WorkingDatabase;
+            HostSession.Write("\nCurrent point modes:  PDMODE=" + db.Pdmode + "  PDSIZE=" + db.Pdsize.ToString(CultureInfo.InvariantCulture));
+            var r = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor.GetPoint(new PromptPointOptions("\nSpecify a point: "));
+            if (r.Status != PromptStatus.OK) return;
+            using (var tr = db.TransactionManager.StartTransaction())
+            {
+                var space = (BlockTableRecord)tr.GetObject(db.CurrentSpaceId, OpenMode.ForWrite);
+                var p = new DBPoint(r.Value);
+                p.SetDatabaseDefaults(db);
+                space.AppendEntity(p); tr.AddNewlyCreatedDBObject(p, true);
+                tr.Commit();
+            }
+        }
+
+        /// <summary>REGEN: the drawing is shown again (nothing to compute here).</summary>
+        [Autodesk.AutoCAD.Runtime.CommandMethod("REGEN")]
+        public static void Regen() => HostSession.Write("\nRegenerating model.\n");
 
         // ------------------------------------------------------------ Lisp
         /// <summary>Evaluates the expressions of a Lisp line (the functions plug-ins send).</summary>
