@@ -146,7 +146,8 @@ namespace Autodesk.AutoCAD.DatabaseServices
             if (v is IList list && rt.IsGenericType)
             {
                 var et = rt.GetGenericArguments()[0]; var sb = new StringBuilder("[");
-                foreach (var e in list) { var s = Enc(e, et); sb.Append(' ').Append(s ?? "~"); }
+                // erased objects are left out (a block's entity list names only those in the drawing)
+                foreach (var e in list) { if (e is ObjectId x && x.IsErased) continue; var s = Enc(e, et); sb.Append(' ').Append(s ?? "~"); }
                 return sb.Append(" ]").ToString();
             }
             if (rt.IsArray)
