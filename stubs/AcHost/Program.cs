@@ -33,6 +33,7 @@ namespace AcHost
                 {
                     for (; ; )
                     {
+                        if (HostSession.InputQueued) return "";   // what a window sent runs before the next line, as typed
                         if (lines.TryTake(out var l, 20)) return l;
                         if (lines.IsCompleted) return null;
                         if (System.Windows.Forms.Application.OpenForms.Count > 0) System.Windows.Forms.Application.DoEvents();
