@@ -9,10 +9,9 @@ Imports LorbeNia
 Imports SSAcApp
 
 ' 027_SSAcApp (SSAcApp24r3.dll) in the host stand-in, in-process: the reactors its start attaches to each
-' drawing (labels and lengths kept in step after COPY, STRETCH...) and the polyline helpers that hand the
-' drawing over to the host's PLINE (SSPOLYOBJET, and through Lisp SSPLCEN, SSPLENDP, SSPLINT). The host's
-' own commands are not rebuilt: a test makes its COPY or STRETCH as the host does (the edit run as a host
-' command, HostSession.RunHostCommand). The licence commands run in their trial days, as in SSAcAppTests.
+' drawing (labels and lengths kept in step after the host's COPY, STRETCH... typed) and the polyline helpers
+' that hand the drawing over to the host's PLINE (SSPOLYOBJET, and through Lisp SSPLCEN, SSPLENDP, SSPLINT).
+' The licence commands run in their trial days, as in SSAcAppTests.
 <Collection("SSAPPLICATION")>
 Public Class SSAcAppReactorTests
     Implements IDisposable
@@ -110,19 +109,12 @@ Public Class SSAcAppReactorTests
         Return Id
     End Function
 
-    ''' <summary>The host's COPY of the objects: deep clones in the same space, moved by an offset.</summary>
-    Private Shared Function Copy(ParamArray Ids As ObjectId()) As IdMapping
-        Dim Map As New IdMapping()
-        AcStandIn.HostSession.RunHostCommand("COPY", Sub()
-                                                         Db.DeepCloneObjects(New ObjectIdCollection(Ids), Space(), Map, False)
-                                                         Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-                                                             For Each Id In Ids
-                                                                 CType(Tr.GetObject(Map(Id).Value, OpenMode.ForWrite), Entity).TransformBy(Matrix3d.Displacement(New Vector3d(0, 500, 0)))
-                                                             Next
-                                                             Tr.Commit()
-                                                         End Using
-                                                     End Sub)
-        Return Map
+    ''' <summary>COPY typed in the host: the objects, then the base point and the second point (500 up). Returns
+    ''' the copies in the objects' order.</summary>
+    Private Shared Function Copy(ParamArray Ids As ObjectId()) As ObjectId()
+        Dim Before = ModelSpace(Of Entity)().Select(Function(E) E.ObjectId).ToList()
+        Run("COPY", String.Join(" ", Ids.Select(Function(Id) Id.Handle.ToString())), "", "0,0", "0,500", "")
+        Return ModelSpace(Of Entity)().Select(Function(E) E.ObjectId).Except(Before).ToArray()
     End Function
 
     Private Shared Function Dependencies(Id As ObjectId) As List(Of ObjectId)
@@ -136,9 +128,9 @@ Public Class SSAcAppReactorTests
         Dim Pipe = NewPipe()
         Dim Label = NewLabel(Pipe)
 
-        Dim Map = Copy(Pipe, Label)
+        Dim Copies = Copy(Pipe, Label)
 
-        Dim NewPipe_ = Map(Pipe).Value, NewLabel_ = Map(Label).Value
+        Dim NewPipe_ = Copies(0), NewLabel_ = Copies(1)
         Dim Eti As New CsEtiInformations
         Assert.True(Eti.GetAt(NewLabel_))
         Assert.Equal(NewPipe_.Handle.Value, Eti.HandleObject)
@@ -156,34 +148,21 @@ Public Class SSAcAppReactorTests
         Dim Pipe = NewPipe()
         Dim Label = NewLabel(Pipe)
 
-        Dim Map = Copy(Pipe)
+        Dim Copies = Copy(Pipe)
 
-        Assert.Empty(Dependencies(Map(Pipe).Value))
+        Assert.Empty(Dependencies(Copies(0)))
         Assert.Equal({Label}, Dependencies(Pipe))
     End Sub
 
-    ''' <summary>J027.16: a STRETCH of a pipe updates its lengths (1.05 m to 2 m); an edit in another command
-    ''' (MOVE) leaves them.</summary>
+    ''' <summary>J027.16: a STRETCH of a pipe updates its lengths (1.05 m to 2 m: its end moved in a crossing window);
+    ''' an edit in another command (SCALE) leaves them.</summary>
     <Fact>
     Public Sub Stretch_UpdatesThePipeLength_OtherCommandsDoNot()
         Dim Pipe = NewPipe()
-        Dim MoveEnd = Sub(Y As Double)
-                          Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-                              CType(Tr.GetObject(Pipe, OpenMode.ForWrite), Polyline).SetPointAt(2, New Point2d(1000, Y))
-                              Tr.Commit()
-                          End Using
-                      End Sub
-        Dim Out As New StringWriter()
-        AcStandIn.HostSession.Output = Out
-        Try
-            AcStandIn.HostSession.RunHostCommand("MOVE", Sub() MoveEnd(100))
-            Assert.Equal(1.05, CsSymInformations.GetInformations(Pipe).PrpLongueur, 2)
+        Dim Out = Run("STRETCH", "C", "990,40", "1010,60", "", "1000,50", "1000,1000")
+        Run("SCALE", Pipe.Handle.ToString(), "", "0,0", "2")
 
-            AcStandIn.HostSession.RunHostCommand("STRETCH", Sub() MoveEnd(1000))
-        Finally
-            AcStandIn.HostSession.Output = TextWriter.Null
-        End Try
-        Assert.Contains("Nouvelle Longueur Totale = 2", Out.ToString())
+        Assert.Contains("Nouvelle Longueur Totale = 2", Out)
         Dim Infos = CsSymInformations.GetInformations(Pipe)
         Assert.Equal(2.0, Infos.PrpLongueur, 2)
         Assert.Equal(2.0, Infos.PrpLtotal, 2)

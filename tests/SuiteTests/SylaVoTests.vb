@@ -520,21 +520,13 @@ Public Class SylaVoTests
         Dim Id = LabelledOpening(500, "550,120", Nothing)
         Dim LabelId = Db.GetObjectId(False, New Handle(CsAcPerXrecord.GetXrdPerInfos(Id).HandleEti), 0)
 
-        ' The host's COPY: deep clones in model space, moved by an offset.
-        Dim Map As New IdMapping()
-        AcStandIn.HostSession.RunHostCommand("COPY",
-            Sub()
-                Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-                    Dim Ms = CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace)
-                    Db.DeepCloneObjects(New ObjectIdCollection({Id, LabelId}), Ms, Map, False)
-                    For Each Original In {Id, LabelId}
-                        CType(Tr.GetObject(Map(Original).Value, OpenMode.ForWrite), Entity).TransformBy(Matrix3d.Displacement(New Vector3d(0, 400, 0)))
-                    Next
-                    Tr.Commit()
-                End Using
-            End Sub)
+        ' The host's COPY typed: the opening and its label, base point, second point 400 up.
+        Dim Space = Function() CType(Db.CurrentSpaceId.GetObject(OpenMode.ForRead), BlockTableRecord).Cast(Of ObjectId)().ToList()
+        Dim Before = Space()
+        Run("COPY", {Id.Handle.ToString() & " " & LabelId.Handle.ToString(), "", "0,0", "0,400", ""})
 
-        Dim NewId = Map(Id).Value, NewLabelId = Map(LabelId).Value
+        Dim Copies = Space().Except(Before).ToList()
+        Dim NewId = Copies(0), NewLabelId = Copies(1)
         Dim Copied = CsAcPerXrecord.GetXrdPerInfos(NewId)
         Assert.Equal(NewLabelId.Handle.Value, Copied.HandleEti)
         Assert.Equal(NewId.Handle.Value, Copied.HandlePer)

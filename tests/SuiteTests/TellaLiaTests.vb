@@ -508,7 +508,7 @@ Public Class TellaLiaTests
         End Try
     End Sub
 
-    ''' <summary>J014.12: after the host's COPY (deep clone + move) of a pipe with its label, the reactors (CmdEnded
+    ''' <summary>J014.12: after the host's COPY typed on a pipe with its label, the reactors (CmdEnded
     ''' COPY -> SetObjAppended) link the copied label to the copied pipe, give the copy the next free section
     ''' number, and leave the original pair as it was.</summary>
     <Fact>
@@ -516,25 +516,13 @@ Public Class TellaLiaTests
         Dim Pipe As ObjectId = InsertPipe(0, 1000, 6500)
         Run("SSCHANGETRONCON", Hex(Pipe), "950")
         Dim Eti As ObjectId = LorbeNia.CsObjectId.HandleToObjectId(CsEuTpeXrecord.GetXrdTpeInfos(Pipe).HandleEti)
-        Dim Map As New IdMapping()
-        Dim Out As New StringWriter()
-        AcStandIn.HostSession.Output = Out
-        Try
-            AcStandIn.HostSession.RunHostCommand("COPY", Sub()
-                                                             Db.DeepCloneObjects(New ObjectIdCollection({Pipe, Eti}), Db.CurrentSpaceId, Map, False)
-                                                             Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-                                                                 For Each Id In {Pipe, Eti}
-                                                                     CType(Tr.GetObject(Map(Id).Value, OpenMode.ForWrite), Entity).TransformBy(Matrix3d.Displacement(New Vector3d(0, 400, 0)))
-                                                                 Next
-                                                                 Tr.Commit()
-                                                             End Using
-                                                         End Sub)
-        Finally
-            AcStandIn.HostSession.Output = TextWriter.Null
-        End Try
-        Dim NewPipe As ObjectId = Map(Pipe).Value, NewEti As ObjectId = Map(Eti).Value
+        Dim Space = Function() CType(Db.CurrentSpaceId.GetObject(OpenMode.ForRead), BlockTableRecord).Cast(Of ObjectId)().ToList()
+        Dim Before = Space()
+        Dim Out As String = Run("COPY", Hex(Pipe) & " " & Hex(Eti), "", "0,0", "0,400", "")
+        Dim Copies = Space().Except(Before).ToList()
+        Dim NewPipe As ObjectId = Copies(0), NewEti As ObjectId = Copies(1)
         Dim Infos As TpeInfosItem = CsEuTpeXrecord.GetXrdTpeInfos(NewPipe)
-        Assert.True(NewEti.Handle.Value = Infos.HandleEti, Out.ToString())
+        Assert.True(NewEti.Handle.Value = Infos.HandleEti, Out)
         Assert.Equal(NewPipe.Handle.Value, Infos.HandleTpe)
         Assert.True(Infos.NoTroncon > 950)
         Dim Link As New LorbeNia.CsEtiInformations
