@@ -37,7 +37,10 @@ namespace AcStandIn
             var doc = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument;
             var r = doc.Editor.GetPoint(new PromptPointOptions("\nSpecify insertion point: "));
             if (r.Status != PromptStatus.OK) return;
-            doc.Database.Insert(Matrix3d.Displacement(r.Value - clipboard.Insbase), clipboard, true);
+            // as the host: the objects are inserted where they were copied, then moved to the point
+            var space = (BlockTableRecord)doc.Database.ModelSpaceId.Obj; var before = space.Cast<ObjectId>().ToList();
+            doc.Database.Insert(Matrix3d.Identity, clipboard, true);
+            TransformObjects(space.Cast<ObjectId>().Except(before).ToList(), Matrix3d.Displacement(r.Value - clipboard.Insbase));
         }
     }
 }

@@ -139,6 +139,14 @@ namespace Autodesk.AutoCAD.DatabaseServices
             var o = id.Obj;
             if (o.ownerId == src.ObjectId) return CloneOwned(o, clone.ObjectId, false).ObjectId;
             if (o.database == target) return id;
+            if (o.ownerId.Obj is BlockTableRecord ob)
+            {
+                // an entity of a block (the attribute definitions a multileader's attributes name): the block comes with it,
+                // or the target's block of that name, whose attribute definition of the same tag stands for it
+                var b = (BlockTableRecord)CloneRecord(ob, (SymbolTable)target.blockTable.Obj, false).Obj;
+                if (map.Contains(id)) return map[id].Value;
+                if (o is AttributeDefinition ad) return b.Entities.OfType<AttributeDefinition>().FirstOrDefault(x => string.Equals(x.Tag, ad.Tag, StringComparison.OrdinalIgnoreCase))?.ObjectId ?? ObjectId.Null;
+            }
             if (o is SymbolTableRecord r)
             {
                 var table = (SymbolTable)TargetTableFor(r).Obj;
