@@ -609,6 +609,13 @@ namespace Autodesk.AutoCAD.EditorInput
                 if (!double.TryParse(s.Trim(), NumberStyles.Float, CultureInfo.InvariantCulture, out v))
                 {
                     if (basePoint.HasValue && TryParsePoint(s, out var p)) v = basePoint.Value.DistanceTo(p);
+                    else if (o is PromptDistanceOptions && TryParsePoint(s, out p))
+                    {
+                        // a distance without a base point: the point given is the first, the host asks for the second
+                        var q = ReadPoint("\nSpecify second point: ", new KeywordCollection(), false, false, p);
+                        if (q.Status != PromptStatus.OK) return new PromptDoubleResult(q.Status, "", 0);
+                        v = p.DistanceTo(q.Value);
+                    }
                     else if (o.AllowArbitraryInput) return new PromptDoubleResult(PromptStatus.Keyword, s, 0);
                     else { WriteMessage("\nRequires numeric value."); continue; }
                 }

@@ -1291,8 +1291,8 @@ Public Class GarriViaTests
     End Sub
 
     ''' <summary>J007.1 / J033.21 (SSREDUCTION's pick loop behind its licence read): in 007's CFReduction the pick button of
-    ''' h closes the dialog with Retry and names h; the length then given on screen (20) becomes h, the dialog comes back
-    ''' and OK draws the reducer with its cone starting 20 along.</summary>
+    ''' h closes the dialog with Retry and names h; the length then picked on screen (two points 20 apart) becomes h, the
+    ''' dialog comes back and OK draws the reducer with its cone starting 20 along.</summary>
     <Fact>
     Public Sub SetReduction_TakesTheLengthPickedOnScreen()
         Const Section As String = JallaVan.CFReduction.REGNET_SECTION_V_COUDE
@@ -1305,7 +1305,7 @@ Public Class GarriViaTests
         AcStandIn.HostSession.NewDrawing()
         AddAxeLinetype()
         DrivingErrors.Clear()
-        Dim Answers As New Queue(Of String)({"20", "500,500"})
+        Dim Answers As New Queue(Of String)({"0,0", "20,0", "500,500"})
         AcStandIn.HostSession.LineReader = Function() If(Answers.Count > 0, Answers.Dequeue(), Nothing)
         AcStandIn.HostSession.Output = TextWriter.Null
         Dim Cmd As New CsAcSymParametric()
