@@ -165,7 +165,7 @@ namespace Autodesk.AutoCAD.DatabaseServices
             }
             return null;
         }
-        static string Tag(Type t) =>
+        static string Tag(Type t) => t.IsEnum ? Tag(Enum.GetUnderlyingType(t)) :   // an enum value is kept as its number
             t == typeof(string) ? "s" : t == typeof(double) ? "d" : t == typeof(int) ? "i" : t == typeof(short) ? "h" : t == typeof(long) ? "l" : t == typeof(bool) ? "b" :
             t == typeof(ObjectId) ? "o" : t == typeof(Point3d) ? "p" : t == typeof(Point2d) ? "q" : t == typeof(Vector3d) ? "v" : t == typeof(byte) ? "y" : "s";
         static Type FromTag(char c) =>
