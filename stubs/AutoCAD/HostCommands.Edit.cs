@@ -65,7 +65,8 @@ namespace AcStandIn
             var p2 = Ed.GetPoint(new PromptPointOptions("\nSpecify second point of mirror line: ") { UseBasePoint = true, BasePoint = p1.Value }); if (p2.Status != PromptStatus.OK) return;
             var o = new PromptKeywordOptions("\nErase source objects?"); o.Keywords.Add("Yes"); o.Keywords.Add("No"); o.Keywords.Default = "No";
             var k = Ed.GetKeywords(o); if (k.Status != PromptStatus.OK) return;
-            TransformObjects(k.StringResult == "Yes" ? ids : Clone(ids), Matrix3d.Mirroring(new Line3d(p1.Value, p2.Value)));
+            // the mirror plane holds the line and is upright to the drawing's plane
+            TransformObjects(k.StringResult == "Yes" ? ids : Clone(ids), Matrix3d.Mirroring(new Plane(p1.Value, (p2.Value - p1.Value).CrossProduct(Vector3d.ZAxis))));
         }
 
         /// <summary>The grip edit (GRIP_STRETCH): the objects whose grips show, the grip picked (the nearest: a vertex of a
