@@ -146,7 +146,8 @@ namespace Autodesk.AutoCAD.DatabaseServices
             if (v is IList list && rt.IsGenericType)
             {
                 var et = rt.GetGenericArguments()[0]; var sb = new StringBuilder("[");
-                foreach (var e in list) { var s = Enc(e, et); sb.Append(' ').Append(s ?? "~"); }
+                // erased objects are left out (a block's entity list names only those in the drawing)
+                foreach (var e in list) { if (e is ObjectId x && x.IsErased) continue; var s = Enc(e, et); sb.Append(' ').Append(s ?? "~"); }
                 return sb.Append(" ]").ToString();
             }
             if (rt.IsArray)
@@ -164,7 +165,7 @@ namespace Autodesk.AutoCAD.DatabaseServices
             }
             return null;
         }
-        static string Tag(Type t) =>
+        static string Tag(Type t) => t.IsEnum ? Tag(Enum.GetUnderlyingType(t)) :   // an enum value is kept as its number
             t == typeof(string) ? "s" : t == typeof(double) ? "d" : t == typeof(int) ? "i" : t == typeof(short) ? "h" : t == typeof(long) ? "l" : t == typeof(bool) ? "b" :
             t == typeof(ObjectId) ? "o" : t == typeof(Point3d) ? "p" : t == typeof(Point2d) ? "q" : t == typeof(Vector3d) ? "v" : t == typeof(byte) ? "y" : "s";
         static Type FromTag(char c) =>
