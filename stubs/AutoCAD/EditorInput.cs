@@ -694,7 +694,7 @@ namespace Autodesk.AutoCAD.EditorInput
             {
                 var s = Ask(o.Text);
                 if (s == null) return new PromptEntityResult(PromptStatus.Cancel, "", ObjectId.Null, Point3d.Origin);
-                if (s.Trim().Length == 0) { if (o.AllowNone) return new PromptEntityResult(PromptStatus.None, "", ObjectId.Null, Point3d.Origin); continue; }
+                if (s.Trim().Length == 0) return new PromptEntityResult(o.AllowNone ? PromptStatus.None : PromptStatus.Error, "", ObjectId.Null, Point3d.Origin);
                 var k = o.Keywords.Find(s.Trim()); if (k != null) return new PromptEntityResult(PromptStatus.Keyword, k.GlobalName, ObjectId.Null, Point3d.Origin);
                 if (TryEntity(s, out var id, out var p))
                 {
@@ -714,7 +714,7 @@ namespace Autodesk.AutoCAD.EditorInput
             {
                 var s = Ask(o.Text);
                 if (s == null) return new PromptNestedEntityResult(PromptStatus.Cancel, "", ObjectId.Null, Point3d.Origin, new ObjectId[0], Matrix3d.Identity);
-                if (s.Trim().Length == 0) { if (o.AllowNone) return new PromptNestedEntityResult(PromptStatus.None, "", ObjectId.Null, Point3d.Origin, new ObjectId[0], Matrix3d.Identity); continue; }
+                if (s.Trim().Length == 0) return new PromptNestedEntityResult(o.AllowNone ? PromptStatus.None : PromptStatus.Error, "", ObjectId.Null, Point3d.Origin, new ObjectId[0], Matrix3d.Identity);
                 var k = o.Keywords.Find(s.Trim()); if (k != null) return new PromptNestedEntityResult(PromptStatus.Keyword, k.GlobalName, ObjectId.Null, Point3d.Origin, new ObjectId[0], Matrix3d.Identity);
                 var parts = s.Trim().Split(new[] { ' ' }, StringSplitOptions.RemoveEmptyEntries);
                 if (parts.Length == 2 && TryEntity(parts[0], out var outer, out var p) && outer.Obj is BlockReference br
