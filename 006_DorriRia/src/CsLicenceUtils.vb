@@ -48,11 +48,11 @@ Public Class CsLicenceUtils
       LicenceItem.Entreprise = IdentFormat.NullText(LicenceRow.Entreprise, "-")
       LicenceItem.Nom = LicenceRow.Nom
       LicenceItem.Prenom = LicenceRow.Prenom
-      LicenceItem.Adresse = IdentFormat.NullText(String.Empty, "-")
+      LicenceItem.Adresse = IdentFormat.NullText(LicenceRow.Adresse, "-")
       LicenceItem.CodePostal = IdentFormat.NullText(LicenceRow.NoPostal, "-")
       LicenceItem.Ville = IdentFormat.NullText(LicenceRow.Ville, "-")
-      LicenceItem.NoTel = IdentFormat.NullText(String.Empty, "-")
-      LicenceItem.NoMobile = IdentFormat.NullText(String.Empty, "-")
+      LicenceItem.NoTel = IdentFormat.NullText(LicenceRow.Tel, "-")
+      LicenceItem.NoMobile = IdentFormat.NullText(LicenceRow.Fax, "-")
       LicenceItem.SendFrom = LicenceRow.Email
       LicenceItem.TypeLicence = LicenceRow.TypeLicence
       LicenceItem.TypeCodeLicence = LicenceRow.TypeCodeLicence

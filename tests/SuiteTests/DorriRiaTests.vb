@@ -202,6 +202,8 @@ Public Class DorriRiaTests
                     SetTrialStart(Date.Today.AddDays(-45)) ' the next live check finds the trial over
                     Find(Licence, "ChpNom").Text = "Durand"
                     Find(Licence, "ChpVille").Text = "Lausanne"
+                    Find(Licence, "ChpAdresse").Text = "1 rue Haute"
+                    Find(Licence, "ChpNoTel").Text = "021 555 12 12"
                     CType(Find(Licence, "BtnActualise"), Button).PerformClick()
                     Assert.Contains("Non Valide", Find(Licence, "LblStatus").Text)
 
@@ -213,6 +215,12 @@ Public Class DorriRiaTests
             Assert.Contains(Messages, Function(M) M.Contains("succès"))
             Assert.Equal("Durand", CsLicenceUtils.ReadXmlFile(XmlFile).Nom)
             Assert.Equal("Lausanne", CsRegistre.GetXRegSZ(RegRootKey.HKEY_CURRENT_USER, "Licence\SELREVEL", "Ville", ""))
+            Using Reopened As New CFLicence() ' the window reopened shows what was applied
+                Using Closer = ShowWithMessageBoxesClosed(Reopened, Messages)
+                    Assert.Equal("1 rue Haute", Find(Reopened, "ChpAdresse").Text)
+                    Assert.Equal("021 555 12 12", Find(Reopened, "ChpNoTel").Text)
+                End Using
+            End Using
         Finally
             If Before Is Nothing Then IO.File.Delete(XmlFile) Else IO.File.WriteAllBytes(XmlFile, Before)
         End Try
