@@ -1288,8 +1288,7 @@ Public Class AcCommands
                 .DialogOnly = False
             End With
 
-            Application.ShowModalDialog(ObjAwLayerIsol)
-            Select Case ObjAwLayerIsol.DialogResult
+            Select Case Application.ShowModalDialog(ObjAwLayerIsol)
                 Case System.Windows.Forms.DialogResult.None
                 Case System.Windows.Forms.DialogResult.OK
                 Case System.Windows.Forms.DialogResult.Cancel
