@@ -61,6 +61,7 @@ Partial Public Class CsUpgrader
             ' in-use checks above were made on the source, not on the copy.
             If OptUpgrad.PathSourceFiles <> OptUpgrad.PathCibleFiles Then
                 FullName = SubsPaths(FullName, OptUpgrad.PathSourceFiles, OptUpgrad.PathCibleFiles)
+                System.IO.Directory.CreateDirectory(System.IO.Path.GetDirectoryName(FullName))
                 System.IO.File.Copy(Fil.FullName, FullName, True)
             End If
 

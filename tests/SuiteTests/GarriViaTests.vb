@@ -222,15 +222,16 @@ Public Class GarriViaTests
         End Try
     End Sub
 
-    ''' <summary>J033.22: SSUPGRADERDLG opens the upgrade dialog (008); with the drawings of a folder listed and
-    ''' the upgrade confirmed, the upgrade (the part 011 held) opens each drawing, gives its blocks without units
-    ''' the chosen unit and saves it again.</summary>
+    ''' <summary>J033.22: SSUPGRADERDLG opens the upgrade dialog (008); with the drawings of a folder and its sub-folders
+    ''' listed and the upgrade confirmed, the upgrade (the part 011 held) copies each drawing into the same sub-folder
+    ''' of the target folder, gives its blocks without units the chosen unit and saves it again.</summary>
     <Fact>
     Public Sub UpgraderDlg_UpgradesTheDrawingsOfTheFolder()
         EnsureLoaded()
         Dim Root As String = Path.Combine(Path.GetTempPath(), "GarriViaUpg_" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Root)
-        Dim Dwg As String = Path.Combine(Root, "sym.dwg")
+        Dim Cible As String = Root & "_cible"
+        Directory.CreateDirectory(Path.Combine(Root, "sous")) : Directory.CreateDirectory(Cible)
+        Dim Dwg As String = Path.Combine(Root, "sous", "sym.dwg")
         Using Side As New Database(True, True)
             Using Tr As Transaction = Side.TransactionManager.StartTransaction()
                 Dim Bt As BlockTable = Tr.GetObject(Side.BlockTableId, OpenMode.ForWrite)
@@ -240,8 +241,8 @@ Public Class GarriViaTests
             End Using
             Side.SaveAs(Dwg, DwgVersion.Current)
         End Using
-        Dim Settings As New Dictionary(Of String, Boolean) From {{"IncludeSubFolder", False}, {"BackupFile", False}, {"PurgeAll", False},
-            {"PurgeLayers", False}, {"PurgeBlocks", False}, {"DeleteLayouts", False}, {"ModBlockUnit", True}, {"CibleEqualSource", True}}
+        Dim Settings As New Dictionary(Of String, Boolean) From {{"IncludeSubFolder", True}, {"BackupFile", False}, {"PurgeAll", False},
+            {"PurgeLayers", False}, {"PurgeBlocks", False}, {"DeleteLayouts", False}, {"ModBlockUnit", True}, {"CibleEqualSource", False}}
         Dim Saved As New Dictionary(Of String, Boolean)
         For Each S In Settings
             Saved(S.Key) = CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", S.Key, False)
@@ -249,7 +250,7 @@ Public Class GarriViaTests
         Next
         Dim SavedPath As String = CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathSourceFiles", "", False)
         CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathSourceFiles", Root, False)
-        CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathCibleFiles", Root, False)
+        CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathCibleFiles", Cible, False)
         Dim Active As Document = Core.Application.DocumentManager.MdiActiveDocument
         Dim Clicked As Boolean, Out As String = ""
         Try
@@ -275,7 +276,7 @@ Public Class GarriViaTests
             Assert.True(Clicked)
             Assert.Contains("Nombre de blocs (Unité de bloc) changé  = : 1", Out)
             Using Back As New Database(False, True)
-                Back.ReadDwgFile(Dwg, FileOpenMode.OpenForReadAndAllShare, True, "")
+                Back.ReadDwgFile(Path.Combine(Cible, "sous", "sym.dwg"), FileOpenMode.OpenForReadAndAllShare, True, "")
                 Using Tr As Transaction = Back.TransactionManager.StartTransaction()
                     Dim Bt As BlockTable = Tr.GetObject(Back.BlockTableId, OpenMode.ForRead)
                     Assert.Equal(UnitsValue.Millimeters, CType(Tr.GetObject(Bt("VANNE"), OpenMode.ForRead), BlockTableRecord).Units)
@@ -287,7 +288,7 @@ Public Class GarriViaTests
             Next
             CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathSourceFiles", SavedPath, False)
             If Active IsNot Nothing AndAlso Core.Application.DocumentManager.MdiActiveDocument IsNot Active Then Core.Application.DocumentManager.MdiActiveDocument = Active
-            Directory.Delete(Root, True)
+            Directory.Delete(Root, True) : Directory.Delete(Cible, True)
         End Try
     End Sub
 
