@@ -554,9 +554,10 @@ Partial Public Class CFAcRedefBlock
                         NameBack = .Items.Item(i).Text
 
                         Me.LblStatus.Text = "---> " & PathBlock
-                        ' Rows whose source path doesn't exist keep the neutral image and their
-                        ' previous status.
-                        If IO.File.Exists(PathBlock) Then
+                        ' Rows whose source path doesn't exist, or whose block or file is on the
+                        ' exclusion lists, keep the neutral image and their previous status.
+                        If IO.File.Exists(PathBlock) AndAlso Not LwExcludeBlock.Items.Cast(Of UltraListViewItem)().Any(Function(X) X.Text = NameBlock) _
+                            AndAlso Not LwExcludeFile.Items.Cast(Of UltraListViewItem)().Any(Function(X) X.Text = PathBlock) Then
                             Dim ErrAcutal As ErrorStatus
                             ' Option Compare Text makes this comparison case-insensitive.
                             If types.ToString = "File" Then

@@ -1657,7 +1657,8 @@ Public Class GarriViaTests
     ''' <summary>J033.14 (behind the licence checks of SSMAJREFBLOCKS and SSLSTEXTREFBLOCKS, their steps): the
     ''' redefinition dialog, given the drawing's blocks, finds in the library folder the drawing named as a block
     ''' (search), maps it to the block and redefines the block from it (the presses of its search button); a block
-    ''' without a library drawing is left as it is. The block list of a DWG shows the blocks it defines.</summary>
+    ''' without a library drawing, or put on the exclusion list from its row, is left as it is. The block list of a DWG
+    ''' shows the blocks it defines.</summary>
     <Fact>
     Public Sub RedefBlock_RedefinesTheBlockFromTheLibraryDrawing()
         EnsureLoaded()
@@ -1666,20 +1667,23 @@ Public Class GarriViaTests
             AcStandIn.HostSession.NewDrawing()
             AcStandIn.HostSession.Output = TextWriter.Null
             Dim S As String = Suffix()
-            Dim A As String = "GVA_" & S, B As String = "GVB_" & S
+            Dim A As String = "GVA_" & S, B As String = "GVB_" & S, C As String = "GVC_" & S
             Data.SetValue("SSAPPLICATION", "CkLocal", "1")
             Dim LibDir As String = Path.Combine(Data.Root, "Blocs")
             Directory.CreateDirectory(LibDir)
             Using Tr As Transaction = Db.TransactionManager.StartTransaction()
                 AddBlock(Db, Tr, A, New Line(Point3d.Origin, New Point3d(1, 0, 0)))
                 AddBlock(Db, Tr, B, New Line(Point3d.Origin, New Point3d(2, 0, 0)))
+                AddBlock(Db, Tr, C, New Line(Point3d.Origin, New Point3d(3, 0, 0)))
                 Tr.Commit()
             End Using
-            SaveDwg(Path.Combine(LibDir, A & ".dwg"), Sub(Side, Tr)
-                                                       Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Side.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
-                                                       Dim C As New Circle(Point3d.Origin, Vector3d.ZAxis, 7)
-                                                       Ms.AppendEntity(C) : Tr.AddNewlyCreatedDBObject(C, True)
-                                                   End Sub)
+            For Each Name In {A, C}
+                SaveDwg(Path.Combine(LibDir, Name & ".dwg"), Sub(Side, Tr)
+                                                                 Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Side.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+                                                                 Dim Ci As New Circle(Point3d.Origin, Vector3d.ZAxis, 7)
+                                                                 Ms.AppendEntity(Ci) : Tr.AddNewlyCreatedDBObject(Ci, True)
+                                                             End Sub)
+            Next
             Data.SetValue("SSREDEFBLOCKS", "PathBlockFiles", LibDir)
             Dim SavedOpts = {"OptFolderPath", "OptIncludeSearchList", "OptIncludeBlockInFile"}.ToDictionary(Function(N) N, Function(N) CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSREDEFBLOCKS", N, True))
             For Each N In SavedOpts.Keys
@@ -1694,6 +1698,9 @@ Public Class GarriViaTests
                               Dim Click = Sub(N As String) GetType(WinForms.Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ctl(Of WinForms.Button)(F, N), {EventArgs.Empty})
                               Click("BtnFindExtBlocks")
                               Click("BtnRechercher")
+                              Dim Main As Object = Ctl(Of WinForms.Control)(F, "LwMain")
+                              Main.SelectedItems.Add(CType(Main.Items, IEnumerable(Of Infragistics.Win.UltraWinListView.UltraListViewItem)).Single(Function(I) I.Text = C))
+                              CType(Main.ContextMenuStrip.Items("TsExcludeBloc"), WinForms.ToolStripItem).PerformClick()
                               Click("BtnRechercher")
                               Clicked = True
                               For Each Itm In CObj(Ctl(Of WinForms.Control)(F, "LwMain")).Items
@@ -1707,7 +1714,7 @@ Public Class GarriViaTests
             Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors.Select(Function(E) E.ToString())))
             Assert.True(Clicked)
             ' search, map and redefine: the library drawing named as the block is found for it and redefines it, none for the other
-            Assert.Equal(2, Rows.Count)
+            Assert.Equal(3, Rows.Count)
             Assert.Contains(A & ":" & Path.Combine(LibDir, A & ".dwg") & ":File:Redéfini", Rows)
             Assert.Contains(B & ":::", Rows)
             Using Tr As Transaction = Db.TransactionManager.StartTransaction()
@@ -1716,6 +1723,7 @@ Public Class GarriViaTests
                 Assert.Equal(7.0, Content(A).OfType(Of Circle)().Single().Radius)
                 Assert.Empty(Content(A).OfType(Of Line)())
                 Assert.Equal(2.0, Content(B).OfType(Of Line)().Single().Length)
+                Assert.Equal(3.0, Content(C).OfType(Of Line)().Single().Length)
             End Using
 
             ' SSLSTEXTREFBLOCKS on a drawing defining two blocks
