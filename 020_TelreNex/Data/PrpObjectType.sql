@@ -7,3 +7,11 @@ INSERT INTO [Prp_Calibrage] ([TypeName], [Diamètre], [Débit], [NoArticle]) VAL
 INSERT INTO [Prp_Calibrage] ([TypeName], [Diamètre], [Débit], [NoArticle]) VALUES ('TUBE PEX SSIGE', '20', 0, '');
 INSERT INTO [Prp_Calibrage] ([TypeName], [Diamètre], [Débit], [NoArticle]) VALUES ('TUBE PEX SSIGE', '25', 0, '');
 INSERT INTO [Prp_Calibrage] ([TypeName], [Diamètre], [Débit], [NoArticle]) VALUES ('TUBE PEX SSIGE', '32', 0, '');
+-- The tube type of 021's underfloor-heating loops (TypeName and object type as SSCHBWSOL writes them), which its
+-- defaults screen and its loops look up: the tariff of the default catalogue (SSCVSE.sql), the diameters 11/16/20
+-- and the article numbers the loops default to.
+INSERT INTO [Prp_ObjectsTypes] ([ObjectType]) VALUES ('SSBWSOL');
+INSERT INTO [Prp_ObjectType] ([TypeName], [ObjectType], [Prefix], [FirstDiamètre], [Unité], [Tarif]) VALUES ('PEMD', 'SSBWSOL', 'PEMD', '16', 'm', 'SELREVEL');
+INSERT INTO [Prp_Calibrage] ([TypeName], [Diamètre], [Débit], [NoArticle]) VALUES ('PEMD', '11', 0, 'PEMD11');
+INSERT INTO [Prp_Calibrage] ([TypeName], [Diamètre], [Débit], [NoArticle]) VALUES ('PEMD', '16', 0, 'PEMD16');
+INSERT INTO [Prp_Calibrage] ([TypeName], [Diamètre], [Débit], [NoArticle]) VALUES ('PEMD', '20', 0, 'PEMD20');

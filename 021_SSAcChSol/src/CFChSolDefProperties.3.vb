@@ -616,6 +616,7 @@ Partial Public Class CFChSolDefProperties
                 With ObjAcDatasServer
                     .FillLyIsol(True)
                     .FillPrpObjectType(True)
+                    .FillPrpCalibrage(True)
                     ' Freshly loaded rows are marked unchanged so that the next adapter Update
                     ' does not write them back.
                     Ds_AcDatas.AcceptChanges()

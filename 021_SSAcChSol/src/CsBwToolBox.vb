@@ -30,6 +30,7 @@ Public Class CsBwArticle
         ' Nothing. Callers of ObjectTypeRows and CalibrageRows must handle Nothing.
         Try
             m_DatasServer.FillPrpObjectType(True)
+            m_DatasServer.FillPrpCalibrage(True)
             m_DsAcData = m_DatasServer.DataSetDatas
             ' A missing dataset is not an error here. The row arrays are simply left as Nothing.
             If m_DsAcData IsNot Nothing Then
@@ -200,8 +201,8 @@ Public Class BwPropertiesItem
         m_TypeName = MelviBex.CsRegistre.GetRegSZ(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "TypeName", "PEMD", False)
         m_Tarif = MelviBex.CsRegistre.GetRegSZ(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "Tarif", "SELREVEL", False)
         m_NoArticle = MelviBex.CsRegistre.GetRegSZ(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "NoArticle", "PEMD16", False)
-        m_Diamètre = MelviBex.CsRegistre.GetRegDouble(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "Diamètre", 16, False)
-        m_InsLayerName = MelviBex.CsRegistre.GetRegSZ(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "InsItemName", "0", False)
+        m_Diamètre = MelviBex.CsRegistre.GetRegDouble(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "Diametre", 16, False)
+        m_InsLayerName = MelviBex.CsRegistre.GetRegSZ(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "InsLayerName", "0", False)
 
         m_LongBoucleMax = MelviBex.CsRegistre.GetRegDouble(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "LongMax", 80, False)
         m_EcartExt = MelviBex.CsRegistre.GetRegDouble(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "EcartExt", NbExt_Max, False)
@@ -224,13 +225,13 @@ Public Class BwPropertiesItem
 
         m_LocalName = MelviBex.CsRegistre.GetRegSZ(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "LocalName", "Local", False)
         m_NoBoucle = MelviBex.CsRegistre.GetRegDWORD(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "NoBoucle", 1, False)
-        m_Debit = MelviBex.CsRegistre.GetRegDouble(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "Débit", 0, False)
-        m_Reglage = MelviBex.CsRegistre.GetRegDouble(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "Réglage", 0, False)
+        m_Debit = MelviBex.CsRegistre.GetRegDouble(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "Debit", 0, False)
+        m_Reglage = MelviBex.CsRegistre.GetRegDouble(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "Reglage", 0, False)
         m_NoColonne = MelviBex.CsRegistre.GetRegDWORD(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "NoColonne", 1, False)
         m_NoCollecteur = MelviBex.CsRegistre.GetRegDWORD(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "NoCollecteur", 1, False)
         m_Surface = 0
         m_Longueur = 0
-        m_LongueurDépart = MelviBex.CsRegistre.GetRegDouble(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "LongueurDépart", 0, False)
+        m_LongueurDépart = MelviBex.CsRegistre.GetRegDouble(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "LongueurDepart", 0, False)
         m_LongueurFin = MelviBex.CsRegistre.GetRegDouble(MelviBex.RegRootKey.HkeyCurrentUser, "SSCHSOL", "LongueurFin", 0, False)
 
         m_AdjustLzone = 0
