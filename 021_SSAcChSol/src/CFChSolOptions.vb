@@ -112,7 +112,7 @@ Public Class CFChSolOptions
         ' Si fichier introuvable dans le path / paramétrage, recherche 
         ' par rapport au path support
         If Not File.Exists(DwgEtiFileName) Then
-            DwgEtiFileName = CsScharedChSol.GetDwgFile(m_SupportPath, DwgEtiFileName)
+            DwgEtiFileName = CsScharedChSol.GetDwgFile(m_SupportPath, m_EtiFileName)
         End If
 
     End Sub

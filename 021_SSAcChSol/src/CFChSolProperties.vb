@@ -61,11 +61,13 @@ Public Class CFChSolProperties
         If m_PrpColl.Count > 0 Then
             '
             ChpLocal.Text = m_PrpColl.Key("LOCALNAME").Data
+            ChpNoBoucle.Text = m_PrpColl.Key("NOBOUCLE").Data
             ChpNoColonne.Text = m_PrpColl.Key("NOCOLON").Data
             ChpNoCollecteur.Text = m_PrpColl.Key("NOCOLEC").Data
             ChpLongueurZI.Text = m_PrpColl.Key("LONG_ZI").Data
             ChpEcartZI.Text = m_PrpColl.Key("ECART_ZI").Data
-            ChpLongueurZE.Text = m_PrpColl.Key("LONG_ZI").Data
+            ChpNbInt.Text = m_PrpColl.Key("NB_ZI").Data
+            ChpLongueurZE.Text = m_PrpColl.Key("LONG_ZE").Data
             ChpEcartZE.Text = m_PrpColl.Key("ECART_ZE").Data
             ChpNbExt.Text = m_PrpColl.Key("NB_ZE").Data
             ChpLHORIZONTAL.Text = m_PrpColl.Key("LHORIZONTAL").Data
@@ -91,13 +93,14 @@ Public Class CFChSolProperties
     Private Sub GetProperties()
         '
         m_PrpColl.Key("LOCALNAME").Data = ChpLocal.Text
-        ' Runs only from OK. The read-only fields LONG_ZI, LONG_ZE and LHORIZONTAL, and the
-        ' interior loop count, are not written back here. Identifiers and spacings are stored as
-        ' text and lengths as Double.
+        ' Runs only from OK. The read-only fields LONG_ZI, LONG_ZE and LHORIZONTAL are not written
+        ' back here. Identifiers and spacings are stored as text and lengths as Double.
+        m_PrpColl.Key("NOBOUCLE").Data = ChpNoBoucle.Text
         m_PrpColl.Key("NOCOLON").Data = ChpNoColonne.Text
         m_PrpColl.Key("NOCOLEC").Data = ChpNoCollecteur.Text
         m_PrpColl.Key("ECART_ZI").Data = ChpEcartZI.Text
         m_PrpColl.Key("ECART_ZE").Data = ChpEcartZE.Text
+        m_PrpColl.Key("NB_ZI").Data = ChpNbInt.Text
         m_PrpColl.Key("NB_ZE").Data = ChpNbExt.Text
         m_PrpColl.Key("LDEPART").Data = Convert.ToDouble(ChpLDEPART.Text)
         m_PrpColl.Key("LFIN").Data = Convert.ToDouble(ChpLFIN.Text)
