@@ -481,7 +481,7 @@ Partial Public Class CFChSolDefProperties
         DwgEtiFileName = CsScharedChSol.GetDwgFile(m_EtiPathName, m_EtiFileName)
         ' Same fallback as in SetValues. When the label drawing is not found under the application
         ' path, it is looked up via the support folder.
-        If File.Exists(DwgEtiFileName) = False Then DwgEtiFileName = CsScharedChSol.GetDwgFile(m_SupportPath, DwgEtiFileName)
+        If File.Exists(DwgEtiFileName) = False Then DwgEtiFileName = CsScharedChSol.GetDwgFile(m_SupportPath, m_EtiFileName)
 
         m_EtiquetteInsert = True
 
@@ -703,7 +703,7 @@ Partial Public Class CFChSolDefProperties
         DwgEtiFileName = CsScharedChSol.GetDwgFile(m_EtiPathName, m_EtiFileName)
         ' When no file exists at the path built from m_EtiPathName, the label drawing is resolved
         ' again against the support folder.
-        If File.Exists(DwgEtiFileName) = False Then DwgEtiFileName = CsScharedChSol.GetDwgFile(m_SupportPath, DwgEtiFileName)
+        If File.Exists(DwgEtiFileName) = False Then DwgEtiFileName = CsScharedChSol.GetDwgFile(m_SupportPath, m_EtiFileName)
         GetThumbnailEti()
         SetChpEtiFileName()
         OptInsEtiquette.Checked = m_EtiquetteInsert
