@@ -222,15 +222,16 @@ Public Class GarriViaTests
         End Try
     End Sub
 
-    ''' <summary>J033.22: SSUPGRADERDLG opens the upgrade dialog (008); with the drawings of a folder listed and
-    ''' the upgrade confirmed, the upgrade (the part 011 held) opens each drawing, gives its blocks without units
-    ''' the chosen unit and saves it again.</summary>
+    ''' <summary>J033.22: SSUPGRADERDLG opens the upgrade dialog (008); with the drawings of a folder and its sub-folders
+    ''' listed and the upgrade confirmed, the upgrade (the part 011 held) copies each drawing into the same sub-folder
+    ''' of the target folder, gives its blocks without units the chosen unit and saves it again.</summary>
     <Fact>
     Public Sub UpgraderDlg_UpgradesTheDrawingsOfTheFolder()
         EnsureLoaded()
         Dim Root As String = Path.Combine(Path.GetTempPath(), "GarriViaUpg_" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Root)
-        Dim Dwg As String = Path.Combine(Root, "sym.dwg")
+        Dim Cible As String = Root & "_cible"
+        Directory.CreateDirectory(Path.Combine(Root, "sous")) : Directory.CreateDirectory(Cible)
+        Dim Dwg As String = Path.Combine(Root, "sous", "sym.dwg")
         Using Side As New Database(True, True)
             Using Tr As Transaction = Side.TransactionManager.StartTransaction()
                 Dim Bt As BlockTable = Tr.GetObject(Side.BlockTableId, OpenMode.ForWrite)
@@ -240,8 +241,8 @@ Public Class GarriViaTests
             End Using
             Side.SaveAs(Dwg, DwgVersion.Current)
         End Using
-        Dim Settings As New Dictionary(Of String, Boolean) From {{"IncludeSubFolder", False}, {"BackupFile", False}, {"PurgeAll", False},
-            {"PurgeLayers", False}, {"PurgeBlocks", False}, {"DeleteLayouts", False}, {"ModBlockUnit", True}, {"CibleEqualSource", True}}
+        Dim Settings As New Dictionary(Of String, Boolean) From {{"IncludeSubFolder", True}, {"BackupFile", False}, {"PurgeAll", False},
+            {"PurgeLayers", False}, {"PurgeBlocks", False}, {"DeleteLayouts", False}, {"ModBlockUnit", True}, {"CibleEqualSource", False}}
         Dim Saved As New Dictionary(Of String, Boolean)
         For Each S In Settings
             Saved(S.Key) = CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", S.Key, False)
@@ -249,7 +250,7 @@ Public Class GarriViaTests
         Next
         Dim SavedPath As String = CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathSourceFiles", "", False)
         CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathSourceFiles", Root, False)
-        CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathCibleFiles", Root, False)
+        CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathCibleFiles", Cible, False)
         Dim Active As Document = Core.Application.DocumentManager.MdiActiveDocument
         Dim Clicked As Boolean, Out As String = ""
         Try
@@ -275,7 +276,7 @@ Public Class GarriViaTests
             Assert.True(Clicked)
             Assert.Contains("Nombre de blocs (Unité de bloc) changé  = : 1", Out)
             Using Back As New Database(False, True)
-                Back.ReadDwgFile(Dwg, FileOpenMode.OpenForReadAndAllShare, True, "")
+                Back.ReadDwgFile(Path.Combine(Cible, "sous", "sym.dwg"), FileOpenMode.OpenForReadAndAllShare, True, "")
                 Using Tr As Transaction = Back.TransactionManager.StartTransaction()
                     Dim Bt As BlockTable = Tr.GetObject(Back.BlockTableId, OpenMode.ForRead)
                     Assert.Equal(UnitsValue.Millimeters, CType(Tr.GetObject(Bt("VANNE"), OpenMode.ForRead), BlockTableRecord).Units)
@@ -287,7 +288,7 @@ Public Class GarriViaTests
             Next
             CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathSourceFiles", SavedPath, False)
             If Active IsNot Nothing AndAlso Core.Application.DocumentManager.MdiActiveDocument IsNot Active Then Core.Application.DocumentManager.MdiActiveDocument = Active
-            Directory.Delete(Root, True)
+            Directory.Delete(Root, True) : Directory.Delete(Cible, True)
         End Try
     End Sub
 
@@ -832,6 +833,40 @@ Public Class GarriViaTests
                      Assert.False(E.UpdateError)
                      Assert.Equal(1, E.DatasAdded)
                      Assert.Equal(1L, CLng(SelrevelTestData.Scalar(Data.DataBase, "SELECT COUNT(*) FROM LyIsol_GroupeName WHERE GroupeName = ?", Group)))
+                 End Sub)
+    End Sub
+
+    ''' <summary>J033.10: SSLAYERISOL in the product's trial (033's start cannot make its manager from the blank key table:
+    ''' the manager is made on an ident, its check run on today's first-run date) shows the isolation-group window; closed
+    ''' with Ok, then with Annuler, the command takes the window's result and ends without an error.</summary>
+    <Fact>
+    Public Sub LayerIsol_ClosesWithOkAndAnnuler()
+        EnsureLoaded()
+        Const TrialKey As String = "HKEY_CLASSES_ROOT\CLSID\{E84E32CD-D9AC-4B11-81DD-1A9321CDE8DE}"
+        Dim TrialBefore As Object = Microsoft.Win32.Registry.GetValue(TrialKey, "ProgId", Nothing)
+        Microsoft.Win32.Registry.SetValue(TrialKey, "ProgId", Date.Today.ToFileTime(), Microsoft.Win32.RegistryValueKind.QWord)
+        Dim Manager As New Selrevel.WPF.Licence.Manager.CsLicenceManager("ABCD1234EFGH", TypeAddin.SELREVEL, TypeLicence.SELREVEL, TypeCodeLicence.None, Date.Today)
+        Assert.Equal(Selrevel.WPF.Licence.Manager.LicStatus.Essais, Manager.GetValidLicence())
+        WithData(Sub(Data)
+                     AcStandIn.HostSession.NewDrawing()
+                     CsAcAppTools.AcLicenceManager = Manager
+                     Try
+                         For Each Btn In {"BtnOk", "BtnAnnuler"}
+                             Dim Shown As Boolean, Out As String
+                             Using Boxer = Answering(WinForms.DialogResult.No, New List(Of String)),
+                                   Driver = Driving(Sub(F As RenteNor.CFLayerIsol)
+                                               Shown = True
+                                               Ctl(Of WinForms.Button)(F, Btn).PerformClick()
+                                           End Sub)
+                                 Out = Run("SSLAYERISOL")
+                             End Using
+                             Assert.True(Shown, Btn)
+                             Assert.True(Not Out.Contains("Exception"), Out)
+                         Next
+                     Finally
+                         CsAcAppTools.AcLicenceManager = Nothing
+                         If TrialBefore Is Nothing Then Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CLSID\{E84E32CD-D9AC-4B11-81DD-1A9321CDE8DE}", True).DeleteValue("ProgId", False) Else Microsoft.Win32.Registry.SetValue(TrialKey, "ProgId", TrialBefore)
+                     End Try
                  End Sub)
     End Sub
 
@@ -1616,7 +1651,8 @@ Public Class GarriViaTests
     ''' <summary>J033.14 (behind the licence checks of SSMAJREFBLOCKS and SSLSTEXTREFBLOCKS, their steps): the
     ''' redefinition dialog, given the drawing's blocks, finds in the library folder the drawing named as a block
     ''' (search), maps it to the block and redefines the block from it (the presses of its search button); a block
-    ''' without a library drawing is left as it is. The block list of a DWG shows the blocks it defines.</summary>
+    ''' without a library drawing, or put on the exclusion list from its row, is left as it is. The block list of a DWG
+    ''' shows the blocks it defines.</summary>
     <Fact>
     Public Sub RedefBlock_RedefinesTheBlockFromTheLibraryDrawing()
         EnsureLoaded()
@@ -1625,20 +1661,23 @@ Public Class GarriViaTests
             AcStandIn.HostSession.NewDrawing()
             AcStandIn.HostSession.Output = TextWriter.Null
             Dim S As String = Suffix()
-            Dim A As String = "GVA_" & S, B As String = "GVB_" & S
+            Dim A As String = "GVA_" & S, B As String = "GVB_" & S, C As String = "GVC_" & S
             Data.SetValue("SSAPPLICATION", "CkLocal", "1")
             Dim LibDir As String = Path.Combine(Data.Root, "Blocs")
             Directory.CreateDirectory(LibDir)
             Using Tr As Transaction = Db.TransactionManager.StartTransaction()
                 AddBlock(Db, Tr, A, New Line(Point3d.Origin, New Point3d(1, 0, 0)))
                 AddBlock(Db, Tr, B, New Line(Point3d.Origin, New Point3d(2, 0, 0)))
+                AddBlock(Db, Tr, C, New Line(Point3d.Origin, New Point3d(3, 0, 0)))
                 Tr.Commit()
             End Using
-            SaveDwg(Path.Combine(LibDir, A & ".dwg"), Sub(Side, Tr)
-                                                       Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Side.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
-                                                       Dim C As New Circle(Point3d.Origin, Vector3d.ZAxis, 7)
-                                                       Ms.AppendEntity(C) : Tr.AddNewlyCreatedDBObject(C, True)
-                                                   End Sub)
+            For Each Name In {A, C}
+                SaveDwg(Path.Combine(LibDir, Name & ".dwg"), Sub(Side, Tr)
+                                                                 Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Side.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+                                                                 Dim Ci As New Circle(Point3d.Origin, Vector3d.ZAxis, 7)
+                                                                 Ms.AppendEntity(Ci) : Tr.AddNewlyCreatedDBObject(Ci, True)
+                                                             End Sub)
+            Next
             Data.SetValue("SSREDEFBLOCKS", "PathBlockFiles", LibDir)
             Dim SavedOpts = {"OptFolderPath", "OptIncludeSearchList", "OptIncludeBlockInFile"}.ToDictionary(Function(N) N, Function(N) CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSREDEFBLOCKS", N, True))
             For Each N In SavedOpts.Keys
@@ -1653,6 +1692,9 @@ Public Class GarriViaTests
                               Dim Click = Sub(N As String) GetType(WinForms.Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ctl(Of WinForms.Button)(F, N), {EventArgs.Empty})
                               Click("BtnFindExtBlocks")
                               Click("BtnRechercher")
+                              Dim Main As Object = Ctl(Of WinForms.Control)(F, "LwMain")
+                              Main.SelectedItems.Add(CType(Main.Items, IEnumerable(Of Infragistics.Win.UltraWinListView.UltraListViewItem)).Single(Function(I) I.Text = C))
+                              CType(Main.ContextMenuStrip.Items("TsExcludeBloc"), WinForms.ToolStripItem).PerformClick()
                               Click("BtnRechercher")
                               Clicked = True
                               For Each Itm In CObj(Ctl(Of WinForms.Control)(F, "LwMain")).Items
@@ -1666,7 +1708,7 @@ Public Class GarriViaTests
             Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors.Select(Function(E) E.ToString())))
             Assert.True(Clicked)
             ' search, map and redefine: the library drawing named as the block is found for it and redefines it, none for the other
-            Assert.Equal(2, Rows.Count)
+            Assert.Equal(3, Rows.Count)
             Assert.Contains(A & ":" & Path.Combine(LibDir, A & ".dwg") & ":File:Redéfini", Rows)
             Assert.Contains(B & ":::", Rows)
             Using Tr As Transaction = Db.TransactionManager.StartTransaction()
@@ -1675,6 +1717,7 @@ Public Class GarriViaTests
                 Assert.Equal(7.0, Content(A).OfType(Of Circle)().Single().Radius)
                 Assert.Empty(Content(A).OfType(Of Line)())
                 Assert.Equal(2.0, Content(B).OfType(Of Line)().Single().Length)
+                Assert.Equal(3.0, Content(C).OfType(Of Line)().Single().Length)
             End Using
 
             ' SSLSTEXTREFBLOCKS on a drawing defining two blocks
