@@ -457,7 +457,9 @@ namespace Infragistics.Win.UltraWinEditors
     /// <summary>Check box editor: Checked/CheckState, Value (True/False/Nothing).</summary>
     public class UltraCheckEditor : CheckBox, ISupportInitialize
     {
-        public UltraCheckEditor() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
+        public UltraCheckEditor() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); AutoCheck = false; }
+        /// <summary>A click is raised before the check state changes (the screens mark a user's click in Click and act on it in CheckedChanged).</summary>
+        protected override void OnClick(EventArgs e) { base.OnClick(e); Checked = !Checked; }
         Appearance appearance;
         public Appearance Appearance { get { if (appearance == null) Appearance = new Appearance(); return appearance; } set { appearance = AppearanceBase.Bind(this, appearance, value, ApplyAppearance); } }
         void ApplyAppearance() => appearance?.ApplyTo(this);
