@@ -20,7 +20,7 @@ make_db() { # target sql...
   cat "$@" | sqlite3 -bail "$target.tmp" && mv "$target.tmp" "$target"
   echo "made   $target"
 }
-make_db "$ROOT/Data/SELREVEL.accdb" "$SQL/SELREVEL.sql" "$SQL/Symboles.sql" "$SQL/PrpEuTpe.sql" "$SQL/PrpObjectType.sql"
+make_db "$ROOT/Data/SELREVEL.accdb" "$SQL/SELREVEL.sql" "$SQL/Symboles.sql" "$SQL/PrpEuTpe.sql" "$SQL/PrpObjectType.sql" "$SQL/CadNormAlias.sql"
 make_db "$ROOT/SSDBCAT.mdg" "$SQL/SSDBCAT.sql"
 make_db "$PWD/bin/SSDBCAT.mdg" "$SQL/SSDBCAT.sql"   # 005 CFNewCatalogue copies it from the application folder
 make_db "$ROOT/Catalogues/2025/SSCVSE.accdb" "$SQL/SSDBCAT.sql" "$SQL/SSCVSE.sql"
