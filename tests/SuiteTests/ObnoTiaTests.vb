@@ -189,7 +189,7 @@ Public Class ObnoTiaTests
         Return Server
     End Function
 
-    ''' <summary>J005.1: SSCATALOGUE shows the tariff's article in its detail fields; the designation typed
+    ''' <summary>J005.1: SSCATALOGUE shows the tariff's first article (of the default catalogue) in its detail fields; the designation typed
     ''' there and saved with the toolbar's Save goes through 027's handler (UpdateCatalogue) to the tariff database.</summary>
     <Fact>
     Public Sub J005_1_ArticleEditedInCatalogue_IsSavedToTheTariffDatabase()
@@ -206,10 +206,9 @@ Public Class ObnoTiaTests
                                                                                              SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
                                                                                              Frm.DialogResult = DialogResult.Cancel
                                                                                          End Sub)
-                                    Assert.Equal("Tube", Shown)
-                                    Assert.Equal("Tube acier 1/2""", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Désignation] FROM [Article Texte] WHERE [Tarif] = ? AND [NoArticle] = ?", "SELREVEL", "A-100"))
-                                End Sub,
-                                Sub(Data) SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "A-100", "Tube"))
+                                    Assert.Equal("Coude 88.5° PE", Shown)
+                                    Assert.Equal("Tube acier 1/2""", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Désignation] FROM [Article Texte] WHERE [Tarif] = ? AND [NoArticle] = ?", "SELREVEL", "361.050"))
+                                End Sub)
         End Using
     End Sub
 
