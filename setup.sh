@@ -197,4 +197,63 @@ CHCS
   rm -f "$CH_SCRIPT"
   echo "made   $ROOT/SSDYNSYM_RAD.dwg, SSEtiChSol_Standard.dwg"
 fi
+# What an installed machine has beside the above, in plainest form. The settings: the network support folder
+# (AppSupportReseau) beside the local one, since the code reads SSAPPLICATION from HKCU only when both name
+# existing folders (028 CsRegistre.ExistRegAppPaths, 009 CFPreferences), and the machine's SSAPPLICATION key of
+# the set-up, under which the code looks for every value HKCU lacks.
+SELREVEL_ROOT="$ROOT" csharp -e '
+var root = System.Environment.GetEnvironmentVariable("SELREVEL_ROOT");
+Microsoft.Win32.Registry.CurrentUser.CreateSubKey(@"SOFTWARE\SELRILIN\SELREVEL\SSAPPLICATION").SetValue("AppSupportReseau", root);
+Microsoft.Win32.Registry.LocalMachine.CreateSubKey(@"SOFTWARE\SELRILIN\SELREVEL\SSAPPLICATION").Close();'
+# The linetype file of the support folder, SELREVEL.lin, with the axis linetype SSAXE that 010 (CsPolyline.SetPolyAxe,
+# CsSymCommun) and 033 (SSAXE, CsAcSymBlocks) load from it.
+[ -e "$ROOT/SELREVEL.lin" ] || printf '%s\n' '*SSAXE,Axe ____ _ ____' 'A,12.7,-2.54,2.54,-2.54' > "$ROOT/SELREVEL.lin"
+# The menus of the PE drainage module (014: group SSCVSEUNET, loaded from the application folder at its start and
+# from the support folder by SSEUMENU) and of licence type 4 (029: group SSDwgCleanTools in the support folder),
+# in the host stand-in's customization format: the group, its popup and a toolbar with commands of the module.
+for CUIX in "$ROOT/SSCVSEUNET.cuix" bin/SSCVSEUNET.cuix; do [ -e "$CUIX" ] || cat > "$CUIX" <<'CUIX'
+<CustomizationSection MenuGroup="SSCVSEUNET">
+  <PopMenu Name="SSCVSEUNET">
+    <MenuItem Name="Insérer un tuyau PE" Macro="^C^CSSINSTPE " />
+    <MenuItem Name="Insérer des tuyaux PE" Macro="^C^CSSINSTPEAUTO " />
+    <MenuItem Name="Soudure" Macro="^C^CSSOUDURE " />
+    <MenuItem Name="Etiquette" Macro="^C^CSSINSERTEUETI " />
+    <MenuItem Name="Liste des tuyaux" Macro="^C^CSSGETLSTPRTPE " />
+    <MenuItem Name="Tables des tuyaux" Macro="^C^CSSOPTPRTPE " />
+    <MenuItem Name="Options eaux usées" Macro="^C^CSSOPTEUTPE " />
+    <MenuItem Name="Recharger le menu" Macro="^C^CSSEUMENU " />
+  </PopMenu>
+  <Toolbar Name="SSCVSEUNET"><Button Name="Insérer un tuyau PE" Macro="^C^CSSINSTPE " /><Button Name="Soudure" Macro="^C^CSSOUDURE " /></Toolbar>
+</CustomizationSection>
+CUIX
+done
+[ -e "$ROOT/SSDwgCleanTools.cuix" ] || cat > "$ROOT/SSDwgCleanTools.cuix" <<'CUIX'
+<CustomizationSection MenuGroup="SSDwgCleanTools">
+  <PopMenu Name="SSDwgCleanTools">
+    <MenuItem Name="Nettoyer le dessin" Macro="^C^CSSDWGCLEANER " />
+    <MenuItem Name="Nettoyer les textes" Macro="^C^CSSTEXTCLEANER " />
+    <MenuItem Name="Nettoyer les couleurs" Macro="^C^CSSCOLORCLEANER " />
+    <MenuItem Name="Purger le dessin" Macro="^C^CSSPURGEDOC " />
+    <MenuItem Name="Purger les calques" Macro="^C^CSSPURGELAYERS " />
+    <MenuItem Name="Nettoyer un symbole" Macro="^C^CSSYMCLEANER " />
+    <MenuItem Name="Recharger le menu" Macro="^C^CSSMENU " />
+  </PopMenu>
+  <Toolbar Name="SSDwgCleanTools"><Button Name="Nettoyer le dessin" Macro="^C^CSSDWGCLEANER " /><Button Name="Purger le dessin" Macro="^C^CSSPURGEDOC " /></Toolbar>
+</CustomizationSection>
+CUIX
+# The diameter symbols of 033's SSDI and SSDI_0..5 in the support folder, SSDI0.dwg..SSDI5.dwg, in the CAD stand-in's
+# format: each a circle of unit diameter in model space (the typed diameter is the insertion scale).
+if [ -e bin/AcStandIn.dll ] && [ ! -e "$ROOT/SSDI5.dwg" ]; then
+  for I in 0 1 2 3 4 5; do
+    SYM_DWG="$ROOT/SSDI$I.dwg" csharp -r:bin/AcStandIn.dll -e '
+var db = new Autodesk.AutoCAD.DatabaseServices.Database(true, true);
+var tr = db.TransactionManager.StartTransaction();
+var bt = (Autodesk.AutoCAD.DatabaseServices.BlockTable)tr.GetObject(db.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead);
+var ms = (Autodesk.AutoCAD.DatabaseServices.BlockTableRecord)tr.GetObject(bt[Autodesk.AutoCAD.DatabaseServices.BlockTableRecord.ModelSpace], Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite);
+var c = new Autodesk.AutoCAD.DatabaseServices.Circle(Autodesk.AutoCAD.Geometry.Point3d.Origin, Autodesk.AutoCAD.Geometry.Vector3d.ZAxis, 0.5);
+ms.AppendEntity(c); tr.AddNewlyCreatedDBObject(c, true); tr.Commit(); tr.Dispose();
+db.SaveAs(System.Environment.GetEnvironmentVariable("SYM_DWG"), Autodesk.AutoCAD.DatabaseServices.DwgVersion.Current);' >/dev/null
+  done
+  echo "made   $ROOT/SSDI0.dwg .. SSDI5.dwg"
+fi
 echo "registry: HKCU\\SOFTWARE\\SELRILIN\\SELREVEL\\SSAPPLICATION points at $ROOT"
