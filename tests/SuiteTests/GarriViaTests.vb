@@ -1366,19 +1366,18 @@ Public Class GarriViaTests
     End Function
 
     ''' <summary>J033.2 (behind the licence checks of SSAXE and SSLINETYPESET, their steps in order): SSAXE loads the
-    ''' axis linetype from SELREVEL.lin of the support folder; SSLINETYPESET finds a linetype the drawing lacks in the
-    ''' .lin files of the support path and loads it, then gives it and the scale to the picked entities; with no pick
-    ''' set it makes the linetype current.</summary>
+    ''' axis linetype from SELREVEL.lin of the support folder (as setup.sh makes it); SSLINETYPESET, in a new drawing,
+    ''' finds the linetype the drawing lacks in the .lin files of the support path and loads it, then gives it and the
+    ''' scale to the picked entities; with no pick set it makes the linetype current.</summary>
     <Fact>
     Public Sub LineTypeSet_LoadsTheLinetypeAndGivesItToThePickSet()
         EnsureLoaded()
         Dim SavedPrefix = Core.Application.GetSystemVariable("ACADPREFIX")
         Dim Boxes As New List(Of String)
-        Using Data As New SelrevelTestData(), Boxer = Answering(WinForms.DialogResult.OK, Boxes)
+        Using Data As New SelrevelTestData(Setup:=True), Boxer = Answering(WinForms.DialogResult.OK, Boxes)
             Try
                 AcStandIn.HostSession.NewDrawing()
                 Data.SetValue("SSAPPLICATION", "CkLocal", "1")
-                File.WriteAllLines(Path.Combine(Data.Root, "SELREVEL.lin"), {"*SSAXE,Axe ____ _ ____", "A,12.7,-2.54,2.54,-2.54", "*GV_TIRET,Tiret __ __", "A,5,-2.5"})
                 Core.Application.SetSystemVariable("ACADPREFIX", Data.Root)
                 Dim Ed = Core.Application.DocumentManager.MdiActiveDocument.Editor
 
@@ -1387,11 +1386,13 @@ Public Class GarriViaTests
                 Assert.True(LorbeNia.CsLineType.ExistLineType("SSAXE"), String.Join("|", Boxes))
 
                 ' SSLINETYPESET with a line picked first
+                AcStandIn.HostSession.NewDrawing()
+                Ed = Core.Application.DocumentManager.MdiActiveDocument.Editor
                 Dim LineId As ObjectId = AddLine("0")
                 Ed.SetImpliedSelection({LineId})
-                Dim LtId As ObjectId = LorbeNia.CsLineType.ExistLineType("GV_TIRET", False)
+                Dim LtId As ObjectId = LorbeNia.CsLineType.ExistLineType("SSAXE", False)
                 Assert.False(LtId.IsValid)
-                LtId = LorbeNia.CsLineType.LoadLineType("GV_TIRET", "")
+                LtId = LorbeNia.CsLineType.LoadLineType("SSAXE", "")
                 Assert.True(LtId.IsValid)
                 Dim Res = Ed.SelectImplied()
                 Assert.Equal(Autodesk.AutoCAD.EditorInput.PromptStatus.OK, Res.Status)
@@ -1405,7 +1406,7 @@ Public Class GarriViaTests
                 End Using
                 Using Tr As Transaction = Db.TransactionManager.StartTransaction()
                     Dim Ln As Line = Tr.GetObject(LineId, OpenMode.ForRead)
-                    Assert.Equal("GV_TIRET", Ln.Linetype)
+                    Assert.Equal("SSAXE", Ln.Linetype)
                     Assert.Equal(2.5, Ln.LinetypeScale)
                 End Using
 

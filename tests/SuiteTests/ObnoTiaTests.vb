@@ -6,7 +6,8 @@ Imports ObnoTia
 ''' <summary>
 ''' The suite's databases made from 020_TelreNex/Data/*.sql in a temp folder (SELREVEL.accdb, the
 ''' default catalogue SSCVSE.accdb, and the catalogue template SSDBCAT.mdg in the application
-''' folder), with the SSAPPLICATION settings pointed at them; Dispose puts the settings back.
+''' folder), with the SSAPPLICATION settings pointed at them; Dispose puts the settings back. With Setup, the folder
+''' is the one ./setup.sh makes (run with a registry of its own): its databases and support files.
 ''' </summary>
 Friend NotInheritable Class SelrevelTestData
     Implements IDisposable
@@ -23,7 +24,7 @@ Friend NotInheritable Class SelrevelTestData
 
     Public ReadOnly Property CatalogueDir As String
         Get
-            Return Path.Combine(Root, "Catalogues")
+            Return Path.Combine(Root, "Catalogues", "2025")
         End Get
     End Property
 
@@ -33,9 +34,23 @@ Friend NotInheritable Class SelrevelTestData
         End Get
     End Property
 
-    Public Sub New()
-        MakeDb(DataBase, "SELREVEL.sql")
-        MakeDb(Catalogue, "SSDBCAT.sql", "SSCVSE.sql")
+    Public Sub New(Optional Setup As Boolean = False)
+        If Setup Then
+            Dim Info As New ProcessStartInfo("bash", "setup.sh """ & Root & """") With {.UseShellExecute = False, .RedirectStandardOutput = True, .WorkingDirectory = TreeDir()}
+            Info.EnvironmentVariables("HOME") = Root
+            Info.EnvironmentVariables("MONO_REGISTRY_PATH") = Path.Combine(Root, "machine")
+            Using P As Process = Process.Start(Info)
+                P.StandardOutput.ReadToEnd()
+                P.WaitForExit()
+            End Using
+            ' the settings it wrote (Mono's registry file of its HOME) go into the test's registry
+            For Each V In Xml.Linq.XElement.Load(Path.Combine(Root, ".mono", "registry", "CurrentUser", "software", "selrilin", "selrevel", "ssapplication", "values.xml")).Elements("value")
+                SetValue("SSAPPLICATION", V.Attribute("name").Value, If(V.Attribute("type").Value = "int", CObj(CInt(V.Value)), V.Value))
+            Next
+        Else
+            MakeDb(DataBase, "SELREVEL.sql")
+            MakeDb(Catalogue, "SSDBCAT.sql", "SSCVSE.sql")
+        End If
         ' CFNewCatalogue copies the template from the application folder (where MelviBex lies).
         Dim Template As String = Path.Combine(MelviBex.CsFileFolder.GetAppPath(), "SSDBCAT.mdg")
         If Not File.Exists(Template) Then MakeDb(Template, "SSDBCAT.sql")
@@ -53,7 +68,7 @@ Friend NotInheritable Class SelrevelTestData
     End Sub
 
     ''' <summary>Sets a value of HKCU\SOFTWARE\SELRILIN\SELREVEL\Section, put back by Dispose.</summary>
-    Public Sub SetValue(Section As String, Name As String, Value As String)
+    Public Sub SetValue(Section As String, Name As String, Value As Object)
         Using Key = Registry.CurrentUser.CreateSubKey(SelrevelKey & Section)
             If Not Saved.ContainsKey(Section & "\" & Name) Then Saved(Section & "\" & Name) = Key.GetValue(Name)
             Key.SetValue(Name, Value)
@@ -63,10 +78,7 @@ Friend NotInheritable Class SelrevelTestData
     ''' <summary>Runs the scripts of 020_TelreNex/Data into a new SQLite file (as setup.sh does).</summary>
     Public Shared Sub MakeDb(Target As String, ParamArray Scripts As String())
         Directory.CreateDirectory(Path.GetDirectoryName(Target))
-        Dim Dir As String = Path.GetDirectoryName(New Uri(GetType(SelrevelTestData).Assembly.CodeBase).LocalPath)
-        Do Until Directory.Exists(Path.Combine(Dir, "020_TelreNex"))
-            Dir = Path.GetDirectoryName(Dir)
-        Loop
+        Dim Dir As String = TreeDir()
         Dim Info As New ProcessStartInfo("sqlite3", "-bail """ & Target & """") With {.RedirectStandardInput = True, .UseShellExecute = False}
         Using P As Process = Process.Start(Info)
             For Each Script As String In Scripts
@@ -76,6 +88,15 @@ Friend NotInheritable Class SelrevelTestData
             P.WaitForExit()
         End Using
     End Sub
+
+    ''' <summary>The folder of the tree (setup.sh, 020_TelreNex).</summary>
+    Private Shared Function TreeDir() As String
+        Dim Dir As String = Path.GetDirectoryName(New Uri(GetType(SelrevelTestData).Assembly.CodeBase).LocalPath)
+        Do Until Directory.Exists(Path.Combine(Dir, "020_TelreNex"))
+            Dir = Path.GetDirectoryName(Dir)
+        Loop
+        Return Dir
+    End Function
 
     ''' <summary>The first value of a query on a database file, through the OleDb stand-in.</summary>
     Public Shared Function Scalar(DataBaseFile As String, Sql As String, ParamArray Values As Object()) As Object

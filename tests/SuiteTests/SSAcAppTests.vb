@@ -129,19 +129,24 @@ Public Class SSAcAppTests
         End Using
     End Function
 
-    ''' <summary>J027.1: SSPE110 tags the picked polylines as PE drain pipes (SS_SYM_XRECORD of type SSTBEUPE, diameter
-    ''' 110), SSPESELECT finds them again; a second SSPE125 on the same pipe modifies it.</summary>
+    ''' <summary>J027.1, on the data of setup.sh: SSPE110 tags the picked polylines as PE drain pipes (SS_SYM_XRECORD of
+    ''' type SSTBEUPE, diameter 110, the tube type's tariff and article) without a box, SSPESELECT finds them again; a
+    ''' second SSPE125 on the same pipe modifies it.</summary>
     <Fact>
     Public Sub Pe_TagsPolylines_AndSelectCountsThem()
-        Dim Ids = NewPolylines(2)
-        Assert.Contains("2  Pe créé(s)", Run("SSPE110", {HandleList(Ids), ""}))
-        Dim Infos = CsSymInformations.GetInformations(Ids(0))
-        Assert.Equal("SSTBEUPE", Infos.ObjectType)
-        Assert.Equal("110", Infos.PrpDiamètre)
-        Assert.Equal(1.05, Infos.PrpLongueur, 2)
-        Assert.Contains("2 Pe trouvé(s)", Run("SSPESELECT", {""}))
-        Assert.Contains("1  Pe modifié(s)", Run("SSPE125", {HandleList(Ids.Take(1)), ""}))
-        Assert.Equal("125", CsSymInformations.GetInformations(Ids(0)).PrpDiamètre)
+        OnData(Sub(Data)
+                   Dim Ids = NewPolylines(2)
+                   Dim Log = Run("SSPE110", {HandleList(Ids), ""})
+                   Assert.True(Log.Contains("2  Pe créé(s)") AndAlso Not Log.Contains("[box"), Log)
+                   Dim Infos = CsSymInformations.GetInformations(Ids(0))
+                   Assert.Equal("SSTBEUPE", Infos.ObjectType)
+                   Assert.Equal("110", Infos.PrpDiamètre)
+                   Assert.Equal(1.05, Infos.PrpLongueur, 2)
+                   Assert.Equal("363.110", Infos.NoArticle)
+                   Assert.Contains("2 Pe trouvé(s)", Run("SSPESELECT", {""}))
+                   Assert.Contains("1  Pe modifié(s)", Run("SSPE125", {HandleList(Ids.Take(1)), ""}))
+                   Assert.Equal("125", CsSymInformations.GetInformations(Ids(0)).PrpDiamètre)
+               End Sub, Setup:=True)
     End Sub
 
     ''' <summary>J027.2: SSPES75 tags a polyline as a PE-Silent pipe; SSPESSELECT counts it.</summary>
@@ -223,9 +228,10 @@ Public Class SSAcAppTests
         Select(Function(N) GetType(CsApplication).GetProperty(N, BindingFlags.NonPublic Or BindingFlags.Static)).ToArray()
 
     ''' <summary>Runs Body with 027's data servers made afresh on the test's databases (Seed fills them first) by
-    ''' CsApplication.InitDatas, as its start does; the servers held before are put back afterwards.</summary>
-    Friend Shared Sub OnData(Body As Action(Of SelrevelTestData), Optional Seed As Action(Of SelrevelTestData) = Nothing)
-        Using Data As New SelrevelTestData()
+    ''' CsApplication.InitDatas, as its start does (with Setup, on the data of setup.sh); the servers held before are put
+    ''' back afterwards.</summary>
+    Friend Shared Sub OnData(Body As Action(Of SelrevelTestData), Optional Seed As Action(Of SelrevelTestData) = Nothing, Optional Setup As Boolean = False)
+        Using Data As New SelrevelTestData(Setup)
             Seed?.Invoke(Data)
             Dim SavedFields = ServerFields.Select(Function(F) F.GetValue(Nothing)).ToArray()
             Dim SavedApp = AppServers.Select(Function(P) P.GetValue(Nothing)).ToArray()
@@ -291,20 +297,24 @@ Public Class SSAcAppTests
                End Sub)
     End Sub
 
-    ''' <summary>J027.13: SSPLINTXY draws the right-angled polyline on the side picked; SSPL45XY the 45° one
-    ''' (start, corner, end); SSAXPL45XY the same with the axis line type at the scale typed.</summary>
+    ''' <summary>J027.13, in the support folder of setup.sh: SSPLINTXY draws the right-angled polyline on the side picked;
+    ''' SSPL45XY the 45° one (start, corner, end); SSAXPL45XY the same with the axis line type SSAXE of SELREVEL.lin at
+    ''' the scale typed.</summary>
     <Fact>
     Public Sub PolylineHelpers_DrawTheComputedVertices()
-        Dim Before = ModelSpace(Of Polyline)().Select(Function(P) P.ObjectId).ToList()
-        Run("SSPLINTXY", {"0,0", "10,5", "8,1"})
-        Run("SSPL45XY", {"0,0", "10,4", "1,3"})
-        Run("SSAXPL45XY", {"0,0", "10,-4", "9,0", "2"})
-        Dim Made = ModelSpace(Of Polyline)().Where(Function(P) Not Before.Contains(P.ObjectId)).ToList()
-        Assert.Equal(3, Made.Count)
-        Assert.Equal("0,0 10,0 10,5", Vertices(Made(0).ObjectId))
-        Assert.Equal("0,0 4,4 10,4", Vertices(Made(1).ObjectId))
-        Assert.Equal("0,0 6,0 10,-4", Vertices(Made(2).ObjectId))
-        Assert.Equal(2.0, Made(2).LinetypeScale)
+        Using Data As New SelrevelTestData(Setup:=True)
+            Dim Before = ModelSpace(Of Polyline)().Select(Function(P) P.ObjectId).ToList()
+            Run("SSPLINTXY", {"0,0", "10,5", "8,1"})
+            Run("SSPL45XY", {"0,0", "10,4", "1,3"})
+            Dim LogAx = Run("SSAXPL45XY", {"0,0", "10,-4", "9,0", "2"})
+            Dim Made = ModelSpace(Of Polyline)().Where(Function(P) Not Before.Contains(P.ObjectId)).ToList()
+            Assert.Equal(3, Made.Count)
+            Assert.Equal("0,0 10,0 10,5", Vertices(Made(0).ObjectId))
+            Assert.Equal("0,0 4,4 10,4", Vertices(Made(1).ObjectId))
+            Assert.Equal("0,0 6,0 10,-4", Vertices(Made(2).ObjectId))
+            Assert.Equal(2.0, Made(2).LinetypeScale)
+            Assert.True("SSAXE" = Made(2).Linetype, LogAx)
+        End Using
     End Sub
 
     ''' <summary>J027.8: SSCOPYINFOS takes the information of a tagged pipe, SSPASTEINFOS writes it on other objects.</summary>
