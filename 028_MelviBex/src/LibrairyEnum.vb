@@ -2,7 +2,7 @@ Public Enum frmShowMode
 	Windows = 0
 	Autocad = 1
 	Dialogue = 2
-	' Other spellings used by callers
+	' Other spellings used by callers (None: the About box of 038, the SELREVEL licence program)
 	FormMode = Windows : ModeActivex = Windows : frmShowIsMDIChild = Windows : MdiChild = Windows : smMDI = Windows : OpenMDI = Windows : AsForm = Windows : CRTE_FormFloat = Windows : FormLoad = Windows : ShowBar = Windows
 	DwgMode = Autocad : ModeAutoCad = Autocad : ShowDoIdle = Autocad : ShowMenu = Autocad : OpenForm = Autocad : Form = Autocad
 	Modal = Dialogue : Dialog = Dialogue : ShowModal = Dialogue : frmShowIsModal = Dialogue : ModalDialog = Dialogue : ModalDialogue = Dialogue : AsDialog = Dialogue : frmModal = Dialogue : DialogMode = Dialogue
@@ -27,11 +27,10 @@ End Enum
 ''' Add-in (program) that asks the licence manager for its licence.
 ''' </summary>
 Public Enum TypeAddin
-	None = 0
 	SELREVEL = 1
 	GRAVITY = 2
 	TEXTE = 3
 	POINTCLOUD = 4
-	' Other spellings used by callers
-	SelrevelNet = SELREVEL : CsApplication = SELREVEL : AcTools = SELREVEL : WpfFtpUpdate = SELREVEL
+	' Other spellings used by callers (None: the About box of 038, the SELREVEL licence program)
+	None = SELREVEL : SelrevelNet = SELREVEL : CsApplication = SELREVEL : AcTools = SELREVEL : WpfFtpUpdate = SELREVEL
 End Enum

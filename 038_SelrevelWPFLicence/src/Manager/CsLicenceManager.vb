@@ -694,7 +694,7 @@ Namespace Manager
         Private Function GenerateCodeIdent(CodeString As String) As String
 
             Dim codeIdent As String = String.Empty
-            If CodeString.Length > 0 Then
+            If CodeString.Length > 0 AndAlso m_InputString <> String.Empty Then
                 Dim indexS As Integer
                 Dim StrIndex As Integer
                 Dim StrIndexCount As Integer = 4
@@ -878,7 +878,7 @@ Namespace Manager
         Public Function GetKey(CodeId As Integer, Offset As Integer, TypeLicence As TypeLicence) As String
 
             Dim CodeKey As String = String.Empty
-            If m_Ident.Length > 0 Then
+            If m_Ident.Length > 0 AndAlso m_InputString <> String.Empty Then
                 Dim CodeIdent As String = m_Ident.Replace(" ", "").Replace("-", "").Trim()
                 If CodeIdent.Length > 0 Then
                     Dim indexS As Integer
@@ -912,10 +912,10 @@ Namespace Manager
 
             If DataLicence IsNot Nothing Then
                 With DataLicence
-                    m_Key_1_Valide = (.Key_1 = .KeyGen_1)
-                    m_Key_2_Valide = (.Key_2 = .KeyGen_2)
-                    m_Key_3_Valide = (.Key_3 = .KeyGen_3)
-                    m_Key_4_Valide = (.Key_4 = .KeyGen_4)
+                    m_Key_1_Valide = (.KeyGen_1 <> String.Empty AndAlso .Key_1 = .KeyGen_1)
+                    m_Key_2_Valide = (.KeyGen_2 <> String.Empty AndAlso .Key_2 = .KeyGen_2)
+                    m_Key_3_Valide = (.KeyGen_3 <> String.Empty AndAlso .Key_3 = .KeyGen_3)
+                    m_Key_4_Valide = (.KeyGen_4 <> String.Empty AndAlso .Key_4 = .KeyGen_4)
                     m_Key_5_Valide = (.Key_5 = .KeyGen_5)
                 End With
             End If
