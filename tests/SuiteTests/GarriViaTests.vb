@@ -7,28 +7,16 @@ Imports System.Reflection
 Imports WinForms = System.Windows.Forms
 
 ' 033_GarriVia (SSAcTools24r3.dll, with what only 011 held): the tools plug-in loaded into the host stand-in
-' in-process. Its start stops at the licence (the WPF licence manager cannot work out the ident from its blank
-' key table), so the commands that check the licence stop; the tests run the commands that do not check it
-' and, for the others, begin behind the check with the code the commands call, on the stand-in's drawing.
+' in-process, after 027 and 030 as the start loads them (SSAcAppTests.LoadModules); its start runs in the trial days.
+' Its start through the host, with SSLWLENGTH, is SolvoZoTests' (Start_InTheTrial_...); the tests here run the commands,
+' or the code they call where a command's own screen or pick stands in the way, on the stand-in's drawing.
 <Collection("SSAPPLICATION")>
 Public Class GarriViaTests
 
-    Private Shared LoadOutput As String
-    Private Shared Loaded As Boolean
-
-    ''' <summary>Loads the plug-in once, as the host does (commands, then Initialize).</summary>
+    ''' <summary>A drawing, and the modules loaded once as the host's start loads them.</summary>
     Private Shared Sub EnsureLoaded()
         If Core.Application.DocumentManager.MdiActiveDocument Is Nothing Then AcStandIn.HostSession.NewDrawing()
-        If Loaded Then Return
-        Loaded = True
-        Dim Out As New StringWriter(), Previous = AcStandIn.HostSession.Output
-        AcStandIn.HostSession.Output = Out
-        Try
-            AcStandIn.HostSession.LoadExtension(GetType(CsAcAppTools).Assembly.Location)
-        Finally
-            AcStandIn.HostSession.Output = Previous
-        End Try
-        LoadOutput = Out.ToString()
+        SSAcAppTests.LoadModules()
     End Sub
 
     Private Shared ReadOnly Property Db As Database
@@ -80,19 +68,6 @@ Public Class GarriViaTests
             Return Tr.GetObject(Lt(Name), OpenMode.ForRead)
         End Using
     End Function
-
-    ''' <summary>J033.1: the start registers the 72 commands, then stops at the licence: no manager is left,
-    ''' so the commands that check it stop too.</summary>
-    <Fact>
-    Public Sub Start_RegistersTheCommandsAndStopsAtTheLicence()
-        EnsureLoaded()
-        Assert.Contains("ArgumentOutOfRangeException", LoadOutput)
-        Assert.Null(CsAcAppTools.AcLicenceManager)
-        For Each Name In {"SSCADNORM", "SSLAYERSCONVERTER", "SSLAYERISOL", "SSMAJREFBLOCKS", "SSDWGCLEANER", "SSCONFIGURE", "SSCOUDE", "SSUPGRADERDLG", "SSPREFERENCE"}
-            Assert.True(AcStandIn.HostSession.Commands.ContainsKey(Name), Name)
-        Next
-        Assert.Contains("NullReferenceException", Run("SSLAYERSET"))
-    End Sub
 
     ''' <summary>J033.15: SSETBLOCKSUNIT puts every named block whose units are undefined in millimetres and
     ''' keeps the units a block already has.</summary>
@@ -478,8 +453,8 @@ Public Class GarriViaTests
     End Sub
 
     ''' <summary>J033.4 (SSYNCLAYERSCADNORM, SSLSTCADNORM): answered Yes, the sync adds to the drawing's list the
-    ''' standard's alias of each layer the drawing has (the new layer, and layer 0, the default layer of the data
-    ''' base's default XREF aliases), writes them into the drawing and marks the layer's description; the listing
+    ''' standard's alias of each layer the drawing has and its list lacks (the new layer: layer 0's default XREF alias
+    ''' came in when the drawing opened), writes them into the drawing and marks the layer's description; the listing
     ''' then counts them.</summary>
     <Fact>
     Public Sub SyncLayersCadNorm_AddsTheAliasOfADrawingLayer()
@@ -493,32 +468,26 @@ Public Class GarriViaTests
                      Using Answering(WinForms.DialogResult.Yes, New List(Of String))
                          Out = Run("SSYNCLAYERSCADNORM")
                      End Using
-                     Assert.Contains("2 Alias additionné(s)", Out)
+                     Assert.Contains("1 Alias additionné(s)", Out)
                      Assert.Equal("[ALIAS!S_" & Name & "]", LayerOf(Name).Description)
                      Assert.NotNull(New CsAcCadNormXrd().ReadXrdCadNorm().CadNorm_Alias.FindByAliasName("S_" & Name))
                      Assert.Contains("Liste Cadnorm : 2", Run("SSLSTCADNORM"))
                  End Sub)
     End Sub
 
-    ''' <summary>J033.5: a drawing without CadNorm data gets, when its data is loaded, the Xrecord SS_CADNORM_XRECORD
-    ''' stamped with the data base's version and holding the standard's aliases of its layers.</summary>
+    ''' <summary>J033.5: a drawing opened without CadNorm data gets from the start's DocumentActivated handler the Xrecord
+    ''' SS_CADNORM_XRECORD, stamped with the data base's version and holding the standard's aliases of its layers (layer 0:
+    ''' the data base's default XREF alias).</summary>
     <Fact>
-    Public Sub LoadDwgDatasCadNorm_WritesTheDrawingXrecordFromTheDataBase()
+    Public Sub OpenedDrawing_GetsTheCadNormXrecordFromTheDataBase()
         EnsureLoaded()
         WithData(Sub(Data)
                      AcStandIn.HostSession.NewDrawing()
-                     Dim Name As String = "GV_LOAD_" & Suffix()
-                     AddLayer(Name, 2)
-                     Dim Server = TelreNex.CsAcDatasOleDbServer.SharedAcDatasServer
-                     AddAlias(Server.DataSetCadNorm.CadNorm_Alias, "L_" & Name, Name, 2)
+
                      Dim Xrd As New CsAcCadNormXrd()
-                     Assert.False(Xrd.AsXrdCadNorm())
-
-                     Assert.True(CsAcAppTools.LoadDwgDatasCadNorm(False))
-
                      Assert.True(Xrd.AsXrdCadNorm())
-                     Assert.Equal(Name, Xrd.ReadXrdCadNorm().CadNorm_Alias.FindByAliasName("L_" & Name).LayerName)
-                     Assert.Equal(Server.VersionDataBase, Xrd.VersionDataBase)
+                     Assert.Equal("0", Xrd.ReadXrdCadNorm().CadNorm_Alias.FindByAliasName("XREF_ARCHITECTE").LayerName)
+                     Assert.Equal(TelreNex.CsAcDatasOleDbServer.SharedAcDatasServer.VersionDataBase, Xrd.VersionDataBase)
                  End Sub)
     End Sub
 
@@ -899,7 +868,8 @@ Public Class GarriViaTests
         EnsureLoaded()
         AcStandIn.HostSession.NewDrawing()
         Dim Wall As String = "GV_ALIAS_" & Suffix()
-        Dim Id As ObjectId = AddLayer(Wall, 3)
+        Dim Id As ObjectId = AddLayer(Wall, 3), Bare As String = "GV_BARE_" & Suffix()
+        AddLayer(Bare, 1)
         Using Tr As Transaction = Db.TransactionManager.StartTransaction()
             CType(Tr.GetObject(Id, OpenMode.ForWrite), LayerTableRecord).Description = "[ALIAS!MUR_EXT] murs"
             Tr.Commit()
@@ -908,35 +878,25 @@ Public Class GarriViaTests
         Dim Out As String = Run("SSLISTALIASLAYERS")
 
         Assert.Contains("Nom : " & Wall & " Alias : MUR_EXT", Out)
-        Assert.Contains("Nom : 0 Alias : ", Out.Split({vbCr, vbLf}, StringSplitOptions.None))
+        Assert.Contains("Nom : " & Bare & " Alias : ", Out.Split({vbCr, vbLf}, StringSplitOptions.None))
     End Sub
 
-    ''' <summary>J033.9: SSLISTPAN, run in the host, lists the status-bar panes that the start adds (InitLyIsolPane,
-    ''' after the licence check) with their tool tips; their texts are " LY " and " XREF_LY ", not the "LY" and
-    ''' "XREF_LY" it looks for, so it leaves their style as it is.</summary>
+    ''' <summary>J033.9: SSLISTPAN, run in the host, lists the status-bar panes that the start adds with their tool tips;
+    ''' their texts are " LY " and " XREF_LY ", not the "LY" and "XREF_LY" it looks for, so it leaves their style as it is.</summary>
     <Fact>
     Public Sub ListPan_ListsTheIsolationPanesOfTheStart()
         EnsureLoaded()
-        Dim Panes As Autodesk.AutoCAD.Windows.PaneCollection = Autodesk.AutoCAD.ApplicationServices.Application.StatusBar.Panes
-        Dim Before = Panes.Cast(Of Autodesk.AutoCAD.Windows.Pane)().ToList()
-        Try
-            GetType(CsAcAppTools).GetMethod("InitLyIsolPane", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(New CsAcAppTools(), Nothing)
-            Dim Added = Panes.Cast(Of Autodesk.AutoCAD.Windows.Pane)().Except(Before).ToList()
-            Assert.Equal(2, Added.Count)
-            Dim Styles = Added.Select(Function(P) P.Style).ToList()
+        Dim Added = Autodesk.AutoCAD.ApplicationServices.Application.StatusBar.Panes.Cast(Of Autodesk.AutoCAD.Windows.Pane)().Where(Function(P) P.Text.Contains("LY ")).ToList()
+        Assert.Equal(2, Added.Count)
+        Dim Styles = Added.Select(Function(P) P.Style).ToList()
 
-            Dim Out As String = Run("SSLISTPAN")
+        Dim Out As String = Run("SSLISTPAN")
 
-            For Each P In Added
-                Assert.Contains("Text: " & P.Text & "  ToolTipText: " & P.ToolTipText, Out)
-            Next
-            Assert.Contains("Text:  LY   ToolTipText: Isole le groupe de calque(s)", Out)
-            Assert.Equal(Styles, Added.Select(Function(P) P.Style).ToList())
-        Finally
-            For Each P In Panes.Cast(Of Autodesk.AutoCAD.Windows.Pane)().Except(Before).ToList()
-                Panes.Remove(P)
-            Next
-        End Try
+        For Each P In Added
+            Assert.Contains("Text: " & P.Text & "  ToolTipText: " & P.ToolTipText, Out)
+        Next
+        Assert.Contains("ToolTipText: Isole le groupe de calque(s)", Out)
+        Assert.Equal(Styles, Added.Select(Function(P) P.Style).ToList())
     End Sub
 
     ''' <summary>J033.18: SSPURGELAYERS, run in the host, erases the layers that nothing uses and keeps a layer that
@@ -1418,38 +1378,6 @@ Public Class GarriViaTests
                 Core.Application.SetSystemVariable("ACADPREFIX", SavedPrefix)
             End Try
         End Using
-    End Sub
-
-    ''' <summary>J033.3 (behind the licence check of SSLWLENGTH, its steps in order): the picked polyline's length is
-    ''' shown in metres (drawing units / scale / 1000, rounded to LUPREC) when it has no SELREVEL properties.</summary>
-    <Fact>
-    Public Sub LwLength_GivesThePolylineLengthInMetres()
-        EnsureLoaded()
-        Dim PlId As ObjectId
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
-            Dim Pl As New Polyline()
-            Pl.AddVertexAt(0, New Point2d(0, 0), 0, 0, 0)
-            Pl.AddVertexAt(1, New Point2d(1234.6, 0), 0, 0, 0)
-            Pl.AddVertexAt(2, New Point2d(1234.6, 1000), 0, 0, 0)
-            PlId = Ms.AppendEntity(Pl) : Tr.AddNewlyCreatedDBObject(Pl, True)
-            Tr.Commit()
-        End Using
-        Dim Answers As New Queue(Of String)({PlId.Handle.ToString()})
-        AcStandIn.HostSession.LineReader = Function() If(Answers.Count > 0, Answers.Dequeue(), Nothing)
-        AcStandIn.HostSession.Output = TextWriter.Null
-        Core.Application.SetSystemVariable("LUPREC", 2)
-
-        Dim LuPrec As Integer = CInt(Core.Application.GetSystemVariable("LUPREC"))
-        Dim Scale As Double = LorbeNia.CsAcFunctions.GetScaleFactor()
-        Dim EntId As ObjectId = LorbeNia.CsGetEntity.GetPolyOrSpline("Sélectionnez un Objet SELREVEL ,une Polyligne ou une Spline : ", True)
-        Assert.Equal(PlId, EntId)
-        Assert.False(New LorbeNia.CsSymProperties().AsProperties(EntId))
-        Dim Longueur As Double
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Longueur = Math.Round(LorbeNia.CsPolyline.GetLwLength(Tr.GetObject(EntId, OpenMode.ForRead)) / Scale / 1000, LuPrec)
-        End Using
-        Assert.Equal(2.23, Longueur)
     End Sub
 
     ''' <summary>J033.3 (behind the licence checks of SSFILETPOLYLINE and SSRACPOLYLINE, their steps in order): each

@@ -31,17 +31,27 @@ Public Class SSAcAppTests
         AppLicence.PropLicence = Holder()
     End Sub
 
-    ''' <summary>Loads 027 and 030 once in the process. 027's start (Initialize) loads its data servers (InitDatas) from
-    ''' the SSAPPLICATION settings: it runs on the suite's databases, as on an installed machine (without them it
-    ''' shows a box that the database is missing, and its commands find no servers).</summary>
+    ''' <summary>Loads 027, 030 and 033 once in the process, in the start's order. 027's start (Initialize) loads its data
+    ''' servers (InitDatas) from the SSAPPLICATION settings: it runs on the suite's databases, as on an installed machine
+    ''' (without them it shows a box that the database is missing, and its commands find no servers). 033's start makes
+    ''' its licence manager (038) on holder data without keys in the trial days, then its panes and its data step.</summary>
     Friend Shared Sub LoadModules()
         If Loaded Then Return
         Loaded = True
         AcStandIn.HostSession.Output = TextWriter.Null
+        Dim Trial As Object = Registry.GetValue("HKEY_CLASSES_ROOT\" & TrialKey, "ProgId", Nothing)
         Using Data As New SelrevelTestData(), Boxes = SelrevelTestData.AnswerBoxes()
             AcStandIn.HostSession.LoadExtension(GetType(CsApplication).Assembly.Location)
             AcStandIn.HostSession.LoadExtension(GetType(SylaVo.CsAcAppUtils).Assembly.Location)
+            Registry.LocalMachine.CreateSubKey("SOFTWARE\SELRILIN\Licence\SELREVEL").Close()
+            Registry.SetValue("HKEY_CLASSES_ROOT\" & TrialKey, "ProgId", Date.Today.AddDays(-1).ToFileTime())
+            AcStandIn.HostSession.LoadExtension(GetType(GarriVia.CsAcAppTools).Assembly.Location)
         End Using
+        If Trial Is Nothing Then
+            Registry.ClassesRoot.DeleteSubKeyTree(TrialKey, False)
+        Else
+            Registry.SetValue("HKEY_CLASSES_ROOT\" & TrialKey, "ProgId", Trial)
+        End If
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -182,6 +192,11 @@ Public Class SSAcAppTests
     ''' Xrecords), SSGETVAR reads it back, SSETVAR changes it; an unknown name echoes nothing.</summary>
     <Fact>
     Public Sub Variables_AreWrittenAndReadBack()
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction() ' a drawing without them: 033's start gives a new one its own
+            Dim Nod As DBDictionary = Tr.GetObject(Db.NamedObjectsDictionaryId, OpenMode.ForWrite)
+            If Nod.Contains(CsXrdVariable.XRD_VAR_NOD_NAME) Then Nod.Remove(CsXrdVariable.XRD_VAR_NOD_NAME)
+            Tr.Commit()
+        End Using
         Assert.False(CsXrdVariable.ExistDicNod())
         Run("SSNEWVAR", {})
         Using Tr As Transaction = Db.TransactionManager.StartTransaction()

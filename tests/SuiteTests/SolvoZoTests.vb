@@ -3,6 +3,8 @@ Imports System.Reflection
 Imports System.Reflection.Emit
 Imports System.Windows.Forms
 Imports System.Xml.Linq
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.Geometry
 Imports Autodesk.AutoCAD.Interop
 Imports Autodesk.AutoCAD.Runtime
 Imports Microsoft.Win32
@@ -47,9 +49,9 @@ Public Class SolvoZoTests
         Directory.Delete(_dir, True)
     End Sub
 
-    ''' <summary>Writes a value into the run's own user registry (Mono's files under HOME).</summary>
-    Private Sub SetUserValue(Key As String, Name As String, Type As String, Value As String)
-        Dim KeyDir As String = Path.Combine(_dir, "home", ".mono", "registry", "CurrentUser", Key.ToLowerInvariant().Replace("\"c, Path.DirectorySeparatorChar))
+    ''' <summary>Writes a value into the run's own user registry (Mono's files under HOME), or into Store.</summary>
+    Private Sub SetUserValue(Key As String, Name As String, Type As String, Value As String, Optional Store As String = Nothing)
+        Dim KeyDir As String = Path.Combine(If(Store, Path.Combine(_dir, "home", ".mono", "registry", "CurrentUser")), Key.ToLowerInvariant().Replace("\"c, Path.DirectorySeparatorChar))
         Directory.CreateDirectory(KeyDir)
         Dim ValuesFile As String = Path.Combine(KeyDir, "values.xml")
         Dim Values As XElement = If(File.Exists(ValuesFile), XElement.Load(ValuesFile), New XElement("values"))
@@ -78,13 +80,15 @@ Public Class SolvoZoTests
         Asm.Save(Name & ".dll")
     End Sub
 
-    ''' <summary>Runs the host on the start (after the probe) with the given input; returns its output.</summary>
-    Private Function RunStart(Input As String) As String
+    ''' <summary>Runs the host on the start (after the probe) with the given input; returns its output. Start: the start
+    ''' and drawing to open instead of the test folder's start; Machine: the run's own machine registry.</summary>
+    Private Function RunStart(Input As String, Optional Start As String = Nothing, Optional Machine As String = Nothing) As String
         Dim Psi As New ProcessStartInfo("mono") With {
-            .Arguments = """" & Path.Combine(AcHostTests.BinFolder, "AcHost.exe") & """ --echo """ & GetType(SolvoZoHostProbe).Assembly.Location & """ """ & Path.Combine(_dir, "SolvoZo24r3.dll") & """",
+            .Arguments = """" & Path.Combine(AcHostTests.BinFolder, "AcHost.exe") & """ --echo """ & GetType(SolvoZoHostProbe).Assembly.Location & """ " & If(Start, """" & Path.Combine(_dir, "SolvoZo24r3.dll") & """"),
             .WorkingDirectory = _dir, .UseShellExecute = False,
             .RedirectStandardInput = True, .RedirectStandardOutput = True, .RedirectStandardError = True}
         Psi.EnvironmentVariables("HOME") = Path.Combine(_dir, "home")
+        If Machine IsNot Nothing Then Psi.EnvironmentVariables("MONO_REGISTRY_PATH") = Machine
         Psi.EnvironmentVariables("MONO_IOMAP") = "all"
         Psi.EnvironmentVariables("ACHOST_TRACE") = "1"
         Using P As Process = Process.Start(Psi)
@@ -151,6 +155,55 @@ Public Class SolvoZoTests
         Assert.Equal(Shown, Rest.Contains("[dialog "))
     End Sub
 
+    ''' <summary>J033.1, J033.3, J030.1 as a user runs them: setup.sh, the trial date as the installer writes it, the host
+    ''' on the start with the modules beside it, commands typed (no data step from the test). 033's start runs to its end
+    ''' in the trial; SSLWLENGTH reports the length of a polyline of the drawing, and SSPERCEMENT, its dialog answered Ok,
+    ''' places an opening, which the saved drawing holds.</summary>
+    <Fact>
+    Public Sub Start_InTheTrial_RunsTheToolsAndTheOpenings()
+        Dim Machine As String = Path.Combine(_dir, "machine")
+        Dim Setup As New ProcessStartInfo("bash", """" & Path.Combine(Path.GetDirectoryName(AcHostTests.BinFolder), "setup.sh") & """ """ & Path.Combine(_dir, "data") & """") With {.UseShellExecute = False}
+        Setup.EnvironmentVariables("HOME") = Path.Combine(_dir, "home")
+        Setup.EnvironmentVariables("MONO_REGISTRY_PATH") = Machine
+        Using P As Process = Process.Start(Setup)
+            Assert.True(P.WaitForExit(120000) AndAlso P.ExitCode = 0)
+        End Using
+        SetUserValue("CLSID\{E84E32CD-D9AC-4B11-81DD-1A9321CDE8DE}", "ProgId", "string", Date.Today.ToFileTime().ToString(), Path.Combine(Machine, "ClassesRoot"))
+        Directory.CreateDirectory(Path.Combine(Machine, "LocalMachine", "software", "selrilin", "selrevel", "ssapplication")) ' as test.sh: the installer's machine keys
+        Dim Plan As String = Path.Combine(_dir, "plan.dwg"), Pline As String
+        Using Db As New Database(True, True)
+            Using Tr = Db.TransactionManager.StartTransaction()
+                Dim Pl As New Polyline()
+                Pl.AddVertexAt(0, New Point2d(0, 0), 0, 0, 0)
+                Pl.AddVertexAt(1, New Point2d(1000, 0), 0, 0, 0)
+                Pl.AddVertexAt(2, New Point2d(1000, 500), 0, 0, 0)
+                Dim Ms = CType(Tr.GetObject(Db.CurrentSpaceId, OpenMode.ForWrite), BlockTableRecord)
+                Ms.AppendEntity(Pl) : Tr.AddNewlyCreatedDBObject(Pl, True)
+                Pline = Pl.Handle.ToString()
+                Tr.Commit()
+            End Using
+            Db.SaveAs(Plan, DwgVersion.Current)
+        End Using
+
+        Dim Output As String = RunStart("SSLWLENGTH" & vbLf & Pline & vbLf & "ZZOKNEXT" & vbLf & "SSPERCEMENT" & vbLf & "2000,300" & vbLf & "0" & vbLf & vbLf & vbLf & "QSAVE" & vbLf,
+                                        """" & Path.Combine(AcHostTests.BinFolder, "SolvoZo24r3.dll") & """ """ & Plan & """", Machine)
+
+        Assert.DoesNotContain("Exception in GarriVia", Output)
+        Dim Rest As String = After(Output, "Command: SSLWLENGTH")
+        Rest = After(Rest, "Longueur de la Polyligne : 1.5m")
+        Rest = After(Rest, "Command: SSPERCEMENT")
+        Rest = After(Rest, "[ok Création d'un Percement]")
+        Assert.DoesNotContain("; error", Rest)
+        Using Db As New Database(False, True)
+            Db.ReadDwgFile(Plan, FileOpenMode.OpenForReadAndAllShare, True, "")
+            Using Tr = Db.TransactionManager.StartTransaction()
+                Dim Ms = CType(Tr.GetObject(Db.CurrentSpaceId, OpenMode.ForRead), BlockTableRecord)
+                Assert.Contains(Ms.Cast(Of ObjectId)(), Function(Id) TypeOf Tr.GetObject(Id, OpenMode.ForRead) Is BlockReference AndAlso
+                                    CType(Tr.GetObject(Id, OpenMode.ForRead), BlockReference).Name = "SSPERDYN_H")
+            End Using
+        End Using
+    End Sub
+
     ' ---- the commands ----
 
     <Fact>
@@ -201,18 +254,28 @@ End Class
 ''' <summary>
 ''' Test plug-in, loaded into the host before the start: closes each modal window the run opens
 ''' (a message box answered Yes, or OK) and prints its text; ZZHOSTSTATE prints the menu bar and
-''' the toolbars.
+''' the toolbars; after ZZOKNEXT the next window with an Ok button (BtnOk) is answered with it once it has settled.
 ''' </summary>
 Public Class SolvoZoHostProbe
     Implements IExtensionApplication
 
     Private Shared Closer As Timer
+    Private Shared OkNext As Integer
 
     Public Sub Initialize() Implements IExtensionApplication.Initialize
         Closer = New Timer With {.Interval = 100}
         AddHandler Closer.Tick, Sub()
                                     For Each Frm In Application.OpenForms.Cast(Of Form)().Where(Function(F) F.Modal AndAlso F.Visible).ToList()
                                         Dim Text = Frm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(Frm)
+                                        Dim Ok = Frm.Controls.Find("BtnOk", True).OfType(Of Button)().FirstOrDefault()
+                                        If OkNext > 0 AndAlso Ok IsNot Nothing Then
+                                            OkNext += 1
+                                            If OkNext < 5 Then Continue For
+                                            OkNext = 0
+                                            AcStandIn.HostSession.Write(vbLf & "[ok " & Frm.Text & "]" & vbLf)
+                                            Ok.PerformClick()
+                                            Continue For
+                                        End If
                                         AcStandIn.HostSession.Write(vbLf & "[closed " & Frm.Text & If(Text Is Nothing, "", ": " & CStr(Text)) & "]" & vbLf)
                                         If Text Is Nothing Then
                                             Frm.Close()
@@ -226,6 +289,11 @@ Public Class SolvoZoHostProbe
 
     Public Sub Terminate() Implements IExtensionApplication.Terminate
         Closer.Stop()
+    End Sub
+
+    <CommandMethod("ZZOKNEXT")>
+    Public Shared Sub OkNextWindow()
+        OkNext = 1
     End Sub
 
     <CommandMethod("ZZHOSTSTATE")>

@@ -34,9 +34,9 @@ Public Class SylaVoTests
             MakeDataBase(DataBase)
             AcStandIn.HostSession.Output = TextWriter.Null
             AcStandIn.HostSession.LoadExtension(GetType(CsAcAppUtils).Assembly.Location)
-            ' The tools module (033), which the start loads beside this one, stops at its own licence
-            ' before its data step; that step is run here, as its start would.
-            GarriVia.CsAcAppTools.InitDbDatas()
+            ' The tools module (033), which the start loads beside this one: its start's data step gives the
+            ' openings their CadNorm layers.
+            SSAcAppTests.LoadModules()
             MakeOpeningLibrary(Path.Combine(Dir, "Bibliothèque", "Percement", "SSPERDYN_HV.dwg"))
         End If
         Using Key = Registry.ClassesRoot.CreateSubKey(TrialKey)

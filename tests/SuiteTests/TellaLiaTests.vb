@@ -46,9 +46,8 @@ Public Class TellaLiaTests
         SharedServer.SetValue(Nothing, Nothing)
         AcStandIn.HostSession.LoadExtension(GetType(CsAppEuPe).Assembly.Location)
         If Before IsNot Nothing Then SharedServer.SetValue(Nothing, Before)
-        ' The tools module (033, CadNorm layers), loaded beside this one, stops at its own licence before its
-        ' data step; that step is run here, as its start would (else the first CadNorm refresh fails).
-        GarriVia.CsAcAppTools.InitDbDatas()
+        ' The tools module (033, CadNorm layers), which the start loads beside this one.
+        SSAcAppTests.LoadModules()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -96,11 +96,37 @@ Public Class WpfLicenceTests
         Assert.Equal(LicStatus.None, Manager.LicenceStatus)
     End Sub
 
-    <Fact>
-    Public Sub Manager_AsTheModulesBuildIt_GetsNoIdentWithoutTheKeyTable()
-        ' 033 builds it this way; the ident comes from the hidden key table, blank here, so the
-        ' manager cannot be made and the modules' licence check stops their commands.
-        Assert.ThrowsAny(Of ArgumentException)(Function() New CsLicenceManager(TypeAddin.AcTools, TypeLicence.SELREVEL, True, False, False, False))
+    ''' <summary>J038.3 as 033's start builds the manager: meeting the blank key table, it computes no ident and no key
+    ''' and goes on to the key check and the trial. No key passes: none stored, empty, one character repeated, wrong,
+    ''' stored under the holder data or typed into the licence data the window shows; in the trial days the status is
+    ''' the trial, after them Invalid, never Valid.</summary>
+    <Theory>
+    <InlineData(Nothing)>
+    <InlineData("")>
+    <InlineData("AAAAAAAAAAAA")>
+    <InlineData("000000000000")>
+    <InlineData("WRNGKEY1WRNG")>
+    Public Sub Manager_AsTheModulesBuildIt_RefusesEveryKey(Key As String)
+        Using Reg = Registry.LocalMachine.CreateSubKey(LicenceKey) ' the holder data, as setup.sh leaves them
+            For i = 1 To 5
+                If Key IsNot Nothing Then Reg.SetValue("Key_" & i, Key)
+            Next
+        End Using
+        For Each Days In {-1, -60}
+            SetTrialStart(Date.Today.AddDays(Days))
+            Dim Expected As LicStatus = If(Days = -1, LicStatus.Essais, LicStatus.Invalid)
+            Dim Manager As CsLicenceManager
+            Using SelrevelTestData.AnswerBoxes() ' the due date's box, as the start shows it
+                Manager = New CsLicenceManager(TypeAddin.AcTools, TypeLicence.SELREVEL, True, False, False, False)
+            End Using
+
+            Assert.Equal("", Manager.Ident)
+            Assert.Equal(Expected, Manager.LicenceStatus)
+            With Manager.DataLicence
+                .Key_1 = Key : .Key_2 = Key : .Key_3 = Key : .Key_4 = Key
+            End With
+            Assert.Equal(Expected, Manager.GetValidLicence())
+        Next
     End Sub
 
     <Fact>
