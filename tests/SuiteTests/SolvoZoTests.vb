@@ -273,7 +273,7 @@ Public Class SolvoZoHostProbe
                                             If OkNext < 5 Then Continue For
                                             OkNext = 0
                                             AcStandIn.HostSession.Write(vbLf & "[ok " & Frm.Text & "]" & vbLf)
-                                            Ok.PerformClick()
+                                            Frm.BeginInvoke(New Action(AddressOf Ok.PerformClick)) ' after this tick: it answers the boxes the click raises
                                             Continue For
                                         End If
                                         AcStandIn.HostSession.Write(vbLf & "[closed " & Frm.Text & If(Text Is Nothing, "", ": " & CStr(Text)) & "]" & vbLf)
