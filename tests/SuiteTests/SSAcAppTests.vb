@@ -33,16 +33,23 @@ Public Class SSAcAppTests
 
     ''' <summary>Loads 027, 030 and 033 once in the process, in the start's order. 027's start (Initialize) loads its data
     ''' servers (InitDatas) from the SSAPPLICATION settings: it runs on the suite's databases, as on an installed machine
-    ''' (without them it shows a box that the database is missing, and its commands find no servers). 033's start makes
-    ''' its licence manager (038) on holder data without keys in the trial days, then its panes and its data step.</summary>
+    ''' (without them it shows a box that the database is missing, and its commands find no servers).</summary>
     Friend Shared Sub LoadModules()
         If Loaded Then Return
         Loaded = True
         AcStandIn.HostSession.Output = TextWriter.Null
-        Dim Trial As Object = Registry.GetValue("HKEY_CLASSES_ROOT\" & TrialKey, "ProgId", Nothing)
         Using Data As New SelrevelTestData(), Boxes = SelrevelTestData.AnswerBoxes()
             AcStandIn.HostSession.LoadExtension(GetType(CsApplication).Assembly.Location)
             AcStandIn.HostSession.LoadExtension(GetType(SylaVo.CsAcAppUtils).Assembly.Location)
+            LoadTools()
+        End Using
+    End Sub
+
+    ''' <summary>Loads 033 once, as the start loads it beside the other modules: its start makes its licence manager (038)
+    ''' on holder data without keys in the trial days, then its panes and its data step on the process's data server.</summary>
+    Friend Shared Sub LoadTools()
+        Dim Trial As Object = Registry.GetValue("HKEY_CLASSES_ROOT\" & TrialKey, "ProgId", Nothing)
+        Using Boxes = SelrevelTestData.AnswerBoxes()
             Registry.LocalMachine.CreateSubKey("SOFTWARE\SELRILIN\Licence\SELREVEL").Close()
             Registry.SetValue("HKEY_CLASSES_ROOT\" & TrialKey, "ProgId", Date.Today.AddDays(-1).ToFileTime())
             AcStandIn.HostSession.LoadExtension(GetType(GarriVia.CsAcAppTools).Assembly.Location)

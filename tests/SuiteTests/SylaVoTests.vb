@@ -36,7 +36,7 @@ Public Class SylaVoTests
             AcStandIn.HostSession.LoadExtension(GetType(CsAcAppUtils).Assembly.Location)
             ' The tools module (033), which the start loads beside this one: its start's data step gives the
             ' openings their CadNorm layers.
-            SSAcAppTests.LoadModules()
+            SSAcAppTests.LoadTools()
             MakeOpeningLibrary(Path.Combine(Dir, "Bibliothèque", "Percement", "SSPERDYN_HV.dwg"))
         End If
         Using Key = Registry.ClassesRoot.CreateSubKey(TrialKey)

@@ -47,7 +47,7 @@ Public Class TellaLiaTests
         AcStandIn.HostSession.LoadExtension(GetType(CsAppEuPe).Assembly.Location)
         If Before IsNot Nothing Then SharedServer.SetValue(Nothing, Before)
         ' The tools module (033, CadNorm layers), which the start loads beside this one.
-        SSAcAppTests.LoadModules()
+        SSAcAppTests.LoadTools()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
