@@ -805,20 +805,16 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
-    ''' <summary>J033.10: SSLAYERISOL in the product's trial (033's start cannot make its manager from the blank key table:
-    ''' the manager is made on an ident, its check run on today's first-run date) shows the isolation-group window; closed
-    ''' with Ok, then with Annuler, the command takes the window's result and ends without an error.</summary>
+    ''' <summary>J033.10: SSLAYERISOL in the product's trial (the first-run date today) shows the isolation-group window;
+    ''' closed with Ok, then with Annuler, the command takes the window's result and ends without an error.</summary>
     <Fact>
     Public Sub LayerIsol_ClosesWithOkAndAnnuler()
         EnsureLoaded()
         Const TrialKey As String = "HKEY_CLASSES_ROOT\CLSID\{E84E32CD-D9AC-4B11-81DD-1A9321CDE8DE}"
         Dim TrialBefore As Object = Microsoft.Win32.Registry.GetValue(TrialKey, "ProgId", Nothing)
         Microsoft.Win32.Registry.SetValue(TrialKey, "ProgId", Date.Today.ToFileTime(), Microsoft.Win32.RegistryValueKind.QWord)
-        Dim Manager As New Selrevel.WPF.Licence.Manager.CsLicenceManager("ABCD1234EFGH", TypeAddin.SELREVEL, TypeLicence.SELREVEL, TypeCodeLicence.None, Date.Today)
-        Assert.Equal(Selrevel.WPF.Licence.Manager.LicStatus.Essais, Manager.GetValidLicence())
         WithData(Sub(Data)
                      AcStandIn.HostSession.NewDrawing()
-                     CsAcAppTools.AcLicenceManager = Manager
                      Try
                          For Each Btn In {"BtnOk", "BtnAnnuler"}
                              Dim Shown As Boolean, Out As String
@@ -833,7 +829,6 @@ Public Class GarriViaTests
                              Assert.True(Not Out.Contains("Exception"), Out)
                          Next
                      Finally
-                         CsAcAppTools.AcLicenceManager = Nothing
                          If TrialBefore Is Nothing Then Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CLSID\{E84E32CD-D9AC-4B11-81DD-1A9321CDE8DE}", True).DeleteValue("ProgId", False) Else Microsoft.Win32.Registry.SetValue(TrialKey, "ProgId", TrialBefore)
                      End Try
                  End Sub)

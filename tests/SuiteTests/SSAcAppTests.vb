@@ -52,6 +52,8 @@ Public Class SSAcAppTests
         Using Boxes = SelrevelTestData.AnswerBoxes()
             Registry.LocalMachine.CreateSubKey("SOFTWARE\SELRILIN\Licence\SELREVEL").Close()
             Registry.SetValue("HKEY_CLASSES_ROOT\" & TrialKey, "ProgId", Date.Today.AddDays(-1).ToFileTime())
+            ' 030 before 033, as the start loads them: the host keeps the first SSLINETYPESET, 030's.
+            AcStandIn.HostSession.LoadExtension(GetType(SylaVo.CsAcAppUtils).Assembly.Location)
             AcStandIn.HostSession.LoadExtension(GetType(GarriVia.CsAcAppTools).Assembly.Location)
         End Using
         If Trial Is Nothing Then
