@@ -2,7 +2,7 @@ Public Enum frmShowMode
 	Windows = 0
 	Autocad = 1
 	Dialogue = 2
-	' Other spellings used by callers (None: the About box of 038, the SELREVEL licence program)
+	' Other spellings used by callers
 	FormMode = Windows : ModeActivex = Windows : frmShowIsMDIChild = Windows : MdiChild = Windows : smMDI = Windows : OpenMDI = Windows : AsForm = Windows : CRTE_FormFloat = Windows : FormLoad = Windows : ShowBar = Windows
 	DwgMode = Autocad : ModeAutoCad = Autocad : ShowDoIdle = Autocad : ShowMenu = Autocad : OpenForm = Autocad : Form = Autocad
 	Modal = Dialogue : Dialog = Dialogue : ShowModal = Dialogue : frmShowIsModal = Dialogue : ModalDialog = Dialogue : ModalDialogue = Dialogue : AsDialog = Dialogue : frmModal = Dialogue : DialogMode = Dialogue
