@@ -499,6 +499,7 @@ namespace Autodesk.AutoCAD.DatabaseServices
         }
         public Point3d TextLocation { get => mtext?.Location ?? Point3d.Origin; set { if (mtext == null) mtext = new MText(); mtext.Location = value; } }
         public Point3d BlockPosition { get; set; }
+        public override object Clone() { var c = (MLeader)base.Clone(); c.mtext = (MText)mtext?.Clone(); return c; }
         public ObjectId BlockContentId { get => BlockId; set { BlockId = value; if (!value.IsNull) ContentType = ContentType.BlockContent; } }
         public bool EnableAnnotationScale { get; set; }
         public int LeaderCount => leaders.Count;
@@ -512,13 +513,20 @@ namespace Autodesk.AutoCAD.DatabaseServices
         public int AddLeaderLine(Point3d point) { int l = leaders.Count == 0 ? AddLeader() : 0; int i = AddLeaderLine(l); lines[i].Points.Add(point); return i; }
         LeaderLine L(int i) { if (i < 0 || i >= lines.Count) throw new Runtime.Exception(ErrorStatus.InvalidIndex); return lines[i]; }
         public void AddFirstVertex(int line, Point3d p) => L(line).Points.Insert(0, p);
-        public void AddLastVertex(int line, Point3d p) => L(line).Points.Add(p);
+        public void AddLastVertex(int line, Point3d p) { L(line).Points.Add(p); Attach(line); }
         public void RemoveFirstVertex(int line) => L(line).Points.RemoveAt(0);
         public void RemoveLastVertex(int line) => L(line).Points.RemoveAt(L(line).Points.Count - 1);
         public Point3d GetFirstVertex(int line) => L(line).Points.First();
         public Point3d GetLastVertex(int line) => L(line).Points.Last();
         public void SetFirstVertex(int line, Point3d p) { if (L(line).Points.Count == 0) L(line).Points.Add(p); else L(line).Points[0] = p; }
-        public void SetLastVertex(int line, Point3d p) { if (L(line).Points.Count == 0) L(line).Points.Add(p); else L(line).Points[L(line).Points.Count - 1] = p; }
+        public void SetLastVertex(int line, Point3d p) { if (L(line).Points.Count == 0) L(line).Points.Add(p); else L(line).Points[L(line).Points.Count - 1] = p; Attach(line); }
+        /// <summary>As in the host, the content follows the end of its leader line: the last vertex, past the dogleg when there is one.</summary>
+        void Attach(int line)
+        {
+            var l = L(line); var p = l.Points.Last();
+            if (EnableDogleg && l.Leader < leaders.Count) p += leaders[l.Leader].Dogleg * leaders[l.Leader].DoglegLen;
+            BlockPosition = p; if (mtext != null) mtext.Location = p;
+        }
         public int VerticesCount(int line) => L(line).Points.Count;
         public Point3d GetVertex(int line, int index) => L(line).Points[index];
         public void SetVertex(int line, int index, Point3d p) => L(line).Points[index] = p;
@@ -527,7 +535,7 @@ namespace Autodesk.AutoCAD.DatabaseServices
         public ArrayList GetLeaderIndexes() => new ArrayList(Enumerable.Range(0, leaders.Count).Where(i => lines.Any(l => l.Leader == i)).ToList());
         public ArrayList GetLeaderLineIndexes(int leader) => new ArrayList(Enumerable.Range(0, lines.Count).Where(i => lines[i].Leader == leader).ToList());
         public int GetLeaderIndex(int line) => L(line).Leader;
-        public void SetDogleg(int leader, Vector3d v) { while (leaders.Count <= leader) AddLeader(); leaders[leader].Dogleg = v; }
+        public void SetDogleg(int leader, Vector3d v) { while (leaders.Count <= leader) AddLeader(); leaders[leader].Dogleg = v; for (int i = 0; i < lines.Count; i++) if (lines[i].Leader == leader && lines[i].Points.Count > 0) Attach(i); }
         public Vector3d GetDogleg(int leader) => leaders[leader].Dogleg;
         public void SetDoglegLength(int leader, double l) { while (leaders.Count <= leader) AddLeader(); leaders[leader].DoglegLen = l; }
         public double GetDoglegLength(int leader) => leaders[leader].DoglegLen;
