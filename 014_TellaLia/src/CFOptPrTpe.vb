@@ -132,6 +132,7 @@ Public Class CFOptPrTpe
             ' folders against them.
             m_SupportPath = MelviBex.CsFileFolder.GetRacineSupportFolderPath
             m_DirBiblio = MelviBex.CsFileFolder.GetBiblioPath
+            m_AppPath = MelviBex.CsFileFolder.GetAppPath
             Me.GetRegValues()
 
             Application.DoEvents()
