@@ -83,7 +83,7 @@ fi
 # The PE pipe module (014) loads its blocks from drawings, here in their plainest form in the CAD stand-in's
 # format: the dynamic pipe block SSDYNTUPE (a line with the dynamic properties the code reads and sets) in
 # SSDYNTPE.dwg and the label block SSEtiEuPe.dwg (the attributes TRONC, LONG and DIAM that the pipe label fills)
-# in the support folder, the reference point SSRefPoint.dwg in
+# in the support folder and bin/ (where a label name "..\" points), the reference point SSRefPoint.dwg in
 # the application folder (bin/) and the support folder, the sleeves and unions of PrpEuTpe.sql in the library.
 PE="$ROOT/Bibliothèque/Sanitaire/Geberit Pe"
 if [ -e bin/AcStandIn.dll ] && [ ! -e "$ROOT/SSDYNTPE.dwg" ]; then
@@ -112,10 +112,10 @@ foreach (var item in env) {
   tr.Commit(); tr.Dispose(); db.SaveAs(f[0], DwgVersion.Current);
 }
 CS
-  PE_DWGS="$ROOT/SSDYNTPE.dwg>SSDYNTUPE|$ROOT/SSEtiEuPe.dwg|$ROOT/SSRefPoint.dwg|bin/SSRefPoint.dwg|$PE/SSMPE110.dwg|$PE/SSMPE125.dwg|$PE/SSUPE110.dwg|$PE/SSUPE125.dwg" \
+  PE_DWGS="$ROOT/SSDYNTPE.dwg>SSDYNTUPE|$ROOT/SSEtiEuPe.dwg|bin/SSEtiEuPe.dwg|$ROOT/SSRefPoint.dwg|bin/SSRefPoint.dwg|$PE/SSMPE110.dwg|$PE/SSMPE125.dwg|$PE/SSUPE110.dwg|$PE/SSUPE125.dwg" \
     csharp -r:bin/AcStandIn.dll "$PE_SCRIPT" >/dev/null
   rm -f "$PE_SCRIPT"
-  echo "made   $ROOT/SSDYNTPE.dwg, SSEtiEuPe.dwg, SSRefPoint.dwg (also bin/), $PE (4 blocks)"
+  echo "made   $ROOT/SSDYNTPE.dwg, SSEtiEuPe.dwg, SSRefPoint.dwg (these two also in bin/), $PE (4 blocks)"
 fi
 # The opening library of the openings plug-in (030): <support>/Bibliothèque/Percement/SSPERDYN_HV.dwg,
 # SSPERDYN_TM.dwg and SSPERDYN_PBOX.dwg in their plainest form, in the CAD stand-in's format: each opening
