@@ -555,6 +555,22 @@ Public Class TellaLiaTests
         Assert.Equal(Pipe.Handle.Value, Link.HandleObject)
     End Sub
 
+    ''' <summary>J014.12: COPYCLIP of a pipe with its label, then PASTECLIP at a point: the copy's lower-left corner (the
+    ''' pipe's start, the label standing above it) lands there, and the pasted pipe is linked to the pasted label.</summary>
+    <Fact>
+    Public Sub PasteClip_PutsThePipeAtThePointLinkedToThePastedLabel()
+        Dim Pipe As ObjectId = InsertPipe(0, 1000, 13000)
+        Dim Eti As ObjectId = LorbeNia.CsObjectId.HandleToObjectId(CsEuTpeXrecord.GetXrdTpeInfos(Pipe).HandleEti)
+        Dim Space = Function() CType(Db.CurrentSpaceId.GetObject(OpenMode.ForRead), BlockTableRecord).Cast(Of ObjectId)().ToList()
+        Dim Before = Space()
+        Run("COPYCLIP", Hex(Pipe) & " " & Hex(Eti), "")
+        Dim Out As String = Run("PASTECLIP", "0,20000")
+        Dim Copies = Space().Except(Before).ToList()
+        Dim NewPipe As ObjectId = Copies.Single(Function(Id) TypeOf Id.GetObject(OpenMode.ForRead) Is BlockReference)
+        Assert.True(New Point3d(0, 20000, 0) = CType(NewPipe.GetObject(OpenMode.ForRead), BlockReference).Position, Out)
+        Assert.Equal(Copies.Single(Function(Id) TypeOf Id.GetObject(OpenMode.ForRead) Is MLeader).Handle.Value, CsEuTpeXrecord.GetXrdTpeInfos(NewPipe).HandleEti)
+    End Sub
+
     ''' <summary>Runs Work and then puts HKCU\SOFTWARE\SELRILIN\SELREVEL\Section back as it was.</summary>
     Private Shared Sub KeepSection(Section As String, Work As Action)
         Dim Path As String = "SOFTWARE\SELRILIN\SELREVEL\" & Section
