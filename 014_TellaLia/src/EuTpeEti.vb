@@ -531,8 +531,8 @@ Public Class CsEuTpeEti
         '		Définition Contenu			
         ' ---------------------------------
         Dim EtiBlock As String = CsRegistre.GetRegSZ(RegRootKey.ACAD, "SSPRFPE", "EtiquetteName", "SSEtiEuPe.dwg", False)
-        ' A name starting with "..\" is taken as relative to the application folder.
-        If EtiBlock.StartsWith("..\") Then
+        ' A name starting with ".." (as SSOPTPRTPE stores it with Path.Combine) is taken as relative to the application folder.
+        If EtiBlock.StartsWith("..") Then
           EtiBlock = CsFileFolder.SubsPrefixToFile(EtiBlock, CsFileFolder.GetAppPath(), "..")
         End If
 
