@@ -365,6 +365,7 @@ Public Class CsAcPercementInfos
             .LayerOn = True
             .Lock = False
             .ColorIndex = m_LayerColorPer
+            .LineType = "Continuous"
             LorbeNia.CsLayers.CreateLayer(NewLayer, False, True)
             'Création du calque des Etiquettes
             .LayerName = m_LayerNameEti_Eu '"SSPERCEMENT_H_ETI"
@@ -372,6 +373,7 @@ Public Class CsAcPercementInfos
             .LayerOn = True
             .Lock = False
             .ColorIndex = m_LayerColorEti
+            .LineType = "Continuous"
             LorbeNia.CsLayers.CreateLayer(NewLayer, False, True)
             'Création du calque des Dimentions
             .LayerName = m_LayerNameCot_Eu '"SSPERCEMENT_H_COT"
@@ -379,6 +381,7 @@ Public Class CsAcPercementInfos
             .LayerOn = True
             .Lock = False
             .ColorIndex = m_LayerColorCot
+            .LineType = "Continuous"
             LorbeNia.CsLayers.CreateLayer(NewLayer, False, True)
         End With
     End Sub

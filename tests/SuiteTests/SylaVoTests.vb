@@ -193,6 +193,7 @@ Public Class SylaVoTests
 
         Dim Added = Openings()
         Assert.True(Before + 1 = Added.Count, Log)
+        Assert.DoesNotContain("*Error LtName*", Log)
         Dim Id = Added.Last()
         Dim Scale As Double = LorbeNia.CsAcFunctions.GetScaleFactor()
         Assert.Equal(120 * Scale, CDbl(DynValue(Id, "LONGUEUR")), 6)
