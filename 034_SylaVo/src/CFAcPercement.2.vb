@@ -429,6 +429,7 @@ System.ComponentModel.DesignerSerializationVisibility.Hidden)>
 							' filled in here do not trigger a redraw.
 							m_EnabledEvents = True
 							GetRegValues()
+							GetEtiValues()
 
 							If OptUseCadNorm.Checked Then
 								InitLstAliasCadNorm()

@@ -158,7 +158,7 @@ Public Class SolvoZoTests
     ''' <summary>J033.1, J033.3, J030.1 as a user runs them: setup.sh, the trial date as the installer writes it, the host
     ''' on the start with the modules beside it, commands typed (no data step from the test). 033's start runs to its end
     ''' in the trial; SSLWLENGTH reports the length of a polyline of the drawing, and SSPERCEMENT, its dialog answered Ok,
-    ''' places an opening, which the saved drawing holds.</summary>
+    ''' places an opening, which the saved drawing holds; SSEDITPERCEMENT on it in the next session saves with Ok.</summary>
     <Fact>
     Public Sub Start_InTheTrial_RunsTheToolsAndTheOpenings()
         Dim Machine As String = Path.Combine(_dir, "machine")
@@ -185,8 +185,8 @@ Public Class SolvoZoTests
             Db.SaveAs(Plan, DwgVersion.Current)
         End Using
 
-        Dim Output As String = RunStart("SSLWLENGTH" & vbLf & Pline & vbLf & "ZZOKNEXT" & vbLf & "SSPERCEMENT" & vbLf & "2000,300" & vbLf & "0" & vbLf & vbLf & vbLf & "QSAVE" & vbLf,
-                                        """" & Path.Combine(AcHostTests.BinFolder, "SolvoZo24r3.dll") & """ """ & Plan & """", Machine)
+        Dim Start As String = """" & Path.Combine(AcHostTests.BinFolder, "SolvoZo24r3.dll") & """ """ & Plan & """"
+        Dim Output As String = RunStart("SSLWLENGTH" & vbLf & Pline & vbLf & "ZZOKNEXT" & vbLf & "SSPERCEMENT" & vbLf & "2000,300" & vbLf & "0" & vbLf & vbLf & vbLf & "QSAVE" & vbLf, Start, Machine)
 
         Assert.DoesNotContain("Exception in GarriVia", Output)
         Dim Rest As String = After(Output, "Command: SSLWLENGTH")
@@ -194,14 +194,19 @@ Public Class SolvoZoTests
         Rest = After(Rest, "Command: SSPERCEMENT")
         Rest = After(Rest, "[ok Création d'un Percement]")
         Assert.DoesNotContain("; error", Rest)
+        Dim Opening As ObjectId
         Using Db As New Database(False, True)
             Db.ReadDwgFile(Plan, FileOpenMode.OpenForReadAndAllShare, True, "")
             Using Tr = Db.TransactionManager.StartTransaction()
                 Dim Ms = CType(Tr.GetObject(Db.CurrentSpaceId, OpenMode.ForRead), BlockTableRecord)
-                Assert.Contains(Ms.Cast(Of ObjectId)(), Function(Id) TypeOf Tr.GetObject(Id, OpenMode.ForRead) Is BlockReference AndAlso
+                Opening = Ms.Cast(Of ObjectId)().FirstOrDefault(Function(Id) TypeOf Tr.GetObject(Id, OpenMode.ForRead) Is BlockReference AndAlso
                                     CType(Tr.GetObject(Id, OpenMode.ForRead), BlockReference).Name = "SSPERDYN_H")
+                Assert.False(Opening.IsNull)
             End Using
         End Using
+        ' SSEDITPERCEMENT in a later session (its dialog new), answered Ok.
+        Rest = After(RunStart("ZZOKNEXT" & vbLf & "SSEDITPERCEMENT" & vbLf & Opening.Handle.ToString() & vbLf, Start, Machine), "[ok Edition d'un Percement]")
+        Assert.DoesNotContain("[closed SetRegSZ", Rest)
     End Sub
 
     ' ---- the commands ----
