@@ -202,12 +202,12 @@ Partial Public Class CFAcPercement
    ''' its file name, so both must change together.
    ''' </summary>
    Private Sub GetEtiValues()
-      m_EtiFileName_H = GetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiName_H", "SSPERHETI.dwg", False)
+      m_EtiFileName_H = GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiName_H", "SSPERHETI.dwg", False)
       m_EtiBlockName_H = m_EtiFileName_H.RemoveDwgExtention
-      m_EtiFileName_V = GetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiName_V", "SSPERVETI.dwg", False)
+      m_EtiFileName_V = GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiName_V", "SSPERVETI.dwg", False)
       m_EtiBlockName_V = m_EtiFileName_V.RemoveDwgExtention
       ' This reads the same OptInsEtiquette key that SetRegValues and SetEtiRegValues both write.
-      m_EtiquetteInsert = GetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptInsEtiquette", False)
+      m_EtiquetteInsert = GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptInsEtiquette", False)
    End Sub
 
    ''' <summary>
@@ -237,12 +237,12 @@ Partial Public Class CFAcPercement
    Private Sub SetEtiRegValues()
       ' EtiquettePath stores m_PercementPath unchanged, whereas the PercementDir keys store it
       ' through PathToPrefix.
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiquettePath", m_PercementPath, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiName_H", m_EtiFileName_H, False)
-      SetRegSZ(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "EtiName_V", m_EtiFileName_V, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiquettePath", m_PercementPath, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiName_H", m_EtiFileName_H, False)
+      SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "EtiName_V", m_EtiFileName_V, False)
       ' SetRegValues also writes this key, from m_OptInsEtiquette rather than from the checkbox.
       ' Whichever method runs last sets the stored value.
-      SetRegBOOL(RegRootKey.HKEY_LOCAL_MACHINE, "SSPERCEMENT", "OptInsEtiquette", OptInsEtiquette.Checked, False)
+      SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptInsEtiquette", OptInsEtiquette.Checked, False)
    End Sub
 
    Private Sub GetColor(ByVal sender As Object, ByVal e As System.EventArgs) Handles LblColorCot_H.Click, LblColorEti_H.Click, LblColorPer_H.Click, LblColorCot_V.Click, LblColorEti_V.Click, LblColorPer_V.Click
