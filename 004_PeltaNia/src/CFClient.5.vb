@@ -325,11 +325,12 @@ Partial Class CFClient
         End Select
     End Sub
 
-    Private Sub BdsClient_AddingNew(ByVal sender As Object, ByVal e As System.ComponentModel.AddingNewEventArgs) Handles BdsClient.AddingNew
-        ' Commits any pending edit on the current client before a new row is added to the view.
-        BdsClient.EndEdit()
+    Private Sub BdsClient_AddedNew(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles BdsClient.ListChanged
+        ' The new row is the one the BindingSource's AddNew adds to the DataView (Mono's BindingSource adds a row
+        ' handed back by AddingNew to the view a second time): it takes its defaults as it comes.
+        If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded OrElse Not CType(BdsClient(e.NewIndex), DataRowView).IsNew Then Exit Sub
         Try
-            Dim Drv As DataRowView = CType(BdsClient.List, DataView).AddNew
+            Dim Drv As DataRowView = CType(BdsClient(e.NewIndex), DataRowView)
             Dim NewRow As DsDatas.sCom_ClientRow = CType(Drv.Row, DsDatas.sCom_ClientRow)
             With NewRow
                 ' A new client gets a fresh number, a GUID, and the default category and country.
@@ -338,10 +339,6 @@ Partial Class CFClient
                 .Catégorie = m_DefCatégorie
                 .Pays = m_DefPays
             End With
-            ' Handing back the row already added to the DataView means the BindingSource uses this
-            ' prefilled row. If anything above throws, e.NewObject stays unset and only the
-            ' message is shown.
-            e.NewObject = Drv
             BdsClient.MoveLast()
         Catch ex As Exception
             MessageBox.Show("Erreur lors d'une Nouvelle Adresse !." + ChrW(13) + ChrW(10) + ex.Message, "AddingNew", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -238,11 +238,12 @@ Partial Public Class CFCatalogue
 #End Region
 #Region "BindingTexte_xxxx"
     ''' <summary>
-    ''' Pending edits on all four binding sources are committed before the new row is created, so
-    ''' the article being left is not lost or half-edited. The row is built here and handed back
-    ''' through e.NewObject, so the binding source uses it instead of creating its own.
+    ''' Pending edits on all four binding sources are committed as the new row comes, so the article
+    ''' being left is not lost or half-edited. The row is the one the binding source's AddNew adds to
+    ''' the view (Mono's adds a row handed back by AddingNew a second time); it gets its defaults here.
     ''' </summary>
-    Private Sub BindingTexte_AddingNew(ByVal sender As System.Object, ByVal e As System.ComponentModel.AddingNewEventArgs) Handles BdsTarifToTexte.AddingNew
+    Private Sub BindingTexte_AddedNew(ByVal sender As System.Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles BdsTarifToTexte.ListChanged
+        If e.ListChangedType <> ListChangedType.ItemAdded OrElse Not CType(BdsTarifToTexte(e.NewIndex), DataRowView).IsNew Then Exit Sub
         '' Le BindingSource passe à Edit
         BdsTarif.EndEdit()
         BdsTarifToTexte.EndEdit()
@@ -252,14 +253,13 @@ Partial Public Class CFCatalogue
             Dim bindingSource As BindingSource = CType(sender, BindingSource)
             Dim view As DataView = CType(bindingSource.List, DataView)
 
-            Dim dataRowView As DataRowView = view.AddNew()
+            Dim dataRowView As DataRowView = view(e.NewIndex)
             dataRowView("Tarif") = m_Tarif
             GetNewNoArticle()
             dataRowView("TarifCAN") = ChpDefTarifCAN.Text
 
             ChpNoArticle.Select()
             DataChanged = True
-            e.NewObject = dataRowView
             Dim newIndex As Integer = bindingSource.List.IndexOf(dataRowView)
             BdsTarif.EndEdit()
             BdsTarifToTexte.EndEdit()

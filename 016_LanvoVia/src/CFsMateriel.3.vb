@@ -479,22 +479,23 @@ Partial Public Class CFsMateriel
 
 #Region "References"
     ''' <summary>
-    ''' The new reference row receives the next index for the output number already held in the
-    ''' row, then is committed at once.
+    ''' The new reference row receives the next index for the current slip's output number (the
+    ''' related view gives the row that number only once it is added), then is committed at once.
     ''' </summary>
-    Private Sub BdsAcReference_AddingNew(ByVal sender As Object, ByVal e As System.ComponentModel.AddingNewEventArgs) Handles BdsAcReference.AddingNew
+    Private Sub BdsAcReference_AddedNew(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles BdsAcReference.ListChanged
+        ' the row that the BindingSource's AddNew adds to the view (Mono's adds a row handed back by AddingNew a second time)
+        If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded OrElse Not CType(BdsAcReference(e.NewIndex), DataRowView).IsNew Then Exit Sub
         Dim NewRecord As DataRowView
         Dim NewRow As sMat_ReferenceRow
         Try
             ' creates the DataRowView for a new record
-            NewRecord = CType(BdsAcReference.List, DataView).AddNew
+            NewRecord = CType(BdsAcReference(e.NewIndex), DataRowView)
             NewRow = CType(NewRecord.Row, sMat_ReferenceRow)
             With NewRow
-                .Index = GetNewRefIndex(.NoSortie)
+                .Index = GetNewRefIndex(m_CurNoSortie)
             End With
 
             ' takes note of the new row
-            e.NewObject = NewRecord
             BdsAcReference.EndEdit()
         Catch ex As Exception
             MessageBox.Show("Erreur lors d'une nouvelle ligne !." & vbCrLf & ex.Message, "AddingNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -514,19 +515,20 @@ Partial Public Class CFsMateriel
         End If
     End Sub
 
-    Private Sub BdsPrefabrication_AddingNew(ByVal sender As Object, ByVal e As System.ComponentModel.AddingNewEventArgs) Handles BdsPrefabrication.AddingNew
+    Private Sub BdsPrefabrication_AddedNew(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles BdsPrefabrication.ListChanged
+        ' the row that the BindingSource's AddNew adds to the view (Mono's adds a row handed back by AddingNew a second time)
+        If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded OrElse Not CType(BdsPrefabrication(e.NewIndex), DataRowView).IsNew Then Exit Sub
         Dim NewRecord As DataRowView
         Dim NewRow As sMat_PrefabricationRow
         Try
             ' creates the DataRowView for a new record
-            NewRecord = CType(BdsPrefabrication.List, DataView).AddNew
+            NewRecord = CType(BdsPrefabrication(e.NewIndex), DataRowView)
             NewRow = CType(NewRecord.Row, sMat_PrefabricationRow)
             With NewRow
-                .Index = GetNewPrfIndex(.NoSortie)
+                .Index = GetNewPrfIndex(m_CurNoSortie)
             End With
 
             ' takes note of the new row
-            e.NewObject = NewRecord
             BdsPrefabrication.EndEdit()
         Catch ex As Exception
             MessageBox.Show("Erreur lors d'une nouvelle ligne !." & vbCrLf & ex.Message, "AddingNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -544,19 +546,20 @@ Partial Public Class CFsMateriel
         End If
     End Sub
 
-    Private Sub BdsDebitage_AddingNew(ByVal sender As Object, ByVal e As System.ComponentModel.AddingNewEventArgs) Handles BdsDebitage.AddingNew
+    Private Sub BdsDebitage_AddedNew(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles BdsDebitage.ListChanged
+        ' the row that the BindingSource's AddNew adds to the view (Mono's adds a row handed back by AddingNew a second time)
+        If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded OrElse Not CType(BdsDebitage(e.NewIndex), DataRowView).IsNew Then Exit Sub
         Dim NewRecord As DataRowView
         Dim NewRow As sMat_DebitageRow
         Try
             ' creates the DataRowView for a new record
-            NewRecord = CType(BdsDebitage.List, DataView).AddNew
+            NewRecord = CType(BdsDebitage(e.NewIndex), DataRowView)
             NewRow = CType(NewRecord.Row, sMat_DebitageRow)
             With NewRow
-                .Index = GetNewPrfIndex(.NoSortie)
+                .Index = GetNewPrfIndex(m_CurNoSortie)
             End With
 
             ' takes note of the new row
-            e.NewObject = NewRecord
             BdsDebitage.EndEdit()
         Catch ex As Exception
             MessageBox.Show("Erreur lors d'une nouvelle ligne !." & vbCrLf & ex.Message, "AddingNew", MessageBoxButtons.OK, MessageBoxIcon.Error)

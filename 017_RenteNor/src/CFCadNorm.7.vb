@@ -444,16 +444,16 @@ Partial Public Class CFCadNorm
     ''' The flag is cleared first and set only after the row is created and positioned. It reads
     ''' True only when the last add succeeded.
     ''' </summary>
-    Private Sub BdsDbGroupeToAlias_AddingNew(ByVal sender As Object, ByVal e As System.ComponentModel.AddingNewEventArgs) Handles BdsDbGroupeToAlias.AddingNew
+    Private Sub BdsDbGroupeToAlias_AddedNew(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles BdsDbGroupeToAlias.ListChanged
+        ' the row that the BindingSource's AddNew adds to the view (Mono's adds a row handed back by AddingNew a second time)
+        If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded OrElse Not CType(BdsDbGroupeToAlias(e.NewIndex), DataRowView).IsNew Then Exit Sub
 
         m_GroupeToAliasAdded = False
 
         Try
             ' La propriété View sert à spécifier la source de données 
-            Dim newView As DataRowView = CType(Me.BdsDbGroupeToAlias.List, DataView).AddNew()
+            Dim newView As DataRowView = CType(Me.BdsDbGroupeToAlias(e.NewIndex), DataRowView)
             Dim newRow As TelreNex.DsAcCadNorm.CadNorm_Groupe_AliasRow = CType(newView.Row, TelreNex.DsAcCadNorm.CadNorm_Groupe_AliasRow)
-
-            e.NewObject = newRow
 
             ' Moves the position onto the row just added so the bound controls show it.
             Me.BdsDbGroupeToAlias.MoveLast()
@@ -474,16 +474,16 @@ Partial Public Class CFCadNorm
     ''' Fills the new group from m_NewGroupeName and m_NewGroupeDescription, so these must be set
     ''' before AddNew is called.
     ''' </summary>
-    Private Sub BdsDbCadNorm_Groupe_AddingNew(ByVal sender As Object, ByVal e As System.ComponentModel.AddingNewEventArgs) Handles BdsDbGroupe.AddingNew
+    Private Sub BdsDbCadNorm_Groupe_AddedNew(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles BdsDbGroupe.ListChanged
+        ' the row that the BindingSource's AddNew adds to the view (Mono's adds a row handed back by AddingNew a second time)
+        If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded OrElse Not CType(BdsDbGroupe(e.NewIndex), DataRowView).IsNew Then Exit Sub
 
         Try
             ' La propriété View sert à spécifier la source de données 
-            Dim newView As DataRowView = CType(Me.BdsDbGroupe.List, DataView).AddNew()
+            Dim newView As DataRowView = CType(Me.BdsDbGroupe(e.NewIndex), DataRowView)
             Dim newRow As TelreNex.DsAcCadNorm.CadNorm_GroupeRow = CType(newView.Row, TelreNex.DsAcCadNorm.CadNorm_GroupeRow)
             newRow.GroupeName = m_NewGroupeName
             newRow.Description = m_NewGroupeDescription
-
-            e.NewObject = newRow
 
             Me.BdsDbGroupe.MoveLast()
 
@@ -498,17 +498,17 @@ Partial Public Class CFCadNorm
 
     End Sub
 
-    Private Sub BdsDwgCadNorm_Groupe_AddingNew(ByVal sender As Object, ByVal e As System.ComponentModel.AddingNewEventArgs) Handles BdsDwgGroupe.AddingNew
+    Private Sub BdsDwgCadNorm_Groupe_AddedNew(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles BdsDwgGroupe.ListChanged
+        ' the row that the BindingSource's AddNew adds to the view (Mono's adds a row handed back by AddingNew a second time)
+        If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded OrElse Not CType(BdsDwgGroupe(e.NewIndex), DataRowView).IsNew Then Exit Sub
 
         Try
 
             ' la propriété View sert à spécifier la source de données 
-            Dim newView As DataRowView = CType(Me.BdsDwgGroupe.List, DataView).AddNew
+            Dim newView As DataRowView = CType(Me.BdsDwgGroupe(e.NewIndex), DataRowView)
             Dim newRow As TelreNex.DsAcCadNorm.CadNorm_GroupeRow = CType(newView.Row, TelreNex.DsAcCadNorm.CadNorm_GroupeRow)
             newRow.GroupeName = Me.m_NewGroupeName
             newRow.Description = m_NewGroupeDescription
-
-            e.NewObject = newRow
 
             Me.BdsDwgGroupe.MoveLast()
 
@@ -607,13 +607,15 @@ Partial Public Class CFCadNorm
 
     End Function
 
-    Private Sub BdsDbCadNorm_Alias_AddingNew(ByVal sender As Object, ByVal e As System.ComponentModel.AddingNewEventArgs) Handles BdsDbAlias.AddingNew
+    Private Sub BdsDbCadNorm_Alias_AddedNew(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles BdsDbAlias.ListChanged
+        ' the row that the BindingSource's AddNew adds to the view (Mono's adds a row handed back by AddingNew a second time)
+        If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded OrElse Not CType(BdsDbAlias(e.NewIndex), DataRowView).IsNew Then Exit Sub
 
         m_AliasAdded = False
 
         Try
             ' La propriété View sert à spécifier la source de données 
-            Dim newView As DataRowView = CType(Me.BdsDbAlias.List, DataView).AddNew()
+            Dim newView As DataRowView = CType(Me.BdsDbAlias(e.NewIndex), DataRowView)
             Dim newRow As TelreNex.DsAcCadNorm.CadNorm_AliasRow = CType(newView.Row, TelreNex.DsAcCadNorm.CadNorm_AliasRow)
             newRow.Categorie = Me.ChpDbDefCategorie.Text
             newRow.AliasName = GetDbAliasName()
@@ -621,7 +623,6 @@ Partial Public Class CFCadNorm
 
 
             newRow.Owner = Me.m_OwnerIdent
-            e.NewObject = newRow
 
             Me.BdsDbAlias.MoveLast()
 
@@ -732,19 +733,19 @@ Partial Public Class CFCadNorm
     ''' <summary>
     ''' Fills the new drawing alias with the next free name and the default layer prefix.
     ''' </summary>
-    Private Sub BdsDwgCadNorm_Alias_AddingNew(ByVal sender As Object, ByVal e As System.ComponentModel.AddingNewEventArgs) Handles BdsDwgAlias.AddingNew
+    Private Sub BdsDwgCadNorm_Alias_AddedNew(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles BdsDwgAlias.ListChanged
+        ' the row that the BindingSource's AddNew adds to the view (Mono's adds a row handed back by AddingNew a second time)
+        If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded OrElse Not CType(BdsDwgAlias(e.NewIndex), DataRowView).IsNew Then Exit Sub
 
         m_AliasAdded = False
 
         Try
 
             ' la propriété View sert à spécifier la source de données 
-            Dim newView As DataRowView = CType(Me.BdsDwgAlias.List, DataView).AddNew()
+            Dim newView As DataRowView = CType(Me.BdsDwgAlias(e.NewIndex), DataRowView)
             Dim newRow As TelreNex.DsAcCadNorm.CadNorm_AliasRow = CType(newView.Row, TelreNex.DsAcCadNorm.CadNorm_AliasRow)
             newRow.AliasName = Me.GetDwgAliasName()
             newRow.LayerName = Me.ChpDwgDefPrefixLayer.Text
-
-            e.NewObject = newRow
 
             Me.BdsDwgAlias.MoveLast()
 

@@ -326,17 +326,16 @@ Partial Public Class CFLayerIsol
         End Set
     End Property
 
-    ' Event BdsGroupIsolAddingNew 
+    ' Event BdsGroupIsol ListChanged (ItemAdded)
     ' une nouvelle ligne est créée
-    Private Sub BdsGroupIsol_AddingNew(ByVal sender As Object, ByVal e As System.ComponentModel.AddingNewEventArgs) Handles BdsGroupIsol.AddingNew
+    Private Sub BdsGroupIsol_AddedNew(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles BdsGroupIsol.ListChanged
+        ' The row is the one the BindingSource's AddNew adds to the DataView (Mono's BindingSource adds a row
+        ' handed back by AddingNew to the view a second time): it takes a unique name as it comes.
+        If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded OrElse Not CType(BdsGroupIsol(e.NewIndex), DataRowView).IsNew Then Exit Sub
         Try
             Dim NewRow As DsAcLyIsol.LyIsol_GroupeNameRow
-            ' The row is built through the DataView and handed back in e.NewObject, so the
-            ' BindingSource uses this row instead of creating its own. It already holds a unique
-            ' name when it appears.
-            NewRow = CType(CType(BdsGroupIsol.List, DataView).AddNew().Row, DsAcLyIsol.LyIsol_GroupeNameRow)
+            NewRow = CType(CType(BdsGroupIsol(e.NewIndex), DataRowView).Row, DsAcLyIsol.LyIsol_GroupeNameRow)
             NewRow.GroupeName = GetNewGroupeName()
-            e.NewObject = NewRow
             ' Moving to the last row makes the new group current, so PositionChanged points
             ' m_CurGroupeRow at it.
             BdsGroupIsol.MoveLast()

@@ -624,15 +624,14 @@ Partial Public Class CFAcLayersConverter
 
     End Sub
 
-    Private Sub BdsModel_AddingNew(sender As Object, e As System.ComponentModel.AddingNewEventArgs) Handles BdsModel.AddingNew
+    Private Sub BdsModel_AddedNew(sender As Object, e As System.ComponentModel.ListChangedEventArgs) Handles BdsModel.ListChanged
+        ' the row that the BindingSource's AddNew adds to the view (Mono's adds a row handed back by AddingNew a second time)
+        If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded OrElse Not CType(BdsModel(e.NewIndex), DataRowView).IsNew Then Exit Sub
         Try
-            ' The row is created through the DataView so it belongs to the bound table. It is
-            ' handed back through e.NewObject so the BindingSource does not create a second one.
-            Dim oRow As TelreNex.DsAcLyConvert.CadNorm_LyConvert_ModelRow = CType(CType(BdsModel.List, DataView).AddNew().Row, TelreNex.DsAcLyConvert.CadNorm_LyConvert_ModelRow)
+            Dim oRow As TelreNex.DsAcLyConvert.CadNorm_LyConvert_ModelRow = CType(CType(BdsModel(e.NewIndex), DataRowView).Row, TelreNex.DsAcLyConvert.CadNorm_LyConvert_ModelRow)
             ' The name comes from m_NewModelName as it stands and is not checked for duplicates
             ' here.
             oRow.ModelName = m_NewModelName
-            e.NewObject = oRow
             BdsModel.MoveLast()
             DataChanged = True
         Catch ex As Exception
@@ -681,13 +680,13 @@ Partial Public Class CFAcLayersConverter
         Return NewName
     End Function
 
-    Private Sub BdsModelToListLayers_AddingNew(sender As Object,
-                                               e As System.ComponentModel.AddingNewEventArgs) Handles BdsModelToListLayers.AddingNew
+    Private Sub BdsModelToListLayers_AddedNew(sender As Object, e As System.ComponentModel.ListChangedEventArgs) Handles BdsModelToListLayers.ListChanged
+        ' the row that the BindingSource's AddNew adds to the view (Mono's adds a row handed back by AddingNew a second time)
+        If e.ListChangedType <> System.ComponentModel.ListChangedType.ItemAdded OrElse Not CType(BdsModelToListLayers(e.NewIndex), DataRowView).IsNew Then Exit Sub
         Try
-            Dim oRow As TelreNex.DsAcLyConvert.CadNorm_LyConvertRow = CType(CType(BdsModelToListLayers.List, DataView).AddNew().Row, TelreNex.DsAcLyConvert.CadNorm_LyConvertRow)
+            Dim oRow As TelreNex.DsAcLyConvert.CadNorm_LyConvertRow = CType(CType(BdsModelToListLayers(e.NewIndex), DataRowView).Row, TelreNex.DsAcLyConvert.CadNorm_LyConvertRow)
             ' Each new row gets a Calque_n placeholder not already present in the grid.
             oRow.cLayerName = GetNewcLayerName()
-            e.NewObject = oRow
             BdsModelToListLayers.MoveLast()
             DataChanged = True
         Catch ex As Exception

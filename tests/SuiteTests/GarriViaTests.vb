@@ -556,6 +556,35 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
+    ''' <summary>J033.5 (behind SSCADNORM's check): the database list's "new alias" button adds an alias with the next
+    ''' free name and the default layer prefix; its layer typed and saved (Enregistrer) reaches the data base.</summary>
+    <Fact>
+    Public Sub CadNorm_NewAlias_IsWrittenToTheDataBase()
+        EnsureLoaded()
+        WithData(Sub(Data)
+                     Using Frm As New RenteNor.CFCadNorm With {.FormShowMode = frmShowMode.Dialog}
+                         Frm.DataSetDb = TelreNex.CsAcDatasOleDbServer.SharedAcDatasServer.DataSetCadNorm
+                         Frm.DataSetDwg = New TelreNex.DsAcCadNorm
+                         AcCommands.ObjAwCadNorm = Frm
+                         Try
+                             Frm.Show()
+                             WinForms.Application.DoEvents()
+                             Dim Boxes As New List(Of String)
+                             Using Answering(WinForms.DialogResult.Yes, Boxes)
+                                 RenteNorTests.Click(Frm.Controls.Find("BtnDbAddNewAlias", True)(0))
+                                 Dim Row = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridDbAlias").ActiveRow
+                                 Row.Cells("LayerName").Value = "GV_NEW"
+                                 RenteNorTests.Click(Frm.Controls.Find("BtnDbUpdateAlias", True)(0))
+                                 Assert.True(Boxes.Count = 0, String.Join(" | ", Boxes))
+                                 Assert.Equal("GV_NEW", SelrevelTestData.Scalar(Data.DataBase, "SELECT LayerName FROM CadNorm_Alias WHERE AliasName = ?", Row.Cells("AliasName").Text))
+                             End Using
+                         Finally
+                             AcCommands.ObjAwCadNorm = Nothing
+                         End Try
+                     End Using
+                 End Sub)
+    End Sub
+
     ''' <summary>Adds Ent to model space, or to the block definition Block (made if missing).</summary>
     Private Shared Function AddEntity(Ent As Entity, Optional Block As String = Nothing) As ObjectId
         Using Tr As Transaction = Db.TransactionManager.StartTransaction()
@@ -832,6 +861,34 @@ Public Class GarriViaTests
                      Assert.False(E.UpdateError)
                      Assert.Equal(1, E.DatasAdded)
                      Assert.Equal(1L, CLng(SelrevelTestData.Scalar(Data.DataBase, "SELECT COUNT(*) FROM LyIsol_GroupeName WHERE GroupeName = ?", Group)))
+                 End Sub)
+    End Sub
+
+    ''' <summary>J033.10 (behind SSLAYERISOL's check, the form set up as the command sets it): "Nouveau Groupe" adds a
+    ''' group with the next free name; saved (Enregistrer), the module's DataUpdated handler writes it to the data base.</summary>
+    <Fact>
+    Public Sub LayerIsol_NewGroupe_IsWrittenToTheDataBase()
+        EnsureLoaded()
+        WithData(Sub(Data)
+                     Dim Server = TelreNex.CsAcDatasOleDbServer.SharedAcDatasServer
+                     Using Frm As New RenteNor.CFLayerIsol With {.FormShowMode = frmShowMode.Dialog, .DataType = Server.DataType, .DataSetDatas = Server.DataSetLyIsol, .DataSetCadNorm = Server.DataSetCadNorm, .LayerColl = LorbeNia.CsLayers.LstLayers(False, False)}
+                         AcCommands.ObjAwLayerIsol = Frm
+                         Try
+                             Frm.Show()
+                             WinForms.Application.DoEvents()
+                             Dim Boxes As New List(Of String)
+                             Using Answering(WinForms.DialogResult.OK, Boxes)
+                                 SelrevelTestData.ItemClicked(Frm, "BdnGroupe", "BdnAddNewItem")
+                                 Dim Name As String = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridGroupe").ActiveRow.Cells("GroupeName").Text
+                                 SelrevelTestData.ItemClicked(Frm, "BdnGroupe", "BdnUpdateItem")
+                                 Assert.True(Boxes.Count = 0, String.Join(" | ", Boxes))
+                                 Assert.StartsWith("Groupe_", Name)
+                                 Assert.Equal(1L, CLng(SelrevelTestData.Scalar(Data.DataBase, "SELECT COUNT(*) FROM LyIsol_GroupeName WHERE GroupeName = ?", Name)))
+                             End Using
+                         Finally
+                             AcCommands.ObjAwLayerIsol = Nothing
+                         End Try
+                     End Using
                  End Sub)
     End Sub
 

@@ -213,6 +213,25 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
+    ''' <summary>J005.1: the navigator's "new" (a mouse click: ItemClicked, then Click) adds an article to the
+    ''' tariff; its number and designation typed in the detail fields and saved reach the tariff database.</summary>
+    <Fact>
+    Public Sub J005_1_NewArticle_IsSavedToTheTariffDatabase()
+        Using Data As New SelrevelTestData()
+            Using Frm = OpenCatalogue(LoadServer())
+                SelrevelTestData.Find(Of TabControl)(Frm, "Tab").SelectedIndex = 1 ' the tab "Détail Article"
+                SelrevelTestData.Pump()
+                SelrevelTestData.ItemClicked(Frm, "BdnTarifToTexte", "BdnAddNewItem")
+                SelrevelTestData.Click(Frm, "BdnTarifToTexte", "BdnAddNewItem")
+                SelrevelTestData.Find(Of Control)(Frm, "ChpNoArticle").Text = "B-200"
+                SelrevelTestData.Find(Of Control)(Frm, "ChpDésignation").Text = "Coude 90"
+                Frm.ValidateChildren()
+                SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
+            End Using
+            Assert.Equal("Coude 90", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Désignation] FROM [Article Texte] WHERE [Tarif] = ? AND [NoArticle] = ?", "SELREVEL", "B-200"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub J005_2_NewCatalogue_IsCopiedFromTheTemplateWithItsTariff()
         Using Data As New SelrevelTestData()
