@@ -4,9 +4,10 @@ Imports MelviBex
 ''' <summary>
 ''' Written for the tree: CFAwElevation, the Windows-mode editor of the elevation list (Prp_Elevation)
 ''' that CFMDI opens (TsElevation), is not in the first commit. It is the twin of 030's CFAcElevation
-''' (same columns DisplayTexte / DataValue, same Ok / Appliquer / Annuler buttons), built the way
-''' 009's CFAwCalibrage hands its edits to the host: the rows come in through DataSet_Datas, and a
-''' save raises DataUpdated with the changes; the host writes them (Update_Prp_Elevation).
+''' (same grid with its add-row, columns DisplayTexte / DataValue, same Ok / Appliquer / Annuler
+''' buttons), built the way 009's CFAwCalibrage hands its edits to the host: the rows come in through
+''' DataSet_Datas, and a save raises DataUpdated with the changes; the host writes them
+''' (Update_Prp_Elevation).
 ''' </summary>
 Public Class CFAwElevation
     Inherits Form
@@ -16,7 +17,7 @@ Public Class CFAwElevation
     Public Property FormShowMode As frmShowMode
 
     Private ReadOnly Ds_AcDatas As New DsAcDatas
-    Private ReadOnly GridElevation As New DataGridView With {.Dock = DockStyle.Fill, .AutoGenerateColumns = False}
+    Private WithEvents GridElevation As New Infragistics.Win.UltraWinGrid.UltraGrid With {.Name = "GridElevation", .Dock = DockStyle.Fill}
     Private WithEvents BtnOk As New Button With {.Name = "BtnOk", .Text = "Ok", .Dock = DockStyle.Right}
     Private WithEvents BtnAppliquer As New Button With {.Name = "BtnAppliquer", .Text = "Appliquer", .Dock = DockStyle.Right}
     Private WithEvents BtnAnnuler As New Button With {.Name = "BtnAnnuler", .Text = "Annuler", .Dock = DockStyle.Right}
@@ -24,13 +25,21 @@ Public Class CFAwElevation
     Public Sub New()
         Name = "CFAwElevation"
         Text = " Elévations"
-        GridElevation.Columns.Add(New DataGridViewTextBoxColumn With {.DataPropertyName = "DisplayTexte", .HeaderText = "Texte", .Width = 175})
-        GridElevation.Columns.Add(New DataGridViewTextBoxColumn With {.DataPropertyName = "DataValue", .HeaderText = "Valeur", .Width = 100})
         GridElevation.DataSource = Ds_AcDatas.Prp_Elevation
         Dim PnlButtons As New Panel With {.Dock = DockStyle.Bottom, .Height = 30}
         PnlButtons.Controls.AddRange(New Control() {BtnAppliquer, BtnOk, BtnAnnuler})
         Controls.Add(GridElevation)
         Controls.Add(PnlButtons)
+    End Sub
+
+    Private Sub GridElevation_InitializeLayout(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeLayoutEventArgs) Handles GridElevation.InitializeLayout
+        With e.Layout.Bands(0)
+            .Columns("DisplayTexte").Header.Caption = "Texte"
+            .Columns("DisplayTexte").Width = 175
+            .Columns("DataValue").Header.Caption = "Valeur"
+            .Columns("DataValue").Width = 100
+            .Override.AllowAddNew = Infragistics.Win.UltraWinGrid.AllowAddNew.TemplateOnBottom
+        End With
     End Sub
 
     ''' <summary>
@@ -64,7 +73,7 @@ Public Class CFAwElevation
     ''' </summary>
     Private Function UpdateDatas() As Boolean
         Validate()
-        BindingContext(Ds_AcDatas.Prp_Elevation).EndCurrentEdit()
+        GridElevation.UpdateData()
         If Not Ds_AcDatas.HasChanges Then Return True
         Dim UpdateState As New UpdateDataEndEventArgs(Ds_AcDatas, Ds_AcDatas.GetChanges, 0, 0, 0, False)
         RaiseEvent DataUpdated(Me, UpdateState)

@@ -41,7 +41,7 @@ namespace Infragistics.Win.UltraWinGrid
         public bool UseAppStyling { get; set; } = true;
         public DefaultableBoolean UseOsThemes { get; set; }
         public bool UseFlatMode { get; set; }
-        public UpdateMode UpdateMode { get; set; }
+        public UpdateMode UpdateMode { get; set; } = UpdateMode.OnRowChangeOrLostFocus;
         public bool SyncWithCurrencyManager { get; set; } = true;
         public object DataSource { get => dataSource; set { dataSource = value; Watch(); RequestBind(); } }
         public string DataMember { get => dataMember; set { dataMember = value ?? ""; RequestBind(); } }
@@ -827,9 +827,10 @@ namespace Infragistics.Win.UltraWinGrid
                 if (v == null)
                 {
                     v = Make(KindOf(u)); v.Tag = u; v.Name = u.Key;
-                    if (u.PropertyDescriptor != null) v.DataPropertyName = u.Key;
                     view.Columns.Add(v);
                 }
+                // (also a designer's column shown before the grid was bound: it shows and takes its field once it is)
+                if (u.PropertyDescriptor != null) v.DataPropertyName = u.Key;
                 v.HeaderText = u.Header.Caption;
                 v.Visible = !u.Hidden && !band.Hidden;
                 if (u.Width > 0) v.Width = Math.Max(u.Width, 5);
@@ -923,6 +924,9 @@ namespace Infragistics.Win.UltraWinGrid
             var a = new CancelEventArgs(); Raise(BeforeEnterEditMode, a);
             if (a.Cancel) { e.Cancel = true; return; }
             editOriginal = cell.Value; editing = true;
+            // the row's item is edited as a whole, as the grid does: what is typed is the list's once the row is committed
+            // (an item being added is so already)
+            if (!cell.Row.IsAddRow) (cell.Row.ListObject as IEditableObject)?.BeginEdit();
             Raise(AfterEnterEditMode, EventArgs.Empty);
         }
         object editOriginal; bool editing;
@@ -956,6 +960,16 @@ namespace Infragistics.Win.UltraWinGrid
             }
             if (!FireBeforeCellUpdate(cell, nv)) { e.Cancel = false; view.CancelEdit(); }
         }
+        /// <summary>A value typed in the add-row (which holds no item) is committed: the data row is added (AddNew, with the
+        /// columns' default values) and the value goes into its cell through the cell's editor, as typed.</summary>
+        internal void AddRowFromTemplate(int colIndex, object text)
+        {
+            var r = AddNewRow(); int i = r?.Index ?? -1;
+            if (i < 0 || i >= view.Rows.Count) return;
+            view.CurrentCell = view.Rows[i].Cells[colIndex];
+            if (view.BeginEdit(false) && view.EditingControl != null) { view.EditingControl.Text = Convert.ToString(text); view.EndEdit(); }
+            else r.SetCellValue(ColumnOf(view.Columns[colIndex]), text, true);
+        }
         void View_CellValueChanged(object sender, DataGridViewCellEventArgs e)
         {
             if (syncing) return;
@@ -964,7 +978,24 @@ namespace Infragistics.Win.UltraWinGrid
             // the grid underneath also writes back unchanged editor texts: only a new value is an update
             if (editing && ValueListItemsCollection.Same(editOriginal, cell.Value) && !(view.Columns[e.ColumnIndex] is DataGridViewCheckBoxColumn)) return;
             cell.DataChanged = true; cell.Row.DataChanged = true;
-            FireAfterCellUpdate(cell);
+            // the grid underneath writes the value while its cell is still being edited: an UpdateData or Row.Update of a
+            // handler then ends no edit (it would write the same value again, and raise AfterCellUpdate again, endlessly)
+            committing = view.IsCurrentCellInEditMode;
+            try { FireAfterCellUpdate(cell); } finally { committing = false; }
+        }
+        internal bool committing;
+        /// <summary>Commits the current row of the list; a row the list refuses (a key already present...) raises Error and
+        /// stays current, as the row update of the grid does.</summary>
+        internal bool CommitRow()
+        {
+            try { manager?.EndCurrentEdit(); return true; }
+            catch (Exception ex)
+            {
+                var a = new ErrorEventArgs(ErrorType.Data, ex.Message, new DataErrorInfo(ex, null, ActiveRowInternal, null, DataErrorSource.RowUpdate, ex.Message));
+                Raise(Error, a);
+                if (!a.Cancel) MessageBox.Show(a.ErrorText ?? "", "", MessageBoxButtons.OK, MessageBoxIcon.Warning);
+                return false;
+            }
         }
         void EditText_Changed(object sender, EventArgs e) { if (!syncing && view.IsCurrentCellInEditMode && ActiveCell != null) Raise(CellChange, new CellEventArgs(ActiveCell)); }
         internal override bool FireBeforeCellUpdate(UltraGridCell cell, object newValue)
@@ -1035,7 +1066,13 @@ namespace Infragistics.Win.UltraWinGrid
         void KeepNewRowCurrent(object sender, ListChangedEventArgs e)
         {
             if (e.ListChangedType != ListChangedType.ItemAdded || manager == null || sender != manager.List) return;
-            if (e.NewIndex < 0 || e.NewIndex >= manager.Count || !(manager.List[e.NewIndex] is DataRowView v) || !v.IsNew) return;
+            if (e.NewIndex < 0 || e.NewIndex >= manager.Count) return;
+            if (!(manager.List[e.NewIndex] is DataRowView v) || !v.IsNew)
+            {
+                // a DataView reports its new item once more when the item is committed: Mono's grid takes it for another item
+                if (view.Rows.Count - (view.AllowUserToAddRows ? 1 : 0) > manager.Count) manager.Refresh();
+                return;
+            }
             if (manager.Position != e.NewIndex) { try { manager.Position = e.NewIndex; } catch (Exception) { } }
             OnPositionChanged(manager, EventArgs.Empty);
         }
@@ -1084,14 +1121,48 @@ namespace Infragistics.Win.UltraWinGrid
             public GridView(UltraGrid owner) { this.owner = owner; }
             internal bool VScrollVisible => VerticalScrollBar != null && VerticalScrollBar.Visible;
             // Mono's DataGridView adds an item to the bound list (OnUserAddedRow -> AddNew) as soon as its current cell
-            // lands on the add-row, also when code moves the list position; Infragistics' add-row makes a row only when
-            // the user edits it. So the add-row becomes current only by a click or a key of the user (not on a list reset).
+            // lands on the add-row, and again when the list position then moves there (the first, blank, item is
+            // committed); Infragistics' add-row adds the data row only when a value typed in it is committed. So the
+            // value typed in the add-row is committed by the grid (CommitAddRow) before the grid underneath ends the edit
+            // (it would write it to an item the add-row does not have); the add-row becomes current only by a click or a
+            // key of the user (not on a list reset).
+            protected override void OnUserAddedRow(DataGridViewRowEventArgs e) { }
+            void CommitAddRow()
+            {
+                var c = CurrentCell;
+                if (c == null || !AllowUserToAddRows || c.RowIndex != NewRowIndex || !c.IsInEditMode && !IsCurrentCellDirty) return;
+                object text = c.EditedFormattedValue;
+                CancelEdit();
+                if (!string.IsNullOrEmpty(Convert.ToString(text))) owner.AddRowFromTemplate(c.ColumnIndex, text);
+            }
+            public new bool EndEdit() { if (owner.committing) return true; CommitAddRow(); return base.EndEdit(); }
+            protected override void OnLeave(EventArgs e) { CommitAddRow(); base.OnLeave(e); if (owner.UpdateMode == UpdateMode.OnRowChangeOrLostFocus || owner.UpdateMode == UpdateMode.OnCellChangeOrLostFocus) owner.CommitRow(); }
+            protected override void OnMouseDown(MouseEventArgs e) { CommitAddRow(); base.OnMouseDown(e); }
             int keying;
-            protected override bool ProcessDataGridViewKey(KeyEventArgs e) { keying++; try { return base.ProcessDataGridViewKey(e); } finally { keying--; } }
-            protected override bool ProcessDialogKey(Keys keyData) { keying++; try { return base.ProcessDialogKey(keyData); } finally { keying--; } }
+            protected override bool ProcessDataGridViewKey(KeyEventArgs e) { keying++; try { if (e.KeyCode == Keys.Enter) CommitAddRow(); return base.ProcessDataGridViewKey(e); } finally { keying--; } }
+            protected override bool ProcessDialogKey(Keys keyData) { keying++; try { if ((keyData & Keys.KeyCode) == Keys.Enter) CommitAddRow(); return base.ProcessDialogKey(keyData); } finally { keying--; } }
             protected override bool SetCurrentCellAddressCore(int columnIndex, int rowIndex, bool setAnchorCellAddress, bool validateCurrentCell, bool throughMouseClick)
             {
-                if (AllowUserToAddRows && rowIndex >= 0 && rowIndex == NewRowIndex && !throughMouseClick && keying == 0) return false;
+                bool toAddRow = AllowUserToAddRows && rowIndex >= 0 && rowIndex == NewRowIndex;
+                if (toAddRow && !throughMouseClick && keying == 0) return false;
+                var c = CurrentCell;
+                if (c != null && rowIndex >= 0 && (c.RowIndex != rowIndex || c.ColumnIndex != columnIndex))
+                {
+                    // The edit, and the row when it is left (or the cell, as the update mode says), are committed before the
+                    // grid underneath moves: a sorted list moves the row then and the grid rebuilds its rows, which it cannot
+                    // do while it moves its current cell (ArgumentOutOfRangeException). (A row that the list has left already,
+                    // when code moves it, was committed by the list.) A cell of the add-row asked for from the add-row is on
+                    // the row its value added; from another row, it stays on the add-row.
+                    bool fromAddRow = AllowUserToAddRows && c.RowIndex == NewRowIndex;
+                    bool commit = !fromAddRow && owner.CurrencyManager?.Position == c.RowIndex && (c.RowIndex != rowIndex || owner.UpdateMode == UpdateMode.OnCellChange || owner.UpdateMode == UpdateMode.OnCellChangeOrLostFocus);
+                    if (!EndEdit() || commit && !owner.CommitRow()) return false;
+                    if (toAddRow) rowIndex = fromAddRow ? CurrentCell.RowIndex : NewRowIndex;
+                    if (rowIndex >= Rows.Count) return false;
+                }
+                // Mono's grid puts the list at the add-row's index, past its end: the list takes its last row, and the grid
+                // follows it there. The list is put on its last row first.
+                var m = owner.CurrencyManager;
+                if (toAddRow && m != null && m.Count > 0) m.Position = m.Count - 1;
                 return base.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick);
             }
         }

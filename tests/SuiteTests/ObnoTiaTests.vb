@@ -134,6 +134,23 @@ Friend NotInheritable Class SelrevelTestData
         GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Strip, {New ToolStripItemClickedEventArgs(Strip.Items(ItemName))})
     End Sub
 
+    ''' <summary>A row typed in a grid's add-row as a user does: a click on its first cell, then each value typed and
+    ''' Tab, Enter after the last.</summary>
+    Public Shared Sub TypeRow(Grid As Control, ParamArray Values As String())
+        Dim View = Grid.Controls.OfType(Of DataGridView)().Single()
+        Dim Call_ = Sub(Name As String, Arg As Object) GetType(Control).GetMethod(Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {Arg.GetType()}, Nothing).Invoke(View, {Arg})
+        Dim First = View.Columns.Cast(Of DataGridViewColumn)().Where(Function(C) C.Visible).OrderBy(Function(C) C.DisplayIndex).First()
+        Dim Cell = View.GetCellDisplayRectangle(First.Index, View.NewRowIndex, False)
+        Call_("OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, Cell.X + 3, Cell.Y + 3, 0))
+        Call_("OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, Cell.X + 3, Cell.Y + 3, 0))
+        For i As Integer = 0 To Values.Length - 1
+            View.BeginEdit(True)
+            View.EditingControl.Text = Values(i)
+            Call_("ProcessDialogKey", If(i < Values.Length - 1, Keys.Tab, Keys.Enter))
+        Next
+        Pump()
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each Item In Saved
             Dim Section As String = Item.Key.Substring(0, Item.Key.IndexOf("\"c))

@@ -354,18 +354,19 @@ Public Class SylaVoTests
         End Using
     End Sub
 
-    ''' <summary>J030.8: SSELEVATION: a row added to the elevation table in the dialog and saved with Ok is written
+    ''' <summary>J030.8: SSELEVATION: two rows typed in the elevation grid's add-row and saved with Ok are written
     ''' to Prp_Elevation.</summary>
     <Fact>
-    Public Sub Elevation_SavesTheAddedRow()
+    Public Sub Elevation_SavesTheRowsTypedInTheGrid()
         Run("SSELEVATION", {},
             Sub(F)
-                Dim Tbl As DataTable = F.GetType().GetField("TblElevation", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(F)
-                Tbl.Rows.Add("Niveau essai", 3.25)
+                Dim Grid = SelrevelTestData.Find(Of Control)(F, "GridElevation")
+                SelrevelTestData.TypeRow(Grid, "Niveau essai", "3.25")
+                SelrevelTestData.TypeRow(Grid, "Rez", "0.5")
                 Click(F, "BtnOk")
                 If F.Visible Then F.Close()
             End Sub, "CFAcElevation")
-        Assert.Equal(3.25, CDbl(SelrevelTestData.Scalar(Path.Combine(Dir, "Data", "SELREVEL.accdb"), "SELECT DataValue FROM Prp_Elevation WHERE DisplayTexte = 'Niveau essai'")))
+        Assert.Equal("Niveau essai=3.25 Rez=0.5", SelrevelTestData.Scalar(Path.Combine(Dir, "Data", "SELREVEL.accdb"), "SELECT group_concat(DisplayTexte || '=' || DataValue, ' ') FROM (SELECT * FROM Prp_Elevation ORDER BY DataValue DESC)"))
     End Sub
     ''' <summary>A drawing made in the CAD stand-in's format, as setup.sh makes the opening labels (model space: the
     ''' label's attributes) and the symbol template (its symbol layers).</summary>
