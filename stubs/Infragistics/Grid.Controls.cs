@@ -114,9 +114,11 @@ namespace Infragistics.Win.UltraWinGrid
             {
                 var ctx = base.BindingContext;
                 if (ctx == null) ctx = ownContext ?? (ownContext = new BindingContext()); else ownContext = null;
-                // a DataSet without a member binds to its first table (its relations give the child bands)
-                var member = dataMember.Length == 0 && dataSource is DataSet ds && ds.Tables.Count > 0 ? ds.Tables[0].TableName : dataMember;
-                try { manager = (CurrencyManager)ctx[dataSource, member]; }
+                // a DataSet without a member binds to its first table (its relations give the child bands); the member
+                // of an UltraDataSource is its band, whose rows its list holds
+                boundMember = dataMember.Length == 0 && dataSource is DataSet ds && ds.Tables.Count > 0 ? ds.Tables[0].TableName
+                    : dataSource is UltraWinDataSource.UltraDataSource uds && dataMember == uds.Band.Key ? "" : dataMember;
+                try { manager = (CurrencyManager)ctx[dataSource, boundMember]; }
                 catch (ArgumentException) { manager = null; }
             }
             var band = DisplayLayout.B[0];
@@ -168,6 +170,8 @@ namespace Infragistics.Win.UltraWinGrid
             SyncView();
         }
         internal List<PropertyDescriptor> ChildProperties = new List<PropertyDescriptor>();
+        /// <summary>The member the list was bound with.</summary>
+        protected string boundMember = "";
         /// <summary>The properties of the list's items. A BindingSource on a relation whose parent list has no current row
         /// holds a stand-in list on Mono (of the relation's IBindingList type), and so do the sources below it; one whose
         /// DataMember Mono dropped lists its parent: the table that the chain of sources and relations names gives them then.</summary>
@@ -728,7 +732,12 @@ namespace Infragistics.Win.UltraWinGrid
                 SyncColumns();
                 if (manager != null)
                 {
-                    view.DataMember = DataMember; view.DataSource = DataSource;
+                    // (Mono's grid forgets a member given before its data source, and keeps its add-row when given one
+                    // after: the add-row is shown again by the layout once bound)
+                    view.AllowUserToAddRows = false; view.DataSource = DataSource; view.DataMember = boundMember;
+                    // UltraGrid shows no row active or selected once bound (the grid underneath makes its first cell current,
+                    // and a click on that row then changed nothing)
+                    view.CurrentCell = null; view.ClearSelection();
                     // after the inner grid has seen a row added with AddNew, that row stays the list's current one
                     if (manager.List is IBindingList bl) { bl.ListChanged -= KeepNewRowCurrent; bl.ListChanged += KeepNewRowCurrent; }
                 }

@@ -134,13 +134,12 @@ Friend NotInheritable Class SelrevelTestData
         GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Strip, {New ToolStripItemClickedEventArgs(Strip.Items(ItemName))})
     End Sub
 
-    ''' <summary>A row typed in a grid's add-row as a user does: a click on its first cell, then each value typed and
-    ''' Tab, Enter after the last.</summary>
-    Public Shared Sub TypeRow(Grid As Control, ParamArray Values As String())
+    ''' <summary>Values typed in a grid as a user does: a click on the cell of Row (-1: the add-row) and Column, then
+    ''' each value typed and Tab, Enter after the last (no value: the click only).</summary>
+    Public Shared Sub TypeIn(Grid As Control, Row As Integer, Column As String, ParamArray Values As String())
         Dim View = Grid.Controls.OfType(Of DataGridView)().Single()
         Dim Call_ = Sub(Name As String, Arg As Object) GetType(Control).GetMethod(Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {Arg.GetType()}, Nothing).Invoke(View, {Arg})
-        Dim First = View.Columns.Cast(Of DataGridViewColumn)().Where(Function(C) C.Visible).OrderBy(Function(C) C.DisplayIndex).First()
-        Dim Cell = View.GetCellDisplayRectangle(First.Index, View.NewRowIndex, False)
+        Dim Cell = View.GetCellDisplayRectangle(View.Columns(Column).Index, If(Row < 0, View.NewRowIndex, Row), False)
         Call_("OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, Cell.X + 3, Cell.Y + 3, 0))
         Call_("OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, Cell.X + 3, Cell.Y + 3, 0))
         For i As Integer = 0 To Values.Length - 1

@@ -508,8 +508,9 @@ Public Class SSAcAppTests
         End Try
     End Sub
     ''' <summary>J027.7: SSINSERTSYM (CFC Sanitaire, the material by default) opens the symbol library (024) on
-    ''' 027's data; a symbol inserted from its list (the floating browser then hides) comes back to 027, which loads its block and queues SSINSERT:
-    ''' the symbol is placed at the point given, with its information from the library.</summary>
+    ''' 027's data; on a fresh start (no type or symbol type chosen before) they are clicked; a symbol inserted from its
+    ''' list (the floating browser then hides) comes back to 027, which loads its block and queues SSINSERT: the symbol
+    ''' is placed at the point given, with its information from the library.</summary>
     <Fact>
     Public Sub InsertSym_BrowserHandsTheSymbolBackToSsInsert()
         OnData(Sub(Data)
@@ -522,13 +523,14 @@ Public Class SSAcAppTests
                    ' A floating browser hides after an insertion (docked, it gives the focus back to the drawing
                    ' window through user32, which Mono lacks).
                    Data.SetValue("SSINSERT", "OptFloatWindow", "1")
-                   Data.SetValue("SSINSERT\SS_S\GEBERIT PE", "LastSelected", "Coudes")
-                   Data.SetValue("SSINSERT\SS_S\GEBERIT PE\Coudes", "LastSelected", "Coudes PE")
+                   Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\SELRILIN\SELREVEL\SSINSERT\SS_S", False)
                    Dim Before = BlockRefs().Count
                    Run("SSINSERTSYM", {"Sanitaire", ""})
                    Dim Browser = CsInsertSymbole.ObjCFInsertSym
                    Assert.True(Browser IsNot Nothing AndAlso Browser.Visible)
                    Try
+                       SelrevelTestData.TypeIn(Ctl(Of Control)(Browser, "GridType"), 0, "Type")
+                       SelrevelTestData.TypeIn(Ctl(Of Control)(Browser, "GridTypeSymbole"), 0, "TypeSymbole")
                        Dim Files = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Browser, "GridFiles")
                        Dim Row = Files.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(r) r.Cells("DwgName").Text = "Coude 88.5 DN50.dwg")
                        Row.Selected = True
@@ -581,7 +583,7 @@ Public Class SSAcAppTests
         Dim Listed As Integer = -1
         RunDialog("SSGETREFERENCE", {HandleList(Ids), ""}, "CFAcReference", Sub(Frm)
                                                                            Dim Grid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridReference")
-                                                                           Listed = Grid.Rows.Count
+                                                                           Listed = Grid.Controls.OfType(Of DataGridView)().Single().Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow) ' the rows shown
                                                                            Dim Row = Grid.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(r) CLng(r.Cells("Handle").Value) = Ids(1).Handle.Value)
                                                                            Row.Cells("Désignation").Value = "Tube PE cuisine"
                                                                            Row.Update()

@@ -361,8 +361,8 @@ Public Class SylaVoTests
         Run("SSELEVATION", {},
             Sub(F)
                 Dim Grid = SelrevelTestData.Find(Of Control)(F, "GridElevation")
-                SelrevelTestData.TypeRow(Grid, "Niveau essai", "3.25")
-                SelrevelTestData.TypeRow(Grid, "Rez", "0.5")
+                SelrevelTestData.TypeIn(Grid, -1, "DisplayTexte", "Niveau essai", "3.25")
+                SelrevelTestData.TypeIn(Grid, -1, "DisplayTexte", "Rez", "0.5")
                 Click(F, "BtnOk")
                 If F.Visible Then F.Close()
             End Sub, "CFAcElevation")

@@ -115,7 +115,7 @@ Public Class TorroRioTests
     <Fact>
     Public Sub J013_4_ElevationAdded_IsSaved_CalibrationAndPreferencesOpen()
         Dim Elevation = Tool(Of TorroRio.CFAwElevation)("TsElevation")
-        SelrevelTestData.TypeRow(SelrevelTestData.Find(Of Control)(Elevation, "GridElevation"), "+1.20", "1.2")
+        SelrevelTestData.TypeIn(SelrevelTestData.Find(Of Control)(Elevation, "GridElevation"), -1, "DisplayTexte", "+1.20", "1.2")
         SelrevelTestData.Find(Of Button)(Elevation, "BtnOk").PerformClick()
         SelrevelTestData.Pump()
         Assert.Equal(1.2, CDbl(SelrevelTestData.Scalar(Data.DataBase, "SELECT [DataValue] FROM [Prp_Elevation] WHERE [DisplayTexte] = '+1.20'")))
