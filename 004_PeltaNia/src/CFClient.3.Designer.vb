@@ -404,7 +404,7 @@ Partial Class CFClient
         '
         'BdnClient
         '
-        Me.BdnClient.AddNewItem = Me.BdnAddNewItem
+        Me.BdnClient.AddNewItem = Nothing
         Me.BdnClient.BindingSource = Me.BdsClient
         Me.BdnClient.CountItem = Me.BdnCountItem
         Me.BdnClient.DeleteItem = Me.BdnDeleteItem

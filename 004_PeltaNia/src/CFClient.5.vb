@@ -594,6 +594,9 @@ Partial Class CFClient
                     ChpNom.Select()
                     SetBtnEnableNew(True)
                     DataChanged = True
+                    ' The client is added here rather than by the navigator: Mono's tool strip drops the click of
+                    ' the button that SetBtnEnableNew has just disabled.
+                    BdsClient.AddNew()
                 Catch ex As Exception
                     CancelEdit()
                 End Try

@@ -128,6 +128,16 @@ Friend NotInheritable Class SelrevelTestData
         Find(Of ToolStrip)(Parent, ToolStripName).Items(ItemName).PerformClick()
     End Sub
 
+    ''' <summary>A mouse click on a tool strip item, as the strip gets it (move, press, release over the item).</summary>
+    Public Shared Sub MouseClick(Parent As Control, ToolStripName As String, ItemName As String)
+        Dim Strip = Find(Of ToolStrip)(Parent, ToolStripName)
+        Dim B = Strip.Items(ItemName).Bounds
+        Dim Mouse As New MouseEventArgs(MouseButtons.Left, 1, B.X + B.Width \ 2, B.Y + B.Height \ 2, 0)
+        For Each Name In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
+            GetType(ToolStrip).GetMethod(Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Strip, {Mouse})
+        Next
+    End Sub
+
     ''' <summary>A click on a tool strip item as its strip reports it (ItemClicked), as a mouse click does.</summary>
     Public Shared Sub ItemClicked(Parent As Control, ToolStripName As String, ItemName As String)
         Dim Strip = Find(Of ToolStrip)(Parent, ToolStripName)
@@ -229,7 +239,7 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
-    ''' <summary>J005.1: the navigator's "new" (a mouse click: ItemClicked, then Click) adds an article to the
+    ''' <summary>J005.1: the navigator's "new", clicked, adds an article to the
     ''' tariff; its number and designation typed in the detail fields and saved reach the tariff database.</summary>
     <Fact>
     Public Sub J005_1_NewArticle_IsSavedToTheTariffDatabase()
@@ -237,8 +247,7 @@ Public Class ObnoTiaTests
             Using Frm = OpenCatalogue(LoadServer())
                 SelrevelTestData.Find(Of TabControl)(Frm, "Tab").SelectedIndex = 1 ' the tab "Détail Article"
                 SelrevelTestData.Pump()
-                SelrevelTestData.ItemClicked(Frm, "BdnTarifToTexte", "BdnAddNewItem")
-                SelrevelTestData.Click(Frm, "BdnTarifToTexte", "BdnAddNewItem")
+                SelrevelTestData.MouseClick(Frm, "BdnTarifToTexte", "BdnAddNewItem")
                 SelrevelTestData.Find(Of Control)(Frm, "ChpNoArticle").Text = "B-200"
                 SelrevelTestData.Find(Of Control)(Frm, "ChpDésignation").Text = "Coude 90"
                 Frm.ValidateChildren()

@@ -50,20 +50,19 @@ Public Class PeltaNiaTests
         End Using
     End Sub
 
-    ''' <summary>J004.1: "Nouveau Client" pressed twice (a mouse click: ItemClicked, then Click), a name typed each
-    ''' time, then saved: two clients with their own numbers and the default category.</summary>
+    ''' <summary>J004.1: "Nouveau Client" clicked, a name typed and saved, twice: two clients with their own numbers and
+    ''' the default category.</summary>
     <Fact>
     Public Sub J004_1_NewClientTwice_SavesTwoNumberedClients()
         Using Data As New SelrevelTestData()
             AddClient(Data.DataBase, 1, "Dupont")
             Using Frm = OpenClients(LoadServer(Data))
                 For Each Nom In {"Muller", "Favre"}
-                    SelrevelTestData.ItemClicked(Frm, "BdnClient", "BdnAddNewItem")
-                    SelrevelTestData.Click(Frm, "BdnClient", "BdnAddNewItem")
+                    SelrevelTestData.MouseClick(Frm, "BdnClient", "BdnAddNewItem")
                     SelrevelTestData.Find(Of TextBox)(Frm, "ChpNom").Text = Nom
                     Frm.ValidateChildren()
+                    SelrevelTestData.MouseClick(Frm, "BdnClient", "BdnSaveItem")
                 Next
-                SelrevelTestData.ItemClicked(Frm, "BdnClient", "BdnSaveItem")
             End Using
             Assert.Equal("2 Muller 3 Favre", SelrevelTestData.Scalar(Data.DataBase, "SELECT group_concat([NoClient] || ' ' || [Nom], ' ') FROM [sCom_Client] WHERE [NoClient] > 1 AND [Catégorie] = 'Client'"))
         End Using
