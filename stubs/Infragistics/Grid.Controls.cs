@@ -446,8 +446,6 @@ namespace Infragistics.Win.UltraWinGrid
             view.UserDeletingRow += View_UserDeletingRow;
             view.UserDeletedRow += (s, e) => Raise(AfterRowsDeleted, EventArgs.Empty);
             view.DataError += View_DataError;
-            view.RowValidating += (s, e) => { var r = RowAt(e.RowIndex); if (r != null && r.DataChanged && BeforeRowUpdate != null && EventsOn) { var a = new CancelableRowEventArgs(r); BeforeRowUpdate(this, a); e.Cancel = a.Cancel; } };
-            view.RowValidated += (s, e) => { var r = RowAt(e.RowIndex); if (r != null && r.DataChanged) { r.DataChanged = false; Raise(AfterRowUpdate, new RowEventArgs(r)); } };
             view.ColumnHeaderMouseClick += (s, e) => { if (view.Columns[e.ColumnIndex].SortMode == DataGridViewColumnSortMode.Automatic) BeginInvoke((Action)SortFromView); };
             view.DataBindingComplete += (s, e) => { if (!syncing) RestoreRowStates(); };
             // a row added by AddNew while the grid is hidden stays the active row when it is shown (Mono's grid drops its current cell then)
@@ -993,18 +991,23 @@ namespace Infragistics.Win.UltraWinGrid
             try { FireAfterCellUpdate(cell); } finally { committing = false; }
         }
         internal bool committing;
-        /// <summary>Commits the current row of the list; a row the list refuses (a key already present...) raises Error and
-        /// stays current, as the row update of the grid does.</summary>
+        /// <summary>Commits the current row of the list, as the row update of the grid does (Mono's grid raises no row
+        /// validation): a changed row raises BeforeRowUpdate and AfterRowUpdate; a row the list refuses (a key already
+        /// present...) raises Error and stays current.</summary>
         internal bool CommitRow()
         {
-            try { manager?.EndCurrentEdit(); return true; }
+            var r = base.ActiveRowInternal;
+            if (r != null && r.DataChanged && BeforeRowUpdate != null && EventsOn) { var b = new CancelableRowEventArgs(r); BeforeRowUpdate(this, b); if (b.Cancel) return false; }
+            try { manager?.EndCurrentEdit(); }
             catch (Exception ex)
             {
-                var a = new ErrorEventArgs(ErrorType.Data, ex.Message, new DataErrorInfo(ex, null, ActiveRowInternal, null, DataErrorSource.RowUpdate, ex.Message));
+                var a = new ErrorEventArgs(ErrorType.Data, ex.Message, new DataErrorInfo(ex, null, r, null, DataErrorSource.RowUpdate, ex.Message));
                 Raise(Error, a);
                 if (!a.Cancel) MessageBox.Show(a.ErrorText ?? "", "", MessageBoxButtons.OK, MessageBoxIcon.Warning);
                 return false;
             }
+            if (r != null && r.DataChanged) { r.DataChanged = false; Raise(AfterRowUpdate, new RowEventArgs(r)); }
+            return true;
         }
         void EditText_Changed(object sender, EventArgs e) { if (!syncing && view.IsCurrentCellInEditMode && ActiveCell != null) Raise(CellChange, new CellEventArgs(ActiveCell)); }
         internal override bool FireBeforeCellUpdate(UltraGridCell cell, object newValue)

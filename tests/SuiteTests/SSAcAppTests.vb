@@ -585,8 +585,8 @@ Public Class SSAcAppTests
                                                                            Dim Grid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridReference")
                                                                            Listed = Grid.Controls.OfType(Of DataGridView)().Single().Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow) ' the rows shown
                                                                            Dim Row = Grid.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(r) CLng(r.Cells("Handle").Value) = Ids(1).Handle.Value)
-                                                                           Row.Cells("Désignation").Value = "Tube PE cuisine"
-                                                                           Row.Update()
+                                                                           Frm.Height = 620 ' the window made taller, for its grid
+                                                                           SelrevelTestData.TypeIn(Grid, Row.Index, "Désignation", "Tube PE cuisine")
                                                                            Press(Frm, "BtnOK")
                                                                        End Sub)
         Assert.Equal(2, Listed)
