@@ -437,9 +437,11 @@ Partial Public Class CFInsertSym
 		End If
 		If OptFind Then
 			' The stored layer target applies only when it is enabled and names an item. Otherwise
-			' the checkbox and combo values set in Insert are kept.
+			' the checkbox and combo values set in Insert are kept. Its layer is the one inserted to
+			' (InsLayerName held the text of the layer field, "- Calque courant -" when unchecked).
 			If CBool(OptInsertRow("InsToLayer")) AndAlso OptInsertRow("InsItemName").ToString <> String.Empty Then
 				e.InsItemName = OptInsertRow("InsItemName").ToString
+				e.InsLayerName = e.InsItemName
 				e.InsToLayer = CBool(OptInsertRow("InsToLayer"))
 			End If
 			e.RotateSym = CBool(OptInsertRow("OptRotate"))

@@ -510,7 +510,7 @@ Public Class SSAcAppTests
     ''' <summary>J027.7: SSINSERTSYM (CFC Sanitaire, the material by default) opens the symbol library (024) on
     ''' 027's data; on a fresh start (no type or symbol type chosen before) they are clicked; a symbol inserted from its
     ''' list (the floating browser then hides) comes back to 027, which loads its block and queues SSINSERT: the symbol
-    ''' is placed at the point given, with its information from the library.</summary>
+    ''' is placed at the point given, with its information from the library, on the layer of its insertion options.</summary>
     <Fact>
     Public Sub InsertSym_BrowserHandsTheSymbolBackToSsInsert()
         OnData(Sub(Data)
@@ -545,6 +545,7 @@ Public Class SSAcAppTests
                        Assert.Equal("Coude 88.5 DN50", Refs.Last().Name)
                        Assert.Equal(New Point3d(200, 200, 0), Refs.Last().Position)
                        Assert.Equal("361.050", CsSymInformations.GetInformations(Refs.Last().ObjectId).NoArticle)
+                       Assert.Equal("SAN_PE", Refs.Last().Layer) ' the layer of the symbol's insertion options
                    Finally
                        Browser.Close()
                    End Try
