@@ -149,10 +149,36 @@ Friend NotInheritable Class SelrevelTestData
         Find(Of ToolStrip)(Parent, ToolStripName).Items(ItemName).PerformClick()
     End Sub
 
+    ''' <summary>A mouse click on a tool strip item, as the strip gets it (move, press, release over the item).</summary>
+    Public Shared Sub MouseClick(Parent As Control, ToolStripName As String, ItemName As String)
+        Dim Strip = Find(Of ToolStrip)(Parent, ToolStripName)
+        Dim B = Strip.Items(ItemName).Bounds
+        Dim Mouse As New MouseEventArgs(MouseButtons.Left, 1, B.X + B.Width \ 2, B.Y + B.Height \ 2, 0)
+        For Each Name In {"OnMouseMove", "OnMouseDown", "OnMouseUp"}
+            GetType(ToolStrip).GetMethod(Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Strip, {Mouse})
+        Next
+    End Sub
+
     ''' <summary>A click on a tool strip item as its strip reports it (ItemClicked), as a mouse click does.</summary>
     Public Shared Sub ItemClicked(Parent As Control, ToolStripName As String, ItemName As String)
         Dim Strip = Find(Of ToolStrip)(Parent, ToolStripName)
         GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Strip, {New ToolStripItemClickedEventArgs(Strip.Items(ItemName))})
+    End Sub
+
+    ''' <summary>Values typed in a grid as a user does: a click on the cell of Row (-1: the add-row) and Column, then
+    ''' each value typed and Tab, Enter after the last (no value: the click only).</summary>
+    Public Shared Sub TypeIn(Grid As Control, Row As Integer, Column As String, ParamArray Values As String())
+        Dim View = Grid.Controls.OfType(Of DataGridView)().Single()
+        Dim Call_ = Sub(Name As String, Arg As Object) GetType(Control).GetMethod(Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {Arg.GetType()}, Nothing).Invoke(View, {Arg})
+        Dim Cell = View.GetCellDisplayRectangle(View.Columns(Column).Index, If(Row < 0, View.NewRowIndex, Row), False)
+        Call_("OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, Cell.X + 3, Cell.Y + 3, 0))
+        Call_("OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, Cell.X + 3, Cell.Y + 3, 0))
+        For i As Integer = 0 To Values.Length - 1
+            View.BeginEdit(True)
+            View.EditingControl.Text = Values(i)
+            Call_("ProcessDialogKey", If(i < Values.Length - 1, Keys.Tab, Keys.Enter))
+        Next
+        Pump()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -230,6 +256,24 @@ Public Class ObnoTiaTests
                                     Assert.Equal("Coude 88.5° PE", Shown)
                                     Assert.Equal("Tube acier 1/2""", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Désignation] FROM [Article Texte] WHERE [Tarif] = ? AND [NoArticle] = ?", "SELREVEL", "361.050"))
                                 End Sub)
+        End Using
+    End Sub
+
+    ''' <summary>J005.1: the navigator's "new", clicked, adds an article to the
+    ''' tariff; its number and designation typed in the detail fields and saved reach the tariff database.</summary>
+    <Fact>
+    Public Sub J005_1_NewArticle_IsSavedToTheTariffDatabase()
+        Using Data As New SelrevelTestData()
+            Using Frm = OpenCatalogue(LoadServer())
+                SelrevelTestData.Find(Of TabControl)(Frm, "Tab").SelectedIndex = 1 ' the tab "Détail Article"
+                SelrevelTestData.Pump()
+                SelrevelTestData.MouseClick(Frm, "BdnTarifToTexte", "BdnAddNewItem")
+                SelrevelTestData.Find(Of Control)(Frm, "ChpNoArticle").Text = "B-200"
+                SelrevelTestData.Find(Of Control)(Frm, "ChpDésignation").Text = "Coude 90"
+                Frm.ValidateChildren()
+                SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
+            End Using
+            Assert.Equal("Coude 90", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Désignation] FROM [Article Texte] WHERE [Tarif] = ? AND [NoArticle] = ?", "SELREVEL", "B-200"))
         End Using
     End Sub
 
