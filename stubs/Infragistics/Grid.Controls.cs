@@ -114,10 +114,8 @@ namespace Infragistics.Win.UltraWinGrid
             {
                 var ctx = base.BindingContext;
                 if (ctx == null) ctx = ownContext ?? (ownContext = new BindingContext()); else ownContext = null;
-                // a DataSet without a member binds to its first table (its relations give the child bands); the member
-                // of an UltraDataSource is its band, whose rows its list holds
-                boundMember = dataMember.Length == 0 && dataSource is DataSet ds && ds.Tables.Count > 0 ? ds.Tables[0].TableName
-                    : dataSource is UltraWinDataSource.UltraDataSource uds && dataMember == uds.Band.Key ? "" : dataMember;
+                // a DataSet without a member binds to its first table (its relations give the child bands)
+                boundMember = dataMember.Length == 0 && dataSource is DataSet ds && ds.Tables.Count > 0 ? ds.Tables[0].TableName : dataMember;
                 try { manager = (CurrencyManager)ctx[dataSource, boundMember]; }
                 catch (ArgumentException) { manager = null; }
             }
