@@ -450,7 +450,8 @@ namespace Infragistics.Win.UltraWinGrid
             view.VisibleChanged += (s, e) => { var r = hiddenAddRow; if (!view.Visible || r == null) return; hiddenAddRow = null; if (view.CurrentCell == null && r.IsAddRow) ActiveRowInternal = r; };
             // the grid's own mouse and key events come from the view
             view.MouseDown += (s, e) => OnMouseDown(Translate(e));
-            view.MouseUp += (s, e) => OnMouseUp(Translate(e));
+            // the grid's context menu opens on the grid itself (its handlers read the grid as the menu's SourceControl)
+            view.MouseUp += (s, e) => { var t = Translate(e); OnMouseUp(t); if (e.Button == MouseButtons.Right) ContextMenuStrip?.Show(this, t.Location); };
             view.MouseMove += (s, e) => OnMouseMove(Translate(e));
             view.MouseClick += (s, e) => OnMouseClick(Translate(e));
             view.MouseDoubleClick += (s, e) => OnMouseDoubleClick(Translate(e));
@@ -473,8 +474,7 @@ namespace Infragistics.Win.UltraWinGrid
         }
         MouseEventArgs Translate(MouseEventArgs e) { var p = PointToClient(view.PointToScreen(e.Location)); return new MouseEventArgs(e.Button, e.Clicks, p.X, p.Y, e.Delta); }
         public override bool AllowDrop { get => base.AllowDrop; set { base.AllowDrop = value; view.AllowDrop = value; } }
-        public override ContextMenuStrip ContextMenuStrip { get => base.ContextMenuStrip; set { base.ContextMenuStrip = value; view.ContextMenuStrip = value; } }
-        public override Font Font { get => base.Font; set { base.Font = value; view.Font = value; } }
+                public override Font Font { get => base.Font; set { base.Font = value; view.Font = value; } }
         public new bool Focus() => view.Focus();
         public new bool Focused => view.ContainsFocus;
         public override string Text { get => base.Text; set => base.Text = value; }
@@ -838,8 +838,8 @@ namespace Infragistics.Win.UltraWinGrid
                 if (u.PropertyDescriptor != null) v.DataPropertyName = u.Key;
                 v.HeaderText = u.Header.Caption;
                 v.Visible = !u.Hidden && !band.Hidden;
-                if (u.Width > 0) v.Width = Math.Max(u.Width, 5);
                 if (u.MinWidth > 0) v.MinimumWidth = Math.Min(u.MinWidth, 500);
+                if (u.Width > 0) v.Width = Math.Max(u.Width, Math.Max(v.MinimumWidth, 5)); // (as UltraGrid, no narrower than its MinWidth)
                 v.ReadOnly = !allowUpdate || u.CellActivation != Activation.AllowEdit || (u.PropertyDescriptor != null && u.PropertyDescriptor.IsReadOnly) || u.CellClickAction == CellClickAction.RowSelect || u.CellClickAction == CellClickAction.CellSelect;
                 v.SortMode = ov.HeaderClickAction == HeaderClickAction.SortSingle || ov.HeaderClickAction == HeaderClickAction.SortMulti || bo.HeaderClickAction == HeaderClickAction.SortSingle || bo.HeaderClickAction == HeaderClickAction.SortMulti ? DataGridViewColumnSortMode.Automatic : DataGridViewColumnSortMode.NotSortable;
                 if (!string.IsNullOrEmpty(u.Format)) v.DefaultCellStyle.Format = u.Format;

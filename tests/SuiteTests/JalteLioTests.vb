@@ -114,6 +114,9 @@ Public Class JalteLioTests
         OpenBrowser()
         ' The window's content is as wide as designed (no empty toolbar band beside it).
         Assert.InRange(SelrevelTestData.Find(Of Control)(Frm, "CFInsertSym_Fill_Panel").Width, 684, Frm.ClientSize.Width)
+        ' A move ends as a resize does (the screen sizes its columns then), and the window stays.
+        GetType(Form).GetMethod("OnResizeEnd", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Frm, {EventArgs.Empty})
+        Assert.False(Frm.IsDisposed)
         Assert.Equal(2, Files.Rows.Count)
         Dim Row As UltraGridRow = FileRow("Coude 88.5 DN50.dwg")
         Assert.True(CBool(Row.Cells("AsRef").Value))
