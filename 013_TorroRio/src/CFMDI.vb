@@ -614,6 +614,9 @@ Public Class CFMDI
         ' Create a new instance of the child form.
         If ObjInsertSym Is Nothing Then
             ObjInsertSym = New CFInsertSym
+            ' Its own binding context, as the host's window has: once the MDI form has one, Mono hands it to an MDI
+            ' child without binding the child's fields (opened again, its folder field stayed empty: no symbol listed).
+            ObjInsertSym.BindingContext = New BindingContext
             ' Make it a child of this MDI form before showing it.
             AddHandler ObjInsertSym.Closed, AddressOf InsertSym_Closed
         End If

@@ -95,10 +95,18 @@ Public Class TorroRioTests
     End Sub
 
     <Fact>
-    Public Sub J013_2_SymbolLibrary_OpensInWindowsMode()
+    Public Sub J013_2_SymbolLibrary_OpensInWindowsMode_AndListsItsSymbolsWhenOpenedAgain()
+        For Each Sym_ As String In {"Coude 88.5 DN50", "Coude 45 DN50"} ' the drawings of the library rows, as setup.sh writes them
+            Using Db As New Autodesk.AutoCAD.DatabaseServices.Database(True, True)
+                Db.SaveAs(Path.Combine(Data.Root, "Bibliothèque", "Sanitaire", "Coudes", Sym_ & ".dwg"), Autodesk.AutoCAD.DatabaseServices.DwgVersion.Current)
+            End Using
+        Next
+        Data.SetValue("SSAPPLICATION", "BiblioDir", Path.Combine(Data.Root, "Bibliothèque"))
+        CloseChild(Tool(Of JalteLio.CFInsertSym)("TsSymboles")) ' opened once before: the MDI form has its binding context
         Dim Sym = Tool(Of JalteLio.CFInsertSym)("TsSymboles")
         Assert.Equal(MelviBex.frmShowMode.Windows, Sym.FormShowMode)
         Assert.Equal(Data.DataBase, Sym.DataSource) ' the symbol tables of the program's database
+        Assert.Equal(2, SelrevelTestData.Find(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Sym, "GridFiles").Rows.Count)
         CloseChild(Sym)
     End Sub
 
