@@ -537,8 +537,9 @@ Public Class CsEuTpeEti
         End If
 
         Dim BlkExist As Boolean = False
-        ' The block is looked up first among blocks already in the drawing, then loaded from file.
-        Dim BlkId As ObjectId = LorbeNia.CsBlocks.GetBlockId(EtiBlock)
+        ' The block is looked up first among blocks already in the drawing (by its name: the file's name without
+        ' folder and extension, as GetBlockFile names it), then loaded from file.
+        Dim BlkId As ObjectId = LorbeNia.CsBlocks.GetBlockId(IO.Path.GetFileNameWithoutExtension(EtiBlock))
         If BlkId.IsValid And Not BlkId.IsErased Then
           BlkExist = True
         Else

@@ -329,7 +329,8 @@ Public Class TellaLiaTests
     End Sub
 
     ''' <summary>J014.6: SSNEWSTYLETITPE makes the label style SSPRTPE; SSINSERTEUETI replaces the picked pipe's
-    ''' label by a new MLeader linked to it, which shows the pipe's section, length and diameter.</summary>
+    ''' label by a new MLeader linked to it, which shows the pipe's section, length and diameter, still after
+    ''' SSMAJSTYLETITPE (the label block already in the drawing is kept, not loaded again).</summary>
     <Fact>
     Public Sub NewStyle_AndInsertEti_RelinksTheLabel()
         Run("SSNEWSTYLETITPE")
@@ -344,6 +345,7 @@ Public Class TellaLiaTests
         Dim Link As New LorbeNia.CsEtiInformations
         Assert.True(Link.GetAt(LorbeNia.CsObjectId.HandleToObjectId(NewEti)))
         Assert.Equal(Pipe.Handle.Value, Link.HandleObject)
+        Run("SSMAJSTYLETITPE")
         Using Tr As Transaction = Db.TransactionManager.StartTransaction()
             Dim Leader As MLeader = Tr.GetObject(LorbeNia.CsObjectId.HandleToObjectId(NewEti), OpenMode.ForRead)
             Dim Texts = CType(Tr.GetObject(Leader.BlockContentId, OpenMode.ForRead), BlockTableRecord).Cast(Of ObjectId)().
