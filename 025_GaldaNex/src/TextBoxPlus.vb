@@ -54,7 +54,7 @@ Public Class TextBoxPlus
         FmFolder
         FmFile
         ' Other spellings used by the designers of other parts
-        None = FmText : PERCENT = FmPercent : FOLDER = FmFolder
+        None = FmText : PERCENT = FmNumeric : FOLDER = FmFolder
         cmAff = FmCustom : Custom = FmCustom : FormatNum = FmCustom : NUM = FmCustom : NumDecimal = FmCustom
         RealNumber = FmCustom : WithDecimals = FmCustom
         ClassicNum = FmNumeric : Cust = FmNumeric : DecimalNumber = FmNumeric : FloatingNumber = FmNumeric : Num_CustomText = FmNumeric : NumberFormat = FmNumeric : NumDecimax = FmNumeric : Number = FmNumeric : NumbType = FmNumeric : NumericOnly = FmNumeric : TypeNumerique = FmNumeric : EnterLeave = FmNumeric

@@ -394,7 +394,7 @@ Public Class TellaLiaTests
     End Sub
 
     ''' <summary>J014.10: SSOPTPRTPE: a Prp_EuTpe row edited in the dialog and saved with Ok is written back to
-    ''' the database (DataUpdated -> Update_Prp_EUTpe).</summary>
+    ''' the database (DataUpdated -> Update_Prp_EUTpe); the slope (2 %, its default) is kept as it is shown.</summary>
     <Fact>
     Public Sub OptPrTpe_WritesTheEditedRow()
         ' The dialog and its boxes are answered here alone: the probe would close the dialog before its answer.
@@ -409,6 +409,7 @@ Public Class TellaLiaTests
                       If F.Visible Then F.Close()
                   End Sub))
         Assert.True("363.999" = SelrevelTestData.Scalar(Data.DataBase, "SELECT NoArticle FROM Prp_EuTpe WHERE Diamètre = 125"), Out)
+        Assert.Equal(2.0, CsAppEuPe.DefTpePente)
     End Sub
 
     ''' <summary>J014.11: SSLAYERSETPRFEU Etiquette makes the network's label layer (CadNorm) and sets it
