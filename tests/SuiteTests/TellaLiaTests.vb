@@ -329,7 +329,8 @@ Public Class TellaLiaTests
     End Sub
 
     ''' <summary>J014.6: SSNEWSTYLETITPE makes the label style SSPRTPE; SSINSERTEUETI replaces the picked pipe's
-    ''' label by a new MLeader linked to it, which shows the pipe's section, length and diameter.</summary>
+    ''' label by a new MLeader linked to it, which shows the pipe's section, length and diameter, still after
+    ''' SSMAJSTYLETITPE (the label block already in the drawing is kept, not loaded again).</summary>
     <Fact>
     Public Sub NewStyle_AndInsertEti_RelinksTheLabel()
         Run("SSNEWSTYLETITPE")
@@ -344,6 +345,7 @@ Public Class TellaLiaTests
         Dim Link As New LorbeNia.CsEtiInformations
         Assert.True(Link.GetAt(LorbeNia.CsObjectId.HandleToObjectId(NewEti)))
         Assert.Equal(Pipe.Handle.Value, Link.HandleObject)
+        Run("SSMAJSTYLETITPE")
         Using Tr As Transaction = Db.TransactionManager.StartTransaction()
             Dim Leader As MLeader = Tr.GetObject(LorbeNia.CsObjectId.HandleToObjectId(NewEti), OpenMode.ForRead)
             Dim Texts = CType(Tr.GetObject(Leader.BlockContentId, OpenMode.ForRead), BlockTableRecord).Cast(Of ObjectId)().
@@ -392,7 +394,7 @@ Public Class TellaLiaTests
     End Sub
 
     ''' <summary>J014.10: SSOPTPRTPE: a Prp_EuTpe row edited in the dialog and saved with Ok is written back to
-    ''' the database (DataUpdated -> Update_Prp_EUTpe).</summary>
+    ''' the database (DataUpdated -> Update_Prp_EUTpe); the slope (2 %, its default) is kept as it is shown.</summary>
     <Fact>
     Public Sub OptPrTpe_WritesTheEditedRow()
         ' The dialog and its boxes are answered here alone: the probe would close the dialog before its answer.
@@ -407,6 +409,7 @@ Public Class TellaLiaTests
                       If F.Visible Then F.Close()
                   End Sub))
         Assert.True("363.999" = SelrevelTestData.Scalar(Data.DataBase, "SELECT NoArticle FROM Prp_EuTpe WHERE Diamètre = 125"), Out)
+        Assert.Equal(2.0, CsAppEuPe.DefTpePente)
     End Sub
 
     ''' <summary>J014.11: SSLAYERSETPRFEU Etiquette makes the network's label layer (CadNorm) and sets it
