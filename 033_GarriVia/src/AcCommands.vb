@@ -831,8 +831,7 @@ Public Class AcCommands
                 .OwnerIdent = AcLicenceManager.GetIdent(GetXRegBOOL(RegRootKey.CurrentUser, "Licence\SELREVEL", "FormatWithSpace", True))
             End With
 
-            Application.ShowModalDialog(ObjAcLayersConverter)
-            Select Case ObjAcLayersConverter.DialogResult
+            Select Case Application.ShowModalDialog(ObjAcLayersConverter)
                 Case System.Windows.Forms.DialogResult.None
                 Case System.Windows.Forms.DialogResult.OK
                 Case System.Windows.Forms.DialogResult.Cancel
