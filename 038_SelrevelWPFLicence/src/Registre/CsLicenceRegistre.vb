@@ -47,7 +47,7 @@ Namespace Registre
         ''' <returns>Valeur string()</returns>
         Public Shared Function GetLicenceRentExpire() As String
 
-            Return CsRegistre.GetValueStrInRegLicence("RentLicenceExpire", "31.12.2020")
+            Return CsRegistre.GetValueStrInRegLicence("RentLicenceExpire", "31/12/2020")
 
         End Function
 
