@@ -391,9 +391,9 @@ Partial Public Class CFAcRedefBlock
     End Sub
 
     Private Sub TsExcludeFile_Click(sender As Object, e As EventArgs) Handles TsExcludeFile.Click
-        ' Exactly one selected row is required. The file name comes from the DwgFileName column.
+        ' Exactly one selected row is required. The file name comes from the FoundFileBlock column.
         If LwMain.SelectedItems.Count = 1 Then
-            Dim oFileName As String = LwMain.SelectedItems(0).SubItems("DwgFileName").Value.ToString()
+            Dim oFileName As String = LwMain.SelectedItems(0).SubItems("FoundFileBlock").Value.ToString()
             m_ExcludeFilelist.Add(oFileName)
             LwExcludeFile.Items.Add(LwExcludeFile.Items.Count.ToString, oFileName)
 
