@@ -94,12 +94,10 @@ Partial Public Class CsUpgrader
         DwgUpgrade.Text = "Mise à niveau au Format 2018 de fichiers Autocad"
         DwgUpgrade.ShowDialog()
         If DwgUpgrade.DialogResult = DialogResult.OK AndAlso DwgUpgrade.FilesToUpgrade.Count > 0 Then
-            ' The DocumentActivated handler is detached while drawings are opened and closed. The
-            ' same number of handlers is added back afterwards.
-            RemoveHandler Application.DocumentManager.DocumentActivated, AddressOf CsAcAppTools.DocumentActivated
+            ' The DocumentActivated handler is detached while drawings are opened and closed, then
+            ' attached again, once, as Initialize attached it.
             RemoveHandler Application.DocumentManager.DocumentActivated, AddressOf CsAcAppTools.DocumentActivated
             UpGradeProcess(DwgUpgrade.FilesToUpgrade, DwgUpgrade.OptUpgrade)
-            AddHandler Application.DocumentManager.DocumentActivated, AddressOf CsAcAppTools.DocumentActivated
             AddHandler Application.DocumentManager.DocumentActivated, AddressOf CsAcAppTools.DocumentActivated
         End If
         DwgUpgrade = Nothing
