@@ -963,7 +963,9 @@ namespace Infragistics.Win.UltraWinGrid
                     }
                 }
             }
-            if (!FireBeforeCellUpdate(cell, nv)) { e.Cancel = false; view.CancelEdit(); }
+            // a refused value: the cell keeps its value (Mono's grid writes the value it parsed before this event unless the
+            // commit is cancelled)
+            if (!FireBeforeCellUpdate(cell, nv)) { e.Cancel = true; view.Undo(); }
         }
         /// <summary>A value typed in the add-row (which holds no item) is committed: the data row is added (AddNew, with the
         /// columns' default values) and the value goes into its cell through the cell's editor, as typed.</summary>
@@ -1130,6 +1132,9 @@ namespace Infragistics.Win.UltraWinGrid
             readonly UltraGrid owner;
             public GridView(UltraGrid owner) { this.owner = owner; }
             internal bool VScrollVisible => VerticalScrollBar != null && VerticalScrollBar.Visible;
+            /// <summary>Mono's grid never sets IsCurrentCellDirty (its editors tell it nothing): the editor's own flag says
+            /// whether its value was changed.</summary>
+            internal new bool IsCurrentCellDirty => base.IsCurrentCellDirty || IsCurrentCellInEditMode && EditingControl is IDataGridViewEditingControl ec && ec.EditingControlValueChanged;
             // Mono's DataGridView adds an item to the bound list (OnUserAddedRow -> AddNew) as soon as its current cell
             // lands on the add-row, and again when the list position then moves there (the first, blank, item is
             // committed); Infragistics' add-row adds the data row only when a value typed in it is committed. So the
@@ -1145,11 +1150,34 @@ namespace Infragistics.Win.UltraWinGrid
                 CancelEdit();
                 if (!string.IsNullOrEmpty(Convert.ToString(text))) owner.AddRowFromTemplate(c.ColumnIndex, text);
             }
-            public new bool EndEdit() { if (owner.committing) return true; CommitAddRow(); return base.EndEdit(); }
+            /// <summary>The value typed in the current cell is committed alone first: Mono's grid, when its EndEdit can't commit
+            /// it (refused, or not of the column's type), commits the list's current row under the open editor (a new row too,
+            /// which the grid then shows twice, the editor left over). Such a value keeps the cell in edit mode, its editor
+            /// focused; one that a handler refused was undone.</summary>
+            bool CommitCell()
+            {
+                if (!IsCurrentCellInEditMode || !IsCurrentCellDirty) return true;
+                if (!CommitEdit(DataGridViewDataErrorContexts.Commit)) { EditingControl?.Focus(); return !IsCurrentCellInEditMode; }
+                if (EditingControl is IDataGridViewEditingControl ec) ec.EditingControlValueChanged = false;
+                return true;
+            }
+            public new bool EndEdit() { if (owner.committing) return true; CommitAddRow(); return CommitCell() && base.EndEdit(); }
             protected override void OnLeave(EventArgs e) { CommitAddRow(); base.OnLeave(e); if (owner.UpdateMode == UpdateMode.OnRowChangeOrLostFocus || owner.UpdateMode == UpdateMode.OnCellChangeOrLostFocus) owner.CommitRow(); }
-            protected override void OnMouseDown(MouseEventArgs e) { CommitAddRow(); base.OnMouseDown(e); }
+            protected override void OnMouseDown(MouseEventArgs e) { CommitAddRow(); if (CommitCell()) base.OnMouseDown(e); }
+            /// <summary>The cell's edit is undone; the grid keeps the focus that its editor had (Mono's grid drops it).</summary>
+            internal void Undo() { bool focus = EditingControl?.ContainsFocus == true; CancelEdit(); if (focus) Focus(); }
+            /// <summary>Escape, as the grid's: it undoes the cell's edit; out of edit mode, it drops a row being added (its item
+            /// not yet committed to the list), as the add-row does.</summary>
+            bool Escape()
+            {
+                var m = owner.CurrencyManager;
+                if (IsCurrentCellInEditMode) Undo();
+                else if (m != null && CurrentCell?.RowIndex == m.Position && m.Current is DataRowView v && v.IsNew) m.CancelCurrentEdit();
+                else return false;
+                return true;
+            }
             int keying;
-            protected override bool ProcessDataGridViewKey(KeyEventArgs e) { keying++; try { if (e.KeyCode == Keys.Enter) CommitAddRow(); return base.ProcessDataGridViewKey(e); } finally { keying--; } }
+            protected override bool ProcessDataGridViewKey(KeyEventArgs e) { keying++; try { if (e.KeyCode == Keys.Enter) { CommitAddRow(); if (!CommitCell()) return true; } if (e.KeyCode == Keys.Escape && Escape()) return true; return base.ProcessDataGridViewKey(e); } finally { keying--; } }
             protected override bool ProcessDialogKey(Keys keyData) { keying++; try { if ((keyData & Keys.KeyCode) == Keys.Enter) CommitAddRow(); return base.ProcessDialogKey(keyData); } finally { keying--; } }
             protected override bool SetCurrentCellAddressCore(int columnIndex, int rowIndex, bool setAnchorCellAddress, bool validateCurrentCell, bool throughMouseClick)
             {

@@ -166,7 +166,7 @@ Friend NotInheritable Class SelrevelTestData
     End Sub
 
     ''' <summary>Values typed in a grid as a user does: a click on the cell of Row (-1: the add-row) and Column, then
-    ''' each value typed and Tab, Enter after the last (no value: the click only).</summary>
+    ''' each value typed and Tab, Enter after the last (no value: the click only; Nothing: Escape).</summary>
     Public Shared Sub TypeIn(Grid As Control, Row As Integer, Column As String, ParamArray Values As String())
         Dim View = Grid.Controls.OfType(Of DataGridView)().Single()
         Dim Call_ = Sub(Name As String, Arg As Object) GetType(Control).GetMethod(Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {Arg.GetType()}, Nothing).Invoke(View, {Arg})
@@ -174,6 +174,7 @@ Friend NotInheritable Class SelrevelTestData
         Call_("OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, Cell.X + 3, Cell.Y + 3, 0))
         Call_("OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, Cell.X + 3, Cell.Y + 3, 0))
         For i As Integer = 0 To Values.Length - 1
+            If Values(i) Is Nothing Then Call_("ProcessDialogKey", Keys.Escape) : Continue For
             View.BeginEdit(True)
             View.EditingControl.Text = Values(i)
             Call_("ProcessDialogKey", If(i < Values.Length - 1, Keys.Tab, Keys.Enter))

@@ -369,7 +369,8 @@ Public Class SylaVoTests
     End Sub
 
     ''' <summary>J030.8: SSELEVATION: two rows typed in the elevation grid's add-row and saved with Ok are written
-    ''' to Prp_Elevation.</summary>
+    ''' to Prp_Elevation; a blank text is refused (BeforeCellUpdate), and a new row left with Escape after a value its
+    ''' column refuses is dropped.</summary>
     <Fact>
     Public Sub Elevation_SavesTheRowsTypedInTheGrid()
         Run("SSELEVATION", {},
@@ -377,6 +378,10 @@ Public Class SylaVoTests
                 Dim Grid = SelrevelTestData.Find(Of Control)(F, "GridElevation")
                 SelrevelTestData.TypeIn(Grid, -1, "DisplayTexte", "Niveau essai", "3.25")
                 SelrevelTestData.TypeIn(Grid, -1, "DisplayTexte", "Rez", "0.5")
+                SelrevelTestData.TypeIn(Grid, 0, "DisplayTexte", "")
+                Using SelrevelTestData.AnswerBoxes()
+                    SelrevelTestData.TypeIn(Grid, -1, "DisplayTexte", "Abandon", "abc", Nothing, Nothing)
+                End Using
                 Click(F, "BtnOk")
                 If F.Visible Then F.Close()
             End Sub, "CFAcElevation")
