@@ -1132,6 +1132,10 @@ namespace Infragistics.Win.UltraWinGrid
             readonly UltraGrid owner;
             public GridView(UltraGrid owner) { this.owner = owner; }
             internal bool VScrollVisible => VerticalScrollBar != null && VerticalScrollBar.Visible;
+            /// <summary>Mono's grid can't move its current row while it shows no full row (its scroll code reads the row before
+            /// the first): it is laid out at least a row high, the grid around it showing what fits.</summary>
+            protected override void SetBoundsCore(int x, int y, int width, int height, BoundsSpecified specified)
+                => base.SetBoundsCore(x, y, width, Math.Max(height, ColumnHeadersHeight + RowTemplate.Height + SystemInformation.HorizontalScrollBarHeight), specified);
             /// <summary>Mono's grid never sets IsCurrentCellDirty (its editors tell it nothing): the editor's own flag says
             /// whether its value was changed.</summary>
             internal new bool IsCurrentCellDirty => base.IsCurrentCellDirty || IsCurrentCellInEditMode && EditingControl is IDataGridViewEditingControl ec && ec.EditingControlValueChanged;

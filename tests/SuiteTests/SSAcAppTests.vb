@@ -609,24 +609,28 @@ Public Class SSAcAppTests
         End Try
     End Sub
     ''' <summary>J027.9: SSGETREFERENCE lists the picked SELREVEL objects in the reference grid (CFAcReference);
-    ''' a designation edited there is written back to the object on OK. SSETSYMINFOS opens the grid on the
-    ''' object it writes its information on.</summary>
+    ''' a designation edited there (Enter: the next row, in the grid that the window's default height leaves showing no
+    ''' full row) is written back to the object on OK. SSETSYMINFOS opens the grid on the object it writes its
+    ''' information on.</summary>
     <Fact>
     Public Sub ReferenceGrid_ListsTheObjects_AndWritesTheEditsBack()
         Dim Ids = NewPolylines(2)
         Run("SSPE110", {HandleList(Ids), ""})
-        Dim Listed As Integer = -1
+        Dim Listed As Integer = -1, Edited As Long
+        Using Key = Registry.LocalMachine.CreateSubKey("SOFTWARE\SELRILIN\SELREVEL\SSREFERENCE")
+            Key.DeleteValue("Height", False) ' the window at its default height
+        End Using
         RunDialog("SSGETREFERENCE", {HandleList(Ids), ""}, "CFAcReference", Sub(Frm)
                                                                            Dim Grid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridReference")
                                                                            Listed = Grid.Controls.OfType(Of DataGridView)().Single().Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow) ' the rows shown
-                                                                           Dim Row = Grid.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(r) CLng(r.Cells("Handle").Value) = Ids(1).Handle.Value)
-                                                                           Frm.Height = 620 ' the window made taller, for its grid
-                                                                           SelrevelTestData.TypeIn(Grid, Row.Index, "Désignation", "Tube PE cuisine")
+                                                                           Edited = CLng(Grid.Rows(0).Cells("Handle").Value)
+                                                                           SelrevelTestData.TypeIn(Grid, 0, "Désignation", "Tube PE cuisine")
                                                                            Press(Frm, "BtnOK")
                                                                        End Sub)
         Assert.Equal(2, Listed)
-        Assert.Equal("Tube PE cuisine", CsSymInformations.GetXrdInformations(Ids(1)).Désignation)
-        Assert.NotEqual("Tube PE cuisine", CsSymInformations.GetXrdInformations(Ids(0)).Désignation)
+        For Each Id In Ids
+            Assert.Equal(Id.Handle.Value = Edited, CsSymInformations.GetXrdInformations(Id).Désignation = "Tube PE cuisine")
+        Next
         Listed = -1
         RunDialog("SSETSYMINFOS", {HandleList(Ids.Take(1))}, "CFAcReference", Sub(Frm)
                                                                              Listed = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridReference").Rows.Count
