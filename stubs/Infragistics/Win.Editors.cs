@@ -442,8 +442,9 @@ namespace Infragistics.Win.UltraWinEditors
         protected override void OnValidating(CancelEventArgs e)
         {
             base.OnValidating(e);
-            if (LimitToList && SelectedIndex < 0 && base.Text.Length > 0 && ItemNotInList != null)
-            { var a = new ValidationErrorEventArgs(null, ""); a.InvalidText = base.Text; ItemNotInList(this, a); if (a.RetainFocus) e.Cancel = true; }
+            // LimitToList: a text that is no item of the list keeps the focus, unless ItemNotInList lets it go
+            if (LimitToList && SelectedIndex < 0 && base.Text.Length > 0 && valueList.GetValue(base.Text) == null)
+            { var a = new ValidationErrorEventArgs(null, "") { InvalidText = base.Text, RetainFocus = true }; ItemNotInList?.Invoke(this, a); if (a.RetainFocus) e.Cancel = true; }
         }
         public bool IsItemInList() => SelectedIndex >= 0;
         public bool IsItemInList(string text) => FindStringExact(text) >= 0;

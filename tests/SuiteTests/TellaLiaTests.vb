@@ -430,8 +430,8 @@ Public Class TellaLiaTests
         End Using
     End Function
 
-    ''' <summary>J014.9: SSETPTS writes the data typed in CFPts (diameter, K label upper-cased, K value) into the
-    ''' record of the picked reference point.</summary>
+    ''' <summary>J014.9: SSETPTS writes the data typed in CFPts (diameter, K label upper-cased, K value, PE type) into the
+    ''' record of the picked reference point; a number typed as the PE type, no item of its list, keeps the focus there.</summary>
     <Fact>
     Public Sub SetPts_WritesTheDialogsDataToThePoint()
         Run("SSINSTPS", "9000,9000", "0", "")
@@ -439,6 +439,14 @@ Public Class TellaLiaTests
         Probe.Terminate()
         Dim Out As String = RunDialog("SSETPTS", "CFPts",
                   Sub(F)
+                      Dim TypePe As ComboBox = Member(F, "CbTypePe")
+                      For Each Typed In {"110", "Pe Silent"}
+                          TypePe.Select()
+                          TypePe.SelectedIndex = -1 ' (a key typed in the field leaves no item chosen)
+                          TypePe.Text = Typed
+                          Member(F, "ChpDiamètre").Select()
+                      Next
+                      Assert.Equal("Pe Silent", TypePe.Text)
                       Member(F, "ChpDiamètre").Text = "125"
                       Member(F, "ChpKlabel").Text = "k1"
                       Member(F, "ChpKvalue").Text = "40"
@@ -448,6 +456,7 @@ Public Class TellaLiaTests
         Assert.True(125.0 = Item.Diamètre, Out)
         Assert.Equal("K1", Item.Klabel)
         Assert.Equal(40.0, Item.Kvalue)
+        Assert.Equal(EuPeTypePe.PeSilent, Item.PtsTypePe)
     End Sub
 
     ''' <summary>J014.9: SSPROPPTS shows the picked piece's reference point in CFPropPts and puts a marker point
