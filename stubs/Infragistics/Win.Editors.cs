@@ -439,13 +439,17 @@ namespace Infragistics.Win.UltraWinEditors
         protected override void OnTextChanged(EventArgs e) { base.OnTextChanged(e); if (!syncing) ValueChanged?.Invoke(this, EventArgs.Empty); }
         protected override void OnDropDown(EventArgs e) { var c = new CancelEventArgs(); BeforeDropDown?.Invoke(this, c); base.OnDropDown(e); AfterDropDown?.Invoke(this, EventArgs.Empty); }
         protected override void OnDropDownClosed(EventArgs e) { base.OnDropDownClosed(e); AfterCloseUp?.Invoke(this, EventArgs.Empty); }
+        /// <summary>LimitToList: the editor left with a text that is no item of its list keeps the focus, unless ItemNotInList
+        /// lets it go (only an editor entered: Mono's form, as it closes, also validates those never entered).</summary>
         protected override void OnValidating(CancelEventArgs e)
         {
             base.OnValidating(e);
-            // LimitToList: a text that is no item of the list keeps the focus, unless ItemNotInList lets it go
-            if (LimitToList && SelectedIndex < 0 && base.Text.Length > 0 && valueList.GetValue(base.Text) == null)
+            if (entered && LimitToList && SelectedIndex < 0 && base.Text.Length > 0 && valueList.GetValue(base.Text) == null)
             { var a = new ValidationErrorEventArgs(null, "") { InvalidText = base.Text, RetainFocus = true }; ItemNotInList?.Invoke(this, a); if (a.RetainFocus) e.Cancel = true; }
         }
+        bool entered;
+        protected override void OnEnter(EventArgs e) { entered = true; base.OnEnter(e); }
+        protected override void OnValidated(EventArgs e) { entered = false; base.OnValidated(e); }
         public bool IsItemInList() => SelectedIndex >= 0;
         public bool IsItemInList(string text) => FindStringExact(text) >= 0;
         /// <summary>An index set while the list is still empty is ignored (the ComboBox would throw).</summary>
