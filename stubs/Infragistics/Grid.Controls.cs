@@ -1244,7 +1244,7 @@ namespace Infragistics.Win.UltraWinGrid
             Controls.Add(box);
             Height = box.PreferredHeight;
             ButtonsRight = new Infragistics.Win.UltraWinEditors.EditorButtonsCollection { Changed = ShowButtons };
-            box.SelectedIndexChanged += (s, e) => { if (syncing) return; var r = SelectedRow; Raise(RowSelected, new RowSelectedEventArgs(r)); Raise(ValueChanged, EventArgs.Empty); };
+            box.SelectedIndexChanged += (s, e) => { if (syncing) return; var r = SelectedRow; Follow(); Raise(RowSelected, new RowSelectedEventArgs(r)); Raise(ValueChanged, EventArgs.Empty); };
             box.TextChanged += (s, e) => { if (!syncing) { OnTextChanged(e); if (box.SelectedIndex < 0) Raise(ValueChanged, EventArgs.Empty); } };
             box.DropDown += (s, e) => { Raise(BeforeDropDown, new CancelEventArgs()); Raise(AfterDropDown, EventArgs.Empty); };
             box.DropDownClosed += (s, e) => Raise(AfterCloseUp, EventArgs.Empty);
@@ -1325,7 +1325,9 @@ namespace Infragistics.Win.UltraWinGrid
             finally { syncing = false; }
         }
         /// <summary>The chosen row.</summary>
-        public UltraGridRow SelectedRow { get => (box.SelectedItem as Item)?.Row; set { var i = IndexOf(value); box.SelectedIndex = i; } }
+        public UltraGridRow SelectedRow { get => (box.SelectedItem as Item)?.Row; set { var i = IndexOf(value); box.SelectedIndex = i; Follow(); } }
+        /// <summary>With SyncWithCurrencyManager, the picked row becomes the current one of the bound list (a child list bound to it follows).</summary>
+        void Follow() { var r = SelectedRow; if (SyncWithCurrencyManager && manager != null && r != null && r.Index >= 0 && manager.Position != r.Index) manager.Position = r.Index; }
         public UltraGridRow ActiveRow { get => SelectedRow; set => SelectedRow = value; }
         internal override UltraGridRow ActiveRowInternal { get => SelectedRow; set => SelectedRow = value; }
         int IndexOf(UltraGridRow r) { for (int i = 0; i < box.Items.Count; i++) if (((Item)box.Items[i]).Row == r) return i; return -1; }

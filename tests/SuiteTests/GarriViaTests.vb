@@ -813,6 +813,47 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
+    ''' <summary>J033.8: SSLAYERSCONVERTER in the trial; a model made with "Nouveau Modèle", a layer added with the
+    ''' navigator's "Nouveau", saved with Ok: reopened, the window shows that model with its layer.</summary>
+    <Fact>
+    Public Sub LayersConverter_Reopened_ShowsTheLayersOfTheSavedModel()
+        EnsureLoaded()
+        Const TrialKey As String = "HKEY_CLASSES_ROOT\CLSID\{E84E32CD-D9AC-4B11-81DD-1A9321CDE8DE}"
+        Dim TrialBefore As Object = Microsoft.Win32.Registry.GetValue(TrialKey, "ProgId", Nothing)
+        Microsoft.Win32.Registry.SetValue(TrialKey, "ProgId", Date.Today.ToFileTime(), Microsoft.Win32.RegistryValueKind.QWord)
+        WithData(Sub(Data)
+                     AcStandIn.HostSession.NewDrawing()
+                     Dim Model As String = Nothing, Layers As New List(Of String)
+                     DrivingErrors.Clear()
+                     Try
+                         Using Boxer = Answering(WinForms.DialogResult.Yes, New List(Of String)),
+                               Dlg = Driving(Sub(D As CFAcLayersConverterDlg) Ctl(Of WinForms.Button)(D, "BtnOk").PerformClick()),
+                               Driver = Driving(Sub(F As CFAcLayersConverter)
+                                                    Ctl(Of WinForms.Button)(F, "BtnAddModel").PerformClick()
+                                                    SelrevelTestData.ItemClicked(F, "BdnLayers", "BdnAddNewItem")
+                                                    Ctl(Of WinForms.Button)(F, "BtnOk").PerformClick()
+                                                End Sub)
+                             Run("SSLAYERSCONVERTER")
+                         End Using
+                         Using Driver = Driving(Sub(F As CFAcLayersConverter)
+                                                    Model = Ctl(Of Infragistics.Win.UltraWinGrid.UltraCombo)(F, "CbModel").Text
+                                                    For Each R In Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(F, "GridLayers").Rows
+                                                        Layers.Add(R.Cells("cLayerName").Text)
+                                                    Next
+                                                    Ctl(Of WinForms.Button)(F, "BtnAnnuler").PerformClick()
+                                                End Sub)
+                             Run("SSLAYERSCONVERTER")
+                         End Using
+                         Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors))
+                         Assert.Equal("Model_0", Model)
+                         Assert.Equal({"Calque_0"}, Layers)
+                     Finally
+                         AcCommands.ObjAcLayersConverter?.Dispose() : AcCommands.ObjAcLayersConverter = Nothing
+                         If TrialBefore Is Nothing Then Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CLSID\{E84E32CD-D9AC-4B11-81DD-1A9321CDE8DE}", True).DeleteValue("ProgId", False) Else Microsoft.Win32.Registry.SetValue(TrialKey, "ProgId", TrialBefore)
+                     End Try
+                 End Sub)
+    End Sub
+
     ''' <summary>J033.10 (the handler of 017 CFLayerIsol's DataUpdated): the groups the dialog added are merged into the
     ''' data server and written to the LyIsol_ tables.</summary>
     <Fact>
