@@ -53,13 +53,15 @@ namespace Autodesk.AutoCAD.EditorInput
         public string GetDisplayString(bool showNoDefault) => list.Count == 0 ? "" : "[" + string.Join("/", list.Where(k => k.Visible).Select(k => k.DisplayName)) + "]";
         public IEnumerator<Keyword> GetEnumerator() => list.GetEnumerator();
         IEnumerator IEnumerable.GetEnumerator() => GetEnumerator();
-        /// <summary>The keyword an answer names (whole name or a unique start, case ignored).</summary>
+        /// <summary>The keyword an answer names (whole name, then its capital letters, then a unique start; case ignored).</summary>
         internal Keyword Find(string input)
         {
             if (string.IsNullOrEmpty(input)) return null;
             string s = input.TrimStart('_');
             var exact = list.FirstOrDefault(k => k.Enabled && (string.Equals(k.GlobalName, s, StringComparison.OrdinalIgnoreCase) || string.Equals(k.LocalName, s, StringComparison.OrdinalIgnoreCase) || string.Equals(k.DisplayName, s, StringComparison.OrdinalIgnoreCase)));
             if (exact != null) return exact;
+            var caps = list.FirstOrDefault(k => k.Enabled && string.Equals(new string(k.LocalName.Where(char.IsUpper).ToArray()), s, StringComparison.OrdinalIgnoreCase));
+            if (caps != null) return caps;
             var pre = list.Where(k => k.Enabled && (k.LocalName.StartsWith(s, StringComparison.OrdinalIgnoreCase) || k.GlobalName.StartsWith(s, StringComparison.OrdinalIgnoreCase))).ToList();
             return pre.Count == 1 ? pre[0] : null;
         }
