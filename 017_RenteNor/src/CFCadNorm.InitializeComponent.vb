@@ -398,13 +398,18 @@ Partial Class CFCadNorm
         Me.TabMain.Tabs.Add(New Infragistics.Win.UltraWinTabControl.UltraTab("Options", "Importer/Exporter")).TabPage = Me.TabPageMainOptions
         Me.TabMain.Tabs.Add(New Infragistics.Win.UltraWinTabControl.UltraTab("Preferences", "Préférences")).TabPage = Me.UltraTabPageControl4
         Me.TabPageMainDwgAlias.Name = "TabPageMainDwgAlias"
+        Me.TabPageMainDwgAlias.Size = New System.Drawing.Size(992, 586)
         Me.TabPageMainDbAlias.Name = "TabPageMainDbAlias"
+        Me.TabPageMainDbAlias.Size = New System.Drawing.Size(992, 586)
         Me.TabPageMainOptions.Name = "TabPageMainOptions"
+        Me.TabPageMainOptions.Size = New System.Drawing.Size(992, 586)
         Me.UltraTabPageControl4.Name = "UltraTabPageControl4"
+        Me.UltraTabPageControl4.Size = New System.Drawing.Size(992, 586)
         Me.UltraTabSharedControlsPage1.Name = "UltraTabSharedControlsPage1"
         '
         'TabDwg
         '
+        Me.TabDwg.Size = New System.Drawing.Size(992, 586)
         Me.TabDwg.Controls.Add(Me.UltraTabSharedControlsPage3)
         Me.TabDwg.Controls.Add(Me.UltraTabPageControl1)
         Me.TabDwg.Controls.Add(Me.UltraTabPageControl3)
@@ -412,11 +417,14 @@ Partial Class CFCadNorm
         Me.TabDwg.Tabs.Add(New Infragistics.Win.UltraWinTabControl.UltraTab("DwgAlias", "Alias")).TabPage = Me.UltraTabPageControl1
         Me.TabDwg.Tabs.Add(New Infragistics.Win.UltraWinTabControl.UltraTab("DwgGroupe", "Groupes")).TabPage = Me.UltraTabPageControl3
         Me.UltraTabPageControl1.Name = "UltraTabPageControl1"
+        Me.UltraTabPageControl1.Size = New System.Drawing.Size(984, 560)
         Me.UltraTabPageControl3.Name = "UltraTabPageControl3"
+        Me.UltraTabPageControl3.Size = New System.Drawing.Size(984, 560)
         Me.UltraTabSharedControlsPage3.Name = "UltraTabSharedControlsPage3"
         '
         'TabDb
         '
+        Me.TabDb.Size = New System.Drawing.Size(992, 586)
         Me.TabDb.Controls.Add(Me.UltraTabSharedControlsPage2)
         Me.TabDb.Controls.Add(Me.UltraTabPageControl2)
         Me.TabDb.Controls.Add(Me.TabPageDbGroupe)
@@ -424,7 +432,9 @@ Partial Class CFCadNorm
         Me.TabDb.Tabs.Add(New Infragistics.Win.UltraWinTabControl.UltraTab("DbAlias", "Alias")).TabPage = Me.UltraTabPageControl2
         Me.TabDb.Tabs.Add(New Infragistics.Win.UltraWinTabControl.UltraTab("DbGroupe", "Groupes")).TabPage = Me.TabPageDbGroupe
         Me.UltraTabPageControl2.Name = "UltraTabPageControl2"
+        Me.UltraTabPageControl2.Size = New System.Drawing.Size(984, 560)
         Me.TabPageDbGroupe.Name = "TabPageDbGroupe"
+        Me.TabPageDbGroupe.Size = New System.Drawing.Size(984, 560)
         Me.UltraTabSharedControlsPage2.Name = "UltraTabSharedControlsPage2"
         '
         'StatusBar
