@@ -31,6 +31,8 @@ namespace AcHost
                 reader.Start();
                 HostSession.LineReader = () =>
                 {
+                    // a window that the command closed leaves the screen when messages are next pumped
+                    if (System.Windows.Forms.Application.OpenForms.Count == 0) System.Windows.Forms.Application.DoEvents();
                     for (; ; )
                     {
                         if (HostSession.InputQueued) return "";   // what a window sent runs before the next line, as typed
