@@ -86,6 +86,8 @@ namespace Infragistics.Win.UltraWinGrid
             if (watched != null) watched.DataMemberChanged += OnWatchedMember;
         }
         void OnWatchedMember(object sender, EventArgs e) { if (watched.DataMember.Length > 0) watchedMember = watched.DataMember; }
+        readonly List<BindingSource> chain = new List<BindingSource>();
+        void OnChainCurrent(object sender, EventArgs e) { foreach (var b in chain) if (b.Position == -1 && b.Count > 0 && !b.IsBindingSuspended) b.Position = 0; }
         /// <summary>Binds to (DataSource, DataMember): builds the band's columns from the list's properties, raises InitializeLayout and InitializeRow.</summary>
         protected void Bind()
         {
@@ -95,10 +97,13 @@ namespace Infragistics.Win.UltraWinGrid
             manager = null;
             rowCache.Clear();
             // Mono's CurrencyManager leaves the position at -1 when a list filled while its binding was suspended
-            // (.NET's ResumeBinding moves it to the first row): the bound BindingSources, outermost first, get it back.
-            var chain = new List<BindingSource>();
+            // (.NET's ResumeBinding moves it to the first row): the bound BindingSources, outermost first, get it back,
+            // here and as a parent's current row changes (before Mono's sources below it read their current row).
+            foreach (var b in chain) b.CurrentChanged -= OnChainCurrent;
+            chain.Clear();
             for (var b = dataSource as BindingSource; b != null; b = b.DataSource as BindingSource) chain.Insert(0, b);
-            foreach (var b in chain) if (b.Position == -1 && b.Count > 0 && !b.IsBindingSuspended) b.Position = 0;
+            OnChainCurrent(null, EventArgs.Empty);
+            foreach (var b in chain) b.CurrentChanged += OnChainCurrent;
             // Mono's BindingSource forgets a DataMember set before its DataSource (designer order; .NET keeps it while
             // initializing): the designer's root band still names the list, so the BindingSource gets it back. While the
             // parent's list is being reset (a DataSet merge), Mono can't read its current row: the bind waits until the
