@@ -459,8 +459,8 @@ Public Class CsCatalogueOleDbServer
 	''' </summary>
 	Public Function FillDatas(ByVal Tarif As String, ByVal ClearBeforeFill As Boolean, ByVal ReLoadDatas As Boolean) As Boolean
 		m_DatasLoaded = False
-		' Fills only when the tarif is not yet in the dataset, or when a reload is forced. In
-		' every other case the result is False, even if the tarif is already loaded.
+		' Fills only when the tarif is not yet in the dataset, or when a reload is forced. A tarif
+		' already loaded is not read again: it becomes the current one, and the result is True.
 		If (Not Ds_Catalogue.Article_Tarifs.Rows.Contains(Tarif)) Or ReLoadDatas Then
 
 			If ExistTarif(Tarif) Then
@@ -484,6 +484,9 @@ Public Class CsCatalogueOleDbServer
 				MelviBex.CsRegistre.SetRegSZ(MelviBex.RegRootKey.HKEY_CURRENT_USER, "SSCATALOGUE", "Tarif", Tarif, False)
 
 			End If
+		Else
+			m_Tarif = Tarif
+			m_DatasLoaded = True
 		End If
 
 		Return m_DatasLoaded

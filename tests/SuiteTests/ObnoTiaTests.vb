@@ -365,6 +365,39 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
+    ''' <summary>A tariff picked in the window's tariff list, as a user picks it; the rows the article grid shows.</summary>
+    Private Shared Function PickTarif(Frm As Form, Tarif As String) As Integer
+        Dim Box = SelrevelTestData.Find(Of Control)(Frm, "CbTarif").Controls.OfType(Of ComboBox)().Single()
+        Using SelrevelTestData.AnswerBoxes()
+            Box.SelectedIndex = Enumerable.Range(0, Box.Items.Count).First(Function(i) Box.GetItemText(Box.Items(i)) = Tarif)
+            SelrevelTestData.Pump()
+        End Using
+        Dim View = SelrevelTestData.Find(Of Control)(Frm, "GridArticleTexte").Controls.OfType(Of DataGridView)().Single()
+        Return View.Rows.Cast(Of DataGridViewRow)().Count(Function(R) Not R.IsNewRow)
+    End Function
+
+    ''' <summary>J005.2: SSCATALOGUE, a tariff of another catalogue file picked (its load leaves Mono's article source at
+    ''' -1), then the first one again: each shows its articles (the server had the first loaded already).</summary>
+    <Fact>
+    Public Sub J005_2_TariffOfAnotherCatalogueThenBack_ShowsItsArticles()
+        Using App As New SSAcAppTests()
+            SSAcAppTests.OnData(Sub(Data)
+                                    Dim Shown As New List(Of Integer)
+                                    SSAcAppTests.RunDialog("SSCATALOGUE", {}, "CFCatalogue", Sub(Frm)
+                                                                                             Shown.Add(PickTarif(Frm, "AUTRE"))
+                                                                                             Shown.Add(PickTarif(Frm, "SELREVEL"))
+                                                                                             Frm.DialogResult = DialogResult.Cancel
+                                                                                         End Sub)
+                                    Assert.Equal({1, 4}, Shown)
+                                End Sub, Sub(Data)
+                                             Dim Other As String = Path.Combine(Data.CatalogueDir, "AUTRE.accdb")
+                                             SelrevelTestData.MakeDb(Other, "SSDBCAT.sql")
+                                             SelrevelTestData.Scalar(Other, "INSERT INTO [Article Tarifs] ([Tarif], [Information]) VALUES (?, ?)", "AUTRE", "Autre catalogue")
+                                             SelrevelTestData.Scalar(Other, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "AUTRE", "A-1", "Vanne")
+                                         End Sub)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub J005_3_TabelleAddedInItsDialog_IsSavedWithTheCatalogue()
         Using Data As New SelrevelTestData()
