@@ -38,6 +38,8 @@ Public Class TellaLiaTests
         WriteDwg(Path.Combine(Data.Root, "SSDYNTPE.dwg"), "SSDYNTUPE")
         WriteDwg(Path.Combine(Data.Root, "SSEtiEuPe.dwg"), Nothing, "TRONC", "LONG", "DIAM")
         WriteDwg(Path.Combine(MelviBex.CsFileFolder.GetAppPath(), "SSRefPoint.dwg"), Nothing)
+        ' also where the ".." name that SSOPTPRTPE's Ok stores resolves, as setup.sh ships it
+        WriteDwg(Path.Combine(MelviBex.CsFileFolder.GetAppPath(), "SSEtiEuPe.dwg"), Nothing, "TRONC", "LONG", "DIAM")
         Run(Nothing)
         ' The start makes its data server on this class's databases, as in a new session (another class may
         ' hold the shared one on its own); the one held before is put back for the others.
