@@ -44,6 +44,15 @@ namespace Infragistics.Win.Misc
             if (appearance.Image is Image img) { Image = img; if (!string.IsNullOrEmpty(Text)) TextImageRelation = TextImageRelation.ImageBeforeText; }
         }
         protected override void OnHandleCreated(EventArgs e) { base.OnHandleCreated(e); ApplyAppearance(); }
+        // .NET closes a modal form after the click (its modal loop reads the result the button gave); Mono's Button
+        // closes it as it gives the result, before the Click handlers: here the handlers run first
+        protected override void OnClick(EventArgs e)
+        {
+            var result = DialogResult;
+            DialogResult = DialogResult.None;
+            try { base.OnClick(e); } finally { DialogResult = result; }
+            if (result != DialogResult.None && FindForm() is Form form) form.DialogResult = result;
+        }
     }
 
     /// <summary>Label (WinForms Label).</summary>

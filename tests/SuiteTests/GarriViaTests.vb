@@ -826,7 +826,7 @@ Public Class GarriViaTests
                      Dim Model As String = Nothing, Layers As New List(Of String)
                      DrivingErrors.Clear()
                      Try
-                         Using Boxer = Answering(WinForms.DialogResult.Yes, New List(Of String)),
+                         Using Boxer = Answering(WinForms.DialogResult.No, New List(Of String)),
                                Dlg = Driving(Sub(D As CFAcLayersConverterDlg) Ctl(Of WinForms.Button)(D, "BtnOk").PerformClick()),
                                Driver = Driving(Sub(F As CFAcLayersConverter)
                                                     Ctl(Of WinForms.Button)(F, "BtnAddModel").PerformClick()
