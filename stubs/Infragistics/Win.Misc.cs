@@ -48,10 +48,11 @@ namespace Infragistics.Win.Misc
         // closes it as it gives the result, before the Click handlers: here the handlers run first
         protected override void OnClick(EventArgs e)
         {
-            var result = DialogResult;
+            var result = DialogResult; var form = FindForm(); var before = form?.DialogResult ?? DialogResult.None;
             DialogResult = DialogResult.None;
             try { base.OnClick(e); } finally { DialogResult = result; }
-            if (result != DialogResult.None && FindForm() is Form form) form.DialogResult = result;
+            // a result that a handler gave the form stands (in .NET the handler's overrides the button's)
+            if (result != DialogResult.None && form != null && form.DialogResult == before) form.DialogResult = result;
         }
     }
 
