@@ -10,7 +10,7 @@ csharp -e 'var m = Microsoft.Win32.Registry.LocalMachine; m.CreateSubKey(@"SOFTW
 dotnet build SelRevel.sln -nologo -v q
 run_tests() {
   xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/SuiteTests/SuiteTests.vbproj --no-build -nologo --blame-hang-timeout 10m \
-    --logger "trx;LogFileName=results.trx" --results-directory bin/TestResults | tee bin/test.log
+    --logger "trx;LogFileName=results.trx" --results-directory bin/TestResults 2>&1 | tee bin/test.log
 }
 # Mono's runtime now and then crashes the test host at the end of a run (double free in its native code): the
 # run is made again once then; a test that fails, fails again.
