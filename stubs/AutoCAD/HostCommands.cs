@@ -50,7 +50,7 @@ namespace AcStandIn
         {
             var db = HostApplicationServices.WorkingDatabase;
             HostSession.Write("\nCurrent point modes:  PDMODE=" + db.Pdmode + "  PDSIZE=" + db.Pdsize.ToString(CultureInfo.InvariantCulture));
-            var r = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor.GetPoint(new PromptPointOptions("\nSpecify a point: "));
+            var r = Ed.GetPoint(new PromptPointOptions("\nSpecify a point: "));
             if (r.Status != PromptStatus.OK) return;
             using (var tr = db.TransactionManager.StartTransaction())
             {

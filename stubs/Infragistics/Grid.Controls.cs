@@ -479,7 +479,7 @@ namespace Infragistics.Win.UltraWinGrid
         }
         MouseEventArgs Translate(MouseEventArgs e) { var p = PointToClient(view.PointToScreen(e.Location)); return new MouseEventArgs(e.Button, e.Clicks, p.X, p.Y, e.Delta); }
         public override bool AllowDrop { get => base.AllowDrop; set { base.AllowDrop = value; view.AllowDrop = value; } }
-                public override Font Font { get => base.Font; set { base.Font = value; view.Font = value; } }
+        public override Font Font { get => base.Font; set { base.Font = value; view.Font = value; } }
         public new bool Focus() => view.Focus();
         public new bool Focused => view.ContainsFocus;
         public override string Text { get => base.Text; set => base.Text = value; }
