@@ -255,6 +255,7 @@ Public Class TellaLiaTests
                                   AddHandler F.VisibleChanged, Sub() If Not F.Visible Then Seen = 0
                                   ' Answered once, after this tick: a message box that the answer opens is answered by the next ticks.
                                   F.BeginInvoke(Sub()
+                                                    If New StackTrace().GetFrames().Any(Function(Fr) Fr.GetMethod()?.Name = "OnLoad" OrElse Fr.GetMethod()?.Name = "OnShown") Then Seen = 0 : Return
                                                     Try
                                                         Answer(F)
                                                     Catch Ex As Exception
@@ -398,7 +399,7 @@ Public Class TellaLiaTests
     End Sub
 
     ''' <summary>J014.10: SSOPTPRTPE: a Prp_EuTpe row edited in the dialog and saved with Ok is written back to
-    ''' the database (DataUpdated -> Update_Prp_EUTpe); the slope (2 %, its default) is kept as it is shown.</summary>
+    ''' the database (DataUpdated -> Update_Prp_EUTpe); the slope typed is the one the pipe commands then offer.</summary>
     <Fact>
     Public Sub OptPrTpe_WritesTheEditedRow()
         ' The dialog and its boxes are answered here alone: the probe would close the dialog before its answer.
@@ -409,11 +410,14 @@ Public Class TellaLiaTests
                   Sub(F)
                       Dim Ds As DataSet = Member(F, "Ds_AcDatas")
                       Ds.Tables("Prp_EuTpe").Select("Diamètre = 125")(0)("NoArticle") = "363.999"
+                      CType(Member(F, "ChpPente"), Control).Text = "2.5"
                       Member(F, "BtnOk").PerformClick()
                       If F.Visible Then F.Close()
                   End Sub))
+        Dim Slope As Double = CsAppEuPe.DefTpePente
+        CsAppEuPe.DefTpePente = 2.0 ' its default again, for the other tests
         Assert.True("363.999" = SelrevelTestData.Scalar(Data.DataBase, "SELECT NoArticle FROM Prp_EuTpe WHERE Diamètre = 125"), Out)
-        Assert.Equal(2.0, CsAppEuPe.DefTpePente)
+        Assert.True(2.5 = Slope, Slope & Out)
     End Sub
 
     ''' <summary>J014.11: SSLAYERSETPRFEU Etiquette makes the network's label layer (CadNorm) and sets it
