@@ -403,6 +403,19 @@ Public Class GarriViaTests
         Return Tm
     End Function
 
+    ''' <summary>Body on the tests' data (WithData) in the product's trial as its installer starts it (the first-run date
+    ''' today); the first-run date is given back after.</summary>
+    Private Shared Sub InTrial(Body As Action(Of SelrevelTestData))
+        Const TrialKey As String = "HKEY_CLASSES_ROOT\CLSID\{E84E32CD-D9AC-4B11-81DD-1A9321CDE8DE}"
+        Dim TrialBefore As Object = Microsoft.Win32.Registry.GetValue(TrialKey, "ProgId", Nothing)
+        Microsoft.Win32.Registry.SetValue(TrialKey, "ProgId", Date.Today.ToFileTime(), Microsoft.Win32.RegistryValueKind.QWord)
+        Try
+            WithData(Body)
+        Finally
+            If TrialBefore Is Nothing Then Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CLSID\{E84E32CD-D9AC-4B11-81DD-1A9321CDE8DE}", True).DeleteValue("ProgId", False) Else Microsoft.Win32.Registry.SetValue(TrialKey, "ProgId", TrialBefore)
+        End Try
+    End Sub
+
     ''' <summary>The suite's data base, with the data step of the start (InitDbDatas) run on it: the shared data
     ''' server is made anew for Body and put back afterwards.</summary>
     Private Shared Sub WithData(Body As Action(Of SelrevelTestData))
@@ -818,10 +831,7 @@ Public Class GarriViaTests
     <Fact>
     Public Sub LayersConverter_Reopened_ShowsTheLayersOfTheSavedModel()
         EnsureLoaded()
-        Const TrialKey As String = "HKEY_CLASSES_ROOT\CLSID\{E84E32CD-D9AC-4B11-81DD-1A9321CDE8DE}"
-        Dim TrialBefore As Object = Microsoft.Win32.Registry.GetValue(TrialKey, "ProgId", Nothing)
-        Microsoft.Win32.Registry.SetValue(TrialKey, "ProgId", Date.Today.ToFileTime(), Microsoft.Win32.RegistryValueKind.QWord)
-        WithData(Sub(Data)
+        InTrial(Sub(Data)
                      AcStandIn.HostSession.NewDrawing()
                      Dim Model As String = Nothing, Layers As New List(Of String)
                      DrivingErrors.Clear()
@@ -849,7 +859,6 @@ Public Class GarriViaTests
                          Assert.Equal({"Calque_0"}, Layers)
                      Finally
                          AcCommands.ObjAcLayersConverter?.Dispose() : AcCommands.ObjAcLayersConverter = Nothing
-                         If TrialBefore Is Nothing Then Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CLSID\{E84E32CD-D9AC-4B11-81DD-1A9321CDE8DE}", True).DeleteValue("ProgId", False) Else Microsoft.Win32.Registry.SetValue(TrialKey, "ProgId", TrialBefore)
                      End Try
                  End Sub)
     End Sub
@@ -880,27 +889,20 @@ Public Class GarriViaTests
     <Fact>
     Public Sub LayerIsol_ClosesWithOkAndAnnuler()
         EnsureLoaded()
-        Const TrialKey As String = "HKEY_CLASSES_ROOT\CLSID\{E84E32CD-D9AC-4B11-81DD-1A9321CDE8DE}"
-        Dim TrialBefore As Object = Microsoft.Win32.Registry.GetValue(TrialKey, "ProgId", Nothing)
-        Microsoft.Win32.Registry.SetValue(TrialKey, "ProgId", Date.Today.ToFileTime(), Microsoft.Win32.RegistryValueKind.QWord)
-        WithData(Sub(Data)
+        InTrial(Sub(Data)
                      AcStandIn.HostSession.NewDrawing()
-                     Try
-                         For Each Btn In {"BtnOk", "BtnAnnuler"}
-                             Dim Shown As Boolean, Out As String
-                             Using Boxer = Answering(WinForms.DialogResult.No, New List(Of String)),
-                                   Driver = Driving(Sub(F As RenteNor.CFLayerIsol)
-                                               Shown = True
-                                               Ctl(Of WinForms.Button)(F, Btn).PerformClick()
-                                           End Sub)
-                                 Out = Run("SSLAYERISOL")
-                             End Using
-                             Assert.True(Shown, Btn)
-                             Assert.True(Not Out.Contains("Exception"), Out)
-                         Next
-                     Finally
-                         If TrialBefore Is Nothing Then Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("CLSID\{E84E32CD-D9AC-4B11-81DD-1A9321CDE8DE}", True).DeleteValue("ProgId", False) Else Microsoft.Win32.Registry.SetValue(TrialKey, "ProgId", TrialBefore)
-                     End Try
+                     For Each Btn In {"BtnOk", "BtnAnnuler"}
+                         Dim Shown As Boolean, Out As String
+                         Using Boxer = Answering(WinForms.DialogResult.No, New List(Of String)),
+                               Driver = Driving(Sub(F As RenteNor.CFLayerIsol)
+                                           Shown = True
+                                           Ctl(Of WinForms.Button)(F, Btn).PerformClick()
+                                       End Sub)
+                             Out = Run("SSLAYERISOL")
+                         End Using
+                         Assert.True(Shown, Btn)
+                         Assert.True(Not Out.Contains("Exception"), Out)
+                     Next
                  End Sub)
     End Sub
 
