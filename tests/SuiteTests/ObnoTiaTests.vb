@@ -133,6 +133,11 @@ Friend NotInheritable Class SelrevelTestData
         Return Tm
     End Function
 
+    ''' <summary>Whether a window's Load or Shown is running below the caller (a box that it opens runs the message loop).</summary>
+    Public Shared Function Loading() As Boolean
+        Return New StackTrace().GetFrames().Any(Function(Fr) Fr.GetMethod()?.Name = "OnLoad" OrElse Fr.GetMethod()?.Name = "OnShown")
+    End Function
+
     ''' <summary>Lets the window process its pending messages (Load, Shown...).</summary>
     Public Shared Sub Pump()
         For i As Integer = 1 To 5

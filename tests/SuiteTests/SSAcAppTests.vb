@@ -103,7 +103,7 @@ Public Class SSAcAppTests
                                           Frm.DialogResult = If(Frm.Controls.OfType(Of Button)().Any(Function(B) B.Text.Replace("&", "") = "Yes"), DialogResult.Yes, DialogResult.OK)
                                       ElseIf Frm.GetType().Name = FormName Then
                                           ' Not counted while the dialog still loads (a box that its Load or Shown opens runs the ticks).
-                                          If New StackTrace().GetFrames().Any(Function(Fr) Fr.GetMethod()?.Name = "OnLoad" OrElse Fr.GetMethod()?.Name = "OnShown") Then Continue For
+                                          If SelrevelTestData.Loading() Then Continue For
                                           Seen += 1
                                           If Seen < 3 Then Continue For
                                           Seen = 0

@@ -126,7 +126,7 @@ Public Class SylaVoTests
                                   Dim F = Open.FirstOrDefault(Function(x) x.GetType().Name = FormName)
                                   If F Is Nothing OrElse Answer Is Nothing Then Return
                                   ' Not counted while the dialog still loads (a box that its Load or Shown opens runs the ticks).
-                                  If New StackTrace().GetFrames().Any(Function(Fr) Fr.GetMethod()?.Name = "OnLoad" OrElse Fr.GetMethod()?.Name = "OnShown") Then Return
+                                  If SelrevelTestData.Loading() Then Return
                                   Seen += 1
                                   If Seen < 3 Then Return
                                   Seen = 0

@@ -248,14 +248,14 @@ Public Class TellaLiaTests
                                   If F Is Nothing Then Seen = 0 : Return
                                   If Seen < 0 Then Return
                                   ' Not counted while the dialog still loads (a box that its Load or Shown opens runs the ticks).
-                                  If New StackTrace().GetFrames().Any(Function(Fr) Fr.GetMethod()?.Name = "OnLoad" OrElse Fr.GetMethod()?.Name = "OnShown") Then Return
+                                  If SelrevelTestData.Loading() Then Return
                                   Seen += 1
                                   If Seen < 3 Then Return
                                   Seen = -1
                                   AddHandler F.VisibleChanged, Sub() If Not F.Visible Then Seen = 0
                                   ' Answered once, after this tick: a message box that the answer opens is answered by the next ticks.
                                   F.BeginInvoke(Sub()
-                                                    If New StackTrace().GetFrames().Any(Function(Fr) Fr.GetMethod()?.Name = "OnLoad" OrElse Fr.GetMethod()?.Name = "OnShown") Then Seen = 0 : Return
+                                                    If SelrevelTestData.Loading() Then Seen = 0 : Return
                                                     Try
                                                         Answer(F)
                                                     Catch Ex As Exception
