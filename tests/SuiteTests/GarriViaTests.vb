@@ -1431,6 +1431,7 @@ Public Class GarriViaTests
         Dim Tm As New WinForms.Timer With {.Interval = 100}
         Dim Done As New List(Of WinForms.Form)
         AddHandler Tm.Tick, Sub()
+                                If SelrevelTestData.Loading() Then Return
                                 Dim Frm = WinForms.Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(F) F.Modal AndAlso F.Visible AndAlso Not Done.Contains(F))
                                 If Frm Is Nothing Then Return
                                 Done.Add(Frm)
