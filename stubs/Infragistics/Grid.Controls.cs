@@ -1207,9 +1207,11 @@ namespace Infragistics.Win.UltraWinGrid
                     if (rowIndex >= Rows.Count) return false;
                 }
                 // Mono's grid puts the list at the add-row's index, past its end: the list takes its last row, and the grid
-                // follows it there. The list is put on its last row first.
+                // follows it there. The list is put on its last row first, its current row committed first when the grid is not
+                // on it (a row being added that the grid left by Tab out of its last cell: Mono's grid then drops its current
+                // cell): the add-row's CancelEdit (CommitAddRow) would cancel it as the list's current edit.
                 var m = owner.CurrencyManager;
-                if (toAddRow && m != null && m.Count > 0) m.Position = m.Count - 1;
+                if (toAddRow && m != null && m.Count > 0) { if (CurrentCell?.RowIndex != m.Position && !owner.CommitRow()) return false; m.Position = m.Count - 1; }
                 return base.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick);
             }
         }

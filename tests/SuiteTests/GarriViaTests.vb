@@ -934,6 +934,33 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
+    ''' <summary>J017.3, J033.10: SSLAYERISOL in the trial, "Nouveau Groupe", its name and description typed and Tab out
+    ''' of its row, then another group typed in the add-row and Tab; Ok (saved: Yes) writes both, from the empty list,
+    ''' then again with those groups there.</summary>
+    <Fact>
+    Public Sub LayerIsol_NewGroupeThenAddRow_SavesBoth()
+        EnsureLoaded()
+        InTrial(Sub(Data)
+                     AcStandIn.HostSession.NewDrawing()
+                     For Each Names In {({"ISOL_A", "ISOL_B"}), ({"ISOL_C", "ISOL_D"})}
+                         Dim Out As String
+                         Using Boxer = Answering(WinForms.DialogResult.Yes, New List(Of String)),
+                               Driver = Driving(Sub(F As RenteNor.CFLayerIsol)
+                                           Dim Grid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(F, "GridGroupe")
+                                           SelrevelTestData.ItemClicked(F, "BdnGroupe", "BdnAddNewItem")
+                                           SelrevelTestData.TypeIn(Grid, Grid.ActiveRow.Index, "GroupeName", WinForms.Keys.Tab, Names(0), "quatre")
+                                           SelrevelTestData.TypeIn(Grid, -1, "GroupeName", WinForms.Keys.Tab, Names(1))
+                                           Ctl(Of WinForms.Button)(F, "BtnOk").PerformClick()
+                                       End Sub)
+                             Out = Run("SSLAYERISOL")
+                         End Using
+                         For Each Name In Names
+                             Assert.True(1L = CLng(SelrevelTestData.Scalar(Data.DataBase, "SELECT COUNT(*) FROM LyIsol_GroupeName WHERE GroupeName = ?", Name)), Name & ": " & Out & String.Join(vbLf, DrivingErrors))
+                         Next
+                     Next
+                 End Sub)
+    End Sub
+
     ''' <summary>J033.11: SSNEWDEFAUTLAYOUT makes the default layout Présentation1; SSERASELAYOUTS, answered Yes, makes
     ''' a new default layout and deletes the others but the kept names.</summary>
     <Fact>

@@ -173,6 +173,11 @@ Friend NotInheritable Class SelrevelTestData
     ''' <summary>Values typed in a grid as a user does: a click on the cell of Row (-1: the add-row) and Column, then
     ''' each value typed and Tab, Enter after the last (no value: the click only; Nothing: Escape).</summary>
     Public Shared Sub TypeIn(Grid As Control, Row As Integer, Column As String, ParamArray Values As String())
+        TypeIn(Grid, Row, Column, Keys.Enter, Values)
+    End Sub
+
+    ''' <summary>The same with the key Last after the last value (Tab: on to the next cell, or out of the row's last).</summary>
+    Public Shared Sub TypeIn(Grid As Control, Row As Integer, Column As String, Last As Keys, ParamArray Values As String())
         Dim View = Grid.Controls.OfType(Of DataGridView)().Single()
         Dim Call_ = Sub(Name As String, Arg As Object) GetType(Control).GetMethod(Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic, Nothing, {Arg.GetType()}, Nothing).Invoke(View, {Arg})
         Dim Cell = View.GetCellDisplayRectangle(View.Columns(Column).Index, If(Row < 0, View.NewRowIndex, Row), False)
@@ -182,7 +187,7 @@ Friend NotInheritable Class SelrevelTestData
             If Values(i) Is Nothing Then Call_("ProcessDialogKey", Keys.Escape) : Continue For
             View.BeginEdit(True)
             View.EditingControl.Text = Values(i)
-            Call_("ProcessDialogKey", If(i < Values.Length - 1, Keys.Tab, Keys.Enter))
+            Call_("ProcessDialogKey", If(i < Values.Length - 1, Keys.Tab, Last))
         Next
         Pump()
     End Sub
