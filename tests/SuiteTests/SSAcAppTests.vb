@@ -544,9 +544,10 @@ Public Class SSAcAppTests
         End Try
     End Sub
     ''' <summary>J027.7: SSINSERTSYM (CFC Sanitaire, the material by default) opens the symbol library (024) on
-    ''' 027's data; on a fresh start (no type or symbol type chosen before) they are clicked; a symbol inserted from its
-    ''' list (the floating browser then hides) comes back to 027, which loads its block and queues SSINSERT: the symbol
-    ''' is placed at the point given, with its information from the library, on the layer of its insertion options.</summary>
+    ''' 027's data, which "Fermer" hides and the next SSINSERTSYM shows again; on a fresh start (no type or symbol type
+    ''' chosen before) they are clicked; a symbol inserted from its list (the floating browser then hides) comes back to
+    ''' 027, which loads its block and queues SSINSERT: the symbol is placed at the point given, with its information
+    ''' from the library, on the layer of its insertion options.</summary>
     <Fact>
     Public Sub InsertSym_BrowserHandsTheSymbolBackToSsInsert()
         OnData(Sub(Data)
@@ -565,6 +566,15 @@ Public Class SSAcAppTests
                    Dim Browser = CsInsertSymbole.ObjCFInsertSym
                    Assert.True(Browser IsNot Nothing AndAlso Browser.Visible)
                    Try
+                       ' "Fermer" clicked with the mouse (xdotool) hides the browser; its handler then fails on user32's
+                       ' SetFocus: the host reports it and keeps the window, which the next SSINSERTSYM shows again.
+                       Using P As Process = Process.Start(New ProcessStartInfo("xdotool", $"mousemove --window {Ctl(Of Control)(Browser, "BtnClose").Handle} 8 8 click 1") With {.UseShellExecute = False})
+                           Do Until P.HasExited : System.Windows.Forms.Application.DoEvents() : Threading.Thread.Sleep(10) : Loop
+                       End Using
+                       SelrevelTestData.Pump()
+                       Assert.False(Browser.Visible)
+                       Dim Again = Run("SSINSERTSYM", {"Sanitaire", ""})
+                       Assert.True(CsInsertSymbole.ObjCFInsertSym Is Browser AndAlso Not Browser.IsDisposed AndAlso Browser.Visible, Again)
                        SelrevelTestData.TypeIn(Ctl(Of Control)(Browser, "GridType"), 0, "Type")
                        SelrevelTestData.TypeIn(Ctl(Of Control)(Browser, "GridTypeSymbole"), 0, "TypeSymbole")
                        Dim Files = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Browser, "GridFiles")
