@@ -70,7 +70,8 @@ namespace AcStandIn
         }
 
         /// <summary>The grip edit (GRIP_STRETCH): the objects whose grips show, the grip picked (the nearest: a vertex of a
-        /// polyline, an end of a line, else the object's base point, which carries the whole object), then where it goes.</summary>
+        /// polyline, an end of a line, a block's insertion point, else the object's base point: these two carry the whole
+        /// object), then where it goes.</summary>
         [CommandMethod("GRIP_STRETCH")]
         public static void GripStretch()
         {
@@ -92,7 +93,7 @@ namespace AcStandIn
         }
         static IEnumerable<Point3d> Grips(Entity e) =>
             e is Polyline pl ? Enumerable.Range(0, pl.NumberOfVertices).Select(i => pl.GetPoint3dAt(i))
-            : e is Line l ? new[] { l.StartPoint, l.EndPoint } : e.KeyPoints().Take(1);
+            : e is Line l ? new[] { l.StartPoint, l.EndPoint } : e is BlockReference b ? new[] { b.Position } : e.KeyPoints().Take(1);
 
         /// <summary>"Select objects:" until Enter; null when cancelled.</summary>
         static ObjectId[] SelectObjects()

@@ -538,9 +538,10 @@ Public Class SylaVoTests
     End Sub
 
     ''' <summary>J030.13: after the host's COPY of an opening with its label, the reactor links the copied label to the
-    ''' copied opening (the opening's data and the label's link record); the original pair keeps its link.</summary>
+    ''' copied opening (the opening's data and the label's link record); the original pair keeps its link. A grip edit
+    ''' (GRIP_STRETCH) of the copied opening's insertion point moves it, its label still linked.</summary>
     <Fact>
-    Public Sub Copy_LinksTheCopiedLabelToTheCopiedOpening()
+    Public Sub CopyAndGripEdit_KeepTheOpeningsLinkedToTheirLabels()
         MakeDrawing(Path.Combine(Dir, "Bibliothèque", "Percement", "SSPERHETI.dwg"), {"CVS", "GENRE", "REFERENCE"}, {})
         Dim Id = LabelledOpening(500, "550,120", Nothing)
         Dim LabelId = Db.GetObjectId(False, New Handle(CsAcPerXrecord.GetXrdPerInfos(Id).HandleEti), 0)
@@ -559,6 +560,13 @@ Public Class SylaVoTests
         Assert.True(Link.GetAt(NewLabelId))
         Assert.Equal(NewId.Handle.Value, Link.HandleObject)
         Assert.Equal(LabelId.Handle.Value, CsAcPerXrecord.GetXrdPerInfos(Id).HandleEti)
+
+        Dim At = Function() CType(NewId.GetObject(OpenMode.ForRead), BlockReference).Position
+        Dim Moved = At() + New Vector3d(300, 0, 0)
+        Dim Log = Run("GRIP_STRETCH", {NewId.Handle.ToString(), "", $"{At().X},{At().Y}", $"{Moved.X},{Moved.Y}"})
+        Assert.True(Moved = At(), Log)
+        Assert.Equal(NewLabelId.Handle.Value, CsAcPerXrecord.GetXrdPerInfos(NewId).HandleEti)
+        Assert.True(Link.GetAt(NewLabelId) AndAlso Link.HandleObject = NewId.Handle.Value)
     End Sub
 
     ''' <summary>J030.1: SSOPTIONSPERCEMENT opens the opening dialog on its options tab; the separate horizontal/vertical

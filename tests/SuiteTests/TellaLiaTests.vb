@@ -532,16 +532,19 @@ Public Class TellaLiaTests
         Assert.Equal({CObj(Infos.NoTroncon), 126.0, Pipe.Handle.Value, Infos.HandleEti}, Rows.Single(Function(R) Pipe.Handle.Value.Equals(R(2))))
     End Sub
 
-    ''' <summary>J014.12: the command reactors: at the end of SSCHANGETRONCON (CommandEnded) the modified pipe is
-    ''' refreshed from the current settings (here the tariff), its new number kept.</summary>
+    ''' <summary>J014.12: the command reactors: at the end of the host's GRIP_STRETCH typed on a pipe (its insertion
+    ''' point moved; CommandEnded) the moved pipe is refreshed from the current settings (here the tariff), its number
+    ''' kept.</summary>
     <Fact>
-    Public Sub ChangeTroncon_End_RefreshesThePipe()
+    Public Sub GripStretch_End_RefreshesTheMovedPipe()
         Dim Pipe As ObjectId = InsertPipe(0, 1000, 6000)
+        Run("SSCHANGETRONCON", Hex(Pipe), "612")
         Data.SetValue("SSTBEUPE\CATALOGUE", "Tarif", "TARIF REACTEUR")
         Try
-            Dim Out As String = Run("SSCHANGETRONCON", Hex(Pipe), "612")
+            Dim Out As String = Run("GRIP_STRETCH", Hex(Pipe), "", "0,6000", "5000,6000")
             Dim Infos As TpeInfosItem = CsEuTpeXrecord.GetXrdTpeInfos(Pipe)
             Assert.True(Infos.Tarif = "TARIF REACTEUR", Out)
+            Assert.Equal(New Point3d(5000, 6000, 0), CType(Pipe.GetObject(OpenMode.ForRead), BlockReference).Position)
             Assert.Equal(612, Infos.NoTroncon)
         Finally
             Data.SetValue("SSTBEUPE\CATALOGUE", "Tarif", "GEBERIT PE")
