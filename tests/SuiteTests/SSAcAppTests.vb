@@ -560,6 +560,9 @@ Public Class SSAcAppTests
                    ' A floating browser hides after an insertion (docked, it gives the focus back to the drawing
                    ' window through user32, which Mono lacks).
                    Data.SetValue("SSINSERT", "OptFloatWindow", "1")
+                   ' the size a user gives the window: Mono's larger default font scales its contents past the designer's
+                   ' minimum size, where "Fermer" lies outside
+                   Data.SetValue("SSINSERT", "Width", 850) : Data.SetValue("SSINSERT", "Height", 850)
                    Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\SELRILIN\SELREVEL\SSINSERT\SS_S", False)
                    Dim Before = BlockRefs().Count
                    Run("SSINSERTSYM", {"Sanitaire", ""})
