@@ -185,7 +185,8 @@ namespace Infragistics.Win.UltraWinEditors
         public event EventHandler AfterExitEditMode;
 
         public virtual object Value { get => Text; set => Text = value == null || value is DBNull ? "" : Convert.ToString(value); }
-        public new string Text { get => base.Text; set => base.Text = value ?? ""; }
+        /// <summary>A text set by the program (a binding's refresh too) clears Modified, as on Windows; Mono's TextBox keeps it.</summary>
+        public new string Text { get => base.Text; set { base.Text = value ?? ""; Modified = false; } }
         public bool ShouldSerializeValue() => false;
         protected override void OnTextChanged(EventArgs e) { base.OnTextChanged(e); ValueChanged?.Invoke(this, EventArgs.Empty); }
         protected override void OnEnter(EventArgs e) { base.OnEnter(e); AfterEnterEditMode?.Invoke(this, EventArgs.Empty); }

@@ -129,18 +129,26 @@ Public Class LanvoViaTests
         Return H.Frm.NoSortie
     End Function
 
+    ''' <summary>J016.1: a new slip from the navigator, its number, object and designation typed, saved from the toolbar, then
+    ''' Fermer: the slip is saved under the typed number, and the window closes without a box.</summary>
     <Fact>
-    Public Sub J016_1_NewSlip_IsSavedToTheDatabase()
+    Public Sub J016_1_NewSlip_IsSavedToTheDatabase_AndClosesWithoutABox()
         Using Data As New SelrevelTestData()
             Using Box As New Boxes
                 Dim H As New Host
                 Dim NoSortie = NewSlip(H)
                 Assert.True(Box.Texts.Count = 0, String.Join(" | ", Box.Texts))
                 Assert.Matches("^\d{8}_000$", NoSortie)
-                Ctl(Of Control)(H.Frm, "ChpObjet").Text = "Chaufferie"
+                NoSortie = NoSortie.Replace("_000", "_007")
+                SelrevelTestData.TypeText(Ctl(Of TextBox)(H.Frm, "ChpNoSortie"), NoSortie)
+                SelrevelTestData.TypeText(Ctl(Of TextBox)(H.Frm, "ChpObjet"), "Chaufferie")
+                SelrevelTestData.TypeText(Ctl(Of TextBox)(H.Frm, "ChpDésignation"), "Villa Martin")
                 Navigate(H.Frm, "BdnSaveItem")
                 Assert.False(H.Frm.DataSet_Datas.HasChanges)
-                Assert.Equal(1L, SelrevelTestData.Scalar(Data.DataBase, "SELECT COUNT(*) FROM [sMat_Entete] WHERE [NoSortie] = ?", NoSortie))
+                Assert.Equal("Chaufferie", SelrevelTestData.Scalar(Data.DataBase, "SELECT [Objet] FROM [sMat_Entete] WHERE [NoSortie] = ?", NoSortie))
+                Navigate(H.Frm, "BdnClose")
+                Assert.True(Box.Texts.Count = 0, String.Join(" | ", Box.Texts))
+                Assert.True(H.Frm.IsDisposed)
             End Using
         End Using
     End Sub

@@ -170,6 +170,15 @@ Friend NotInheritable Class SelrevelTestData
         GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Strip, {New ToolStripItemClickedEventArgs(Strip.Items(ItemName))})
     End Sub
 
+    ''' <summary>A text typed in an editor as a user does: the editor selected, its text replaced key by key.</summary>
+    Public Shared Sub TypeText(Editor As TextBox, Text As String)
+        Editor.Select()
+        Editor.SelectAll()
+        For Each C As Char In Text
+            GetType(TextBox).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Editor, {Message.Create(Editor.Handle, &H102, New IntPtr(AscW(C)), IntPtr.Zero)})
+        Next
+    End Sub
+
     ''' <summary>Values typed in a grid as a user does: a click on the cell of Row (-1: the add-row) and Column, then
     ''' each value typed and Tab, Enter after the last (no value: the click only; Nothing: Escape).</summary>
     Public Shared Sub TypeIn(Grid As Control, Row As Integer, Column As String, ParamArray Values As String())
