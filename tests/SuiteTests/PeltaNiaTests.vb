@@ -36,17 +36,16 @@ Public Class PeltaNiaTests
         Using Data As New SelrevelTestData()
             AddClient(Data.DataBase, 1, "Dupont")
             Using Frm = OpenClients(LoadServer(Data))
-                ' The client picked in the list, its name typed in its field, then saved.
+                ' The client picked in the list, its name typed in its field, then its phone, left focused, and saved from the toolbar.
                 Dim Grid = SelrevelTestData.Find(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridClient")
                 Grid.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Single(Function(r) CInt(r.Cells("NoClient").Value) = 1).Activate()
                 SelrevelTestData.Pump()
-                Dim Nom = SelrevelTestData.Find(Of TextBox)(Frm, "ChpNom")
-                Nom.Text = "Dupont-Favre"
-                Frm.ValidateChildren()
+                SelrevelTestData.TypeText(SelrevelTestData.Find(Of TextBox)(Frm, "ChpNom"), "Dupont-Favre")
+                SelrevelTestData.TypeText(SelrevelTestData.Find(Of TextBox)(Frm, "ChpTel"), "022 111 22 33")
                 SelrevelTestData.ItemClicked(Frm, "BdnClient", "BdnSaveItem")
                 Assert.False(Frm.DataSet_Datas.HasChanges)
             End Using
-            Assert.Equal("Dupont-Favre", SelrevelTestData.Scalar(Data.DataBase, "SELECT [Nom] FROM [sCom_Client] WHERE [NoClient] = ?", 1))
+            Assert.Equal("Dupont-Favre 022 111 22 33", SelrevelTestData.Scalar(Data.DataBase, "SELECT [Nom] || ' ' || [Tel] FROM [sCom_Client] WHERE [NoClient] = ?", 1))
         End Using
     End Sub
 
