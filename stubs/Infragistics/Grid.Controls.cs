@@ -17,6 +17,7 @@ namespace Infragistics.Win.UltraWinGrid
     {
         /// <summary>The grid's element tree: ElementFromPoint gives the cell, row or header under a point.</summary>
         public UIElement MainUIElement => GridUIElement;
+        protected override void OnValidating(CancelEventArgs e) { if (!CloseValidation.Skips(this)) base.OnValidating(e); }
         object dataSource; string dataMember = "";
         int initCount; bool bindPending; BindingContext ownContext;
         protected CurrencyManager manager;

@@ -374,6 +374,14 @@ namespace Infragistics.Win
     /// interface here: the stand-ins derive from different WinForms controls).</summary>
     public interface UltraControlBase { }
 
+    /// <summary>Mono's form, as it closes, validates every control (its WmClose runs ValidateChildren); .NET's validates only
+    /// the one the user is in. A stand-in control the user is not in skips that validation: its Validating handlers and its
+    /// bindings' write-back run only as on .NET.</summary>
+    internal static class CloseValidation
+    {
+        internal static bool Skips(Control c) => !c.ContainsFocus && Array.Exists(new System.Diagnostics.StackTrace().GetFrames(), f => f.GetMethod()?.Name == "WmClose");
+    }
+
     /// <summary>A control's element tree, from its main element.</summary>
     public interface IUltraControlElement { UIElement MainUIElement { get; } }
 

@@ -1,6 +1,7 @@
 // Stands in for the Infragistics WinForms controls: editors of Infragistics.Win.UltraWinEditors
 // (text, combo, numeric, check, option set, picture, date, track bar) on the WinForms controls.
 using System;
+using System.Linq;
 using System.Collections.Generic;
 using System.ComponentModel;
 using System.Data;
@@ -174,8 +175,14 @@ namespace Infragistics.Win.UltraWinEditors
         protected override void OnMouseLeave(EventArgs e) { base.OnMouseLeave(e); MouseLeaveElement?.Invoke(this, new UIElementEventArgs(UIElement)); }
         protected override void OnValidating(CancelEventArgs e)
         {
+            if (CloseValidation.Skips(this)) return;
             if (BeforeExitEditMode != null) { var a = new Infragistics.Win.BeforeExitEditModeEventArgs(false, false); BeforeExitEditMode(this, a); if (a.Cancel) { e.Cancel = true; return; } }
-            base.OnValidating(e);
+            // .NET's binding writes back only a value that the control changed; Mono's writes back every value, and the row
+            // raises ItemChanged, which the screens count as an edit: a binding whose value is the row's is held meanwhile
+            var same = DataBindings.Cast<Binding>().Where(b => b.IsBinding && b.DataSourceUpdateMode == DataSourceUpdateMode.OnValidation && b.BindingManagerBase.Position >= 0
+                && Convert.ToString(b.BindingManagerBase.GetItemProperties().Find(b.BindingMemberInfo.BindingField, true)?.GetValue(b.BindingManagerBase.Current)) == Convert.ToString(TypeDescriptor.GetProperties(this)[b.PropertyName]?.GetValue(this))).ToList();
+            same.ForEach(b => b.DataSourceUpdateMode = DataSourceUpdateMode.Never);
+            try { base.OnValidating(e); } finally { same.ForEach(b => b.DataSourceUpdateMode = DataSourceUpdateMode.OnValidation); }
         }
         public event EditorButtonEventHandler EditorButtonClick;
         public event EventHandler ValueChanged;
@@ -444,6 +451,7 @@ namespace Infragistics.Win.UltraWinEditors
         /// lets it go (only an editor entered: Mono's form, as it closes, also validates those never entered).</summary>
         protected override void OnValidating(CancelEventArgs e)
         {
+            if (CloseValidation.Skips(this)) return;
             base.OnValidating(e);
             if (entered && LimitToList && SelectedIndex < 0 && base.Text.Length > 0 && valueList.GetValue(base.Text) == null)
             { var a = new ValidationErrorEventArgs(null, "") { InvalidText = base.Text, RetainFocus = true }; ItemNotInList?.Invoke(this, a); if (a.RetainFocus) e.Cancel = true; }
@@ -487,6 +495,7 @@ namespace Infragistics.Win.UltraWinEditors
         public object CheckedValue { get => Checked; set => Checked = value is bool b && b; }
         public event EventHandler AfterCheckStateChanged;
         protected override void OnCheckedChanged(EventArgs e) { base.OnCheckedChanged(e); CheckedValueChanged?.Invoke(this, e); }
+        protected override void OnValidating(CancelEventArgs e) { if (!CloseValidation.Skips(this)) base.OnValidating(e); }
         public object Value
         {
             get => CheckState == CheckState.Indeterminate ? null : (object)Checked;
@@ -619,6 +628,7 @@ namespace Infragistics.Win.UltraWinEditors
         public bool ReadOnly { get => !Enabled; set => Enabled = !value; }
         public event EventHandler ValueChanged2;
         protected override void OnValueChanged(EventArgs e) { isNull = false; base.OnValueChanged(e); ValueChanged2?.Invoke(this, e); }
+        protected override void OnValidating(CancelEventArgs e) { if (!CloseValidation.Skips(this)) base.OnValidating(e); }
         public void BeginInit() { }
         public void EndInit() { }
     }

@@ -69,7 +69,7 @@ Public Class LanvoViaTests
     ''' Answers every message box the window shows (with Answer, else its default button) and keeps
     ''' its text, so that no test is left waiting on one.
     ''' </summary>
-    Private NotInheritable Class Boxes
+    Friend NotInheritable Class Boxes
         Implements IDisposable
         Public ReadOnly Texts As New List(Of String)
         Public Answer As DialogResult = DialogResult.None

@@ -50,7 +50,7 @@ Public Class PeltaNiaTests
     End Sub
 
     ''' <summary>J004.1: "Nouveau Client" clicked, a name typed and saved, twice: two clients with their own numbers and
-    ''' the default category.</summary>
+    ''' the default category; then Fermer closes the window with no question (nothing changed since the save).</summary>
     <Fact>
     Public Sub J004_1_NewClientTwice_SavesTwoNumberedClients()
         Using Data As New SelrevelTestData()
@@ -62,6 +62,10 @@ Public Class PeltaNiaTests
                     Frm.ValidateChildren()
                     SelrevelTestData.MouseClick(Frm, "BdnClient", "BdnSaveItem")
                 Next
+                Using Box As New LanvoViaTests.Boxes With {.Answer = DialogResult.Cancel}
+                    SelrevelTestData.Find(Of Button)(Frm, "BtnOK").PerformClick()
+                    Assert.True(Box.Texts.Count = 0 AndAlso Frm.IsDisposed, String.Join(" | ", Box.Texts))
+                End Using
             End Using
             Assert.Equal("2 Muller 3 Favre", SelrevelTestData.Scalar(Data.DataBase, "SELECT group_concat([NoClient] || ' ' || [Nom], ' ') FROM [sCom_Client] WHERE [NoClient] > 1 AND [Catégorie] = 'Client'"))
         End Using
