@@ -8,8 +8,11 @@ export MONO_IOMAP=all
 # The machine keys of the suite exist on an installed machine (Mono reports a read under a missing one as an error).
 csharp -e 'var m = Microsoft.Win32.Registry.LocalMachine; m.CreateSubKey(@"SOFTWARE\SELRILIN\Network").SetValue("InternetCheckHost", "127.0.0.1"); m.CreateSubKey(@"SOFTWARE\SELRILIN\Licence").Close(); m.CreateSubKey(@"SOFTWARE\SELRILIN\SELREVEL\SSAPPLICATION").Close();'
 dotnet build SelRevel.sln -nologo -v q
+# The tests write the suite's user settings (Mono's registry lies under HOME) and the data those point at: they run in
+# a HOME of their own, so that a user's settings and data (./setup.sh) stay as they are.
+TEST_HOME="$(mktemp -d)"
 run_tests() {
-  xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/SuiteTests/SuiteTests.vbproj --no-build -nologo --blame-hang-timeout 10m \
+  DOTNET_CLI_HOME="$HOME" HOME="$TEST_HOME" xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/SuiteTests/SuiteTests.vbproj --no-build -nologo --blame-hang-timeout 10m \
     --logger "trx;LogFileName=results.trx" --results-directory bin/TestResults 2>&1 | tee bin/test.log
 }
 # Mono's runtime now and then crashes the test host at the end of a run (double free in its native code): the
