@@ -172,11 +172,16 @@ namespace Infragistics.Win.UltraWinEditors
         public event EventHandler<Infragistics.Win.BeforeExitEditModeEventArgs> BeforeExitEditMode;
         protected override void OnMouseEnter(EventArgs e) { base.OnMouseEnter(e); UIElement.LastElementEntered = UIElement; MouseEnterElement?.Invoke(this, new UIElementEventArgs(UIElement)); }
         protected override void OnMouseLeave(EventArgs e) { base.OnMouseLeave(e); MouseLeaveElement?.Invoke(this, new UIElementEventArgs(UIElement)); }
+        /// <summary>BeforeExitEditMode as the editor leaves the edit mode that its focus began (Mono's Select of a hidden editor
+        /// makes it the active control, validated as the focus moves on, without its ever getting the focus).</summary>
         protected override void OnValidating(CancelEventArgs e)
         {
-            if (BeforeExitEditMode != null) { var a = new Infragistics.Win.BeforeExitEditModeEventArgs(false, false); BeforeExitEditMode(this, a); if (a.Cancel) { e.Cancel = true; return; } }
+            if (editing && BeforeExitEditMode != null) { var a = new Infragistics.Win.BeforeExitEditModeEventArgs(false, false); BeforeExitEditMode(this, a); if (a.Cancel) { e.Cancel = true; return; } }
             base.OnValidating(e);
         }
+        bool editing;
+        protected override void OnGotFocus(EventArgs e) { editing = true; base.OnGotFocus(e); }
+        protected override void OnValidated(EventArgs e) { editing = false; base.OnValidated(e); }
         public event EditorButtonEventHandler EditorButtonClick;
         public event EventHandler ValueChanged;
         public event EventHandler BeforeEditorButtonCheckStateChanged;

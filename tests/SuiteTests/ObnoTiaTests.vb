@@ -283,6 +283,22 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
+    ''' <summary>J005.1: a new article's number typed in the grid's add-row and left with Tab, the typing going on in the
+    ''' grid, its designation typed in its row, saved with the toolbar's Save: it reaches the tariff database.</summary>
+    <Fact>
+    Public Sub J005_1_NewArticleTypedInTheGrid_IsSavedToTheTariffDatabase()
+        Using Data As New SelrevelTestData()
+            Using Frm = OpenCatalogue(LoadServer()), Boxes = SelrevelTestData.AnswerBoxes()
+                Dim Grid = SelrevelTestData.Find(Of Control)(Frm, "GridArticleTexte")
+                SelrevelTestData.TypeIn(Grid, -1, "NoArticle", "999.001", "")
+                Assert.True(Grid.Contains(Frm.ActiveControl))
+                SelrevelTestData.TypeIn(Grid, 4, "Désignation", "Vanne test")
+                SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
+            End Using
+            Assert.Equal("Vanne test", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Désignation] FROM [Article Texte] WHERE [Tarif] = ? AND [NoArticle] = ?", "SELREVEL", "999.001"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub J005_2_NewCatalogue_IsCopiedFromTheTemplateWithItsTariff()
         Using Data As New SelrevelTestData()
