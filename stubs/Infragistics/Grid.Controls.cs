@@ -93,7 +93,7 @@ namespace Infragistics.Win.UltraWinGrid
         {
             bindPending = false;
             if (hooked != null) { hooked.ListChanged -= OnListChanged; hooked = null; }
-            if (manager != null) manager.PositionChanged -= OnPositionChanged;
+            if (manager != null) { manager.PositionChanged -= OnPositionChanged; manager.MetaDataChanged -= OnMetaDataChanged; }
             manager = null;
             rowCache.Clear();
             // Mono's CurrencyManager leaves the position at -1 when a list filled while its binding was suspended
@@ -131,6 +131,7 @@ namespace Infragistics.Win.UltraWinGrid
                 hooked = manager.List as IBindingList;
                 if (hooked != null) hooked.ListChanged += OnListChanged;
                 manager.PositionChanged += OnPositionChanged;
+                manager.MetaDataChanged += OnMetaDataChanged;
                 var props = ItemProperties(manager, watchedMember);
                 foreach (UltraGridColumn c in band.Columns) if (!c.IsUnbound) c.PropertyDescriptor = null;
                 // columns that came from a former list and are not in this one go (designer and unbound columns stay)
@@ -240,6 +241,10 @@ namespace Infragistics.Win.UltraWinGrid
             }
             OnListChangedView(e);
         }
+        /// <summary>A BindingSource given a new list (its parent's row changed) tells of its new columns first, and Mono's
+        /// CurrencyManager passes that on at the old list's position, past the end of a shorter list (the grid underneath moves
+        /// there); .NET's is within the list by then. The manager is refreshed first, which puts it there.</summary>
+        void OnMetaDataChanged(object sender, EventArgs e) { if (manager.Position >= manager.Count) manager.Refresh(); }
         void BeginInvokeIfCreated(Action a) { if (IsHandleCreated) BeginInvoke(a); else a(); }
         void PruneCache()
         {

@@ -319,10 +319,12 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
+    ''' <summary>J005.2: MnuNewTarif, while an article row is current, makes a tariff that is saved with its information and URL.</summary>
     <Fact>
     Public Sub J005_2_NewTariff_IsSavedWithItsInformation()
         Using Data As New SelrevelTestData()
             Using Frm = OpenCatalogue(LoadServer())
+                SelrevelTestData.TypeIn(SelrevelTestData.Find(Of Control)(Frm, "GridArticleTexte"), 2, "NoArticle")
                 Using SelrevelTestData.OnDialog(Of ObnoTia.CFNewCatalogue)(Sub(Dlg)
                                                                        SelrevelTestData.Find(Of Control)(Dlg, "ChpTarif").Text = "NOUVEAU"
                                                                        SelrevelTestData.Find(Of Control)(Dlg, "ChpInformation").Text = "Nouveau tarif"
