@@ -154,6 +154,15 @@ Friend NotInheritable Class SelrevelTestData
         Find(Of ToolStrip)(Parent, ToolStripName).Items(ItemName).PerformClick()
     End Sub
 
+    ''' <summary>A click of the mouse's Button (xdotool: 1 left, 3 right) at X, Y of the control's window: it reaches the
+    ''' control under the pointer.</summary>
+    Public Shared Sub PointerClick(Ctl As Control, X As Integer, Y As Integer, Button As Integer)
+        Using P As Process = Process.Start(New ProcessStartInfo("xdotool", $"mousemove --window {Ctl.Handle} {X} {Y} click {Button}") With {.UseShellExecute = False})
+            Do Until P.HasExited : Application.DoEvents() : Threading.Thread.Sleep(10) : Loop
+        End Using
+        Pump()
+    End Sub
+
     ''' <summary>A mouse click on a tool strip item, as the strip gets it (move, press, release over the item).</summary>
     Public Shared Sub MouseClick(Parent As Control, ToolStripName As String, ItemName As String)
         Dim Strip = Find(Of ToolStrip)(Parent, ToolStripName)

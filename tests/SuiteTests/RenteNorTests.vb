@@ -66,14 +66,6 @@ Public Class RenteNorTests
         End Using
     End Sub
 
-    ''' <summary>A right-click of the mouse (xdotool) at X, Y of the control's window: it reaches the control under the pointer.</summary>
-    Private Shared Sub RightClick(Ctl As Control, X As Integer, Y As Integer)
-        Using P As Process = Process.Start(New ProcessStartInfo("xdotool", $"mousemove --window {Ctl.Handle} {X} {Y} click 3") With {.UseShellExecute = False})
-            Do Until P.HasExited : Application.DoEvents() : Threading.Thread.Sleep(10) : Loop
-        End Using
-        SelrevelTestData.Pump()
-    End Sub
-
     ''' <summary>J017.2: a right-click on the database list and its menu's "Rechercher/Remplacer" rename the
     ''' layers of the list through CFCadNormReplace.</summary>
     <Fact>
@@ -82,7 +74,7 @@ Public Class RenteNorTests
             Frm.DataSetDb = CadNormData("CH", "EU")
             Drive(Frm, Sub()
                            Dim Grid = Find(Of Control)(Frm, "GridDbAlias")
-                           RightClick(Grid, 100, 150)
+                           SelrevelTestData.PointerClick(Grid, 100, 150, 3)
                            Grid.ContextMenuStrip.Items.OfType(Of ToolStripMenuItem)().Single(Function(I) I.Text = "Rechercher/Remplacer").PerformClick()
                        End Sub, DialogResult.OK,
                   Sub(Box)

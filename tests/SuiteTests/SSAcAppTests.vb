@@ -571,10 +571,7 @@ Public Class SSAcAppTests
                    Try
                        ' "Fermer" clicked with the mouse (xdotool) hides the browser; its handler then fails on user32's
                        ' SetFocus: the host reports it and keeps the window, which the next SSINSERTSYM shows again.
-                       Using P As Process = Process.Start(New ProcessStartInfo("xdotool", $"mousemove --window {Ctl(Of Control)(Browser, "BtnClose").Handle} 8 8 click 1") With {.UseShellExecute = False})
-                           Do Until P.HasExited : System.Windows.Forms.Application.DoEvents() : Threading.Thread.Sleep(10) : Loop
-                       End Using
-                       SelrevelTestData.Pump()
+                       SelrevelTestData.PointerClick(Ctl(Of Control)(Browser, "BtnClose"), 8, 8, 1)
                        Assert.False(Browser.Visible)
                        Dim Again = Run("SSINSERTSYM", {"Sanitaire", ""})
                        Assert.True(CsInsertSymbole.ObjCFInsertSym Is Browser AndAlso Not Browser.IsDisposed AndAlso Browser.Visible, Again)
