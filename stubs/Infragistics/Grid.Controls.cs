@@ -88,7 +88,13 @@ namespace Infragistics.Win.UltraWinGrid
         }
         void OnWatchedMember(object sender, EventArgs e) { if (watched.DataMember.Length > 0) watchedMember = watched.DataMember; }
         readonly List<BindingSource> chain = new List<BindingSource>();
-        void OnChainCurrent(object sender, EventArgs e) { foreach (var b in chain) if (b.Position == -1 && b.Count > 0 && !b.IsBindingSuspended) b.Position = 0; }
+        void OnChainCurrent(object sender, EventArgs e)
+        {
+            // a parent's new current row gives the grid another list (Mono's BindingSource below it follows after this):
+            // the grid leaves its edit mode first, the cell committed to the row it was edited in
+            if (sender != null && sender != dataSource) (this as UltraGrid)?.PerformAction(UltraGridAction.ExitEditMode);
+            foreach (var b in chain) if (b.Position == -1 && b.Count > 0 && !b.IsBindingSuspended) b.Position = 0;
+        }
         /// <summary>Binds to (DataSource, DataMember): builds the band's columns from the list's properties, raises InitializeLayout and InitializeRow.</summary>
         protected void Bind()
         {

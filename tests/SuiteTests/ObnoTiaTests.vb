@@ -342,14 +342,20 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
-    ''' <summary>J005.2: MnuNewTarif, while an article row is current, makes a tariff that is saved with its information and URL.</summary>
+    ''' <summary>J005.2: MnuNewTarif, while an article's Désignation cell is in edit mode, makes a tariff (listed after the
+    ''' current one) that is saved with its information and URL; the article keeps its Désignation.</summary>
     <Fact>
     Public Sub J005_2_NewTariff_IsSavedWithItsInformation()
         Using Data As New SelrevelTestData()
             Using Frm = OpenCatalogue(LoadServer())
-                SelrevelTestData.TypeIn(SelrevelTestData.Find(Of Control)(Frm, "GridArticleTexte"), 2, "NoArticle")
+                Dim View = SelrevelTestData.Find(Of Control)(Frm, "GridArticleTexte").Controls.OfType(Of DataGridView)().Single()
+                Dim Article = CType(View.Rows(1).DataBoundItem, DataRowView).Row
+                Dim Designation = Article("Désignation")
+                Dim Cell = View.GetCellDisplayRectangle(View.Columns("Désignation").Index, 1, False)
+                SelrevelTestData.PointerClick(View, Cell.X + 5, Cell.Y + 5, 1)
+                Assert.True(View.IsCurrentCellInEditMode)
                 Using SelrevelTestData.OnDialog(Of ObnoTia.CFNewCatalogue)(Sub(Dlg)
-                                                                       SelrevelTestData.Find(Of Control)(Dlg, "ChpTarif").Text = "NOUVEAU"
+                                                                       SelrevelTestData.Find(Of Control)(Dlg, "ChpTarif").Text = "TST2"
                                                                        SelrevelTestData.Find(Of Control)(Dlg, "ChpInformation").Text = "Nouveau tarif"
                                                                        SelrevelTestData.Find(Of Control)(Dlg, "ChpURL").Text = "http://tarif.example/essai"
                                                                        SelrevelTestData.Find(Of Button)(Dlg, "BtnOk").PerformClick()
@@ -358,14 +364,16 @@ Public Class ObnoTiaTests
                         SelrevelTestData.Click(Frm, "ToolStrip", "MnuNewTarif")
                     End Using
                 End Using
-                Dim Row = Frm.DataSet_Catalogue.Article_Tarifs.FindByTarif("NOUVEAU")
+                Dim Row = Frm.DataSet_Catalogue.Article_Tarifs.FindByTarif("TST2")
                 Assert.Equal("Nouveau tarif", Row.Information)
                 Assert.Equal("", Row.NoTarif)
-                Assert.NotNull(Frm.DataSet_Catalogue.TblListCatalogue.FindByTarif("NOUVEAU"))
+                Assert.NotNull(Frm.DataSet_Catalogue.TblListCatalogue.FindByTarif("TST2"))
+                Assert.Equal(Designation, Article("Désignation"))
+                Assert.True(View.EditingControl Is Nothing OrElse Not View.EditingControl.Visible) ' no editor left over the new list
                 SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
             End Using
-            Assert.Equal("Nouveau tarif", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Information] FROM [Article Tarifs] WHERE [Tarif] = ?", "NOUVEAU"))
-            Assert.Equal("http://tarif.example/essai", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [URL] FROM [Article Tarifs] WHERE [Tarif] = ?", "NOUVEAU"))
+            Assert.Equal("Nouveau tarif", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Information] FROM [Article Tarifs] WHERE [Tarif] = ?", "TST2"))
+            Assert.Equal("http://tarif.example/essai", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [URL] FROM [Article Tarifs] WHERE [Tarif] = ?", "TST2"))
         End Using
     End Sub
 
