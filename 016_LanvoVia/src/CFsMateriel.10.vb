@@ -30,9 +30,8 @@ Partial Public Class CFsMateriel
                 .CellClickAction = Infragistics.Win.UltraWinGrid.CellClickAction.RowSelect
                 .AllowRowFiltering = Infragistics.Win.DefaultableBoolean.True
                 .Width = 100
-                ' The text is read once, when the layout initializes. New rows get the sale number
-                ' as it was then, not the current text of ChpNoSortie.
-                .DefaultCellValue = Me.ChpNoSortie.Text
+                ' New rows get the current header's number (Binding_PositionChanged sets it again).
+                .DefaultCellValue = Me.m_CurNoSortie
             End With
 
             e.Layout.Bands(0).Columns("Index").Hidden = True

@@ -434,6 +434,10 @@ Partial Public Class CFsMateriel
                 With CType(bs.Current, DataRowView)
                     m_CurEnteteRow = .Row
                     m_CurNoSortie = m_CurEnteteRow.NoSortie
+                    ' The new lines of the line grids take the current header's number.
+                    For Each Grid As UltraGrid In {GridAcReference, GridMateriel, GridPrefabrication, GridDebitage, GridDebitageRegroup}
+                        If Grid.DisplayLayout.Bands(0).Columns.Exists("NoSortie") Then Grid.DisplayLayout.Bands(0).Columns("NoSortie").DefaultCellValue = m_CurNoSortie
+                    Next
                     m_CurNoAffaire = m_CurEnteteRow.NoAffaire
                     m_CurNoClient = m_CurEnteteRow.NoClient
                     SetMajorationMateriel(m_CurEnteteRow.MajorationMat)

@@ -22,9 +22,8 @@ Partial Public Class CFsMateriel
                 .CellClickAction = CellClickAction.EditAndSelectText
                 .AllowRowFiltering = DefaultableBoolean.True
                 .Width = 100
-                ' The default is captured once from ChpNoSortie at layout time; a sortie number
-                ' typed later is not used for added rows until the layout is built again.
-                .DefaultCellValue = ChpNoSortie.Text
+                ' The default is the current header's number (Binding_PositionChanged keeps it so).
+                .DefaultCellValue = m_CurNoSortie
                 ' Also kept out of the column chooser, so users cannot show the column again.
                 .ExcludeFromColumnChooser = ExcludeFromColumnChooser.True
             End With

@@ -31,10 +31,8 @@ Partial Public Class CFsMateriel
                     .CellClickAction = CellClickAction.RowSelect
                     .AllowRowFiltering = DefaultableBoolean.True
                     .Width = 100
-                    ' The NoSortie text is copied once, when the layout is initialized. A later
-                    ' change to ChpNoSortie does not reach new rows until the layout is built
-                    ' again.
-                    .DefaultCellValue = ChpNoSortie.Text   'Valeur par défaut = Mat_Entete NoSortie.
+                    ' Binding_PositionChanged sets it again as another header becomes current.
+                    .DefaultCellValue = m_CurNoSortie   'Valeur par défaut = Mat_Entete NoSortie.
                     ' Kept out of the column chooser so the user cannot show this hidden column
                     ' again.
                     .ExcludeFromColumnChooser = ExcludeFromColumnChooser.True

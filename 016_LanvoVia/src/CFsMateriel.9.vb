@@ -31,9 +31,8 @@ Partial Public Class CFsMateriel
                 .CellClickAction = Infragistics.Win.UltraWinGrid.CellClickAction.RowSelect
                 .AllowRowFiltering = DefaultableBoolean.True
                 .Width = 100
-                ' The sortie number is read once, when the layout is built; editing the sortie
-                ' field afterwards does not change the default for new rows.
-                .DefaultCellValue = ChpNoSortie.Text
+                ' The default follows the current header (Binding_PositionChanged).
+                .DefaultCellValue = m_CurNoSortie
             End With
 
             'Index

@@ -95,6 +95,16 @@ namespace Infragistics.Win.UltraWinGrid
             if (sender != null && sender != dataSource) (this as UltraGrid)?.PerformAction(UltraGridAction.ExitEditMode);
             foreach (var b in chain) if (b.Position == -1 && b.Count > 0 && !b.IsBindingSuspended) b.Position = 0;
         }
+        // Mono's BindingSource raises no CurrentChanged when the first row of its list becomes current (a row added to an empty
+        // list): the BindingSource below it keeps the empty list it holds while there is no current row, which takes no new
+        // rows. It is given its parent's current row then, as Mono does on a CurrentChanged (its ResetList).
+        static readonly System.Reflection.MethodInfo resetList = typeof(BindingSource).GetMethod("ResetList", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance);
+        void OnChainPosition(object sender, EventArgs e)
+        {
+            int i = chain.IndexOf((BindingSource)sender);
+            if (i < 0 || i + 1 >= chain.Count || chain[i].Position < 0 || chain[i + 1].DataMember.Length == 0 || chain[i + 1].Count > 0 || chain[i + 1].List is ITypedList) return;
+            resetList?.Invoke(chain[i + 1], null);
+        }
         /// <summary>Binds to (DataSource, DataMember): builds the band's columns from the list's properties, raises InitializeLayout and InitializeRow.</summary>
         protected void Bind()
         {
@@ -106,11 +116,11 @@ namespace Infragistics.Win.UltraWinGrid
             // Mono's CurrencyManager leaves the position at -1 when a list filled while its binding was suspended
             // (.NET's ResumeBinding moves it to the first row): the bound BindingSources, outermost first, get it back,
             // here and as a parent's current row changes (before Mono's sources below it read their current row).
-            foreach (var b in chain) b.CurrentChanged -= OnChainCurrent;
+            foreach (var b in chain) { b.CurrentChanged -= OnChainCurrent; b.PositionChanged -= OnChainPosition; }
             chain.Clear();
             for (var b = dataSource as BindingSource; b != null; b = b.DataSource as BindingSource) chain.Insert(0, b);
             OnChainCurrent(null, EventArgs.Empty);
-            foreach (var b in chain) b.CurrentChanged += OnChainCurrent;
+            foreach (var b in chain) { b.CurrentChanged += OnChainCurrent; b.PositionChanged += OnChainPosition; }
             // Mono's BindingSource forgets a DataMember set before its DataSource (designer order; .NET keeps it while
             // initializing): the designer's root band still names the list, so the BindingSource gets it back. While the
             // parent's list is being reset (a DataSet merge), Mono can't read its current row: the bind waits until the
@@ -901,7 +911,10 @@ namespace Infragistics.Win.UltraWinGrid
             view.EditMode = click == CellClickAction.RowSelect || click == CellClickAction.CellSelect ? DataGridViewEditMode.EditProgrammatically : DataGridViewEditMode.EditOnKeystrokeOrF2;
             editOnClick = click == CellClickAction.Edit || click == CellClickAction.EditAndSelectText || click == CellClickAction.Default;
             var la = DisplayLayout.Appearance;
-            if (!la.BackColor.IsEmpty) view.BackgroundColor = la.BackColor;
+            // a transparent grid shows the colour of what is under it (the grid underneath paints a transparent one black)
+            var back = la.BackColor;
+            for (Control p = this; !back.IsEmpty && back.A < 255 && p != null; p = p.Parent) back = p.BackColor;
+            if (!back.IsEmpty) view.BackgroundColor = back.A < 255 ? SystemColors.Control : back;
             if (ov.RowAlternateAppearance != null && !ov.RowAlternateAppearance.BackColor.IsEmpty) view.AlternatingRowsDefaultCellStyle.BackColor = ov.RowAlternateAppearance.BackColor;
             if (ov.CellAppearance != null && !ov.CellAppearance.ForeColor.IsEmpty) view.DefaultCellStyle.ForeColor = ov.CellAppearance.ForeColor;
             if (ov.SelectedRowAppearance != null && !ov.SelectedRowAppearance.BackColor.IsEmpty) view.DefaultCellStyle.SelectionBackColor = ov.SelectedRowAppearance.BackColor;

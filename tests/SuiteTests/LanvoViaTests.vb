@@ -153,6 +153,51 @@ Public Class LanvoViaTests
         End Using
     End Sub
 
+    ''' <summary>The current slip's object and one line typed in its material list's add-row.</summary>
+    Private Shared Sub TypeLine(Frm As CFsMateriel, Line As String)
+        Ctl(Of Infragistics.Win.UltraWinTabControl.UltraTabPageControl)(Frm, "TbMateriel").Tab.Selected = True
+        SelrevelTestData.TypeText(Ctl(Of TextBox)(Frm, "ChpObjet"), "Chaufferie")
+        SelrevelTestData.TypeIn(Ctl(Of Control)(Frm, "GridMateriel"), -1, "NoArticle", Line.Replace("Tube ", "N"), "1", Line)
+    End Sub
+
+    Private Shared Function LineOf(Db As String, NoSortie As String) As Object
+        Return SelrevelTestData.Scalar(Db, "SELECT [Désignation] FROM [sMat_Materiel] WHERE [NoSortie] = ?", NoSortie)
+    End Function
+
+    ''' <summary>J016.1: on an empty table, the first new slip takes a line in its material list before any save.</summary>
+    <Fact>
+    Public Sub J016_1_FirstSlip_TakesALineBeforeItsFirstSave()
+        Using Data As New SelrevelTestData(), Box As New Boxes
+            Dim H As New Host
+            Dim NoSortie = NewSlip(H)
+            TypeLine(H.Frm, "Tube A")
+            Navigate(H.Frm, "BdnSaveItem")
+            Assert.True(Box.Texts.Count = 0, String.Join(" | ", Box.Texts))
+            Assert.Equal("Tube A", LineOf(Data.DataBase, NoSortie))
+            H.Frm.Dispose()
+        End Using
+    End Sub
+
+    ''' <summary>J016.1: with a slip saved before, two new slips with a line each and no save between, then one save: each
+    ''' line is saved under its own slip, with no box.</summary>
+    <Fact>
+    Public Sub J016_1_TwoNewSlipsWithALineEach_AreSavedEachWithItsLine()
+        Using Data As New SelrevelTestData(), Box As New Boxes
+            Dim H As New Host
+            H.Seed("S1")
+            Dim First = NewSlip(H)
+            TypeLine(H.Frm, "Tube A")
+            Navigate(H.Frm, "BdnAddNewItem")
+            Dim Second = H.Frm.NoSortie
+            TypeLine(H.Frm, "Tube B")
+            Navigate(H.Frm, "BdnSaveItem")
+            Assert.True(Box.Texts.Count = 0, String.Join(" | ", Box.Texts))
+            Assert.Equal("Tube A", LineOf(Data.DataBase, First))
+            Assert.Equal("Tube B", LineOf(Data.DataBase, Second))
+            H.Frm.Dispose()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub J016_2_PickInDrawing_RetryLoopAddsTheReferences()
         Using Data As New SelrevelTestData(), Box As New Boxes
