@@ -92,7 +92,7 @@ namespace Infragistics.Win.UltraWinGrid
         {
             // a parent's new current row gives the grid another list (Mono's BindingSource below it follows after this):
             // the grid leaves its edit mode first, the cell committed to the row it was edited in
-            if (sender != null && sender != dataSource) (this as UltraGrid)?.PerformAction(UltraGridAction.ExitEditMode);
+            if (sender != null && sender != dataSource) ExitCellEdit();
             foreach (var b in chain) if (b.Position == -1 && b.Count > 0 && !b.IsBindingSuspended) b.Position = 0;
         }
         // Mono's BindingSource raises no CurrentChanged when the first row of its list becomes current (a row added to an empty
@@ -388,7 +388,7 @@ namespace Infragistics.Win.UltraWinGrid
             var descs = new List<ListSortDescription>();
             foreach (var c in band.SortedColumns) if (c.PropertyDescriptor != null) descs.Add(new ListSortDescription(c.PropertyDescriptor, c.SortIndicator == SortIndicator.Descending ? ListSortDirection.Descending : ListSortDirection.Ascending));
             if (descs.Count == 0) return;
-            BeforeSort();
+            ExitCellEdit();
             try
             {
                 if (manager.List is IBindingListView blv && blv.SupportsAdvancedSorting) blv.ApplySort(new ListSortDescriptionCollection(descs.ToArray()));
@@ -398,7 +398,8 @@ namespace Infragistics.Win.UltraWinGrid
             AfterSort();
         }
         protected virtual void AfterSort() { }
-        internal virtual void BeforeSort() { }
+        /// <summary>Ends the cell's edit, the cell committed to its row (before a sort, or a parent's new row).</summary>
+        internal virtual void ExitCellEdit() { }
         internal object ComputeSummary(SummarySettings s)
         {
             if (s.SourceColumn == null) return null;
@@ -770,7 +771,7 @@ namespace Infragistics.Win.UltraWinGrid
             finally { syncing = false; }
         }
         protected override void SyncView() { if (syncing) return; syncing = true; try { SyncColumns(); RestoreRowStates(); } finally { syncing = false; } }
-        internal override void BeforeSort() { try { if (view.IsCurrentCellInEditMode) view.EndEdit(); } catch (Exception) { } }
+        internal override void ExitCellEdit() { try { if (view.IsCurrentCellInEditMode) view.EndEdit(); } catch (Exception) { } }
         protected override void AfterSort() { syncing = true; try { foreach (DataGridViewColumn c in view.Columns) { var u = ColumnOf(c); if (u == null || c.SortMode == DataGridViewColumnSortMode.NotSortable) continue; c.HeaderCell.SortGlyphDirection = u.SortIndicator == SortIndicator.Ascending ? SortOrder.Ascending : u.SortIndicator == SortIndicator.Descending ? SortOrder.Descending : SortOrder.None; } } finally { syncing = false; } RestoreRowStates(); }
         void SortFromView()
         {
