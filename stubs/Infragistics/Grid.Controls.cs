@@ -804,11 +804,18 @@ namespace Infragistics.Win.UltraWinGrid
                 case Kind.Check: return new DataGridViewCheckBoxColumn { ThreeState = false };
                 case Kind.Combo: return new DataGridViewComboBoxColumn { CellTemplate = new ValueListCell(), DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing, FlatStyle = FlatStyle.Flat };
                 case Kind.Button: return new DataGridViewButtonColumn { UseColumnTextForButtonValue = false };
-                default: return new DataGridViewTextBoxColumn();
+                default: return new DataGridViewTextBoxColumn { CellTemplate = new EditedTextCell() };
             }
         }
         static Kind KindOfView(DataGridViewColumn v) => v is DataGridViewCheckBoxColumn ? Kind.Check : v is DataGridViewComboBoxColumn ? Kind.Combo : v is DataGridViewButtonColumn ? Kind.Button : Kind.Text;
 
+        /// <summary>Text cell whose edit, left unchanged, keeps the cell's value, as the grid's editor does (Mono's grid commits
+        /// the editor's text at every end of edit, and a Format's text, such as 0 shown blank, is no value of the column's type).</summary>
+        sealed class EditedTextCell : DataGridViewTextBoxCell
+        {
+            public override object ParseFormattedValue(object formattedValue, DataGridViewCellStyle cellStyle, System.ComponentModel.TypeConverter formattedValueTypeConverter, System.ComponentModel.TypeConverter valueTypeConverter)
+                => IsInEditMode && DataGridView is GridView g && !g.IsCurrentCellDirty ? GetValue(RowIndex) : base.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter);
+        }
         /// <summary>Combo cell that turns the chosen text back into its value list value.</summary>
         sealed class ValueListCell : DataGridViewComboBoxCell
         {

@@ -342,16 +342,20 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
-    ''' <summary>J005.2: MnuNewTarif, while an article's Désignation cell is in edit mode, makes a tariff (listed after the
-    ''' current one) that is saved with its information and URL; the article keeps its Désignation.</summary>
+    ''' <summary>J005.2: MnuNewTarif, while an article's No CAN cell (0, which its Format shows blank) is in edit mode with
+    ''' nothing typed, makes a tariff (listed after the current one) that is saved with its information and URL; the
+    ''' article keeps its Désignation and its No CAN.</summary>
     <Fact>
     Public Sub J005_2_NewTariff_IsSavedWithItsInformation()
         Using Data As New SelrevelTestData()
+            Dim NoArticle As Object
             Using Frm = OpenCatalogue(LoadServer())
                 Dim View = SelrevelTestData.Find(Of Control)(Frm, "GridArticleTexte").Controls.OfType(Of DataGridView)().Single()
                 Dim Article = CType(View.Rows(1).DataBoundItem, DataRowView).Row
                 Dim Designation = Article("Désignation")
-                Dim Cell = View.GetCellDisplayRectangle(View.Columns("Désignation").Index, 1, False)
+                NoArticle = Article("NoArticle")
+                Assert.Equal(0.0F, Article("NoCAN"))
+                Dim Cell = View.GetCellDisplayRectangle(View.Columns("NoCAN").Index, 1, False)
                 SelrevelTestData.PointerClick(View, Cell.X + 5, Cell.Y + 5, 1)
                 Assert.True(View.IsCurrentCellInEditMode)
                 Using SelrevelTestData.OnDialog(Of ObnoTia.CFNewCatalogue)(Sub(Dlg)
@@ -369,11 +373,13 @@ Public Class ObnoTiaTests
                 Assert.Equal("", Row.NoTarif)
                 Assert.NotNull(Frm.DataSet_Catalogue.TblListCatalogue.FindByTarif("TST2"))
                 Assert.Equal(Designation, Article("Désignation"))
+                Assert.Equal(0.0F, Article("NoCAN"))
                 Assert.True(View.EditingControl Is Nothing OrElse Not View.EditingControl.Visible) ' no editor left over the new list
                 SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
             End Using
             Assert.Equal("Nouveau tarif", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Information] FROM [Article Tarifs] WHERE [Tarif] = ?", "TST2"))
             Assert.Equal("http://tarif.example/essai", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [URL] FROM [Article Tarifs] WHERE [Tarif] = ?", "TST2"))
+            Assert.Equal(0.0, CDbl(SelrevelTestData.Scalar(Data.Catalogue, "SELECT [NoCAN] FROM [Article Texte] WHERE [Tarif] = ? AND [NoArticle] = ?", "SELREVEL", NoArticle)))
         End Using
     End Sub
 
