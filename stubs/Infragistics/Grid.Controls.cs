@@ -347,7 +347,7 @@ namespace Infragistics.Win.UltraWinGrid
         }
         /// <summary>Ends the list's current edit as .NET's CurrencyManager does: a text typed in a text box bound to the list (still
         /// focused: a toolbar's save) is pulled into the row first; Mono's ends the row's edit without it.</summary>
-        internal virtual void EndCurrentEdit() { try { if (manager != null) foreach (Binding b in manager.Bindings) if (b.Control is TextBoxBase t && t.Modified) b.WriteValue(); manager?.EndCurrentEdit(); } catch (Exception) { } }
+        internal virtual void EndCurrentEdit() { try { if (manager == null) return; foreach (Binding b in manager.Bindings) if (b.Control is TextBoxBase t && t.Modified) b.WriteValue(); manager.EndCurrentEdit(); } catch (Exception) { } }
 
         internal virtual bool DeleteRows(UltraGridRow[] rowsToDelete, bool displayPrompt)
         {
