@@ -292,12 +292,12 @@ Public Class CsAppEuPe
     End Sub
 
     ''' <summary>
-    ''' Database handlers go on WorkingDatabase, and document handlers go on doc, or on the
-    ''' active document when doc is Nothing. Called from Initialize for the first drawing and
+    ''' Database and document handlers go on doc, or on the active document when doc is
+    ''' Nothing. Called from Initialize for the first drawing and
     ''' from DocumentCreated for each new one.
     ''' </summary>
     Private Sub AddAppEvents(ByVal doc As Document)
-        Dim db As Database = WorkingDatabase
+        Dim db As Database = If(doc, Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument).Database
         ' Add our database level object event handlers
         ' Ajoute la gestion des "Events" pour les Objets appartenant à la bibliothèque
         ' et qui ont été crées à partir d'Autocad (pas par la programmation)

@@ -32,7 +32,7 @@ Public Class CsBwModify
     ''' attached to the working database, not to the given document's database.
     ''' </summary>
     Public Sub AddAppEvents(ByVal doc As Document)
-        AddHandler HostApplicationServices.WorkingDatabase.ObjectOpenedForModify, AddressOf objOpenedForMod
+        AddHandler If(doc, Core.Application.DocumentManager.MdiActiveDocument).Database.ObjectOpenedForModify, AddressOf objOpenedForMod
         If doc Is Nothing Then doc = Core.Application.DocumentManager.MdiActiveDocument
         AddHandler doc.CommandWillStart, AddressOf CmdWillStart
         AddHandler doc.CommandEnded, AddressOf CmdEnded

@@ -211,13 +211,12 @@ Public Class CsAcAppUtils
 #End Region
 #Region " Evènements sur le Document Activé "
     ''' <summary>
-    ''' The database handlers go to the current working database, not to doc.Database. The doc
-    ''' argument only chooses where the command and LISP handlers are attached.
+    ''' The database handlers go to the database of doc, or of the active document when doc is
+    ''' Nothing; so do the command and LISP handlers.
     ''' </summary>
     Private Sub AddAppEvents(ByVal doc As Document)
         '
-        ' WorkingDatabase = A global variable indicating working database 
-        Dim curDb As Database = HostApplicationServices.WorkingDatabase
+        Dim curDb As Database = If(doc, Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument).Database
         AddHandler curDb.ObjectAppended, New ObjectEventHandler(AddressOf ObjectAppended)
         AddHandler curDb.ObjectOpenedForModify, New ObjectEventHandler(AddressOf ObjOpenedForMod)
         AddHandler curDb.ObjectModified, New ObjectEventHandler(AddressOf ObjModified)

@@ -262,9 +262,9 @@ Public Class CsAcAppTools
 
     Private Sub AddAppEvents(doc As Document)
         'Application events...
-        Dim wb As Database = HostApplicationServices.WorkingDatabase
-        ' The handlers go to the working database at the time of the call, and the command
-        ' handlers to the given document.
+        Dim wb As Database = If(doc, AcApp.DocumentManager.MdiActiveDocument).Database
+        ' The handlers go to the database of the given document, and the command handlers to
+        ' that document.
         AddHandler wb.ObjectAppended, New Autodesk.AutoCAD.DatabaseServices.ObjectEventHandler(AddressOf Me.ObjectAppended)
         AddHandler wb.ObjectOpenedForModify, New Autodesk.AutoCAD.DatabaseServices.ObjectEventHandler(AddressOf Me.ObjOpenedForMod)
         AddHandler wb.ObjectModified, New Autodesk.AutoCAD.DatabaseServices.ObjectEventHandler(AddressOf Me.ObjModified)

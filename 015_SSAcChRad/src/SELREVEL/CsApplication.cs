@@ -124,13 +124,12 @@ namespace SSAcChRad.SELREVEL
         }
 
         /// <summary>
-        /// The database events are attached to the working database at call time, not to the
-        /// database of the document passed in; for a new document these are only the same if it has
-        /// already become the working database.
+        /// The database events are attached to the database of the document passed in, or of the
+        /// active document when none is given.
         /// </summary>
         private void AddAppEvents(Autodesk.AutoCAD.ApplicationServices.Document doc)
         {
-            Autodesk.AutoCAD.DatabaseServices.Database db = Autodesk.AutoCAD.DatabaseServices.HostApplicationServices.WorkingDatabase;
+            Autodesk.AutoCAD.DatabaseServices.Database db = (doc ?? AC.Core.Application.DocumentManager.MdiActiveDocument).Database;
             db.ObjectAppended += new ObjectEventHandler(ObjectAppended);
             db.ObjectOpenedForModify += new ObjectEventHandler(ObjOpenedForMod);
             db.ObjectModified += new ObjectEventHandler(ObjModified);

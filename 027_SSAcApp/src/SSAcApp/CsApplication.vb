@@ -123,7 +123,7 @@ Namespace SSAcApp
 
         Private Sub AddAppEvents(ByVal doc As Document)
             Dim acCurDb As Database
-            acCurDb = Autodesk.AutoCAD.DatabaseServices.HostApplicationServices.WorkingDatabase
+            acCurDb = If(doc, Application.DocumentManager.MdiActiveDocument).Database
             AddHandler acCurDb.ObjectAppended, AddressOf ObjectAppended
             AddHandler acCurDb.ObjectOpenedForModify, AddressOf ObjOpenedForMod
             AddHandler acCurDb.ObjectModified, AddressOf ObjModified

@@ -50,15 +50,15 @@ Namespace SSAcApp
 		Public Shared InsertArgs As InsertEventArgs
 
 		''' <summary>
-		''' The handler is attached to the database that is working at call time only. Documents
-		''' opened later are not covered.
+		''' The handler is attached to the database of doc, or of the active document when doc is
+		''' Nothing.
 		''' </summary>
 		Public Sub AddAppEvents(ByVal doc As Document)
 			Dim Db As Database
 
 			Try
 				' Add "handlers" for all the events we want to care about
-				Db = HostApplicationServices.WorkingDatabase
+				Db = If(doc, Application.DocumentManager.MdiActiveDocument).Database
 
 				' Is the most important one.
 				' It's raised after the element has been added to the

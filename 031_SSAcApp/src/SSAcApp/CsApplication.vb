@@ -107,8 +107,8 @@ Public Class CsApplication
     Public Sub Terminate() Implements IExtensionApplication.Terminate
     End Sub
     Private Sub AddAppEvents(ByVal doc As Document)
-        ' Database handlers are attached to whichever database is the working one at call time.
-        With HostApplicationServices.WorkingDatabase
+        ' Database handlers are attached to the database of doc, or of the active document.
+        With If(doc, AcApp.DocumentManager.MdiActiveDocument).Database
 
             AddHandler .ObjectAppended, AddressOf ObjectAppended
             AddHandler .ObjectOpenedForModify, AddressOf ObjOpenedForMod

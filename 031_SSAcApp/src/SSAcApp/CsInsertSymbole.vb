@@ -41,9 +41,9 @@ Partial Public Class CsInsertSymbole
 
     Public Sub AddAppEvents(ByVal doc As Document)
         Try
-            ' The handler is attached to the database that is current at call time, not to the doc
-            ' argument. Each call adds one more subscription.
-            AddHandler Autodesk.AutoCAD.DatabaseServices.HostApplicationServices.WorkingDatabase.ObjectAppended, New ObjectEventHandler(AddressOf ObjectAppended)
+            ' The handler is attached to the database of doc, or of the active document. Each call
+            ' adds one more subscription.
+            AddHandler If(doc, Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument).Database.ObjectAppended, New ObjectEventHandler(AddressOf ObjectAppended)
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
             MessageBox.Show(ex.ToString())
         End Try
