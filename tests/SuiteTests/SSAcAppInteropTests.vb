@@ -46,6 +46,14 @@ Public Class SSAcAppInteropTests
     End Sub
 
     <Fact>
+    Public Sub LoadMenuGroupe_ReportsAFileThatCannotBeLoaded()
+        Dim Output As New StringWriter()
+        AcStandIn.HostSession.Output = Output
+        Assert.False(CsAcApplication.LoadMenuGroupe(Path.Combine(_dir, "Missing.cuix")))
+        Assert.Contains("*Error LoadMenuGroupe*", Output.ToString())
+    End Sub
+
+    <Fact>
     Public Sub UnloadMenuGroupe_ReportsWhetherAGroupWasUnloaded()
         CsAcApplication.LoadMenuGroupe(_cuix)
         Assert.True(CsAcApplication.UnloadMenuGroupe("selrevel"))

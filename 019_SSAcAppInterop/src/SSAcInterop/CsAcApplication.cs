@@ -253,6 +253,10 @@ namespace SSAcAppInterop.SSAcInterop
             {
                 acadDoc.WriteMessage("*Error LoadMenuGroupe*");
             }
+            catch (System.Runtime.InteropServices.COMException)
+            {
+                acadDoc.WriteMessage("*Error LoadMenuGroupe*");
+            }
             return ilReturn;
         }
         #endregion // Fin LoadMenuGroupe

@@ -219,6 +219,10 @@ namespace SSAcAppInterop.SSAcInterop {
                 ed.WriteMessage("*Error LoadMenuGroupe*");
                 ProjectData.ClearProjectError();
             }
+            catch (System.Runtime.InteropServices.COMException)
+            {
+                ed.WriteMessage("*Error LoadMenuGroupe*");
+            }
             return LoadMenuGroupe;
         }
 
