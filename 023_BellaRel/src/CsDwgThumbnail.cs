@@ -280,8 +280,9 @@ namespace BellaRel
                                 // Writes a copy to the Documents folder, not to DwgFolderTemp. An
                                 // existing file of the same name is overwritten.
                                 File.WriteAllBytes(Microsoft.VisualBasic.FileIO.SpecialDirectories.MyDocuments + "\\" + m_DwgFileBmpTemp, fsmDWG.ToArray());
-                                // The stream is not rewound first. GDI+ keeps it for the life of
+                                // The stream is rewound first. GDI+ keeps it for the life of
                                 // the Bitmap, so it is not disposed here.
+                                fsmDWG.Position = 0;
                                 Bitmap bmp = new Bitmap(fsmDWG);
                                 m_Status = PreviewStatus.PrwSuccess;
                                 return bmp;
@@ -308,6 +309,7 @@ namespace BellaRel
                                 // earlier copy.
                                 File.WriteAllBytes(m_DwgFolderTemp + "\\" + m_DwgFilePngTemp, msFileBmp.ToArray());
                                 msFileBmp.Read(arrbyFileHeader, 0, arrbyFileHeader.Length);
+                                msFileBmp.Position = 0;
                                 // Decodes from the in-memory copy. PreservePixelFormat keeps
                                 // indexed formats indexed, so the palette swap below can apply.
                                 Bitmap iPngBmp = BitmapFromPng(msFileBmp);
@@ -379,9 +381,9 @@ namespace BellaRel
                     // Also saves the converted bitmap to the temp folder, overwriting any earlier
                     // file.
                     File.WriteAllBytes(m_DwgFolderTemp + "\\" + m_DwgFileBmpTemp, outStream.ToArray());
-                    // The Bitmap is built from a stream that the using block disposes. GDI+ may
-                    // need that stream again later for a lazy read.
-                    bitmap = new Bitmap(outStream);
+                    // The Bitmap is built from a separate copy of the data, kept open for the life
+                    // of the Bitmap, since GDI+ may need it again later for a lazy read.
+                    bitmap = new Bitmap(new MemoryStream(outStream.ToArray()));
                 }
             }
             catch (Exception ex)
@@ -420,9 +422,9 @@ namespace BellaRel
         private string GetVersionDwg(string DwgVer)
         {
             string strVersion = string.Empty;
-            // Trims spaces and other whitespace. The caller passes 8 characters, so trailing bytes
-            // after a 6-character code must be whitespace for any match to succeed.
-            string strDwgVer = DwgVer.Trim();
+            // Trims trailing zero characters, then spaces and other whitespace. The caller passes 8
+            // characters, so trailing bytes after a 6-character code must be zero or whitespace.
+            string strDwgVer = DwgVer.TrimEnd('\0').Trim();
             if (Operators.CompareString(strDwgVer, "AC1001", true) == 0)
             {
                 strVersion = string.Empty;
