@@ -20,7 +20,7 @@ Public Class BelnoTiaTests
     End Sub
 
     ''' <summary>
-    ''' J008.1: the drawings of the saved source folder (sub-folders included) are listed, and the
+    ''' The drawings of the saved source folder (sub-folders included) are listed, and the
     ''' upgrade button hands them and the options to the caller, keeping the options in HKCU SSUPGRADER.
     ''' </summary>
     <Fact>
@@ -50,7 +50,7 @@ Public Class BelnoTiaTests
         End Using
     End Sub
 
-    ''' <summary>J008.1: with the Dwt type chosen, the search lists the templates of the folder instead of the drawings.</summary>
+    ''' <summary>With the Dwt type chosen, the search lists the templates of the folder instead of the drawings.</summary>
     <Fact>
     Public Sub Upgrader_WithTheDwtType_ListsTheTemplates()
         CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathSourceFiles", Root, False)

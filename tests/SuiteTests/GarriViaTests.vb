@@ -69,7 +69,7 @@ Public Class GarriViaTests
         End Using
     End Function
 
-    ''' <summary>J033.15: SSETBLOCKSUNIT puts every named block whose units are undefined in millimetres and
+    ''' <summary>SSETBLOCKSUNIT puts every named block whose units are undefined in millimetres and
     ''' keeps the units a block already has.</summary>
     <Fact>
     Public Sub SetBlocksUnit_GivesMillimetresOnlyToBlocksWithoutUnits()
@@ -93,7 +93,7 @@ Public Class GarriViaTests
         Assert.Contains("New Bloc Unit = Millimeters", Out)
     End Sub
 
-    ''' <summary>J033.18: SSPURGEDOC purges the registered applications that nothing uses and reports the count;
+    ''' <summary>SSPURGEDOC purges the registered applications that nothing uses and reports the count;
     ''' one still used by an object's extended data stays.</summary>
     <Fact>
     Public Sub PurgeDoc_RemovesUnusedRegisteredApplications()
@@ -124,7 +124,7 @@ Public Class GarriViaTests
         Assert.Matches("Purged [1-9][0-9]* objects? from the current database", Out)
     End Sub
 
-    ''' <summary>J033.9 (behind the licence check of SSETLAYERISOL / SSETLAYERISOLOFF): isolating a group turns
+    ''' <summary>Behind the licence check of SSETLAYERISOL / SSETLAYERISOLOFF: isolating a group turns
     ''' every other layer off and keeps the current layer on; switching a group off turns only its layers off.</summary>
     <Fact>
     Public Sub LayerFilter_IsolatesAGroupAndSwitchesItOff()
@@ -144,7 +144,7 @@ Public Class GarriViaTests
         Assert.False(LayerOf(Other).IsOff)
     End Sub
 
-    ''' <summary>J033.4 (what SSCTRLCADNORM and SSMAJLAYERSFROMCADNORM rest on): a standard layer is reported
+    ''' <summary>What SSCTRLCADNORM and SSMAJLAYERSFROMCADNORM rest on: a standard layer is reported
     ''' when its drawing layer (found by name or by alias) differs in colour, lineweight or linetype, and with
     ''' MajLayers the drawing layer takes the standard's colour; a layer that matches is not reported.</summary>
     <Fact>
@@ -168,7 +168,7 @@ Public Class GarriViaTests
         Assert.Equal(4, LayerOf(Door).Color.ColorIndex)
     End Sub
 
-    ''' <summary>J033.6 (how SSLAYERSETALIAS names a layer): a standard name starting with "%" takes the drawing's
+    ''' <summary>How SSLAYERSETALIAS names a layer: a standard name starting with "%" takes the drawing's
     ''' prefix, else the default prefix of the settings, or the category prefix when that option is on; other names
     ''' stay as they are.</summary>
     <Fact>
@@ -197,7 +197,7 @@ Public Class GarriViaTests
         End Try
     End Sub
 
-    ''' <summary>J033.22: SSUPGRADERDLG opens the upgrade dialog (008); with the drawings of a folder and its sub-folders
+    ''' <summary>SSUPGRADERDLG opens the upgrade dialog (008); with the drawings of a folder and its sub-folders
     ''' listed and the upgrade confirmed, the upgrade (the part 011 held) copies each drawing into the same sub-folder
     ''' of the target folder, gives its blocks without units the chosen unit and saves it again.</summary>
     <Fact>
@@ -267,7 +267,7 @@ Public Class GarriViaTests
         End Try
     End Sub
 
-    ''' <summary>J033.20: SSREPLACETUYAUK replaces each SSTuyauK reference (X scale = length, Y scale = width) by
+    ''' <summary>SSREPLACETUYAUK replaces each SSTuyauK reference (X scale = length, Y scale = width) by
     ''' a closed outline around its axis and the axis line itself, and erases the reference.</summary>
     <Fact>
     Public Sub ReplaceTuyauK_DrawsTheOutlineAndTheAxis()
@@ -302,7 +302,7 @@ Public Class GarriViaTests
         End Using
     End Sub
 
-    ''' <summary>J033.13 (behind the licence check of SSCTRLZPOS): the model-space pass brings lines, texts and
+    ''' <summary>Behind the licence check of SSCTRLZPOS: the model-space pass brings lines, texts and
     ''' block references onto Z=0 and counts what it changed; an entity already at 0 is left as it is.</summary>
     <Fact>
     Public Sub CtrlZEntities_BringsModelSpaceOntoZero()
@@ -330,7 +330,7 @@ Public Class GarriViaTests
         Assert.True(Changed >= 2, Changed.ToString())
     End Sub
 
-    ''' <summary>J033.17 (behind the licence check of SSDDIAMETRE): the diameter symbol is an arc of the given
+    ''' <summary>Behind the licence check of SSDDIAMETRE: the diameter symbol is an arc of the given
     ''' percentage of the circle, centred on the left side, and two axis lines through the picked centre, each
     ''' AxeFactor times the radius out from it, drawn in the SSAXE linetype; the diameter is kept for the next time.</summary>
     <Fact>
@@ -437,7 +437,7 @@ Public Class GarriViaTests
         Return GetType(AcCommands).GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Static)
     End Function
 
-    ''' <summary>J033.4 (SSCTRLCADNORM and SSMAJLAYERSFROMCADNORM check no licence): with the drawing's CadNorm list
+    ''' <summary>SSCTRLCADNORM and SSMAJLAYERSFROMCADNORM check no licence: with the drawing's CadNorm list
     ''' read from its Xrecord, a layer whose colour differs from its alias makes SSCTRLCADNORM ask to synchronise, and
     ''' SSMAJLAYERSFROMCADNORM, answered Yes, gives the layer the standard's colour.</summary>
     <Fact>
@@ -466,7 +466,7 @@ Public Class GarriViaTests
         Assert.Contains("1 calque(s) mise à jour", Out)
     End Sub
 
-    ''' <summary>J033.4 (SSYNCLAYERSCADNORM, SSLSTCADNORM): answered Yes, the sync adds to the drawing's list the
+    ''' <summary>SSYNCLAYERSCADNORM, SSLSTCADNORM: answered Yes, the sync adds to the drawing's list the
     ''' standard's alias of each layer the drawing has and its list lacks (the new layer: layer 0's default XREF alias
     ''' came in when the drawing opened), writes them into the drawing and marks the layer's description; the listing
     ''' then counts them.</summary>
@@ -489,7 +489,7 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
-    ''' <summary>J033.5: a drawing opened without CadNorm data gets from the start's DocumentActivated handler the Xrecord
+    ''' <summary>A drawing opened without CadNorm data gets from the start's DocumentActivated handler the Xrecord
     ''' SS_CADNORM_XRECORD, stamped with the data base's version and holding the standard's aliases of its layers (layer 0:
     ''' the data base's default XREF alias).</summary>
     <Fact>
@@ -505,7 +505,7 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
-    ''' <summary>J033.5 (behind SSCADNORM's check, the form set up as the command sets it): the form's Appliquer
+    ''' <summary>Behind SSCADNORM's check, the form set up as the command sets it: the form's Appliquer
     ''' hands the new alias to the module's DataUpdated handler, which writes it to the data base; the module's
     ''' Appliquer handler writes the drawing's list to its Xrecord and gives the drawing's layer the alias's colour.</summary>
     <Fact>
@@ -539,7 +539,7 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
-    ''' <summary>J033.5 (behind SSCADNORM's check): the database list's "new alias" button adds an alias with the next
+    ''' <summary>Behind SSCADNORM's check: the database list's "new alias" button adds an alias with the next
     ''' free name and the default layer prefix; its layer typed and saved (Enregistrer) reaches the data base.</summary>
     <Fact>
     Public Sub CadNorm_NewAlias_IsWrittenToTheDataBase()
@@ -603,7 +603,7 @@ Public Class GarriViaTests
         Return GetType(T).GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance)
     End Function
 
-    ''' <summary>J033.18 SSCOLORCLEANER (behind its check, its OK branch): the black entities of model space and of the
+    ''' <summary>SSCOLORCLEANER (behind its check, its OK branch): the black entities of model space and of the
     ''' block definitions, and the black colour codes of MTexts, take the chosen colour; other colours stay.</summary>
     <Fact>
     Public Sub ColorCleaner_GivesTheBlackEntitiesTheNewColour()
@@ -629,7 +629,7 @@ Public Class GarriViaTests
         Assert.Equal("\C252;Note", Read(Of MText)(Txt).Contents)
     End Sub
 
-    ''' <summary>J033.18 SSTEXTCLEANER (behind its check, its OK branch): the MTexts of model space and of the block
+    ''' <summary>SSTEXTCLEANER (behind its check, its OK branch): the MTexts of model space and of the block
     ''' definitions lose their formatting codes.</summary>
     <Fact>
     Public Sub TextCleaner_StripsTheFormattingOfTheMTexts()
@@ -650,7 +650,7 @@ Public Class GarriViaTests
         Assert.Equal("Cote", Read(Of MText)(Inner).Contents)
     End Sub
 
-    ''' <summary>J033.18 SSDWGCLEANER (behind its check, its OK branch on the whole drawing with the dialog's default
+    ''' <summary>SSDWGCLEANER (behind its check, its OK branch on the whole drawing with the dialog's default
     ''' options): the entities go ByLayer and the layers take the grey of the options.</summary>
     <Fact>
     Public Sub DwgCleaner_PutsTheEntitiesByLayerAndGreysTheLayers()
@@ -673,7 +673,7 @@ Public Class GarriViaTests
         Assert.Equal(252, LayerOf(Layer).Color.ColorIndex)
     End Sub
 
-    ''' <summary>J033.13 (behind SSMOVEINSBASE's check, its step): every entity of the drawing is moved by the vector
+    ''' <summary>Behind SSMOVEINSBASE's check, its step: every entity of the drawing is moved by the vector
     ''' from the picked point to the origin.</summary>
     <Fact>
     Public Sub MoveInsBase_MovesThePickedPointToTheOrigin()
@@ -689,7 +689,7 @@ Public Class GarriViaTests
         Assert.Equal(New Point3d(0, 50, 0), Read(Of DBText)(TextId).Position)
     End Sub
 
-    ''' <summary>J033.6 (behind SSLAYXREFALIAS's check, its alias look-up: standard type, xref aliases): an alias of the
+    ''' <summary>Behind SSLAYXREFALIAS's check, in its alias look-up (standard type, xref aliases): an alias of the
     ''' XREF category in the drawing's CadNorm list gives its layer (the standard type is the drawing's) and colour; an
     ''' alias of another category gives the default layer 0.</summary>
     <Fact>
@@ -711,7 +711,7 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
-    ''' <summary>J033.9 (behind SSLAYERISOLDLG's check, its OK branch): the group picked in the dialog and applied gives
+    ''' <summary>Behind SSLAYERISOLDLG's check, its OK branch: the group picked in the dialog and applied gives
     ''' its layers, which are isolated: the group's layer stays on, the others are switched off.</summary>
     <Fact>
     Public Sub LayerIsolDlg_IsolatesTheLayersOfThePickedGroup()
@@ -762,7 +762,7 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
-    ''' <summary>J033.9 (behind SSNAMEDLAYERISOL's check, the isolation it runs on the typed prefix): the layers whose
+    ''' <summary>Behind SSNAMEDLAYERISOL's check, the isolation it runs on the typed prefix: the layers whose
     ''' name begins with the prefix, whatever the case, stay on; every other layer is switched off.</summary>
     <Fact>
     Public Sub NamedLayerIsol_KeepsOnlyTheLayersOfThePrefix()
@@ -778,7 +778,7 @@ Public Class GarriViaTests
         Assert.True(LayerOf("GV_OTHER_" & S).IsOff)
     End Sub
 
-    ''' <summary>J033.7: SSRENAMELAYERS renames SSCHASSIS… to BRIROREN_CHASSIS… and SS… to the drawing's prefix (the
+    ''' <summary>SSRENAMELAYERS renames SSCHASSIS… to BRIROREN_CHASSIS… and SS… to the drawing's prefix (the
     ''' entities follow their layer), then purges the layers nothing uses.</summary>
     <Fact>
     Public Sub RenameLayers_RenamesTheSSLayersAndPurges()
@@ -800,7 +800,7 @@ Public Class GarriViaTests
         End Using
     End Sub
 
-    ''' <summary>J033.8 (what the converter's Appliquer runs): the layers of the model are renamed, take the model's
+    ''' <summary>What the converter's Appliquer runs: the layers of the model are renamed, take the model's
     ''' colour, keep their entities, and the success is shown.</summary>
     <Fact>
     Public Sub LayersConverter_Appliquer_RenamesAndRecoloursTheLayers()
@@ -826,7 +826,7 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
-    ''' <summary>J033.8: SSLAYERSCONVERTER in the trial; a model made with "Nouveau Modèle", a layer added with the
+    ''' <summary>SSLAYERSCONVERTER in the trial; a model made with "Nouveau Modèle", a layer added with the
     ''' navigator's "Nouveau", saved with Ok: reopened, the window shows that model with its layer.</summary>
     <Fact>
     Public Sub LayersConverter_Reopened_ShowsTheLayersOfTheSavedModel()
@@ -863,7 +863,7 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
-    ''' <summary>J033.10 (the handler of 017 CFLayerIsol's DataUpdated): the groups the dialog added are merged into the
+    ''' <summary>The handler of 017 CFLayerIsol's DataUpdated: the groups the dialog added are merged into the
     ''' data server and written to the LyIsol_ tables.</summary>
     <Fact>
     Public Sub LayerIsol_DataUpdated_WritesTheGroupToTheDataBase()
@@ -884,7 +884,7 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
-    ''' <summary>J033.10: SSLAYERISOL in the product's trial (the first-run date today) shows the isolation-group window;
+    ''' <summary>SSLAYERISOL in the product's trial (the first-run date today) shows the isolation-group window;
     ''' closed with Ok, then with Annuler, the command takes the window's result and ends without an error.</summary>
     <Fact>
     Public Sub LayerIsol_ClosesWithOkAndAnnuler()
@@ -906,7 +906,7 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
-    ''' <summary>J033.10 (behind SSLAYERISOL's check, the form set up as the command sets it): "Nouveau Groupe" adds a
+    ''' <summary>Behind SSLAYERISOL's check, the form set up as the command sets it: "Nouveau Groupe" adds a
     ''' group with the next free name; saved (Enregistrer), the module's DataUpdated handler writes it to the data base.</summary>
     <Fact>
     Public Sub LayerIsol_NewGroupe_IsWrittenToTheDataBase()
@@ -934,7 +934,7 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
-    ''' <summary>J017.3, J033.10: SSLAYERISOL in the trial, "Nouveau Groupe", its name and description typed and Tab out
+    ''' <summary>SSLAYERISOL in the trial, "Nouveau Groupe", its name and description typed and Tab out
     ''' of its row, then another group typed in the add-row and Tab; Ok (saved: Yes) writes both, from the empty list,
     ''' then again with those groups there.</summary>
     <Fact>
@@ -961,7 +961,7 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
-    ''' <summary>J033.11: SSNEWDEFAUTLAYOUT makes the default layout Présentation1; SSERASELAYOUTS, answered Yes, makes
+    ''' <summary>SSNEWDEFAUTLAYOUT makes the default layout Présentation1; SSERASELAYOUTS, answered Yes, makes
     ''' a new default layout and deletes the others but the kept names.</summary>
     <Fact>
     Public Sub EraseLayouts_KeepsOnlyTheDefaultLayouts()
@@ -981,7 +981,7 @@ Public Class GarriViaTests
         End Using
     End Sub
 
-    ''' <summary>J033.16: SSPREFERENCE, run in the host, starts SSWpfPreference.exe from the modules' folder (GetAppPath),
+    ''' <summary>SSPREFERENCE, run in the host, starts SSWpfPreference.exe from the modules' folder (GetAppPath),
     ''' where the program lies (the test runner copies the modules apart: the program is put beside them as in bin/).
     ''' The started runtime is told (MONO_LOG_DEST, inherited by the child process) to write the assemblies it loads to
     ''' a file: the program it runs is the one beside the modules. WPF itself cannot run here.</summary>
@@ -1018,7 +1018,7 @@ Public Class GarriViaTests
         File.Delete(Log)
     End Sub
 
-    ''' <summary>J033.6: SSLISTALIASLAYERS, run in the host, prints each layer of the drawing with the alias its
+    ''' <summary>SSLISTALIASLAYERS, run in the host, prints each layer of the drawing with the alias its
     ''' description holds ([ALIAS!name]), and an empty alias for a layer without one.</summary>
     <Fact>
     Public Sub ListAliasLayers_PrintsEachLayerWithItsAlias()
@@ -1038,7 +1038,7 @@ Public Class GarriViaTests
         Assert.Contains("Nom : " & Bare & " Alias : ", Out.Split({vbCr, vbLf}, StringSplitOptions.None))
     End Sub
 
-    ''' <summary>J033.9: SSLISTPAN, run in the host, lists the status-bar panes that the start adds with their tool tips;
+    ''' <summary>SSLISTPAN, run in the host, lists the status-bar panes that the start adds with their tool tips;
     ''' their texts are " LY " and " XREF_LY ", not the "LY" and "XREF_LY" it looks for, so it leaves their style as it is.</summary>
     <Fact>
     Public Sub ListPan_ListsTheIsolationPanesOfTheStart()
@@ -1056,7 +1056,7 @@ Public Class GarriViaTests
         Assert.Equal(Styles, Added.Select(Function(P) P.Style).ToList())
     End Sub
 
-    ''' <summary>J033.18: SSPURGELAYERS, run in the host, erases the layers that nothing uses and keeps a layer that
+    ''' <summary>SSPURGELAYERS, run in the host, erases the layers that nothing uses and keeps a layer that
     ''' an entity is on, and layer 0.</summary>
     <Fact>
     Public Sub PurgeLayers_ErasesOnlyTheUnusedLayers()
@@ -1077,7 +1077,7 @@ Public Class GarriViaTests
         End Using
     End Sub
 
-    ''' <summary>J033.21 (what SSCOUDE runs once its dialog, 007 CFCoude, says OK): the elbow's inner, outer and axis
+    ''' <summary>What SSCOUDE runs once its dialog, 007 CFCoude, says OK: the elbow's inner, outer and axis
     ''' arcs (radius ∓ half the diameter) over the given angle become the block SSCOUDE__0.</summary>
     <Fact>
     Public Sub SetCoude_MakesTheElbowBlockFromItsDimensions()
@@ -1149,7 +1149,7 @@ Public Class GarriViaTests
         Return Enumerable.Range(0, Pl.NumberOfVertices).Select(Function(I) New Point2d(Math.Round(Pl.GetPoint2dAt(I).X, 3) + 0.0, Math.Round(Pl.GetPoint2dAt(I).Y, 3) + 0.0)).ToArray()
     End Function
 
-    ''' <summary>J007.1 / J033.21 (SSEMBRANCHEMENT behind its licence read): 007's CFEmbranchement is shown, an angle of 0
+    ''' <summary>SSEMBRANCHEMENT behind its licence read: 007's CFEmbranchement is shown, an angle of 0
     ''' and a branch length X2 of 100 are typed, OK; the tee drawn from the dialog's outline and axes, turned a quarter
     ''' turn, becomes the block SSEMB__0: the closed outline of the run (D 110, X1 90 above and X3 180 below the branch
     ''' axis) and the branch axis ending X2 out.</summary>
@@ -1171,7 +1171,7 @@ Public Class GarriViaTests
         Assert.Contains(Lines, Function(P) P.Linetype = "SSAXE" AndAlso Vertices(P).SequenceEqual({New Point2d(-90, 0), New Point2d(180, 0)}))
     End Sub
 
-    ''' <summary>J007.1 / J033.21 (SSDEMBRANCHEMENT behind its licence read): 007's CFDEmbranchement is shown, d1 60 and
+    ''' <summary>SSDEMBRANCHEMENT behind its licence read: 007's CFDEmbranchement is shown, d1 60 and
     ''' X2 200 are typed, OK; the block SSDEMB__0 holds the circle of the run (D 100) and the branch outline from where
     ''' d1 meets the circle (x = 40) out to X2.</summary>
     <Fact>
@@ -1191,7 +1191,7 @@ Public Class GarriViaTests
         Assert.Contains(Content.OfType(Of Polyline)(), Function(P) Vertices(P).SequenceEqual({New Point2d(40, -30), New Point2d(200, -30), New Point2d(200, 30), New Point2d(40, 30)}))
     End Sub
 
-    ''' <summary>J007.1 / J033.21 (SSREDUCTION behind its licence read): 007's CFReduction is shown, h (the first
+    ''' <summary>SSREDUCTION behind its licence read: 007's CFReduction is shown, h (the first
     ''' straight length) 20 and d1 60 are typed, OK; the block SSRED__0 holds the closed outline (D 100 to d1 60 over
     ''' H0 100, h1 30) centred on its axis, and the cross line where the cone starts, h along.</summary>
     <Fact>
@@ -1212,7 +1212,7 @@ Public Class GarriViaTests
         Assert.Contains(Lines, Function(P) P.Linetype = "SSAXE" AndAlso Vertices(P).SequenceEqual({New Point2d(0, 0), New Point2d(20, 0), New Point2d(70, 0), New Point2d(100, 0)}))
     End Sub
 
-    ''' <summary>J033.17 (SSRECTANGLE behind its licence check): 033's CFAcRectangle is shown as the command shows it, a
+    ''' <summary>SSRECTANGLE behind its licence check: 033's CFAcRectangle is shown as the command shows it, a
     ''' length of 40 and a width of 20 are typed, the bottom-left anchor and the polyline are chosen, OK; the base point
     ''' is then asked for (100,50) and the rectangle drawn from that corner is a closed polyline.</summary>
     <Fact>
@@ -1253,7 +1253,7 @@ Public Class GarriViaTests
         End Using
     End Sub
 
-    ''' <summary>J033.17 (SSDOPTION behind its licence check): 033's CFAcOptElements is shown as the command shows it, the
+    ''' <summary>SSDOPTION behind its licence check: 033's CFAcOptElements is shown as the command shows it, the
     ''' arc percentage and axis factor of the diameter symbol are typed, OK: they are kept in HKCU SSELEMENTS, where
     ''' SSDDIAMETRE reads them.</summary>
     <Fact>
@@ -1283,7 +1283,7 @@ Public Class GarriViaTests
         End Try
     End Sub
 
-    ''' <summary>J033.15 (SSXPLODE behind its licence check, its steps on the reference it picks): the reference is
+    ''' <summary>SSXPLODE behind its licence check, its steps on the reference it picks: the reference is
     ''' exploded into model space: what the block holds on layer 0 goes to the reference's layer, ByBlock colour becomes
     ''' ByLayer, a dimension is left out, and the reference is erased.</summary>
     <Fact>
@@ -1324,7 +1324,7 @@ Public Class GarriViaTests
         End Using
     End Sub
 
-    ''' <summary>J033.15 (SSCATTR then SSPATTR behind their licence checks): the attribute values of the picked block are
+    ''' <summary>SSCATTR then SSPATTR behind their licence checks: the attribute values of the picked block are
     ''' kept, then given by tag to the attributes of the second block picked.</summary>
     <Fact>
     Public Sub CopyPasteAttributes_GivesTheValuesByTag()
@@ -1359,7 +1359,7 @@ Public Class GarriViaTests
         End Using
     End Sub
 
-    ''' <summary>J033.20 (SSPURGESYM behind its licence check, its steps in order): a manufacturer's symbol drawing is
+    ''' <summary>SSPURGESYM behind its licence check, its steps in order: a manufacturer's symbol drawing is
     ''' cleaned: layer 0 is made current, the symbol settings are written (PDMODE 34), unused layers are purged, the old
     ''' SSPC_COTE layer becomes SSYM_COTE, and each entity of model space goes to layer 0 in ByBlock colour, a
     ''' dimension to SSYM_COTE in ByLayer colour.</summary>
@@ -1407,7 +1407,7 @@ Public Class GarriViaTests
         End Using
     End Sub
 
-    ''' <summary>J007.1 / J033.21 (SSREDUCTION's pick loop behind its licence read): in 007's CFReduction the pick button of
+    ''' <summary>SSREDUCTION's pick loop behind its licence read: in 007's CFReduction the pick button of
     ''' h closes the dialog with Retry and names h; the length then picked on screen (two points 20 apart) becomes h, the
     ''' dialog comes back and OK draws the reducer with its cone starting 20 along.</summary>
     <Fact>
@@ -1483,7 +1483,7 @@ Public Class GarriViaTests
         Return CType(Frm.Controls.Find(Name, True)(0), T)
     End Function
 
-    ''' <summary>J033.2 (behind the licence checks of SSAXE and SSLINETYPESET, their steps in order): SSAXE loads the
+    ''' <summary>Behind the licence checks of SSAXE and SSLINETYPESET, their steps in order: SSAXE loads the
     ''' axis linetype from SELREVEL.lin of the support folder (as setup.sh makes it); SSLINETYPESET, in a new drawing,
     ''' finds the linetype the drawing lacks in the .lin files of the support path and loads it, then gives it and the
     ''' scale to the picked entities; with no pick set it makes the linetype current.</summary>
@@ -1533,7 +1533,7 @@ Public Class GarriViaTests
         End Using
     End Sub
 
-    ''' <summary>J033.3 (behind the licence checks of SSFILETPOLYLINE and SSRACPOLYLINE, their steps in order): each
+    ''' <summary>Behind the licence checks of SSFILETPOLYLINE and SSRACPOLYLINE, their steps in order: each
     ''' selected polyline goes through the host's FILLET with the Polyline option ("P", "_P") and the radius typed, or
     ''' the stored one on Enter; FILLETRAD is put back and the radius stored as the next default.</summary>
     <Fact>
@@ -1604,7 +1604,7 @@ Public Class GarriViaTests
         End Try
     End Sub
 
-    ''' <summary>J033.12 (behind the licence check of SSMSCALE, its loop in order): Retry measures a distance in the
+    ''' <summary>Behind the licence check of SSMSCALE, its loop in order: Retry measures a distance in the
     ''' drawing, shown again as the measure; with the real distance typed, the unit chosen and OK, INSUNITS takes the
     ''' unit and, answered Yes, the drawing, the dimension styles and LTSCALE are scaled by real / measured.</summary>
     <Fact>
@@ -1700,7 +1700,7 @@ Public Class GarriViaTests
         Return Id
     End Function
 
-    ''' <summary>J033.14 (behind the licence checks of SSMAJREFBLOCKS and SSLSTEXTREFBLOCKS, their steps): the
+    ''' <summary>Behind the licence checks of SSMAJREFBLOCKS and SSLSTEXTREFBLOCKS, their steps: the
     ''' redefinition dialog, given the drawing's blocks, finds in the library folder the drawing named as a block
     ''' (search), maps it to the block and redefines the block from it (the presses of its search button); a block
     ''' without a library drawing, or put on the exclusion list from its row, is left as it is. The block list of a DWG
@@ -1798,7 +1798,7 @@ Public Class GarriViaTests
         End Using
     End Sub
 
-    ''' <summary>J033.19 (behind the licence check of SSCONFIGURE, its steps in order): the drawing's system variables
+    ''' <summary>Behind the licence check of SSCONFIGURE, its steps in order: the drawing's system variables
     ''' are shown in the configuration dialog; the values edited there are written back to the drawing on OK, with the
     ''' text style of the dialog made in the drawing.</summary>
     <Fact>
@@ -1861,7 +1861,7 @@ Public Class GarriViaTests
         Assert.Equal(840.0, CType(Get_("LIMMAX"), Point2d).X)
     End Sub
 
-    ''' <summary>J033.23: SSDetachXref detaches the xref named XrefTest from the active drawing (SSAttachXref works
+    ''' <summary>SSDetachXref detaches the xref named XrefTest from the active drawing (SSAttachXref works
     ''' on fixed D:\XrefTest paths and is not run).</summary>
     <Fact>
     Public Sub DetachXref_DetachesXrefTest()

@@ -5,7 +5,7 @@ Imports JallaVan
 ''' <summary>007_JallaVan: the elbow dialog reads and keeps its dimensions and options in HKCU SSCONSTRUCTION.</summary>
 Public Class JallaVanTests
 
-    ''' <summary>J007.1: the saved dimensions come back as the dialog's properties; Appliquer stores the options.</summary>
+    ''' <summary>The saved dimensions come back as the dialog's properties; Appliquer stores the options.</summary>
     <Fact>
     Public Sub Coude_ReadsItsSizesAndStoresItsOptions()
         Const Section As String = CFCoude.REGNET_SECTION_V_COUDE

@@ -110,7 +110,7 @@ Public Class JalteLioTests
     End Sub
 
     <Fact>
-    Public Sub J024_1_Browser_ListsTheSymbolsOfTheSelectedSymbolTypeWithTheirReferences()
+    Public Sub Browser_ListsTheSymbolsOfTheSelectedSymbolTypeWithTheirReferences()
         OpenBrowser()
         ' The window's content is as wide as designed (no empty toolbar band beside it).
         Assert.InRange(SelrevelTestData.Find(Of Control)(Frm, "CFInsertSym_Fill_Panel").Width, 684, Frm.ClientSize.Width)
@@ -131,7 +131,7 @@ Public Class JalteLioTests
     End Sub
 
     <Fact>
-    Public Sub J024_2_Insert_RaisesBtnInsertWithTheFileAndItsStoredOptions()
+    Public Sub Insert_RaisesBtnInsertWithTheFileAndItsStoredOptions()
         OpenBrowser()
         SelectFile("Coude 88.5 DN50.dwg")
         ClickMenu("CtxLstFilesInsert")
@@ -154,7 +154,7 @@ Public Class JalteLioTests
     End Sub
 
     <Fact>
-    Public Sub J024_2_Open_RaisesTheEventAsAnOpening()
+    Public Sub Open_RaisesTheEventAsAnOpening()
         OpenBrowser()
         SelectFile("Coude 45 DN50.dwg")
         ClickMenu("CtxLstFilesOpen")
@@ -169,7 +169,7 @@ Public Class JalteLioTests
 
 
     <Fact>
-    Public Sub J024_3_NewMateriel_IsSavedWithItsTypeAndSymbolType()
+    Public Sub NewMateriel_IsSavedWithItsTypeAndSymbolType()
         OpenBrowser()
         Using SelrevelTestData.OnDialog(Of CFInsDlgMateriel)(Sub(D)
                                                                  SelrevelTestData.Find(Of Control)(D, "ChpMateriel").Text = "VALSIR PP"
@@ -185,7 +185,7 @@ Public Class JalteLioTests
     End Sub
 
     <Fact>
-    Public Sub J024_3_DwgFilesDroppedOnTheList_AreCopiedIntoTheSymbolFolder()
+    Public Sub DwgFilesDroppedOnTheList_AreCopiedIntoTheSymbolFolder()
         OpenBrowser()
         Dim Outside As String = Path.Combine(Data.Root, "Import")
         Directory.CreateDirectory(Outside)
@@ -211,7 +211,7 @@ Public Class JalteLioTests
     End Sub
 
     <Fact>
-    Public Sub J024_4_OptionsOfASymbol_AreSavedAsItsOptionRow()
+    Public Sub OptionsOfASymbol_AreSavedAsItsOptionRow()
         OpenBrowser()
         SelectFile("Coude 45 DN50.dwg")
         Using SelrevelTestData.OnDialog(Of CFOptInsert)(Sub(D)
@@ -228,7 +228,7 @@ Public Class JalteLioTests
     End Sub
 
     <Fact>
-    Public Sub J024_4_CheckOfTheReferences_DeletesThoseOfMissingDrawingsInTheMaterielFolder()
+    Public Sub CheckOfTheReferences_DeletesThoseOfMissingDrawingsInTheMaterielFolder()
         ' References kept in the library-rooted form of the folder ("\Sanitaire\"), which the check reads.
         Using Db As New Autodesk.AutoCAD.DatabaseServices.Database(True, True)
             Db.SaveAs(Path.Combine(Data.Root, "Bibliothèque", "Sanitaire", "Siphon DN50.dwg"), Autodesk.AutoCAD.DatabaseServices.DwgVersion.Current)
@@ -264,7 +264,7 @@ Public Class JalteLioTests
     End Sub
 
     <Fact>
-    Public Sub J024_1_AdvancedFilter_ListsTheMatchingDrawingsOfTheStartFolderAndItsSubfolders()
+    Public Sub AdvancedFilter_ListsTheMatchingDrawingsOfTheStartFolderAndItsSubfolders()
         Using Db As New Autodesk.AutoCAD.DatabaseServices.Database(True, True)
             Db.SaveAs(Path.Combine(Data.Root, "Bibliothèque", "Chauffage", "Coude 45 DN40.dwg"), Autodesk.AutoCAD.DatabaseServices.DwgVersion.Current)
         End Using
@@ -286,7 +286,7 @@ Public Class JalteLioTests
     End Sub
 
     <Fact>
-    Public Sub J024_2_Souder_RaisesBtnInsertAsAWeldForAWeldingMateriel()
+    Public Sub Souder_RaisesBtnInsertAsAWeldForAWeldingMateriel()
         OpenBrowser()
         SelectFile("Coude 88.5 DN50.dwg")
         ' GEBERIT PE is a welding materiel: the button is offered.
@@ -300,7 +300,7 @@ Public Class JalteLioTests
     End Sub
 
     <Fact>
-    Public Sub J024_3_RenameOfASymbol_MovesItsFileAndRelistsIt()
+    Public Sub RenameOfASymbol_MovesItsFileAndRelistsIt()
         OpenBrowser()
         SelectFile("Coude 45 DN50.dwg")
         Using SelrevelTestData.OnDialog(Of CFDlgInsert)(Sub(D)
@@ -317,7 +317,7 @@ Public Class JalteLioTests
     End Sub
 
     <Fact>
-    Public Sub J024_3_DeleteOfASymbol_RemovesItsFileAfterTheQuestion()
+    Public Sub DeleteOfASymbol_RemovesItsFileAfterTheQuestion()
         OpenBrowser()
         SelectFile("Coude 45 DN50.dwg")
         ClickMenu("CtxSupprimer")
@@ -328,7 +328,7 @@ Public Class JalteLioTests
     End Sub
 
     <Fact>
-    Public Sub J024_3_ReplaceInTheFolderTab_RenamesTheSelectedFiles()
+    Public Sub ReplaceInTheFolderTab_RenamesTheSelectedFiles()
         ' The folder tab opens on the last folder it showed.
         Using Key = Registry.CurrentUser.CreateSubKey(InsertKey)
             Key.SetValue("FileExplorerPath", Library)
@@ -351,7 +351,7 @@ Public Class JalteLioTests
     End Sub
 
     <Fact>
-    Public Sub J024_4_DynamicBlockOfASymbol_IsSavedAsItsOptionRow()
+    Public Sub DynamicBlockOfASymbol_IsSavedAsItsOptionRow()
         ' The symbol's drawing holds one block.
         Using Db As New Autodesk.AutoCAD.DatabaseServices.Database(True, True)
             Using Tr = Db.TransactionManager.StartTransaction()
@@ -387,7 +387,7 @@ Public Class JalteLioTests
     End Sub
 
     <Fact>
-    Public Sub J024_5_ArticleAddedFromTheCatalogue_IsSavedAsReferenceOfTheSymbol()
+    Public Sub ArticleAddedFromTheCatalogue_IsSavedAsReferenceOfTheSymbol()
         SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "361.045", "Coude 45° PE")
         OpenBrowser()
         SelectFile("Coude 45 DN50.dwg")

@@ -129,10 +129,10 @@ Public Class LanvoViaTests
         Return H.Frm.NoSortie
     End Function
 
-    ''' <summary>J016.1: a new slip from the navigator, its number, object and designation typed, saved from the toolbar, then
+    ''' <summary>A new slip from the navigator, its number, object and designation typed, saved from the toolbar, then
     ''' Fermer: the slip is saved under the typed number, and the window closes without a box.</summary>
     <Fact>
-    Public Sub J016_1_NewSlip_IsSavedToTheDatabase_AndClosesWithoutABox()
+    Public Sub NewSlip_IsSavedToTheDatabase_AndClosesWithoutABox()
         Using Data As New SelrevelTestData()
             Using Box As New Boxes
                 Dim H As New Host
@@ -164,9 +164,9 @@ Public Class LanvoViaTests
         Return SelrevelTestData.Scalar(Db, "SELECT [Désignation] FROM [sMat_Materiel] WHERE [NoSortie] = ?", NoSortie)
     End Function
 
-    ''' <summary>J016.1: on an empty table, the first new slip takes a line in its material list before any save.</summary>
+    ''' <summary>On an empty table, the first new slip takes a line in its material list before any save.</summary>
     <Fact>
-    Public Sub J016_1_FirstSlip_TakesALineBeforeItsFirstSave()
+    Public Sub FirstSlip_TakesALineBeforeItsFirstSave()
         Using Data As New SelrevelTestData(), Box As New Boxes
             Dim H As New Host
             Dim NoSortie = NewSlip(H)
@@ -178,10 +178,10 @@ Public Class LanvoViaTests
         End Using
     End Sub
 
-    ''' <summary>J016.1: with a slip saved before, two new slips with a line each and no save between, then one save: each
+    ''' <summary>With a slip saved before, two new slips with a line each and no save between, then one save: each
     ''' line is saved under its own slip, with no box.</summary>
     <Fact>
-    Public Sub J016_1_TwoNewSlipsWithALineEach_AreSavedEachWithItsLine()
+    Public Sub TwoNewSlipsWithALineEach_AreSavedEachWithItsLine()
         Using Data As New SelrevelTestData(), Box As New Boxes
             Dim H As New Host
             H.Seed("S1")
@@ -199,7 +199,7 @@ Public Class LanvoViaTests
     End Sub
 
     <Fact>
-    Public Sub J016_2_PickInDrawing_RetryLoopAddsTheReferences()
+    Public Sub PickInDrawing_RetryLoopAddsTheReferences()
         Using Data As New SelrevelTestData(), Box As New Boxes
             Dim H As New Host
             H.Seed("S1", H.Picked("S1", 0, 99, "SELREVEL", "OLD", 1))
@@ -256,7 +256,7 @@ Public Class LanvoViaTests
     End Function
 
     <Fact>
-    Public Sub J016_3_Lists_AreBuiltFromTheReferences()
+    Public Sub Lists_AreBuiltFromTheReferences()
         Using Data As New SelrevelTestData(), Box As New Boxes
             Dim H As New Host
             Using Frm = OpenSeeded(H)
@@ -273,7 +273,7 @@ Public Class LanvoViaTests
     End Sub
 
     <Fact>
-    Public Sub J016_4_Prices_AreReadFromTheCatalogue()
+    Public Sub Prices_AreReadFromTheCatalogue()
         Using Data As New SelrevelTestData(), Box As New Boxes
             SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation], [Unité]) VALUES (?, ?, ?, ?)", "SELREVEL", "T-100", "Tube acier 1/2", "m")
             SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Prix] ([Tarif], [NoArticle], [EDV], [Dimension], [PrixNet], [PrixBrut], [PrixPrefab]) VALUES (?, ?, ?, ?, ?, ?, ?)", "SELREVEL", "T-100", 1, "15", 12.5, 20, 30)
@@ -292,7 +292,7 @@ Public Class LanvoViaTests
     End Sub
 
     <Fact>
-    Public Sub J016_5_ReferenceList_IsPrintedThroughTheReport()
+    Public Sub ReferenceList_IsPrintedThroughTheReport()
         Using Data As New SelrevelTestData(), Box As New Boxes
             Dim H As New Host
             Using Frm = OpenSeeded(H)

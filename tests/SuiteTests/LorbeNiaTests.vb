@@ -252,7 +252,7 @@ Public Class LorbeNiaTests
     ' ---------------------------------------------------------------- jobs
 
     <Fact>
-    Public Sub J010_1_ListingCommandsPrintTheDrawingTablesAndBlocks()
+    Public Sub ListingCommandsPrintTheDrawingTablesAndBlocks()
         Dim output As String = RunJob("SSLSTBLOCKS" & vbLf & "SSLSTREFBLOCKS" & vbLf & "SSGETMLEADERSTYLE" & vbLf & "SSLISTTEXTSTYLE" & vbLf & "SSGETHANDLE" & vbLf & "{PIPE}" & vbLf)
         Assert.DoesNotContain("; error", output)
         Assert.Contains("Bloc Name : PIPE" & vbLf & "Bloc Position : (100,50,0", output)
@@ -262,7 +262,7 @@ Public Class LorbeNiaTests
     End Sub
 
     <Fact>
-    Public Sub J010_2_TransparentMidpointAnswersThePendingPrompt()
+    Public Sub TransparentMidpointAnswersThePendingPrompt()
         ' SSXYPOINT takes X and Z from its first point, Y from its second; the first point is the
         ' midpoint of (0,0,0)-(10,4,2) given by 'SSMIDPOINT_3D; the result is sent as typed text.
         Dim output As String = RunJob("SSXYPOINT" & vbLf & "'SSMIDPOINT_3D" & vbLf & "0,0,0" & vbLf & "10,4,2" & vbLf & "7,9,0" & vbLf)
@@ -270,7 +270,7 @@ Public Class LorbeNiaTests
     End Sub
 
     <Fact>
-    Public Sub J010_3_CreateMLeaderStyleNamesItFromPrefixAndScale()
+    Public Sub CreateMLeaderStyleNamesItFromPrefixAndScale()
         Dim prefix As String = Unique("EU")
         Dim output As String = RunJob("SSCREATEMLEADERSTYLE" & vbLf & prefix & vbLf & "50" & vbLf & "SSNEWMLSTYLE" & vbLf & "{LEADER}" & vbLf & "SSGETMLEADERSTYLE" & vbLf)
         Assert.DoesNotContain("; error", output)
@@ -279,7 +279,7 @@ Public Class LorbeNiaTests
     End Sub
 
     <Fact>
-    Public Sub J010_3_MLeaderStyleSizesFollowTheScale()
+    Public Sub MLeaderStyleSizesFollowTheScale()
         Dim name As String = Unique("LN_ML_")
         Assert.True(CsMleaderStyle.CreateMlTextStyle(name, Db.Textstyle, 0.5))
         Using tr As Transaction = Db.TransactionManager.StartTransaction()
@@ -293,7 +293,7 @@ Public Class LorbeNiaTests
     End Sub
 
     <Fact>
-    Public Sub J010_4_LayerStateSavedAsTestAndRestoredOnlyOutsideModelSpace()
+    Public Sub LayerStateSavedAsTestAndRestoredOnlyOutsideModelSpace()
         Dim output As String = RunJob("SSAVELAYISO" & vbLf & "SSLISTLSM" & vbLf & "SSRESTORELAYISO" & vbLf)
         Assert.DoesNotContain("; error", output)
         Assert.Contains("LayerState Name : TEST", output)
@@ -314,7 +314,7 @@ Public Class LorbeNiaTests
     End Sub
 
     <Fact>
-    Public Sub J010_5_SubBlkMovesTheDefinitionToLayerZeroByBlock()
+    Public Sub SubBlkMovesTheDefinitionToLayerZeroByBlock()
         Dim refPoint As String = "SSRefPoint"
         Using tr As Transaction = Db.TransactionManager.StartTransaction()
             Dim bt As BlockTable = tr.GetObject(Db.BlockTableId, OpenMode.ForRead)
@@ -347,7 +347,7 @@ Public Class LorbeNiaTests
     End Sub
 
     <Fact>
-    Public Sub J010_6_ZoomCenterCentresTheViewAndNamedViewIsCreated()
+    Public Sub ZoomCenterCentresTheViewAndNamedViewIsCreated()
         Call CsZoom.ZoomCenter()
         Dim v As ViewTableRecord = Core.Application.DocumentManager.MdiActiveDocument.Editor.GetCurrentView()
         Assert.Equal(5.0, v.CenterPoint.X, 6)

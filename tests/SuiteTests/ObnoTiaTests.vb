@@ -265,10 +265,10 @@ Public Class ObnoTiaTests
         Return Server
     End Function
 
-    ''' <summary>J005.1: SSCATALOGUE shows the tariff's first article (of the default catalogue) in its detail fields; the designation typed
+    ''' <summary>SSCATALOGUE shows the tariff's first article (of the default catalogue) in its detail fields; the designation typed
     ''' there and saved with the toolbar's Save goes through 027's handler (UpdateCatalogue) to the tariff database.</summary>
     <Fact>
-    Public Sub J005_1_ArticleEditedInCatalogue_IsSavedToTheTariffDatabase()
+    Public Sub ArticleEditedInCatalogue_IsSavedToTheTariffDatabase()
         Using App As New SSAcAppTests()
             SSAcAppTests.OnData(Sub(Data)
                                     Dim Shown As String = Nothing
@@ -288,10 +288,10 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
-    ''' <summary>J005.1: the navigator's "new", clicked, adds an article to the
+    ''' <summary>The navigator's "new", clicked, adds an article to the
     ''' tariff; its number and designation typed in the detail fields and saved reach the tariff database.</summary>
     <Fact>
-    Public Sub J005_1_NewArticle_IsSavedToTheTariffDatabase()
+    Public Sub NewArticle_IsSavedToTheTariffDatabase()
         Using Data As New SelrevelTestData()
             Using Frm = OpenCatalogue(LoadServer())
                 SelrevelTestData.Find(Of TabControl)(Frm, "Tab").SelectedIndex = 1 ' the tab "Détail Article"
@@ -306,10 +306,10 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
-    ''' <summary>J005.1: a new article's number typed in the grid's add-row and left with Tab, the typing going on in the
+    ''' <summary>A new article's number typed in the grid's add-row and left with Tab, the typing going on in the
     ''' grid, its designation typed in its row, saved with the toolbar's Save: it reaches the tariff database.</summary>
     <Fact>
-    Public Sub J005_1_NewArticleTypedInTheGrid_IsSavedToTheTariffDatabase()
+    Public Sub NewArticleTypedInTheGrid_IsSavedToTheTariffDatabase()
         Using Data As New SelrevelTestData()
             Using Frm = OpenCatalogue(LoadServer()), Boxes = SelrevelTestData.AnswerBoxes()
                 Dim Grid = SelrevelTestData.Find(Of Control)(Frm, "GridArticleTexte")
@@ -323,7 +323,7 @@ Public Class ObnoTiaTests
     End Sub
 
     <Fact>
-    Public Sub J005_2_NewCatalogue_IsCopiedFromTheTemplateWithItsTariff()
+    Public Sub NewCatalogue_IsCopiedFromTheTemplateWithItsTariff()
         Using Data As New SelrevelTestData()
             Dim NewBase As String
             Using Dlg As New ObnoTia.CFNewCatalogue With {.TypeNewCatalogue = TypeCatalogue.Catalogue}
@@ -342,11 +342,11 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
-    ''' <summary>J005.2: MnuNewTarif, while an article's No CAN cell (0, which its Format shows blank) is in edit mode with
+    ''' <summary>MnuNewTarif, while an article's No CAN cell (0, which its Format shows blank) is in edit mode with
     ''' nothing typed, makes a tariff (listed after the current one) that is saved with its information and URL; the
     ''' article keeps its Désignation and its No CAN.</summary>
     <Fact>
-    Public Sub J005_2_NewTariff_IsSavedWithItsInformation()
+    Public Sub NewTariff_IsSavedWithItsInformation()
         Using Data As New SelrevelTestData()
             Dim NoArticle As Object
             Using Frm = OpenCatalogue(LoadServer())
@@ -383,10 +383,10 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
-    ''' <summary>J005.2: a tariff made and saved, then deleted with the menu while it is shown and saved again: it
+    ''' <summary>A tariff made and saved, then deleted with the menu while it is shown and saved again: it
     ''' is removed from the database, and the tariff shown before it stays.</summary>
     <Fact>
-    Public Sub J005_2_NewTariffDeleted_RemovesThatTariffOnly()
+    Public Sub NewTariffDeleted_RemovesThatTariffOnly()
         Using Data As New SelrevelTestData()
             Using Frm = OpenCatalogue(LoadServer())
                 Using SelrevelTestData.OnDialog(Of ObnoTia.CFNewCatalogue)(Sub(Dlg)
@@ -407,10 +407,10 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
-    ''' <summary>J005.2: the shown tariff deleted with the menu when the next tariff of the list lives in another
+    ''' <summary>The shown tariff deleted with the menu when the next tariff of the list lives in another
     ''' catalogue file: the window asks to save before it loads that file, and the deletion is saved.</summary>
     <Fact>
-    Public Sub J005_2_TariffDeleted_IsSavedBeforeAnotherCatalogueLoads()
+    Public Sub TariffDeleted_IsSavedBeforeAnotherCatalogueLoads()
         Using Data As New SelrevelTestData()
             Data.SetValue("SSCATALOGUE", "Tarif", "SELREVEL")
             Dim Other As String = Path.Combine(Data.CatalogueDir, "AUTRE.accdb")
@@ -436,10 +436,10 @@ Public Class ObnoTiaTests
         Return View.Rows.Cast(Of DataGridViewRow)().Count(Function(R) Not R.IsNewRow)
     End Function
 
-    ''' <summary>J005.2: SSCATALOGUE, a tariff of another catalogue file picked (its load leaves Mono's article source at
+    ''' <summary>SSCATALOGUE, a tariff of another catalogue file picked (its load leaves Mono's article source at
     ''' -1), then the first one again: each shows its articles (the server had the first loaded already).</summary>
     <Fact>
-    Public Sub J005_2_TariffOfAnotherCatalogueThenBack_ShowsItsArticles()
+    Public Sub TariffOfAnotherCatalogueThenBack_ShowsItsArticles()
         Using App As New SSAcAppTests()
             SSAcAppTests.OnData(Sub(Data)
                                     Dim Shown As New List(Of Integer)
@@ -459,7 +459,7 @@ Public Class ObnoTiaTests
     End Sub
 
     <Fact>
-    Public Sub J005_3_TabelleAddedInItsDialog_IsSavedWithTheCatalogue()
+    Public Sub TabelleAddedInItsDialog_IsSavedWithTheCatalogue()
         Using Data As New SelrevelTestData()
             Using Frm = OpenCatalogue(LoadServer())
                 Using SelrevelTestData.OnDialog(Of CFDlgTabelle)(Sub(Dlg)
@@ -478,10 +478,10 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
-    ''' <summary>J005.3: the Options tab's "Recalcule tous les Prix" sets each price of the tariff to net price ×
+    ''' <summary>The Options tab's "Recalcule tous les Prix" sets each price of the tariff to net price ×
     ''' material factor + hourly rate × assembly time; saved, the gross price is read back from the database.</summary>
     <Fact>
-    Public Sub J005_3_RecalculePrix_SavesTheGrossPriceOfEachPrice()
+    Public Sub RecalculePrix_SavesTheGrossPriceOfEachPrice()
         Using Data As New SelrevelTestData()
             SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "A-100", "Tube")
             SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Prix] ([Tarif], [NoArticle], [EDV], [PrixNet], [FacteurMatériel], [PrixHeure], [TempsMontage], [PrixBrut]) VALUES (?, ?, ?, ?, ?, ?, ?, ?)", "SELREVEL", "A-100", 1, 10, 1.5, 80, 0.25, 0)
@@ -497,9 +497,9 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
-    ''' <summary>J005.3: the Options tab's "Ajoute un prix" gives the article without a price its price row, saved.</summary>
+    ''' <summary>The Options tab's "Ajoute un prix" gives the article without a price its price row, saved.</summary>
     <Fact>
-    Public Sub J005_3_AddPrix_SavesAPriceForTheArticleWithout()
+    Public Sub AddPrix_SavesAPriceForTheArticleWithout()
         Using Data As New SelrevelTestData()
             SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "A-100", "Tube")
             Using Frm = OpenCatalogue(LoadServer())
@@ -515,7 +515,7 @@ Public Class ObnoTiaTests
     End Sub
 
     <Fact>
-    Public Sub J005_4_TariffPicked_IsHandedBackWithItsDatabase()
+    Public Sub TariffPicked_IsHandedBackWithItsDatabase()
         Using Data As New SelrevelTestData()
             Using Lst As New CFCatalogueList
                 Using SelrevelTestData.OnDialog(Of CFCatalogueList)(Sub(Dlg) SelrevelTestData.Find(Of Button)(Dlg, "BtnOk").PerformClick())
@@ -530,7 +530,7 @@ Public Class ObnoTiaTests
     End Sub
 
     <Fact>
-    Public Sub J005_4_ArticlePicked_IsHandedBack()
+    Public Sub ArticlePicked_IsHandedBack()
         Using Data As New SelrevelTestData()
             Dim Ds As New DsCatalogue
             Ds.Article_Tarifs.AddArticle_TarifsRow("SELREVEL", "", "", "", 0, 2025)

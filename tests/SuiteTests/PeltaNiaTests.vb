@@ -32,7 +32,7 @@ Public Class PeltaNiaTests
     End Function
 
     <Fact>
-    Public Sub J004_1_ClientEditedInTheWindow_IsSavedAndReadBack()
+    Public Sub ClientEditedInTheWindow_IsSavedAndReadBack()
         Using Data As New SelrevelTestData()
             AddClient(Data.DataBase, 1, "Dupont")
             Using Frm = OpenClients(LoadServer(Data))
@@ -49,10 +49,10 @@ Public Class PeltaNiaTests
         End Using
     End Sub
 
-    ''' <summary>J004.1: "Nouveau Client" clicked, a name typed and saved, twice: two clients with their own numbers and
+    ''' <summary>"Nouveau Client" clicked, a name typed and saved, twice: two clients with their own numbers and
     ''' the default category; then Fermer closes the window with no question (nothing changed since the save).</summary>
     <Fact>
-    Public Sub J004_1_NewClientTwice_SavesTwoNumberedClients()
+    Public Sub NewClientTwice_SavesTwoNumberedClients()
         Using Data As New SelrevelTestData()
             AddClient(Data.DataBase, 1, "Dupont")
             Using Frm = OpenClients(LoadServer(Data))
@@ -71,10 +71,10 @@ Public Class PeltaNiaTests
         End Using
     End Sub
 
-    ''' <summary>J004.1: a contact and a job (affaire) edited in their lists and the town and canton that the
+    ''' <summary>A contact and a job (affaire) edited in their lists and the town and canton that the
     ''' postal-code lookup fills in are saved together with the client's Save.</summary>
     <Fact>
-    Public Sub J004_1_ContactJobAndPostalCode_AreSavedWithTheClient()
+    Public Sub ContactJobAndPostalCode_AreSavedWithTheClient()
         Using Data As New SelrevelTestData()
             AddClient(Data.DataBase, 1, "Dupont")
             SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [sCom_Contact] ([NoClient], [Nom], [Prenom]) VALUES (?, ?, ?)", 1, "Martin", "Paul")
@@ -122,10 +122,10 @@ Public Class PeltaNiaTests
         Tm.Start()
     End Sub
 
-    ''' <summary>J004.2: the client window's Import opens 020's import dialog on the item "Client" with the backup
+    ''' <summary>The client window's Import opens 020's import dialog on the item "Client" with the backup
     ''' database as source; its Import, with the save answered Yes, copies the source's clients into the database.</summary>
     <Fact>
-    Public Sub J004_2_ImportButton_CopiesTheClientsOfTheBackupDatabase()
+    Public Sub ImportButton_CopiesTheClientsOfTheBackupDatabase()
         Using Data As New SelrevelTestData()
             Dim Source As String = Path.Combine(Data.Root, "Data", "Backup", "SELREVEL.accdb")
             SelrevelTestData.MakeDb(Source, "SELREVEL.sql")
@@ -149,7 +149,7 @@ Public Class PeltaNiaTests
     End Sub
 
     <Fact>
-    Public Sub J004_3_ClientListPrinted_ShowsEveryListedClient()
+    Public Sub ClientListPrinted_ShowsEveryListedClient()
         Using Data As New SelrevelTestData()
             AddClient(Data.DataBase, 1, "Dupont")
             AddClient(Data.DataBase, 2, "Muller")

@@ -79,7 +79,7 @@ Public Class RenmeToTests
     End Sub
 
     <Fact>
-    Public Sub J026_1_Start_CleansTheStoredFolder_AfterYes_AndStoresItsOptionsOnClose()
+    Public Sub Start_CleansTheStoredFolder_AfterYes_AndStoresItsOptionsOnClose()
         ' RenmeTo.exe started with a registry of its own whose stored options are the test's folder
         ' with its sub-folders: Défaut, Nettoyer, Yes to the confirmation, then Fermer (which stores
         ' the options) ends it.

@@ -47,7 +47,7 @@ Public Class RenteNorTests
         Return Ds
     End Function
 
-    ''' <summary>J017.1: an alias added to the database list reaches the host through DataUpdated on Appliquer.</summary>
+    ''' <summary>An alias added to the database list reaches the host through DataUpdated on Appliquer.</summary>
     <Fact>
     Public Sub CadNorm_Appliquer_SendsTheNewAliasToTheHost()
         Using Frm As New CFCadNorm With {.FormShowMode = frmShowMode.OpenForm}
@@ -66,7 +66,7 @@ Public Class RenteNorTests
         End Using
     End Sub
 
-    ''' <summary>J017.2: a right-click on the database list and its menu's "Rechercher/Remplacer" rename the
+    ''' <summary>A right-click on the database list and its menu's "Rechercher/Remplacer" rename the
     ''' layers of the list through CFCadNormReplace.</summary>
     <Fact>
     Public Sub CadNorm_FindReplace_RenamesTheLayerPrefix()
@@ -85,7 +85,7 @@ Public Class RenteNorTests
         End Using
     End Sub
 
-    ''' <summary>J017.2: the toolbar macro of an alias ends with the CadNorm type letter.</summary>
+    ''' <summary>The toolbar macro of an alias ends with the CadNorm type letter.</summary>
     <Fact>
     Public Sub CadNormDlgCmd_MacroEndsWithTheTypeLetter()
         CsRegistre.SetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "TypeCadNorm", CInt(TypeCadNorm.CadNorm), False)
@@ -114,7 +114,7 @@ Public Class RenteNorTests
         End Using
     End Sub
 
-    ''' <summary>J017.3: "apply filter" hands the host the group's layers, wildcards expanded against the drawing's layers.</summary>
+    ''' <summary>"apply filter" hands the host the group's layers, wildcards expanded against the drawing's layers.</summary>
     <Fact>
     Public Sub LayerIsol_ApplyFilter_ExpandsTheGroupWildcards()
         Dim Data As New DsAcLyIsol
@@ -147,7 +147,7 @@ Public Class RenteNorTests
         CType(Field("openSaveButton"), Button).PerformClick()
     End Sub
 
-    ''' <summary>J017.2: the drawing's list exported (Exporter) to a .cdm file is imported (Importer, merge) into the database list.</summary>
+    ''' <summary>The drawing's list exported (Exporter) to a .cdm file is imported (Importer, merge) into the database list.</summary>
     <Fact>
     Public Sub CadNorm_ExportThenImport_CarriesTheListThroughACdmFile()
         Dim Dir As String = Path.Combine(Path.GetTempPath(), "RenteNorCdm_" & Guid.NewGuid().ToString("N"))
@@ -173,7 +173,7 @@ Public Class RenteNorTests
         End Try
     End Sub
 
-    ''' <summary>J017.3: "import layers" adds to the current group the drawing's layers (on, not frozen) whose name
+    ''' <summary>"import layers" adds to the current group the drawing's layers (on, not frozen) whose name
     ''' begins with the typed prefix, and "save" writes the groups to an .ily file.</summary>
     <Fact>
     Public Sub LayerIsol_ImportByPrefix_ThenSavesTheGroupsToAnIlyFile()

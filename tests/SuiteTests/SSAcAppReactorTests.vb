@@ -121,7 +121,7 @@ Public Class SSAcAppReactorTests
         Return (New CsSymDependency).GetDependency(Id).Cast(Of ObjectId)().ToList()
     End Function
 
-    ''' <summary>J027.16: after COPY of a pipe with its label, the copied label is linked to the copied pipe
+    ''' <summary>After COPY of a pipe with its label, the copied label is linked to the copied pipe
     ''' (label data, pipe information and dependency); the original pair is left as it was.</summary>
     <Fact>
     Public Sub Copy_RelinksTheCopiedLabelToTheCopiedPipe()
@@ -142,7 +142,7 @@ Public Class SSAcAppReactorTests
         Assert.Equal({Label}, Dependencies(Pipe))
     End Sub
 
-    ''' <summary>J027.16: a pipe copied without its label loses the label's dependency (the label stays with the original).</summary>
+    ''' <summary>A pipe copied without its label loses the label's dependency (the label stays with the original).</summary>
     <Fact>
     Public Sub Copy_WithoutTheLabel_DropsTheCopysDependencies()
         Dim Pipe = NewPipe()
@@ -154,7 +154,7 @@ Public Class SSAcAppReactorTests
         Assert.Equal({Label}, Dependencies(Pipe))
     End Sub
 
-    ''' <summary>J027.16: a STRETCH of a pipe updates its lengths (1.05 m to 2 m: its end moved in a crossing window);
+    ''' <summary>A STRETCH of a pipe updates its lengths (1.05 m to 2 m: its end moved in a crossing window);
     ''' an edit in another command (SCALE) leaves them.</summary>
     <Fact>
     Public Sub Stretch_UpdatesThePipeLength_OtherCommandsDoNot()
@@ -179,7 +179,7 @@ Public Class SSAcAppReactorTests
         Return ModelSpace(Of Polyline)().Where(Function(P) Not Before.Contains(P.ObjectId)).ToList()
     End Function
 
-    ''' <summary>J027.13: SSPOLYOBJET hands over to the host's PLINE and, once it ends, names the polyline drawn.</summary>
+    ''' <summary>SSPOLYOBJET hands over to the host's PLINE and, once it ends, names the polyline drawn.</summary>
     <Fact>
     Public Sub PolyObjet_DrawsWithThePline_AndNamesIt()
         Dim Out = Run("SSPOLYOBJET", "0,0", "10,10", "")
@@ -189,7 +189,7 @@ Public Class SSAcAppReactorTests
         Assert.Contains("Polyline entity is: " & Made.ObjectId.ToString(), Out)
     End Sub
 
-    ''' <summary>J027.13: SSPLCEN, SSPLENDP and SSPLINT start the PLINE from the center, the end or the crossing
+    ''' <summary>SSPLCEN, SSPLENDP and SSPLINT start the PLINE from the center, the end or the crossing
     ''' nearest the point given (the snap they send through Lisp).</summary>
     <Fact>
     Public Sub PlineFromSnap_StartsAtTheSnappedPoint()
@@ -207,7 +207,7 @@ Public Class SSAcAppReactorTests
         Assert.Equal({"30,40 60,40", "100,50 100,80", "100,20 100,90"}, Made.Select(Function(P) Vertices(P.ObjectId)).ToArray())
     End Sub
 
-    ''' <summary>J027.13: SSPLINTOFF shifts the second point by the offsets typed and keeps them; SSAXSPL45OFF
+    ''' <summary>SSPLINTOFF shifts the second point by the offsets typed and keeps them; SSAXSPL45OFF
     ''' takes the kept offsets on Enter and draws the 45° axis up to its corner only, at the scale typed.</summary>
     <Fact>
     Public Sub OffsetHelpers_ShiftTheSecondPoint_AndKeepTheOffsets()

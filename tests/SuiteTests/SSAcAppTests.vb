@@ -150,7 +150,7 @@ Public Class SSAcAppTests
         End Using
     End Function
 
-    ''' <summary>J027.1, on the data of setup.sh: SSPE110 tags the picked polylines as PE drain pipes (SS_SYM_XRECORD of
+    ''' <summary>On the data of setup.sh: SSPE110 tags the picked polylines as PE drain pipes (SS_SYM_XRECORD of
     ''' type SSTBEUPE, diameter 110, the tube type's tariff and article) without a box, SSPESELECT finds them again; a
     ''' second SSPE125 on the same pipe modifies it.</summary>
     <Fact>
@@ -170,7 +170,7 @@ Public Class SSAcAppTests
                End Sub, Setup:=True)
     End Sub
 
-    ''' <summary>J027.2: SSPES75 tags a polyline as a PE-Silent pipe; SSPESSELECT counts it.</summary>
+    ''' <summary>SSPES75 tags a polyline as a PE-Silent pipe; SSPESSELECT counts it.</summary>
     <Fact>
     Public Sub PeSilent_TagsAPolyline()
         Dim Ids = NewPolylines(1)
@@ -179,7 +179,7 @@ Public Class SSAcAppTests
         Assert.Contains("1 Pe Silent trouvé(s)", Run("SSPESSELECT", {""}))
     End Sub
 
-    ''' <summary>J027.3: SSPEXSET20 turns a PE pipe into a PEX one (type SSTBPEX, measured length in m);
+    ''' <summary>SSPEXSET20 turns a PE pipe into a PEX one (type SSTBPEX, measured length in m);
     ''' SSPEX16 draws a spline through the picked points and tags it; SSPEXSELECT counts both.</summary>
     <Fact>
     Public Sub Pex_SetsAPolyline_AndDrawsASpline()
@@ -195,7 +195,7 @@ Public Class SSAcAppTests
         Assert.Contains("Pex trouvé(s)", Run("SSPEXSELECT", {""}))
     End Sub
 
-    ''' <summary>J027.4: SSINOX22 tags a polyline as a stainless pipe; SSINOXSELECT counts it.</summary>
+    ''' <summary>SSINOX22 tags a polyline as a stainless pipe; SSINOXSELECT counts it.</summary>
     <Fact>
     Public Sub Inox_TagsAPolyline()
         Dim Ids = NewPolylines(1)
@@ -204,7 +204,7 @@ Public Class SSAcAppTests
         Assert.Contains("1 Tube(s) Inox trouvé(s)", Run("SSINOXSELECT", {""}))
     End Sub
 
-    ''' <summary>J027.14: SSNEWVAR makes the variables' dictionary of a new drawing (the names' Xrecord); SSINTLISP sets a drawing variable (kept in the drawing's SELREVEL_APPLICATION
+    ''' <summary>SSNEWVAR makes the variables' dictionary of a new drawing (the names' Xrecord); SSINTLISP sets a drawing variable (kept in the drawing's SELREVEL_APPLICATION
     ''' Xrecords), SSGETVAR reads it back, SSETVAR changes it; an unknown name echoes nothing.</summary>
     <Fact>
     Public Sub Variables_AreWrittenAndReadBack()
@@ -229,7 +229,7 @@ Public Class SSAcAppTests
         Assert.Null(CsXrdVariable.SetVar("NOSUCHVAR", "1").Value)
     End Sub
 
-    ''' <summary>J027.15: SSG counts the SELREVEL objects of a selection (tagged pipes only); LSTENT lists the
+    ''' <summary>SSG counts the SELREVEL objects of a selection (tagged pipes only); LSTENT lists the
     ''' model space entities; LVW lists the viewports; SSXRECORDLIST opens the Xrecord list of a pipe.</summary>
     <Fact>
     Public Sub Inspection_CountsAndLists()
@@ -323,7 +323,7 @@ Public Class SSAcAppTests
                End Sub)
     End Sub
 
-    ''' <summary>J027.13, in the support folder of setup.sh: SSPLINTXY draws the right-angled polyline on the side picked;
+    ''' <summary>In the support folder of setup.sh: SSPLINTXY draws the right-angled polyline on the side picked;
     ''' SSPL45XY the 45° one (start, corner, end); SSAXPL45XY the same with the axis line type SSAXE of SELREVEL.lin at
     ''' the scale typed.</summary>
     <Fact>
@@ -343,7 +343,7 @@ Public Class SSAcAppTests
         End Using
     End Sub
 
-    ''' <summary>J027.8: SSCOPYINFOS takes the information of a tagged pipe, SSPASTEINFOS writes it on other objects.</summary>
+    ''' <summary>SSCOPYINFOS takes the information of a tagged pipe, SSPASTEINFOS writes it on other objects.</summary>
     <Fact>
     Public Sub CopyInfos_ArePastedOnTheTargets()
         Dim Ids = NewPolylines(3)
@@ -358,7 +358,7 @@ Public Class SSAcAppTests
         Next
     End Sub
 
-    ''' <summary>J027.11: SSCLIENT opens the client window (004) on 027's data; an edit saved there goes
+    ''' <summary>SSCLIENT opens the client window (004) on 027's data; an edit saved there goes
     ''' through 027's handler (UpdatesComDatas) to the database.</summary>
     <Fact>
     Public Sub Client_EditIsSavedThroughTheApplication()
@@ -377,7 +377,7 @@ Public Class SSAcAppTests
                Sub(Data) SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [sCom_Client] ([NoClient], [EntryID], [Nom], [Catégorie]) VALUES (?, ?, ?, 'Client')", 1, Guid.NewGuid().ToString(), "Dupont"))
     End Sub
 
-    ''' <summary>J027.12: SSCATALOGUE (no licence check) opens the catalogue (005) on 027's catalogue server.</summary>
+    ''' <summary>SSCATALOGUE (no licence check) opens the catalogue (005) on 027's catalogue server.</summary>
     <Fact>
     Public Sub Catalogue_OpensOnTheLoadedTariff()
         OnData(Sub(Data)
@@ -395,7 +395,7 @@ Public Class SSAcAppTests
                Sub(Data) SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "A-100", "Tube"))
     End Sub
 
-    ''' <summary>J027.12: SSGESTARTICLE opens the same catalogue window; an article edited there and saved comes
+    ''' <summary>SSGESTARTICLE opens the same catalogue window; an article edited there and saved comes
     ''' back to 027's handler, which merges it into its catalogue server and writes the tariff database.</summary>
     <Fact>
     Public Sub GestArticle_EditIsSavedThroughTheApplication()
@@ -410,7 +410,7 @@ Public Class SSAcAppTests
                Sub(Data) SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation]) VALUES (?, ?, ?)", "SELREVEL", "A-100", "Tube"))
     End Sub
 
-    ''' <summary>J027.10: SSGETMATERIEL opens the material slips (016) on the slip saved before; the pick button
+    ''' <summary>SSGETMATERIEL opens the material slips (016) on the slip saved before; the pick button
     ''' (Retry) hands the window back to the command, which collects the picked pipe's reference and writes the
     ''' drawing's name into the slip's header; saved from the window shown again, both reach the database.</summary>
     <Fact>
@@ -436,7 +436,7 @@ Public Class SSAcAppTests
                End Sub,
                Sub(Data) SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [sMat_Entete] ([NoSortie], [Date], [Objet]) VALUES (?, ?, ?)", "S1", Date.Today, "Chaufferie"))
     End Sub
-    ''' <summary>J027.5: SSOBJECT on a polyline opens the tube properties (CFObjProperties) on the default type
+    ''' <summary>SSOBJECT on a polyline opens the tube properties (CFObjProperties) on the default type
     ''' that ships (PrpObjectType.sql); its OK writes the properties and the information of the tube; once the
     ''' polyline is longer, SSUPDOBJECT (Tous, answered Yes) refreshes its length.</summary>
     <Fact>
@@ -463,7 +463,7 @@ Public Class SSAcAppTests
                End Sub,
                Sub(Data) SelrevelTestData.MakeDb(Data.DataBase, "PrpObjectType.sql"))
     End Sub
-    ''' <summary>J027.5: SSOBJECTS takes the type from the registry without a prompt; a type that does not exist
+    ''' <summary>SSOBJECTS takes the type from the registry without a prompt; a type that does not exist
     ''' there is put back to the default one, which the tube then gets.</summary>
     <Fact>
     Public Sub Objects_UnknownRegistryType_FallsBackToTheDefaultType()
@@ -476,7 +476,7 @@ Public Class SSAcAppTests
                End Sub,
                Sub(Data) SelrevelTestData.MakeDb(Data.DataBase, "PrpObjectType.sql"))
     End Sub
-    ''' <summary>J027.6: SSOMLEADER labels a PEX pipe with an MLeader placed by the jig (the pipe's text, with the
+    ''' <summary>SSOMLEADER labels a PEX pipe with an MLeader placed by the jig (the pipe's text, with the
     ''' prefix of its type, linked to the pipe); SSPMLEADER saves the label settings typed in CFObjEtiquette;
     ''' SSUMLEADER (Tous, answered Yes) applies them to the label.</summary>
     <Fact>
@@ -521,7 +521,7 @@ Public Class SSAcAppTests
         Return File
     End Function
 
-    ''' <summary>J027.7: SSINSERTEXT inserts the block of a typed drawing file at the point and angle given and
+    ''' <summary>SSINSERTEXT inserts the block of a typed drawing file at the point and angle given and
     ''' queues it; SSINSERT inserts the queued block again (rotated, the mirror prompt left empty).</summary>
     <Fact>
     Public Sub InsertSymbols_FromAFile_AndFromTheQueue()
@@ -543,7 +543,7 @@ Public Class SSAcAppTests
             Directory.Delete(Path.GetDirectoryName(File), True)
         End Try
     End Sub
-    ''' <summary>J027.7: SSINSERTSYM (CFC Sanitaire, the material by default) opens the symbol library (024) on
+    ''' <summary>SSINSERTSYM (CFC Sanitaire, the material by default) opens the symbol library (024) on
     ''' 027's data, which "Fermer" hides and the next SSINSERTSYM shows again; on a fresh start (no type or symbol type
     ''' chosen before) they are clicked; a symbol inserted from its list (the floating browser then hides) comes back to
     ''' 027, which loads its block and queues SSINSERT: the symbol is placed at the point given, with its information
@@ -598,7 +598,7 @@ Public Class SSAcAppTests
                End Sub,
                Sub(Data) SelrevelTestData.MakeDb(Data.DataBase, "Symboles.sql"))
     End Sub
-    ''' <summary>J027.8: SSINSERTSRCEENSYM inserts again the symbol picked on screen (same block, same layer)
+    ''' <summary>SSINSERTSRCEENSYM inserts again the symbol picked on screen (same block, same layer)
     ''' and queues it; SSREPLACESYM moves and turns a picked symbol to the point and angle given.</summary>
     <Fact>
     Public Sub ReuseSymbols_PickedOnScreen_AndReplaced()
@@ -620,7 +620,7 @@ Public Class SSAcAppTests
             Directory.Delete(Path.GetDirectoryName(File), True)
         End Try
     End Sub
-    ''' <summary>J027.9: SSGETREFERENCE lists the picked SELREVEL objects in the reference grid (CFAcReference);
+    ''' <summary>SSGETREFERENCE lists the picked SELREVEL objects in the reference grid (CFAcReference);
     ''' a designation edited there (Enter: the next row, in the grid that the window's default height leaves showing no
     ''' full row) is written back to the object on OK. SSETSYMINFOS opens the grid on the object it writes its
     ''' information on.</summary>
@@ -651,7 +651,7 @@ Public Class SSAcAppTests
         Assert.Equal(1, Listed)
     End Sub
 
-    ''' <summary>J005.4 from a caller: on SSGETMATERIEL's reference list (016) the No Article cell's button opens
+    ''' <summary>From a caller: on SSGETMATERIEL's reference list (016) the No Article cell's button opens
     ''' 005's article list (CFDlgArticle) on the row's tariff; the article picked there goes into the cell.</summary>
     <Fact>
     Public Sub Materiel_ArticlePickedInTheList_IsHandedBackToTheRow()

@@ -106,7 +106,7 @@ Public Class SSAcChRadTests
         End Using
     End Function
 
-    ''' <summary>J015.1: SSRADIATEUR, OK on the dialog, inserts SSDYNSYMRAD with the dialog's
+    ''' <summary>SSRADIATEUR, OK on the dialog, inserts SSDYNSYMRAD with the dialog's
     ''' sizes as dynamic properties and its designation and dimension as attributes.</summary>
     <Fact>
     Public Sub Radiateur_InsertsTheDynamicBlock()
@@ -128,7 +128,7 @@ Public Class SSAcChRadTests
         End Using
     End Sub
 
-    ''' <summary>J015.1: Cancel inserts nothing.</summary>
+    ''' <summary>Cancel inserts nothing.</summary>
     <Fact>
     Public Sub Radiateur_CancelInsertsNothing()
         Dim Before = Radiators().Count

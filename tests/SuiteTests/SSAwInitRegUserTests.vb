@@ -82,7 +82,7 @@ Public Class SSAwInitRegUserTests
         Assert.Null(Registry.CurrentUser.OpenSubKey(NewAcadKey & "\Applications\SolvoZo"))
     End Sub
 
-    ''' <summary>J002.2: /Unregistre removes the loader that /Install registered.</summary>
+    ''' <summary>/Unregistre removes the loader that /Install registered.</summary>
     <Fact>
     Public Sub Unregistre_RemovesTheLoaderThatInstallWrote()
         Assert.Equal(0, RunProgram("/Install"))
@@ -93,7 +93,7 @@ Public Class SSAwInitRegUserTests
         Assert.Null(Registry.CurrentUser.OpenSubKey(AcadKey & "\Applications\SolvoZo"))
     End Sub
 
-    ''' <summary>J002.1: /Install on a machine whose SSAPPLICATION settings are not the user's clears the machine's
+    ''' <summary>/Install on a machine whose SSAPPLICATION settings are not the user's clears the machine's
     ''' and keeps the user's.</summary>
     <Fact>
     Public Sub Install_KeepsTheUsersApplicationSettings()
@@ -135,7 +135,7 @@ Public Class SSAwInitRegUserTests
     End Sub
 
     <Fact>
-    Public Sub J002_3_Start_WithoutArgument_TheTickedVersionGetsItsLoaderAndPaths()
+    Public Sub Start_WithoutArgument_TheTickedVersionGetsItsLoaderAndPaths()
         ' The program started alone, on a registry of its own holding one CAD version without the
         ' loader: its window lists the version unticked; ticked there and Ok, the version gets the
         ' loader activated and the INI's trusted and support paths.

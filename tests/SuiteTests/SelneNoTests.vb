@@ -9,7 +9,7 @@ Imports TelreNex
 Public Class SelneNoTests
 
     <Fact>
-    Public Sub J001_1_Pinsert_MergesTheXmlIntoTheSymbolTables()
+    Public Sub Pinsert_MergesTheXmlIntoTheSymbolTables()
         Using Data As New SelrevelTestData()
             ' The merge takes only tables that already hold rows: one material, changed in the file.
             SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [pIns_Materiel] ([CFC], [Materiel], [FolderPath]) VALUES ('SS_S', 'Acier', 'Ancien')")

@@ -31,7 +31,7 @@ Public Class SolreLinTests
         Return CStr(MelviBex.CsRegistre.GetRegSZ(MelviBex.RegRootKey.HKEY_CURRENT_USER, "SSRADIATEUR", Name, "", False))
     End Function
 
-    ''' <summary>J003.1: the dialog shows the saved sizes and the dimension text in the chosen format; a connection
+    ''' <summary>The dialog shows the saved sizes and the dimension text in the chosen format; a connection
     ''' picture and OK store the values under HKCU SSRADIATEUR and reach the block.</summary>
     <Fact>
     Public Sub Dialog_ShowsAndStoresTheValues()
@@ -52,7 +52,7 @@ Public Class SolreLinTests
         End Using
     End Sub
 
-    ''' <summary>J003.2: "save the sizes" adds the current sizes as a row of mRad_Cotes in the database.</summary>
+    ''' <summary>"save the sizes" adds the current sizes as a row of mRad_Cotes in the database.</summary>
     <Fact>
     Public Sub SaveCotes_AddsARowToTheDatabase()
         Dim Out = SSAcChRadTests.RunRadiateur({Sub(Dlg)

@@ -155,7 +155,7 @@ Public Class SolvoZoTests
         Assert.Equal(Shown, Rest.Contains("[dialog "))
     End Sub
 
-    ''' <summary>J033.1, J033.3, J030.1 as a user runs them: setup.sh, the trial date as the installer writes it, the host
+    ''' <summary>As a user runs them: setup.sh, the trial date as the installer writes it, the host
     ''' on the start with the modules beside it, commands typed (no data step from the test). 033's start runs to its end
     ''' in the trial; SSLWLENGTH reports the length of a polyline of the drawing, and SSPERCEMENT, its dialog answered Ok,
     ''' places an opening, which the saved drawing holds; SSEDITPERCEMENT on it in the next session saves with Ok.</summary>

@@ -168,7 +168,7 @@ Public Class SylaVoTests
         End Using
     End Function
 
-    ''' <summary>J030.13: the start registers the 44 commands of the 12 command classes and loads the data servers.</summary>
+    ''' <summary>The start registers the 44 commands of the 12 command classes and loads the data servers.</summary>
     <Fact>
     Public Sub Start_RegistersTheCommands()
         For Each Name In {"SSPERCEMENT", "SSEDITPERCEMENT", "SSOPTIONSPERCEMENT", "SSINSERTPERETI", "SSETIQUETTE", "SSCSYMBOLE", "SSYMLAYDLG",
@@ -178,7 +178,7 @@ Public Class SylaVoTests
         Assert.NotNull(CsAcAppUtils.AcLicence)
     End Sub
 
-    ''' <summary>J030.1: SSPERCEMENT with the dialog's values (OD 120x80) inserts the opening block from the
+    ''' <summary>SSPERCEMENT with the dialog's values (OD 120x80) inserts the opening block from the
     ''' library at the picked point, with its dynamic sizes and its data; SSEDITPERCEMENT changes the length,
     ''' and the data read back hold the new one.</summary>
     <Fact>
@@ -218,7 +218,7 @@ Public Class SylaVoTests
         Assert.Equal(200 * Scale, CDbl(DynValue(Id, "LONGUEUR")), 6)
     End Sub
 
-    ''' <summary>J030.2: SSSETPERHTRANS gives the opening definition transparency 70, which SSGETPERHTRANS reports.</summary>
+    ''' <summary>SSSETPERHTRANS gives the opening definition transparency 70, which SSGETPERHTRANS reports.</summary>
     <Fact>
     Public Sub SetPerHTrans_IsReportedBack()
         LorbeNia.CsDynBlocks.GetDynBlocExt(Path.Combine(Dir, "Bibliothèque", "Percement"), "SSPERDYN_HV", CsAcPercement.PERSYM_H_BLOCNAME, False, False)
@@ -226,7 +226,7 @@ Public Class SylaVoTests
         Assert.Contains("SSPERDYN_H =70", Run("SSGETPERHTRANS", {}))
     End Sub
 
-    ''' <summary>J030.6: SSFLIPLAYERFROZEN freezes the named layer, SSYMLAYDEF sets the symbol layers to the
+    ''' <summary>SSFLIPLAYERFROZEN freezes the named layer, SSYMLAYDEF sets the symbol layers to the
     ''' defaults ticked on the Défaut tab of SSYMLAYDLG, SSYMLAYON thaws them all.</summary>
     <Fact>
     Public Sub SymbolLayers_DefaultsOnAndFlip()
@@ -269,7 +269,7 @@ Public Class SylaVoTests
         End Using
     End Function
 
-    ''' <summary>J030.3/J030.13: the label link record (CsEtiInformations) written on a label reads back; the
+    ''' <summary>The label link record (CsEtiInformations) written on a label reads back; the
     ''' reactors find the labels of the opening type by it.</summary>
     <Fact>
     Public Sub LabelLink_RoundTrip()
@@ -288,7 +288,7 @@ Public Class SylaVoTests
         Assert.Equal(4242L, Back.HandleObject)
     End Sub
 
-    ''' <summary>J030.12: SSRESTOREWCS and LISTDIMSTYLE run without the licence and list the drawing's dimension styles.</summary>
+    ''' <summary>SSRESTOREWCS and LISTDIMSTYLE run without the licence and list the drawing's dimension styles.</summary>
     <Fact>
     Public Sub ListDimStyle_ListsTheStyles()
         Run("SSRESTOREWCS", {})
@@ -299,7 +299,7 @@ Public Class SylaVoTests
         Assert.Contains(Current, Run("LISTDIMSTYLE", {}))
     End Sub
 
-    ''' <summary>J030.10: SSLINETYPESET with nothing selected loads the axis linetype from the suite's SELREVEL.lin (found on
+    ''' <summary>SSLINETYPESET with nothing selected loads the axis linetype from the suite's SELREVEL.lin (found on
     ''' the host's support path, which holds the support folder), makes it current and keeps the name for the next time.</summary>
     <Fact>
     Public Sub LineTypeSet_LoadsTheLinetypeAndMakesItCurrent()
@@ -309,7 +309,7 @@ Public Class SylaVoTests
         Assert.Equal("SSAXE", MelviBex.CsRegistre.GetRegSZ(MelviBex.RegRootKey.HKEY_LOCAL_MACHINE, "SSLINETYPE", "DefLtName", "", False))
     End Sub
 
-    ''' <summary>J030.9: SSGETDLGXRD on an object opens the Xrecord viewer (CFAcXrecord) with its records.</summary>
+    ''' <summary>SSGETDLGXRD on an object opens the Xrecord viewer (CFAcXrecord) with its records.</summary>
     <Fact>
     Public Sub GetDlgXrd_ShowsTheObjectsRecords()
         Dim LineId As ObjectId
@@ -328,7 +328,7 @@ Public Class SylaVoTests
         Assert.IsType(Of CFAcXrecord)(Shown)
     End Sub
 
-    ''' <summary>J030.11: SSTUBESOUPLE (no licence check) draws the flexible tube's spline through the picked
+    ''' <summary>SSTUBESOUPLE (no licence check) draws the flexible tube's spline through the picked
     ''' points and gives back the object snap settings it changed.</summary>
     <Fact>
     Public Sub TubeSouple_DrawsASplineAndRestoresOsnap()
@@ -346,7 +346,7 @@ Public Class SylaVoTests
         End Using
     End Function
 
-    ''' <summary>J030.2: SSLAYERSETPERH Etiquette makes the openings' label layer (CadNorm alias of SSPERCEMENT_ETI)
+    ''' <summary>SSLAYERSETPERH Etiquette makes the openings' label layer (CadNorm alias of SSPERCEMENT_ETI)
     ''' current.</summary>
     <Fact>
     Public Sub LayerSetPerH_MakesTheLabelLayerCurrent()
@@ -358,7 +358,7 @@ Public Class SylaVoTests
         End Using
     End Sub
 
-    ''' <summary>J030.4: SSETIQUETTE with a typed text, the arrow point and the jig's landing point adds an MLeader
+    ''' <summary>SSETIQUETTE with a typed text, the arrow point and the jig's landing point adds an MLeader
     ''' holding the text.</summary>
     <Fact>
     Public Sub Etiquette_AddsAnMLeaderWithTheText()
@@ -370,7 +370,7 @@ Public Class SylaVoTests
         End Using
     End Sub
 
-    ''' <summary>J030.8: SSELEVATION: two rows typed in the elevation grid's add-row and saved with Ok are written
+    ''' <summary>SSELEVATION: two rows typed in the elevation grid's add-row and saved with Ok are written
     ''' to Prp_Elevation; a blank text is refused (BeforeCellUpdate), and a new row left with Escape after a value its
     ''' column refuses is dropped.</summary>
     <Fact>
@@ -427,7 +427,7 @@ Public Class SylaVoTests
         Return Id
     End Function
 
-    ''' <summary>J030.3: SSINSERTPERETI on an opening adds its MLeader label (style SSPERH) holding the label block
+    ''' <summary>SSINSERTPERETI on an opening adds its MLeader label (style SSPERH) holding the label block
     ''' SSPERHETI loaded from the openings folder, and the opening's data keep the label's handle.</summary>
     <Fact>
     Public Sub InsertPerEti_LabelsTheOpening()
@@ -443,7 +443,7 @@ Public Class SylaVoTests
         End Using
     End Sub
 
-    ''' <summary>J030.5: SSNEWSYM opens a new drawing from the symbol template SSymbole.dwt, found in the support
+    ''' <summary>SSNEWSYM opens a new drawing from the symbol template SSymbole.dwt, found in the support
     ''' folders, with its symbol layers.</summary>
     <Fact>
     Public Sub NewSym_OpensADrawingFromTheSymbolTemplate()
@@ -461,7 +461,7 @@ Public Class SylaVoTests
         End Try
     End Sub
 
-    ''' <summary>J030.5: SSPASTENEWSYM opens a new drawing from the symbol template and pastes the clipboard into it at 0,0
+    ''' <summary>SSPASTENEWSYM opens a new drawing from the symbol template and pastes the clipboard into it at 0,0
     ''' (the host's PASTECLIP, after a COPYCLIP in the drawing); the SSCVIEW it sends after is 033's.</summary>
     <Fact>
     Public Sub PasteNewSym_PastesTheClipboardIntoTheNewDrawing()
@@ -497,7 +497,7 @@ Public Class SylaVoTests
         End Try
     End Sub
 
-    ''' <summary>J030.7/J009.1: SSCALIBRAGE opens CFAwCalibrage on the data of a material type; a calibre edited in
+    ''' <summary>SSCALIBRAGE opens CFAwCalibrage on the data of a material type; a calibre edited in
     ''' its grid and saved with Ok is written to Prp_Calibrage through the host's Update_Prp_Calibrage.</summary>
     <Fact>
     Public Sub Calibrage_SavesTheEditedCalibre()
@@ -537,7 +537,7 @@ Public Class SylaVoTests
         Assert.True(2.75 = CDbl(SelrevelTestData.Scalar(Base, "SELECT Débit FROM Prp_Calibrage WHERE TypeName = ? AND Diamètre = ?", "PE-Essai", "110")), Log)
     End Sub
 
-    ''' <summary>J030.13: after the host's COPY of an opening with its label, the reactor links the copied label to the
+    ''' <summary>After the host's COPY of an opening with its label, the reactor links the copied label to the
     ''' copied opening (the opening's data and the label's link record); the original pair keeps its link. A grip edit
     ''' (GRIP_STRETCH) of the copied opening's insertion point moves it, its label still linked.</summary>
     <Fact>
@@ -569,7 +569,7 @@ Public Class SylaVoTests
         Assert.True(Link.GetAt(NewLabelId) AndAlso Link.HandleObject = NewId.Handle.Value)
     End Sub
 
-    ''' <summary>J030.1: SSOPTIONSPERCEMENT opens the opening dialog on its options tab; the separate horizontal/vertical
+    ''' <summary>SSOPTIONSPERCEMENT opens the opening dialog on its options tab; the separate horizontal/vertical
     ''' layers option ticked there and saved with Ok is shown again at the next opening.</summary>
     <Fact>
     Public Sub OptionsPercement_SavesTheOptions()
@@ -602,7 +602,7 @@ Public Class SylaVoTests
         End Try
     End Sub
 
-    ''' <summary>J030.3: SSNEWSTYLETIPER makes the two label styles; SSECHETIPER gives the openings' labels the typed scale;
+    ''' <summary>SSNEWSTYLETIPER makes the two label styles; SSECHETIPER gives the openings' labels the typed scale;
     ''' SSMAJPERETI puts the label block named in the settings into the selected label.</summary>
     <Fact>
     Public Sub LabelStyles_ScaleAndBlockUpdate()
@@ -654,7 +654,7 @@ Public Class SylaVoTests
         End Try
     End Sub
 
-    ''' <summary>J030.5: SSCSYMBOLE saves the whole drawing as a symbol file (a drawing file) under the name and folder given
+    ''' <summary>SSCSYMBOLE saves the whole drawing as a symbol file (a drawing file) under the name and folder given
     ''' in its dialog (CFAcSymbole).</summary>
     <Fact>
     Public Sub CSymbole_SavesTheDrawingAsASymbolFile()
@@ -677,7 +677,7 @@ Public Class SylaVoTests
         End Using
     End Sub
 
-    ''' <summary>J030.5: SSQSAVE saves a new drawing under the typed name, with the .dwg extension added (through the host's QSAVE).</summary>
+    ''' <summary>SSQSAVE saves a new drawing under the typed name, with the .dwg extension added (through the host's QSAVE).</summary>
     <Fact>
     Public Sub QSave_SavesUnderTheTypedName()
         Dim Before = Core.Application.DocumentManager.MdiActiveDocument

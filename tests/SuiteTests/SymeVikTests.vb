@@ -12,7 +12,7 @@ Imports TelreNex
 Public Class SymeVikTests
 
     <Fact>
-    Public Sub J012_1_Main_OpensTheImportWithItsTenItems_AndImportsTheClients()
+    Public Sub Main_OpensTheImportWithItsTenItems_AndImportsTheClients()
         Using Data As New SelrevelTestData()
             Dim Source As String = Path.Combine(Data.Root, "Data", "Backup", "SELREVEL.accdb")
             SelrevelTestData.MakeDb(Source, "SELREVEL.sql")
@@ -126,7 +126,7 @@ Public Class SymeVikTests
     End Function
 
     <Fact>
-    Public Sub J012_1_Old_ImportsTheOldDatabaseAtOnce_IntoTheDataFolder()
+    Public Sub Old_ImportsTheOldDatabaseAtOnce_IntoTheDataFolder()
         ' Licence type 1 (DemoXL): the old database named under the machine's SSIMPORTDATAS goes into
         ' <data folder>/SELREVEL.accdb as soon as the dialog shows, with no question.
         Dim Home As String = NewRun(1)
@@ -147,7 +147,7 @@ Public Class SymeVikTests
     End Sub
 
     <Fact>
-    Public Sub J012_1_Old_WithoutTheDemoLicenceType_EndsWithoutImport()
+    Public Sub Old_WithoutTheDemoLicenceType_EndsWithoutImport()
         ' No licence type: no old database is looked for, the dialog is not shown and the program ends.
         Dim Home As String = NewRun(0)
         Try

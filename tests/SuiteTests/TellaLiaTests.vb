@@ -140,7 +140,7 @@ Public Class TellaLiaTests
         Return Added(0)
     End Function
 
-    ''' <summary>J014.1: the start loads the data, registers the 41 commands; SSEUMENU reloads the menu.</summary>
+    ''' <summary>The start loads the data, registers the 41 commands; SSEUMENU reloads the menu.</summary>
     <Fact>
     Public Sub Start_RegistersTheCommands()
         For Each Name In {"SSINSTPE", "SSINSTPEP", "SSGETTPEINFOS", "SSOUDUREROT", "SSOPTPRTPE", "SSINSTPS", "SSEUMENU"}
@@ -154,7 +154,7 @@ Public Class TellaLiaTests
         Return TelreNex.CsAcDatasOleDbServer.SharedAcDatasServer
     End Function
 
-    ''' <summary>J014.2: SSINSTPEP inserts a pipe between the two weld points given: length, diameter and weld
+    ''' <summary>SSINSTPEP inserts a pipe between the two weld points given: length, diameter and weld
     ''' points in its record, its label (MLeader) linked by handle.</summary>
     <Fact>
     Public Sub InsertPipe_WritesItsDataAndLabel()
@@ -172,7 +172,7 @@ Public Class TellaLiaTests
         Assert.Equal(Pipe.Handle.Value, EtiInfos.HandleObject)
     End Sub
 
-    ''' <summary>J014.2: SSECHETITPE keeps its scale under SSPRFPE, where the label option was never saved: the option
+    ''' <summary>SSECHETITPE keeps its scale under SSPRFPE, where the label option was never saved: the option
     ''' reads as its default (on), and SSINSTPEP labels the pipe.</summary>
     <Fact>
     Public Sub InsertPipe_AfterEchEti_LabelsByDefault()
@@ -182,7 +182,7 @@ Public Class TellaLiaTests
         Assert.True(LorbeNia.CsObjectId.HandleToObjectId(CsEuTpeXrecord.GetXrdTpeInfos(Pipe).HandleEti).IsValid)
     End Sub
 
-    ''' <summary>J014.2: SSINSTPEP with the two weld points the same shows "Points identiques" and inserts no pipe.</summary>
+    ''' <summary>SSINSTPEP with the two weld points the same shows "Points identiques" and inserts no pipe.</summary>
     <Fact>
     Public Sub InsertPipe_IdenticalPoints_InsertsNothing()
         Dim Before As Integer = Pipes().Count
@@ -191,7 +191,7 @@ Public Class TellaLiaTests
         Assert.True(Before = Pipes().Count, Out)
     End Sub
 
-    ''' <summary>J014.3: SSGETTPEINFOS prints the data of the picked pipe.</summary>
+    ''' <summary>SSGETTPEINFOS prints the data of the picked pipe.</summary>
     <Fact>
     Public Sub GetTpeInfos_PrintsThePipeData()
         Dim Pipe As ObjectId = InsertPipe(0, 2000, 500)
@@ -200,7 +200,7 @@ Public Class TellaLiaTests
         Assert.Contains("PtSoudure2 : (2000,500,0)", Out)
     End Sub
 
-    ''' <summary>J014.4: SSCHANGETRONCON gives the picked pipe the section number typed.</summary>
+    ''' <summary>SSCHANGETRONCON gives the picked pipe the section number typed.</summary>
     <Fact>
     Public Sub ChangeTroncon_SetsTheSectionNumber()
         Dim Pipe As ObjectId = InsertPipe(0, 1500, 1000)
@@ -208,7 +208,7 @@ Public Class TellaLiaTests
         Assert.Equal(77, CsEuTpeXrecord.GetXrdTpeInfos(Pipe).NoTroncon)
     End Sub
 
-    ''' <summary>J014.3: SSCOPYTPEINFOS then SSPASTETPEINFOS copy the record of one pipe onto another.</summary>
+    ''' <summary>SSCOPYTPEINFOS then SSPASTETPEINFOS copy the record of one pipe onto another.</summary>
     <Fact>
     Public Sub CopyPasteTpeInfos_CopiesTheRecord()
         Dim Source As ObjectId = InsertPipe(0, 1000, 1500)
@@ -219,7 +219,7 @@ Public Class TellaLiaTests
         Assert.Equal(12, CsEuTpeXrecord.GetXrdTpeInfos(Target).NoTroncon)
     End Sub
 
-    ''' <summary>J014.9: SSINSTPS inserts the reference point block, which the end of the command puts on
+    ''' <summary>SSINSTPS inserts the reference point block, which the end of the command puts on
     ''' layer SSYM_REFPOINTS (SetInsertPts).</summary>
     <Fact>
     Public Sub InsertPts_PutsThePointOnItsLayer()
@@ -299,7 +299,7 @@ Public Class TellaLiaTests
         End Using
     End Function
 
-    ''' <summary>J014.4: SSTPETRONCON sets the number of the picked pipe; SSEUTPESORT (all, by number, from 1)
+    ''' <summary>SSTPETRONCON sets the number of the picked pipe; SSEUTPESORT (all, by number, from 1)
     ''' renumbers the numbered pipes from 1 in the order of their numbers (the two highest stay last, one apart).</summary>
     <Fact>
     Public Sub TpeTroncon_ThenSort_Renumbers()
@@ -314,7 +314,7 @@ Public Class TellaLiaTests
         Assert.Equal(CsEuTpeXrecord.GetXrdTpeInfos(A).NoTroncon - 1, CsEuTpeXrecord.GetXrdTpeInfos(B).NoTroncon)
     End Sub
 
-    ''' <summary>J014.5: SSEUTPEREFRESH rewrites the record of every numbered pipe from the current settings
+    ''' <summary>SSEUTPEREFRESH rewrites the record of every numbered pipe from the current settings
     ''' (here the tariff of the catalogue key) and counts them; SSMAJEUTPE keeps the label link.</summary>
     <Fact>
     Public Sub EuTpeRefresh_RewritesTheRecords()
@@ -333,7 +333,7 @@ Public Class TellaLiaTests
         Assert.True(LorbeNia.CsObjectId.HandleToObjectId(CsEuTpeXrecord.GetXrdTpeInfos(Pipe).HandleEti).IsValid)
     End Sub
 
-    ''' <summary>J014.6: SSNEWSTYLETITPE makes the label style SSPRTPE; SSINSERTEUETI replaces the picked pipe's
+    ''' <summary>SSNEWSTYLETITPE makes the label style SSPRTPE; SSINSERTEUETI replaces the picked pipe's
     ''' label by a new MLeader linked to it, which shows the pipe's section, length and diameter, still after
     ''' SSMAJSTYLETITPE (the label block already in the drawing is kept, not loaded again).</summary>
     <Fact>
@@ -359,7 +359,7 @@ Public Class TellaLiaTests
         End Using
     End Sub
 
-    ''' <summary>J014.8: SSOUDUREROT turns the picked pipe about the weld point given by the angle typed
+    ''' <summary>SSOUDUREROT turns the picked pipe about the weld point given by the angle typed
     ''' (CsAcCmd.AcRotate).</summary>
     <Fact>
     Public Sub SoudureRot_TurnsThePipeAboutTheWeldPoint()
@@ -376,7 +376,7 @@ Public Class TellaLiaTests
         End Using
     End Sub
 
-    ''' <summary>J014.9: SSGETPTS prints the reference point of the picked piece nearest the pick (the nested SSRefPoint in
+    ''' <summary>SSGETPTS prints the reference point of the picked piece nearest the pick (the nested SSRefPoint in
     ''' drawing coordinates) and that point's data.</summary>
     <Fact>
     Public Sub GetPts_PrintsThePiecesReferencePoint()
@@ -386,7 +386,7 @@ Public Class TellaLiaTests
         Assert.Contains("TypePe : PeSilent" & vbLf & "Diamètre : 125", Out.Replace(vbCr, ""))
     End Sub
 
-    ''' <summary>J014.9: SSMOVE moves the first picked piece so that its reference point lands on the second
+    ''' <summary>SSMOVE moves the first picked piece so that its reference point lands on the second
     ''' piece's (the first stays open for write in the command's transaction while the second pick reads).</summary>
     <Fact>
     Public Sub Move_PutsThePointOnTheOther()
@@ -398,7 +398,7 @@ Public Class TellaLiaTests
         End Using
     End Sub
 
-    ''' <summary>J014.10: SSOPTPRTPE: a Prp_EuTpe row edited in the dialog and saved with Ok is written back to
+    ''' <summary>SSOPTPRTPE: a Prp_EuTpe row edited in the dialog and saved with Ok is written back to
     ''' the database (DataUpdated -> Update_Prp_EUTpe); the slope typed is the one the pipe commands then offer.</summary>
     <Fact>
     Public Sub OptPrTpe_WritesTheEditedRow()
@@ -420,7 +420,7 @@ Public Class TellaLiaTests
         Assert.True(2.5 = Slope, Slope & Out)
     End Sub
 
-    ''' <summary>J014.11: SSLAYERSETPRFEU Etiquette makes the network's label layer (CadNorm) and sets it
+    ''' <summary>SSLAYERSETPRFEU Etiquette makes the network's label layer (CadNorm) and sets it
     ''' current, the colour ByLayer.</summary>
     <Fact>
     Public Sub LayerSetPrfEu_SetsTheLabelLayerCurrent()
@@ -441,7 +441,7 @@ Public Class TellaLiaTests
         End Using
     End Function
 
-    ''' <summary>J014.9: SSETPTS writes the data typed in CFPts (diameter, K label upper-cased, K value, PE type) into the
+    ''' <summary>SSETPTS writes the data typed in CFPts (diameter, K label upper-cased, K value, PE type) into the
     ''' record of the picked reference point; a number typed as the PE type, no item of its list, keeps the focus there.</summary>
     <Fact>
     Public Sub SetPts_WritesTheDialogsDataToThePoint()
@@ -470,7 +470,7 @@ Public Class TellaLiaTests
         Assert.Equal(EuPeTypePe.PeSilent, Item.PtsTypePe)
     End Sub
 
-    ''' <summary>J014.9: SSPROPPTS shows the picked piece's reference point in CFPropPts and puts a marker point
+    ''' <summary>SSPROPPTS shows the picked piece's reference point in CFPropPts and puts a marker point
     ''' in the drawing while it is open (KChange); the marker is erased when the dialog closes.</summary>
     <Fact>
     Public Sub PropPts_ShowsThePointWithAMarker()
@@ -489,7 +489,7 @@ Public Class TellaLiaTests
         Assert.Equal(Before, RefPoints().Count)
     End Sub
 
-    ''' <summary>J014.6: SSCOUPEETI labels the cut side of a piece whose point has data: an MLeader linked to the
+    ''' <summary>SSCOUPEETI labels the cut side of a piece whose point has data: an MLeader linked to the
     ''' piece (ETI_PCECOUPE), the piece's object type set to SSPCEUPE.</summary>
     <Fact>
     Public Sub CoupeEti_LabelsTheCutPiece()
@@ -509,7 +509,7 @@ Public Class TellaLiaTests
         Assert.Equal(Piece.Handle.Value, Link.HandleObject)
     End Sub
 
-    ''' <summary>J014.7: SSGETLSTPRTPE: the select button hides CFAcEtiEu for a selection (ALL); shown again, it lists
+    ''' <summary>SSGETLSTPRTPE: the select button hides CFAcEtiEu for a selection (ALL); shown again, it lists
     ''' every pipe of the drawing in its grid, from the pipe's record (section number, length rounded, pipe and label handles).</summary>
     <Fact>
     Public Sub GetLstPrTpe_ListsThePipes()
@@ -532,7 +532,7 @@ Public Class TellaLiaTests
         Assert.Equal({CObj(Infos.NoTroncon), 126.0, Pipe.Handle.Value, Infos.HandleEti}, Rows.Single(Function(R) Pipe.Handle.Value.Equals(R(2))))
     End Sub
 
-    ''' <summary>J014.12: the command reactors: at the end of the host's GRIP_STRETCH typed on a pipe (its insertion
+    ''' <summary>The command reactors: at the end of the host's GRIP_STRETCH typed on a pipe (its insertion
     ''' point moved; CommandEnded) the moved pipe is refreshed from the current settings (here the tariff), its number
     ''' kept.</summary>
     <Fact>
@@ -551,7 +551,7 @@ Public Class TellaLiaTests
         End Try
     End Sub
 
-    ''' <summary>J014.12: after the host's COPY typed on a pipe with its label, the reactors (CmdEnded
+    ''' <summary>After the host's COPY typed on a pipe with its label, the reactors (CmdEnded
     ''' COPY -> SetObjAppended) link the copied label to the copied pipe, give the copy the next free section
     ''' number, and leave the original pair as it was.</summary>
     <Fact>
@@ -578,7 +578,7 @@ Public Class TellaLiaTests
         Assert.Equal(Pipe.Handle.Value, Link.HandleObject)
     End Sub
 
-    ''' <summary>J014.12: COPYCLIP of a pipe with its label, then PASTECLIP at a point: the copy's lower-left corner (the
+    ''' <summary>COPYCLIP of a pipe with its label, then PASTECLIP at a point: the copy's lower-left corner (the
     ''' pipe's start, the label standing above it) lands there, and the pasted pipe is linked to the pasted label.</summary>
     <Fact>
     Public Sub PasteClip_PutsThePipeAtThePointLinkedToThePastedLabel()
@@ -624,7 +624,7 @@ Public Class TellaLiaTests
                       End Sub)
     End Function
 
-    ''' <summary>J014.11: SSOPTEUTPE (CFOptEuPe): the layer mode and the pipe layer name typed are saved in the
+    ''' <summary>SSOPTEUTPE (CFOptEuPe): the layer mode and the pipe layer name typed are saved in the
     ''' network's section (SSEUPE).</summary>
     <Fact>
     Public Sub OptEuTpe_SavesTheTypedLayer()
@@ -638,7 +638,7 @@ Public Class TellaLiaTests
             End Sub)
     End Sub
 
-    ''' <summary>J014.11: SSOPTVETPE (CFOptVePe) saves in the ventilation section (SSVEPE), where the network's
+    ''' <summary>SSOPTVETPE (CFOptVePe) saves in the ventilation section (SSVEPE), where the network's
     ''' layers are read from (CsAcCadNormEu VE), and leaves the grease-water section (SSEGPE) alone.</summary>
     <Fact>
     Public Sub OptVeTpe_SavesInTheVentilationSection()
@@ -661,7 +661,7 @@ Public Class TellaLiaTests
         Return Piece
     End Function
 
-    ''' <summary>J014.2: SSINSTPEAUTO between a Pe piece and a Pe Silent piece (weld points picked on the pieces)
+    ''' <summary>SSINSTPEAUTO between a Pe piece and a Pe Silent piece (weld points picked on the pieces)
     ''' asks the pipe type in CFOptTypePe; the type chosen there (Silent) is the inserted pipe's.</summary>
     <Fact>
     Public Sub InsertPeAuto_TakesTheTypeChosenInTheDialog()

@@ -77,7 +77,7 @@ Public Class TorroRioTests
     End Sub
 
     <Fact>
-    Public Sub J013_1_ClientsCatalogueAndMaterials_OpenOnTheDatabase_AndAClientEditIsSaved()
+    Public Sub ClientsCatalogueAndMaterials_OpenOnTheDatabase_AndAClientEditIsSaved()
         Assert.True(SelrevelTestData.Find(Of ToolStrip)(Mdi, "ToolStrip").Enabled) ' the data loaded
         Assert.EndsWith("SELREVEL.accdb", Mdi.Text)
 
@@ -95,7 +95,7 @@ Public Class TorroRioTests
     End Sub
 
     <Fact>
-    Public Sub J013_2_SymbolLibrary_OpensInWindowsMode_AndListsItsSymbolsWhenOpenedAgain()
+    Public Sub SymbolLibrary_OpensInWindowsMode_AndListsItsSymbolsWhenOpenedAgain()
         For Each Sym_ As String In {"Coude 88.5 DN50", "Coude 45 DN50"} ' the drawings of the library rows, as setup.sh writes them
             Using Db As New Autodesk.AutoCAD.DatabaseServices.Database(True, True)
                 Db.SaveAs(Path.Combine(Data.Root, "Bibliothèque", "Sanitaire", "Coudes", Sym_ & ".dwg"), Autodesk.AutoCAD.DatabaseServices.DwgVersion.Current)
@@ -111,7 +111,7 @@ Public Class TorroRioTests
     End Sub
 
     <Fact>
-    Public Sub J013_3_CadNormAndLayerIsolation_OpenOnTheDatabase()
+    Public Sub CadNormAndLayerIsolation_OpenOnTheDatabase()
         Dim CadNorm = Tool(Of RenteNor.CFCadNorm)("TsCadNorm")
         Assert.Equal(sTypeDatas.OleDb, CadNorm.DataType) ' a SELREVEL licence: the database, not the XML files
         CloseChild(CadNorm)
@@ -121,7 +121,7 @@ Public Class TorroRioTests
     End Sub
 
     <Fact>
-    Public Sub J013_4_ElevationAdded_IsSaved_CalibrationAndPreferencesOpen()
+    Public Sub ElevationAdded_IsSaved_CalibrationAndPreferencesOpen()
         Dim Elevation = Tool(Of TorroRio.CFAwElevation)("TsElevation")
         SelrevelTestData.TypeIn(SelrevelTestData.Find(Of Control)(Elevation, "GridElevation"), -1, "DisplayTexte", "+1.20", "1.2")
         SelrevelTestData.Find(Of Button)(Elevation, "BtnOk").PerformClick()
@@ -136,7 +136,7 @@ Public Class TorroRioTests
     End Sub
 
     <Fact>
-    Public Sub J013_5_ImportAndCheck_RefusedWhileAChildIsOpen_ElseOpenWithTheirItems()
+    Public Sub ImportAndCheck_RefusedWhileAChildIsOpen_ElseOpenWithTheirItems()
         Dim Client = Tool(Of PeltaNia.CFClient)("TsClients")
         Menu("TswImportDatas")
         Menu("TswCtrlDatas")
@@ -157,7 +157,7 @@ Public Class TorroRioTests
     End Sub
 
     <Fact>
-    Public Sub J013_6_About_IsShown_AndItsDueDateChoiceWritten()
+    Public Sub About_IsShown_AndItsDueDateChoiceWritten()
         Dim Key As String = "SOFTWARE\SELRILIN\Licence\SELREVEL"
         Dim Roots As RegistryKey() = {Registry.CurrentUser, Registry.LocalMachine}
         Dim Before As Object() = Roots.Select(Function(R) R.OpenSubKey(Key)?.GetValue("ShowMessageEcheance")).ToArray()

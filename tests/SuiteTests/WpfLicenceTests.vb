@@ -96,7 +96,7 @@ Public Class WpfLicenceTests
         Assert.Equal(LicStatus.None, Manager.LicenceStatus)
     End Sub
 
-    ''' <summary>J038.3 as 033's start builds the manager: meeting the blank key table, it computes no ident and no key
+    ''' <summary>As 033's start builds the manager: meeting the blank key table, it computes no ident and no key
     ''' and goes on to the key check and the trial. No key passes: none stored, empty, one character repeated, wrong,
     ''' stored under the holder data or typed into the licence data the window shows; in the trial days the status is
     ''' the trial, after them Invalid, never Valid.</summary>

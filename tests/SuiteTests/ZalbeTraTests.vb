@@ -28,7 +28,7 @@ Public Class ZalbeTraTests
         End Using
     End Sub
 
-    ''' <summary>J009.2: a new data sub-folder, OK and Yes to the confirmation: is written with the connection string
+    ''' <summary>A new data sub-folder, OK and Yes to the confirmation: is written with the connection string
     ''' of the database in the support folder's Data.</summary>
     <Fact>
     Public Sub Preferences_ApplyWritesTheFoldersAndConnectionString()
