@@ -1,5 +1,5 @@
 Option Compare Text
-' Written for the build (issue 13): CsAcCmd.AcRotate is called by 033 (CsAcSymBlocks, CsAcRectangle, as
+' Written for the build: CsAcCmd.AcRotate is called by 033 (CsAcSymBlocks, CsAcRectangle, as
 ' "Imports SSAcShared.CsAcCmd") and 014 (CsEuTpeUtils, LorbeNia.CsAcCmd.AcRotate) and defined nowhere in
 ' the tree. Worked out from the callers: the objects just drawn are turned about their base point by the
 ' angle the user gives at the prompt (drag line from the base point); Esc leaves them as they are.
