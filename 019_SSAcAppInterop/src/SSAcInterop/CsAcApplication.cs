@@ -98,7 +98,7 @@ namespace SSAcAppInterop.SSAcInterop
         public static string GetAcadSupportPath()
         {
             string sFileName = string.Empty;
-            Editor AcadDoc = Application.DocumentManager.MdiActiveDocument.Editor;
+            Editor acDocEd = Application.DocumentManager.MdiActiveDocument.Editor;
             try
             {
                 sFileName = ((AcadPreferences)Application.Preferences).Files.SupportPath;
@@ -106,7 +106,7 @@ namespace SSAcAppInterop.SSAcInterop
             catch (Autodesk.AutoCAD.Runtime.Exception)
             {
                 string Str = "*Error GetLineTypeFile*";
-                AcadDoc.WriteMessage(Str);
+                acDocEd.WriteMessage(Str);
             }
             return sFileName;
         }
@@ -148,7 +148,7 @@ namespace SSAcAppInterop.SSAcInterop
         public static bool ExistPopup(string PopupName)
         {
             bool ilReturn = false;
-            Editor acadDoc = Application.DocumentManager.MdiActiveDocument.Editor;
+            Editor acDocEd = Application.DocumentManager.MdiActiveDocument.Editor;
             AcadMenuBar acadMenuBar = ((AcadApplication)Application.AcadApplication).MenuBar;
             try
             {
@@ -165,7 +165,7 @@ namespace SSAcAppInterop.SSAcInterop
             }
             catch (Autodesk.AutoCAD.Runtime.Exception)
             {
-                acadDoc.WriteMessage("*Error ExistPopup*");
+                acDocEd.WriteMessage("*Error ExistPopup*");
             }
             return ilReturn;
         }
@@ -179,7 +179,7 @@ namespace SSAcAppInterop.SSAcInterop
         public static bool ExistMenuGroupe(string MenuGroupeName)
         {
             bool ilReturn = false;
-            Editor acadDoc = Application.DocumentManager.MdiActiveDocument.Editor;
+            Editor acDocEd = Application.DocumentManager.MdiActiveDocument.Editor;
             AcadMenuGroups AcadMenuGrp = ((AcadApplication)Application.AcadApplication).MenuGroups;
             AcadMenuGroup mnuGrp;
             try
@@ -195,7 +195,7 @@ namespace SSAcAppInterop.SSAcInterop
             }
             catch (Autodesk.AutoCAD.Runtime.Exception)
             {
-                acadDoc.WriteMessage("*Error ExistMenuGroupe*");
+                acDocEd.WriteMessage("*Error ExistMenuGroupe*");
             }
             return ilReturn;
         }
@@ -209,7 +209,7 @@ namespace SSAcAppInterop.SSAcInterop
         public static bool UnloadMenuGroupe(string MenuGroupeName)
         {
             bool ilReturn = false;
-            Editor acadDoc = Application.DocumentManager.MdiActiveDocument.Editor;
+            Editor acDocEd = Application.DocumentManager.MdiActiveDocument.Editor;
             AcadMenuGroups acadMenuGrp = ((AcadApplication)Application.AcadApplication).MenuGroups;
             try
             {
@@ -217,7 +217,7 @@ namespace SSAcAppInterop.SSAcInterop
                 {
                     if (string.Compare(mnuGrp.Name, MenuGroupeName, true) == 0)
                     {
-                        acadDoc.WriteMessage("\r\n" + "Décharge le groupe de menu " + MenuGroupeName);
+                        acDocEd.WriteMessage("\r\n" + "Décharge le groupe de menu " + MenuGroupeName);
                         // Unloading inside the foreach changes the collection being enumerated; an
                         // exception of another type than the AutoCAD runtime one escapes the
                         // catch.
@@ -228,7 +228,7 @@ namespace SSAcAppInterop.SSAcInterop
             }
             catch (Autodesk.AutoCAD.Runtime.Exception)
             {
-                acadDoc.WriteMessage("*Error UnloadMenuGroupe*");
+                acDocEd.WriteMessage("*Error UnloadMenuGroupe*");
             }
             return ilReturn;
         }
@@ -242,20 +242,20 @@ namespace SSAcAppInterop.SSAcInterop
         public static bool LoadMenuGroupe(string MenuGroupeName)
         {
             bool ilReturn = false;
-            Editor acadDoc = Application.DocumentManager.MdiActiveDocument.Editor;
+            Editor acDocEd = Application.DocumentManager.MdiActiveDocument.Editor;
             AcadMenuGroups acadMenuGrp = ((AcadApplication)Application.AcadApplication).MenuGroups;
             try
             {
-                acadDoc.WriteMessage("\r\n" + "Charge le groupe de menu " + MenuGroupeName);
+                acDocEd.WriteMessage("\r\n" + "Charge le groupe de menu " + MenuGroupeName);
                 ((IAcadMenuGroups)acadMenuGrp).Load(MenuGroupeName, System.Reflection.Missing.Value);
             }
             catch (Autodesk.AutoCAD.Runtime.Exception)
             {
-                acadDoc.WriteMessage("*Error LoadMenuGroupe*");
+                acDocEd.WriteMessage("*Error LoadMenuGroupe*");
             }
             catch (System.Runtime.InteropServices.COMException)
             {
-                acadDoc.WriteMessage("*Error LoadMenuGroupe*");
+                acDocEd.WriteMessage("*Error LoadMenuGroupe*");
             }
             return ilReturn;
         }
@@ -306,7 +306,7 @@ namespace SSAcAppInterop.SSAcInterop
         /// </summary>
         public static void PopupMenu(string MnuGroupeName)
         {
-            Editor acadDoc = Application.DocumentManager.MdiActiveDocument.Editor;
+            Editor acDocEd = Application.DocumentManager.MdiActiveDocument.Editor;
             AcadApplication acadApp = (AcadApplication)Application.AcadApplication;
             AcadMenuGroups acadMenuGrps = acadApp.MenuGroups;
             AcadMenuBar oMenuBar = acadApp.MenuBar;
@@ -348,7 +348,7 @@ namespace SSAcAppInterop.SSAcInterop
         /// </summary>
         public static string GetCuiMenuName()
         {
-            Editor acadDoc = Application.DocumentManager.MdiActiveDocument.Editor;
+            Editor acDocEd = Application.DocumentManager.MdiActiveDocument.Editor;
             Version Ver = Application.Version;
             string UsersMenu = ".cui";
             switch (Ver.Major)
@@ -411,7 +411,7 @@ namespace SSAcAppInterop.SSAcInterop
         public static bool SetToolBars(string MenuGroupeName, bool Visible)
         {
             bool ilReturn = false;
-            Editor acadDoc = Application.DocumentManager.MdiActiveDocument.Editor;
+            Editor acDocEd = Application.DocumentManager.MdiActiveDocument.Editor;
             AcadMenuGroups acadMenuGroups = ((AcadApplication)Application.AcadApplication).MenuGroups;
             object acadDocWin = Application.DocumentManager.MdiActiveDocument.Window;
             AcadMenuGroup mnuGrp;
@@ -433,7 +433,7 @@ namespace SSAcAppInterop.SSAcInterop
             }
             catch (Autodesk.AutoCAD.Runtime.Exception)
             {
-                acadDoc.WriteMessage("\r\n" + "SetToolBars ***Error***");
+                acDocEd.WriteMessage("\r\n" + "SetToolBars ***Error***");
             }
             return ilReturn;
         } // Fin SetToolBars
