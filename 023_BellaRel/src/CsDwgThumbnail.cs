@@ -146,7 +146,7 @@ namespace BellaRel
                 catch (Exception ex)
                 {
                     m_Status = PreviewStatus.DwgFileError;
-                    return null;;
+                    return null;
                 }
                 try
                 {
@@ -348,7 +348,7 @@ namespace BellaRel
             else
             {
                 m_Status = PreviewStatus.DwgFileError;
-                return null;;
+                return null;
             }
         }
 

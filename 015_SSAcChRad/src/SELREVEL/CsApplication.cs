@@ -52,12 +52,11 @@ namespace SSAcChRad.SELREVEL
                 AddAppEvents(AC.Core.Application.DocumentManager.MdiActiveDocument);
 
             }
-            catch (Autodesk.AutoCAD.Runtime.Exception vbE)
+            catch (Autodesk.AutoCAD.Runtime.Exception ex)
             {
                 // SetProjectError and ClearProjectError keep the Visual Basic Err object
                 // consistent for any Visual Basic code in the same process.
-                ProjectData.SetProjectError(vbE);
-                Autodesk.AutoCAD.Runtime.Exception ex = vbE;
+                ProjectData.SetProjectError(ex);
                 ed.WriteMessage("\r\nSSCHRADIATEUR.NET Initialize Modul Error");
                 MessageBox.Show("Erreur lors de l'initialisation du module SSCHRADIATEUR.NET\r\n" + ex.Message, "Initalise le module SSACCHRAD.NET", MessageBoxButtons.OK, MessageBoxIcon.Hand);
                 ProjectData.ClearProjectError();

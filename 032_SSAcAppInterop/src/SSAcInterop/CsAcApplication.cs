@@ -42,7 +42,6 @@ namespace SSAcAppInterop.SSAcInterop {
             catch (Autodesk.AutoCAD.Runtime.Exception ex)
             {
                 ProjectData.SetProjectError(ex);
-                var ex2 = ex;
                 ed.WriteMessage("\r\nSetComPurgeAll *Error*");
                 SetComPurgeAll = false;
                 ProjectData.ClearProjectError();
@@ -97,7 +96,6 @@ namespace SSAcAppInterop.SSAcInterop {
             }
             catch (Autodesk.AutoCAD.Runtime.Exception ex) {
                 ProjectData.SetProjectError(ex);
-                var ex2 = ex;
                 ProjectData.ClearProjectError();
             }
             return IsMenuLoaded;
@@ -126,7 +124,6 @@ namespace SSAcAppInterop.SSAcInterop {
             catch (Autodesk.AutoCAD.Runtime.Exception ex)
             {
                 ProjectData.SetProjectError(ex);
-                var ex2 = ex;
                 ed.WriteMessage("*Error ExistPopup*");
                 ProjectData.ClearProjectError();
             }
@@ -155,7 +152,6 @@ namespace SSAcAppInterop.SSAcInterop {
             catch (Autodesk.AutoCAD.Runtime.Exception ex)
             {
                 ProjectData.SetProjectError(ex);
-                var ex2 = ex;
                 ed.WriteMessage("*Error ExistMenuGroupe*");
                 ProjectData.ClearProjectError();
             }
@@ -192,7 +188,6 @@ namespace SSAcAppInterop.SSAcInterop {
             catch (Autodesk.AutoCAD.Runtime.Exception ex)
             {
                 ProjectData.SetProjectError(ex);
-                var ex2 = ex;
                 ed.WriteMessage("*Error UnloadMenuGroupe*");
                 ProjectData.ClearProjectError();
             }
@@ -215,7 +210,6 @@ namespace SSAcAppInterop.SSAcInterop {
             catch (Autodesk.AutoCAD.Runtime.Exception ex)
             {
                 ProjectData.SetProjectError(ex);
-                var ex2 = ex;
                 ed.WriteMessage("*Error LoadMenuGroupe*");
                 ProjectData.ClearProjectError();
             }
@@ -252,7 +246,6 @@ namespace SSAcAppInterop.SSAcInterop {
             }
             catch (Autodesk.AutoCAD.Runtime.Exception ex) {
                 ProjectData.SetProjectError(ex);
-                var ex2 = ex;
                 MessageBox.Show("Une Erreur de Menu !." + "\r\n" + ex2.Message, "AddMenuGroup", MessageBoxButtons.OK, MessageBoxIcon.Hand);
                 ProjectData.ClearProjectError();
             }
