@@ -297,7 +297,10 @@ Public Class CsAppEuPe
     ''' from DocumentCreated for each new one.
     ''' </summary>
     Private Sub AddAppEvents(ByVal doc As Document)
-        Dim db As Database = If(doc, Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument).Database
+        If doc Is Nothing Then
+            doc = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
+        End If
+        Dim db As Database = doc.Database
         ' Add our database level object event handlers
         ' Ajoute la gestion des "Events" pour les Objets appartenant à la bibliothèque
         ' et qui ont été crées à partir d'Autocad (pas par la programmation)
@@ -305,9 +308,6 @@ Public Class CsAppEuPe
         AddHandler db.ObjectOpenedForModify, New ObjectEventHandler(AddressOf Me.ObjOpenedForMod)
         AddHandler db.ObjectModified, New ObjectEventHandler(AddressOf Me.ObjModified)
         ' Add our document level event handlers
-        If doc Is Nothing Then
-            doc = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
-        End If
         AddHandler doc.CommandWillStart, New CommandEventHandler(AddressOf Me.CmdWillStart)
         AddHandler doc.CommandEnded, New CommandEventHandler(AddressOf Me.CmdEnded)
         AddHandler doc.CommandCancelled, New CommandEventHandler(AddressOf Me.CmdCancelled)

@@ -32,8 +32,8 @@ Public Class CsBwModify
     ''' attached to the working database, not to the given document's database.
     ''' </summary>
     Public Sub AddAppEvents(ByVal doc As Document)
-        AddHandler If(doc, Core.Application.DocumentManager.MdiActiveDocument).Database.ObjectOpenedForModify, AddressOf objOpenedForMod
         If doc Is Nothing Then doc = Core.Application.DocumentManager.MdiActiveDocument
+        AddHandler doc.Database.ObjectOpenedForModify, AddressOf objOpenedForMod
         AddHandler doc.CommandWillStart, AddressOf CmdWillStart
         AddHandler doc.CommandEnded, AddressOf CmdEnded
         AddHandler doc.CommandCancelled, AddressOf CmdCancelled

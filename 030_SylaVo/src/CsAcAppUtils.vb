@@ -216,12 +216,12 @@ Public Class CsAcAppUtils
     ''' </summary>
     Private Sub AddAppEvents(ByVal doc As Document)
         '
-        Dim curDb As Database = If(doc, Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument).Database
+        If doc Is Nothing Then doc = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
+        Dim curDb As Database = doc.Database
         AddHandler curDb.ObjectAppended, New ObjectEventHandler(AddressOf ObjectAppended)
         AddHandler curDb.ObjectOpenedForModify, New ObjectEventHandler(AddressOf ObjOpenedForMod)
         AddHandler curDb.ObjectModified, New ObjectEventHandler(AddressOf ObjModified)
         '
-        If doc Is Nothing Then doc = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
         AddHandler doc.CommandWillStart, New CommandEventHandler(AddressOf CmdWillStart)
         AddHandler doc.CommandEnded, New CommandEventHandler(AddressOf CmdEnded)
         AddHandler doc.CommandCancelled, New CommandEventHandler(AddressOf CmdCancelled)

@@ -262,14 +262,14 @@ Public Class CsAcAppTools
 
     Private Sub AddAppEvents(doc As Document)
         'Application events...
-        Dim wb As Database = If(doc, AcApp.DocumentManager.MdiActiveDocument).Database
+        If doc Is Nothing Then doc = AcApp.DocumentManager.MdiActiveDocument
+        Dim wb As Database = doc.Database
         ' The handlers go to the database of the given document, and the command handlers to
         ' that document.
         AddHandler wb.ObjectAppended, New Autodesk.AutoCAD.DatabaseServices.ObjectEventHandler(AddressOf Me.ObjectAppended)
         AddHandler wb.ObjectOpenedForModify, New Autodesk.AutoCAD.DatabaseServices.ObjectEventHandler(AddressOf Me.ObjOpenedForMod)
         AddHandler wb.ObjectModified, New Autodesk.AutoCAD.DatabaseServices.ObjectEventHandler(AddressOf Me.ObjModified)
         'Command events...
-        If doc Is Nothing Then doc = AcApp.DocumentManager.MdiActiveDocument
         AddHandler doc.CommandWillStart, New Autodesk.AutoCAD.ApplicationServices.CommandEventHandler(AddressOf Me.CmdWillStart)
         AddHandler doc.CommandEnded, New Autodesk.AutoCAD.ApplicationServices.CommandEventHandler(AddressOf Me.CmdEnded)
         AddHandler doc.CommandCancelled, New Autodesk.AutoCAD.ApplicationServices.CommandEventHandler(AddressOf Me.CmdCancelled)

@@ -128,14 +128,14 @@ namespace SSAcChRad.SELREVEL
         /// </summary>
         private void AddAppEvents(Autodesk.AutoCAD.ApplicationServices.Document doc)
         {
-            Autodesk.AutoCAD.DatabaseServices.Database db = (doc ?? AC.Core.Application.DocumentManager.MdiActiveDocument).Database;
+            // A null document falls back to the active one, so the events are never attached to a
+            // null document.
+            if (doc == null) doc = AC.Core.Application.DocumentManager.MdiActiveDocument;
+            Autodesk.AutoCAD.DatabaseServices.Database db = doc.Database;
             db.ObjectAppended += new ObjectEventHandler(ObjectAppended);
             db.ObjectOpenedForModify += new ObjectEventHandler(ObjOpenedForMod);
             db.ObjectModified += new ObjectEventHandler(ObjModified);
 
-            // A null document falls back to the active one, so the command events are never
-            // attached to a null document.
-            if (doc == null) doc = AC.Core.Application.DocumentManager.MdiActiveDocument;
             doc.CommandWillStart += new CommandEventHandler(CmdWillStart);
             doc.CommandEnded += new CommandEventHandler(CmdEnded);
             doc.CommandCancelled += new CommandEventHandler(CmdCancelled);

@@ -123,13 +123,13 @@ Namespace SSAcApp
 
         Private Sub AddAppEvents(ByVal doc As Document)
             Dim acCurDb As Database
-            acCurDb = If(doc, Application.DocumentManager.MdiActiveDocument).Database
-            AddHandler acCurDb.ObjectAppended, AddressOf ObjectAppended
-            AddHandler acCurDb.ObjectOpenedForModify, AddressOf ObjOpenedForMod
-            AddHandler acCurDb.ObjectModified, AddressOf ObjModified
             If doc Is Nothing Then
                 doc = Application.DocumentManager.MdiActiveDocument
             End If
+            acCurDb = doc.Database
+            AddHandler acCurDb.ObjectAppended, AddressOf ObjectAppended
+            AddHandler acCurDb.ObjectOpenedForModify, AddressOf ObjOpenedForMod
+            AddHandler acCurDb.ObjectModified, AddressOf ObjModified
             AddHandler doc.CommandWillStart, AddressOf CmdWillStart
             AddHandler doc.CommandEnded, AddressOf CmdEnded
             AddHandler doc.CommandCancelled, AddressOf CmdCancelled

@@ -107,8 +107,9 @@ Public Class CsApplication
     Public Sub Terminate() Implements IExtensionApplication.Terminate
     End Sub
     Private Sub AddAppEvents(ByVal doc As Document)
-        ' Database handlers are attached to the database of doc, or of the active document.
-        With If(doc, AcApp.DocumentManager.MdiActiveDocument).Database
+        ' A Nothing document falls back to the active one, as Initialize relies on.
+        If doc Is Nothing Then doc = AcApp.DocumentManager.MdiActiveDocument
+        With doc.Database
 
             AddHandler .ObjectAppended, AddressOf ObjectAppended
             AddHandler .ObjectOpenedForModify, AddressOf ObjOpenedForMod
@@ -116,8 +117,6 @@ Public Class CsApplication
 
         End With
 
-        ' A Nothing document falls back to the active one, as Initialize relies on.
-        If doc Is Nothing Then doc = AcApp.DocumentManager.MdiActiveDocument
         With doc
             AddHandler .CommandWillStart, AddressOf CmdWillStart
             AddHandler .CommandEnded, AddressOf CmdEnded
