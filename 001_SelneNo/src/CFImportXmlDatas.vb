@@ -170,12 +170,12 @@ Public Class CFImportXmlDatas
         Dim retour As Boolean
         Dim xCount As Integer
 
-        With Me.DaInsMateriel
-            .Connection = Me.m_CnDatas
-            .Fill(m_DsPinsert_Cible.pIns_Materiel)
-        End With
-
         Try
+            With Me.DaInsMateriel
+                .Connection = Me.m_CnDatas
+                .Fill(m_DsPinsert_Cible.pIns_Materiel)
+            End With
+
             If (m_DsPinsert_Cible.pIns_Materiel).Rows.Count > 0 And m_DsPinsert_Source.pIns_Materiel.Count > 0 Then
                 ' ce n'est pas grave si on écrase les données, elles sont à jour.
                 Me.LblStatus.Text = "Liste Matériel..."
@@ -284,12 +284,12 @@ Public Class CFImportXmlDatas
         Dim retour As Boolean
         Dim xCount As Integer
 
-        With Me.DaInsOptMateriel
-            .Connection = Me.m_CnDatas
-            .Fill(m_DsPinsert_Cible.pIns_Opt_Materiel)
-        End With
-
         Try
+            With Me.DaInsOptMateriel
+                .Connection = Me.m_CnDatas
+                .Fill(m_DsPinsert_Cible.pIns_Opt_Materiel)
+            End With
+
             If (m_DsPinsert_Cible.pIns_Opt_Materiel).Rows.Count > 0 And m_DsPinsert_Source.pIns_Opt_Materiel.Count > 0 Then
                 ' ce n'est pas grave si on écrase les données, elles sont à jour.
                 Me.LblStatus.Text = "Options liste Matériel..."
@@ -389,12 +389,12 @@ Public Class CFImportXmlDatas
         Dim retour As Boolean
         Dim xCount As Integer
 
-        With Me.DaInsType
-            .Connection = Me.m_CnDatas
-            .Fill(m_DsPinsert_Cible.pIns_Type)
-        End With
-
         Try
+            With Me.DaInsType
+                .Connection = Me.m_CnDatas
+                .Fill(m_DsPinsert_Cible.pIns_Type)
+            End With
+
             If (m_DsPinsert_Cible.pIns_Type).Rows.Count > 0 And m_DsPinsert_Source.pIns_Type.Count > 0 Then
                 ' ce n'est pas grave si on écrase les données, elles sont à jour.
                 Me.LblStatus.Text = "liste des Types..."
@@ -494,12 +494,12 @@ Public Class CFImportXmlDatas
         Dim retour As Boolean
         Dim xCount As Integer
 
-        With Me.DaInsTypeSymbole
-            .Connection = Me.m_CnDatas
-            .Fill(m_DsPinsert_Cible.pIns_TypeSymbole)
-        End With
-
         Try
+            With Me.DaInsTypeSymbole
+                .Connection = Me.m_CnDatas
+                .Fill(m_DsPinsert_Cible.pIns_TypeSymbole)
+            End With
+
             If (m_DsPinsert_Cible.pIns_TypeSymbole).Rows.Count > 0 And m_DsPinsert_Source.pIns_TypeSymbole.Count > 0 Then
                 ' ce n'est pas grave si on écrase les données, elles sont à jour.
                 Me.LblStatus.Text = "liste des Types Symboles..."
@@ -603,12 +603,12 @@ Public Class CFImportXmlDatas
         Dim retour As Boolean
         Dim xCount As Integer
 
-        With Me.DaInsArticle
-            .Connection = Me.m_CnDatas
-            .Fill(m_DsPinsert_Cible.pIns_Reference_Article)
-        End With
-
         Try
+            With Me.DaInsArticle
+                .Connection = Me.m_CnDatas
+                .Fill(m_DsPinsert_Cible.pIns_Reference_Article)
+            End With
+
             If (m_DsPinsert_Cible.pIns_Reference_Article).Rows.Count > 0 And m_DsPinsert_Source.pIns_Reference_Article.Count > 0 Then
                 ' ce n'est pas grave si on écrase les données, elles sont à jour.
                 Me.LblStatus.Text = "liste des Références de Symboles..."
