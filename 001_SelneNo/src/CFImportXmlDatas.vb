@@ -165,8 +165,8 @@ Public Class CFImportXmlDatas
     Private Function MajInsMateriel() As Boolean
         ' Merges source pIns_Materiel into the target, keyed on CFC and Materiel. A changed row is
         ' overwritten, a missing row is added, and the database is written only if something
-        ' changed. Nothing is merged when either table is empty. An error shows a message box and
-        ' returns False, and the later steps still run.
+        ' changed. Nothing is merged when the source table is empty. An error shows a message box
+        ' and returns False, and the later steps still run.
         Dim retour As Boolean
         Dim xCount As Integer
 
@@ -176,7 +176,7 @@ Public Class CFImportXmlDatas
                 .Fill(m_DsPinsert_Cible.pIns_Materiel)
             End With
 
-            If (m_DsPinsert_Cible.pIns_Materiel).Rows.Count > 0 And m_DsPinsert_Source.pIns_Materiel.Count > 0 Then
+            If m_DsPinsert_Source.pIns_Materiel.Count > 0 Then
                 ' ce n'est pas grave si on écrase les données, elles sont à jour.
                 Me.LblStatus.Text = "Liste Matériel..."
                 Me.ProgressBar.Value = 0
@@ -290,7 +290,7 @@ Public Class CFImportXmlDatas
                 .Fill(m_DsPinsert_Cible.pIns_Opt_Materiel)
             End With
 
-            If (m_DsPinsert_Cible.pIns_Opt_Materiel).Rows.Count > 0 And m_DsPinsert_Source.pIns_Opt_Materiel.Count > 0 Then
+            If m_DsPinsert_Source.pIns_Opt_Materiel.Count > 0 Then
                 ' ce n'est pas grave si on écrase les données, elles sont à jour.
                 Me.LblStatus.Text = "Options liste Matériel..."
                 Me.ProgressBar.Value = 0
@@ -395,7 +395,7 @@ Public Class CFImportXmlDatas
                 .Fill(m_DsPinsert_Cible.pIns_Type)
             End With
 
-            If (m_DsPinsert_Cible.pIns_Type).Rows.Count > 0 And m_DsPinsert_Source.pIns_Type.Count > 0 Then
+            If m_DsPinsert_Source.pIns_Type.Count > 0 Then
                 ' ce n'est pas grave si on écrase les données, elles sont à jour.
                 Me.LblStatus.Text = "liste des Types..."
                 Me.ProgressBar.Value = 0
@@ -500,7 +500,7 @@ Public Class CFImportXmlDatas
                 .Fill(m_DsPinsert_Cible.pIns_TypeSymbole)
             End With
 
-            If (m_DsPinsert_Cible.pIns_TypeSymbole).Rows.Count > 0 And m_DsPinsert_Source.pIns_TypeSymbole.Count > 0 Then
+            If m_DsPinsert_Source.pIns_TypeSymbole.Count > 0 Then
                 ' ce n'est pas grave si on écrase les données, elles sont à jour.
                 Me.LblStatus.Text = "liste des Types Symboles..."
                 Me.ProgressBar.Value = 0
@@ -609,7 +609,7 @@ Public Class CFImportXmlDatas
                 .Fill(m_DsPinsert_Cible.pIns_Reference_Article)
             End With
 
-            If (m_DsPinsert_Cible.pIns_Reference_Article).Rows.Count > 0 And m_DsPinsert_Source.pIns_Reference_Article.Count > 0 Then
+            If m_DsPinsert_Source.pIns_Reference_Article.Count > 0 Then
                 ' ce n'est pas grave si on écrase les données, elles sont à jour.
                 Me.LblStatus.Text = "liste des Références de Symboles..."
                 Me.ProgressBar.Value = 0

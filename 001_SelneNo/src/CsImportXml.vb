@@ -74,6 +74,7 @@ Public Class CsImportXml
 
         ' Each step fills its local table and saves it before the next step starts. A failing Fill
         ' is outside the step's Try and reaches the caller of New.
+        If Not m_Success Then Exit Sub
         MajInsMateriel()
         ' Must stay after MajInsMateriel. Option rows are merged only for keys already present in
         ' the local pIns_Materiel, which that step fills and extends.
@@ -114,8 +115,8 @@ Public Class CsImportXml
 
         Try
 
-            ' Runs only when both tables hold rows. With an empty local table nothing is added.
-            If m_DsPinsert_Cible.pIns_Materiel.Rows.Count > 0 And m_DsPinsert_Source.pIns_Materiel.Count > 0 Then
+            ' Runs only when the source table holds rows.
+            If m_DsPinsert_Source.pIns_Materiel.Count > 0 Then
                 Dim strCfc As String = String.Empty
                 Dim strMateriel As String = String.Empty
                 ' Upper bound 1 gives two slots, in the order of the table's primary key (CFC,
@@ -202,7 +203,7 @@ Public Class CsImportXml
 
         Try
 
-            If m_DsPinsert_Cible.pIns_Opt_Materiel.Rows.Count > 0 And m_DsPinsert_Source.pIns_Opt_Materiel.Count > 0 Then
+            If m_DsPinsert_Source.pIns_Opt_Materiel.Count > 0 Then
                 Dim strCfc As String = String.Empty
                 Dim strMateriel As String = String.Empty
                 Dim aKey(1) As Object
@@ -281,7 +282,7 @@ Public Class CsImportXml
 
         Try
 
-            If m_DsPinsert_Cible.pIns_Type.Rows.Count > 0 And m_DsPinsert_Source.pIns_Type.Count > 0 Then
+            If m_DsPinsert_Source.pIns_Type.Count > 0 Then
                 Dim strCfc As String = String.Empty
                 Dim strMateriel As String = String.Empty
                 Dim strType As String = String.Empty
@@ -358,7 +359,7 @@ Public Class CsImportXml
 
         Try
 
-            If m_DsPinsert_Cible.pIns_TypeSymbole.Rows.Count > 0 And m_DsPinsert_Source.pIns_TypeSymbole.Count > 0 Then
+            If m_DsPinsert_Source.pIns_TypeSymbole.Count > 0 Then
                 Dim strCfc As String = String.Empty
                 Dim strMateriel As String = String.Empty
                 Dim strType As String = String.Empty
@@ -439,7 +440,7 @@ Public Class CsImportXml
 
         Try
 
-            If m_DsPinsert_Cible.pIns_Reference_Article.Rows.Count > 0 And m_DsPinsert_Source.pIns_Reference_Article.Count > 0 Then
+            If m_DsPinsert_Source.pIns_Reference_Article.Count > 0 Then
                 Dim strFolderPath As String = String.Empty
                 Dim strDwgName As String = String.Empty
                 Dim strTarif As String = String.Empty
