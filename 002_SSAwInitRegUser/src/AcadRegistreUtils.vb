@@ -313,6 +313,7 @@ Public Class AcadRegistreUtils
                                     End If
                                 End If
                             Next i
+                            usrRegAcad.Close()
                         End If
                     Next j
                 Catch ex As Exception
@@ -630,6 +631,7 @@ Public Class AcadRegistreUtils
                 Dim key As RegistryKey = CurrentUser.OpenSubKey(FullKeyName, False)
                 If key IsNot Nothing Then
                     Dim TrustedPaths As String = key.GetValue("TRUSTEDPATHS", String.Empty)
+                    key.Close()
                     ' An empty TRUSTEDPATHS value splits to {""}, which joins back to "", so the
                     ' merge step later adds entries without a leading ";". m_TrustedPathsArray is
                     ' overwritten per profile and keeps only the last one read.
@@ -665,10 +667,10 @@ Public Class AcadRegistreUtils
                     Dim FullKeyName As String = TrustedPaths(i).FullRegKey
 
                     For j = 0 To ListTrustedPath.Count - 1
-                        ' String.Contains is an ordinal, case-sensitive substring test. Example:
+                        ' Each ";"-separated entry is compared whole, ignoring case. Example:
                         ' with the value "A;B" and the list {"B","C"}, the value written is
                         ' "A;B;C".
-                        If Not _TrustedPaths.Contains(ListTrustedPath(j)) Then
+                        If Not ContainsPath(_TrustedPaths, ListTrustedPath(j)) Then
                             ' Under Option Compare Text this compares as text. It keeps the first
                             ' entry from getting a leading ";".
                             If _TrustedPaths = String.Empty Then
@@ -702,7 +704,7 @@ Public Class AcadRegistreUtils
             Try
 
                 For j = 0 To ListTrustedPath.Count - 1
-                    If Not TrustedPaths.Paths.Contains(ListTrustedPath(j)) Then
+                    If Not ContainsPath(TrustedPaths.Paths, ListTrustedPath(j)) Then
                         If TrustedPaths.Paths = String.Empty Then
                             TrustedPaths.Paths += ListTrustedPath(j)
                         Else
@@ -766,6 +768,7 @@ Public Class AcadRegistreUtils
                 Dim key As RegistryKey = CurrentUser.OpenSubKey(FullKeyName, False)
                 If key IsNot Nothing Then
                     Dim SupportPaths As String = key.GetValue("ACAD", String.Empty)
+                    key.Close()
                     ' m_SupportPathsArray keeps only the last profile read. An empty value ends up
                     ' as "".
                     m_SupportPathsArray = RemoveDuplicates(SupportPaths.Split(delimiterChars), True)
@@ -784,7 +787,7 @@ Public Class AcadRegistreUtils
     End Function
 
     ''' <summary>
-    ''' Appends to SupportPaths.Paths in place. The same case-sensitive substring test decides
+    ''' Appends to SupportPaths.Paths in place. The same whole-entry, case-insensitive test decides
     ''' whether an entry is already present.
     ''' </summary>
     Private Function SetAcadSupportPath(ListSupportPath As List(Of String), SupportPaths As ItemSupportPaths) As Boolean
@@ -793,7 +796,7 @@ Public Class AcadRegistreUtils
             Try
 
                 For j = 0 To ListSupportPath.Count - 1
-                    If Not SupportPaths.Paths.Contains(ListSupportPath(j)) Then
+                    If Not ContainsPath(SupportPaths.Paths, ListSupportPath(j)) Then
                         If SupportPaths.Paths = String.Empty Then
                             SupportPaths.Paths += ListSupportPath(j)
                         Else
@@ -829,7 +832,7 @@ Public Class AcadRegistreUtils
                     Dim FullKeyName As String = SupportPaths(i).FullRegKey
 
                     For j = 0 To ListSupportPath.Count - 1
-                        If Not _SupportPaths.Contains(ListSupportPath(j)) Then
+                        If Not ContainsPath(_SupportPaths, ListSupportPath(j)) Then
                             If _SupportPaths = String.Empty Then
                                 _SupportPaths += ListSupportPath(j)
                             Else
@@ -893,6 +896,7 @@ Public Class AcadRegistreUtils
             Dim key As RegistryKey = CurrentUser.OpenSubKey(ProfilesKey)
             If key IsNot Nothing Then
                 Dim Profiles() As String = key.GetSubKeyNames()
+                key.Close()
                 If FullKey Then
                     For i = 0 To Profiles.Length - 1
                         Profiles(i) = ProfilesKey & "\" & Profiles(i)
@@ -911,6 +915,13 @@ Public Class AcadRegistreUtils
         Dim FullKey As String = CsRegistre.RegKeyCombine(AcadKey, "Profiles")
         ' An empty value name reads the key's default value.
         GetCurrentProfile = CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, FullKey, "", True)
+    End Function
+
+    Private Function ContainsPath(Paths As String, Item As String) As Boolean
+        For Each Entry As String In Paths.Split(";"c)
+            If String.Equals(Entry, Item, StringComparison.OrdinalIgnoreCase) Then Return True
+        Next
+        Return False
     End Function
 
     ''' <summary>

@@ -160,6 +160,23 @@ Public Class SSAwInitRegUserTests
         End Using
     End Sub
 
+    ''' <summary>A profile whose trusted paths hold a longer path that begins with the INI's, and whose
+    ''' support paths hold the INI's in other case: the INI's trusted path is added, its support path
+    ''' is not added a second time.</summary>
+    <Fact>
+    Public Sub ProfilePaths_AreComparedWholeAndIgnoringCase()
+        Using k = Registry.CurrentUser.CreateSubKey(AcadKey & "\Profiles\<<Test>>\Variables") : k.SetValue("TRUSTEDPATHS", "C:\SELREVEL\Old") : End Using
+        Using k = Registry.CurrentUser.CreateSubKey(AcadKey & "\Profiles\<<Test>>\General") : k.SetValue("ACAD", "c:\selrevel\support") : End Using
+
+        ' What /Install does.
+        Dim Reg As New AcadRegistreUtils(True)
+        Reg.SetTrustedPaths()
+        Reg.SetSupportPaths()
+
+        Assert.Equal("C:\SELREVEL\Old;C:\SELREVEL", UserValue(AcadKey, "Profiles\<<Test>>\Variables", "TRUSTEDPATHS"))
+        Assert.Equal("c:\selrevel\support", UserValue(AcadKey, "Profiles\<<Test>>\General", "ACAD"))
+    End Sub
+
     <Fact>
     Public Sub ProductNames_StayAlignedWithTheKeysWhenOneHasNoName()
         AddProduct(NamelessKey, Nothing)
