@@ -21,9 +21,20 @@ Public Class ListEqualityComparer(Of T)
         If Object.ReferenceEquals(x, Nothing) OrElse Object.ReferenceEquals(y, Nothing) Then
             Return False
         End If
-        ' Lists are equal when their counts match and x has no item absent from y. Order is
+        ' Lists are equal when they hold the same items the same number of times. Order is
         ' ignored.
-        Return x.Count = y.Count AndAlso Not x.Except(y, _itemEqualityComparer).Any()
+        If x.Count <> y.Count Then
+            Return False
+        End If
+        Dim remaining As New List(Of T)(y)
+        For Each item As T In x
+            Dim index As Integer = remaining.FindIndex(Function(r) _itemEqualityComparer.Equals(item, r))
+            If index < 0 Then
+                Return False
+            End If
+            remaining.RemoveAt(index)
+        Next
+        Return True
     End Function
 
     Public Overridable Overloads Function GetHashCode(ByVal list As List(Of T)) As Integer Implements IEqualityComparer(Of List(Of T)).GetHashCode
