@@ -419,7 +419,7 @@ Partial Public Class CFRadiateur
             LblError.Visible = False
 
             Dim MatriceMove As Drawing2D.Matrix
-            Dim TrsfMtx As New Drawing2D.Matrix
+            Dim TrsfMtx As Drawing2D.Matrix
             ' Reset here and then overwritten by GetMtxScale. Every dimension below multiplies by
             ' m_Scale, so the dimensions must be built after the scaling step to match the scaled
             ' outline.
@@ -454,6 +454,7 @@ Partial Public Class CFRadiateur
                 ' offset.
                 TrlMtx.Translate(BontourObj.Left * -1, BontourObj.Top * -1)
                 .Transform(TrlMtx) ' Transformation du chemin.
+                TrlMtx.Dispose()
                 ' Example in an 800x400 box with 500x47: the scale is 1.3, giving 650x61.1, and
                 ' the move below shifts it by (75, 169.45) to centre it.
                 TrsfMtx = GetMtxScale(PictureBox.Size, .GetBounds)
@@ -472,7 +473,9 @@ Partial Public Class CFRadiateur
             Dim MidPoint As PointF = GrFunctions.GetMiddlePoint(ContourPoints(0), ContourPoints(1))
             ' The red mark sits above the midpoint of the top edge, at the scaled distance to the
             ' wall. It is subtracted because screen Y grows downward.
-            e.Graphics.DrawPath(New Pen(Color.Red, 1), GrFunctions.SetMarque(10, New PointF(MidPoint.X, CType(MidPoint.Y - (m_DistanceMur * m_Scale), Single)), 5, 0))
+            Using RedPen As New Pen(Color.Red, 1), MarquePath As Drawing2D.GraphicsPath = GrFunctions.SetMarque(10, New PointF(MidPoint.X, CType(MidPoint.Y - (m_DistanceMur * m_Scale), Single)), 5, 0)
+                e.Graphics.DrawPath(RedPen, MarquePath)
+            End Using
 
             '****************************************************************************************************************************************************
             ' Longueur
@@ -504,6 +507,12 @@ Partial Public Class CFRadiateur
                 Lbld.Location = GetTxtPoint(dCote.MiddleLcote, 15, -20)
             End With
             SetRaccordement(ContourPoints, e)
+            DrawingPen.Dispose()
+            CoteTextPen.Dispose()
+            AxeHPen.Dispose()
+            ObjPath.Dispose()
+            TrsfMtx.Dispose()
+            MatriceMove.Dispose()
         Else
             LblError.Visible = True
         End If
