@@ -221,7 +221,7 @@ Partial Public Class CFRadiateur
                     Dim Ptc2 As PointF = New PointF(Ptc(3).X - 40, Ptc(3).Y)
                     Pth2 = SetArrow(15, Ptc2, 0)
                     Dim Ptc3 As PointF = New PointF(Ptc(3).X - 50, Ptc(3).Y)
-                    e.Graphics.DrawPath(New Pen(Color.Black, 1), SetMonoTube(Ptc3, 10, 6))
+                    DrawMonoTubePath(e.Graphics, SetMonoTube(Ptc3, 10, 6))
 
                 Case 104
                     Dim Ptc1 As PointF = New PointF(Ptc(2).X + 5, Ptc(2).Y)
@@ -229,7 +229,7 @@ Partial Public Class CFRadiateur
                     Dim Ptc2 As PointF = New PointF(Ptc(2).X + 40, Ptc(2).Y)
                     Pth2 = SetArrow(15, Ptc2, 180)
                     Dim Ptc3 As PointF = New PointF(Ptc(2).X + 50, Ptc(2).Y)
-                    e.Graphics.DrawPath(New Pen(Color.Black, 1), SetMonoTube(Ptc3, 10, 6))
+                    DrawMonoTubePath(e.Graphics, SetMonoTube(Ptc3, 10, 6))
 
                 Case 106
                     Dim Ptc1 As PointF = New PointF(Ptc(3).X, Ptc(3).Y + 5)
@@ -237,7 +237,7 @@ Partial Public Class CFRadiateur
                     Dim Ptc2 As PointF = New PointF(Ptc(3).X, Ptc(3).Y + 40)
                     Pth2 = SetArrow(15, Ptc2, 270)
                     Dim Ptc3 As PointF = New PointF(Ptc(3).X, Ptc(3).Y + 50)
-                    e.Graphics.DrawPath(New Pen(Color.Black, 1), SetMonoTube(Ptc3, 10, 6))
+                    DrawMonoTubePath(e.Graphics, SetMonoTube(Ptc3, 10, 6))
 
                 Case 108
                     Dim Ptc1 As PointF = New PointF(Ptc(2).X, Ptc(2).Y + 5)
@@ -245,7 +245,7 @@ Partial Public Class CFRadiateur
                     Dim Ptc2 As PointF = New PointF(Ptc(2).X, Ptc(2).Y + 40)
                     Pth2 = SetArrow(15, Ptc2, 270)
                     Dim Ptc3 As PointF = New PointF(Ptc(2).X, Ptc(2).Y + 50)
-                    e.Graphics.DrawPath(New Pen(Color.Black, 1), SetMonoTube(Ptc3, 10, 6))
+                    DrawMonoTubePath(e.Graphics, SetMonoTube(Ptc3, 10, 6))
 
                 ' Codes 126 to 129 use the same spacing as 102 to 108 but draw the circle-with-bar
                 ' symbol instead of two circles.
@@ -255,7 +255,7 @@ Partial Public Class CFRadiateur
                     Dim Ptc2 As PointF = New PointF(Ptc(3).X, Ptc(3).Y + 40)
                     Pth2 = SetArrow(15, Ptc2, 270)
                     Dim Ptc3 As PointF = New PointF(Ptc(3).X, Ptc(3).Y + 50)
-                    e.Graphics.DrawPath(New Pen(Color.Black, 1), SetMonoTube_1(Ptc3, 10))
+                    DrawMonoTubePath(e.Graphics, SetMonoTube_1(Ptc3, 10))
 
                 Case 128
                     Dim Ptc1 As PointF = New PointF(Ptc(2).X, Ptc(2).Y + 5)
@@ -263,19 +263,21 @@ Partial Public Class CFRadiateur
                     Dim Ptc2 As PointF = New PointF(Ptc(2).X, Ptc(2).Y + 40)
                     Pth2 = SetArrow(15, Ptc2, 270)
                     Dim Ptc3 As PointF = New PointF(Ptc(2).X, Ptc(2).Y + 50)
-                    e.Graphics.DrawPath(New Pen(Color.Black, 1), SetMonoTube_1(Ptc3, 10))
+                    DrawMonoTubePath(e.Graphics, SetMonoTube_1(Ptc3, 10))
                 Case 129
                     Dim Ptc1 As PointF = New PointF(PtcF.X, PtcF.Y + 5)
                     Pth1 = SetArrow(15, Ptc1, 90)
                     Dim Ptc2 As PointF = New PointF(PtcF.X, PtcF.Y + 40)
                     Pth2 = SetArrow(15, Ptc2, 270)
                     Dim Ptc3 As PointF = New PointF(PtcF.X, PtcF.Y + 50)
-                    e.Graphics.DrawPath(New Pen(Color.Black, 1), SetMonoTube_1(Ptc3, 10))
+                    DrawMonoTubePath(e.Graphics, SetMonoTube_1(Ptc3, 10))
 
             End Select
             ' Shared by every case: Pth1 is always the magenta arrow and Pth2 the blue one.
             e.Graphics.FillPath(Brushes.Magenta, Pth1)
             e.Graphics.FillPath(Brushes.Blue, Pth2)
+            Pth1.Dispose()
+            Pth2.Dispose()
         End If
     End Sub
 
@@ -320,6 +322,12 @@ Partial Public Class CFRadiateur
         Return Pth
 
     End Function
+
+    Private Sub DrawMonoTubePath(g As Graphics, Pth As GraphicsPath)
+        Using Pth
+            g.DrawPath(Pens.Black, Pth)
+        End Using
+    End Sub
     ''' <summary>
     ''' The layout code comes from the control name, so "Pb104" gives 104. Every control added here
     ''' must be named "Pb" plus digits, or CInt throws. It also needs a matching Case in
