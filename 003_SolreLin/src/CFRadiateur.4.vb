@@ -10,8 +10,8 @@ Partial Public Class CFRadiateur
     ''' </summary>
     Private Sub GridCotes_BeforeCellUpdate(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeCellUpdateEventArgs) Handles GridCotes.BeforeCellUpdate
         Dim aRow As Infragistics.Win.UltraWinGrid.UltraGridRow = e.Cell.Row
-        ' A Nothing value is let through unchecked, because it cannot be converted.
-        If e.NewValue Is Nothing Then Exit Sub
+        ' A Nothing or database null value is let through unchecked, because it cannot be converted.
+        If e.NewValue Is Nothing OrElse IsDBNull(e.NewValue) Then Exit Sub
         ' Option Compare Text makes these key comparisons case-insensitive, so "Rtype" also
         ' matches the "RType" column.
         Select Case e.Cell.Column.Key
@@ -20,7 +20,7 @@ Partial Public Class CFRadiateur
             Case "Rtype"
                 ' Rtype is an integer code. Every other column is a dimension and is checked as a
                 ' Double below.
-                If Convert.ToInt16(e.NewValue) < 0 Then MessageBox.Show("Valeur négative interdite !.", "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error) : e.Cancel = True : Exit Sub
+                If Convert.ToInt32(e.NewValue) < 0 Then MessageBox.Show("Valeur négative interdite !.", "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error) : e.Cancel = True : Exit Sub
             Case Else
                 If Convert.ToDouble(e.NewValue) < 0 Then MessageBox.Show("Valeur négative interdite !.", "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error) : e.Cancel = True
                 If Not e.Cancel Then

@@ -63,4 +63,27 @@ Public Class SolreLinTests
         ' the sizes of the dialog, read back from the database (the only saved row)
         Assert.Equal("800.0x500.0x70.0 25.0 12", CStr(SelrevelTestData.Scalar(Data.DataBase, "SELECT group_concat(Longueur || 'x' || Hauteur || 'x' || Profondeur || ' ' || DistanceMur || ' ' || Rtype, ';') FROM mRad_Cotes")) & Out.Replace("[dialog Construction d'un Radiateur]", "").Trim())
     End Sub
+
+    ''' <summary>A size cleared in the grid of the saved sizes is taken as empty.</summary>
+    <Fact>
+    Public Sub SavedSizes_AClearedSizeIsTakenAsEmpty()
+        SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO mRad_Cotes (NoArticle, Longueur, Profondeur, Hauteur, DistanceMur) VALUES ('T1', 600, 70, 400, 25)")
+        Try
+            Dim Taken As Object = Nothing
+            SSAcChRadTests.RunRadiateur({Sub(Dlg)
+                                             SelrevelTestData.Pump()
+                                             Dim Cell = SelrevelTestData.Find(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Dlg, "GridCotes").Rows(0).Cells("Hauteur")
+                                             Try
+                                                 Cell.Value = DBNull.Value
+                                                 Taken = Cell.Value
+                                             Catch ex As Exception
+                                                 Taken = ex.Message
+                                             End Try
+                                             SSAcChRadTests.Click(Dlg, "BtnAnnuler")
+                                         End Sub})
+            Assert.Equal(DBNull.Value, Taken)
+        Finally
+            SelrevelTestData.Scalar(Data.DataBase, "DELETE FROM mRad_Cotes WHERE NoArticle = 'T1'")
+        End Try
+    End Sub
 End Class
