@@ -253,11 +253,10 @@ Partial Public Class CFClient
             ' counts changes made after the form is shown.
             DataChanged = False
             m_FormLoaded = True
+            StatusBar.Panels("Status").Text = "Edition..."
         Catch ex As Exception
             MessageBox.Show("Une Erreur c'est produite lors de l'ouverture du fichier Clients !.", "Affiche les Clients", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             StatusBar.Panels("Status").Text = "Erreur de l'ouverture du fichier Clients..."
-        Finally
-            StatusBar.Panels("Status").Text = "Edition..."
         End Try
     End Sub
 
