@@ -95,9 +95,10 @@ Partial Public Class CFClient
                 Dim GridAffectation As Infragistics.Win.UltraWinGrid.UltraGrid = Me.GridClient
                 With GridAffectation
                     If .Rows.Count > 0 Then
-                        If .Selected.Rows.Count > 1 Then
+                        If .Selected.Rows.Count > 0 AndAlso .Selected.Rows(0).Band.Columns.Exists("NoAffaire") Then
                             ' Takes the display text of the NoAffaire cell in the first selected
-                            ' row, not a typed value.
+                            ' row, not a typed value. Only a job row (the objects band) has one;
+                            ' a selected client or contact row leaves the file number empty.
                             m_NoAffaire = .Selected.Rows(0).Cells.Item("NoAffaire").Text
                         End If
                     End If
@@ -127,7 +128,7 @@ Partial Public Class CFClient
         Dim GridAffectation As Infragistics.Win.UltraWinGrid.UltraGrid = Me.GridClient
         With GridAffectation
             If .Rows.Count > 0 Then
-                If .Selected.Rows.Count > 1 Then
+                If .Selected.Rows.Count > 0 AndAlso .Selected.Rows(0).Band.Columns.Exists("NoAffaire") Then
                     m_NoAffaire = .Selected.Rows(0).Cells.Item("NoAffaire").Text
                 End If
             End If
