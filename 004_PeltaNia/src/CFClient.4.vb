@@ -264,7 +264,7 @@ Partial Public Class CFClient
 
         With GridClient
             If .Rows.Count > 0 Then
-                If .Selected.Rows.Count > 1 Then
+                If .Selected.Rows.Count > 0 AndAlso .Selected.Rows(0).Band.Columns.Exists("NoAffaire") Then
                     m_NoAffaire = .Selected.Rows(0).Cells("NoAffaire").Text
                 End If
             End If
@@ -315,7 +315,10 @@ Partial Public Class CFClient
     Private Sub GridContacts_InitializeRow(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeRowEventArgs) Handles GridContacts.InitializeRow
         Dim NoClient As Integer
 
-        ' CInt throws on DBNull, so every row that reaches here needs a NoClient value.
+        ' CInt throws on DBNull, so a row without a NoClient value is skipped here.
+        If IsDBNull(e.Row.Cells("NoClient").Value) Then
+            Return
+        End If
         NoClient = CInt(e.Row.Cells("NoClient").Value)
 
         ' ClientName is unbound, so this value exists only in the grid and is recomputed each time
@@ -532,6 +535,9 @@ Partial Public Class CFClient
     Private Sub GridObjet_InitializeRow(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeRowEventArgs) Handles GridObjet.InitializeRow
         Dim NoClient As Integer
 
+        If IsDBNull(e.Row.Cells("NoClient").Value) Then
+            Return
+        End If
         NoClient = CInt(e.Row.Cells("NoClient").Value)
 
         e.Row.Cells("ClientName").Value = GetClientName(NoClient)
