@@ -199,6 +199,7 @@ Partial Public Class CFClient
                     ' Any failure after AddNew goes to CancelEdit, so the new row is not left
                     ' half-created.
                     Me.CancelEdit()
+                    MessageBox.Show("Erreur lors de l'ajout du Client !." & vbNewLine & ex.Message, "CtxNew", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 Finally
                 End Try
@@ -248,8 +249,8 @@ Partial Public Class CFClient
 
         Try
             ' Binding is suspended while the four tables merge so the grids do not rebuild for
-            ' every row. If a merge throws, the error box is shown and the function returns False,
-            ' and binding stays suspended.
+            ' every row. If a merge throws, binding is resumed, the error box is shown and the
+            ' function returns False.
             Me.BdsClient.SuspendBinding()
             Me.BdsClient.RaiseListChangedEvents = False
 
@@ -269,6 +270,8 @@ Partial Public Class CFClient
             Return True
 
         Catch ex As Exception
+            Me.BdsClient.ResumeBinding()
+            Me.BdsClient.RaiseListChangedEvents = True
             MessageBox.Show("Erreur lors du chargement des données !." & vbNewLine & ex.Message, "SetDatas", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
