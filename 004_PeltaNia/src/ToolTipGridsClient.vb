@@ -281,7 +281,7 @@ Public Class ToolTipGridsClient
         toolTipInfo.ToolTipTitle = "Sélectionner"
         toolTipInfo.ToolTipImage = Infragistics.Win.ToolTipImage.Info
 
-        Return False
+        Return True
 
     End Function
 
