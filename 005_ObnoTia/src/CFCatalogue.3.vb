@@ -186,6 +186,8 @@ Partial Public Class CFCatalogue
 
     Private Sub CFCatalogue_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
+        StatusBar.Panels("Status").Text = ""
+
         Try
 
             ' Lets the form finish painting before the slower binding work starts.
@@ -236,8 +238,6 @@ Partial Public Class CFCatalogue
             StatusBar.Panels("Status").Text = "Erreur lors du chargement des Catalogues de Tarifs..."
 
         End Try
-
-        StatusBar.Panels("Status").Text = ""
 
     End Sub
 
