@@ -83,9 +83,9 @@ Partial Public Class CFCatalogue
                 If UpdateDatas() Then
                     DataChanged = False
                 End If
-            Else
-                ' Any answer other than Yes, Cancel included, discards every pending change in the
-                ' dataset before the answer is returned.
+            ElseIf reponse = vbNo Then
+                ' Answering No discards every pending change in the dataset before the answer is
+                ' returned. Cancel keeps them.
                 Try
                     ' Annule toutes les modification
                     Ds_Catalogue.RejectChanges()
@@ -110,13 +110,13 @@ Partial Public Class CFCatalogue
 
         XmlFileName = CsFileFolder.AddDirSep(CsFileFolder.GetAppPath & "\" & "UserDataGrid") _
                         & "GridArticleTexteToPrix.xml"
-        ' GridArticlePrix band 0 (below) is written to this same file name, so after this method
-        ' the file holds the GridArticlePrix layout. That is what InitializeLayout later applies
+        ' GridArticlePrix band 0 (below) is written to its own file, so this file keeps the
+        ' layout of band 1 of GridArticleTexte. That is what InitializeLayout later applies
         ' to band 1 of GridArticleTexte.
         CsGridSerialize.GridColumnSerialize(GridArticleTexte.DisplayLayout.Bands(1), XmlFileName)
 
         XmlFileName = CsFileFolder.AddDirSep(CsFileFolder.GetAppPath & "\" & "UserDataGrid") _
-                        & "GridArticleTexteToPrix.xml"
+                        & "GridArticlePrix.xml"
         CsGridSerialize.GridColumnSerialize(GridArticlePrix.DisplayLayout.Bands(0), XmlFileName)
 
         XmlFileName = CsFileFolder.AddDirSep(CsFileFolder.GetAppPath & "\" & "UserDataGrid") _
@@ -488,7 +488,9 @@ Partial Public Class CFCatalogue
             ' Set the size.
             .Size = New Size(200, 600)
             ' Set the location.
-            .Location = New Point(.MdiParent.ClientSize.Width - (.Size.Width + 5), 0)
+            If Not .MdiParent Is Nothing Then
+                .Location = New Point(.MdiParent.ClientSize.Width - (.Size.Width + 5), 0)
+            End If
             .DisposeOnClose = Infragistics.Win.DefaultableBoolean.True
 
             ' == Set the Start Positionq

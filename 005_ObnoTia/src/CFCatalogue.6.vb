@@ -121,7 +121,7 @@ Partial Public Class CFCatalogue
             e.Layout.AutoFitStyle = AutoFitStyle.ResizeAllColumns
             ' Both price grids restore from the same file, so they share saved column state. The
             ' call comes after the column defaults, so whatever it restores is applied last.
-            LoadGridsColumnsState(e.Layout.Bands(0), "GridArticleTexteToPrix.xml")
+            LoadGridsColumnsState(e.Layout.Bands(0), "GridArticlePrix.xml")
         Catch ex As Exception
             ' Errors are shown and not raised again, so a failure leaves the layout applied only
             ' up to the step that failed.

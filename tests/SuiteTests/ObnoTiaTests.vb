@@ -224,13 +224,13 @@ Friend NotInheritable Class SelrevelTestData
         End Try
     End Sub
 
-    ''' <summary>Answers each message box that a modal loop shows: Yes where offered, else OK.</summary>
-    Friend Shared Function AnswerBoxes() As Timer
+    ''' <summary>Answers each message box that a modal loop shows: Answer (Yes unless given) where offered, else OK.</summary>
+    Friend Shared Function AnswerBoxes(Optional Answer As DialogResult = DialogResult.Yes) As Timer
         Dim Tm As New Timer With {.Interval = 50}
         AddHandler Tm.Tick, Sub()
                                 For Each F As Form In Application.OpenForms.Cast(Of Form)().Where(Function(Fm) Fm.Visible).ToList()
                                     If F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) IsNot Nothing Then
-                                        F.DialogResult = If(F.Controls.OfType(Of Button)().Any(Function(B) B.Text.Replace("&", "") = "Yes"), DialogResult.Yes, DialogResult.OK)
+                                        F.DialogResult = If(F.Controls.OfType(Of Button)().Any(Function(B) B.Text.Replace("&", "") = Answer.ToString()), Answer, DialogResult.OK)
                                     End If
                                 Next
                             End Sub
@@ -319,6 +319,36 @@ Public Class ObnoTiaTests
                 SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
             End Using
             Assert.Equal("Vanne test", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Désignation] FROM [Article Texte] WHERE [Tarif] = ? AND [NoArticle] = ?", "SELREVEL", "999.001"))
+        End Using
+    End Sub
+
+    ''' <summary>A designation typed in the grid and its row left, then the window closed by the user and the
+    ''' question whether to save answered Cancel: the edit stays pending in the catalogue's data.</summary>
+    <Fact>
+    Public Sub CloseAnsweredCancel_KeepsTheChanges()
+        ' the close stores the window's size and tariff in HKLM SSCATALOGUE: put back afterwards
+        Const CatalogueKey As String = "SOFTWARE\SELRILIN\SELREVEL\SSCATALOGUE"
+        Dim Saved As Dictionary(Of String, Object)
+        Using Key = Registry.LocalMachine.CreateSubKey(CatalogueKey)
+            Saved = Key.GetValueNames().ToDictionary(Function(N) N, Function(N) Key.GetValue(N))
+        End Using
+        Using Data As New SelrevelTestData()
+            Try
+                Using Frm = OpenCatalogue(LoadServer())
+                    Dim Grid = SelrevelTestData.Find(Of Control)(Frm, "GridArticleTexte")
+                    SelrevelTestData.TypeIn(Grid, 1, "Désignation", "Vanne test")
+                    SelrevelTestData.TypeIn(Grid, 2, "Désignation")
+                    Using SelrevelTestData.AnswerBoxes(DialogResult.Cancel)
+                        Frm.Close()
+                    End Using
+                    Assert.True(Frm.DataSet_Catalogue.HasChanges())
+                End Using
+            Finally
+                Using Key = Registry.LocalMachine.CreateSubKey(CatalogueKey)
+                    For Each N In Key.GetValueNames().Except(Saved.Keys) : Key.DeleteValue(N) : Next
+                    For Each V In Saved : Key.SetValue(V.Key, V.Value) : Next
+                End Using
+            End Try
         End Using
     End Sub
 
