@@ -141,7 +141,7 @@ Partial Class CFCatalogue
 
         Dim ColIndice3 As UltraGridColumn = GridBand.Columns("Indice3")
         ColIndice3.Hidden = True
-        ColIndice3.Header.Caption = "Indice 1"
+        ColIndice3.Header.Caption = "Indice 3"
         ColIndice3.AllowRowFiltering = DefaultableBoolean.False
         ColIndice3.Width = 50
 
