@@ -474,7 +474,7 @@ Partial Public Class CFCatalogue
 
     Private Sub GridArticlePrix_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridArticlePrix.MouseHover, GridArticleDétailPrix.MouseHover
 
-        If GridArticlePrix.Selected.Rows.Count > 0 Then
+        If CType(sender, Infragistics.Win.UltraWinGrid.UltraGrid).Selected.Rows.Count > 0 Then
             StatusBar.Panels("Status").Text = "Editer"
         Else
             StatusBar.Panels("Status").Text = "Ajouter, Supprimer, Editer la Liste"
