@@ -255,7 +255,7 @@ Partial Public Class CFCatalogue
 
             Dim dataRowView As DataRowView = view(e.NewIndex)
             dataRowView("Tarif") = m_Tarif
-            GetNewNoArticle()
+            dataRowView("NoArticle") = GetNewNoArticle()
             dataRowView("TarifCAN") = ChpDefTarifCAN.Text
 
             ChpNoArticle.Select()

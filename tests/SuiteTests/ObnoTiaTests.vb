@@ -322,6 +322,23 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
+    ''' <summary>The navigator's "new" with only a designation typed: the article gets the first free number
+    ''' (000.000) and is saved under it.</summary>
+    <Fact>
+    Public Sub NewArticleWithoutNumber_IsSavedUnderAFreeNumber()
+        Using Data As New SelrevelTestData()
+            Using Frm = OpenCatalogue(LoadServer()), Boxes = SelrevelTestData.AnswerBoxes()
+                SelrevelTestData.Find(Of TabControl)(Frm, "Tab").SelectedIndex = 1 ' the tab "Détail Article"
+                SelrevelTestData.Pump()
+                SelrevelTestData.MouseClick(Frm, "BdnTarifToTexte", "BdnAddNewItem")
+                SelrevelTestData.Find(Of Control)(Frm, "ChpDésignation").Text = "Coude 45"
+                Frm.ValidateChildren()
+                SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
+            End Using
+            Assert.Equal("Coude 45", SelrevelTestData.Scalar(Data.Catalogue, "SELECT [Désignation] FROM [Article Texte] WHERE [Tarif] = ? AND [NoArticle] = ?", "SELREVEL", "000.000"))
+        End Using
+    End Sub
+
     ''' <summary>A designation typed in the grid and its row left, then the window closed by the user and the
     ''' question whether to save answered Cancel: the edit stays pending in the catalogue's data.</summary>
     <Fact>
