@@ -48,6 +48,7 @@ Partial Public Class CFCatalogue
                         End If
                     End If
                 End If
+                Frm_NewCatalogue.Dispose()
                 Frm_NewCatalogue = Nothing
 
             Case "MnuNewTarif"
@@ -74,6 +75,7 @@ Partial Public Class CFCatalogue
                         End If
                     End If
                 End If
+                Frm_NewCatalogue.Dispose()
                 Frm_NewCatalogue = Nothing
 
             Case "MnuDeleteTarif"
@@ -95,7 +97,9 @@ Partial Public Class CFCatalogue
                     DataChanged = True
                     ' Requires at least one remaining tarif row. The first one becomes the current
                     ' tarif.
-                    CbTarif.Rows(0).Selected = True
+                    If CbTarif.Rows.Count > 0 Then
+                        CbTarif.Rows(0).Selected = True
+                    End If
                 End If
 
             Case "MnuDlgUnité"
@@ -143,6 +147,9 @@ Partial Public Class CFCatalogue
             Case "MnuDlgTabelles"
                 ' Unlike the unit and dimension dialogs, a fresh tabelle dialog is created each
                 ' time, opened on tabelle 0.
+                If Not Me.DlgTabelle Is Nothing Then
+                    Me.DlgTabelle.Dispose()
+                End If
                 Me.DlgTabelle = New CFDlgTabelle
                 Dim DlgTabelle As CFDlgTabelle = Me.DlgTabelle
                 DlgTabelle.Tarif = m_Tarif
@@ -593,14 +600,14 @@ Partial Public Class CFCatalogue
                 Else
                     ' An unchanged number skips the uniqueness check, so an article is not
                     ' reported as a duplicate of itself.
-                    If Not ChpNoArticle.Tag.Equals(ChpNoArticle.Value) Then
+                    If Not Object.Equals(ChpNoArticle.Tag, ChpNoArticle.Value) Then
                         If ExistNoArticle(ChpNoArticle.Value.ToString) Then
                             MessageBox.Show("Ce Numéro d'Article existe déjà !.", _
                                             "NoArticle", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             e.Cancel = True
                             ChpNoArticle.Value = ChpNoArticle.Tag
                         End If
-                        If ChpNoArticle.Value.ToString = String.Empty Then
+                        If Not ChpNoArticle.Value Is Nothing AndAlso ChpNoArticle.Value.ToString = String.Empty Then
                             MessageBox.Show("Ce Numéro d'Article ne peut pas être Vide !.", _
                                             "NoArticle", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             e.Cancel = True

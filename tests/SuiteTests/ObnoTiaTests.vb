@@ -472,6 +472,20 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
+    ''' <summary>The only tariff of the catalogue folder deleted with the menu: the deletion is saved.</summary>
+    <Fact>
+    Public Sub OnlyTariffDeleted_IsSaved()
+        Using Data As New SelrevelTestData()
+            Using Frm = OpenCatalogue(LoadServer())
+                Using SelrevelTestData.AnswerBoxes()
+                    SelrevelTestData.Click(Frm, "ToolStrip", "MnuDeleteTarif")
+                    SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
+                End Using
+            End Using
+            Assert.Equal(0L, CLng(SelrevelTestData.Scalar(Data.Catalogue, "SELECT COUNT(*) FROM [Article Tarifs]")))
+        End Using
+    End Sub
+
     ''' <summary>A tariff picked in the window's tariff list, as a user picks it; the rows the article grid shows.</summary>
     Private Shared Function PickTarif(Frm As Form, Tarif As String) As Integer
         Dim Box = SelrevelTestData.Find(Of Control)(Frm, "CbTarif").Controls.OfType(Of ComboBox)().Single()
