@@ -370,9 +370,9 @@ Public Class CFDlgDimension
         Dim EDV As Short
         'Doublon (Sinon provoque un plantage lorsque la Cellule prend le Focus)
         ColName = "EDV"
-        ' The check runs again when the row is committed, using the cell value converted to Short,
-        ' together with m_Tarif as the price list.
-        If ColName = "EDV" Then
+        ' For a new row, the check runs again when the row is committed, using the cell value
+        ' converted to Short, together with m_Tarif as the price list.
+        If ColName = "EDV" AndAlso e.Row.IsAddRow Then
             EDV = e.Row.Cells(ColName).Value
             If ExistDimension(m_Tarif, EDV) Then
                 MessageBox.Show("Ce No EDV existe déjà !." & vbCrLf & "Choisissez-en un autre.", "Nouvelle dimension", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -539,6 +539,28 @@ Public Class ObnoTiaTests
         End Using
     End Sub
 
+    ''' <summary>The input of an existing dimension retyped in its dialog (MnuDlgDimension) and Enter pressed, on to the
+    ''' next dimension: the edit is taken by the dialog's data as the row is left.</summary>
+    <Fact>
+    Public Sub DimensionEdited_IsTakenAsItsRowIsLeft()
+        Using Data As New SelrevelTestData()
+            For Each EDV As Integer In {1, 2}
+                SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Dimension] ([Tarif], [EDV], [Saisie], [Dimension]) VALUES (?, ?, ?, ?)", "SELREVEL", EDV, "20", "DN 20")
+            Next
+            Dim Taken As Object = Nothing
+            Using Frm = OpenCatalogue(LoadServer()), Boxes = SelrevelTestData.AnswerBoxes()
+                Using SelrevelTestData.OnDialog(Of CFDlgDimension)(Sub(Dlg)
+                                                                       SelrevelTestData.TypeIn(SelrevelTestData.Find(Of Control)(Dlg, "GridDimension"), 0, "Saisie", "25")
+                                                                       Taken = Dlg.DataSet_Datas.Article_Dimension.FindByTarifEDV("SELREVEL", 1)("Saisie", DataRowVersion.Current)
+                                                                       SelrevelTestData.Find(Of Button)(Dlg, "BtnOk").PerformClick()
+                                                                   End Sub)
+                    SelrevelTestData.Click(Frm, "ToolStrip", "MnuDlgDimension")
+                End Using
+            End Using
+            Assert.Equal("25", Taken)
+        End Using
+    End Sub
+
     ''' <summary>The Options tab's "Recalcule tous les Prix" sets each price of the tariff to net price ×
     ''' material factor + hourly rate × assembly time; saved, the gross price is read back from the database.</summary>
     <Fact>
