@@ -133,7 +133,7 @@ Public Class CFAbout
         Me.Text = String.Format("À propos de {0} {1}", AssyTitle, sAppTitle)
         With My.Application.Info.Version
             Dim sVersion As String
-            sVersion = String.Format("{0}.{1}.{2}", .Major, Format(.Minor, "00"), Format(.MajorRevision, "00"))
+            sVersion = String.Format("{0}.{1}.{2}", .Major, Format(.Minor, "00"), Format(.Build, "00"))
             Me.LblTitle.Text = m_LicenceTitle
             Me.LblProductName.Text = sAppFullTitle
             Me.LblSELREVELVersion.Text = "Assembly Version : " & sVersion

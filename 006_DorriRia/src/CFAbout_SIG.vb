@@ -112,7 +112,7 @@ Public Class CFAbout_SIG
 
         Me.Text = String.Format("À propos de {0} {1}", AppName, tl)
         Dim MyVersion As Version = My.Application.Info.Version
-        Dim MyAssemblyVersion As String = String.Format("{0}.{1}.{2}", MyVersion.Major, Format(MyVersion.Minor, "00"), Format(MyVersion.MajorRevision, "00"))
+        Dim MyAssemblyVersion As String = String.Format("{0}.{1}.{2}", MyVersion.Major, Format(MyVersion.Minor, "00"), Format(MyVersion.Build, "00"))
 
         Me.LblTitle.Text = "DwgCleanTools"
         Me.LblProductName.Text = "Plugin pour Autocad"
