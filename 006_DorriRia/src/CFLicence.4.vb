@@ -229,6 +229,7 @@ Partial Public Class CFLicence
                 MyService.Start()
                 FrmStatus.Close()
             Catch ex As Exception
+                FrmStatus.Close()
                 MessageBox.Show("Une Erreur c'est produite lors du démarrage du service SMTP" & vbCrLf & "Consultez votre service technique.", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return False
             End Try
