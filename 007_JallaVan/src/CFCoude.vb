@@ -476,6 +476,7 @@ Public Class CFCoude
                 End If
 
                 'ArcA 
+                PathCoude.Dispose()
                 PathCoude = New GraphicsPath
                 With PathCoude
                     .AddArc(New RectangleF(CSng(m_D / 2), CSng(m_D / 2), RayonLine, RayonLine), 90, CType(m_Angle, Single))
@@ -495,19 +496,20 @@ Public Class CFCoude
                             PenRef.DashPattern = New Single() {5, 5}
                             e.Graphics.DrawLine(PenRef, pointsA(0), pXa)
                             e.Graphics.DrawLine(PenRef, pXa, pointsA(3))
+                            PenRef.Dispose()
                         End If
                     End If
                 End With
 
                 If m_OptCentreExt Then
-                    e.Graphics.DrawPath(New Pen(Color.Gray, 1), GrFunctions.SetMarque(10, Centre, 3, _
+                    e.Graphics.DrawPath(Pens.Gray, GrFunctions.SetMarque(10, Centre, 3, _
                                                                             0))
-                    e.Graphics.DrawPath(New Pen(Color.Red, 1), GrFunctions.SetMarque(10, pXa, 3, _
+                    e.Graphics.DrawPath(Pens.Red, GrFunctions.SetMarque(10, pXa, 3, _
                                                                             0))
                 Else
-                    e.Graphics.DrawPath(New Pen(Color.Red, 1), GrFunctions.SetMarque(10, Centre, 3, _
+                    e.Graphics.DrawPath(Pens.Red, GrFunctions.SetMarque(10, Centre, 3, _
                                                                             0))
-                    e.Graphics.DrawPath(New Pen(Color.Gray, 1), GrFunctions.SetMarque(10, pXa, 3, _
+                    e.Graphics.DrawPath(Pens.Gray, GrFunctions.SetMarque(10, pXa, 3, _
                                                                             0))
                 End If
                 '---------------------------------------
@@ -524,6 +526,7 @@ Public Class CFCoude
                         e.Graphics.FillPath(Brushes.Red, .GraphicsPath_Fl2)
                         LblD.Location = GetTxtPoint(CcoteExt1.MiddleLcote, -2, -5)
                     End With
+                    MatRot.Dispose()
                 Else : LblD.Visible = False
                 End If
                 '---------------------------------------
@@ -548,12 +551,14 @@ Public Class CFCoude
                     Dim Dxlr As Single = CType(m_r * System.Math.Sin(DegToRad(Alpha)), Single) * ScaleEch
                     Dim Dylr As Single = CType(m_r * System.Math.Cos(DegToRad(Alpha)), Single) * ScaleEch
                     Dim PtArrow As New PointF(Centre.X - Dxlr, Centre.Y + Dylr)
+                    PathCoude.Dispose()
                     PathCoude = New GraphicsPath
                     PathCoude.AddLines(New PointF() {PtArrow, Centre, New PointF(Centre.X + 30, Centre.Y)})
-                    e.Graphics.DrawPath(New Pen(Color.Blue, 1), PathCoude)
+                    e.Graphics.DrawPath(Pens.Blue, PathCoude)
                     Dim Pt As PointF = PathCoude.GetLastPoint
                     Lblr.Location = GetTxtPoint(Pt, -2, -3)
 
+                    PathCoude.Dispose()
                     PathCoude = GrFunctions.SetArrow(10, PtArrow, CType(Alpha - 90, Single))
                     With PathCoude
                         e.Graphics.DrawPath(PenCote, PathCoude)
@@ -563,6 +568,11 @@ Public Class CFCoude
                 End If
             End With
             PathCoude.Dispose()
+            PenCoude.Dispose()
+            PenCote.Dispose()
+            PenPlansA.Dispose()
+            MatriceEch.Dispose()
+            MatOffsetPlan.Dispose()
         End With
     End Sub
     Private Function GetPoints(ByVal gPath As System.Drawing.Drawing2D.GraphicsPath) As PointF()
