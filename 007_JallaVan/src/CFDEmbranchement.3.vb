@@ -334,9 +334,9 @@ Partial Public Class CFDEmbranchement
             ' scale is.
             chmmarque.Transform(mtxreturn)
             If ChkMarques.Checked = True Then
-                e.Graphics.DrawPath(New Pen(Color.Red, 1), chmmarque)
+                e.Graphics.DrawPath(Pens.Red, chmmarque)
             Else
-                e.Graphics.DrawPath(New Pen(Color.Gray, 1), chmmarque)
+                e.Graphics.DrawPath(Pens.Gray, chmmarque)
             End If
 
             'cote diam-------------------------------------------
@@ -377,6 +377,9 @@ Partial Public Class CFDEmbranchement
                     LblX2.Location = GetTxtPoint(.MiddleLcote, 0, -2)
                 End If
             End With
+            penaxe.Dispose()
+            penline.Dispose()
+            penV.Dispose()
         Else
             Me.LblError.Visible = True
         End If
