@@ -376,7 +376,7 @@ Partial Public Class CFEmbranchement
         If CtrlArguments() Then
             LblError.Visible = False
 
-            Dim Mtx_Scale As New Drawing2D.Matrix
+            Dim Mtx_Scale As Drawing2D.Matrix
             Dim Mtx_Move As Matrix
 
             m_Scale = 1
@@ -458,6 +458,7 @@ Partial Public Class CFEmbranchement
                 Dim Mtx_Move1 As New Matrix
                 Mtx_Move1.Translate(BoundRect.Left * -1, BoundRect.Top * -1)
                 .Transform(Mtx_Move1)
+                Mtx_Move1.Dispose()
 
                 ' GetMtxScale also sets m_Scale as a side effect, so every later use of m_Scale in
                 ' this method must come after this call.
@@ -473,6 +474,7 @@ Partial Public Class CFEmbranchement
                 ' share Mtx_Move with the outline.
                 Mtx_Move2.Translate((m_D / 2 * m_Scale) * -1, (PtContour(1).Y - (m_X1 * m_Scale)) * -1)
                 .Transform(Mtx_Move2)
+                Mtx_Move2.Dispose()
 
                 BoundRect = .GetBounds()
 
@@ -498,12 +500,14 @@ Partial Public Class CFEmbranchement
             End With
 
             ' Dimensionnement du Rectangle qui comprend l'Appareil
+            Path.Dispose()
             Path = New GraphicsPath
             Path.AddRectangle(BoundRect)
             Path.Transform(Mtx_Move)
 
             ' Trace de l'axe de l'appaeil
             Dim PtAxe As PointF()
+            Path.Dispose()
             Path = New GraphicsPath
             Path.AddLine(PtX1, PtX3)
             With Path
@@ -526,9 +530,9 @@ Partial Public Class CFEmbranchement
             ' it. Because it is not scaled, its size does not follow m_Scale.
             GraphicPath.Transform(Mtx_Move)
             If ChkMarques.Checked Then
-                e.Graphics.DrawPath(New Pen(Color.Red, 1), GraphicPath)
+                e.Graphics.DrawPath(Pens.Red, GraphicPath)
             Else
-                e.Graphics.DrawPath(New Pen(Color.Gray, 1), GraphicPath)
+                e.Graphics.DrawPath(Pens.Gray, GraphicPath)
             End If
 
             ' Trace de la Cote de la Hauteur <m_H0>
@@ -588,6 +592,7 @@ Partial Public Class CFEmbranchement
             End With
 
             ' Trace de la Cote du Centre Radius <m_X2>
+            mtxCs.Dispose()
             mtxCs = New Matrix
             mtxCs.RotateAt(m_Angle * -1, PtAxe(2))
             ' Pushes the X2 dimension a full scaled D1 plus 10 px off the axis so it clears the
@@ -600,6 +605,15 @@ Partial Public Class CFEmbranchement
                 e.Graphics.FillPath(Brushes.Red, .GraphicsPath_Fl2)
                 LblX2.Location = Point.Round(CsCote.MiddleLcote)
             End With
+
+            mtxCs.Dispose()
+            Mtx_Move.Dispose()
+            Mtx_Scale.Dispose()
+            Path.Dispose()
+            GraphicPath.Dispose()
+            PenSolid.Dispose()
+            PenRefl.Dispose()
+            PenAxe.Dispose()
 
         Else
             LblError.Visible = True
