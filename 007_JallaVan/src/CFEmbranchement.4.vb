@@ -366,11 +366,11 @@ Partial Public Class CFEmbranchement
                 Select Case e.Cell.Column.Key
 
                     Case "H0"
-                        ' The check is against the form fields m_X1 and m_X3, not against this
-                        ' row's cells. Those fields are loaded by DoubleClickRow and BtnSetValues.
+                        ' The check is against this row's X1 and X3 cells; an empty cell counts
+                        ' as zero.
                         ' For example, with X1 = 30 and X3 = 20, only H0 = 50 is accepted. The
                         ' comparison is exact on Double, with no tolerance.
-                        If NewValue <> m_X1 + m_X3 Then
+                        If NewValue <> CellToDouble(Row.Cells("X1").Value) + CellToDouble(Row.Cells("X3").Value) Then
                             MessageBox.Show("Cette valeur doit être égal à <X1 + X3> !.", "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             e.Cancel = True
                         End If
@@ -417,13 +417,13 @@ Partial Public Class CFEmbranchement
             Dim Row As UltraGridRow = GridCotes.ActiveRow
             ' The add-row template and the filter row hold no data record, so they are skipped.
             If Not Row.IsAddRow And Not Row.IsFilterRow Then
-                Me.m_Angle = CType(Row.Cells("Angle").Value, Double)
-                Me.m_D = CType(Row.Cells("d").Value, Double)
-                Me.m_D1 = CType(Row.Cells("d1").Value, Double)
-                Me.m_H0 = CType(Row.Cells("H0").Value, Double)
-                Me.m_X1 = CType(Row.Cells("X1").Value, Double)
-                Me.m_X2 = CType(Row.Cells("X2").Value, Double)
-                Me.m_X3 = CType(Row.Cells("X3").Value, Double)
+                Me.m_Angle = CellToDouble(Row.Cells("Angle").Value)
+                Me.m_D = CellToDouble(Row.Cells("d").Value)
+                Me.m_D1 = CellToDouble(Row.Cells("d1").Value)
+                Me.m_H0 = CellToDouble(Row.Cells("H0").Value)
+                Me.m_X1 = CellToDouble(Row.Cells("X1").Value)
+                Me.m_X2 = CellToDouble(Row.Cells("X2").Value)
+                Me.m_X3 = CellToDouble(Row.Cells("X3").Value)
                 Call SetValues()
                 Me.Tab.Tabs(0).Selected = True
             End If
@@ -591,15 +591,15 @@ Partial Public Class CFEmbranchement
                     Dim Row As UltraGridRow = GridCotes.ActiveRow
                     If Not Row.IsAddRow And Not Row.IsFilterRow Then
                         ' This is the same load as in DoubleClickRow; keep the two in step. It
-                        ' expects numeric values in these cells, which new rows get from the
-                        ' column defaults.
-                        Me.m_Angle = CType(Row.Cells("Angle").Value, Double)
-                        Me.m_D = CType(Row.Cells("d").Value, Double)
-                        Me.m_D1 = CType(Row.Cells("d1").Value, Double)
-                        Me.m_H0 = CType(Row.Cells("H0").Value, Double)
-                        Me.m_X1 = CType(Row.Cells("X1").Value, Double)
-                        Me.m_X2 = CType(Row.Cells("X2").Value, Double)
-                        Me.m_X3 = CType(Row.Cells("X3").Value, Double)
+                        ' reads empty cells as zero; new rows get numbers from the column
+                        ' defaults.
+                        Me.m_Angle = CellToDouble(Row.Cells("Angle").Value)
+                        Me.m_D = CellToDouble(Row.Cells("d").Value)
+                        Me.m_D1 = CellToDouble(Row.Cells("d1").Value)
+                        Me.m_H0 = CellToDouble(Row.Cells("H0").Value)
+                        Me.m_X1 = CellToDouble(Row.Cells("X1").Value)
+                        Me.m_X2 = CellToDouble(Row.Cells("X2").Value)
+                        Me.m_X3 = CellToDouble(Row.Cells("X3").Value)
                         Call SetValues()
                         Me.Tab.Tabs(0).Selected = True
                     End If
@@ -611,6 +611,11 @@ Partial Public Class CFEmbranchement
     Private Sub CancelEdit()
         Me.BDsAcDatas.CancelEdit()
     End Sub
+
+    Private Function CellToDouble(ByVal Value As Object) As Double
+        If Value Is Nothing OrElse IsDBNull(Value) Then Return 0
+        Return Convert.ToDouble(Value)
+    End Function
 
 #End Region
 

@@ -34,4 +34,34 @@ Public Class JallaVanTests
             Frm.Close()
         End Using
     End Sub
+
+    ''' <summary>In the tee dialog's dimension grid, an H0 equal to the edited row's own X1 + X3 is accepted, whatever
+    ''' X1 and X3 the dialog's fields hold.</summary>
+    <Fact>
+    Public Sub Embranchement_GridChecksH0AgainstItsOwnRow()
+        Const Section As String = CFEmbranchement.REGNET_SECTION_V_COUDE
+        CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "X1", 90)
+        CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "X3", 180)
+        Dim Table As New TelreNex.DsAcDatas.mCsl_CotesDataTable
+        Dim Row = Table.NewmCsl_CotesRow()
+        Row("Catégorie") = "TE" : Row("Materiel") = "M" : Row("Type") = "T" : Row("NoArticle") = "1"
+        Row("X1") = 30.0 : Row("X3") = 20.0 : Row("H0") = 40.0
+        Table.Rows.Add(Row)
+        Using Closer As New Timer With {.Interval = 100}, Frm As New CFEmbranchement
+            AddHandler Closer.Tick, Sub()
+                                        For Each Box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(F) F IsNot Frm AndAlso F.Modal).ToList()
+                                            Box.DialogResult = DialogResult.OK
+                                        Next
+                                    End Sub
+            Closer.Start()
+            Frm.Show()
+            Application.DoEvents()
+            Dim Grid = CType(Frm.Controls.Find("GridCotes", True)(0), Infragistics.Win.UltraWinGrid.UltraGrid)
+            Grid.DataSource = Table
+            Grid.Rows(0).Cells("H0").Value = 50.0
+            Closer.Stop()
+            Assert.Equal(50.0, CDbl(Row("H0")))
+            Frm.Close()
+        End Using
+    End Sub
 End Class
