@@ -173,7 +173,7 @@ Partial Public Class CFReduction
         If CtrlArguments() = True Then
 
             LblError.Visible = False
-            Dim mMtxSc As New Drawing2D.Matrix
+            Dim mMtxSc As Drawing2D.Matrix
             Dim mMtxMv As Drawing2D.Matrix
             ' Reset before GetMtxScale sets it; every dimension length below is multiplied by
             ' m_Scale to get its on-screen size.
@@ -226,6 +226,7 @@ Partial Public Class CFReduction
                 ' stretch its offset.
                 mMtxTr.Translate(rctContour.Left * (-1), rctContour.Top * (-1))
                 .Transform(mMtxTr)
+                mMtxTr.Dispose()
                 mMtxSc = GetMtxScale(PictureBox.Size, .GetBounds)
                 .Transform(mMtxSc)
 
@@ -279,10 +280,15 @@ Partial Public Class CFReduction
                 Dim gpMark As Drawing2D.GraphicsPath = GrFunctions.SetMarque(10, Pt, 3, 0)
 
                 If ChkMarques.Checked = True Then
-                    e.Graphics.DrawPath(New Pen(Color.Red, 1), gpMark)
+                    Using pnMark As New Pen(Color.Red, 1)
+                        e.Graphics.DrawPath(pnMark, gpMark)
+                    End Using
                 Else
-                    e.Graphics.DrawPath(New Pen(Color.Gray, 1), gpMark)
+                    Using pnMark As New Pen(Color.Gray, 1)
+                        e.Graphics.DrawPath(pnMark, gpMark)
+                    End Using
                 End If
+                gpMark.Dispose()
             End With
 
             'Cote D
@@ -348,7 +354,9 @@ Partial Public Class CFReduction
             Lblh1.Location = GetTxtPoint(Cote4.MiddleLcote, -2, -3)
 
             ' Gray line joining the h and h1 dimensions.
-            e.Graphics.DrawLine(New Pen(Color.Gray, 0.5), Cote3.PtFl1, Cote4.PtFl2)
+            Using pnGray As New Pen(Color.Gray, 0.5)
+                e.Graphics.DrawLine(pnGray, Cote3.PtFl1, Cote4.PtFl2)
+            End Using
 
             'Cote symétrie
             If m_A = 0 Then
@@ -376,6 +384,14 @@ Partial Public Class CFReduction
                 End With
                 e.Graphics.DrawLine(pnBlack1, Cote5.PtFl2, New PointF(ptSymetrie(2).X - 10, ptSymetrie(2).Y))
             End If
+            pnBlack2.Dispose()
+            pnBlack1.Dispose()
+            pnbleu.Dispose()
+            gp.Dispose()
+            gp1.Dispose()
+            gp2.Dispose()
+            mMtxSc.Dispose()
+            mMtxMv.Dispose()
         Else
             'Erreur Paramétres
             LblError.Visible = True
