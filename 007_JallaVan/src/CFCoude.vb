@@ -895,11 +895,12 @@ Public Class CFCoude
     Private Sub GridCotes_BeforeCellUpdate(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeCellUpdateEventArgs) _
     Handles GridCotes.BeforeCellUpdate
         Dim ByRow As Infragistics.Win.UltraWinGrid.UltraGridRow = e.Cell.Row
-        If e.NewValue IsNot Nothing Then
+        ' A cleared cell holds a database null and has no number to check.
+        If e.NewValue IsNot Nothing AndAlso Not IsDBNull(e.NewValue) Then
             Select Case e.Cell.Column.Key
                 Case "d"
                     Dim Newval As Double = Convert.ToDouble(e.NewValue)
-                    Dim Ractuel As Double = Convert.ToDouble(ByRow.Cells("r").Value)
+                    Dim Ractuel As Double = CellToDouble(ByRow.Cells("r").Value)
                     If Newval < 0 Then
                         MessageBox.Show("Valeur négative interdite !.", "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         e.Cancel = True
@@ -910,7 +911,7 @@ Public Class CFCoude
                     End If
                 Case "r"
                     Dim Newval As Double = Convert.ToDouble(e.NewValue)
-                    Dim Dactuel As Double = Convert.ToDouble(ByRow.Cells("d").Value)
+                    Dim Dactuel As Double = CellToDouble(ByRow.Cells("d").Value)
                     If Newval < 0 Then
                         MessageBox.Show("Valeur négative interdite !.", "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         e.Cancel = True
@@ -947,9 +948,9 @@ Public Class CFCoude
         If Not GridCotes.ActiveRow Is Nothing Then
             With GridCotes.ActiveRow
                 If Not .IsAddRow And Not .IsFilterRow Then
-                    m_D = .Cells("d").Value
-                    m_r = .Cells("r").Value
-                    m_Angle = .Cells("Angle").Value
+                    m_D = CellToDouble(.Cells("d").Value)
+                    m_r = CellToDouble(.Cells("r").Value)
+                    m_Angle = CellToDouble(.Cells("Angle").Value)
                     SetValues()
                     Tab.Tabs(0).Selected = True
                 End If
@@ -1059,9 +1060,9 @@ Public Class CFCoude
                 If Not GridCotes.ActiveRow Is Nothing Then
                     With GridCotes.ActiveRow
                         If Not .IsAddRow And Not .IsFilterRow Then
-                            m_D = .Cells("d").Value
-                            m_r = .Cells("r").Value
-                            m_Angle = .Cells("Angle").Value
+                            m_D = CellToDouble(.Cells("d").Value)
+                            m_r = CellToDouble(.Cells("r").Value)
+                            m_Angle = CellToDouble(.Cells("Angle").Value)
                             SetValues()
                             Tab.Tabs(0).Selected = True
                         End If
@@ -1073,6 +1074,14 @@ Public Class CFCoude
     Private Sub CancelEdit()
         BDsAcDatas.CancelEdit()
     End Sub
+
+    ''' <summary>
+    ''' Returns the cell's value as a number, or 0 when the cell is empty.
+    ''' </summary>
+    Private Function CellToDouble(ByVal Value As Object) As Double
+        If Value Is Nothing OrElse IsDBNull(Value) Then Return 0
+        Return Convert.ToDouble(Value)
+    End Function
 
 #End Region
 

@@ -315,6 +315,8 @@ Partial Public Class CFReduction
     If sKey = "Dimension" Then Exit Sub
 
     ' Si la valeur indique <négatif> ou dans la case
+    ' A cleared cell holds a database null and has no number to check.
+    If IsDBNull(e.NewValue) Then Exit Sub
     Valeur = Convert.ToDouble(e.NewValue)
     ' Only A may be negative. Every other numeric column must be >= 0.
     If (Not e.Cell.Column.Key = "A") Then
@@ -329,12 +331,11 @@ Partial Public Class CFReduction
 
     Select Case e.Cell.Column.Key
 
-      ' The bound uses m_h + m_h1 from the last loaded row, not the edited row's h and h1.
-      ' Example: after loading h=10 and h1=5, an H0 of 14 is refused and 15 passes. Before any row
-      ' is loaded both are 0, so any H0 >= 0 passes.
+      ' The bound uses the edited row's own h and h1. An empty h or h1 counts as 0.
+      ' Example: with h=10 and h1=5 in the row, an H0 of 14 is refused and 15 passes.
       Case "H0"
         ' si Valeur n'est pas supérieur ou égal à <h + h1> alors
-        If Valeur < m_h + m_h1 Then
+        If Valeur < CellDouble(Row.Cells("h")) + CellDouble(Row.Cells("h1")) Then
           MessageBox.Show("Cette valeur doit être égal ou supérieur à <h + h1> !.", "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
           e.Cancel = True
           Exit Sub
@@ -347,6 +348,14 @@ Partial Public Class CFReduction
     End Select
 
   End Sub
+
+  ''' <summary>
+  ''' Returns the cell's value as a number, or 0 when the cell is empty.
+  ''' </summary>
+  Private Function CellDouble(ByVal Cell As Infragistics.Win.UltraWinGrid.UltraGridCell) As Double
+    If Cell.Value Is Nothing OrElse IsDBNull(Cell.Value) Then Return 0
+    Return Convert.ToDouble(Cell.Value)
+  End Function
 
   Private Sub GridCotes_AfterCellUpdate(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GridCotes.AfterCellUpdate
   End Sub
@@ -372,12 +381,12 @@ Partial Public Class CFReduction
 
     ' These fields are what SetValues sends. BtnSetValues does the same steps, so the two must
     ' stay alike.
-    m_Diamètre = CDbl(Row.Cells("d").Value)
-    m_Diamètre1 = CDbl(Row.Cells("d1").Value)
-    m_H0 = CDbl(Row.Cells("H0").Value)
-    m_h = CDbl(Row.Cells("h").Value)
-    m_h1 = CDbl(Row.Cells("h1").Value)
-    m_A = CDbl(Row.Cells("A").Value)
+    m_Diamètre = CellDouble(Row.Cells("d"))
+    m_Diamètre1 = CellDouble(Row.Cells("d1"))
+    m_H0 = CellDouble(Row.Cells("H0"))
+    m_h = CellDouble(Row.Cells("h"))
+    m_h1 = CellDouble(Row.Cells("h1"))
+    m_A = CellDouble(Row.Cells("A"))
 
     SetValues()
 
@@ -545,12 +554,12 @@ Partial Public Class CFReduction
         Dim Row As Infragistics.Win.UltraWinGrid.UltraGridRow
         Row = GridCotes.ActiveRow
         If Row.IsAddRow Or Row.IsFilterRow Then Exit Sub
-        m_Diamètre = CDbl(Row.Cells("d").Value)
-        m_Diamètre1 = CDbl(Row.Cells("d1").Value)
-        m_H0 = CDbl(Row.Cells("H0").Value)
-        m_h = CDbl(Row.Cells("h").Value)
-        m_h1 = CDbl(Row.Cells("h1").Value)
-        m_A = CDbl(Row.Cells("A").Value)
+        m_Diamètre = CellDouble(Row.Cells("d"))
+        m_Diamètre1 = CellDouble(Row.Cells("d1"))
+        m_H0 = CellDouble(Row.Cells("H0"))
+        m_h = CellDouble(Row.Cells("h"))
+        m_h1 = CellDouble(Row.Cells("h1"))
+        m_A = CellDouble(Row.Cells("A"))
 
         SetValues()
 
