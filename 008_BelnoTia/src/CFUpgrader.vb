@@ -372,10 +372,9 @@ Public Class CFUpgrader
             BtnUpgradeFiles.Enabled = LvwFiles.CheckedItems.Count > 0
             ToolTip1.SetToolTip(BtnUpgradeFiles, "Mettre à niveau les fichiers sélectionnés...")
 
-            ' In check mode every checked row is also selected (see lvwFiles_ItemCheckStateChanged
-            ' and LwSelect), so the selected rows are the checked files.
+            ' In check mode the files are the checked rows.
             m_FilesToUpgrade.Clear()
-            For Each lvwItem As UltraListViewItem In LvwFiles.SelectedItems
+            For Each lvwItem As UltraListViewItem In LvwFiles.CheckedItems
                 m_FilesToUpgrade.Add(CType(lvwItem.Tag, System.IO.FileInfo))
             Next
         Else
@@ -398,7 +397,7 @@ Public Class CFUpgrader
         TsSelectNone.Enabled = BtnSelectNone.Enabled
         TsSelectAll.Enabled = BtnSelectAll.Enabled
         TsSelectInverse.Enabled = BtnSelectInverse.Enabled
-        TsOpenFile.Enabled = LvwFiles.SelectedItems.Count = 1
+        TsOpenFile.Enabled = LvwFiles.SelectedItems.Count = 1 And m_IsListUpgraded
         CbCiblePath.Enabled = Not OptCibleEqualSource.Checked
 
         If OptCibleEqualSource.Checked = True Then
@@ -467,7 +466,7 @@ Public Class CFUpgrader
                             CbSourcePath.Items.Add(CbSourcePath.Text)
                         End If
 
-                    Case .Count = m_MaxMru
+                    Case .Count = m_MaxMru AndAlso Not .ContainsValue(Me.CbSourcePath.Text)
                         m_MruNewListPathSource.Clear()
                         CbSourcePath.Items.Clear()
 
@@ -509,7 +508,7 @@ Public Class CFUpgrader
                             CbCiblePath.Items.Add(CbCiblePath.Text)
                         End If
 
-                    Case .Count = m_MaxMru
+                    Case .Count = m_MaxMru AndAlso Not .ContainsValue(Me.CbCiblePath.Text)
                         m_MruNewListPathCible.Clear()
                         CbCiblePath.Items.Clear()
 
@@ -554,6 +553,7 @@ Public Class CFUpgrader
 
         If dir <> String.Empty Then
             CbSourcePath.Text = dir
+            m_cfiles.Clear()
             SetValues()
 
             ' The listed files belong to the previous folder, so the list and any pending file to
@@ -562,6 +562,7 @@ Public Class CFUpgrader
             SettingListView(m_IsListUpgraded, True)
             m_OpenFile = False
             m_OpenFileName = String.Empty
+            SetEnabled()
         End If
     End Sub
 
@@ -591,9 +592,9 @@ Public Class CFUpgrader
         '-- Start here with FileNames --------------------------------------------------------
 
         If m_SelectByCheck Then
-            ' Upgrade Selected Rows in ListView
+            ' Upgrade Checked Rows in ListView
             m_FilesToUpgrade.Clear()
-            For Each lvwItem As UltraListViewItem In LvwFiles.SelectedItems
+            For Each lvwItem As UltraListViewItem In LvwFiles.CheckedItems
                 m_FilesToUpgrade.Add(CType(lvwItem.Tag, System.IO.FileInfo))
             Next
         Else
@@ -889,6 +890,7 @@ Public Class CFUpgrader
             Exit Sub
         End If
 
+        m_cfiles.Clear()
         GetValues()
         SetValues()
 
@@ -897,6 +899,7 @@ Public Class CFUpgrader
         SettingListView(m_IsListUpgraded, True)
         m_OpenFile = False
         m_OpenFileName = String.Empty
+        SetEnabled()
 
     End Sub
 
@@ -920,7 +923,7 @@ Public Class CFUpgrader
                                         "Voulez-vous le créer ?.", "Dossier cible", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                 Case DialogResult.Yes
                     ' CreateDirectory also creates any missing parent folders.
-                    Directory.CreateDirectory(CbCiblePath.Text)
+                    If CbCiblePath.Text = String.Empty Then e.Cancel = True Else Directory.CreateDirectory(CbCiblePath.Text)
 
                 Case DialogResult.No
                     e.Cancel = True
@@ -1141,7 +1144,7 @@ Public Class CFUpgrader
     Private Sub lvwFiles_ItemCheckStateChanged(sender As Object, e As ItemCheckStateChangedEventArgs) Handles LvwFiles.ItemCheckStateChanged
 
         ' Keeps SelectedItems equal to the checked rows; SetEnabled and BtnUpgradeFiles_Click take
-        ' the files from SelectedItems.
+        ' the files from CheckedItems.
         If e.Item.CheckState = CheckState.Checked Then
             LvwFiles.SelectedItems.Add(e.Item)
         Else

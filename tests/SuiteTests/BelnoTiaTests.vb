@@ -72,4 +72,35 @@ Public Class BelnoTiaTests
             Assert.Equal({"b.dwt"}, Frm.FilesToUpgrade.Select(Function(F) F.Name).ToArray())
         End Using
     End Sub
+
+    ''' <summary>After a search, typing another source folder and leaving the combo empties the list: the
+    ''' drawings of the folder searched before are no longer handed to the caller.</summary>
+    <Fact>
+    Public Sub Upgrader_ANewSourceFolderDropsTheFilesOfTheLastSearch()
+        Dim Other As String = Path.Combine(Root, "Empty")
+        Directory.CreateDirectory(Other)
+        CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathSourceFiles", Root, False)
+        CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "IncludeSubFolder", True, False)
+        Using Closer As New Timer With {.Interval = 100}, Frm As New CFUpgrader
+            AddHandler Closer.Tick, Sub()
+                                        For Each Box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(F) F IsNot Frm AndAlso F.Modal).ToList()
+                                            Box.DialogResult = DialogResult.Yes
+                                        Next
+                                    End Sub
+            Closer.Start()
+            Frm.Show()
+            Application.DoEvents()
+            Dim Find = Function(Name As String) CType(Frm.Controls.Find(Name, True)(0), Button)
+            Find("BtnRechercheFiles").PerformClick()
+            Dim Source As Control = Frm.Controls.Find("CbSourcePath", True)(0)
+            Source.Focus() : Source.Text = Other
+            Find("BtnRechercheFiles").Focus() ' leaving the combo validates it
+            Application.DoEvents()
+            Find("BtnUpgradeFiles").PerformClick()
+            Closer.Stop()
+
+            Assert.NotEqual(DialogResult.OK, Frm.DialogResult)
+            Assert.Empty(Frm.FilesToUpgrade)
+        End Using
+    End Sub
 End Class
