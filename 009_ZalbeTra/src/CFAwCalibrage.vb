@@ -32,6 +32,7 @@ Public Class CFAwCalibrage
     Private CurTypeName, CurBaseName, CurTarif, m_Types As String
     Private m_EnabledTypes As Boolean
     Private m_DataLoaded, m_DataUpdated, m_DataChanged As Boolean
+    Private m_SaveFailed As Boolean
     Private m_CnDatas As OleDbConnection
     Public Event DataUpdated(ByVal sender As Object, ByVal e As UpdateDataEndEventArgs)
     Public Event LoadCatalogue(ByVal sender As Object, ByVal e As LoadCatalogueEndEventArgs)
@@ -149,6 +150,11 @@ Public Class CFAwCalibrage
             Case Else
                 Exit Select
         End Select
+        ' A save accepted at the prompt that did not succeed keeps the form open.
+        If m_SaveFailed Then
+            m_SaveFailed = False
+            e.Cancel = True
+        End If
     End Sub
     ' Proprietés de chargement de la feuille
     Private Sub Form_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -218,8 +224,11 @@ Public Class CFAwCalibrage
             ' Demande la sauvegarde
             If MessageBox.Show("Des Modifications ont été apportées aux éléments de Calibrages !." & ControlChars.CrLf & "Voulez-vous les sauvegardées ?.", "Calibrages", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
                 ' Mise a jour des donnèes
-                UpdateDatas()
-                DataChanged = False
+                If UpdateDatas() Then
+                    DataChanged = False
+                Else
+                    m_SaveFailed = True
+                End If
             End If
         End If
     End Sub
