@@ -314,9 +314,9 @@ Public Class CFPreferences
         If m_InstallLocation = String.Empty Then m_InstallLocation = GetInstallLocation(AppVerName)
 
         m_AppPath = GetAppPath()
-        ' The install location wins over GetAppPath whenever they differ. If neither lookup found
-        ' one, m_AppPath becomes empty, and so do the support-path defaults below.
-        If Not m_InstallLocation = m_AppPath Then m_AppPath = m_InstallLocation
+        ' The install location, when found, wins over GetAppPath whenever they differ. If neither
+        ' lookup found one, m_AppPath keeps the GetAppPath value.
+        If Not m_InstallLocation = String.Empty AndAlso Not m_InstallLocation = m_AppPath Then m_AppPath = m_InstallLocation
 
         m_SupportOptionLocal = GetRegBOOL(m_RootKey, "SSAPPLICATION", "CkLocal", True)
         m_SupportPathLocal = GetRegSZ(m_RootKey, "SSAPPLICATION", "AppSupportLocal", m_AppPath, False)
@@ -325,7 +325,7 @@ Public Class CFPreferences
         Me.CkLocal.Checked = m_SupportOptionLocal
         Me.CkReseau.Checked = Not (m_SupportOptionLocal)
 
-        Me.m_InsUnits = CType(GetRegDWORD(Me.m_RootKey, "SSAPPLICATION", "InsUnits", SSInsUnits.Milimeter, False), SSInsUnits)
+        Me.m_InsUnits = CType(GetRegDWORD(Me.m_RootKey, "SSAPPLICATION", "DefInsUnits", SSInsUnits.Milimeter, False), SSInsUnits)
         ' The stored unit is used directly as a list index. This works only while InitLgList adds
         ' the items in enum order, None through Meter.
         Me.LstInsUnits.SelectedIndex = CInt(Me.m_InsUnits)
@@ -360,6 +360,8 @@ Public Class CFPreferences
         ' Reads go through m_RootKey, but every write goes to CurrentUser. After a first save,
         ' both support-path values exist there, so later loads switch m_RootKey to CurrentUser.
         Dim oReg As RegRootKey = RegRootKey.CurrentUser
+        Me.m_SupportPathLocal = Me.ChpDirLocal.Text
+        Me.m_SupportPathReseau = Me.ChpDirReseau.Text
         If AsChanged() Then
             SetRegSZ(oReg, "SSAPPLICATION", "AppPath", Me.m_AppPath, False)
             SetRegSZ(oReg, "SSAPPLICATION", "AppSupportReseau", Me.m_AppPath, False)
@@ -551,7 +553,7 @@ Public Class CFPreferences
         Return (MessageBox.Show("Voulez-vous vraiment appliquer les nouvelles valeurs ?", "Changement de valeurs dans les Préfences", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes)
     End Function
 
-    Private Sub ChpDirReseau_Validated(sender As Object, e As System.EventArgs) Handles ChpDirReseau.Validated, ChpDirCatalogues.Validated, ChpDirBibliothèque.Validated, ChpDirDatas.Validated
+    Private Sub ChpDirReseau_Validated(sender As Object, e As System.EventArgs) Handles ChpDirReseau.Validated, ChpDirCatalogues.Validated, ChpDirBibliothèque.Validated, ChpDirDatas.Validated, ChpDirLocal.Validated, ChpDirPercement.Validated
         BtnAppliquer.Enabled = AsChanged()
     End Sub
     Private Sub LstInsUnits_SelectionChanged(sender As Object, e As System.EventArgs) Handles LstInsUnits.SelectionChanged

@@ -9,7 +9,7 @@ Public Class ZalbeTraTests
     Implements IDisposable
 
     Private Const AppKey As String = "SOFTWARE\SELRILIN\SELREVEL\SSAPPLICATION"
-    Private ReadOnly Names As String() = {"DataDir", "PercementDir", "OleDbDataConnectionString", "AppSupportLocal", "CkLocal", "DefInsUnits", "MenuLoad", "VersionDataBase"}
+    Private ReadOnly Names As String() = {"DataDir", "PercementDir", "OleDbDataConnectionString", "AppSupportLocal", "AppSupportReseau", "CkLocal", "DefInsUnits", "MenuLoad", "VersionDataBase"}
     Private ReadOnly Saved As New Dictionary(Of String, Object)
 
     Public Sub New()
@@ -74,6 +74,29 @@ Public Class ZalbeTraTests
             Assert.EndsWith(Path.Combine("Data", "SELREVEL.accdb"), Cn)
         End Using
         Directory.Delete(Support, True)
+    End Sub
+
+    ''' <summary>The units that Apply writes (DefInsUnits) are the ones the dialog shows when it opens again.</summary>
+    <Fact>
+    Public Sub Preferences_OpensWithTheSavedUnits()
+        Using k = Registry.CurrentUser.CreateSubKey(AppKey)
+            k.SetValue("AppSupportLocal", Path.GetTempPath()) : k.SetValue("AppSupportReseau", Path.GetTempPath())
+            k.SetValue("DefInsUnits", CInt(SSInsUnits.Centimeter))
+        End Using
+        Using Form As New CFPreferences(), Closer As New Timer With {.Interval = 100}
+            ' Any message box (e.g. about the database of the support folder) is answered.
+            AddHandler Closer.Tick, Sub()
+                                        For Each Box As Form In System.Windows.Forms.Application.OpenForms.Cast(Of Form)().Where(Function(F) F IsNot Form AndAlso F.Modal).ToList()
+                                            Box.DialogResult = DialogResult.OK
+                                        Next
+                                    End Sub
+            Closer.Start()
+            Form.Show()
+            System.Windows.Forms.Application.DoEvents()
+            Closer.Stop()
+            Assert.Equal(SSInsUnits.Centimeter, Form.InsUnits)
+            Form.Close()
+        End Using
     End Sub
 
 End Class

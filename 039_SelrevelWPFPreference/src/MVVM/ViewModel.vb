@@ -346,9 +346,9 @@ Public Class ViewModel : Inherits ViewBase(Of ViewModel)
         ' Field set without notification. It is the fallback for both support folders when the
         ' registry has no value.
         m_SupportPath = CsFileFolder.GetCurrentSupportPath()
-        ' After this AppPath always equals InstallLocation, up to case, since Option Compare Text
-        ' makes the comparison case-insensitive.
-        If Me.InstallLocation <> m_AppPath Then m_AppPath = Me.InstallLocation
+        ' When an install location was found, AppPath equals it after this, up to case, since
+        ' Option Compare Text makes the comparison case-insensitive; else AppPath keeps GetAppPath.
+        If Me.InstallLocation <> String.Empty AndAlso Me.InstallLocation <> m_AppPath Then m_AppPath = Me.InstallLocation
 
         SupportLocal = CsRegistre.GetRegSZ(Me.RootKey, "SSAPPLICATION", "AppSupportLocal", Me.SupportPath, False)
         SupportReseau = CsRegistre.GetRegSZ(Me.RootKey, "SSAPPLICATION", "AppSupportReseau", Me.SupportPath, False)
@@ -358,7 +358,7 @@ Public Class ViewModel : Inherits ViewBase(Of ViewModel)
 
         ' Default 4 is "Millimètres" in UnitsCollection. The stored value is used directly as the
         ' list index, range 0 to 6.
-        m_InsUnits = CsRegistre.GetRegDWORD(RootKey, "SSAPPLICATION", "InsUnits", 4, False)
+        m_InsUnits = CsRegistre.GetRegDWORD(RootKey, "SSAPPLICATION", "DefInsUnits", 4, False)
         Me.SelectedIndexUnits = Me.InsUnits
 
         ' Runs last, because it reads InstallLocation and the support folders set above.
