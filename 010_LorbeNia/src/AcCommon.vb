@@ -31,7 +31,7 @@ End Enum
 Public Enum AcSelResult
     None = 0
     eSelect
-    eCancel = 1
+    eCancel = 2
 End Enum
 
 Public Enum InsProcess
