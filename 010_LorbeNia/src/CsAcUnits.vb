@@ -14,7 +14,7 @@ Public Class CsAcUnits
             Case SSInsUnits.Feet
                 Return 304.8
             Case SSInsUnits.Miles
-                Return 16093440.0
+                Return 1609344.0
             Case SSInsUnits.Milimeter
                 Return 1.0
             Case SSInsUnits.Centimeter
@@ -46,9 +46,10 @@ Public Class CsAcUnits
                     Case SSInsUnits.Milimeter : Return 304.8
                     Case SSInsUnits.Centimeter : Return 30.48
                     Case SSInsUnits.Meter : Return 0.3048
+                    Case SSInsUnits.Inches : Return 12.0
                 End Select
-                ' From Feet, a target other than mm, cm or m returns 304.8.
-                Return 304.8
+                ' From Feet, a target other than mm, cm, m or inches returns 1.0.
+                Return Scale
             Case SSInsUnits.Miles
                 Select Case UnitsToConvert
                     Case SSInsUnits.Milimeter : Return 1609344.0

@@ -249,6 +249,12 @@ Public Class LorbeNiaTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub FeetConvertToFeetAndInchesByTheirOwnFactor()
+        Assert.Equal(1.0, CsAcUnits.GetConvertScale(LorbeNia.SSInsUnits.Feet, LorbeNia.SSInsUnits.Feet))
+        Assert.Equal(12.0, CsAcUnits.GetConvertScale(LorbeNia.SSInsUnits.Feet, LorbeNia.SSInsUnits.Inches))
+    End Sub
+
     ' ---------------------------------------------------------------- jobs
 
     <Fact>
