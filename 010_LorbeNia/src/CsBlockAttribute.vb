@@ -75,7 +75,7 @@ Public Class CsBlockAttribute
                             Ed.WriteMessage(vbLf & AttColl.Count.ToString & " attributs Copiés")
                         End If
                         For Each AttrefObjId In AttColl
-                            Dim AttRef As DBObject = Tr.GetObject(AttrefObjId, OpenMode.ForWrite)
+                            Dim AttRef As DBObject = Tr.GetObject(AttrefObjId, OpenMode.ForRead)
                             Dim attr As AttributeReference = CType(AttRef, AttributeReference)
                             DataAtt.Tag = attr.Tag
                             DataAtt.Texte = attr.TextString
@@ -192,9 +192,9 @@ Public Class CsBlockAttribute
                 Dim Ent As Entity = CType(BlkTransaction.GetObject(ObjId, OpenMode.ForWrite), Entity)
                 If TypeOf Ent Is BlockReference Then
                     ' This call starts a nested transaction on the same manager. Its edits only
-                    ' persist when this outer transaction commits. Its Boolean result is not
-                    ' checked.
-                    EditAttribute(DirectCast(Ent, BlockReference), AttTag, NewValue)
+                    ' persist when this outer transaction commits. A False result returns False
+                    ' without committing.
+                    If Not EditAttribute(DirectCast(Ent, BlockReference), AttTag, NewValue) Then Return False
                 End If
                 BlkTransaction.Commit()
                 Return True
