@@ -63,6 +63,8 @@ Public Class CsBlockJig
                     Ms.AppendEntity(jigBlkDef.GetEntity())
                     Trans1.AddNewlyCreatedDBObject(jigBlkDef.GetEntity(), True)
 
+                Else
+                    blDef.Dispose()
                 End If
             End If
             ' Also reached when the name is missing or the drag was cancelled, so a commit here
