@@ -131,6 +131,8 @@ Public Class CsBlockReplace
                                                 Continue Do
                                             End If
                                             BlkReplace.Visible = True
+                                            BlkReplace.Position = BlockAdded.Position
+                                            BlkReplace.Rotation = BlockAdded.Rotation
                                             BlockAdded.Erase()
                                             replaceEnded = True
                                             Continue Do
@@ -236,6 +238,7 @@ Public Class CsBlockReplace
                                     ' again.
                                     BlockAdded.Visible = False
                                     BlockAdded.Draw()
+                                    If jigBlkDef.ReplaceProcess = ReplaceProcess.Mirror Then BlkMirror.Erase()
                                     jigBlkDef.ReplaceProcess = ReplaceProcess.Replace
                                     jigBlkDef.Refresh = True
                                 ' Any other status repeats the drag in the same phase.
