@@ -160,13 +160,13 @@ Public Class CsBlocks
             Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForRead)
             For Each Id As ObjectId In Bt
                 Dim Btr As BlockTableRecord = Tr.GetObject(Id, OpenMode.ForWrite, False)
-                ' Skips model space, layouts and anonymous records. Entities are opened for write
-                ' here, although only their class name and transparency are read.
+                ' Skips model space, layouts and anonymous records. Entities are opened for read
+                ' here, since only their class name and transparency are read.
                 If Not Btr.Name.StartsWith("*") Then
                     Edt.WriteMessage(vbCrLf & "Bloc Name : " + Btr.Name)
                     For Each BId As ObjectId In Btr
                         If Not BId.IsErased And BId.IsValid Then
-                            Dim Ent As Entity = Tr.GetObject(BId, OpenMode.ForWrite, False)
+                            Dim Ent As Entity = Tr.GetObject(BId, OpenMode.ForRead, False)
                             Edt.WriteMessage(vbCrLf & "Entity Name : " + Ent.GetRXClass.DxfName)
                             If TypeOf Ent Is Solid Then
                                 ' Alpha is the transparency as a byte from 0 to 255.
@@ -195,7 +195,7 @@ Public Class CsBlocks
                     ObjIdCol.Add(ThObj.ObjectId)
                 End If
             Next
-            CreateBlockSym(ObjIdCol, BlockName, sPoint1)
+            Return CreateBlockSym(ObjIdCol, BlockName, sPoint1)
         End If
     End Function
 
@@ -210,9 +210,9 @@ Public Class CsBlocks
     Public Shared Function CreateBlockSym(ByVal ObjIdColl As ObjectIdCollection, ByVal BlockName As String, ByVal sPoint1 As Point3d, Optional ByVal Units As UnitsValue = Autodesk.AutoCAD.DatabaseServices.UnitsValue.Millimeters, Optional ByVal Comments As String = "") As Autodesk.AutoCAD.DatabaseServices.ObjectId
         Dim Edt As Editor = Core.Application.DocumentManager.MdiActiveDocument.Editor
         Dim Db As Database = Autodesk.AutoCAD.DatabaseServices.HostApplicationServices.WorkingDatabase
-        Dim Tr As Transaction = Db.TransactionManager.StartTransaction
 
         If ObjIdColl.Count > 0 And BlockName <> "" Then
+            Dim Tr As Transaction = Db.TransactionManager.StartTransaction
             Try
                 Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForWrite)
                 ' Returning from inside the Try still runs the Finally. The transaction is
@@ -266,9 +266,9 @@ Public Class CsBlocks
     Public Shared Function CreateBlock(ByVal ObjIdColl As ObjectIdCollection, ByVal BlockName As String, ByVal sPoint1 As Point3d, ByVal EntColorByBlock As Boolean) As Autodesk.AutoCAD.DatabaseServices.ObjectId
         Dim Edt As Editor = Core.Application.DocumentManager.MdiActiveDocument.Editor
         Dim Db As Database = Autodesk.AutoCAD.DatabaseServices.HostApplicationServices.WorkingDatabase
-        Dim Tr As Transaction = Db.TransactionManager.StartTransaction
 
         If ObjIdColl.Count > 0 And BlockName <> "" Then
+            Dim Tr As Transaction = Db.TransactionManager.StartTransaction
             Try
                 Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForWrite)
                 If Bt.Has(BlockName) Then
@@ -342,6 +342,8 @@ Public Class CsBlocks
                     End Using
                 Catch exx As Autodesk.AutoCAD.Runtime.Exception
                     Edt.WriteMessage("GetListBlocExt *Error*")
+                Finally
+                    DbSource.Dispose()
                 End Try
             End If
         End If
@@ -400,6 +402,7 @@ Public Class CsBlocks
         Dim Db As Database = Autodesk.AutoCAD.DatabaseServices.HostApplicationServices.WorkingDatabase
         'Une copy de la base redefinie par la source est créee
         Dim DbSource As Database = GetDatabaseFromFile(DwgName)
+        If DbSource Is Nothing Then Return False
         Dim ObjIds As New ObjectIdCollection
         Dim Tr As Transaction = DbSource.TransactionManager.StartTransaction
         Dim BlockTable As BlockTable = Tr.GetObject(DbSource.BlockTableId, OpenMode.ForRead)
@@ -416,10 +419,11 @@ Public Class CsBlocks
             Return True
         Catch exx As Autodesk.AutoCAD.Runtime.Exception
             MessageBox.Show("GetBlocExt Error" + vbCrLf + exx.Message, "GetBlocExt", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Tr.Abort()
+            If Not Tr.IsDisposed Then Tr.Abort()
             Return False
         Finally
             Tr.Dispose()
+            DbSource.Dispose()
         End Try
     End Function
 
@@ -793,12 +797,14 @@ Public Class CsBlocks
     ''' caller owns the returned database and must dispose it. Any AutoCAD read error gives Nothing.
     ''' </summary>
     Public Shared Function GetDatabaseFromFile(ByVal DwgName As String) As Database
+        Dim DbSource As Database = Nothing
         Try
-            Dim DbSource As New Autodesk.AutoCAD.DatabaseServices.Database(False, True)
+            DbSource = New Autodesk.AutoCAD.DatabaseServices.Database(False, True)
             DbSource.ReadDwgFile(DwgName, FileOpenMode.OpenForReadAndAllShare, True, System.DBNull.Value.ToString())
             DbSource.CloseInput(True)
             Return DbSource
         Catch exx As Autodesk.AutoCAD.Runtime.Exception
+            If DbSource IsNot Nothing Then DbSource.Dispose()
             Return Nothing
         End Try
 
@@ -955,7 +961,12 @@ Public Class CsBlocks
         Dim doc As Document = Core.Application.DocumentManager.MdiActiveDocument
         Dim hostDb As Database = HostApplicationServices.WorkingDatabase
         Dim sourceDb As Database = New Database(False, True)
-        sourceDb.ReadDwgFile(SourceFileName, FileShare.Read, True, "")
+        Try
+            sourceDb.ReadDwgFile(SourceFileName, FileShare.Read, True, "")
+        Catch
+            sourceDb.Dispose()
+            Throw
+        End Try
 
         Try
             Using tr As Transaction = hostDb.TransactionManager.StartTransaction()
@@ -1006,7 +1017,12 @@ Public Class CsBlocks
         Dim doc As Document = Core.Application.DocumentManager.MdiActiveDocument
         Dim hostDb As Database = HostApplicationServices.WorkingDatabase
         Dim sourceDb As Database = New Database(False, True)
-        sourceDb.ReadDwgFile(SourceFileName, FileShare.Read, True, "")
+        Try
+            sourceDb.ReadDwgFile(SourceFileName, FileShare.Read, True, "")
+        Catch
+            sourceDb.Dispose()
+            Throw
+        End Try
 
         Try
 
@@ -1187,8 +1203,9 @@ Public Class CsBlocks
             ' Document.LockDocument above is required when this runs outside a command, for
             ' example from a modeless dialog. Without the lock, writes to the database fail.
             Using tr As Transaction = doc.TransactionManager.StartTransaction()
+                Dim ExtDb As Autodesk.AutoCAD.DatabaseServices.Database = Nothing
                 Try
-                    Dim ExtDb As New Autodesk.AutoCAD.DatabaseServices.Database(False, True)
+                    ExtDb = New Autodesk.AutoCAD.DatabaseServices.Database(False, True)
                     ExtDb.ReadDwgFile(BlockFilePath, FileOpenMode.OpenForReadAndReadShare, True, "")
 
                     ' Insert the block from the external drawing with the same name
@@ -1231,6 +1248,7 @@ Public Class CsBlocks
                 Catch ex As System.Exception
                     tr.Abort()
                     bSucc = False
+                    If ExtDb IsNot Nothing Then ExtDb.Dispose()
                     Try
                         ' Writing to the Windows event log can itself fail, for instance when the
                         ' event source cannot be registered without elevated rights. That failure
