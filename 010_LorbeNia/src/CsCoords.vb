@@ -96,7 +96,7 @@ Public Class CsCoords
 
                 ' Calculate the Vector
 
-                V1 = PtTwo - PtOne
+                V1 = (PtTwo - PtOne).TransformBy(acVect)
                 V1 = V1.GetNormal
                 ' The Y axis is whatever perpendicular GetPerpendicularVector returns; it is not
                 ' derived from a third point.
@@ -155,7 +155,7 @@ Public Class CsCoords
         Dim acucs As CoordinateSystem3d = Vect.CoordinateSystem3d
         Dim m As Matrix3d = Matrix3d.WorldToPlane(New Plane(Point3d.Origin, acucs.Zaxis))
 
-        AngleOcsToWcs = Vector3d.XAxis.GetAngleTo(acucs.Xaxis.TransformBy(m), acucs.Zaxis)
+        AngleOcsToWcs = Vector3d.XAxis.GetAngleTo(acucs.Xaxis.TransformBy(m), Vector3d.ZAxis)
     End Function
     ' /////////////////////////////////////////////////////////////////////////////////////////////////////
     Public Shared Function WcsToUcs(ByRef UcsPoint As Point3d) As Point3d
