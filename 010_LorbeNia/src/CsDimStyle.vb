@@ -137,8 +137,11 @@ Public Class CsDimStyle
             If (Id.IsValid = True And Id.IsErased = False) Then
                 ' Copies the record's values into the database's current dimension settings. The
                 ' next line then makes the style current by id.
-                Db.SetDimstyleData(GetDimStyleTable(StyleName))
-                Db.Dimstyle = Id
+                Using Trans As Transaction = Db.TransactionManager.StartTransaction
+                    Db.SetDimstyleData(CType(Trans.GetObject(Id, OpenMode.ForRead), DimStyleTableRecord))
+                    Db.Dimstyle = Id
+                    Trans.Commit()
+                End Using
                 R = True
             End If
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
