@@ -68,39 +68,40 @@ Public Class CsDynBlocks
             ' The block is cloned into the working database, while FindFile above is resolved
             ' against the active document's database.
             Dim AcDb As Database = HostApplicationServices.WorkingDatabase
-            Dim TempDb As Database = CsBlocks.GetDatabaseFromFile(FileNamePath)
-            If TempDb IsNot Nothing Then
-                Dim blkIdCol As ObjectIdCollection = New ObjectIdCollection
+            Using TempDb As Database = CsBlocks.GetDatabaseFromFile(FileNamePath)
+                If TempDb IsNot Nothing Then
+                    Dim blkIdCol As ObjectIdCollection = New ObjectIdCollection
 
-                Using tr As Transaction = TempDb.TransactionManager.StartTransaction()
-                    Dim bt As BlockTable = CType(tr.GetObject(TempDb.BlockTableId, OpenMode.ForRead), BlockTable)
+                    Using tr As Transaction = TempDb.TransactionManager.StartTransaction()
+                        Dim bt As BlockTable = CType(tr.GetObject(TempDb.BlockTableId, OpenMode.ForRead), BlockTable)
 
-                    Try
-                        ''Si Presence du Bloc
-                        If bt.Has(BlockName) Then
-                            '' Ajout de la Ref dans la Collection de Elmts à Cloner
-                            blkIdCol.Add(bt(BlockName))
-                            Dim idMap As IdMapping = New IdMapping
-                            '' Clone de la Collection de Blocks dans la Dwg Courante
-                            TempDb.WblockCloneObjects(blkIdCol, AcDb.BlockTableId, idMap, DuplicateRecordCloning.Replace, False)
-                            '' Recherhce de L'Objectif du Block Dynamique
-                            BlocExtId = CsBlocks.GetBlockId(BlockName)
-                        Else
-                            ''Si Pas de Bloc
-                            If BlockNoFoundMessage Then
-                                MessageBox.Show("Le fichier <" & FileNamePath & "> ne contient pas le bloc nommé : " & BlockName & " !.",
-                                          "GetDynBlocExt Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Try
+                            ''Si Presence du Bloc
+                            If bt.Has(BlockName) Then
+                                '' Ajout de la Ref dans la Collection de Elmts à Cloner
+                                blkIdCol.Add(bt(BlockName))
+                                Dim idMap As IdMapping = New IdMapping
+                                '' Clone de la Collection de Blocks dans la Dwg Courante
+                                TempDb.WblockCloneObjects(blkIdCol, AcDb.BlockTableId, idMap, DuplicateRecordCloning.Replace, False)
+                                '' Recherhce de L'Objectif du Block Dynamique
+                                BlocExtId = CsBlocks.GetBlockId(BlockName)
+                            Else
+                                ''Si Pas de Bloc
+                                If BlockNoFoundMessage Then
+                                    MessageBox.Show("Le fichier <" & FileNamePath & "> ne contient pas le bloc nommé : " & BlockName & " !.",
+                                              "GetDynBlocExt Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                                End If
                             End If
-                        End If
 
-                        tr.Commit()
+                            tr.Commit()
 
-                    Catch ex As Autodesk.AutoCAD.Runtime.Exception
-                        MessageBox.Show("GetDynBlocExt Error" & vbCrLf & ex.Message, "GetDynBlocExt",
-                                        MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                    End Try
-                End Using
-            End If
+                        Catch ex As Autodesk.AutoCAD.Runtime.Exception
+                            MessageBox.Show("GetDynBlocExt Error" & vbCrLf & ex.Message, "GetDynBlocExt",
+                                            MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        End Try
+                    End Using
+                End If
+            End Using
         End If
         ' Stays ObjectId.Null when the file or the block is not found, or when cloning fails.
         Return BlocExtId
@@ -154,7 +155,7 @@ Public Class CsDynBlocks
                 If BlkEntRecord.Name.StartsWith("*U") Or BlkEntRecord.Name = "*MODEL_SPACE" Then
                     ' On est en présence d'un Bloc Anonyme << Dynamique >> Ou Dynamique Xref Local , on recherche le Nom  de REF du Bloc Dynamique
                     BlkRefDynObjId = CurBlockRef.DynamicBlockTableRecord
-                    If BlkRefDynObjId.IsValid Or Not BlkRefDynObjId.IsErased Then
+                    If BlkRefDynObjId.IsValid And Not BlkRefDynObjId.IsErased Then
                         LeNom = DirectCast(tr.GetObject(BlkRefDynObjId, OpenMode.ForRead, False), BlockTableRecord).Name
                     Else
                         'XREF non chargees
@@ -217,15 +218,15 @@ Public Class CsDynBlocks
         Dim ed As Editor = Core.Application.DocumentManager.MdiActiveDocument.Editor
         Dim db As Database = HostApplicationServices.WorkingDatabase
         ' The transaction starts before the Try. Opening the block table or model space happens
-        ' outside the Catch, while Finally still disposes the transaction.
+        ' inside the Try, so Finally disposes the transaction.
         Dim tr As Transaction = db.TransactionManager.StartTransaction()
 
         Dim retObjId As ObjectId = ObjectId.Null ' pas de bloc trouvé = ObjectId null
-        'get the blocktable from the drawing
-        Dim bt As BlockTable = DirectCast(tr.GetObject(db.BlockTableId, OpenMode.ForWrite), BlockTable)
-        'get the modelspace, needed if block has to be added
-        Dim btr As BlockTableRecord = DirectCast(tr.GetObject(bt(BlockTableRecord.ModelSpace), OpenMode.ForWrite, True), BlockTableRecord)
         Try
+            'get the blocktable from the drawing
+            Dim bt As BlockTable = DirectCast(tr.GetObject(db.BlockTableId, OpenMode.ForWrite), BlockTable)
+            'get the modelspace, needed if block has to be added
+            Dim btr As BlockTableRecord = DirectCast(tr.GetObject(bt(BlockTableRecord.ModelSpace), OpenMode.ForWrite, True), BlockTableRecord)
             ' enumerate block table
             For Each id As ObjectId In bt
                 Dim blkTblRec As BlockTableRecord = DirectCast(tr.GetObject(id, OpenMode.ForWrite, False), BlockTableRecord)
