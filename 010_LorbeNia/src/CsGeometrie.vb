@@ -218,7 +218,7 @@ Public Class CsGeometrie
                 Dim acEnt As Entity = acTrans.GetObject(prLine.ObjectId, OpenMode.ForRead, False)
 
                 If TypeOf acEnt Is Line Then
-                    acLine = CType(acEnt, Line)
+                    acLine = CType(acEnt.Clone(), Line)
                 End If
             End If
             acTrans.Commit()
@@ -337,7 +337,7 @@ Public Class CsGeometrie
             X *= RefBlock.ScaleFactors.X
             Y *= RefBlock.ScaleFactors.Y
             Z *= RefBlock.ScaleFactors.Z
-            PtPosition = New Point3d(X, Y, Z)
+            PtPosition = New Point3d(X, Y, 0)
             Dim Dist As Double = PtBase.DistanceTo(PtPosition)
             ' The block rotation is added in degrees, and that angle has already passed through
             ' GetAngleAdjust, so it carries only 0.01° precision before it goes back to radians.
@@ -345,10 +345,10 @@ Public Class CsGeometrie
             If Aglx > 360 Then Aglx -= 360
             If Aglx < 0 Then Aglx += 360
 
-            ' The polar point starts from the origin's Z of 0, so the scaled Z of PtPosition never
-            ' reaches the result, and the result's Z is the block's Z. Example: local (2,0,0),
+            ' The polar point starts from the scaled local Z, so the result's Z is the block's Z
+            ' plus that scaled Z. Example: local (2,0,0),
             ' scale 1, rotation 90°, block at (10,10,0) gives (10,12,0).
-            Dim PtAx As Point3d = PolarPoint(PtBase, Dist, DegToRad(Aglx))
+            Dim PtAx As Point3d = PolarPoint(New Point3d(0, 0, Z), Dist, DegToRad(Aglx))
             Dim Px As Double = Math.Round(RefBlock.Position.X + PtAx.X, 4)
             Dim Py As Double = Math.Round(RefBlock.Position.Y + PtAx.Y, 4)
             Dim Pz As Double = Math.Round(RefBlock.Position.Z + PtAx.Z, 4)
