@@ -30,11 +30,12 @@ Public Class CsGetEntity
 
         Dim ed As Editor = Application.DocumentManager.MdiActiveDocument.Editor
         ' The object stays highlighted after the command, because nothing unhighlights it.
-        Dim selId As ObjectId = GetEntity(vbCrLf & "Sélectionnez un Objet : ", True).ObjectId
+        Dim prRes As PromptEntityResult = GetEntity(vbCrLf & "Sélectionnez un Objet : ", True)
+        If prRes Is Nothing OrElse prRes.Status <> PromptStatus.OK Then Exit Sub
+        Dim selId As ObjectId = prRes.ObjectId
 
-        ' Handle.Value is a Long, so ToString prints it in decimal. For example, a handle whose
-        ' hexadecimal form is 2A shows as 42.
-        ed.WriteMessage(vbCrLf & "Handle : " & selId.Handle.Value.ToString)
+        ' Handle.ToString prints the handle in its hexadecimal form, for example 2A.
+        ed.WriteMessage(vbCrLf & "Handle : " & selId.Handle.ToString)
 
     End Sub
 
@@ -447,9 +448,9 @@ Public Class CsGetEntity
             If idCols IsNot Nothing AndAlso idCols.Count > 0 Then
                 For Each St As ObjectId In idCols
                     If HighlightOn Then
-                        DirectCast(trans.GetObject(St, OpenMode.ForWrite, False), Entity).Highlight()
+                        DirectCast(trans.GetObject(St, OpenMode.ForWrite, False, True), Entity).Highlight()
                     Else
-                        DirectCast(trans.GetObject(St, OpenMode.ForWrite, False), Entity).Unhighlight()
+                        DirectCast(trans.GetObject(St, OpenMode.ForWrite, False, True), Entity).Unhighlight()
                     End If
                 Next
             End If
