@@ -19,6 +19,7 @@ Public Class CsInsertDynBlock
         Dim blk As BlockReference = Nothing
         Dim mirrorEnt As BlockReference = Nothing
         Dim startPosition As Point3d
+        Dim startRotation As Double
         Dim flagSortie As Boolean
 
         'Objects Init
@@ -99,8 +100,9 @@ Public Class CsInsertDynBlock
                                     Case InsProcess.Insert
 
                                         ' Kept so that a later Cancel during the Rotate step
-                                        ' can restore this position.
+                                        ' can restore this position and rotation.
                                         startPosition = blk.Position
+                                        startRotation = blk.Rotation
 
                                         'On passe à la rotation si demandé sinon > Mirror
                                         If Rotate = True Then
@@ -157,12 +159,12 @@ Public Class CsInsertDynBlock
                                         blk.Erase()
                                         flagSortie = True
                                     ' Cancelling rotation puts the reference back at the point
-                                    ' accepted in the Insert step. It also sets the rotation
-                                    ' to 0, not to InsertOptions.Rotation. The mirror step
+                                    ' accepted in the Insert step. It also restores the
+                                    ' rotation held at that step. The mirror step
                                     ' still follows when Mirror is requested.
                                     Case InsProcess.Rotate
                                         blk.Position = startPosition
-                                        blk.Rotation = 0
+                                        blk.Rotation = startRotation
                                         If Mirror = True Then
                                             mirrorEnt = blk.Clone()
                                             btr.AppendEntity(mirrorEnt)
@@ -236,6 +238,7 @@ Public Class CsInsertDynBlock
 
             Catch ex As Exception
                 MessageBox.Show("InsertBlock Erreur" & vbCrLf & ex.Message, "InsertBlock Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                blk = Nothing
             Finally
                 If trans IsNot Nothing Then
                     trans.Dispose()
@@ -244,8 +247,8 @@ Public Class CsInsertDynBlock
 
         End If
 
-        ' Returns Nothing when InsertOptions is Nothing or the block could not be found or
-        ' created.
+        ' Returns Nothing when InsertOptions is Nothing, the block could not be found or
+        ' created, or an error rolled the insertion back.
         Return blk
 
     End Function
@@ -471,6 +474,8 @@ Public Class CsInsertDynBlock
                 End If
 
             End Try
+
+            ext_db.Dispose()
 
         End If
 
