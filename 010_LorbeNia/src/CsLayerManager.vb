@@ -51,12 +51,12 @@ Public Class CsLayerManager
 
     <CommandMethod("SSAVELAYISO")>
     Sub SaveLSm()
-        SaveLayerState("TEST")
+        SaveLayerState(LAYISO_STATE_NAME)
     End Sub
 
     ''' <summary>
-    ''' An existing state is passed to SetLayerStateMask; only a missing one is created, with
-    ''' ObjectId.Null as its viewport. Failures only print a message, so the caller cannot tell.
+    ''' An existing state is deleted and saved again from the current settings; either way it is
+    ''' saved with ObjectId.Null as its viewport. Failures only print a message, so the caller cannot tell.
     ''' </summary>
     Overloads Shared Sub SaveLayerState(ByVal LayStateName As String)
         Dim Db As Autodesk.AutoCAD.DatabaseServices.Database = Autodesk.AutoCAD.DatabaseServices.HostApplicationServices.WorkingDatabase
@@ -66,7 +66,8 @@ Public Class CsLayerManager
         Try
             If layerStateMgr.HasLayerState(LayStateName) Then
                 'save current layer state
-                layerStateMgr.SetLayerStateMask(LayStateName, layerMasks)
+                layerStateMgr.DeleteLayerState(LayStateName)
+                layerStateMgr.SaveLayerState(LayStateName, layerMasks, ObjectId.Null)
             Else
                 'create new 
                 layerStateMgr.SaveLayerState(LayStateName, layerMasks, ObjectId.Null)
@@ -83,7 +84,8 @@ Public Class CsLayerManager
         Try
             If layerStateMgr.HasLayerState(LayStateName) Then
                 'save current layer state
-                layerStateMgr.SetLayerStateMask(LayStateName, LayerStateMasks)
+                layerStateMgr.DeleteLayerState(LayStateName)
+                layerStateMgr.SaveLayerState(LayStateName, LayerStateMasks, ObjectId.Null)
             Else
                 'create new 
                 layerStateMgr.SaveLayerState(LayStateName, LayerStateMasks, ObjectId.Null)
@@ -141,15 +143,17 @@ Public Class CsLayerManager
             Catch ex As Autodesk.AutoCAD.Runtime.Exception
                 Ed.WriteMessage("*Error Ocurred in Loading Layer States*")
             End Try
+            Dim et As DictionaryEntry
+
+            'Code to display all Layer States at Command Line
+            If dict IsNot Nothing Then
+                For Each et In dict
+                    Ed.WriteMessage(vbCrLf & "LayerState Name : " & et.Key.ToString())
+                Next
+            End If
             ' Commit also runs after a failed load.
             Tr.Commit()
         End Using
-        Dim et As DictionaryEntry
-
-        'Code to display all Layer States at Command Line
-        For Each et In dict
-            Ed.WriteMessage(vbCrLf & "LayerState Name : " & et.Key.ToString())
-        Next
 
     End Sub
 End Class

@@ -299,10 +299,10 @@ Public Class LorbeNiaTests
     End Sub
 
     <Fact>
-    Public Sub LayerStateSavedAsTestAndRestoredOnlyOutsideModelSpace()
+    Public Sub LayerStateSavedAsIsolationStateAndRestoredOnlyOutsideModelSpace()
         Dim output As String = RunJob("SSAVELAYISO" & vbLf & "SSLISTLSM" & vbLf & "SSRESTORELAYISO" & vbLf)
         Assert.DoesNotContain("; error", output)
-        Assert.Contains("LayerState Name : TEST", output)
+        Assert.Contains("LayerState Name : " & CsLayerManager.LAYISO_STATE_NAME, output)
 
         ' Restore: the state saved under SS_LAYISOL_STATE comes back when a layout is current.
         Dim layer As String = Unique("LN_ISO_")
@@ -317,6 +317,26 @@ Public Class LorbeNiaTests
             Core.Application.SetSystemVariable("TILEMODE", tile)
         End Try
         Assert.True(CsLayers.LstLayers(False, False).Cast(Of LayerItem)().Single(Function(l) l.LayerName = layer).LayerOn)
+    End Sub
+
+    <Fact>
+    Public Sub LayerStateSavedAgainTakesTheCurrentSettings()
+        Dim layer As String = Unique("LN_LS_")
+        Dim state As String = Unique("LN_STATE_")
+        CsLayers.CreateLayer(layer, 1, False)
+        CsLayers.LayerOnOff(layer, False, False)
+        CsLayerManager.SaveLayerState(state)
+        CsLayers.LayerOnOff(layer, True, False)
+        CsLayerManager.SaveLayerState(state)
+        CsLayers.LayerOnOff(layer, False, False)
+        CsLayerManager.RestoreLayerState(state, ObjectId.Null)
+        Assert.True(CsLayers.LstLayers(False, False).Cast(Of LayerItem)().Single(Function(l) l.LayerName = layer).LayerOn)
+        ' The overload with a mask, as the drawing cleaner saves its last state.
+        CsLayers.LayerOnOff(layer, False, False)
+        CsLayerManager.SaveLayerState(state, LayerStateMasks.On)
+        CsLayers.LayerOnOff(layer, True, False)
+        CsLayerManager.RestoreLayerState(state, ObjectId.Null)
+        Assert.False(CsLayers.LstLayers(False, False).Cast(Of LayerItem)().Single(Function(l) l.LayerName = layer).LayerOn)
     End Sub
 
     <Fact>
