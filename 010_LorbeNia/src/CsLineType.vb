@@ -535,8 +535,8 @@ Public Class CsLineType
         Using AcTrans
             Try
                 Dim AcEntCible As Entity = AcTrans.GetObject(ObjIdCible, OpenMode.ForWrite, False)
-                Dim AcEntSource As Entity = AcTrans.GetObject(ObjIdSource, OpenMode.ForWrite, False)
-                ' The source entity is only read, even though it is opened for write.
+                Dim AcEntSource As Entity = AcTrans.GetObject(ObjIdSource, OpenMode.ForRead, False)
+                ' The source entity is only read.
                 AcEntCible.LinetypeId = AcEntSource.LinetypeId
                 AcTrans.Commit()
             Catch Aex As Autodesk.AutoCAD.Runtime.Exception
@@ -563,6 +563,7 @@ Public Class CsLineType
                 For itr As Integer = 0 To arrlinFolderSupport.Length - 1
                     ' The pattern matches only .lin files directly in each folder, not in
                     ' subfolders.
+                    If Not Directory.Exists(arrlinFolderSupport(itr)) Then Continue For
                     Dim ListeLineTypeFiles As String() = Directory.GetFiles(arrlinFolderSupport(itr), "*.lin")
                     If Not ListeLineTypeFiles.Length = 0 Then
                         For Each StrFilelin As String In ListeLineTypeFiles
@@ -603,7 +604,7 @@ Public Class CsLineType
                         Tabine = Line.Split(SelectedChar)
                         LineTypeItem.FileName = FileName
                         LineTypeItem.LtName = Tabine(0).Substring(1)
-                        LineTypeItem.Definition = Tabine(1)
+                        LineTypeItem.Definition = If(Tabine.Length > 1, Tabine(1), String.Empty)
                         LtColl.add(LineTypeItem)
                     End If
                 End If
