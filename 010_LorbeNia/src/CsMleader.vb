@@ -123,9 +123,12 @@ Public Class CsMleader
         Try
             ' GetMleaderStyle prompts for a multileader and returns Nothing if the pick is not
             ' one. The new style is built from the picked leader's style.
-            Dim S As New MLeaderStyle(GetMleaderStyle())
-            ' If "NewStyle" already exists, nothing is added.
-            CreateMLeaderStyle("NewStyle", S)
+            Dim Src As MLeaderStyle = GetMleaderStyle()
+            If Src IsNot Nothing Then
+                Dim S As New MLeaderStyle(CType(tr.GetObject(Src.ObjectId, OpenMode.ForRead, False), MLeaderStyle))
+                ' If "NewStyle" already exists, nothing is added.
+                CreateMLeaderStyle("NewStyle", S)
+            End If
             tr.Commit()
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
             MessageBox.Show("SSNEWMLSTYLE Error" & vbCrLf & ex.Message, "SSNEWMLSTYLE", MessageBoxButtons.OK, MessageBoxIcon.Warning)
