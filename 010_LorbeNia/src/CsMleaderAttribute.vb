@@ -35,31 +35,34 @@ Public Class CsMleaderAttribute
                 ' An invalid, erased or effectively erased id skips all reads and still commits,
                 ' so the collection comes back unchanged. And evaluates all three checks.
                 If ObjId.IsValid And ObjId.IsErased = False And ObjId.IsEffectivelyErased = False Then
-                    Dim ent As Entity = tr.GetObject(ObjId, OpenMode.ForWrite, False)
+                    Dim ent As Entity = tr.GetObject(ObjId, OpenMode.ForRead, False)
                     If TypeOf (ent) Is MLeader Then
                         Dim mld As MLeader = ent
 
-                        Dim blkdef As BlockTableRecord = tr.GetObject(mld.BlockContentId, OpenMode.ForWrite, False)
+                        If mld.BlockContentId.IsValid = True Then
+                            Dim blkdef As BlockTableRecord = tr.GetObject(mld.BlockContentId, OpenMode.ForRead, False)
 
-                        ' The parameter ObjId is reused as the loop variable, so after this point
-                        ' it no longer holds the leader's id.
-                        For Each ObjId In blkdef
-                            Dim ent2 As Entity = tr.GetObject(ObjId, OpenMode.ForWrite, False)
-                            If TypeOf (ent2) Is AttributeDefinition Then
-                                ' We've found our defintions. 
-                                Dim BD As AttributeDefinition = ent2
-                                ' Now we can get the corresponding AttributeReference
-                                ' from our MLeader object
-                                Dim BR As AttributeReference = mld.GetBlockAttribute(BD.ObjectId)
-                                ' One item per attribute definition, in the order of the block
-                                ' definition, with the tag and text taken from the leader's own
-                                ' reference.
-                                Dim ai As New MleaderAttributeItem
-                                ai.Tag = BR.Tag
-                                ai.Text = BR.TextString
-                                m_AttributeColl.Add(ai)
-                            End If
-                        Next
+                            ' The parameter ObjId is reused as the loop variable, so after this point
+                            ' it no longer holds the leader's id.
+                            For Each ObjId In blkdef
+                                Dim ent2 As Entity = tr.GetObject(ObjId, OpenMode.ForRead, False)
+                                If TypeOf (ent2) Is AttributeDefinition Then
+                                    ' We've found our defintions. 
+                                    Dim BD As AttributeDefinition = ent2
+                                    ' Now we can get the corresponding AttributeReference
+                                    ' from our MLeader object
+                                    Dim BR As AttributeReference = mld.GetBlockAttribute(BD.ObjectId)
+                                    ' One item per attribute definition, in the order of the block
+                                    ' definition, with the tag and text taken from the leader's own
+                                    ' reference.
+                                    Dim ai As New MleaderAttributeItem
+                                    ai.Tag = BR.Tag
+                                    ai.Text = BR.TextString
+                                    m_AttributeColl.Add(ai)
+                                    BR.Dispose()
+                                End If
+                            Next
+                        End If
                     End If
                 End If
                 tr.Commit()
@@ -114,6 +117,7 @@ Public Class CsMleaderAttribute
                                             SetMleaderAttribute += 1
                                         End If
                                     Next
+                                    BR.Dispose()
                                 End If
                             Next
                         End If
