@@ -16,9 +16,9 @@ Public Class CsObjectId
         Try
             sHandle = sHandle.Trim
             If sHandle = "" Then Return ObjectId.Null
-            ' The text is read as a base-10 number, so "1234" gives handle 1234. Hex text such as
-            ' "1A2F" throws here and ends as Null.
-            Dim objId As Handle = New Handle(Convert.ToInt64(sHandle))
+            ' The text is read as a hexadecimal number, so "1A2F" gives handle &H1A2F. Text that
+            ' is not hexadecimal throws here and ends as Null.
+            Dim objId As Handle = New Handle(Convert.ToInt64(sHandle, 16))
             ' False means an unknown handle is not created. The lookup fails and the Catch returns
             ' Null.
             Return iDb.GetObjectId(False, objId, 0)
