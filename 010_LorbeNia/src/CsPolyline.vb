@@ -55,6 +55,8 @@ Public Class CsPolyline
                         ' example above and a side pick at (8,1), the distances are 8.94 to (0,5)
                         ' and 2.24 to (10,0), so YX is drawn.
                         If short1 < short2 Or short1 = short2 Then Pt2Inter = pt2interXY Else Pt2Inter = pt2interYX
+                    Else
+                        Return ObjectId.Null
                     End If
                     'Tracer de la polyligne
                     Dim Trans As Transaction = ActiveDb.TransactionManager.StartTransaction
@@ -152,6 +154,8 @@ Public Class CsPolyline
                         Dim short1 As Double = ptOffSet.GetDistanceTo(pt2interXY)
                         Dim short2 As Double = ptOffSet.GetDistanceTo(pt2interYX)
                         If short1 < short2 Or short1 = short2 Then Pt2Inter = pt2interXY Else Pt2Inter = pt2interYX
+                    Else
+                        Return ObjectId.Null
                     End If
                     'Tracer de la polyligne
                     Dim Trans As Transaction = ActiveDb.TransactionManager.StartTransaction
@@ -214,8 +218,9 @@ Public Class CsPolyline
                     'Poly Intermédiaire
                     Dim pt2interXY As New Point2d
                     Dim pt2interYX As New Point2d
-                    ' Same-sign case, where the end lies up-right or down-left of the start.
-                    If DX > 0 And DY > 0 Or DX < 0 And DY < 0 Then
+                    ' Same-sign case, where the end lies up-right or down-left of the start, or
+                    ' shares its X or Y.
+                    If DX >= 0 And DY >= 0 Or DX <= 0 And DY <= 0 Then
                         'cas Negatif ou positif
                         DX = Math.Abs(DX)
                         DY = Math.Abs(DY)
@@ -256,6 +261,8 @@ Public Class CsPolyline
                         Dim short1 As Double = ptOffSet.GetDistanceTo(pt2interXY)
                         Dim short2 As Double = ptOffSet.GetDistanceTo(pt2interYX)
                         If short1 < short2 Or short1 = short2 Then Pt2Inter = pt2interXY Else Pt2Inter = pt2interYX
+                    Else
+                        Return ObjectId.Null
                     End If
                     'Tracer de la polyligne
                     Dim Trans As Transaction = ActiveDb.TransactionManager.StartTransaction
@@ -314,6 +321,7 @@ Public Class CsPolyline
                     optD2.AllowNone = True
                     optD2.AllowZero = True
                     Dim resD2 As PromptDoubleResult = ed.GetDouble(optD2)
+                    If resD2.Status = PromptStatus.Cancel Then Return ObjectId.Null
                     Select Case resD2.Status
                         Case PromptStatus.OK
                             DXD2 = resD2.Value
@@ -339,7 +347,7 @@ Public Class CsPolyline
                     Dim pt2interXY As New Point2d
                     Dim pt2interYX As New Point2d
                     ' Same corner rules as Poly45XY, applied to the offset end point.
-                    If DX > 0 And DY > 0 Or DX < 0 And DY < 0 Then
+                    If DX >= 0 And DY >= 0 Or DX <= 0 And DY <= 0 Then
                         'cas Negatif ou positif
                         DX = Math.Abs(DX)
                         DY = Math.Abs(DY)
@@ -375,6 +383,8 @@ Public Class CsPolyline
                         Dim short1 As Double = ptOffSet.GetDistanceTo(pt2interXY)
                         Dim short2 As Double = ptOffSet.GetDistanceTo(pt2interYX)
                         If short1 < short2 Or short1 = short2 Then Pt2Inter = pt2interXY Else Pt2Inter = pt2interYX
+                    Else
+                        Return ObjectId.Null
                     End If
                     'Tracer de la polyligne
                     Dim Trans As Transaction = ActiveDb.TransactionManager.StartTransaction
@@ -483,7 +493,7 @@ Public Class CsPolyline
                     'Poly Intermédiaire
                     Dim pt2interXY As New Point2d
                     Dim pt2interYX As New Point2d
-                    If DX > 0 And DY > 0 Or DX < 0 And DY < 0 Then
+                    If DX >= 0 And DY >= 0 Or DX <= 0 And DY <= 0 Then
                         'cas Negatif ou positif
                         DX = Math.Abs(DX)
                         DY = Math.Abs(DY)
@@ -519,6 +529,8 @@ Public Class CsPolyline
                         Dim short1 As Double = ptOffSet.GetDistanceTo(pt2interXY)
                         Dim short2 As Double = ptOffSet.GetDistanceTo(pt2interYX)
                         If short1 < short2 Or short1 = short2 Then Pt2Inter = pt2interXY Else Pt2Inter = pt2interYX
+                    Else
+                        Return ObjectId.Null
                     End If
                     'Ecart alti - Courbe de dépression arrière
                     Dim DY1 As Double = Pt2Inter.X - pt1Ini.X
@@ -611,13 +623,13 @@ Public Class CsPolyline
             If Lw.IsOnlyLines Then
                 'cas simple
                 ' calcul de base : longueurs linéaires
-                For L As Integer = 0 To NVx - 2
+                For L As Integer = 0 To If(Lw.Closed, NVx - 1, NVx - 2)
                     Dim Seg As LineSegment2d = Lw.GetLineSegment2dAt(L)
                     Lngth = Lngth + Seg.Length
                 Next
             Else
                 'cas complet
-                For Sg As Integer = 0 To NVx - 2
+                For Sg As Integer = 0 To If(Lw.Closed, NVx - 1, NVx - 2)
                     ' Segment types other than Line and Arc add nothing to the total.
                     Select Case Lw.GetSegmentType(Sg)
                         Case SegmentType.Line

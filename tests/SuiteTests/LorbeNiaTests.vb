@@ -255,6 +255,23 @@ Public Class LorbeNiaTests
         Assert.Equal(12.0, CsAcUnits.GetConvertScale(LorbeNia.SSInsUnits.Feet, LorbeNia.SSInsUnits.Inches))
     End Sub
 
+    <Fact>
+    Public Sub ClosedPolylineLengthCountsTheClosingSegment()
+        Dim rect As New Polyline()
+        rect.AddVertexAt(0, New Point2d(0, 0), 0, 0, 0)
+        rect.AddVertexAt(1, New Point2d(10, 0), 0, 0, 0)
+        rect.AddVertexAt(2, New Point2d(10, 5), 0, 0, 0)
+        rect.AddVertexAt(3, New Point2d(0, 5), 0, 0, 0)
+        rect.Closed = True
+        Assert.Equal(30.0, CsPolyline.GetLwLength(AddToModel(Db, rect)), 6)
+        ' Two half circles of diameter 10.
+        Dim round As New Polyline()
+        round.AddVertexAt(0, New Point2d(0, 0), 1, 0, 0)
+        round.AddVertexAt(1, New Point2d(10, 0), 1, 0, 0)
+        round.Closed = True
+        Assert.Equal(10 * Math.PI, CsPolyline.GetLwLength(AddToModel(Db, round)), 6)
+    End Sub
+
     ' ---------------------------------------------------------------- jobs
 
     <Fact>
