@@ -217,6 +217,8 @@ Public Class CsSpline
                     acTrans.AddNewlyCreatedDBObject(NewSpline, True)
                     acTrans.Commit()
                 End Using
+            Else
+                Jig.GetEntity().Dispose()
             End If
         End If
         Return NewSpline
