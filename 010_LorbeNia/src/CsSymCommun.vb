@@ -49,6 +49,7 @@ Public Class CsSymCommun
             ' With PSLTSCALE at 0, paper space viewports don't rescale linetypes, so LTSCALE
             ' 100 applies as is.
             SetSystemVariable("PSLTSCALE", 0)
+            SetComVariables = True
 
         Catch SysExept As Autodesk.AutoCAD.Runtime.Exception
             e.WriteMessage("" & vbCrLf & "SetVariables *Error*")
@@ -189,6 +190,7 @@ Public Class CsSymCommun
         Dim e = DocumentManager.MdiActiveDocument.Editor
         Try
             CsBlocks.GetBlockFile(MelviBex.CsFileFolder.GetRacineSupportFolderPath(), "SSRefPoint")
+            SetComBlocks = True
         Catch SysExept As Autodesk.AutoCAD.Runtime.Exception
             e.WriteMessage("" & vbCrLf & "SetComBlocks *Error*")
             SetComBlocks = False
