@@ -110,7 +110,7 @@ Public Class CsSymDependency
                 Dim i As Integer
                 Dim objId_ As ObjectId
                 Dim handle As Handle
-                For i = 0 To m_iCollDependency.Count - 1
+                For i = m_iCollDependency.Count - 1 To 0 Step -1
                     Try
                         ' si el objeto no existe, se borra del XRECORD
                         handle = New Handle(m_iCollDependency.Item(i))
@@ -122,13 +122,13 @@ Public Class CsSymDependency
                         ' object stays, unlike in GetDependency.
                         If objId_.IsValid = False Then
                             ' Actualiza la colección
-                            m_iCollDependency.Remove(handle.Value)
+                            m_iCollDependency.RemoveAt(i)
                         End If
 
                     Catch
                         ' si el objeto no existe, se borra del XRECORD
                         ' Actualiza la colección
-                        m_iCollDependency.Remove(handle.Value)
+                        m_iCollDependency.RemoveAt(i)
                     End Try
                 Next
                 'Actualiza XRECORD
@@ -162,10 +162,10 @@ Public Class CsSymDependency
                         objId_ = AcDb.GetObjectId(False, handle, 0)
                         ' Links that no longer resolve are skipped but stay in the list.
                         If objId_.IsValid Then
-                            Ent = Tm.GetObject(ObjId, OpenMode.ForWrite)
+                            Ent = Tm.GetObject(objId_, OpenMode.ForWrite)
                             'Resaltar entidades dependency
                             Dim fsp_ids As ObjectId() = New ObjectId(0) {}
-                            fsp_ids(0) = ObjId
+                            fsp_ids(0) = objId_
                             ' SubentityType.Null with a zero index addresses the entity as a whole
                             ' rather than one of its faces or edges.
                             Dim ss As New SubentityId(SubentityType.Null, IntPtr.Zero)
@@ -261,7 +261,7 @@ Public Class CsSymDependency
                 Dim objId_ As ObjectId
                 Dim handle As Handle
 
-                For i = 0 To m_iCollDependency.Count - 1
+                For i = m_iCollDependency.Count - 1 To 0 Step -1
                     Try
                         ' si el objeto no existe, se borra del XRECORD
                         handle = New Handle(m_iCollDependency.Item(i))
@@ -271,17 +271,17 @@ Public Class CsSymDependency
                         ' the stored list.
                         If objId_.IsValid And Not objId_.IsErased Then
 
-                            GetDependency.Add(objId_)
+                            GetDependency.Insert(0, objId_)
                         Else
                             ' Actualiza la colección
-                            m_iCollDependency.Remove(handle.Value)
+                            m_iCollDependency.RemoveAt(i)
                             bActualizar = True
                         End If
 
                     Catch
                         ' si el objeto no existe, se borra del XRECORD
                         ' Actualiza la colección
-                        m_iCollDependency.Remove(handle.Value)
+                        m_iCollDependency.RemoveAt(i)
                         bActualizar = True
                     End Try
                 Next
@@ -319,7 +319,7 @@ Public Class CsSymDependency
                 Dim objId_ As ObjectId
                 Dim handle As Handle
 
-                For i = 0 To m_iCollDependency.Count - 1
+                For i = m_iCollDependency.Count - 1 To 0 Step -1
                     Try
                         ' si el objeto no existe, se borra del XRECORD
                         handle = New Handle(m_iCollDependency.Item(i))
@@ -327,17 +327,17 @@ Public Class CsSymDependency
 
                         If objId_.IsValid And Not objId_.IsErased Then
 
-                            GetIdColDependency.Add(objId_)
+                            GetIdColDependency.Insert(0, objId_)
                         Else
                             ' Actualiza la colección
-                            m_iCollDependency.Remove(handle.Value)
+                            m_iCollDependency.RemoveAt(i)
                             bActualizar = True
                         End If
 
                     Catch
                         ' si el objeto no existe, se borra del XRECORD
                         ' Actualiza la colección
-                        m_iCollDependency.Remove(handle.Value)
+                        m_iCollDependency.RemoveAt(i)
                         bActualizar = True
                     End Try
                 Next
