@@ -511,14 +511,14 @@ Public Class CsXrdVariable
                         ' Convert.ToInt32 rounds fractions to the nearest even integer: 2.5
                         ' becomes 2, 3.5 becomes 4. The text "2.5" throws, and IsInt32 has already
                         ' turned that case into False.
-                        XrecList.SetValue(New TypedValue(OdDxf.Text, Convert.ToInt32(Value)), IndexVar)
+                        XrecList.SetValue(New TypedValue(OdDxf.Int32, Convert.ToInt32(Value)), IndexVar)
                         Return True
                     Else
                         Return False
                     End If
                 Case 30 To 39 'Double
                     If IsDouble(Value) Then
-                        XrecList.SetValue(New TypedValue(OdDxf.Text, Convert.ToDouble(Value)), IndexVar)
+                        XrecList.SetValue(New TypedValue(OdDxf.Real, Convert.ToDouble(Value)), IndexVar)
                         Return True
                     Else
                         Return False
@@ -576,7 +576,7 @@ Public Class CsXrdVariable
                     }
                     Dim pir As PromptDoubleResult = ed.GetDouble(pio)
                     If pir.Status = PromptStatus.OK Then
-                        XrecList.SetValue(New TypedValue(OdDxf.Int32, pir.Value), IndexVar)
+                        XrecList.SetValue(New TypedValue(OdDxf.Real, pir.Value), IndexVar)
                     Else
                         Return False
                     End If
