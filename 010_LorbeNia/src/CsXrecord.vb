@@ -201,8 +201,9 @@ Public Class CsXrecord
             Using tmpTrans As Transaction = tmpDb.TransactionManager.StartTransaction()
                 Try
                     Dim DictionaryNOD As DBDictionary = tmpTrans.GetObject(tmpDb.NamedObjectsDictionaryId, OpenMode.ForRead, False)
+                    Dim bFound As Boolean = DictionaryNOD.Contains(XrecordName)
                     tmpTrans.Commit()
-                    Return DictionaryNOD.Contains(XrecordName)
+                    Return bFound
                 Catch ex As Exception
                     MessageBox.Show("Erreur lors de l'insertion des Informations !." + vbCrLf + ex.Message, "AsDataToNOD", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     tmpTrans.Abort()
@@ -636,9 +637,9 @@ Public Class CsXrecord
         ' by position, so the list must be in the same order and of the same length as the stored
         ' properties.
         Dim tmpDb As Database = HostApplicationServices.WorkingDatabase
-        Dim tmpTrans As Transaction = tmpDb.TransactionManager.StartTransaction()
 
         If ObjId.IsValid And Not ObjId.IsErased And CollXrdProperty.Count > 0 Then
+            Dim tmpTrans As Transaction = tmpDb.TransactionManager.StartTransaction()
             Try
                 Using tmpTrans
                     Dim nEnt As Entity = tmpTrans.GetObject(ObjId, OpenMode.ForWrite, False)
@@ -1054,9 +1055,10 @@ Public Class CsXrecord
             aCollData.Clear()
             aCollData = GetXrecord(XRD_SYMBOLE_NAME, ObjId)
             If aCollData.Count > 0 Then
-                ' Needs a symbol record of at least 41 entries. A shorter one throws here, and
-                ' this method does not catch it.
-                m_ObjetType = CStr(aCollData.Item(XRD_INDEX_OBJECTTYPE))
+                ' A symbol record shorter than 41 entries leaves the object type empty.
+                If aCollData.Count > XRD_INDEX_OBJECTTYPE Then
+                    m_ObjetType = CStr(aCollData.Item(XRD_INDEX_OBJECTTYPE))
+                End If
                 m_Properties = aCollData
                 IsSSObjet = True
             End If
@@ -1145,7 +1147,7 @@ Public Class CsXrecord
                 End If
                 tmpTrans.Commit()
             End Using
-            bAns = True
+            bAns = False
         Catch ex As Exception
             tmpTrans.Abort()
         End Try
