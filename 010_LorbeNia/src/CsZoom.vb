@@ -78,7 +78,15 @@ Public Class CsZoom
     <CommandMethod("SSZoomCenterView")> _
     Public Shared Sub ZoomCenterView()
         ' Zoom on the center of the current view
-        Zoom(Nothing, Nothing, Nothing, 1.25)
+        Using view As ViewTableRecord = Core.Application. _
+            DocumentManager. _
+            MdiActiveDocument. _
+            Editor. _
+            GetCurrentView()
+
+            Zoom(Nothing, Nothing, _
+                New Point3d(view.CenterPoint.X, view.CenterPoint.Y, 0.0), 1.25)
+        End Using
     End Sub
 
     ''' <summary>
