@@ -5,6 +5,7 @@ Imports Autodesk.AutoCAD.Geometry
 Imports Autodesk.AutoCAD.Runtime
 Imports Autodesk.AutoCAD.EditorInput
 Imports MelviBex
+Imports System.Globalization
 
 ''' <summary>
 ''' Transparent commands that work out a point and send it back as typed text to the command
@@ -121,7 +122,7 @@ Public Class CsCmdTranparent
 
 				' Z is taken unchanged from the reference point. Example: P1 (100,50,3) with
 				' offsets 10 and -5 sends "110,45,3".
-				Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.SendStringToExecute((P1.X + DeltaX).ToString & "," & (P1.Y + DeltaY).ToString & "," & P1.Z.ToString & vbCr, False, False, True)
+				Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.SendStringToExecute((P1.X + DeltaX).ToString(CultureInfo.InvariantCulture) & "," & (P1.Y + DeltaY).ToString(CultureInfo.InvariantCulture) & "," & P1.Z.ToString(CultureInfo.InvariantCulture) & vbCr, False, False, True)
 		End Select
 	End Sub
 
@@ -145,7 +146,7 @@ Public Class CsCmdTranparent
 
 		' X and Z come from the first point, Y from the second. Example: (3,8,1) and (7,2,6)
 		' send "3,2,1".
-		Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.SendStringToExecute(P1.X.ToString & "," & P2.Y.ToString & "," & P1.Z.ToString & vbCr, False, False, True)
+		Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.SendStringToExecute(P1.X.ToString(CultureInfo.InvariantCulture) & "," & P2.Y.ToString(CultureInfo.InvariantCulture) & "," & P1.Z.ToString(CultureInfo.InvariantCulture) & vbCr, False, False, True)
 	End Sub
 
 	''' <summary>
@@ -161,9 +162,9 @@ Public Class CsCmdTranparent
 			Dim lngPtY As Double = Pt2.Y + Pt1.Y
 			Dim lngPtZ As Double = Pt2.Z + Pt1.Z
 
-			Point = (lngPtX / 2).ToString _
-			  & "," & (lngPtY / 2).ToString _
-			  & "," & (lngPtZ / 2).ToString
+			Point = (lngPtX / 2).ToString(CultureInfo.InvariantCulture) _
+			  & "," & (lngPtY / 2).ToString(CultureInfo.InvariantCulture) _
+			  & "," & (lngPtZ / 2).ToString(CultureInfo.InvariantCulture)
 
 		Catch ex As Autodesk.AutoCAD.Runtime.Exception
 		End Try
@@ -179,8 +180,8 @@ Public Class CsCmdTranparent
 			Dim lngPtX As Double = Pt2.X + Pt1.X
 			Dim lngPtY As Double = Pt2.Y + Pt1.Y
 
-			Point = (lngPtX / 2).ToString _
-			  & "," & (lngPtY / 2).ToString
+			Point = (lngPtX / 2).ToString(CultureInfo.InvariantCulture) _
+			  & "," & (lngPtY / 2).ToString(CultureInfo.InvariantCulture)
 
 		Catch ex As Autodesk.AutoCAD.Runtime.Exception
 		End Try

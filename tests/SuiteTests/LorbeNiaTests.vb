@@ -293,6 +293,23 @@ Public Class LorbeNiaTests
     End Sub
 
     <Fact>
+    Public Sub TransparentMidpointSendsDecimalPointsUnderAFrenchCulture()
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Dim sent As New StringWriter()
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+            Answer("0,0,0", "3,1,0")
+            Call New CsCmdTranparent().CmdMidPoint3D()
+            AcStandIn.HostSession.Output = sent
+            AcStandIn.HostSession.Step()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            AcStandIn.HostSession.Output = TextWriter.Null
+        End Try
+        Assert.Contains("Unknown command ""1.5,0.5,0""", sent.ToString())
+    End Sub
+
+    <Fact>
     Public Sub CreateMLeaderStyleNamesItFromPrefixAndScale()
         Dim prefix As String = Unique("EU")
         Dim output As String = RunJob("SSCREATEMLEADERSTYLE" & vbLf & prefix & vbLf & "50" & vbLf & "SSNEWMLSTYLE" & vbLf & "{LEADER}" & vbLf & "SSGETMLEADERSTYLE" & vbLf)
