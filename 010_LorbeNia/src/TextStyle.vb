@@ -219,7 +219,6 @@ Public Class CsTextStyle
             Dim acTextTbl As TextStyleTable
 
             acTextTbl = CType(acTrans.GetObject(acCurDb.TextStyleTableId, OpenMode.ForWrite, False), TextStyleTable)
-            Dim TextStyleTableRecord As New TextStyleTableRecord
 
             ' False is also returned when an AutoCAD exception occurs, so False does not prove the
             ' name is absent.
@@ -263,6 +262,9 @@ Public Class CsTextStyle
                     .Font = New FontDescriptor(iTextStyle.TypeFace, iTextStyle.Bold, iTextStyle.Italic, iTextStyle.CharacterSet, iTextStyle.PitchAndFamily)
                 End With
                 acTrans.AddNewlyCreatedDBObject(TextStyleTableRecord, True)
+            Else
+                TextStyleTableRecord.Dispose()
+                TextStyleTableRecord = CType(acTrans.GetObject(acTextTbl.Item(iTextStyle.Name), OpenMode.ForRead, False), TextStyleTableRecord)
             End If
             acTrans.Commit()
             ' This runs only after Commit, so a newly added style is in the database when
@@ -319,6 +321,7 @@ Public Class CsTextStyle
             End If
         Catch Exception As Autodesk.AutoCAD.Runtime.Exception
             acTrans.Abort()
+            Throw
         Finally
             If acTrans IsNot Nothing Then
                 acTrans.Dispose()
