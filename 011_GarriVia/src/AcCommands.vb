@@ -304,13 +304,16 @@ Fin_SetLayerOn:
                         End Select
                         Dim FilletRad As Double = CDbl(Core.Application.GetSystemVariable("FILLETRAD"))
                         Core.Application.SetSystemVariable("FILLETRAD", Radius)
-                        For Each ObjId As ObjectId In SelResult.Value.GetObjectIds
-                            ' Editor.Command runs synchronously, one FILLET per object. "P"
-                            ' answers the Polyline option and the ObjectId answers the
-                            ' polyline pick.
-                            PCurEd.Command("_FILLET", "P", ObjId)
-                        Next
-                        Core.Application.SetSystemVariable("FILLETRAD", FilletRad)
+                        Try
+                            For Each ObjId As ObjectId In SelResult.Value.GetObjectIds
+                                ' Editor.Command runs synchronously, one FILLET per object. "P"
+                                ' answers the Polyline option and the ObjectId answers the
+                                ' polyline pick.
+                                PCurEd.Command("_FILLET", "P", ObjId)
+                            Next
+                        Finally
+                            Core.Application.SetSystemVariable("FILLETRAD", FilletRad)
+                        End Try
                         CsRegistre.SetRegDouble(RegRootKey.HKeyCurrentUser, "SSPOLYLINE", "DefRacPolyline", Radius, False)
                 End Select
             Catch ex As Autodesk.AutoCAD.Runtime.Exception
@@ -541,6 +544,7 @@ Fin_SetLayerOn:
             ' After the message, ControlConstraints is run on the shared set that failed to
             ' take the merge.
             ObjAcDatasServer.ControlConstraints(ObjAcDatasServer.DataSetCadNorm)
+            e.UpdateError = True
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
             MessageBox.Show("Erreur lors de l'enregistrement des Listes de CadNorm !." & vbCrLf & _
                             ex.Message, "UpdateDatas", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -552,7 +556,7 @@ Fin_SetLayerOn:
     ''' collection is rebuilt from the edited aliases and every layer that differs is updated.
     ''' Nothing happens when the drawing data set has no changes.
     ''' </summary>
-    Private Shared Sub ObjAwCadNorm_Appliquer(sender As Object, ByVal MajLayerSucess As Boolean) Handles ObjAwCadNorm.Appliquer
+    Private Shared Sub ObjAwCadNorm_Appliquer(sender As Object, ByRef MajLayerSucess As Boolean) Handles ObjAwCadNorm.Appliquer
         Dim PCurEd As Editor = Core.Application.DocumentManager.MdiActiveDocument.Editor
         Try
             Dim PFrmCadNorm As CFCadNorm = CType(sender, CFCadNorm)
@@ -759,6 +763,7 @@ Fin_SetLayerOn:
             MessageBox.Show("Erreur lors de l'enregistrement des Listes de LayerConverter !." & vbCrLf & _
                             ex.Message, "EnforceConstraints", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ObjAcDatasServer.ControlConstraints(ObjAcDatasServer.DataSetLyConvert)
+            e.UpdateError = True
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
             MessageBox.Show("Erreur lors de l'enregistrement des Listes de LayerConverter !." & vbCrLf & _
                             ex.Message, "UpdateDatas", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1044,6 +1049,7 @@ Fin_SetLayerOn:
             MessageBox.Show("Erreur lors de l'enregistrement des Listes de LayerIsol !." & vbCrLf & _
                             ex.Message, "EnforceConstraints", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ObjAcDatasServer.ControlConstraints(ObjAcDatasServer.DataSetLyIsol)
+            e.UpdateError = True
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
             MessageBox.Show("Erreur lors de l'enregistrement des Listes de LayerIsol !." & vbCrLf & _
                             ex.Message, "UpdateDatas", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1237,7 +1243,7 @@ Fin_LayerIsolOn:
 
     ''' <summary>
     ''' Moves entities to the layer resolved from an alias. When the implied selection status is
-    ''' None, the layer goes through SetLayerRef. Otherwise the layer is created if missing
+    ''' Error, the layer goes through SetLayerRef. Otherwise the layer is created if missing
     ''' (thawed, on and unlocked) and the preselection is cleared. Only an OK selection is moved
     ''' onto it.
     ''' </summary>
@@ -1270,7 +1276,7 @@ Fin_LayerIsolOn:
                     LayerName = CurLayer.LayerName
                     If LayerName <> "" Then
                         Dim SelResult As PromptSelectionResult = PCurEd.SelectImplied()
-                        If SelResult.Status = PromptStatus.None Then
+                        If SelResult.Status = PromptStatus.Error Then
                             CsLayers.SetLayerRef(CurLayer, LayerName)
                         Else
                             LayerId = CsLayers.ExistLayer(LayerName, False)

@@ -10,7 +10,7 @@ Partial Public Class CFCadNorm
     Inherits System.Windows.Forms.Form
 
 #Region "Events"
-    Public Delegate Sub AppliquerEventHandler(ByVal sender As Object, ByVal MajLayerSucess As Boolean)
+    Public Delegate Sub AppliquerEventHandler(ByVal sender As Object, ByRef MajLayerSucess As Boolean)
     ''' <summary>
     ''' The ByRef parameter lets a handler hand the chosen line type name back to the form.
     ''' </summary>

@@ -357,14 +357,16 @@ Public Class AcCommands
                         Dim CurrentSSet As SelectionSet = SelSet.Value
 
                         ' Execute la commande Filet
-                        For Each EntId As ObjectId In CurrentSSet.GetObjectIds
-                            ' Editor.Command runs synchronously, so each FILLET finishes before
-                            ' the next id is passed.
-                            ed.Command("_FILLET", "P", EntId)
-                        Next
-
-                        ' Set la valeur par default avant tout modif.
-                        Application.SetSystemVariable("FILLETRAD", DefaultRayonSv)
+                        Try
+                            For Each EntId As ObjectId In CurrentSSet.GetObjectIds
+                                ' Editor.Command runs synchronously, so each FILLET finishes before
+                                ' the next id is passed.
+                                ed.Command("_FILLET", "P", EntId)
+                            Next
+                        Finally
+                            ' Set la valeur par default avant tout modif.
+                            Application.SetSystemVariable("FILLETRAD", DefaultRayonSv)
+                        End Try
 
                         ' Sauvegarde les settings
                         SetRegDouble(RegRootKey.CurrentUser, "SSPOLYLINE", "DefRacPolyline", Rayon, False)
@@ -626,6 +628,7 @@ Public Class AcCommands
             ' the CadNorm dataset.
             MessageBox.Show("Erreur lors de l'enregistrement des Listes de CadNorm !." & vbCrLf & EcException.Message, "EnforceConstraints", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ObjAcDatasServer.ControlConstraints(ObjAcDatasServer.DataSetCadNorm)
+            e.UpdateError = True
         Catch ex As Runtime.Exception
             MessageBox.Show("Erreur lors de l'enregistrement des Listes de CadNorm !." & vbCrLf & ex.Message, "UpdateDatas", MessageBoxButtons.OK, MessageBoxIcon.Error)
             e.UpdateError = True
@@ -634,7 +637,7 @@ Public Class AcCommands
     End Sub
 
     ' Gestion de l'evenement Appliquer les données
-    Private Shared Sub ObjAwCadNorm_Appliquer(ByVal sender As Object, ByVal MajLayerSucess As Boolean) Handles ObjAwCadNorm.Appliquer
+    Private Shared Sub ObjAwCadNorm_Appliquer(ByVal sender As Object, ByRef MajLayerSucess As Boolean) Handles ObjAwCadNorm.Appliquer
         ' Reference the Editor object
         Dim ed As Editor = Application.DocumentManager.MdiActiveDocument.Editor
         ' Runs when the form applies its edits. The drawing's alias changes are stored first, then
@@ -873,6 +876,7 @@ Public Class AcCommands
         Catch EcException As ConstraintException
             MessageBox.Show("Erreur lors de l'enregistrement des Listes de LayerConverter !." & vbCrLf & EcException.Message, "EnforceConstraints", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ObjAcDatasServer.ControlConstraints(ObjAcDatasServer.DataSetLyConvert)
+            e.UpdateError = True
         Catch ex As Runtime.Exception
             MessageBox.Show("Erreur lors de l'enregistrement des Listes de LayerConverter !." & vbCrLf & ex.Message, "UpdateDatas", MessageBoxButtons.OK, MessageBoxIcon.Error)
             e.UpdateError = True
@@ -1329,6 +1333,7 @@ Public Class AcCommands
         Catch EcException As ConstraintException
             MessageBox.Show("Erreur lors de l'enregistrement des Listes de LayerIsol !." & vbCrLf & EcException.Message, "EnforceConstraints", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ObjAcDatasServer.ControlConstraints(ObjAcDatasServer.DataSetLyIsol)
+            e.UpdateError = True
         Catch ex As Runtime.Exception
             MessageBox.Show("Erreur lors de l'enregistrement des Listes de LayerIsol !." & vbCrLf & ex.Message, "UpdateDatas", MessageBoxButtons.OK, MessageBoxIcon.Error)
             e.UpdateError = True
@@ -2218,14 +2223,16 @@ Public Class AcCommands
                         Dim CurrentSSet As SelectionSet = SelSet.Value
 
                         ' Execute la commande Filet
-                        For Each EntId As ObjectId In CurrentSSet.GetObjectIds
-                            ' The underscore makes "_P" the global option keyword, independent of
-                            ' the language AutoCAD runs in.
-                            ed.Command("_FILLET", "_P", EntId)
-                        Next
-
-                        ' Set la valeur par default avant tout modif.
-                        Application.SetSystemVariable("FILLETRAD", DefaultRayonSv)
+                        Try
+                            For Each EntId As ObjectId In CurrentSSet.GetObjectIds
+                                ' The underscore makes "_P" the global option keyword, independent of
+                                ' the language AutoCAD runs in.
+                                ed.Command("_FILLET", "_P", EntId)
+                            Next
+                        Finally
+                            ' Set la valeur par default avant tout modif.
+                            Application.SetSystemVariable("FILLETRAD", DefaultRayonSv)
+                        End Try
 
                         ' Sauvegarde les settings
                         SetRegDouble(RegRootKey.CurrentUser, "SSPOLYLINE", "DefRacPolyline", Rayon, False)

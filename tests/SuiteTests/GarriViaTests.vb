@@ -884,6 +884,26 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
+    ''' <summary>The same handler given a layer of a group the data server lacks: the merge breaks a constraint,
+    ''' the error is shown and the dialog is told that the save failed.</summary>
+    <Fact>
+    Public Sub LayerIsol_DataUpdated_ReportsAMergeThatBreaksAConstraint()
+        EnsureLoaded()
+        WithData(Sub(Data)
+                     Dim Changes As New TelreNex.DsAcLyIsol With {.EnforceConstraints = False}
+                     Dim L = Changes.LyIsol_LayersName.NewLyIsol_LayersNameRow()
+                     L.GroupeName = "GV_NOGRP_" & Suffix() : L.LayerName = "GV_L" : L.Id = Guid.NewGuid().ToString()
+                     Changes.LyIsol_LayersName.AddLyIsol_LayersNameRow(L)
+                     Dim E As New TelreNex.UpdateDataEndEventArgs(Changes, Changes, 0, 0, 0, False)
+                     Dim Boxes As New List(Of String)
+                     Using Answering(WinForms.DialogResult.OK, Boxes)
+                         Handler("ObjAwLayerIsol_DataUpdated").Invoke(Nothing, {Nothing, E})
+                     End Using
+                     Assert.Contains(Boxes, Function(B) B.Contains("LayerIsol"))
+                     Assert.True(E.UpdateError)
+                 End Sub)
+    End Sub
+
     ''' <summary>SSLAYERISOL in the product's trial (the first-run date today) shows the isolation-group window;
     ''' closed with Ok, then with Annuler, the command takes the window's result and ends without an error.</summary>
     <Fact>
