@@ -177,14 +177,14 @@ Partial Public Class CFAcLayersConverter
 
     Private Sub EnabledDbList()
         GridLayers.Rows.Refresh(RefreshRow.ReloadData)
-        ' These controls follow whether the model table has any rows. LimitToList is enforced
-        ' only when at least one model exists.
+        ' These controls follow whether the model table has any rows, except the add button,
+        ' which stays enabled. LimitToList is enforced only when at least one model exists.
         Dim HasModels As Boolean = Ds_AcLyConvert.CadNorm_LyConvert_Model.Count > 0
         CbModel.Enabled = HasModels
         CbModel.LimitToList = HasModels
         GridLayers.Enabled = HasModels
         BtnDeleteModel.Enabled = HasModels
-        BtnAddModel.Enabled = HasModels
+        BtnAddModel.Enabled = True
     End Sub
 
 #End Region

@@ -224,13 +224,13 @@ Partial Public Class CFAcLayersConverter
 
         GridLayers.Rows.Refresh(UltraWinGrid.RefreshRow.ReloadData)
 
-        ' With no model at all, the model combo, the grid and the add and delete buttons are
-        ' disabled. LimitToList is on only while models exist.
+        ' With no model at all, the model combo, the grid and the delete button are disabled;
+        ' the add button stays enabled. LimitToList is on only while models exist.
         Dim Enabled As Boolean = (Not (Ds_AcLyConvert.CadNorm_LyConvert_Model.Count = 0))
         CbModel.Enabled = Enabled : CbModel.LimitToList = Enabled
         GridLayers.Enabled = Enabled
         BtnDeleteModel.Enabled = Enabled
-        BtnAddModel.Enabled = Enabled
+        BtnAddModel.Enabled = True
 
     End Sub
 
