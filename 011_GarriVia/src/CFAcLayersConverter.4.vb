@@ -454,9 +454,9 @@ Partial Public Class CFAcLayersConverter
         Dim lCaption As String = StatusBar.Panels("Status").Text
         Me.StatusBar.Panels("Status").Text = "Annuler..."
         Try
-            ' AcceptChanges keeps the edited values as current and clears their pending state. The
-            ' edits are not rolled back.
-            Me.Ds_AcLyConvert.AcceptChanges()
+            ' RejectChanges restores the original values and clears their pending state. The
+            ' edits are rolled back.
+            Me.Ds_AcLyConvert.RejectChanges()
             Me.DataChanged = False
             CancelUpdate = True
         Catch ex As Exception
@@ -495,7 +495,7 @@ Partial Public Class CFAcLayersConverter
             End If
             GetXmlDataPath = IO.Path.GetDirectoryName(Me.m_DataXmlFile)
             Me.ChpFileXmlData.Text = Me.m_DataXmlFile
-        ElseIf System.IO.Directory.Exists(Me.ChpFileXmlData.Text) Then
+        ElseIf System.IO.File.Exists(Me.ChpFileXmlData.Text) Then
             GetXmlDataPath = IO.Path.GetDirectoryName(Me.ChpFileXmlData.Text)
             Me.m_DataXmlFile = Me.ChpFileXmlData.Text
         Else
