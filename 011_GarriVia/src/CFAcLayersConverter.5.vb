@@ -266,6 +266,7 @@ Partial Public Class CFAcLayersConverter
                     ' With no layers in the collection, layer "0" is offered and selected.
                     Dim LayerText As String = "0"
                     With CbLayers
+                        .Items.Clear()
                         .Items.Add("0")
                         .Text = LayerText
                     End With
@@ -459,7 +460,7 @@ Partial Public Class CFAcLayersConverter
             Case "LayerName"
                 ' With an empty layer collection a typed layer name is kept as entered and nothing
                 ' is copied or committed.
-                If m_LayerColl.Count > 0 Then
+                If m_LayerColl IsNot Nothing AndAlso m_LayerColl.Count > 0 Then
                     If m_LayerColl.ExistLayerName(e.Cell.Text) Then
                         ALayer = m_LayerColl.Key(e.Cell.Text)
                         If Not ALayer Is Nothing Then

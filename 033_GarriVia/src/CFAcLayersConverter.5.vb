@@ -328,6 +328,7 @@ Partial Public Class CFAcLayersConverter
             Else
                 Dim CurrentValue As String = "0"
                 With CbLayers
+                    .Items.Clear()
                     .Items.Add("0")
                     .Text = CurrentValue
                 End With
