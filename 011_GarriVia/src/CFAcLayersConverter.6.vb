@@ -206,8 +206,8 @@ Partial Public Class CFAcLayersConverter
             .AllowRowFiltering = Infragistics.Win.DefaultableBoolean.[False]
             .Width = 60
             .LockedWidth = True
-            ' This expression runs once, when the band is set up, so every row added from this
-            ' grid gets that same moment as its default.
+            ' This expression runs once, when the band is set up; Grids_AfterRowInsert then sets
+            ' the time each row is added.
             .DefaultCellValue = System.DateTime.Now
             .ExcludeFromColumnChooser = Infragistics.Win.UltraWinGrid.ExcludeFromColumnChooser.[True]
         End With
@@ -231,8 +231,8 @@ Partial Public Class CFAcLayersConverter
             .AllowRowFiltering = Infragistics.Win.DefaultableBoolean.[False]
             .Width = 60
             .LockedWidth = True
-            ' The GUID is generated once, here, and becomes the default Id of every row added from
-            ' this grid, not a new one per row.
+            ' The GUID is generated once, here; Grids_AfterRowInsert then gives each row added
+            ' from this grid its own Id.
             .DefaultCellValue = System.Guid.NewGuid().ToString().ToUpper()
             .ExcludeFromColumnChooser = Infragistics.Win.UltraWinGrid.ExcludeFromColumnChooser.[True]
         End With
@@ -334,6 +334,12 @@ Partial Public Class CFAcLayersConverter
         ' Update les couleurs des Grids.
         ListGridsColor()
 
+    End Sub
+
+    Private Sub Grids_AfterRowInsert(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinGrid.RowEventArgs) Handles GridLayers.AfterRowInsert
+        ' Each new row gets its own creation time and its own Id.
+        e.Row.Cells("Modified").Value = System.DateTime.Now
+        e.Row.Cells("Id").Value = System.Guid.NewGuid().ToString().ToUpper()
     End Sub
 
     Private Sub Grids_BeforeCellUpdate(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinGrid.BeforeCellUpdateEventArgs) Handles GridLayers.BeforeCellUpdate
@@ -507,7 +513,7 @@ Partial Public Class CFAcLayersConverter
                         ' Colour, line type and weight are copied only when the chosen layer
                         ' differs from the value the cell held before editing. Picking the same
                         ' layer keeps any manual edits.
-                        If Not Item.LayerName = CType(e.Cell.OriginalValue, String).ToString Then
+                        If Not Item.LayerName = Convert.ToString(e.Cell.OriginalValue) Then
                             e.Cell.Row.Cells("ColorIndex").Value = Item.ColorIndex
                             e.Cell.Row.Cells("LineType").Value = Item.LineType
                             e.Cell.Row.Cells("LineWeight").Value = Item.LineWeight

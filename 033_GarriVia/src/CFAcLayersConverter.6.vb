@@ -259,6 +259,7 @@ Partial Public Class CFAcLayersConverter
         _oGrid.AllowRowFiltering = DefaultableBoolean.False
         _oGrid.Width = 60
         _oGrid.LockedWidth = True
+        ' Set once here; Grids_AfterRowInsert gives each new row the time it is added.
         _oGrid.DefaultCellValue = DateTime.Now
         _oGrid.ExcludeFromColumnChooser = ExcludeFromColumnChooser.True
 
@@ -282,6 +283,7 @@ Partial Public Class CFAcLayersConverter
         _oGrid.AllowRowFiltering = DefaultableBoolean.False
         _oGrid.Width = 60
         _oGrid.LockedWidth = True
+        ' Set once here; Grids_AfterRowInsert gives each new row its own Id.
         _oGrid.DefaultCellValue = Guid.NewGuid.ToString.ToUpper
         _oGrid.ExcludeFromColumnChooser = ExcludeFromColumnChooser.True
 
@@ -410,6 +412,15 @@ Partial Public Class CFAcLayersConverter
         _oGridSender = CType(sender, UltraGrid)
         DataChanged = True
         Call ListGridsColor()
+    End Sub
+    ''' <summary>
+    ''' Each new row gets its own creation time and its own Id.
+    ''' </summary>
+    Private Sub Grids_AfterRowInsert(ByVal sender As Object, _
+                                     ByVal e As Infragistics.Win.UltraWinGrid.RowEventArgs) _
+                                     Handles GridLayers.AfterRowInsert
+        e.Row.Cells("Modified").Value = DateTime.Now
+        e.Row.Cells("Id").Value = Guid.NewGuid.ToString.ToUpper
     End Sub
     ''' <summary>
     ''' Checks values before they reach the data source. Setting e.Cancel keeps the old value.
