@@ -392,7 +392,9 @@ Partial Public Class CFAcLayersConverter
 				' always before any row changes.
 				If Not .FindText = String.Empty Or Not .ReplaceText = String.Empty Then
 					SaveDataSet()
-					If .SelectedRows Then
+					If .Options = 1 And .FindText = String.Empty Then
+						MessageBox.Show("Le champ Rechercher ne peut pas être vide !.", "Rechercher/Remplacer", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+					ElseIf .SelectedRows Then
 						For Each SelectedRow As UltraGridRow In GridLayers.Selected.Rows
 							FindReplaceLayers += FindReplaceLayers(SelectedRow, .FindText, .ReplaceText, .Options)
 						Next
@@ -436,8 +438,6 @@ Partial Public Class CFAcLayersConverter
 				Case 1
 					If Not FindText = String.Empty Then
 						FindReplaceName = LayerName.Replace(FindText, ReplaceText)
-					Else
-						MessageBox.Show("Le champ Rechercher ne peut pas être vide !.", "Rechercher/Remplacer", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 					End If
 				Case 2
 					' With Find "MUR" and Replace "WAL", "A-MUR" becomes "A-WAL". An empty
@@ -596,11 +596,13 @@ Partial Public Class CFAcLayersConverter
 							End Select
 						End With
 
-						Grid.EventManager.AllEventsEnabled = False
-						For Each GridRow As UltraGridRow In Grid.Selected.Rows
-							GridRow.Cells("LineWeight").Value = LineWeigth
-						Next
-						Grid.EventManager.AllEventsEnabled = True
+						If CtxDLWeigth.DialogResult = DialogResult.OK Then
+							Grid.EventManager.AllEventsEnabled = False
+							For Each GridRow As UltraGridRow In Grid.Selected.Rows
+								GridRow.Cells("LineWeight").Value = LineWeigth
+							Next
+							Grid.EventManager.AllEventsEnabled = True
+						End If
 
 						RefreshGridLayers(False)
 					End If

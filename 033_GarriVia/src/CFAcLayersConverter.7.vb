@@ -354,8 +354,12 @@ Partial Public Class CFAcLayersConverter
                 (.FindText <> String.Empty Or .ReplaceText <> String.Empty) Then
                 SaveDataSet()
                 ' With SelectedRows set, only selected rows that are not filtered out change.
-                ' Otherwise every visible top-level row is searched.
-                If .SelectedRows Then
+                ' Otherwise every visible top-level row is searched. Replacing anywhere needs a
+                ' search text, which is asked for once.
+                If .Options = RenteNor.CFCadNormReplace.SearchOptions.cAll AndAlso .FindText = String.Empty Then
+                    MessageBox.Show("Le champ Rechercher ne peut pas être vide !.",
+                                    "Rechercher/Remplacer", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                ElseIf .SelectedRows Then
                     For Each _Row As Infragistics.Win.UltraWinGrid.UltraGridRow In Me.GridLayers.Selected.Rows
                         NumReplace += FindReplaceLayers(_Row, .FindText, .ReplaceText, .Options)
                     Next
@@ -400,12 +404,6 @@ Partial Public Class CFAcLayersConverter
                 Case RenteNor.CFCadNormReplace.SearchOptions.cAll
                     If FindText <> String.Empty Then
                         NewTxt = TxtCell.Replace(FindText, ReplaceText)
-                    Else
-                        ' This runs once for every visible row the loop passes, so the warning can
-                        ' appear many times.
-                        MessageBox.Show("Le champ Rechercher ne peut pas être vide !.",
-                                        "Rechercher/Remplacer", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-
                     End If
                 ' For example, "MUR_OLD" with find "_OLD" and an empty replacement becomes "MUR".
                 Case RenteNor.CFCadNormReplace.SearchOptions.cLastChar
@@ -575,11 +573,13 @@ Partial Public Class CFAcLayersConverter
                             If .DialogResult = DialogResult.OK Then lw = .LineWeigth
                         End With
 
-                        ObjGrid.EventManager.AllEventsEnabled = False
-                        For Each _Row As Infragistics.Win.UltraWinGrid.UltraGridRow In ObjGrid.Selected.Rows
-                            _Row.Cells("LineWeight").Value = lw
-                        Next
-                        ObjGrid.EventManager.AllEventsEnabled = True
+                        If objLineWeightDlg.DialogResult = DialogResult.OK Then
+                            ObjGrid.EventManager.AllEventsEnabled = False
+                            For Each _Row As Infragistics.Win.UltraWinGrid.UltraGridRow In ObjGrid.Selected.Rows
+                                _Row.Cells("LineWeight").Value = lw
+                            Next
+                            ObjGrid.EventManager.AllEventsEnabled = True
+                        End If
                         RefreshGridLayers(False)
                     End If
 
