@@ -62,7 +62,7 @@ Public Class CFAcOptElements
         Dim ChpPressed As GaldaNex.TextBoxPlus = sender
 
         Select Case ChpPressed.Name
-            Case "ChpDAxeFactor", "ChpDDAxeFactor", "ChpDLtScale", "ChpDLtScale"
+            Case "ChpDAxeFactor", "ChpDDAxeFactor", "ChpDLtScale", "ChpDDLtScale"
                 ' Zero passes here; only negatives are refused. Cancelling keeps focus in the
                 ' field.
                 If Convert.ToDouble(ChpPressed.Text) < 0 Then MessageBox.Show("Valeur négative !.", "Format Error", MessageBoxButtons.OK) : e.Cancel = True
