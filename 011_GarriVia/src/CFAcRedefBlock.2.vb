@@ -245,6 +245,7 @@ Partial Public Class CFAcRedefBlock
         ' An empty result means the dialog was cancelled, and the current path is kept.
         If NewFolder <> String.Empty Then
             m_PathBlockFiles = NewFolder
+            m_ExistPathBlockFiles = Directory.Exists(m_PathBlockFiles)
             SetValues()
         End If
     End Sub

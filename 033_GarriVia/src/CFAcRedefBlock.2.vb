@@ -230,6 +230,7 @@ Partial Public Class CFAcRedefBlock
         Dim Folder As String = GetFolder(RootFolder, "Blocs", SelectedPath)
         If Folder <> String.Empty Then
             m_PathBlockFiles = Folder
+            m_ExistPathBlockFiles = Directory.Exists(m_PathBlockFiles)
             SetValues()
         End If
     End Sub
