@@ -21,7 +21,7 @@ Partial Public Class CFAcRedefBlock
                 ' An empty Status means the row has not been processed yet.
                 If e.SelectedItems(0).SubItems("Status").Text = String.Empty Then
                     str.Append("Status : ...")
-                ElseIf e.SelectedItems(0).SubItems("Status").Text = ErrorStatus.AmbiguousOutput.ToString() Then
+                ElseIf e.SelectedItems(0).SubItems("Status").Text = "SelfReference" Then
                     str.Append(e.SelectedItems(0).SubItems("Status").Text & " : ")
                     str.Append("Le bloc " & e.SelectedItems(0).Text & " se réfère à lui-même.")
                 Else
@@ -42,6 +42,7 @@ Partial Public Class CFAcRedefBlock
         For Each Colonne As Infragistics.Win.UltraWinListView.UltraListViewSubItemColumn In LwSearchFilesAndBlocks.SubItemColumns
             Colonne.Sorting = Infragistics.Win.UltraWinListView.Sorting.Default
         Next
+        m_FindError = False
         Dim FilesNames As List(Of String) = Me.GetFiles()
         If m_FindError = True Then
             BtnFlag = ButtonFlag.btFind
@@ -62,8 +63,10 @@ Partial Public Class CFAcRedefBlock
             Me.StatusBar.Panels("Status").Text = FindBlockColl.Count.ToString + " Référence(s) trouvée(s)"
             Me.StatusBar.Refresh()
         End If
-        BtnRechercher.Text = "Mapper les listes"
-        BtnFlag = ButtonFlag.btMap
+        If m_FindError = False Then
+            BtnRechercher.Text = "Mapper les listes"
+            BtnFlag = ButtonFlag.btMap
+        End If
     End Function
 
     Private Function GetPath() As List(Of String)
@@ -150,6 +153,10 @@ Partial Public Class CFAcRedefBlock
                 End If
             End If
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
+            m_FindError = True
+        Catch ex As System.IO.IOException
+            m_FindError = True
+        Catch ex As System.UnauthorizedAccessException
             m_FindError = True
         End Try
         Return FilesNamelist
@@ -401,7 +408,7 @@ Partial Public Class CFAcRedefBlock
         ' processed.
         Dim ed As Editor = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor
         With LwMain
-            If .Items.Count > 1 Then
+            If .Items.Count > 0 Then
                 Try
                     For i As Integer = 0 To .Items.Count - 1
                         m_Item = .Items(i)

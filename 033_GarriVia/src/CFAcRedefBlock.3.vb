@@ -88,10 +88,10 @@ Partial Public Class CFAcRedefBlock
         Next
 
         'Liste des fichiers contenus dans le répertoire de recherche et ses sous dossiers
+        m_FindError = False
         Dim FileList As List(Of String) = GetFiles()
 
-        ' The button state is set here from m_FindError, but the end of this method always leaves
-        ' it in map mode.
+        ' The button state is set here from m_FindError; after an error it stays in find mode.
         If m_FindError Then
             BtnFlag = ButtonFlag.btFind
             BtnRechercher.Text = "Recherche"
@@ -109,8 +109,10 @@ Partial Public Class CFAcRedefBlock
             StatusBar.Panels("Status").Text = FindBlockColl.Count.ToString & " Référence(s) trouvée(s)"
             StatusBar.Refresh()
         End If
-        BtnRechercher.Text = "Mapper les listes"
-        BtnFlag = ButtonFlag.btMap
+        If Not m_FindError Then
+            BtnRechercher.Text = "Mapper les listes"
+            BtnFlag = ButtonFlag.btMap
+        End If
 #End Region
     End Function
 
@@ -222,6 +224,10 @@ Partial Public Class CFAcRedefBlock
                 End If
             End If
         Catch Ex As Autodesk.AutoCAD.Runtime.Exception
+                m_FindError = True
+        Catch Ex As IO.IOException
+                m_FindError = True
+        Catch Ex As UnauthorizedAccessException
                 m_FindError = True
         End Try
 #End Region
@@ -538,8 +544,8 @@ Partial Public Class CFAcRedefBlock
 
 
         With LwMain
-            ' This runs only when the list holds two or more rows.
-            If .Items.Count > 1 Then
+            ' This runs only when the list holds at least one row.
+            If .Items.Count > 0 Then
                 Try
                     Dim i As Integer
                     Dim PathBlock As String, NameBlock As String, NameBack As String
