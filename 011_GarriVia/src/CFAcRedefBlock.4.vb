@@ -42,9 +42,9 @@ Partial Public Class CFAcRedefBlock
     Try
 
       With LwMain
-        ' With one row or none, Exit Try skips the redefinition but still runs Finally and the
+        ' With no row, Exit Try skips the redefinition but still runs Finally and the
         ' regen below.
-        If .Items.Count <= 1 Then Exit Try
+        If .Items.Count <= 0 Then Exit Try
 
         ReDim ListLwFiltered(0)
 
@@ -67,7 +67,7 @@ Partial Public Class CFAcRedefBlock
 
         End While
 
-        If ListLwFiltered.Length <= 0 Then Exit Try
+        If Items <= 0 Then Exit Try
 
         'Vide le Listview et le remplit avec la selection
         .Items.Clear()
@@ -78,7 +78,7 @@ Partial Public Class CFAcRedefBlock
         Application.DoEvents()
 
         'S'il existe encore des elements
-        If .Items.Count > 1 Then
+        If .Items.Count > 0 Then
 
           Try
 
@@ -148,7 +148,7 @@ Partial Public Class CFAcRedefBlock
       End With
 
 
-    Catch ex As Exception
+    Catch ex As System.Exception
       AcApp.ShowAlertDialog(ex.Message)
     Finally
       ' Finally always puts the search button back in find mode, whether the run succeeded, failed
@@ -200,7 +200,7 @@ Partial Public Class CFAcRedefBlock
 
     Catch Ex As SerializationException
       MessageBox.Show("Erreur : " & Ex.Message, "SerializeFindBlockColl")
-    Catch Ex As Exception
+    Catch Ex As System.Exception
       MessageBox.Show("Erreur : " & Ex.Message, "SerializeFindBlockColl")
     End Try
   End Sub
@@ -219,17 +219,18 @@ Partial Public Class CFAcRedefBlock
       Dim mySerializer As New XmlSerializer(GetType(FindBlockCollection))
 
       ' To read the file, create a FileStream.
-      Dim myFileStream As New FileStream(XmlFileName, FileMode.Open)
+      Using myFileStream As New FileStream(XmlFileName, FileMode.Open)
 
-      ' Call the Deserialize method and cast to the object type.
-      m_FindBlockColl = CType(mySerializer.Deserialize(myFileStream), FindBlockCollection)
+        ' Call the Deserialize method and cast to the object type.
+        m_FindBlockColl = CType(mySerializer.Deserialize(myFileStream), FindBlockCollection)
 
-      myFileStream.Close()
-      myFileStream.Dispose()
+        myFileStream.Close()
+        myFileStream.Dispose()
+      End Using
 
     Catch Ex As SerializationException
       MessageBox.Show("Erreur : " & Ex.Message, "DeSerializeExcludeBlockslist")
-    Catch Ex As Exception
+    Catch Ex As System.Exception
       MessageBox.Show("Erreur : " & Ex.Message, "DeSerializeExcludeBlockslist")
     End Try
 
@@ -426,19 +427,19 @@ Partial Public Class CFAcRedefBlock
 #End Region
 
   ''' <summary>
-  ''' Adds the found block name to both the field and the list view, with no duplicate check. The
-  ''' key is the current count, so the third item gets "2".
+  ''' Adds the selected block name to both the field and the list view, with no duplicate check. The
+  ''' key is a new unique identifier.
   ''' </summary>
   Private Sub TsExcludeBloc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TsExcludeBloc.Click
 
     Dim BlockName As String
     If LwMain.SelectedItems.Count <> 1 Then Exit Sub
 
-    BlockName = LwMain.SelectedItems(0).SubItems("FoundBlock").Value.ToString
+    BlockName = LwMain.SelectedItems(0).Text
 
     m_ExcludeBlocklist.Add(BlockName)
 
-    LwExcludeBlock.Items.Add(LwExcludeBlock.Items.Count.ToString, BlockName)
+    LwExcludeBlock.Items.Add(Guid.NewGuid.ToString, BlockName)
     LwExcludeBlock.Refresh()
 
   End Sub
@@ -457,7 +458,7 @@ Partial Public Class CFAcRedefBlock
 
     ' Ajoute le bloc si il n'est pas déjà dans la liste
     If Not LwExcludeBlock.Items.Contains(BlkStr) Then
-      LwExcludeBlock.Items.Add(LwExcludeBlock.Items.Count.ToString, BlkStr)
+      LwExcludeBlock.Items.Add(Guid.NewGuid.ToString, BlkStr)
     End If
 
 
@@ -486,7 +487,7 @@ Partial Public Class CFAcRedefBlock
 
     m_ExcludeFilelist.Add(File)
 
-    LwExcludeFile.Items.Add(LwExcludeFile.Items.Count.ToString, File)
+    LwExcludeFile.Items.Add(Guid.NewGuid.ToString, File)
     LwExcludeFile.Refresh()
 
 
@@ -503,7 +504,7 @@ Partial Public Class CFAcRedefBlock
 
     ' Ajoute le bloc si il n'est pas déjà dans la liste
     If Not LwExcludeFile.Items.Contains(DwgFileName) Then
-      LwExcludeFile.Items.Add(LwExcludeFile.Items.Count.ToString, DwgFileName)
+      LwExcludeFile.Items.Add(Guid.NewGuid.ToString, DwgFileName)
     End If
 
   End Sub

@@ -149,7 +149,7 @@ Partial Public Class CFAcRedefBlock
             writer.Dispose()
         Catch ex As SerializationException
             MessageBox.Show("Erreur : " & ex.Message, "SerializeFindBlockColl")
-        Catch ex As Autodesk.AutoCAD.Runtime.Exception
+        Catch ex As System.Exception
             MessageBox.Show("Erreur : " & ex.Message, "SerializeFindBlockColl")
         End Try
     End Sub
@@ -167,15 +167,16 @@ Partial Public Class CFAcRedefBlock
                 ' Open file to Xml serialization
                 Dim index As New XmlSerializer(GetType(FindBlockCollection))
                 ' Create a FileStream to Xml file
-                Dim reader As New FileStream(XmlFileName, FileMode.Open)
-                ' Deserialize the collection from xml file.
-                m_FindBlockColl = CType(index.Deserialize(reader), FindBlockCollection)
-                ' Close file.
-                reader.Close()
-                reader.Dispose()
+                Using reader As New FileStream(XmlFileName, FileMode.Open)
+                    ' Deserialize the collection from xml file.
+                    m_FindBlockColl = CType(index.Deserialize(reader), FindBlockCollection)
+                    ' Close file.
+                    reader.Close()
+                    reader.Dispose()
+                End Using
             Catch ex As SerializationException
                 MessageBox.Show("Erreur : " & ex.Message, "DeSerializeExcludeBlockslist")
-            Catch ex As Autodesk.AutoCAD.Runtime.Exception
+            Catch ex As System.Exception
                 MessageBox.Show("Erreur : " & ex.Message, "DeSerializeExcludeBlockslist")
             End Try
         End If
@@ -204,7 +205,7 @@ Partial Public Class CFAcRedefBlock
             writer.Dispose()
         Catch ex As SerializationException
             MessageBox.Show("Erreur : " & ex.Message, "SerializeExcludeBlockslist")
-        Catch ex As Autodesk.AutoCAD.Runtime.Exception
+        Catch ex As System.Exception
             MessageBox.Show("Erreur : " & ex.Message, "SerializeExcludeBlockslist")
         End Try
     End Sub
@@ -222,15 +223,16 @@ Partial Public Class CFAcRedefBlock
                 ' Open file to Xml serialization
                 Dim index As New XmlSerializer(GetType(List(Of String)))
                 ' Create a FileStream to Xml file
-                Dim reader As New FileStream(XmlFileName, FileMode.Open)
-                ' Deserialize the collection from xml file.
-                m_ExcludeBlocklist = CType(index.Deserialize(reader), List(Of String))
-                ' Close file.
-                reader.Close()
-                reader.Dispose()
+                Using reader As New FileStream(XmlFileName, FileMode.Open)
+                    ' Deserialize the collection from xml file.
+                    m_ExcludeBlocklist = CType(index.Deserialize(reader), List(Of String))
+                    ' Close file.
+                    reader.Close()
+                    reader.Dispose()
+                End Using
             Catch ex As SerializationException
                 MessageBox.Show("Erreur : " & ex.Message, "DeSerializeExcludeBlockslist")
-            Catch ex As Autodesk.AutoCAD.Runtime.Exception
+            Catch ex As System.Exception
                 MessageBox.Show("Erreur : " & ex.Message, "DeSerializeExcludeBlockslist")
             End Try
         End If
@@ -259,7 +261,7 @@ Partial Public Class CFAcRedefBlock
             writer.Dispose()
         Catch ex As SerializationException
             MessageBox.Show("Erreur : " & ex.Message, "SerializeExcludeFileslist")
-        Catch ex As Autodesk.AutoCAD.Runtime.Exception
+        Catch ex As System.Exception
             MessageBox.Show("Erreur : " & ex.Message, "SerializeExcludeFileslist")
         End Try
     End Sub
@@ -276,15 +278,16 @@ Partial Public Class CFAcRedefBlock
                 ' Open file to Xml serialization
                 Dim index As New XmlSerializer(GetType(List(Of String)))
                 ' Create a FileStream to Xml file
-                Dim reader As New FileStream(XmlFileName, FileMode.Open)
-                ' Deserialize the collection from xml file.
-                m_ExcludeFilelist = CType(index.Deserialize(reader), List(Of String))
-                ' Close file.
-                reader.Close()
-                reader.Dispose()
+                Using reader As New FileStream(XmlFileName, FileMode.Open)
+                    ' Deserialize the collection from xml file.
+                    m_ExcludeFilelist = CType(index.Deserialize(reader), List(Of String))
+                    ' Close file.
+                    reader.Close()
+                    reader.Dispose()
+                End Using
             Catch ex As SerializationException
                 MessageBox.Show("Erreur : " & ex.Message, "DeSerializeExcludeFileslist")
-            Catch ex As Autodesk.AutoCAD.Runtime.Exception
+            Catch ex As System.Exception
                 MessageBox.Show("Erreur : " & ex.Message, "DeSerializeExcludeFileslist")
             End Try
         End If
@@ -321,7 +324,7 @@ Partial Public Class CFAcRedefBlock
             writer.Dispose()
         Catch ex As SerializationException
             MessageBox.Show("Erreur : " & ex.Message, "SerializeSearchFolderlist")
-        Catch ex As Autodesk.AutoCAD.Runtime.Exception
+        Catch ex As System.Exception
             MessageBox.Show("Erreur : " & ex.Message, "SerializeSearchFolderlist")
         End Try
     End Sub
@@ -338,15 +341,16 @@ Partial Public Class CFAcRedefBlock
                 ' Open file to Xml serialization
                 Dim index As New XmlSerializer(GetType(List(Of SearchFolderItem)))
                 ' Create a FileStream to Xml file
-                Dim reader As New FileStream(XmlFileName, FileMode.Open)
-                ' Deserialize the collection from xml file.
-                m_SearchFolderlist = CType(index.Deserialize(reader), List(Of SearchFolderItem))
-                ' Close file.
-                reader.Close()
-                reader.Dispose()
+                Using reader As New FileStream(XmlFileName, FileMode.Open)
+                    ' Deserialize the collection from xml file.
+                    m_SearchFolderlist = CType(index.Deserialize(reader), List(Of SearchFolderItem))
+                    ' Close file.
+                    reader.Close()
+                    reader.Dispose()
+                End Using
             Catch ex As SerializationException
                 MessageBox.Show("Erreur : " & ex.Message, "DeSerializeSearchFolderlist")
-            Catch ex As Autodesk.AutoCAD.Runtime.Exception
+            Catch ex As System.Exception
                 MessageBox.Show("Erreur : " & ex.Message, "DeSerializeSearchFolderlist")
             End Try
         End If
@@ -358,12 +362,12 @@ Partial Public Class CFAcRedefBlock
         Handles TsExcludeBloc.Click
         ' Exactly one selected row is required. With several selected rows nothing is excluded.
         If LwMain.SelectedItems.Count = 1 Then
-            Dim oBlockName As String = LwMain.SelectedItems(0).SubItems("FoundBlock").Value.ToString
+            Dim oBlockName As String = LwMain.SelectedItems(0).Text
             ' The name goes into both the list and the view. Only the view's contents survive
             ' SerializeExcludeBlockslist, which rebuilds the list from the view.
             m_ExcludeBlocklist.Add(oBlockName)
-            ' The item key is the item count at the time it is added.
-            LwExcludeBlock.Items.Add(LwExcludeBlock.Items.Count.ToString, oBlockName)
+            ' The item key is a new unique identifier.
+            LwExcludeBlock.Items.Add(Guid.NewGuid.ToString, oBlockName)
             LwExcludeBlock.Refresh()
         End If
     End Sub
@@ -374,7 +378,7 @@ Partial Public Class CFAcRedefBlock
         If LwSearchFilesAndBlocks.Items.Count > 0 AndAlso LwSearchFilesAndBlocks.SelectedItems.Count = 1 Then
             Dim oBlockName As String = LwSearchFilesAndBlocks.SelectedItems.First.SubItems("BlockName").Value.ToString()
             If Not LwExcludeBlock.Items.Contains(oBlockName) Then
-                LwExcludeBlock.Items.Add(LwExcludeBlock.Items.Count.ToString, oBlockName)
+                LwExcludeBlock.Items.Add(Guid.NewGuid.ToString, oBlockName)
             End If
         End If
     End Sub
@@ -395,7 +399,7 @@ Partial Public Class CFAcRedefBlock
         If LwMain.SelectedItems.Count = 1 Then
             Dim oFileName As String = LwMain.SelectedItems(0).SubItems("FoundFileBlock").Value.ToString()
             m_ExcludeFilelist.Add(oFileName)
-            LwExcludeFile.Items.Add(LwExcludeFile.Items.Count.ToString, oFileName)
+            LwExcludeFile.Items.Add(Guid.NewGuid.ToString, oFileName)
 
             LwExcludeFile.Refresh()
         End If
@@ -405,7 +409,7 @@ Partial Public Class CFAcRedefBlock
         If LwSearchFilesAndBlocks.Items.Count > 0 AndAlso LwSearchFilesAndBlocks.SelectedItems.Count = 1 Then
             Dim oFileName As String = CType(LwSearchFilesAndBlocks.SelectedItems.First.Tag, FindBlockItem).DwgFileName
             If Not LwExcludeFile.Items.Contains(oFileName) Then
-                LwExcludeFile.Items.Add(LwExcludeFile.Items.Count.ToString, oFileName)
+                LwExcludeFile.Items.Add(Guid.NewGuid.ToString, oFileName)
             End If
         End If
     End Sub
