@@ -443,7 +443,7 @@ Partial Public Class CFAciColor
 				Case Is = "ColorBleu" : Me.IndexColor = 5
 				Case Is = "ColorMagenta" : Me.IndexColor = 6
 				Case Is = "ColorBlanc" : Me.IndexColor = 7
-				Case Is = "DUCALQUE" : Me.IndexColor = 256
+				Case Is = "DUCALQUE" : Me.IndexColor = -1
 				' Index 0 falls through to the Control background below instead of a table color.
 				Case Is = "DUBLOC" : Me.IndexColor = 0
 				Case Else
@@ -480,7 +480,7 @@ Partial Public Class CFAciColor
 			ElseIf IsNum(.Text) Then
 				' Zero and numbers above 255 leave bIsOK at its default False, and IndexColor
 				' keeps its previous value.
-				If Convert.ToInt16(.Text) > 0 And Convert.ToInt16(.Text) <= 255 Then
+				If Convert.ToDouble(.Text) > 0 And Convert.ToDouble(.Text) <= 255 Then
 					Me.IndexColor = CInt(.Text)
 					bIsOK = True
 				End If
