@@ -14,9 +14,14 @@ Public Class CFLineWeightDlg
         LwLineWeigth.Items.Clear()
         InitLineWeigth()
 
-        ' Items(0) exists only because InitLineWeigth has just filled the list. It must stay the
-        ' "-3" entry so the selection matches the starting value.
-        LwLineWeigth.SelectedItems.Add(LwLineWeigth.Items(0))
+        ' The items exist only because InitLineWeigth has just filled the list. The entry whose key
+        ' matches the current value is selected so the selection matches the starting value.
+        For Each item As Infragistics.Win.UltraWinListView.UltraListViewItem In LwLineWeigth.Items
+            If item.Key = CStr(m_LineWeight) Then
+                LwLineWeigth.SelectedItems.Add(item)
+                Exit For
+            End If
+        Next
     End Sub
 
     Private Sub LwLineWeigth_ItemSelectionChanged(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinListView.ItemSelectionChangedEventArgs) Handles LwLineWeigth.ItemSelectionChanged
