@@ -29,7 +29,7 @@ Public Class CsAcTextCleaner
         Using acLckDoc As Autodesk.AutoCAD.ApplicationServices.DocumentLock = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.LockDocument
             Try
 
-                Dim Dlg As New CFAcTextCleaner
+                Using Dlg As New CFAcTextCleaner
                 With Dlg
 
                     ' The dialog reopens for any result other than OK or Cancel. Retry does
@@ -82,6 +82,7 @@ Public Class CsAcTextCleaner
                         End Select
                     Loop Until .DialogResult = DialogResult.OK Or .DialogResult = DialogResult.Cancel
                 End With
+                End Using
 
             Catch ex As Exception
                 ' Any failure ends the command here, and the dialog is not shown again.

@@ -22,7 +22,7 @@ Public Class CsAcTextCleaner
         ' the modal dialog loop is running.
         Using AcadDoc As DocumentLock = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.LockDocument
             Try
-                Dim AcTextCleaner As New CFAcTextCleaner
+                Using AcTextCleaner As New CFAcTextCleaner
                 With AcTextCleaner
                     Do
                         Autodesk.AutoCAD.ApplicationServices.Application.ShowModalDialog(AcTextCleaner)
@@ -73,6 +73,7 @@ Public Class CsAcTextCleaner
                         End Select
                     Loop Until .DialogResult = System.Windows.Forms.DialogResult.OK Or .DialogResult = System.Windows.Forms.DialogResult.Cancel
                 End With
+                End Using
             Catch ex As Autodesk.AutoCAD.Runtime.Exception
                 Ed.WriteMessage(("SSTEXTCLEANER *Error*"))
                 Ed.UpdateScreen()
