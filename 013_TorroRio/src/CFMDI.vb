@@ -1144,8 +1144,8 @@ Public Class CFMDI
     End Sub
 
     ''' <summary>
-    ''' Catalogue saves have no constraint branch. Any failure shows a message and leaves
-    ''' e.UpdateError unchanged.
+    ''' Catalogue saves have no constraint branch. Any failure shows a message and sets
+    ''' e.UpdateError.
     ''' </summary>
     Private Sub ObjCatalogue_DataUpdated(ByVal sender As Object, ByVal e As UpdateDataEndEventArgs) Handles ObjCatalogue.DataUpdated
         Try
@@ -1170,6 +1170,7 @@ Public Class CFMDI
         Catch ex As Exception
             MessageBox.Show("Erreur lors de l'enregistrement des Catalogues !." & ControlChars.CrLf & ex.Message _
                             , "UpdateDatas", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            e.UpdateError = True
         End Try
     End Sub
 
