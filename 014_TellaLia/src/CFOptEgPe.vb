@@ -208,6 +208,9 @@ Public Class CFOptEgPe
             SetRegSZ(RegRootKey.CurrentUser, "SSEGPE", "AliasNameEti_Eg", LstLayerEti.Text, False)
             SetRegSZ(RegRootKey.CurrentUser, "SSEGPE", "AliasNameCot_Eg", LstLayerCot.Text, False)
         Else
+            m_LayerNameTpe = LstLayerTpe.Text
+            m_LayerNameEti = LstLayerEti.Text
+            m_LayerNameCot = LstLayerCot.Text
             SetRegSZ(RegRootKey.CurrentUser, "SSEGPE", "LayerNameTpe_Eg", LstLayerTpe.Text, False)
             SetRegSZ(RegRootKey.CurrentUser, "SSEGPE", "LayerNameEti_Eg", LstLayerEti.Text, False)
             SetRegSZ(RegRootKey.CurrentUser, "SSEGPE", "LayerNameCot_Eg", LstLayerCot.Text, False)
@@ -248,7 +251,7 @@ Public Class CFOptEgPe
         CbGrpIsol.Text = GetRegSZ(RegRootKey.CurrentUser, "SSEGPE", "GrpLyIsolName", "PRFEG", False)
     End Sub
     Private Sub SetValues()
-        If m_TypeCadNorm = TypeCadNorm.CN_Alias Then
+        If OptUseCadNorm.Checked Then
             With GrpLayers
                 .Text = "CadNorm"
                 .HeaderAppearance.BackColor = Color.FromArgb(0, 192, 0)
@@ -387,8 +390,9 @@ Public Class CFOptEgPe
                 .LayerColl = LstLayers(False, False)
                 .DialogOnly = False
 
+                Dim DlgIsol As Form = CType(ObjAwLayerIsol, Form)
                 ShowModalDialog(ObjAwLayerIsol)
-                Select Case CType(ObjAwLayerIsol, Form).DialogResult
+                Select Case DlgIsol.DialogResult
                     ' Only OK copies the chosen group; None and Cancel keep the current text.
                     Case Windows.Forms.DialogResult.OK : CbGrpIsol.Text = .GroupeSelected
                     Case Windows.Forms.DialogResult.None
@@ -494,17 +498,17 @@ Public Class CFOptEgPe
     Private Sub ColorLstLayers()
         ' White means the layer exists in the drawing. Grey (224, 224, 224) means SetLayers would
         ' create it.
-        If ExistLayer(LstLayerTpe.Text) Then
+        If ExistLayer(If(OptUseCadNorm.Checked, m_CadNormItemTpe.LayerName, LstLayerTpe.Text)) Then
             LstLayerTpe.Appearance.BackColor = Color.White
         Else
             LstLayerTpe.Appearance.BackColor = Color.FromArgb(224, 224, 224)
         End If
-        If ExistLayer(LstLayerEti.Text) Then
+        If ExistLayer(If(OptUseCadNorm.Checked, m_CadNormItemEti.LayerName, LstLayerEti.Text)) Then
             LstLayerEti.Appearance.BackColor = Color.White
         Else
             LstLayerEti.Appearance.BackColor = Color.FromArgb(224, 224, 224)
         End If
-        If ExistLayer(LstLayerCot.Text) Then
+        If ExistLayer(If(OptUseCadNorm.Checked, m_CadNormItemCot.LayerName, LstLayerCot.Text)) Then
             LstLayerCot.Appearance.BackColor = Color.White
         Else
             LstLayerCot.Appearance.BackColor = Color.FromArgb(224, 224, 224)

@@ -238,10 +238,11 @@ Partial Public Class CFChSolDefProperties
     End Sub
 
     ''' <summary>
-    ''' A grey background marks a name that does not exist as a layer in the current drawing.
+    ''' A grey background marks a name that does not exist as a layer in the current drawing. In
+    ''' alias mode the layer resolved for the alias is looked up.
     ''' </summary>
     Private Sub ColorLstLayers()
-        If LorbeNia.CsLayers.ExistLayer(CbLayers.Text) Then
+        If LorbeNia.CsLayers.ExistLayer(If(OptUseCadNorm.Checked, m_InsCadNormLayerItem.LayerName, CbLayers.Text)) Then
             CbLayers.Appearance.BackColor = System.Drawing.Color.White
         Else
             CbLayers.Appearance.BackColor = System.Drawing.Color.FromArgb(224, 224, 224)

@@ -650,6 +650,17 @@ Public Class TellaLiaTests
             End Sub))
     End Sub
 
+    ''' <summary>SSOPTEGTPE (CFOptEgPe): the pipe layer name typed, not picked from the list, is the layer
+    ''' that Ok creates in the drawing.</summary>
+    <Fact>
+    Public Sub OptEgTpe_CreatesTheTypedLayer()
+        KeepSection("SSEGPE",
+            Sub()
+                Dim Out As String = RunOptNetwork("SSOPTEGTPE", "CFOptEgPe", "PRF_EG_TYPED")
+                Assert.True(LorbeNia.CsLayers.ExistLayer("PRF_EG_TYPED"), Out)
+            End Sub)
+    End Sub
+
     ''' <summary>A piece (its own block Name) whose reference point has the data given, inserted at Position.</summary>
     Private Shared Function InsertPiece(Position As Point3d, Name As String, Item As PtsItem) As ObjectId
         Dim Piece As ObjectId = InsertPiece(Position, Name), Pt As ObjectId
