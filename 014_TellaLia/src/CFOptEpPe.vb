@@ -398,8 +398,7 @@ Public Class CFOptEpPe
                 .LayerColl = LorbeNia.CsLayers.LstLayers(False, False)
                 .DialogOnly = False
                 ' Shown through AutoCAD's modal call so the dialog is owned by the AutoCAD window.
-                Application.ShowModalDialog(ObjAwLayerIsol)
-                Select Case CType(ObjAwLayerIsol, Form).DialogResult
+                Select Case Application.ShowModalDialog(ObjAwLayerIsol)
                     Case System.Windows.Forms.DialogResult.OK
                         ' Only OK changes the group. Cancel and None keep the current text.
                         CbGrpIsol.Text = .GroupeSelected
@@ -467,6 +466,11 @@ Public Class CFOptEpPe
     ''' check below only gates on MajLayers.
     ''' </summary>
     Private Sub MajStandardLayers(ByVal MajLayers As Boolean)
+        If MajLayers Then
+            m_LayerNameTpe = LstLayerTpe.Text
+            m_LayerNameEti = LstLayerEti.Text
+            m_LayerNameCot = LstLayerCot.Text
+        End If
         m_StandardColl.Clear()
         Dim TmpItem As New MelviBex.LayerItem
         With TmpItem
@@ -511,23 +515,30 @@ Public Class CFOptEpPe
     End Sub
     ''' <summary>
     ''' A white background means the layer already exists in the drawing. Grey (224,224,224) means
-    ''' it does not yet. The check uses the displayed text, so in alias mode it tests the alias
-    ''' text.
+    ''' it does not yet. In alias mode the check uses the layer name resolved for each alias.
     ''' </summary>
     Private Sub ColorLstLayers()
-        If ExistLayer(LstLayerTpe.Text) Then 'Calque existe c'est bon
+        Dim NameTpe As String = LstLayerTpe.Text
+        Dim NameEti As String = LstLayerEti.Text
+        Dim NameCot As String = LstLayerCot.Text
+        If OptUseCadNorm.Checked Then
+            NameTpe = m_CadNormItemTpe.LayerName
+            NameEti = m_CadNormItemEti.LayerName
+            NameCot = m_CadNormItemCot.LayerName
+        End If
+        If ExistLayer(NameTpe) Then 'Calque existe c'est bon
             CType(LstLayerTpe, Infragistics.Win.UltraWinEditors.TextEditorControlBase).Appearance.BackColor = System.Drawing.Color.White
         Else
             CType(LstLayerTpe, Infragistics.Win.UltraWinEditors.TextEditorControlBase).Appearance.BackColor = System.Drawing.Color.FromArgb(224, 224, 224)
         End If
 
-        If ExistLayer(LstLayerEti.Text) Then 'Calque existe c'est bon
+        If ExistLayer(NameEti) Then 'Calque existe c'est bon
             CType(LstLayerEti, Infragistics.Win.UltraWinEditors.TextEditorControlBase).Appearance.BackColor = System.Drawing.Color.White
         Else
             CType(LstLayerEti, Infragistics.Win.UltraWinEditors.TextEditorControlBase).Appearance.BackColor = System.Drawing.Color.FromArgb(224, 224, 224)
         End If
 
-        If ExistLayer(LstLayerCot.Text) Then 'Calque existe c'est bon
+        If ExistLayer(NameCot) Then 'Calque existe c'est bon
             CType(LstLayerCot, Infragistics.Win.UltraWinEditors.TextEditorControlBase).Appearance.BackColor = System.Drawing.Color.White
         Else
             CType(LstLayerCot, Infragistics.Win.UltraWinEditors.TextEditorControlBase).Appearance.BackColor = System.Drawing.Color.FromArgb(224, 224, 224)
