@@ -372,7 +372,7 @@ Public Class CFOptEuPe
     ''' cannot be clicked. Layer-name mode allows free names and colours picked with the swatches.
     ''' </summary>
     Private Sub SetValues()
-        If m_TypeCadNorm = TypeCadNorm.CadNorm Then
+        If OptUseCadNorm.Checked Then
             With GrpLayers
                 .Text = "CadNorm"
                 .HeaderAppearance.BackColor = Color.FromArgb(0, 192, 0)
@@ -391,7 +391,7 @@ Public Class CFOptEuPe
 
             LstLayerTpe.DropDownStyle = Infragistics.Win.DropDownStyle.DropDown
             LstLayerEti.DropDownStyle = Infragistics.Win.DropDownStyle.DropDown
-            LstLayerEti.DropDownStyle = Infragistics.Win.DropDownStyle.DropDown
+            LstLayerCot.DropDownStyle = Infragistics.Win.DropDownStyle.DropDown
 
             LstLayerTpe.Text = m_AliasNameTpe
             LstLayerEti.Text = m_AliasNameEti
@@ -421,7 +421,7 @@ Public Class CFOptEuPe
 
             LstLayerTpe.DropDownStyle = Infragistics.Win.DropDownStyle.Default
             LstLayerEti.DropDownStyle = Infragistics.Win.DropDownStyle.Default
-            LstLayerEti.DropDownStyle = Infragistics.Win.DropDownStyle.Default
+            LstLayerCot.DropDownStyle = Infragistics.Win.DropDownStyle.Default
 
             LstLayerTpe.Text = m_LayerNameTpe
             LstLayerEti.Text = m_LayerNameEti
@@ -452,6 +452,9 @@ Public Class CFOptEuPe
                 If OptUseCadNorm.Checked Then
                     Call MajCadNormLayers(True)
                 Else
+                    m_LayerNameTpe = LstLayerTpe.Text
+                    m_LayerNameEti = LstLayerEti.Text
+                    m_LayerNameCot = LstLayerCot.Text
                     Call MajStandardLayers(True)
                 End If
 
@@ -462,6 +465,9 @@ Public Class CFOptEuPe
                 If OptUseCadNorm.Checked Then
                     Call MajCadNormLayers(True)
                 Else
+                    m_LayerNameTpe = LstLayerTpe.Text
+                    m_LayerNameEti = LstLayerEti.Text
+                    m_LayerNameCot = LstLayerCot.Text
                     Call MajStandardLayers(True)
                 End If
 
@@ -697,24 +703,24 @@ Public Class CFOptEuPe
     End Sub
 
     ''' <summary>
-    ''' White when a layer with the list's text exists in the drawing, light grey (224,224,224) when
-    ''' it does not.
+    ''' White when a layer with the list's text (in alias mode, the layer of the alias) exists in the
+    ''' drawing, light grey (224,224,224) when it does not.
     ''' </summary>
     Private Sub ColorLstLayers()
 
-        If CsLayers.ExistLayer(LstLayerTpe.Text) Then
+        If CsLayers.ExistLayer(If(OptUseCadNorm.Checked, m_CadNormItemTpe.LayerName, LstLayerTpe.Text)) Then
             LstLayerTpe.Appearance.BackColor = Color.White
         Else
             LstLayerTpe.Appearance.BackColor = Color.FromArgb(224, 224, 224)
         End If
 
-        If CsLayers.ExistLayer(LstLayerEti.Text) Then
+        If CsLayers.ExistLayer(If(OptUseCadNorm.Checked, m_CadNormItemEti.LayerName, LstLayerEti.Text)) Then
             LstLayerEti.Appearance.BackColor = Color.White
         Else
             LstLayerEti.Appearance.BackColor = Color.FromArgb(224, 224, 224)
         End If
 
-        If CsLayers.ExistLayer(LstLayerCot.Text) Then
+        If CsLayers.ExistLayer(If(OptUseCadNorm.Checked, m_CadNormItemCot.LayerName, LstLayerCot.Text)) Then
             LstLayerCot.Appearance.BackColor = Color.White
         Else
             LstLayerCot.Appearance.BackColor = Color.FromArgb(224, 224, 224)
