@@ -585,11 +585,17 @@ Public Class CFOptVePe
 
     ''' <summary>
     ''' Rebuilds the three layer definitions (on, thawed, unlocked, Continuous) from the m_ fields.
-    ''' With MajLayers False it only prepares the collection; True passes it to CsLayers.SetLayers
-    ''' together with the OptSetColor choice.
+    ''' With MajLayers False it only prepares the collection; True first takes the names from the
+    ''' list text, then passes it to CsLayers.SetLayers together with the OptSetColor choice.
     ''' </summary>
     Private Sub MajStandardLayers(ByVal MajLayers As Boolean)
         Dim LayerItem As LayerItem
+
+        If MajLayers Then
+            Me.m_LayerNameTpe = LstLayerTpe.Text
+            Me.m_LayerNameEti = LstLayerEti.Text
+            Me.m_LayerNameCot = LstLayerCot.Text
+        End If
 
         Call m_StandardColl.Clear()
 
@@ -631,23 +637,33 @@ Public Class CFOptVePe
     End Sub
 
     ''' <summary>
-    ''' White when a layer with the list text exists in the drawing, grey (224, 224, 224) otherwise,
-    ''' so missing layers stand out.
+    ''' White when a layer with the list text (in CadNorm mode, the layer of the alias) exists in the
+    ''' drawing, grey (224, 224, 224) otherwise, so missing layers stand out.
     ''' </summary>
     Private Sub ColorLstLayers()
-        If CsLayers.ExistLayer(Me.LstLayerTpe.Text) Then
+        Dim NameTpe As String = Me.LstLayerTpe.Text
+        Dim NameEti As String = Me.LstLayerEti.Text
+        Dim NameCot As String = Me.LstLayerCot.Text
+
+        If Me.OptUseCadNorm.Checked Then
+            NameTpe = m_CadNormItemTpe.LayerName
+            NameEti = m_CadNormItemEti.LayerName
+            NameCot = m_CadNormItemCot.LayerName
+        End If
+
+        If CsLayers.ExistLayer(NameTpe) Then
             Me.LstLayerTpe.Appearance.BackColor = Color.White
         Else
             Me.LstLayerTpe.Appearance.BackColor = Color.FromArgb(224, 224, 224)
         End If
 
-        If CsLayers.ExistLayer(Me.LstLayerEti.Text) Then
+        If CsLayers.ExistLayer(NameEti) Then
             Me.LstLayerEti.Appearance.BackColor = Color.White
         Else
             Me.LstLayerEti.Appearance.BackColor = Color.FromArgb(224, 224, 224)
         End If
 
-        If CsLayers.ExistLayer(Me.LstLayerCot.Text) Then
+        If CsLayers.ExistLayer(NameCot) Then
             Me.LstLayerCot.Appearance.BackColor = Color.White
         Else
             Me.LstLayerCot.Appearance.BackColor = Color.FromArgb(224, 224, 224)
