@@ -156,7 +156,7 @@ Public Class CsEuTpeEtiJig
 
         ' An unchanged point returns NoChange, so Update is not called and the leader is not
         ' redrawn.
-        If m_tempPoint = res.Value Then
+        If res.Status = PromptStatus.OK AndAlso m_tempPoint = res.Value Then
             Return SamplerStatus.NoChange
         ElseIf res.Status = PromptStatus.OK Then
             ' Update the current point and return OK:
