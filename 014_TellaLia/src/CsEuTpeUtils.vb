@@ -628,7 +628,7 @@ Public Class CsEuTpeUtils
                             Dim Pt_n As Point3d = PtNewSoudure
                             If ST_Blk.ScaleFactors.X < 0 Then
                                 ' On remet ScaleFactors.X = 1.0
-                                ST_Blk.ScaleFactors = New Scale3d(Math.Abs(ST_Blk.ScaleFactors.X), ST_Blk.ScaleFactors.Y, ST_Blk.ScaleFactors.X)
+                                ST_Blk.ScaleFactors = New Scale3d(Math.Abs(ST_Blk.ScaleFactors.X), ST_Blk.ScaleFactors.Y, ST_Blk.ScaleFactors.Z)
                                 ' After the scale flip, the insertion point is set to the end
                                 ' opposite the picked label, and the tube is aimed from there at
                                 ' the new weld point.
