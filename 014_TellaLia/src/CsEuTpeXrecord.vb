@@ -35,13 +35,14 @@ Public Class CsEuTpeXrecord
 
     ''' <summary>
     ''' Msg only controls whether the "nothing to copy" box is shown. The result is Nothing when
-    ''' no object is picked.
+    ''' no object is picked, or when the object is not a block reference holding a record.
     ''' </summary>
     Public Shared Function CopyTpeInfos(ByVal Msg As Boolean) As TpeInfosItem
         Dim TpeInfosItem As TpeInfosItem = Nothing
         Dim ObjId As ObjectId = CsGetEntity.GetEntity(vbCrLf & "Sélectionnez un Tuyau Pe : ")
         If ObjId <> ObjectId.Null Then
             TpeInfosItem = GetXrdTpeInfos(ObjId)
+            If Not ObjId.ObjectClass.IsDerivedFrom(RXObject.GetClass(GetType(BlockReference))) OrElse CsXrecord.GetXrecord("SS_SYM_XRECORD", ObjId).Count = 0 Then TpeInfosItem = Nothing
             If TpeInfosItem Is Nothing Then
                 If Msg Then MessageBox.Show("Cet Objet ne contient pas d'informations à Copier !.", "Copie les Informations d'un Tuyau Pe", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If

@@ -219,6 +219,17 @@ Public Class TellaLiaTests
         Assert.Equal(12, CsEuTpeXrecord.GetXrdTpeInfos(Target).NoTroncon)
     End Sub
 
+    ''' <summary>SSCOPYTPEINFOS on a block holding no pipe data copies nothing: a paste then leaves the
+    ''' target pipe's data as it was.</summary>
+    <Fact>
+    Public Sub CopyTpeInfos_FromAnObjectWithoutData_PastesNothing()
+        Dim Target As ObjectId = InsertPipe(0, 1000, 14500)
+        Run("SSCHANGETRONCON", Hex(Target), "34")
+        Dim Out As String = Run("SSCOPYTPEINFOS", Hex(InsertPiece(New Point3d(3000, 14500, 0))))
+        Out &= Run("SSPASTETPEINFOS", Hex(Target), "")
+        Assert.True(34 = CsEuTpeXrecord.GetXrdTpeInfos(Target).NoTroncon, Out)
+    End Sub
+
     ''' <summary>SSINSTPS inserts the reference point block, which the end of the command puts on
     ''' layer SSYM_REFPOINTS (SetInsertPts).</summary>
     <Fact>
