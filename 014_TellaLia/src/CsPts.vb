@@ -833,12 +833,12 @@ Public Class CsPts
 
         ' X Négatif et Y Négatifs
         If Blk.ScaleFactors.X < 0 And Blk.ScaleFactors.Y < 0 Then
-            ' When both X and Y scales are negative, only the last assignment counts, and it reads
-            ' m_Angle as it stood before this call. If either scale factor is exactly zero, none
+            ' When both X and Y scales are negative, only the last assignment counts, and it adds
+            ' half a turn to the point's rotation. If either scale factor is exactly zero, none
             ' of the four cases matches and the result is 0.
             GetPtsAngle = Math.PI - PtsAngleRadian
             GetPtsAngle = 2 * Math.PI - m_Angle
-            GetPtsAngle = GetAngleAdjust(RadToDeg(m_Angle + Blk.Rotation))
+            GetPtsAngle = GetAngleAdjust(RadToDeg(Math.PI + PtsAngleRadian + Blk.Rotation))
         End If
 
     End Function
@@ -911,6 +911,7 @@ Public Class CsPts
                         .DefaultValue = CsAppEuPe.DefTpeDiamètre
                     End With
                     Dim PDR As PromptDoubleResult = Ed.GetDouble(PDD)
+                    m_Canceled = False
                     Select Case PDR.Status
                         Case PromptStatus.Cancel
                             m_Canceled = True
