@@ -112,8 +112,9 @@ Public Class CsSoudure
     End Property
 
     ''' <summary>
-    ''' Only m_Result is reset on each call. Block, point, block name and IsEuTpe keep the
-    ''' previous call's values when this call does not overwrite them. FirstPoint only changes
+    ''' Only m_Result and the block are reset on each call. Point and block name keep the
+    ''' previous call's values when this call does not overwrite them, and IsEuTpe follows the
+    ''' block name. FirstPoint only changes
     ''' the prompt in Coupe mode.
     ''' </summary>
     Public Function GetPointSoudure(ByVal FirstPoint As Boolean) As sdResult
@@ -126,6 +127,7 @@ Public Class CsSoudure
             ' This default prompt is kept for any genre other than Piece and Coupe.
             Dim Prompt As String = vbCrLf & "Sélectionnez une pièce ou un objet / ou <RETURN> pour un point de soudure : "
             m_Result = sdResult.None
+            m_Blk = Nothing
 
             Select Case m_GenreSoudure
                 Case EuPeGenreSoudure.Piece
@@ -183,12 +185,12 @@ Public Class CsSoudure
                         End If
                     End If
                     If m_Result = sdResult.Success Then
-                        ' AllowNone means Enter returns PromptStatus.None. No case handles it,
-                        ' so the result stays Success and m_sPoint keeps its earlier value.
+                        ' AllowNone means Enter returns PromptStatus.None, which is treated
+                        ' like a cancel, so m_sPoint keeps its earlier value.
                         Dim OptPt As New PromptPointOptions(vbCrLf & m_PromptPoint) With {.AllowNone = True}
                         Dim PtRes As PromptPointResult = Ed.GetPoint(OptPt)
                         Select Case PtRes.Status
-                            Case PromptStatus.Cancel
+                            Case PromptStatus.Cancel, PromptStatus.None
                                 m_Result = sdResult.Canceled
                             Case PromptStatus.OK
                                 m_sPoint = PtRes.Value
@@ -230,6 +232,8 @@ Public Class CsSoudure
             ' Option Compare Text makes this test case-insensitive.
             If m_BlockName = "SSDYNTUPE" Then
                 m_IsEuTpe = True
+            Else
+                m_IsEuTpe = False
             End If
             Tr.Commit()
         Catch ex As Exception
