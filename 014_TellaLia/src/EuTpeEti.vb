@@ -116,8 +116,6 @@ Public Class CsEuTpeEti
         ' ----------------------------------------------------------------------
         '        Test Existance information sur Pe    "
         ' ----------------------------------------------------------------------
-        If CsAppEuPe.ObjEuTpeInsert.AsEtiquette() Then CsAppEuPe.ObjEuTpeInsert.DeleteEtiquette()
-
         ' ----------------------------------------------------------------------
         '            SET ATTRIBUT  Objet Tpe
         ' ----------------------------------------------------------------------
@@ -139,6 +137,7 @@ Public Class CsEuTpeEti
         '   Arg2 : Object Id Mleader
         ' -------------------------------------------------------
         If CsAppEuPe.MleaderObjId.IsValid And Not CsAppEuPe.MleaderObjId.IsErased Then
+          If CsAppEuPe.ObjEuTpeInsert.AsEtiquette() Then CsAppEuPe.ObjEuTpeInsert.DeleteEtiquette()
           ' HandleEti must be set before UpdateTpeInfos so the saved pipe data includes the new
           ' label.
           CsAppEuPe.ObjEuTpeInsert.HandleEti = CsAppEuPe.MleaderObjId.Handle.Value

@@ -370,6 +370,17 @@ Public Class TellaLiaTests
         End Using
     End Sub
 
+    ''' <summary>SSINSERTEUETI on a labelled pipe, its placement cancelled: the pipe keeps its label.</summary>
+    <Fact>
+    Public Sub InsertEti_Cancelled_KeepsTheOldLabel()
+        Dim Pipe As ObjectId = InsertPipe(0, 1000, 14000)
+        Dim Old As Long = CsEuTpeXrecord.GetXrdTpeInfos(Pipe).HandleEti
+        Dim Out As String = Run("SSINSERTEUETI", Hex(Pipe))
+        Dim Eti As ObjectId = LorbeNia.CsObjectId.HandleToObjectId(Old)
+        Assert.True(Eti.IsValid AndAlso Not Eti.IsErased, Out)
+        Assert.Equal(Old, CsEuTpeXrecord.GetXrdTpeInfos(Pipe).HandleEti)
+    End Sub
+
     ''' <summary>SSOUDUREROT turns the picked pipe about the weld point given by the angle typed
     ''' (CsAcCmd.AcRotate).</summary>
     <Fact>
