@@ -125,6 +125,7 @@ Partial Public Class CFsMateriel
 		Finally
 			BdsEntete.CurrencyManager.Refresh()
 			BdsEntete.RaiseListChangedEvents = True
+			frm.Dispose()
 		End Try
 
 	End Sub
@@ -234,11 +235,10 @@ Partial Public Class CFsMateriel
 
 	Private Sub SetSelHighlight()
 
-		' HandleColl is cleared only when rows are selected. With no selection, the handles from
-		' the previous call stay in it.
+		' HandleColl is cleared first, so with no selection it stays empty.
+		HandleColl.Clear()
 		If GridAcReference.Rows.Count > 0 Then
 			If GridAcReference.Selected.Rows.Count > 0 Then
-				HandleColl.Clear()
 				Dim Row As UltraGridRow
 				Dim Rowenumerate As RowEnumerator = GridAcReference.Selected.Rows.GetEnumerator
 				Do While Rowenumerate.MoveNext
@@ -275,7 +275,10 @@ Partial Public Class CFsMateriel
 			End Select
 
 		Catch ex As Exception
-
+			MessageBox.Show(ex.Message,
+							"ChpDwgName_EditorButtonClick",
+							MessageBoxButtons.OK,
+							MessageBoxIcon.Error)
 		End Try
 
 	End Sub
@@ -292,7 +295,7 @@ Partial Public Class CFsMateriel
 
 		' Start folder order: the folder of the current text, then the last folder saved in the
 		' registry, then My Documents.
-		If Directory.Exists(Path.GetDirectoryName(FindFile)) Then
+		If Not String.IsNullOrEmpty(FindFile) AndAlso FindFile.IndexOfAny(Path.GetInvalidPathChars()) < 0 AndAlso Directory.Exists(Path.GetDirectoryName(FindFile)) Then
 			DwgPath = Path.GetDirectoryName(FindFile)
 		Else
 			If Directory.Exists(DefPath) Then
@@ -382,6 +385,9 @@ Partial Public Class CFsMateriel
 
 			Case "GridObjets"
 				InitCtxGridObjets(sMenu, CollRowSel)
+
+			Case "GridCatalogue"
+				InitCtxGridCatalogue(sMenu, CollRowSel)
 		End Select
 
 	End Sub
@@ -393,7 +399,8 @@ Partial Public Class CFsMateriel
 			Case "MnuStripCommun"
 
 
-				With CtxMenu.Items("CtxActualise")
+				' The catalogue menu's "Actualise" item is named ToolStripMenuItem1.
+				With CtxMenu.Items("ToolStripMenuItem1")
 					.Text = "Actualise"
 					.Visible = False
 					.Enabled = True
@@ -703,7 +710,7 @@ Partial Public Class CFsMateriel
 					End If
 
 			Case "CtxDefTarif"
-				If Grid.Rows.Count > 1 Then
+				If Grid.Rows.Count > 0 Then
 					CollRowSel = Grid.Selected.Rows
 					'is selection ?
 					If CollRowSel.Count = 1 Then

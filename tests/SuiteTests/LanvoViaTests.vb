@@ -310,4 +310,33 @@ Public Class LanvoViaTests
         End Using
     End Sub
 
+    ''' <summary>A right-click on a selected catalogue article opens the catalogue's menu set up for it: the article
+    ''' goes to the material or prefabrication list, the reference list is not offered.</summary>
+    <Fact>
+    Public Sub CatalogueMenu_IsSetUpForTheCatalogue()
+        Using Data As New SelrevelTestData(), Box As New Boxes
+            SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Texte] ([Tarif], [NoArticle], [Désignation], [Unité]) VALUES (?, ?, ?, ?)", "SELREVEL", "T-100", "Tube acier 1/2", "m")
+            SelrevelTestData.Scalar(Data.Catalogue, "INSERT INTO [Article Prix] ([Tarif], [NoArticle], [EDV], [Dimension], [PrixNet], [PrixBrut], [PrixPrefab]) VALUES (?, ?, ?, ?, ?, ?, ?)", "SELREVEL", "T-100", 1, "15", 12.5, 20, 30)
+            Dim H As New Host
+            Using Frm = OpenSeeded(H)
+                Ctl(Of Infragistics.Win.UltraWinTabControl.UltraTabPageControl)(Frm, "UltraTabPageControl4").Tab.Selected = True
+                Pump()
+                Dim Grid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridCatalogue")
+                Dim View = Grid.Controls.OfType(Of DataGridView)().Single()
+                Grid.Rows(0).Selected = True
+                Dim Cell = View.GetCellDisplayRectangle(1, 0, True)
+                SelrevelTestData.PointerClick(View, Cell.X + 5, Cell.Y + 5, 3)
+                Dim Menu = Grid.ContextMenuStrip
+                Try
+                    Assert.True(Menu.Visible)
+                    Assert.False(Menu.Items("CtxAddReference").Available)
+                    Assert.True(Menu.Items("CtxAddMateriel").Available)
+                Finally
+                    Menu.Close()
+                End Try
+                Assert.True(Box.Texts.Count = 0, String.Join(" | ", Box.Texts))
+            End Using
+        End Using
+    End Sub
+
 End Class
