@@ -304,6 +304,7 @@ Partial Public Class CFsMateriel
                 .PrixNet = CSng(iRow.Cells("PrixNet").Value)
                 .PrixBrut = CSng(iRow.Cells("PrixBrut").Value)
                 .PrixPrefab = CSng(iRow.Cells("PrixPrefab").Value)
+                .PrixTotal = ConvertToSingle(iRow.Cells("PrixTotal").Value.ToString, 0, 0)
             End With
             Return NewDetailRow
         Catch Ex As Exception
@@ -351,10 +352,8 @@ Partial Public Class CFsMateriel
                     ' Only rows that have both a section number and a length become cuts. All
                     ' other selected rows are passed over.
                     If iNoTroncon > 0 And iLongueur > 0 Then
-                        ' These two assignments change the reference row itself, not only the cut
-                        ' row made from it.
-                        DrSel.Qte = 1
-                        DrSel.Unité = "pce"
+                        ' The cut row gets its own quantity and unit in AddNewRowDebitage, so the
+                        ' reference row is left as it is.
                         Dim NewDetailRow As DsDatas.sMat_DebitageRow = AddNewRowDebitage(DrSel)
                         If NewDetailRow IsNot Nothing Then Ds_Datas.sMat_Debitage.AddsMat_DebitageRow(NewDetailRow)
                     End If
