@@ -299,8 +299,8 @@ Partial Public Class CFsMateriel
     '-- AJOUTE NOUVELLE LIGNE TABLE PREFABRICATION
     '------------------------------------------------------
     Private Function AddNewRowPrf(ByVal iRow As DataRow) As TelreNex.DsDatas.sMat_PrefabricationRow
-        ' Builds a detached row from a reference row. The caller adds it to the table, and Nothing
-        ' is returned when any field fails to convert.
+        ' Builds a detached row from a reference row. The caller adds it to the table, and an error
+        ' raised while filling any field is passed on to the caller.
         AddNewRowPrf = Nothing
 
         Try
@@ -316,8 +316,8 @@ Partial Public Class CFsMateriel
                 .NoCAN = ConvertToSingle(iRow("NoCAN").ToString, 0, 0)
                 .NoArticle = iRow("NoArticle").ToString
                 .Désignation = iRow("Désignation").ToString
-                ' Qte and EDV are assigned without conversion, so a null there makes the whole row
-                ' Nothing.
+                ' Qte and EDV are assigned without conversion, so a null there raises an error to
+                ' the caller.
                 .Qte = iRow("Qte")
                 .MQte = iRow("Qte")   '-- QTE INITIALE (AVANT MODIF UTILISATEUR)
                 .Unité = iRow("Unité").ToString
@@ -336,6 +336,7 @@ Partial Public Class CFsMateriel
 
         Catch Ex As Exception
             AddNewRowPrf = Nothing
+            Throw
         End Try
 
     End Function
@@ -345,7 +346,7 @@ Partial Public Class CFsMateriel
     '-- A PARTIR DE LIGNES REQUETES SÉLECTIONNÉES
     '------------------------------------------------------
     Private Function AddNewRowPrfSel(ByVal iRow As UltraGridRow) As DataRow
-        ' Same rule as for cutting rows: a detached row, or Nothing on any exception.
+        ' Builds a detached row from a grid row, and passes any exception on to the caller.
         AddNewRowPrfSel = Nothing
 
         Try
@@ -378,6 +379,7 @@ Partial Public Class CFsMateriel
             AddNewRowPrfSel = sMat_PrefabricationRow
 
         Catch Ex As Exception
+            Throw
         End Try
     End Function
 
