@@ -96,9 +96,7 @@ Partial Public Class CFsMateriel
             Ds_Datas.sCom_Client.Merge(DataSet.sCom_Client)
             Ds_Datas.sCom_Objet.Merge(DataSet.sCom_Objet)
 
-            ' Re-enabled only after every table is merged, so formulas see the full set at once.
-            UltraCalcManager.EventManager.AllEventsEnabled = True
-            BdsEntete.ResumeBinding()
+
 
 
 
@@ -106,6 +104,9 @@ Partial Public Class CFsMateriel
         Catch ex As Exception
             MessageBox.Show("Erreur lors du chargement des Listes Matériel !." + vbCrLf + ex.Message, "SetDatas", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
+            ' Re-enabled once the merge is over, so formulas see the full set at once.
+            UltraCalcManager.EventManager.AllEventsEnabled = True
+            BdsEntete.ResumeBinding()
             StatusBar.Panels("Status").Text = ""
         End Try
     End Function
@@ -321,13 +322,13 @@ Partial Public Class CFsMateriel
                 StatusBar.Panels("ProgressBar").ProgressBarInfo.Value = 0
                 D = Nothing
 
-                For Each D In Ds_Datas.sMat_Reference
+                For Each D In Ds_Datas.sMat_Reference.Select()
                     Try
                         With D
                             ' ShowMessage is False, so the check runs without prompts.
                             If Not ExistNoSortie(.NoSortie, False) Then
-                                ' Delete marks the row for removal at save. A row already marked
-                                ' throws when its NoSortie is read, and the catch below skips it.
+                                ' Delete marks the row for removal at save (a row added since the
+                                ' load leaves the table); Select() listed only current rows.
                                 .Delete()
                                 m_CtrlDatasDeleted += 1
                                 StatusBar.Panels("Deleted").Text = m_CtrlDatasDeleted.ToString
@@ -369,7 +370,7 @@ Partial Public Class CFsMateriel
                 StatusBar.Panels("ProgressBar").ProgressBarInfo.Value = 0
                 D = Nothing
 
-                For Each D In Ds_Datas.sMat_Materiel
+                For Each D In Ds_Datas.sMat_Materiel.Select()
                     Try
                         With D
                             ' Rows already deleted are skipped before their fields are read.
@@ -416,7 +417,7 @@ Partial Public Class CFsMateriel
                 StatusBar.Panels("ProgressBar").ProgressBarInfo.Value = 0
                 D = Nothing
 
-                For Each D In Ds_Datas.sMat_Prefabrication
+                For Each D In Ds_Datas.sMat_Prefabrication.Select()
                     Try
                         With D
                             If Not ExistNoSortie(.NoSortie, False) Then
@@ -459,7 +460,7 @@ Partial Public Class CFsMateriel
                 StatusBar.Panels("ProgressBar").ProgressBarInfo.Value = 0
                 D = Nothing
 
-                For Each D In Ds_Datas.sMat_Debitage
+                For Each D In Ds_Datas.sMat_Debitage.Select()
                     Try
                         With D
                             If Not ExistNoSortie(.NoSortie, False) Then
