@@ -158,8 +158,14 @@ Partial Public Class CFsMateriel
     Private Sub SaveDualScreen()
 
         My.Settings.CFAcMaterielWindowState = Me.WindowState
-        My.Settings.CFAcMaterielLocation = Me.Location
-        My.Settings.CFAcMaterielSize = Me.Size
+        If Me.WindowState = FormWindowState.Minimized Then
+            ' A minimized form keeps its normal bounds in RestoreBounds.
+            My.Settings.CFAcMaterielLocation = Me.RestoreBounds.Location
+            My.Settings.CFAcMaterielSize = Me.RestoreBounds.Size
+        Else
+            My.Settings.CFAcMaterielLocation = Me.Location
+            My.Settings.CFAcMaterielSize = Me.Size
+        End If
 
         ' Save the settings.
         My.Settings.Save()
