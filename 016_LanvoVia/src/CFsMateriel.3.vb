@@ -301,6 +301,12 @@ Partial Public Class CFsMateriel
         For Each u In GridObjets.DisplayLayout.Bands
             u.ColumnFilters.ClearAllFilters()
         Next
+        For Each u In GridDebitage.DisplayLayout.Bands
+            u.ColumnFilters.ClearAllFilters()
+        Next
+        For Each u In GridDebitageRegroup.DisplayLayout.Bands
+            u.ColumnFilters.ClearAllFilters()
+        Next
         For Each u In CbAdresse.DisplayLayout.Bands
             u.ColumnFilters.ClearAllFilters()
         Next
@@ -633,7 +639,7 @@ Partial Public Class CFsMateriel
                 With GridObjets.DisplayLayout.Bands(0).SortedColumns
                     .RefreshSort(True)
                 End With
-            Case "BdnFdClearAllFilter"
+            Case "BdnClearAllFilter"
                 ClearAllFilters()
             Case "BdnImprime"
                 Select Case Tab.ActiveTab.Key
