@@ -258,7 +258,7 @@ Partial Public Class CFsMateriel
 
     Private Sub GridPrefabrication_AfterRowFilterChanged(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.AfterRowFilterChangedEventArgs) Handles GridPrefabrication.AfterRowFilterChanged
         ' The caption counts only the rows that pass the current filter.
-        GridPrefabrication.Text = "Liste Debitage (" & GridPrefabrication.Rows.FilteredInRowCount.ToString & ")"
+        GridPrefabrication.Text = "Liste Préfabrication (" & GridPrefabrication.Rows.FilteredInRowCount.ToString & ")"
     End Sub
 
     ''' <summary>
