@@ -48,6 +48,7 @@ Partial Public Class CFsMateriel
         ' MQte and catalogue writes would come back into this handler.
         GridMateriel.EventManager.AllEventsEnabled = False
         GridPrefabrication.EventManager.AllEventsEnabled = False
+        GridDebitage.EventManager.AllEventsEnabled = False
 
 
         ' The Finally below turns events back on for every exit path, including the Exit Sub for
@@ -181,6 +182,7 @@ Partial Public Class CFsMateriel
             GridAcReference.EventManager.AllEventsEnabled = True
             GridMateriel.EventManager.AllEventsEnabled = True
             GridPrefabrication.EventManager.AllEventsEnabled = True
+            GridDebitage.EventManager.AllEventsEnabled = True
 
 
         End Try
