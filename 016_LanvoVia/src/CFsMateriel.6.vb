@@ -307,14 +307,15 @@ Partial Public Class CFsMateriel
 
         'The click was from the RowSelectorHeaderStyle
         If elem IsNot Nothing Then
-            Dim totRow As Integer = GridObjets.Rows.Count
+            Dim totRow As Integer = GridObjets.Rows.FilteredInRowCount
 
-            ' The header acts as a toggle. If every row is already selected it clears the
-            ' selection, otherwise it selects all rows.
+            ' The header acts as a toggle. If every visible row is already selected it clears the
+            ' selection, otherwise it selects all rows left visible by the filter.
             If GridObjets.Selected.Rows.Count = totRow Then
                 GridObjets.Selected.Rows.Clear()
             Else
-                GridObjets.Selected.Rows.AddRange(GridObjets.Rows.All)
+                GridObjets.Selected.Rows.Clear()
+                GridObjets.Selected.Rows.AddRange(GridObjets.Rows.GetFilteredInNonGroupByRows())
             End If
         End If
     End Sub
