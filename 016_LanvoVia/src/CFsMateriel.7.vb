@@ -429,13 +429,14 @@ Partial Public Class CFsMateriel
 
         If Not (elementHit Is Nothing) Then
             ' Click the row selector header clicks the select all state 
-            Dim visibleRowCount As Integer = GridAcReference.Rows.Count
-            ' If every row is already selected the click clears the selection, otherwise it
-            ' selects all rows, so a partial selection becomes a full one.
+            Dim visibleRowCount As Integer = GridAcReference.Rows.FilteredInRowCount
+            ' If every visible row is already selected the click clears the selection, otherwise it
+            ' selects all rows that pass the filter, so a partial selection becomes a full one.
             If GridAcReference.Selected.Rows.Count = visibleRowCount Then
                 GridAcReference.Selected.Rows.Clear()
             Else
-                GridAcReference.Selected.Rows.AddRange(GridAcReference.Rows.All)
+                GridAcReference.Selected.Rows.Clear()
+                GridAcReference.Selected.Rows.AddRange(GridAcReference.Rows.GetFilteredInNonGroupByRows())
             End If
 
         End If

@@ -310,6 +310,23 @@ Public Class LanvoViaTests
         End Using
     End Sub
 
+    ''' <summary>The references filtered to one article, then a click on the row selector header (select all): only
+    ''' the reference left by the filter is selected, the hidden ones are not.</summary>
+    <Fact>
+    Public Sub SelectAll_TakesOnlyTheFilteredInReferences()
+        Using Data As New SelrevelTestData(), Box As New Boxes
+            Dim H As New Host
+            Using Frm = OpenSeeded(H)
+                Dim Grid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridAcReference")
+                Grid.Rows.ColumnFilters("NoArticle").FilterConditions.Add(Infragistics.Win.UltraWinGrid.FilterComparisionOperator.Equals, "T-200")
+                Pump()
+                SelrevelTestData.PointerClick(Grid.Controls.OfType(Of DataGridView)().Single(), 5, 5, 1)
+                Assert.Equal(1, Grid.Selected.Rows.Count)
+                Assert.True(Box.Texts.Count = 0, String.Join(" | ", Box.Texts))
+            End Using
+        End Using
+    End Sub
+
     ''' <summary>A right-click on a selected catalogue article opens the catalogue's menu set up for it: the article
     ''' goes to the material or prefabrication list, the reference list is not offered.</summary>
     <Fact>
