@@ -34,7 +34,7 @@ Public Class CsHandleValidation
                     Dim d As Double
                     success = Double.TryParse(Text, d)
                     bAlertFormat = Not success
-                Case "Integer"
+                Case "Int32"
                     Dim i As Integer
                     success = Integer.TryParse(Text, i)
                     bAlertFormat = Not success
