@@ -78,6 +78,8 @@ Public Class ToolTipComboMateriel
             Case "FindDwgName"
                 ToolTipInfo.ToolTipTitle = "Nom du Dessin"
                 ToolTipInfo.ToolTipText = "Pressez sur le bouton pour ouvrir le fichier Dessin..."
+            Case Else
+                Return False
         End Select
         ToolTipInfo.ToolTipImage = ToolTipImage.Info
         Return True
@@ -101,6 +103,8 @@ Public Class ToolTipComboMateriel
                 ToolTipInfo.ToolTipText = "Cliquez ici pour le Fichier Client"
             Case "CbAffaire"
                 ToolTipInfo.ToolTipText = "Cliquez ici pour le Fichier Client / Affaire"
+            Case Else
+                Return False
         End Select
         ToolTipInfo.ToolTipTitle = "Action :"
         ToolTipInfo.ToolTipImage = ToolTipImage.Info
