@@ -122,6 +122,8 @@ Public Class ToolTipGridsMateriel
                 toolTipInfo.ToolTipTitle = bc.Column.Key
                 toolTipInfo.ToolTipText = "Cliquez ici pour la liste des Articles"
                 toolTipInfo.ToolTipImage = ToolTipImage.Info
+            Case Else
+                Return False
         End Select
         Return True
     End Function
@@ -147,6 +149,8 @@ Public Class ToolTipGridsMateriel
             Case "Tarif"
                 toolTipInfo.ToolTipTitle = "Tarif"
                 toolTipInfo.ToolTipText = "Tarif : " & cell.Text
+            Case Else
+                Return False
         End Select
         toolTipInfo.ToolTipImage = ToolTipImage.Info
         Return True
@@ -214,7 +218,7 @@ Public Class ToolTipGridsMateriel
         toolTipInfo.ToolTipText = "Click ici pour tous sélectionner"
         toolTipInfo.ToolTipTitle = "Sélectionner"
         toolTipInfo.ToolTipImage = Infragistics.Win.ToolTipImage.Info
-        Return False
+        Return True
     End Function
 
     ''' <summary>
