@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Each converter returns EmptyValue for Nothing or "", NoNumericValue when IsNumeric rejects the
-''' text, and the converted number otherwise.
+''' text (or, for the integer types, when it does not parse into the target type), and the converted
+''' number otherwise.
 ''' </summary>
 Public Class CsStringConverter
     Public Shared Function ConvertToSingle(ByVal Value As String, ByVal EmptyValue As Single, ByVal NoNumericValue As Single) As Single
@@ -32,10 +33,11 @@ Public Class CsStringConverter
             Return EmptyValue
         Else
             ' IsNumeric does not check the target range, so "3000000000" passes it and
-            ' Convert.ToInt32 then throws OverflowException. The Long and Short versions work the
+            ' Integer.TryParse then rejects it, giving NoNumericValue. The Long and Short versions work the
             ' same way for their own ranges.
-            If IsNumeric(Value) Then
-                Return Convert.ToInt32(Value)
+            Dim Result As Integer
+            If IsNumeric(Value) AndAlso Integer.TryParse(Value, Result) Then
+                Return Result
             Else
                 Return NoNumericValue
             End If
@@ -45,8 +47,9 @@ Public Class CsStringConverter
         If String.IsNullOrEmpty(Value) Then
             Return EmptyValue
         Else
-            If IsNumeric(Value) Then
-                Return Convert.ToInt64(Value)
+            Dim Result As Long
+            If IsNumeric(Value) AndAlso Long.TryParse(Value, Result) Then
+                Return Result
             Else
                 Return NoNumericValue
             End If
@@ -56,8 +59,9 @@ Public Class CsStringConverter
         If String.IsNullOrEmpty(Value) Then
             Return EmptyValue
         Else
-            If IsNumeric(Value) Then
-                Return Convert.ToInt16(Value)
+            Dim Result As Short
+            If IsNumeric(Value) AndAlso Short.TryParse(Value, Result) Then
+                Return Result
             Else
                 Return NoNumericValue
             End If
