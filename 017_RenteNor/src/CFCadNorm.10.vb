@@ -46,10 +46,15 @@ Partial Public Class CFCadNorm
                     If aGrid.ActiveCell.Text = String.Empty Then
                         e.Cancel = True
                         ' Escape as the last key means the user is abandoning the edit. The
-                        ' pending edit on BdsDbGroupeToAlias is cancelled instead of showing the
-                        ' warning, and the key is reset so the next exit is judged afresh.
+                        ' pending edit on the sending grid's binding source (BdsDbGroupeToAlias
+                        ' or BdsDwgGroupeToAlias) is cancelled instead of showing the warning,
+                        ' and the key is reset so the next exit is judged afresh.
                         If LastKeyPressed = Keys.Escape Then
-                            BdsDbGroupeToAlias.CancelEdit()
+                            If aGrid Is GridDbGroupeToAlias Then
+                                BdsDbGroupeToAlias.CancelEdit()
+                            Else
+                                BdsDwgGroupeToAlias.CancelEdit()
+                            End If
                             LastKeyPressed = Keys.None
                         Else
                             MessageBox.Show("Cette valeur ne peut pas être Vide !.", "Nom de l'Alias", MessageBoxButtons.OK, MessageBoxIcon.Warning)
