@@ -188,7 +188,7 @@ Partial Public Class CFCadNorm
 						EventArg.UpdateError = True
 					Else
 						EventArg.DataSetChange = myDsUpdate
-						EventArg.DataSet = Me.Ds_DbCadNorm
+						EventArg.DataSet = Me.Ds_DwgCadNorm
 						' The handler alone decides whether the drawing lists were stored;
 						' AcceptChanges below runs only when it reports no error.
 						RaiseEvent DataUpdated(Me, EventArg)
@@ -356,6 +356,8 @@ Partial Public Class CFCadNorm
 				RaiseEvent SaveDatasXrecord(Me, EventArg)
 				If EventArg.UpdateError Then
 					MessageBox.Show("Erreur lors de l'inscription des Informations !.", "SaveXrecodDatas", MessageBoxButtons.OK, MessageBoxIcon.Error)
+				Else
+					Return True
 				End If
 			End If
 		Catch ex As Exception
@@ -365,14 +367,15 @@ Partial Public Class CFCadNorm
 
 	Private Function ReadXrecordDatas() As Boolean
 		Try
-			Dim EventArg As New UpdateDataEndEventArgs(Me.Ds_DwgCadNorm, Me.Ds_DwgCadNorm, 0, 0, 0, False)
+			Dim DsRead As New DsAcCadNorm
+			Dim EventArg As New UpdateDataEndEventArgs(DsRead, DsRead, 0, 0, 0, False)
 			' The handler fills the set passed in EventArg; its UpdateError decides whether the
 			' grid is refreshed.
 			RaiseEvent LoadDatasXrecord(Me, EventArg)
 			If Not EventArg.UpdateError Then
 				Me.Ds_DwgCadNorm.CadNorm_Groupe_Alias.Clear()
 				Me.Ds_DwgCadNorm.CadNorm_Groupe.Clear()
-				Me.Ds_DwgCadNorm.Merge(Me.Ds_DwgCadNorm)
+				Me.Ds_DwgCadNorm.Merge(DsRead)
 				' FireInitializeRow runs InitializeRow again for every row so the row display
 				' matches the reloaded data.
 				Me.GridDwgAlias.Rows.Refresh(RefreshRow.FireInitializeRow)
@@ -391,7 +394,7 @@ Partial Public Class CFCadNorm
 #Region "Importe ou Exporte"
 	Private Sub BtnPathClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnImportePath.Click
 		Dim MyBtn As Infragistics.Win.Misc.UltraButton = CType(sender, Infragistics.Win.Misc.UltraButton)
-		If Me.m_ImportePath = String.Empty AndAlso Not Directory.Exists(Me.m_ImportePath) Then
+		If Me.m_ImportePath = String.Empty OrElse Not Directory.Exists(Me.m_ImportePath) Then
 			Me.m_ImportePath = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & _
 								"\Local\SELREVEL\CadNorm"
 		End If
