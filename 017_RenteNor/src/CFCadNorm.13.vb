@@ -85,9 +85,9 @@ Partial Public Class CFCadNorm
                         End Select
                     End With
                     Ds_DbCadNorm.EnforceConstraints = True
-                    EnabledDwgList()
-                    EnabledDbList()
             End Select
+            EnabledDwgList()
+            EnabledDbList()
         Catch ex As Exception
             MessageBox.Show("Une Erreur c'est produite lors de l'importation des données de CadNorm !.", "Importe Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -197,6 +197,7 @@ Partial Public Class CFCadNorm
                 End Select
             End If
         End With
+        CFExporteDialog.Dispose()
 
     End Sub
 
@@ -284,8 +285,8 @@ Partial Public Class CFCadNorm
     Private Sub SaveSelectedListToFile(ByVal DataSet As CadNormDatas)
         ' The import folder is created before the dialog opens, so it can serve as the initial
         ' directory.
-        If Not IO.Directory.Exists(Me.ChpImportePath.Text) Then IO.Directory.CreateDirectory(ChpImportePath.Text)
         Try
+            If Me.ChpImportePath.Text <> String.Empty AndAlso Not IO.Directory.Exists(Me.ChpImportePath.Text) Then IO.Directory.CreateDirectory(ChpImportePath.Text)
             Dim FileTypes As String = "xml files (*.cdm)|*.cdm|All files (*.*)|*.*"
             Dim Path As String
             If IO.Directory.Exists(Me.ChpImportePath.Text) Then
@@ -432,6 +433,7 @@ Partial Public Class CFCadNorm
         End Select
 
         CFInfosDB.ShowDialog()
+        CFInfosDB.Dispose()
         CFInfosDB = Nothing
     End Sub
 #End Region
