@@ -114,11 +114,10 @@ Partial Public Class CFCadNorm
             m_FormLoaded = True
             System.Windows.Forms.Application.DoEvents()
 
+            StatusBar.Panels("Status").Text = "Edition..."
         Catch ex As Exception
             MessageBox.Show("Une Erreur c'est produite lors de l'ouverture des listes de CadNorm!.", "Affiche les Clients", MessageBoxButtons.OK, MessageBoxIcon.Error)
             StatusBar.Panels("Status").Text = "Erreur lors de l'ouverture des listes de CadNorm!...."
-        Finally
-            StatusBar.Panels("Status").Text = "Edition..."
         End Try
         Return
     End Sub
