@@ -71,9 +71,8 @@ Partial Public Class CFCadNorm
                 UpdateDbDatas()
                 SetRegValues()
 
-                ' Both flags are cleared whatever happened inside Apply, including when the user
-                ' answered No or Apply stopped on row errors.
-                DataDwgChanged = False
+                ' The database flag is cleared here; the drawing flag is cleared inside Apply only
+                ' when the drawing update succeeds.
                 DataDbChanged = False
 
             Case "BtnActualiseDwg"
@@ -176,6 +175,7 @@ Partial Public Class CFCadNorm
                             ' from False.
                             m_MajLayerSucess = False
                             UpdateDwgDatas()
+                            DataDwgChanged = False
 
                             MessageBox.Show("Mise à jour exécutée avec succès !.", _
                                             "Appliquer", _
@@ -329,8 +329,10 @@ Partial Public Class CFCadNorm
                 End If
 
             Case "BtnDwgCancelUpdate"
-                ' Reloads the rows from the data source after committing the edit in progress.
-                BdsDwgAlias.EndEdit()
+                ' Drops the edit in progress and the pending alias changes, then reloads the rows
+                ' from the data source.
+                BdsDwgAlias.CancelEdit()
+                Ds_DwgCadNorm.CadNorm_Alias.RejectChanges()
                 RefreshGridsDwg(True)
                 BtnDwgCancelUpdate.Enabled = False
 
@@ -419,7 +421,8 @@ Partial Public Class CFCadNorm
 
             Case "BtnDbCancelUpdate"
 
-                BdsDbAlias.EndEdit()
+                BdsDbAlias.CancelEdit()
+                Ds_DbCadNorm.CadNorm_Alias.RejectChanges()
                 RefreshGridsDb(True)
                 BtnDbCancelUpdate.Enabled = False
 
@@ -630,7 +633,7 @@ Partial Public Class CFCadNorm
             .PrefixLayer = m_DefDwgPreFixLayer
             .PrefixCadNorm = m_DefDwgPreFixCadNorm
 
-            .DataRowGroupe = Ds_DbCadNorm.CadNorm_Groupe
+            .DataRowGroupe = Ds_DwgCadNorm.CadNorm_Groupe
             .ShowDialog()
 
             Select Case .DialogResult
@@ -735,7 +738,7 @@ Partial Public Class CFCadNorm
 
                     BdsDbGroupe.EndEdit()
 
-                    LstDbGroupe.Text = m_NewGroupeName
+                    LstDbGroupe.Text = DbGroupeRow.GroupeName
                     DataDbChanged = True
 
                 Case Windows.Forms.DialogResult.Cancel
@@ -794,10 +797,11 @@ Partial Public Class CFCadNorm
                     DwgGroupeRow.Description = m_NewGroupeDescription
                     DwgGroupeRow.PrefixeAlias = m_NewPrefixAlias
                     DwgGroupeRow.PrefixeCadNorm = m_NewPrefixCadNorm
+                    DwgGroupeRow.PrefixeLayer = m_NewPrefixLayer
 
                     BdsDwgGroupe.EndEdit()
 
-                    LstDwgGroupe.Text = m_NewGroupeName
+                    LstDwgGroupe.Text = DwgGroupeRow.GroupeName
                     DataDwgChanged = True
 
                 Case Windows.Forms.DialogResult.Cancel

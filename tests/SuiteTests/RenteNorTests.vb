@@ -85,6 +85,26 @@ Public Class RenteNorTests
         End Using
     End Sub
 
+    ''' <summary>The database list's "cancel" button after a find/replace gives the layers their names back.</summary>
+    <Fact>
+    Public Sub CadNorm_FindReplace_ThenCancel_RestoresTheLayerNames()
+        Using Frm As New CFCadNorm With {.FormShowMode = frmShowMode.OpenForm}
+            Frm.DataSetDb = CadNormData("CH", "EU")
+            Dim Replaced As String = Nothing
+            Drive(Frm, Sub()
+                           Click(Find(Of Control)(Frm, "BtnDbFindReplace"))
+                           Replaced = Frm.DataSetDb.CadNorm_Alias(0).LayerName
+                           Click(Find(Of Control)(Frm, "BtnDbCancelUpdate"))
+                       End Sub, DialogResult.OK,
+                  Sub(Box)
+                      Dim Dlg = TryCast(Box, CFCadNormReplace)
+                      If Dlg IsNot Nothing Then Dlg.FindText = "A-" : Dlg.ReplaceText = "B-" : Dlg.Options = 0 : Dlg.SelectedRows = False
+                  End Sub)
+            Assert.Equal("B-", Replaced.Substring(0, 2))
+            Assert.Equal({"A-CH", "A-EU"}, Frm.DataSetDb.CadNorm_Alias.Select(Function(R) R.LayerName).OrderBy(Function(N) N).ToArray())
+        End Using
+    End Sub
+
     ''' <summary>The toolbar macro of an alias ends with the CadNorm type letter.</summary>
     <Fact>
     Public Sub CadNormDlgCmd_MacroEndsWithTheTypeLetter()
