@@ -751,7 +751,7 @@ Partial Public Class CFCadNorm
 
             m_AliasAdded = True
 
-            Me.DataDbChanged = True
+            Me.DataDwgChanged = True
 
         Catch ex As Exception
 
