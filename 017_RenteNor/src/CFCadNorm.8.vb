@@ -105,6 +105,7 @@ Partial Public Class CFCadNorm
                 ' leaves the list as it was.
                 Dim LocSaveText As String = "0"
                 With CbLayers
+                    .Items.Clear()
                     .Items.Add("0")
                     .Text = LocSaveText
                 End With
