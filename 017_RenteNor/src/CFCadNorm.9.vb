@@ -313,8 +313,8 @@ Partial Public Class CFCadNorm
       .AllowRowFiltering = DefaultableBoolean.False
       .Width = 60
       .LockedWidth = True
-      ' The Guid is created once, while the band is set up, so every row added afterwards gets
-      ' this same default Id unless it is assigned elsewhere.
+      ' The Guid is created once, while the band is set up. Each inserted row then receives its
+      ' own Id in AfterRowInsert.
       .DefaultCellValue = System.Guid.NewGuid.ToString.ToUpper
       .ExcludeFromColumnChooser = ExcludeFromColumnChooser.True
     End With
@@ -452,6 +452,7 @@ Partial Public Class CFCadNorm
         ' option gives 1.
         dlgCmd.TypeCadNorm = CType(OptTypeCadNorm.CheckedIndex + 1, TypeCadNorm)
         dlgCmd.ShowDialog(Me)
+        dlgCmd.Dispose()
         dlgCmd = Nothing
 
       Case "CadNorm"
@@ -484,6 +485,10 @@ Partial Public Class CFCadNorm
         DataDwgChanged = True
     End Select
     ListGridsColor()
+  End Sub
+
+  Private Sub GridsAlias_AfterRowInsertId(ByVal sender As Object, ByVal e As RowEventArgs) Handles GridDwgAlias.AfterRowInsert, GridDbAlias.AfterRowInsert
+    e.Row.Cells("Id").Value = System.Guid.NewGuid.ToString.ToUpper
   End Sub
 
   '******************************************************************************
@@ -522,6 +527,7 @@ Partial Public Class CFCadNorm
               If dlgMsg.DialogResult <> DialogResult.Yes Then
                 e.Cancel = True
               End If
+              dlgMsg.Dispose()
               dlgMsg = Nothing
               Exit Sub
             End If
@@ -529,7 +535,7 @@ Partial Public Class CFCadNorm
         End If
 
       Case "ColorIndex"
-        LayerColor = CInt(e.NewValue)
+        LayerColor = If(e.NewValue Is DBNull.Value, 0, CInt(e.NewValue))
         ' A value of 0 is refused silently. Any other value outside 1 to 255 is refused with a
         ' message.
         If LayerColor = 0 Then
@@ -541,7 +547,7 @@ Partial Public Class CFCadNorm
         End If
 
       Case "CeColorIndex"
-        LayerColor = CInt(e.NewValue)
+        LayerColor = If(e.NewValue Is DBNull.Value, 257, CInt(e.NewValue))
         ' A value of 257 is refused silently. Here 0 and 256 are accepted, unlike in the
         ' ColorIndex column.
         If LayerColor = 257 Then
@@ -602,7 +608,11 @@ Partial Public Class CFCadNorm
             Grd.EventManager.AllEventsEnabled = False
             Dim itm As Infragistics.Win.ValueListItem
             ' The picked colour is added as a new list item, so it stays available for later rows.
-            itm = ACIDwgColorList.Items.Add(LayerColor, LayerColor.ToString)
+            If Grd.Name = "GridDbAlias" Then
+              itm = ACIDbColorList.Items.Add(LayerColor, LayerColor.ToString)
+            Else
+              itm = ACIDwgColorList.Items.Add(LayerColor, LayerColor.ToString)
+            End If
             itm.Appearance.Image = CsAcColor.GetColorBimap(LayerColor)
             e.Cell.Value = LayerColor
             Grd.EventManager.AllEventsEnabled = True
@@ -618,7 +628,11 @@ Partial Public Class CFCadNorm
             Grd.EventManager.AllEventsEnabled = False
             Dim itm As Infragistics.Win.ValueListItem
             'On ne peut pas utiliser la liste ACIDwgColorList car elle modifie les Couleur de Dessin et non celle des Eléments Cad.
-            itm = CeDwgColorList.Items.Add(LayerColor, LayerColor.ToString)
+            If Grd.Name = "GridDbAlias" Then
+              itm = CeDbColorList.Items.Add(LayerColor, LayerColor.ToString)
+            Else
+              itm = CeDwgColorList.Items.Add(LayerColor, LayerColor.ToString)
+            End If
             ' Values 0 and 256 get no bitmap. Every value from 1 to 255 gets a colour swatch.
             If LayerColor = 0 Or LayerColor = 256 Then
               itm.Appearance.Image = Nothing
