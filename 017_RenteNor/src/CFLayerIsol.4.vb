@@ -250,7 +250,19 @@ Partial Public Class CFLayerIsol
                         ' before matching. Example: "ABC*" takes the layer names that start with
                         ' "ABC", ignoring case.
                         If CurVal.Contains("*") Then
-                            If CurVal.EndsWith("*") Then
+                            ' A star only in the middle takes the names that start with the part
+                            ' before it and end with the part after it, ignoring case.
+                            If Not CurVal.StartsWith("*") AndAlso Not CurVal.EndsWith("*") Then
+                                Dim Parts As String() = CurVal.Split("*"c)
+                                For Each CurLayerItem As LayerItem In m_LayerColl
+                                    If CurLayerItem.LayerName.Length >= Parts(0).Length + Parts(Parts.Length - 1).Length AndAlso
+                                       CurLayerItem.LayerName.StartsWith(Parts(0), StringComparison.OrdinalIgnoreCase) AndAlso
+                                       CurLayerItem.LayerName.EndsWith(Parts(Parts.Length - 1), StringComparison.OrdinalIgnoreCase) Then
+                                        Layers.Add(CurLayerItem.LayerName)
+                                    End If
+                                Next
+                            End If
+                            If CurVal.EndsWith("*") AndAlso Not CurVal.StartsWith("*") Then
                                 CurVal = CurVal.Replace("*", "")
                                 For Each CurLayerItem As LayerItem In m_LayerColl
                                     If CurLayerItem.LayerName.StartsWith(CurVal, StringComparison.OrdinalIgnoreCase) Then
@@ -480,7 +492,7 @@ Partial Public Class CFLayerIsol
             Dim FilterFileType As String = "Data Layers converter file (*.ily)|*.ily|All files (*.*)|*.*"
             Dim PathReg As String = CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSLAYERISOL", "PathDataSaveXmlFile", String.Empty, False)
 
-            If PathReg = String.Empty Then PathReg = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
+            If PathReg = String.Empty Then PathReg = Environment.GetFolderPath(Environment.SpecialFolder.Personal) Else PathReg = Path.GetDirectoryName(PathReg)
             If Not Directory.Exists(PathReg) Then Directory.CreateDirectory(PathReg)
 
             With SaveFileDialog
