@@ -368,7 +368,7 @@ Public Class FtpDownload
     BtnStop.Visible = False
     BtnDownload.Visible = True
     BtnFermer.Visible = True
-    Btn2025.Visible = True
+    Btn2025.Visible = MelviBex.CsRegistreAppInstalled.GetProgramInstalled("Autodesk AutoCAD 2025 -", False).Count > 0
     ControlBox = True
 
   End Sub
@@ -649,9 +649,9 @@ Public Class FtpDownload
       m_WebClient.Method = WebRequestMethods.Ftp.UploadFile
       m_WebClient.Credentials = New System.Net.NetworkCredential("uploaduser", "<UPLOAD_PASSWORD>")
 
-      Dim oFileStream As New System.IO.FileStream(LocalFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read, Buffer)
-      Dim oFileReader As New System.IO.BinaryReader(oFileStream)
-      Dim oStream As System.IO.Stream = m_WebClient.GetRequestStream()
+      Using oFileStream As New System.IO.FileStream(LocalFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read, Buffer)
+      Using oFileReader As New System.IO.BinaryReader(oFileStream)
+      Using oStream As System.IO.Stream = m_WebClient.GetRequestStream()
 
       Dim mBytes() As Byte = New Byte(Buffer - 1) {}, mRead As Integer = 1
 
@@ -670,6 +670,9 @@ Public Class FtpDownload
       oFileReader.Close()
       oFileStream.Close()
       oFileStream.Dispose()
+      End Using
+      End Using
+      End Using
     Catch ex As WebException
       MessageBox.Show(ex.Message, "Erreur de transfert", MessageBoxButtons.OK, MessageBoxIcon.Error)
       Return False
