@@ -317,7 +317,7 @@ Public Class CFClearDatas
                     Select Case _iResult
                         Case ClearDataResult.Success
                             Call SetEndClear()
-                        Case ClearDataResult.ErrorDbIdems
+                        Case ClearDataResult.ErrorDbIdems, ClearDataResult.ErrorClear
                             Call SetFlagsGetDbSource(True)
                     End Select
                 End If
@@ -464,6 +464,8 @@ Public Class CFClearDatas
         Catch ex As Exception
             ' Any exception ends the whole run, and groups not yet reached are never started.
             Clear = ClearDataResult.ErrorClear
+            Call SetSubItem("Status", "Erreur", ImageList.Images("Ctrl_2"))
+            If ShowMessage Then Call MessageBox.Show(ex.Message, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Function
     Private Function ClearsCom(ByVal ClearObj As CsClearDatas, ByVal ShowMessage As Boolean) As Boolean
@@ -1176,6 +1178,7 @@ Public Class CFClearDatas
         _ClearDatasItem.MsgSubItem = ""
         _ClearDatasColl.Add(_ClearDatasItem)
 
+        m_ClearDatasColl = _ClearDatasColl
     End Sub
     Private Function CtrlOleDbSource() As ClearDataResult
 
