@@ -72,8 +72,9 @@ Public Class CFCtrlDatas
 
     ''' <summary>
     ''' For each group, the g flag allows that group's save block. The Ctrl results decide which
-    ''' save steps run, and the Update results feed the group's return value. These are fields, so a
-    ''' step skipped after a stop keeps its value from the previous run.
+    ''' save steps run, and the Update results feed the group's return value. Controle clears the g
+    ''' flags at the start of each run. The others are fields, so a step skipped after a stop keeps
+    ''' its value from the previous run.
     ''' </summary>
     Private gResultUpdateClient As Boolean
     Private iResultCtrlComClient As CtrlDataResult
@@ -424,6 +425,9 @@ Public Class CFCtrlDatas
                 If ObjCtrlData IsNot Nothing Then
                     ObjCtrlData.StopCtrl = True
                 End If
+                If ObjCtrlReference IsNot Nothing Then
+                    ObjCtrlReference.StopCtrl = True
+                End If
 
                 SetEndCtrl()
 
@@ -485,7 +489,7 @@ Public Class CFCtrlDatas
                     End If
 
                 Else
-                    SetSubItem("Erreur Datas...", "Erreur", CType(ImageList.Images(7), Bitmap))
+                    AddItem("Erreur Datas...", "Erreur", CType(ImageList.Images(7), Bitmap))
                 End If
 
             Case "BtnSetupDatas"
@@ -627,6 +631,15 @@ Public Class CFCtrlDatas
         Controle = CtrlDataResult.Success
         NbToUpdate = 0
         NbUpdated = 0
+        gResultUpdateClient = False
+        gResultUpdateMateriel = False
+        gResultUpdateInsert = False
+        gResultUpdateCotes = False
+        gResultUpdateCadNorm = False
+        gResultUpdateLayersConvert = False
+        gResultUpdateLayerIsol = False
+        gResultUpdatePrpObjets = False
+        gResultUpdateInsReference = False
         LblStatus.Text = String.Empty
         Me.StatusBar.Text = String.Empty
 
@@ -742,6 +755,10 @@ Public Class CFCtrlDatas
 
         Catch ex As Exception
             Controle = CtrlDataResult.ErrorControle
+            SetSubItem("Status", "Erreur", CType(ImageList.Images("Ctrl_2"), Bitmap))
+            MessageBox.Show("Une Erreur c'est produite lors du contrôle des Datas !." + vbCrLf + _
+                             ex.Message, "Controle Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            SetFlagsCtrl(True)
         End Try
 
         LblStatus.Text = String.Empty
@@ -1855,6 +1872,8 @@ Public Class CFCtrlDatas
         ControleItem.MsgItem = "Contrôle les Références de Symbole"
         ControleItem.MsgSubItem = ""
         ControleColl.Add(ControleItem)
+
+        m_ControleColl = ControleColl
 
     End Sub
     '----------------------------------------------------------------------------------------------------------------
