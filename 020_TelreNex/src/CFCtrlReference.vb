@@ -155,6 +155,10 @@ Public Class CFCtrlReference
                 ' On the first click the earlier "Pressez Contrôle" row is kept and marked
                 ' Terminé. The list is cleared only after a stopped run.
                 If FirstControle = True Then
+                    m_StopCtrl = False
+                    If ObjCtrlReference IsNot Nothing Then
+                        ObjCtrlReference.StopCtrl = False
+                    End If
                     ItemsClear()
                 Else
                     SetSubItem("Status", "Terminé", ImageList.Images.Item(1))
@@ -193,7 +197,7 @@ Public Class CFCtrlReference
                         End If
                     End If
                 Else
-                    SetSubItem("Erreur Datas...", "Erreur", ImageList.Images.Item(7))
+                    AddItem("Erreur Datas...", "Erreur", ImageList.Images.Item(7))
                 End If
                 FirstControle = True
 
@@ -313,6 +317,8 @@ Public Class CFCtrlReference
 
         Catch ex As Exception
             iResultCtrlBdd = CtrlDataResult.ErrorControle
+            SetSubItem("Status", "Erreur", ImageList.Images.Item(2))
+            SetFlagsCtrl(True)
         End Try
 
         Return iResultCtrlBdd
@@ -534,7 +540,7 @@ Public Class CFCtrlReference
 
         AddItem("Contrôle la Base Source...", "En Cours", ImageList.Images.Item(0))
 
-        ' Returns NotDataSource only when this object is Nothing. Otherwise it returns Success.
+        ' Returns NotDataSource when this object is Nothing or its database is not valid. Otherwise it returns Success.
         ObjPinsertOleDbServer = New CsPinsertOleDbServer(False, True)
 
         If ObjPinsertOleDbServer Is Nothing Then
@@ -544,6 +550,8 @@ Public Class CFCtrlReference
         If ObjPinsertOleDbServer.DataBaseIsValid Then
             SetSubItem("Status", "Terminé", ImageList.Images.Item(1))
             AddItem("DbSource version : " & ObjPinsertOleDbServer.VersionDataBase, "Terminé", ImageList.Images.Item(1))
+        Else
+            iResult = CtrlDataResult.NotDataSource
         End If
 
         Return iResult
