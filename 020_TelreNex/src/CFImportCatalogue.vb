@@ -276,7 +276,7 @@ Public Class CFImportCatalogue
 
         Else
 
-            If m_iResult = ImportDataResult.ErrorDbSource Then
+            If Not m_iResult = ImportDataResult.Success Then
 
                 SetFlagsGetDbSource(True)
                 SetSubItem("Status", "Erreur", Me.ImageList.Images("Ctrl_2"))
@@ -392,6 +392,11 @@ Public Class CFImportCatalogue
 
                             SetFlagsGetDbSource(True)
 
+                        Case ImportDataResult.ErrorImport
+
+                            SetSubItem("Status", "Erreur", Me.ImageList.Images("Ctrl_2"))
+                            Me.SetFlagsImport(True)
+
                     End Select
 
                 End If
@@ -404,9 +409,9 @@ Public Class CFImportCatalogue
         Me.ProgressBar.FillAppearance.BackColor = Color.FromArgb(64, 64, 64)   'Gris sombre
         Me.ProgressBar.Refresh()
 
-        ' Runs for every button, also after SetEndImport, and sets Import, OK and Annuler enabled
-        ' again.
-        Me.SetFlagsImport(True)
+        ' Runs for every button but Import, whose branches above set the buttons, and sets
+        ' Import, OK and Annuler enabled again.
+        If Not StrNameBtn = "BtnImport" Then Me.SetFlagsImport(True)
 
     End Sub
 
@@ -723,6 +728,7 @@ Public Class CFImportCatalogue
 
         Me.NbToUpdate = 0
         Me.NbUpdated = 0
+        Me.gResultUpdateTarif = False
 
         ' Replaces the collection held by the form. SetOptionsImport then copies the checkbox
         ' states of LwOption into it by Key.
@@ -764,7 +770,7 @@ Public Class CFImportCatalogue
                     .ImportAlls = m_ImportAlls
 
                     ' Disables the source picker, OK, Annuler and Import, and shows Stop for the
-                    ' run. Btn_Click sets them back with SetFlagsImport(True) once Import returns.
+                    ' run. Btn_Click sets them back once Import returns.
                     SetFlagsStartImport(True)
 
                     If Not m_ImportColl Is Nothing Then
@@ -832,8 +838,9 @@ Public Class CFImportCatalogue
                 End With
 
             Catch ex As Exception
-                ' Any exception ends the import with ErrorImport and shows no message. Btn_Click
-                ' has no case for this result.
+                ' Any exception ends the import with ErrorImport and, with ShowMessage, shows its
+                ' message.
+                If ShowMessage Then System.Windows.Forms.MessageBox.Show(ex.Message, "Import les données SELREVEL", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 iResult = ImportDataResult.ErrorImport
             End Try
 
@@ -939,6 +946,8 @@ Public Class CFImportCatalogue
             ImportTarifs = True
 
         Catch ex As Exception
+
+            If ShowMessage Then System.Windows.Forms.MessageBox.Show(ex.Message, "Import les données SELREVEL", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
