@@ -53,8 +53,8 @@ Public Class CFImportDatas
     ''' <summary>
     ''' Group flags (gResult...) record whether every table of a category imported with Success, and
     ''' they decide which Update method runs. Per-table import results decide which single tables
-    ''' are saved. All of these are class fields, so they keep their values from one run to the next
-    ''' in the same dialog.
+    ''' are saved. All of these are class fields. Import clears the group flags at the start of each
+    ''' run, and the per-table results keep their values from one run to the next in the same dialog.
     ''' </summary>
     Private iResultImpComClient, iResultImpComContact, iResultImpComObjet As ImportDataResult
     Private iResultUpdateComClient, iResultUpdateComContact, iResultUpdateComObjet As Boolean
@@ -217,7 +217,7 @@ Public Class CFImportDatas
             m_DbSourceName = ChpDatasource.Text
         End If
         If IO.File.Exists(ChpDataCible.Text) = True Then
-            CsRegistre.SetRegSZ(RegRootKey.RegUser, "SSIMPORTCATALOGUE", "DataCible", ChpDataCible.Text, False)
+            CsRegistre.SetRegSZ(RegRootKey.RegUser, "SSIMPORTDATAS", "DataCible", ChpDataCible.Text, False)
             m_DbCibleName = ChpDataCible.Text
         End If
         ' The size is stored on every OK, whatever the path checks gave.
@@ -598,12 +598,24 @@ Public Class CFImportDatas
         NbToUpdate = 0
         ' Both counters start at zero on every run, and the save phase compares them.
         NbUpdated = 0
+        ' Group flags start False on every run, so only categories imported in this run are saved.
+        gResultUpdateClient = False
+        gResultUpdateMateriel = False
+        gResultUpdateInsert = False
+        gResultUpdateInsReference = False
+        gResultUpdateCotes = False
+        gResultUpdateLayerIsol = False
+        gResultUpdateLayersConvert = False
+        gResultUpdateCadNorm = False
+        gResultUpdatePrpObjets = False
+        gResultUpdatePrpObjetsEU = False
         ' Initialisation de la collection d'importation
         m_ImportColl = ImportColl
         ' Mise à jour des Options d'import
         SetOptionsImport()
         ' Any exception from here on, including one from CsImportData or a save call, ends the run
-        ' with ErrorImport and shows no message.
+        ' with ErrorImport, shows its message when ShowMessage is True and puts the buttons back
+        ' to the ready state.
         Try
             ' Created on the first run and reused for later ones. Its stop flag is cleared in
             ' Btn_Click before a new run.
@@ -654,7 +666,7 @@ Public Class CFImportDatas
                                         ' Dimensions are copied only from a source whose version
                                         ' is exactly 2009.03.00 or 2010.03.00. For any other
                                         ' version the category row is added, nothing is copied,
-                                        ' and gResultUpdateCotes keeps the value it already had.
+                                        ' and gResultUpdateCotes stays False.
                                         sDbSourceVersion = .DbSourceVersion
                                         Select Case sDbSourceVersion
                                             Case "2009.03.00", "2010.03.00"
@@ -762,8 +774,11 @@ Public Class CFImportDatas
                 End If
             End With
         Catch ex As Exception
-            ' The exception is dropped, and Btn_Click still writes "Importation Terminé".
+            ' The message is shown when ShowMessage is True, the buttons return to the ready
+            ' state, and Btn_Click still writes "Importation Terminé".
             iResult = ImportDataResult.ErrorImport
+            If ShowMessage Then MessageBox.Show(ex.Message, "Erreur d'importation", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            SetFlagsImport(True)
         End Try
         Return iResult
     End Function
@@ -1095,7 +1110,8 @@ Public Class CFImportDatas
             End If
         End With
 
-        If iResultImpCadNorm_Groupe = ImportDataResult.Success And iResultImpCadNorm_Alias = ImportDataResult.Success Then
+        If iResultImpCadNorm_Groupe = ImportDataResult.Success And iResultImpCadNorm_Alias = ImportDataResult.Success And
+            iResultImpCadNorm_Groupe_Alias = ImportDataResult.Success And iResultImpCadNorm_Categorie = ImportDataResult.Success Then
             Return True
         End If
     End Function
@@ -1912,6 +1928,7 @@ Public Class CFImportDatas
         Item.MsgItem = "Importation des Références de Symbole"
         Item.MsgSubItem = ""
         Coll.Add(Item)
+        m_ImportColl = Coll
     End Sub
 
     ''' <summary>

@@ -770,7 +770,8 @@ Partial Public Class CFImportOldDatas
 
         End With
 
-        If iResultImpCadNorm_Groupe = ImportDataResult.Success And iResultImpCadNorm_Alias = ImportDataResult.Success Then
+        If iResultImpCadNorm_Groupe = ImportDataResult.Success And iResultImpCadNorm_Alias = ImportDataResult.Success And
+            iResultImpCadNorm_Groupe_Alias = ImportDataResult.Success And iResultImpCadNorm_Categorie = ImportDataResult.Success Then
             Return True
         Else
             Return False
