@@ -1214,6 +1214,8 @@ Partial Public Class CFImportOldDatas
         eImpoItem.MsgSubItem = ""
         eImportColl.Add(eImpoItem)
 
+        m_ImportColl = eImportColl
+
     End Sub
 
 #End Region
