@@ -561,93 +561,93 @@ Public Class CsAcDatasOleDbServer
     Private Sub InitLyIsolAdapter(ByVal ClearBeforeFill As Boolean)
         '
         Me.DaLyIsol_GroupeName.ClearBeforeFill = ClearBeforeFill
-        ' The connection comes from m_NewOleDbConnection, which only the OleDb constructors
-        ' create.
-        Me.DaLyIsol_GroupeName.Connection = Me.m_NewOleDbConnection.Connection
+        ' The connection comes from m_CnDatas, which stays Nothing unless an OleDb constructor
+        ' set it.
+        Me.DaLyIsol_GroupeName.Connection = Me.m_CnDatas
         '
         Me.DaLyIsol_LayersName.ClearBeforeFill = ClearBeforeFill
-        Me.DaLyIsol_LayersName.Connection = Me.m_NewOleDbConnection.Connection
+        Me.DaLyIsol_LayersName.Connection = Me.m_CnDatas
         '
     End Sub
     Private Sub InitLyConvertAdapter(ByVal ClearBeforeFill As Boolean)
         '
         Me.DaLyConvert_Model.ClearBeforeFill = ClearBeforeFill
-        Me.DaLyConvert_Model.Connection = Me.m_NewOleDbConnection.Connection
+        Me.DaLyConvert_Model.Connection = Me.m_CnDatas
         '
         Me.DaLyConvert.ClearBeforeFill = ClearBeforeFill
-        Me.DaLyConvert.Connection = Me.m_NewOleDbConnection.Connection
+        Me.DaLyConvert.Connection = Me.m_CnDatas
         '
     End Sub
     '
     Private Sub InitCadNormAdapter(ByVal ClearBeforeFill As Boolean)
         '
         Me.DaCadNorm_Alias.ClearBeforeFill = ClearBeforeFill
-        Me.DaCadNorm_Alias.Connection = Me.m_NewOleDbConnection.Connection
+        Me.DaCadNorm_Alias.Connection = Me.m_CnDatas
         '
         Me.DaCadNorm_Groupe.ClearBeforeFill = ClearBeforeFill
-        Me.DaCadNorm_Groupe.Connection = Me.m_NewOleDbConnection.Connection
+        Me.DaCadNorm_Groupe.Connection = Me.m_CnDatas
         '
         Me.DaCadNorm_Groupe_Alias.ClearBeforeFill = ClearBeforeFill
-        Me.DaCadNorm_Groupe_Alias.Connection = Me.m_NewOleDbConnection.Connection
+        Me.DaCadNorm_Groupe_Alias.Connection = Me.m_CnDatas
         '
         Me.DaCadNorm_Categorie.ClearBeforeFill = ClearBeforeFill
-        Me.DaCadNorm_Categorie.Connection = Me.m_NewOleDbConnection.Connection
+        Me.DaCadNorm_Categorie.Connection = Me.m_CnDatas
         '
     End Sub
     '
     Private Sub InitPrpEuTpeAdapter(ByVal ClearBeforeFill As Boolean)
         '
         Me.DaPrp_EuTpe.ClearBeforeFill = ClearBeforeFill
-        Me.DaPrp_EuTpe.Connection = Me.m_NewOleDbConnection.Connection
+        Me.DaPrp_EuTpe.Connection = Me.m_CnDatas
         '
         Me.DaPrp_EUTpeManchon.ClearBeforeFill = ClearBeforeFill
-        Me.DaPrp_EUTpeManchon.Connection = Me.m_NewOleDbConnection.Connection
+        Me.DaPrp_EUTpeManchon.Connection = Me.m_CnDatas
         '
         Me.DaPrp_EuTpeUnion.ClearBeforeFill = ClearBeforeFill
-        Me.DaPrp_EuTpeUnion.Connection = Me.m_NewOleDbConnection.Connection
+        Me.DaPrp_EuTpeUnion.Connection = Me.m_CnDatas
         '
         Me.DaPrp_EuTpeSilent.ClearBeforeFill = ClearBeforeFill
-        Me.DaPrp_EuTpeSilent.Connection = Me.m_NewOleDbConnection.Connection
+        Me.DaPrp_EuTpeSilent.Connection = Me.m_CnDatas
         '
         Me.DaPrp_EuTpeSilentManchon.ClearBeforeFill = ClearBeforeFill
-        Me.DaPrp_EuTpeSilentManchon.Connection = Me.m_NewOleDbConnection.Connection
+        Me.DaPrp_EuTpeSilentManchon.Connection = Me.m_CnDatas
         '
         Me.DaPrp_EuTpeSilentUnion.ClearBeforeFill = ClearBeforeFill
-        Me.DaPrp_EuTpeSilentUnion.Connection = Me.m_NewOleDbConnection.Connection
+        Me.DaPrp_EuTpeSilentUnion.Connection = Me.m_CnDatas
         '
     End Sub
     '
     Private Sub InitPrpObjectTypeAdapter(ByVal ClearBeforeFill As Boolean)
         '
         Me.DaPrp_ObjectType.ClearBeforeFill = ClearBeforeFill
-        Me.DaPrp_ObjectType.Connection = Me.m_NewOleDbConnection.Connection
+        Me.DaPrp_ObjectType.Connection = Me.m_CnDatas
         '
         Me.DaPrp_ObjectsTypes.ClearBeforeFill = ClearBeforeFill
-        Me.DaPrp_ObjectsTypes.Connection = Me.m_NewOleDbConnection.Connection
+        Me.DaPrp_ObjectsTypes.Connection = Me.m_CnDatas
         '
     End Sub
     '
     Private Sub InitPrpElevationAdapter(ByVal ClearBeforeFill As Boolean)
         '
         Me.DaPrp_Elevation.ClearBeforeFill = ClearBeforeFill
-        Me.DaPrp_Elevation.Connection = Me.m_NewOleDbConnection.Connection
+        Me.DaPrp_Elevation.Connection = Me.m_CnDatas
         '
     End Sub
     '
     Private Sub InitPrpCalibrageAdapter(ByVal ClearBeforeFill As Boolean)
         '
         Me.DaPrp_Calibrage.ClearBeforeFill = ClearBeforeFill
-        Me.DaPrp_Calibrage.Connection = Me.m_NewOleDbConnection.Connection
+        Me.DaPrp_Calibrage.Connection = Me.m_CnDatas
         '
     End Sub
     '
     Private Sub InitCoteRadAdapter(ByVal ClearBeforeFill As Boolean)
         Me.DamRad_Cotes.ClearBeforeFill = ClearBeforeFill
-        Me.DamRad_Cotes.Connection = Me.m_NewOleDbConnection.Connection
+        Me.DamRad_Cotes.Connection = Me.m_CnDatas
     End Sub
     Private Sub InitCoteCslAdapter(ByVal ClearBeforeFill As Boolean)
         Me.DamCsl_Cotes.ClearBeforeFill = ClearBeforeFill
-        Me.DamCsl_Cotes.Connection = Me.m_NewOleDbConnection.Connection
+        Me.DamCsl_Cotes.Connection = Me.m_CnDatas
     End Sub
 
     ''' <summary>
@@ -1920,6 +1920,7 @@ Public Class CsAcDatasOleDbServer
                 ' RowError.
                 If Not RowsAliasModifiedDataTable.HasErrors Then
                     Me.DaCadNorm_Groupe.Update(RowsAliasModifiedDataTable)
+                    Me.Ds_AcCadNorm.CadNorm_Groupe.AcceptChanges()
                 End If
                 '
             End If
@@ -1968,6 +1969,7 @@ Public Class CsAcDatasOleDbServer
                 ' error.
                 If Not RowsAliasModifiedDataTable.HasErrors Then
                     Me.DaCadNorm_Alias.Update(RowsAliasModifiedDataTable)
+                    Me.Ds_AcCadNorm.CadNorm_Alias.AcceptChanges()
                 End If
                 '
             End If

@@ -134,6 +134,18 @@ Public Class TelreNexTests
     End Sub
 
     <Fact>
+    Public Sub AcDatasServer_SaveAfterLoad_SendsNoUnchangedCadNormRow()
+        RunSql(Db, "INSERT INTO [CadNorm_Groupe] ([GroupeName]) VALUES ('SAN');",
+                   "INSERT INTO [CadNorm_Alias] ([AliasName], [LayerName]) VALUES ('EAU', 'SAN-EAU');")
+        ' The load gives the rows their defaults (Modified, Id...) and writes them to the base at once.
+        Dim Server As New CsAcDatasOleDbServer(sTypeDatas.OleDb, True, Db, True)
+        Assert.True(Server.DatasLoaded)
+        Dim Status = Server.UpdateDb_CadNorm()
+        Assert.False(Status.UpdateError)
+        Assert.Equal(0, Status.DatasModified)
+    End Sub
+
+    <Fact>
     Public Sub CatalogueServer_FillsTarifAndWritesUnitsBack()
         Dim CatalogueDir = Path.Combine(Dir, "Catalogues")
         MakeDb(Path.Combine(CatalogueDir, "SSCVSE.accdb"), "SSDBCAT.sql", "SSCVSE.sql")
