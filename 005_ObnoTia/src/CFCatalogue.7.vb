@@ -349,16 +349,15 @@ Partial Public Class CFCatalogue
         Dim Chp As UltraTextEditor = CType(sender, UltraTextEditor)
         ' Only fields the user modified are validated.
         If Chp.Modified Then
-            Dim Invalid As Boolean
             Select Case Chp.Name
                 Case "ChpDefFM", "ChpDefPH", "ChpNoEDV"
-                    Invalid = HandleValidation(sender, e, Chp.Text.Trim, Chp.Value, True, True)
+                    HandleValidation(sender, e, Chp.Text.Trim, Chp.Value, True, True)
                 Case Else
-                    Invalid = HandleValidation(sender, e, Chp.Text.Trim, Chp.Value, False, False)
+                    HandleValidation(sender, e, Chp.Text.Trim, Chp.Value, False, False)
             End Select
-            ' On an invalid value, the cancel keeps focus in the field and Undo restores its
-            ' previous text.
-            If Invalid Then
+            ' HandleValidation answers True on every path and tells an invalid value by e.Cancel:
+            ' the cancel keeps focus in the field and Undo restores its previous text.
+            If e.Cancel Then
                 e.Cancel = True
                 Chp.Undo()
                 Exit Sub
@@ -393,7 +392,8 @@ Partial Public Class CFCatalogue
     Private Sub Chp_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ChpNoEDV.Validating
         Dim Chp As UltraTextEditor = CType(sender, UltraTextEditor)
         If Chp.Modified Then
-            If HandleValidation(sender, e, Chp.Text.Trim, Chp.Value, (Chp.Name = "ChpNoEDV"), (Chp.Name = "ChpNoEDV")) Then
+            HandleValidation(sender, e, Chp.Text.Trim, Chp.Value, (Chp.Name = "ChpNoEDV"), (Chp.Name = "ChpNoEDV"))
+            If e.Cancel Then
                 e.Cancel = True
                 Chp.Undo()
                 Exit Sub

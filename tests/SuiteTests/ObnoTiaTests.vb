@@ -331,7 +331,7 @@ Public Class ObnoTiaTests
                 SelrevelTestData.Find(Of TabControl)(Frm, "Tab").SelectedIndex = 1 ' the tab "Détail Article"
                 SelrevelTestData.Pump()
                 SelrevelTestData.MouseClick(Frm, "BdnTarifToTexte", "BdnAddNewItem")
-                SelrevelTestData.Find(Of Control)(Frm, "ChpDésignation").Text = "Coude 45"
+                SelrevelTestData.TypeText(SelrevelTestData.Find(Of TextBox)(Frm, "ChpDésignation"), "Coude 45")
                 Frm.ValidateChildren()
                 SelrevelTestData.Click(Frm, "ToolStrip", "MnuSave")
             End Using
