@@ -900,7 +900,7 @@ Public Class CFCoude
             Select Case e.Cell.Column.Key
                 Case "d"
                     Dim Newval As Double = Convert.ToDouble(e.NewValue)
-                    Dim Ractuel As Double = CellToDouble(ByRow.Cells("r").Value)
+                    Dim Ractuel As Double = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(ByRow.Cells("r").Value)
                     If Newval < 0 Then
                         MessageBox.Show("Valeur négative interdite !.", "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         e.Cancel = True
@@ -911,7 +911,7 @@ Public Class CFCoude
                     End If
                 Case "r"
                     Dim Newval As Double = Convert.ToDouble(e.NewValue)
-                    Dim Dactuel As Double = CellToDouble(ByRow.Cells("d").Value)
+                    Dim Dactuel As Double = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(ByRow.Cells("d").Value)
                     If Newval < 0 Then
                         MessageBox.Show("Valeur négative interdite !.", "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         e.Cancel = True
@@ -948,9 +948,9 @@ Public Class CFCoude
         If Not GridCotes.ActiveRow Is Nothing Then
             With GridCotes.ActiveRow
                 If Not .IsAddRow And Not .IsFilterRow Then
-                    m_D = CellToDouble(.Cells("d").Value)
-                    m_r = CellToDouble(.Cells("r").Value)
-                    m_Angle = CellToDouble(.Cells("Angle").Value)
+                    m_D = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("d").Value)
+                    m_r = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("r").Value)
+                    m_Angle = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("Angle").Value)
                     SetValues()
                     Tab.Tabs(0).Selected = True
                 End If
@@ -1060,9 +1060,9 @@ Public Class CFCoude
                 If Not GridCotes.ActiveRow Is Nothing Then
                     With GridCotes.ActiveRow
                         If Not .IsAddRow And Not .IsFilterRow Then
-                            m_D = CellToDouble(.Cells("d").Value)
-                            m_r = CellToDouble(.Cells("r").Value)
-                            m_Angle = CellToDouble(.Cells("Angle").Value)
+                            m_D = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("d").Value)
+                            m_r = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("r").Value)
+                            m_Angle = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("Angle").Value)
                             SetValues()
                             Tab.Tabs(0).Selected = True
                         End If
@@ -1074,14 +1074,6 @@ Public Class CFCoude
     Private Sub CancelEdit()
         BDsAcDatas.CancelEdit()
     End Sub
-
-    ''' <summary>
-    ''' Returns the cell's value as a number, or 0 when the cell is empty.
-    ''' </summary>
-    Private Function CellToDouble(ByVal Value As Object) As Double
-        If Value Is Nothing OrElse IsDBNull(Value) Then Return 0
-        Return Convert.ToDouble(Value)
-    End Function
 
 #End Region
 

@@ -579,13 +579,13 @@ Partial Public Class CFDEmbranchement
 
         ' These fields are reloaded from the row before SetValues runs. They also become the X1,
         ' X3 and H0 used by the checks in BeforeCellUpdate.
-        m_Angle = CellToDouble(L_Row.Cells("Angle").Value)
-        m_D = CellToDouble(L_Row.Cells("d").Value)
-        m_D1 = CellToDouble(L_Row.Cells("d1").Value)
-        m_H0 = CellToDouble(L_Row.Cells("H0").Value)
-        m_X1 = CellToDouble(L_Row.Cells("X1").Value)
-        m_X2 = CellToDouble(L_Row.Cells("X2").Value)
-        m_X3 = CellToDouble(L_Row.Cells("X3").Value)
+        m_Angle = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(L_Row.Cells("Angle").Value)
+        m_D = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(L_Row.Cells("d").Value)
+        m_D1 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(L_Row.Cells("d1").Value)
+        m_H0 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(L_Row.Cells("H0").Value)
+        m_X1 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(L_Row.Cells("X1").Value)
+        m_X2 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(L_Row.Cells("X2").Value)
+        m_X3 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(L_Row.Cells("X3").Value)
         SetValues()
         ' The first tab is selected to show the values that were just sent.
         Tab.Tabs(0).Selected = True
@@ -769,13 +769,13 @@ Partial Public Class CFDEmbranchement
                     If Not .IsAddRow And Not .IsFilterRow Then
                         ' This repeats the double-click path: it loads the active row's values
                         ' into the fields, then sends them.
-                        m_Angle = CellToDouble(.Cells("Angle").Value)
-                        m_D = CellToDouble(.Cells("d").Value)
-                        m_D1 = CellToDouble(.Cells("d1").Value)
-                        m_H0 = CellToDouble(.Cells("H0").Value)
-                        m_X1 = CellToDouble(.Cells("X1").Value)
-                        m_X2 = CellToDouble(.Cells("X2").Value)
-                        m_X3 = CellToDouble(.Cells("X3").Value)
+                        m_Angle = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("Angle").Value)
+                        m_D = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("d").Value)
+                        m_D1 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("d1").Value)
+                        m_H0 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("H0").Value)
+                        m_X1 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("X1").Value)
+                        m_X2 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("X2").Value)
+                        m_X3 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("X3").Value)
                         SetValues()
                         Tab.Tabs(0).Selected = True
                     End If
@@ -793,13 +793,6 @@ Partial Public Class CFDEmbranchement
         BDsAcDatas.CancelEdit()
     End Sub
 
-    ''' <summary>
-    ''' Returns the cell's value as a number, or 0 when the cell is empty.
-    ''' </summary>
-    Private Function CellToDouble(ByVal Value As Object) As Double
-        If Value Is Nothing OrElse IsDBNull(Value) Then Return 0
-        Return Convert.ToDouble(Value)
-    End Function
 #End Region
 
 End Class

@@ -370,7 +370,7 @@ Partial Public Class CFEmbranchement
                         ' as zero.
                         ' For example, with X1 = 30 and X3 = 20, only H0 = 50 is accepted. The
                         ' comparison is exact on Double, with no tolerance.
-                        If NewValue <> CellToDouble(Row.Cells("X1").Value) + CellToDouble(Row.Cells("X3").Value) Then
+                        If NewValue <> MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("X1").Value) + MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("X3").Value) Then
                             MessageBox.Show("Cette valeur doit être égal à <X1 + X3> !.", "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             e.Cancel = True
                         End If
@@ -417,13 +417,13 @@ Partial Public Class CFEmbranchement
             Dim Row As UltraGridRow = GridCotes.ActiveRow
             ' The add-row template and the filter row hold no data record, so they are skipped.
             If Not Row.IsAddRow And Not Row.IsFilterRow Then
-                Me.m_Angle = CellToDouble(Row.Cells("Angle").Value)
-                Me.m_D = CellToDouble(Row.Cells("d").Value)
-                Me.m_D1 = CellToDouble(Row.Cells("d1").Value)
-                Me.m_H0 = CellToDouble(Row.Cells("H0").Value)
-                Me.m_X1 = CellToDouble(Row.Cells("X1").Value)
-                Me.m_X2 = CellToDouble(Row.Cells("X2").Value)
-                Me.m_X3 = CellToDouble(Row.Cells("X3").Value)
+                Me.m_Angle = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("Angle").Value)
+                Me.m_D = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("d").Value)
+                Me.m_D1 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("d1").Value)
+                Me.m_H0 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("H0").Value)
+                Me.m_X1 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("X1").Value)
+                Me.m_X2 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("X2").Value)
+                Me.m_X3 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("X3").Value)
                 Call SetValues()
                 Me.Tab.Tabs(0).Selected = True
             End If
@@ -593,13 +593,13 @@ Partial Public Class CFEmbranchement
                         ' This is the same load as in DoubleClickRow; keep the two in step. It
                         ' reads empty cells as zero; new rows get numbers from the column
                         ' defaults.
-                        Me.m_Angle = CellToDouble(Row.Cells("Angle").Value)
-                        Me.m_D = CellToDouble(Row.Cells("d").Value)
-                        Me.m_D1 = CellToDouble(Row.Cells("d1").Value)
-                        Me.m_H0 = CellToDouble(Row.Cells("H0").Value)
-                        Me.m_X1 = CellToDouble(Row.Cells("X1").Value)
-                        Me.m_X2 = CellToDouble(Row.Cells("X2").Value)
-                        Me.m_X3 = CellToDouble(Row.Cells("X3").Value)
+                        Me.m_Angle = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("Angle").Value)
+                        Me.m_D = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("d").Value)
+                        Me.m_D1 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("d1").Value)
+                        Me.m_H0 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("H0").Value)
+                        Me.m_X1 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("X1").Value)
+                        Me.m_X2 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("X2").Value)
+                        Me.m_X3 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("X3").Value)
                         Call SetValues()
                         Me.Tab.Tabs(0).Selected = True
                     End If
@@ -611,11 +611,6 @@ Partial Public Class CFEmbranchement
     Private Sub CancelEdit()
         Me.BDsAcDatas.CancelEdit()
     End Sub
-
-    Private Function CellToDouble(ByVal Value As Object) As Double
-        If Value Is Nothing OrElse IsDBNull(Value) Then Return 0
-        Return Convert.ToDouble(Value)
-    End Function
 
 #End Region
 

@@ -335,7 +335,7 @@ Partial Public Class CFReduction
       ' Example: with h=10 and h1=5 in the row, an H0 of 14 is refused and 15 passes.
       Case "H0"
         ' si Valeur n'est pas supérieur ou égal à <h + h1> alors
-        If Valeur < CellDouble(Row.Cells("h")) + CellDouble(Row.Cells("h1")) Then
+        If Valeur < MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("h").Value) + MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("h1").Value) Then
           MessageBox.Show("Cette valeur doit être égal ou supérieur à <h + h1> !.", "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
           e.Cancel = True
           Exit Sub
@@ -348,14 +348,6 @@ Partial Public Class CFReduction
     End Select
 
   End Sub
-
-  ''' <summary>
-  ''' Returns the cell's value as a number, or 0 when the cell is empty.
-  ''' </summary>
-  Private Function CellDouble(ByVal Cell As Infragistics.Win.UltraWinGrid.UltraGridCell) As Double
-    If Cell.Value Is Nothing OrElse IsDBNull(Cell.Value) Then Return 0
-    Return Convert.ToDouble(Cell.Value)
-  End Function
 
   Private Sub GridCotes_AfterCellUpdate(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles GridCotes.AfterCellUpdate
   End Sub
@@ -381,12 +373,12 @@ Partial Public Class CFReduction
 
     ' These fields are what SetValues sends. BtnSetValues does the same steps, so the two must
     ' stay alike.
-    m_Diamètre = CellDouble(Row.Cells("d"))
-    m_Diamètre1 = CellDouble(Row.Cells("d1"))
-    m_H0 = CellDouble(Row.Cells("H0"))
-    m_h = CellDouble(Row.Cells("h"))
-    m_h1 = CellDouble(Row.Cells("h1"))
-    m_A = CellDouble(Row.Cells("A"))
+    m_Diamètre = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("d").Value)
+    m_Diamètre1 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("d1").Value)
+    m_H0 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("H0").Value)
+    m_h = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("h").Value)
+    m_h1 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("h1").Value)
+    m_A = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("A").Value)
 
     SetValues()
 
@@ -554,12 +546,12 @@ Partial Public Class CFReduction
         Dim Row As Infragistics.Win.UltraWinGrid.UltraGridRow
         Row = GridCotes.ActiveRow
         If Row.IsAddRow Or Row.IsFilterRow Then Exit Sub
-        m_Diamètre = CellDouble(Row.Cells("d"))
-        m_Diamètre1 = CellDouble(Row.Cells("d1"))
-        m_H0 = CellDouble(Row.Cells("H0"))
-        m_h = CellDouble(Row.Cells("h"))
-        m_h1 = CellDouble(Row.Cells("h1"))
-        m_A = CellDouble(Row.Cells("A"))
+        m_Diamètre = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("d").Value)
+        m_Diamètre1 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("d1").Value)
+        m_H0 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("H0").Value)
+        m_h = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("h").Value)
+        m_h1 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("h1").Value)
+        m_A = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("A").Value)
 
         SetValues()
 
