@@ -59,22 +59,8 @@ Public Class CsLayerManager
     ''' saved with ObjectId.Null as its viewport. Failures only print a message, so the caller cannot tell.
     ''' </summary>
     Overloads Shared Sub SaveLayerState(ByVal LayStateName As String)
-        Dim Db As Autodesk.AutoCAD.DatabaseServices.Database = Autodesk.AutoCAD.DatabaseServices.HostApplicationServices.WorkingDatabase
-        Dim ed As Autodesk.AutoCAD.EditorInput.Editor = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor
-        Dim layerStateMgr As LayerStateManager = Db.LayerStateManager
         Dim layerMasks As LayerStateMasks = 531
-        Try
-            If layerStateMgr.HasLayerState(LayStateName) Then
-                'save current layer state
-                layerStateMgr.DeleteLayerState(LayStateName)
-                layerStateMgr.SaveLayerState(LayStateName, layerMasks, ObjectId.Null)
-            Else
-                'create new 
-                layerStateMgr.SaveLayerState(LayStateName, layerMasks, ObjectId.Null)
-            End If
-        Catch ex As Autodesk.AutoCAD.Runtime.Exception
-            ed.WriteMessage("*SaveLayerState Error*")
-        End Try
+        SaveLayerState(LayStateName, layerMasks)
     End Sub
 
     Overloads Shared Sub SaveLayerState(ByVal LayStateName As String, LayerStateMasks As LayerStateMasks)
@@ -82,14 +68,9 @@ Public Class CsLayerManager
         Dim ed As Autodesk.AutoCAD.EditorInput.Editor = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor
         Dim layerStateMgr As LayerStateManager = Db.LayerStateManager
         Try
-            If layerStateMgr.HasLayerState(LayStateName) Then
-                'save current layer state
-                layerStateMgr.DeleteLayerState(LayStateName)
-                layerStateMgr.SaveLayerState(LayStateName, LayerStateMasks, ObjectId.Null)
-            Else
-                'create new 
-                layerStateMgr.SaveLayerState(LayStateName, LayerStateMasks, ObjectId.Null)
-            End If
+            ' An existing state is replaced by one saved from the current settings.
+            If layerStateMgr.HasLayerState(LayStateName) Then layerStateMgr.DeleteLayerState(LayStateName)
+            layerStateMgr.SaveLayerState(LayStateName, LayerStateMasks, ObjectId.Null)
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
             ed.WriteMessage("*SaveLayerState Error*")
         End Try
