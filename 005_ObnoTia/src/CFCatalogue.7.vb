@@ -358,7 +358,6 @@ Partial Public Class CFCatalogue
             ' HandleValidation answers True on every path and tells an invalid value by e.Cancel:
             ' the cancel keeps focus in the field and Undo restores its previous text.
             If e.Cancel Then
-                e.Cancel = True
                 Chp.Undo()
                 Exit Sub
             Else
@@ -394,7 +393,6 @@ Partial Public Class CFCatalogue
         If Chp.Modified Then
             HandleValidation(sender, e, Chp.Text.Trim, Chp.Value, (Chp.Name = "ChpNoEDV"), (Chp.Name = "ChpNoEDV"))
             If e.Cancel Then
-                e.Cancel = True
                 Chp.Undo()
                 Exit Sub
             Else

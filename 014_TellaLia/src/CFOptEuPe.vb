@@ -452,9 +452,6 @@ Public Class CFOptEuPe
                 If OptUseCadNorm.Checked Then
                     Call MajCadNormLayers(True)
                 Else
-                    m_LayerNameTpe = LstLayerTpe.Text
-                    m_LayerNameEti = LstLayerEti.Text
-                    m_LayerNameCot = LstLayerCot.Text
                     Call MajStandardLayers(True)
                 End If
 
@@ -465,9 +462,6 @@ Public Class CFOptEuPe
                 If OptUseCadNorm.Checked Then
                     Call MajCadNormLayers(True)
                 Else
-                    m_LayerNameTpe = LstLayerTpe.Text
-                    m_LayerNameEti = LstLayerEti.Text
-                    m_LayerNameCot = LstLayerCot.Text
                     Call MajStandardLayers(True)
                 End If
 
@@ -650,9 +644,15 @@ Public Class CFOptEuPe
 
     ''' <summary>
     ''' Rebuilds the three layers from the current names and colours, always on "Continuous" and
-    ''' thawed, on and unlocked. The drawing is changed only when MajLayers is True.
+    ''' thawed, on and unlocked. The drawing is changed only when MajLayers is True, with the
+    ''' names first taken from the list text.
     ''' </summary>
     Private Sub MajStandardLayers(ByVal MajLayers As Boolean)
+        If MajLayers Then
+            m_LayerNameTpe = LstLayerTpe.Text
+            m_LayerNameEti = LstLayerEti.Text
+            m_LayerNameCot = LstLayerCot.Text
+        End If
         m_StandardColl.Clear()
 
         Dim ItemLayer As LayerItem
