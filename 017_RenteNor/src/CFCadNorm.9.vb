@@ -487,7 +487,8 @@ Partial Public Class CFCadNorm
     ListGridsColor()
   End Sub
 
-  Private Sub GridsAlias_AfterRowInsertId(ByVal sender As Object, ByVal e As RowEventArgs) Handles GridDwgAlias.AfterRowInsert, GridDbAlias.AfterRowInsert
+  ' Each row inserted in an alias or group-to-alias grid gets its own upper-case GUID string as Id.
+  Private Sub GridsAlias_AfterRowInsertId(ByVal sender As Object, ByVal e As RowEventArgs) Handles GridDwgAlias.AfterRowInsert, GridDbAlias.AfterRowInsert, GridDbGroupeToAlias.AfterRowInsert, GridDwgGroupeToAlias.AfterRowInsert
     e.Row.Cells("Id").Value = System.Guid.NewGuid.ToString.ToUpper
   End Sub
 

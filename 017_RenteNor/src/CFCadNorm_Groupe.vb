@@ -613,13 +613,6 @@ Partial Public Class CFCadNorm
         m_GroupeToAliasAdded = False
     End Sub
 
-    Private Sub GridGroupeToAlias_AfterRowInsertId(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.RowEventArgs) Handles _
-        GridDbGroupeToAlias.AfterRowInsert, _
-        GridDwgGroupeToAlias.AfterRowInsert
-        ' Each inserted row gets its own upper-case GUID string as Id.
-        e.Row.Cells("Id").Value = System.Guid.NewGuid.ToString.ToUpper
-    End Sub
-
 #End Region
 
 #End Region
