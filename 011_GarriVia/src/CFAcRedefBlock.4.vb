@@ -224,8 +224,6 @@ Partial Public Class CFAcRedefBlock
         ' Call the Deserialize method and cast to the object type.
         m_FindBlockColl = CType(mySerializer.Deserialize(myFileStream), FindBlockCollection)
 
-        myFileStream.Close()
-        myFileStream.Dispose()
       End Using
 
     Catch Ex As SerializationException

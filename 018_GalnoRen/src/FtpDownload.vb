@@ -665,11 +665,6 @@ Public Class FtpDownload
 
       End While
 
-      oStream.Close()
-      oStream.Dispose()
-      oFileReader.Close()
-      oFileStream.Close()
-      oFileStream.Dispose()
       End Using
       End Using
       End Using

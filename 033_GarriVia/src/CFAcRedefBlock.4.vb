@@ -170,9 +170,6 @@ Partial Public Class CFAcRedefBlock
                 Using reader As New FileStream(XmlFileName, FileMode.Open)
                     ' Deserialize the collection from xml file.
                     m_FindBlockColl = CType(index.Deserialize(reader), FindBlockCollection)
-                    ' Close file.
-                    reader.Close()
-                    reader.Dispose()
                 End Using
             Catch ex As SerializationException
                 MessageBox.Show("Erreur : " & ex.Message, "DeSerializeExcludeBlockslist")
@@ -226,9 +223,6 @@ Partial Public Class CFAcRedefBlock
                 Using reader As New FileStream(XmlFileName, FileMode.Open)
                     ' Deserialize the collection from xml file.
                     m_ExcludeBlocklist = CType(index.Deserialize(reader), List(Of String))
-                    ' Close file.
-                    reader.Close()
-                    reader.Dispose()
                 End Using
             Catch ex As SerializationException
                 MessageBox.Show("Erreur : " & ex.Message, "DeSerializeExcludeBlockslist")
@@ -281,9 +275,6 @@ Partial Public Class CFAcRedefBlock
                 Using reader As New FileStream(XmlFileName, FileMode.Open)
                     ' Deserialize the collection from xml file.
                     m_ExcludeFilelist = CType(index.Deserialize(reader), List(Of String))
-                    ' Close file.
-                    reader.Close()
-                    reader.Dispose()
                 End Using
             Catch ex As SerializationException
                 MessageBox.Show("Erreur : " & ex.Message, "DeSerializeExcludeFileslist")
@@ -344,9 +335,6 @@ Partial Public Class CFAcRedefBlock
                 Using reader As New FileStream(XmlFileName, FileMode.Open)
                     ' Deserialize the collection from xml file.
                     m_SearchFolderlist = CType(index.Deserialize(reader), List(Of SearchFolderItem))
-                    ' Close file.
-                    reader.Close()
-                    reader.Dispose()
                 End Using
             Catch ex As SerializationException
                 MessageBox.Show("Erreur : " & ex.Message, "DeSerializeSearchFolderlist")
