@@ -47,19 +47,12 @@ Public Class JallaVanTests
         Row("Catégorie") = "TE" : Row("Materiel") = "M" : Row("Type") = "T" : Row("NoArticle") = "1"
         Row("X1") = 30.0 : Row("X3") = 20.0 : Row("H0") = 40.0
         Table.Rows.Add(Row)
-        Using Closer As New Timer With {.Interval = 100}, Frm As New CFEmbranchement
-            AddHandler Closer.Tick, Sub()
-                                        For Each Box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(F) F IsNot Frm AndAlso F.Modal).ToList()
-                                            Box.DialogResult = DialogResult.OK
-                                        Next
-                                    End Sub
-            Closer.Start()
+        Using Boxes = SelrevelTestData.AnswerBoxes(DialogResult.OK), Frm As New CFEmbranchement
             Frm.Show()
             Application.DoEvents()
             Dim Grid = CType(Frm.Controls.Find("GridCotes", True)(0), Infragistics.Win.UltraWinGrid.UltraGrid)
             Grid.DataSource = Table
             Grid.Rows(0).Cells("H0").Value = 50.0
-            Closer.Stop()
             Assert.Equal(50.0, CDbl(Row("H0")))
             Frm.Close()
         End Using
