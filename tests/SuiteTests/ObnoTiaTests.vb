@@ -111,7 +111,9 @@ Friend NotInheritable Class SelrevelTestData
         End Using
     End Function
 
-    ''' <summary>Runs Action on the first open form of type T as soon as a modal loop shows it.</summary>
+    ''' <summary>Runs Action on the first open form of type T as soon as a modal loop shows it, once none of T's own code
+    ''' (its Load, whose boxes run the message loop: Mono shows a dialog before its Load) runs below; after 5 s it
+    ''' runs anyway.</summary>
     Public Shared Function OnDialog(Of T As Form)(Action As Action(Of T)) As Timer
         Dim Tm As New Timer With {.Interval = 50}
         Dim Done As Boolean
@@ -119,6 +121,7 @@ Friend NotInheritable Class SelrevelTestData
         AddHandler Tm.Tick, Sub()
                                 For Each F As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                     If TypeOf F Is T AndAlso F.Visible Then
+                                        If Not Done AndAlso (Date.Now - Started).TotalSeconds < 5 AndAlso New StackTrace().GetFrames().Any(Function(Fr) GetType(T).IsAssignableFrom(Fr.GetMethod()?.DeclaringType)) Then Exit For
                                         If Not Done Then
                                             Done = True
                                             Action(DirectCast(F, T))
