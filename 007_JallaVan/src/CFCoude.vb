@@ -1057,17 +1057,8 @@ Public Class CFCoude
                     End With
                 End If
             Case "BtnSetValues"
-                If Not GridCotes.ActiveRow Is Nothing Then
-                    With GridCotes.ActiveRow
-                        If Not .IsAddRow And Not .IsFilterRow Then
-                            m_D = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("d").Value)
-                            m_r = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("r").Value)
-                            m_Angle = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("Angle").Value)
-                            SetValues()
-                            Tab.Tabs(0).Selected = True
-                        End If
-                    End With
-                End If
+                ' The same steps as a row double-click.
+                GridCotes_DoubleClickRow(GridCotes, Nothing)
         End Select
 
     End Sub

@@ -764,22 +764,8 @@ Partial Public Class CFDEmbranchement
                 End With
 
             Case "BtnSetValues"
-                If GridCotes.ActiveRow Is Nothing Then Exit Sub
-                With GridCotes.ActiveRow
-                    If Not .IsAddRow And Not .IsFilterRow Then
-                        ' This repeats the double-click path: it loads the active row's values
-                        ' into the fields, then sends them.
-                        m_Angle = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("Angle").Value)
-                        m_D = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("d").Value)
-                        m_D1 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("d1").Value)
-                        m_H0 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("H0").Value)
-                        m_X1 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("X1").Value)
-                        m_X2 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("X2").Value)
-                        m_X3 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(.Cells("X3").Value)
-                        SetValues()
-                        Tab.Tabs(0).Selected = True
-                    End If
-                End With
+                ' The same steps as a row double-click.
+                GridCotes_DoubleClickRow(GridCotes, Nothing)
         End Select
     End Sub
 #End Region

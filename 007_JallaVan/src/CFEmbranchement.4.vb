@@ -587,24 +587,8 @@ Partial Public Class CFEmbranchement
 
 
             Case "BtnSetValues"
-                If Not GridCotes.ActiveRow Is Nothing Then
-                    Dim Row As UltraGridRow = GridCotes.ActiveRow
-                    If Not Row.IsAddRow And Not Row.IsFilterRow Then
-                        ' This is the same load as in DoubleClickRow; keep the two in step. It
-                        ' reads empty cells as zero; new rows get numbers from the column
-                        ' defaults.
-                        Me.m_Angle = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("Angle").Value)
-                        Me.m_D = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("d").Value)
-                        Me.m_D1 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("d1").Value)
-                        Me.m_H0 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("H0").Value)
-                        Me.m_X1 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("X1").Value)
-                        Me.m_X2 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("X2").Value)
-                        Me.m_X3 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("X3").Value)
-                        Call SetValues()
-                        Me.Tab.Tabs(0).Selected = True
-                    End If
-                End If
-
+                ' The same steps as a row double-click.
+                GridCotes_DoubleClickRow(GridCotes, Nothing)
         End Select
     End Sub
 

@@ -371,8 +371,7 @@ Partial Public Class CFReduction
     ' The add row and the filter row hold no catalogue data.
     If Row.IsAddRow Or Row.IsFilterRow Then Exit Sub
 
-    ' These fields are what SetValues sends. BtnSetValues does the same steps, so the two must
-    ' stay alike.
+    ' These fields are what SetValues sends. BtnSetValues runs this too.
     m_Diamètre = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("d").Value)
     m_Diamètre1 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("d1").Value)
     m_H0 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("H0").Value)
@@ -540,22 +539,7 @@ Partial Public Class CFReduction
 
       ' Same steps as a row double-click.
       Case "BtnSetValues"
-
-        If IsNothing(GridCotes.ActiveRow) Then Exit Sub
-
-        Dim Row As Infragistics.Win.UltraWinGrid.UltraGridRow
-        Row = GridCotes.ActiveRow
-        If Row.IsAddRow Or Row.IsFilterRow Then Exit Sub
-        m_Diamètre = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("d").Value)
-        m_Diamètre1 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("d1").Value)
-        m_H0 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("H0").Value)
-        m_h = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("h").Value)
-        m_h1 = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("h1").Value)
-        m_A = MelviBex.CsStringConverter.ConvertDBNull(Of Double)(Row.Cells("A").Value)
-
-        SetValues()
-
-        Tab.Tabs.Item(0).Selected = True
+        GridCotes_DoubleClickRow(GridCotes, Nothing)
 
 #End Region
 
