@@ -135,6 +135,7 @@ Public Class CsCatalogueOleDbConnection
             m_CatalogueBaseIsValid = True
             If RootKey = RegRootKey.RootEmpty Then
                 CsRegistre.SetRegSZ(RootKey, "SSAPPLICATION", REG_SETTING_OLEDB_CATALOGUE_CONNECTION, m_ConnectionString, False)
+                m_OledbProvider = m_Connection.Provider
                 CsRegistre.SetRegSZ(RootKey, "SSAPPLICATION", REG_SETTING_OLEDB_CATALOGUE_PROVIDER, m_OledbProvider, False)
             End If
 
