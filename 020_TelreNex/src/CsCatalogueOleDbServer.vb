@@ -115,7 +115,7 @@ Public Class CsCatalogueOleDbServer
 		m_CataloguePath = MelviBex.CsFileFolder.GetCataloguePath
 
 		m_TblListCatalogue = GetCatalogues(m_CataloguePath)
-		If m_TblListCatalogue.Rows.Count > 0 Then
+		If m_TblListCatalogue IsNot Nothing AndAlso m_TblListCatalogue.Rows.Count > 0 Then
 			GetCurTarif()
 			SetCurTarif()
 			With Me.m_NewOleDbConnection
@@ -880,6 +880,9 @@ Public Class CsCatalogueOleDbServer
 				' The member list is cleared and refilled in place. The table returned is this
 				' same instance, not a copy.
 				m_TblListCatalogue.Rows.Clear()
+			Else
+				m_Files = New String() {}
+				m_TblListCatalogue.Rows.Clear()
 			End If
 
 			If m_Files.Length > 0 Then
@@ -1022,7 +1025,7 @@ Public Class CsCatalogueOleDbServer
 				Else
 					DaArticleTabelles.Connection = m_CnCatalogue
 					DaArticleTabelles.Update(DsProfilInfoChanges)
-					Ds_Catalogue.AcceptChanges()
+					Ds_Catalogue.Article_Tabelles.AcceptChanges()
 					Return True
 				End If
 			End If
@@ -1249,7 +1252,7 @@ Public Class CsCatalogueOleDbServer
 				Else
 					DaArticleUnité.Connection = m_CnCatalogue
 					DaArticleUnité.Update(DsUnitéChanges)
-					Ds_Catalogue.AcceptChanges()
+					Ds_Catalogue.Article_Unité.AcceptChanges()
 					Return True
 				End If
 			End If
@@ -1303,7 +1306,7 @@ Public Class CsCatalogueOleDbServer
 				Else
 					DaArticleDimension.Connection = m_CnCatalogue
 					DaArticleDimension.Update(DsDimensionChanges)
-					Ds_Catalogue.AcceptChanges()
+					Ds_Catalogue.Article_Dimension.AcceptChanges()
 					Return True
 				End If
 			End If
@@ -1361,7 +1364,7 @@ Public Class CsCatalogueOleDbServer
 				Else
 					DaArticleSettings.Connection = m_CnCatalogue
 					DaArticleSettings.Update(DsSettingsChanges)
-					Ds_Catalogue.AcceptChanges()
+					Ds_Catalogue.Article_Tarifs_Settings.AcceptChanges()
 					Return True
 				End If
 			End If
@@ -1459,6 +1462,7 @@ Public Class CsCatalogueOleDbServer
 						' no units loaded, nothing is added.
 						If Not Me.ExistUnité(0) Then
 							Me.CreateUnité(0, String.Empty)
+							Exit For
 						End If
 					Next
 

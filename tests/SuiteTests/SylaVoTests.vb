@@ -33,10 +33,13 @@ Public Class SylaVoTests
             Loaded = True
             MakeDataBase(DataBase)
             AcStandIn.HostSession.Output = TextWriter.Null
-            AcStandIn.HostSession.LoadExtension(GetType(CsAcAppUtils).Assembly.Location)
-            ' The tools module (033), which the start loads beside this one: its start's data step gives the
-            ' openings their CadNorm layers.
-            SSAcAppTests.LoadTools()
+            ' This support folder holds no catalogue: the catalogue server says so in a box at the load.
+            Using SelrevelTestData.AnswerBoxes(DialogResult.OK)
+                AcStandIn.HostSession.LoadExtension(GetType(CsAcAppUtils).Assembly.Location)
+                ' The tools module (033), which the start loads beside this one: its start's data step gives the
+                ' openings their CadNorm layers.
+                SSAcAppTests.LoadTools()
+            End Using
             MakeOpeningLibrary(Path.Combine(Dir, "Bibliothèque", "Percement", "SSPERDYN_HV.dwg"))
         End If
         Using Key = Registry.ClassesRoot.CreateSubKey(TrialKey)
