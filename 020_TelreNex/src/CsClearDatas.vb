@@ -1110,7 +1110,7 @@ Public Class CsClearDatas
 
         Try
 
-            TblChange = Me.TblMatMateriel.GetChanges
+            TblChange = Me.TblInsMateriel.GetChanges
 
             If Not TblChange Is Nothing AndAlso TblChange.Count > 0 Then
                 DaInsMateriel.Update(TblChange)
@@ -1636,7 +1636,7 @@ Public Class CsClearDatas
         Try
             RaiseEvent StartClear(0)
             DaSource = New OleDbCommand("DELETE CadNorm_Groupe_Alias.* From CadNorm_Groupe_Alias", Me.m_OleDbSourceConnection.Connection)
-            Me.DaCadNormGroupe.Adapter.DeleteCommand = DaSource
+            Me.DaCadNormGroupe_Alias.Adapter.DeleteCommand = DaSource
             m_OleDbSourceConnection.Connection.Open()
             RowsCount = DaSource.ExecuteNonQuery()
             RaiseEvent EndClear(Me, New ClearDataEndEventArgs(result, RowsCount, RowsCount))
