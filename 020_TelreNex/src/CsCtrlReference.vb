@@ -452,12 +452,13 @@ Public Class CsCtrlReference
         Dim ReturnValue As Boolean = True
         Try
             ' GetChanges returns Nothing when nothing changed. Deleted rows are included, so
-            ' Update removes them from the database. The update runs on this copy, and row states
-            ' in TblInsArticle are left as they are.
+            ' Update removes them from the database. The update runs on this copy, and
+            ' TblInsArticle accepts its changes once the update succeeds.
             Dim UpdateTable As DsPinsert.pIns_Reference_ArticleDataTable = CType(TblInsArticle.GetChanges(), DsPinsert.pIns_Reference_ArticleDataTable)
 
             If Not UpdateTable Is Nothing AndAlso UpdateTable.Count > 0 Then
                 DaInsArticle.Update(UpdateTable)
+                TblInsArticle.AcceptChanges()
             End If
 
         Catch ex As Exception
@@ -474,11 +475,13 @@ Public Class CsCtrlReference
     Public Function UpdateInsOptInsert(ByVal ShowMessage As Boolean) As Boolean
         Dim ReturnValue As Boolean = True
         Try
-            ' Same rule as for articles: Nothing when unchanged, and deletions are sent too.
+            ' Same rule as for articles: Nothing when unchanged, deletions are sent too, and the
+            ' table accepts its changes once the update succeeds.
             Dim UpdateTable As DsPinsert.pIns_Opt_ListInsertDataTable = CType(TblInsOptListInsert.GetChanges(), DsPinsert.pIns_Opt_ListInsertDataTable)
 
             If Not UpdateTable Is Nothing AndAlso UpdateTable.Count > 0 Then
                 DaInsOptListInsert.Update(UpdateTable)
+                TblInsOptListInsert.AcceptChanges()
             End If
         Catch ex As Exception
             ReturnValue = False
