@@ -149,7 +149,7 @@ Public Class CsDatasOleDbConnection
             ' DataSource is the file path taken from the connection string.
             m_DataBaseName = m_Connection.DataSource
             ' This is set before the version read. If a later step throws, the Catch below
-            ' runs but DataBaseIsValid stays True.
+            ' sets DataBaseIsValid back to False.
             m_DataBaseIsValid = True
             ' The version read needs the open connection, because TableExist and the adapter
             ' both use m_Connection.
@@ -169,6 +169,8 @@ Public Class CsDatasOleDbConnection
                             "Base de donnée", MessageBoxButtons.OK, MessageBoxIcon.Error)
             ' After a failed open, Connection returns Nothing, and the Finally check below
             ' skips Close.
+            m_DataBaseIsValid = False
+            m_Connection.Dispose()
             m_Connection = Nothing
         Finally
             ' "And" and "AndAlso" have the same precedence here, so this reads as (not Nothing
@@ -203,6 +205,8 @@ Public Class CsDatasOleDbConnection
             MessageBox.Show("Erreur d'ouverture d'une base de donnée !." & vbCrLf & vbCrLf & _
                             ConnectionString & vbCrLf & vbCrLf & ex.Message, _
                            "Base de donnée", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            m_DataBaseIsValid = False
+            m_Connection.Dispose()
             m_Connection = Nothing
         Finally
             If m_Connection IsNot Nothing AndAlso
