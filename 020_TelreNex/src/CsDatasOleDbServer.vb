@@ -713,6 +713,7 @@ Public Class CsDatasOleDbServer
                 If DsChanges IsNot Nothing Then
                     If DsChanges.HasErrors Then
                         MessageBox.Show("Erreur lors de l'enregistrement des données !.", "UpdateMaterielDatas <HasErrors> ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        UpdEndStatus.UpdateError = True
                     Else
                         'Initialise Progress '
                         iCount = DsChanges.sMat_Entete.Count + DsChanges.sMat_Reference.Count + DsChanges.sMat_Materiel.Count + DsChanges.sMat_Prefabrication.Count + DsChanges.sMat_Debitage.Count
@@ -748,9 +749,9 @@ Public Class CsDatasOleDbServer
                         ArDebitageModified = DsChanges.sMat_Debitage.Select("", "", Data.DataViewRowState.ModifiedCurrent)
                         'Update rows in the table of source '
                         Try
-                            ' A concurrency violation is shown and then skipped. The adapters
-                            ' after the failing one in this block are not called, and the deletes
-                            ' below still run.
+                            ' A concurrency violation is shown and marks the save as failed. The
+                            ' adapters after the failing one in this block are not called, and the
+                            ' deletes below still run.
                             m_DatasModified = DasMatEntete.Update(ArEnteteModified)
                             m_DatasModified += DasMatReference.Update(ArReferenceModified)
                             m_DatasModified += DasMatMateriel.Update(ArMaterielModified)
@@ -759,6 +760,7 @@ Public Class CsDatasOleDbServer
                         Catch DBex As Data.DBConcurrencyException
                             ' Shows the first column of the row the database refused.
                             MessageBox.Show("Concurrency violation" & vbCrLf & CStr(DBex.Row(0)))
+                            UpdEndStatus.UpdateError = True
                         End Try
                         'Deleted rows '
                         Dim arEnteteDeleted() As Data.DataRow
@@ -778,13 +780,16 @@ Public Class CsDatasOleDbServer
                         m_DatasDeleted += DasMatReference.Update(arReferenceDeleted)
                         m_DatasDeleted += DasMatEntete.Update(arEnteteDeleted)
                         'Accept changes '
-                        Ds_Datas.sMat_Entete.AcceptChanges()
-                        ' Only the material tables are accepted; changes in other tables stay
-                        ' pending.
-                        Ds_Datas.sMat_Reference.AcceptChanges()
-                        Ds_Datas.sMat_Materiel.AcceptChanges()
-                        Ds_Datas.sMat_Prefabrication.AcceptChanges()
-                        Ds_Datas.sMat_Debitage.AcceptChanges()
+                        If DsChanges.sMat_Debitage.HasErrors Then UpdEndStatus.UpdateError = True
+                        If Not UpdEndStatus.UpdateError Then
+                            Ds_Datas.sMat_Entete.AcceptChanges()
+                            ' Only the material tables are accepted; changes in other tables stay
+                            ' pending.
+                            Ds_Datas.sMat_Reference.AcceptChanges()
+                            Ds_Datas.sMat_Materiel.AcceptChanges()
+                            Ds_Datas.sMat_Prefabrication.AcceptChanges()
+                            Ds_Datas.sMat_Debitage.AcceptChanges()
+                        End If
                     End If
                 End If
             Else
