@@ -189,7 +189,7 @@ Public Class CsImportCatalogue
 
             ' An empty source table gives NotDataSource. Only Success lets the caller run its
             ' loop, so an empty table raises no StartImport and ends with counts 0 and 0.
-            If m_NbRows = 0 Then
+            If InitDataReader = ImportDataResult.Success AndAlso m_NbRows = 0 Then
                 InitDataReader = ImportDataResult.NotDataSource
             End If
 
@@ -648,7 +648,8 @@ Public Class CsImportCatalogue
             TblArticleUnité = DaArticleUnité.GetData()
             TblArticleUnité.AcceptChanges()
 
-            If InitDataReader("SELECT * FROM [Article Unité]") = ImportDataResult.Success Then
+            ImportArticleUnité.DataResult = InitDataReader("SELECT * FROM [Article Unité]")
+            If ImportArticleUnité.DataResult = ImportDataResult.Success Then
 
                 m_sRowsCount = m_DataTableSource.Rows.Count
 
