@@ -23,9 +23,10 @@ Partial Public Class CsImportData
 			' returns only the rows added by this import and the adapter inserts just those.
 			TblComClient.AcceptChanges()
 
-			' If the source cannot be read, the loop never runs, yet iResult stays Success and
-			' EndImport still reports zero processed and zero added rows.
-			If InitDataReader("SELECT * FROM sCom_Client", "sCom_Client") = ImportDataResult.Success Then
+			' If the source cannot be read, the loop never runs, iResult takes the reader's result and
+			' EndImport reports zero processed and zero added rows.
+			iResult = InitDataReader("SELECT * FROM sCom_Client", "sCom_Client")
+			If iResult = ImportDataResult.Success Then
 
 				m_sRowsCount = m_DataTableSource.Rows.Count
 
@@ -52,7 +53,7 @@ Partial Public Class CsImportData
 							With rowComClient
 								.NoClient = m_DataTableSource.Rows(i).Item("NoClient")
 
-								If .EntryID = "" Then
+								If m_DataTableSource.Rows(i).Item("EntryID").ToString = "" Then
 									.EntryID = Guid.NewGuid.ToString
 								Else
 									.EntryID = m_DataTableSource.Rows(i).Item("EntryID").ToString
@@ -95,11 +96,10 @@ Partial Public Class CsImportData
 							iAdd += 1
 						End If
 					Catch ex As Exception
-						' rowComClient is the last row created. If NewRow was never reached
-						' for this source row, this is Nothing or a row from an earlier
-						' iteration. A row that fails before Rows.Add is not added, and iAdd
-						' does not change.
-						RaiseEvent DataRowError(Me, New ImportDataRowErrorEventArgs(rowComClient, iAdd, ex))
+						' The failing source row is reported, since rowComClient may be Nothing
+						' or a row from an earlier iteration. A row that fails before Rows.Add
+						' is not added, and iAdd does not change.
+						RaiseEvent DataRowError(Me, New ImportDataRowErrorEventArgs(m_DataTableSource.Rows(i), iAdd, ex))
 					End Try
 
 					' iCount grows for added, skipped and failed rows alike, so iCount minus
@@ -373,8 +373,9 @@ Partial Public Class CsImportData
 						If TblMatEntete.Rows.Contains(lstKeysValues) = False Then
 							rowMatEntete = TblMatEntete.NewRow
 							With rowMatEntete
-								' Before these versions, NoSortie is not copied into the row
-								' even though it is used as the lookup key above.
+								' NoSortie is the lookup key above and is copied for every
+								' source version.
+								.NoSortie = sNoSortie
 								Select Case m_DbSourceVersion
 									Case "2015.00.00", "2025.00.00"
 										.NoSortie = m_DataTableSource.Rows(i).Item("NoSortie").ToString
