@@ -113,6 +113,7 @@ Partial Public Class CsImportData
                             TblMatMateriel.Rows.Add(NewRow)
                             iAdd += 1
                         End If
+                        iIndex += 1
 
 
                     Catch ex As Exception
