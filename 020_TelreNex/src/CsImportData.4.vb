@@ -99,6 +99,7 @@ Partial Public Class CsImportData
                             With DataRow
                                 .CFC = CFC
                                 .Materiel = Materiel
+                                .Type = Type
                                 .TypeSymbole = TypeSymbole
                                 ' CType throws on DBNull or on a value that cannot be converted.
                                 ' The row Catch reports it and the loop moves on without adding
