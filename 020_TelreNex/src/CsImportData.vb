@@ -258,8 +258,9 @@ Partial Public Class CsImportData
             Else
                 oSCBResult = ImportDataResult.NotDbSource
             End If
-            ' Zero rows added, including an empty source table, gives NotDataSource.
-            If nCount = 0 Then oSCBResult = ImportDataResult.NotDataSource
+            ' When no other status was set, zero rows added, including an empty source table,
+            ' gives NotDataSource.
+            If nCount = 0 AndAlso oSCBResult = ImportDataResult.Success Then oSCBResult = ImportDataResult.NotDataSource
 
         Catch ex As Exception
             oSCBResult = ImportDataResult.ErrorDbSource
