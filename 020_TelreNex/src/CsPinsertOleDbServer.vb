@@ -466,16 +466,17 @@ Public Class CsPinsertOleDbServer
 
 
                 Dim updateProg As Integer = 0
-                ' GetChanges returns a separate copy. Update marks only the rows of that copy as
-                ' saved, which is why Ds_Pinsert.AcceptChanges is still needed once everything has
-                ' gone through.
+                ' GetChanges returns a separate copy, used to check for row errors. The rows sent
+                ' are taken from Ds_Pinsert itself, so Update marks each written row as saved
+                ' there at once; Ds_Pinsert.AcceptChanges still runs once everything has gone through.
                 UpdateDs = Ds_Pinsert.GetChanges()
                 If Not UpdateDs Is Nothing Then
-                    ' When the change set carries row errors, nothing is sent. Only a message is
-                    ' shown, res.UpdateError is left as it was, and all three counts stay zero.
+                    ' When the change set carries row errors, nothing is sent. A message is
+                    ' shown, res.UpdateError is set, and all three counts stay zero.
                     If UpdateDs.HasErrors Then
                         MessageBox.Show("Erreur lors de l'enregistrement des données !." _
                                         , "Datas <HasErrors> ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        res.UpdateError = True
                     Else
 
                         ' The Pins_ListInsert rows are dropped from the live dataset on every
@@ -484,14 +485,14 @@ Public Class CsPinsertOleDbServer
                         ' case-insensitive, this is the same table as pIns_ListInsert.
                         Ds_Pinsert.Pins_ListInsert.Clear()
                         'Validation des nouveaux enregistrements
-                        Dim NewMaterielRows() As DataRow = UpdateDs.pIns_Materiel.Select("", "", DataViewRowState.Added)
-                        Dim NewTypeRows() As DataRow = UpdateDs.pIns_Type.Select("", "", DataViewRowState.Added)
-                        Dim NewTypeSymboleRows() As DataRow = UpdateDs.pIns_TypeSymbole.Select("", "", DataViewRowState.Added)
-                        Dim NewOptMaterielRows() As DataRow = UpdateDs.pIns_Opt_Materiel.Select("", "", DataViewRowState.Added)
-                        Dim NewOptTypeRows() As DataRow = UpdateDs.pIns_Opt_Type.Select("", "", DataViewRowState.Added)
-                        Dim NewOptTypeSymboleRows() As DataRow = UpdateDs.pIns_Opt_TypeSymbole.Select("", "", DataViewRowState.Added)
-                        Dim NewOptListInsertRows() As DataRow = UpdateDs.pIns_Opt_ListInsert.Select("", "", DataViewRowState.Added)
-                        Dim NewRefArticleRows() As DataRow = UpdateDs.pIns_Reference_Article.Select("", "", DataViewRowState.Added)
+                        Dim NewMaterielRows() As DataRow = Ds_Pinsert.pIns_Materiel.Select("", "", DataViewRowState.Added)
+                        Dim NewTypeRows() As DataRow = Ds_Pinsert.pIns_Type.Select("", "", DataViewRowState.Added)
+                        Dim NewTypeSymboleRows() As DataRow = Ds_Pinsert.pIns_TypeSymbole.Select("", "", DataViewRowState.Added)
+                        Dim NewOptMaterielRows() As DataRow = Ds_Pinsert.pIns_Opt_Materiel.Select("", "", DataViewRowState.Added)
+                        Dim NewOptTypeRows() As DataRow = Ds_Pinsert.pIns_Opt_Type.Select("", "", DataViewRowState.Added)
+                        Dim NewOptTypeSymboleRows() As DataRow = Ds_Pinsert.pIns_Opt_TypeSymbole.Select("", "", DataViewRowState.Added)
+                        Dim NewOptListInsertRows() As DataRow = Ds_Pinsert.pIns_Opt_ListInsert.Select("", "", DataViewRowState.Added)
+                        Dim NewRefArticleRows() As DataRow = Ds_Pinsert.pIns_Reference_Article.Select("", "", DataViewRowState.Added)
                         ' Inserts run parent tables first (Materiel, Type, TypeSymbole), then the
                         ' option tables, then ListInsert and article references. This lets each
                         ' new child row find its parent already stored.
@@ -505,14 +506,14 @@ Public Class CsPinsertOleDbServer
                         m_DatasAdded += DapIns_Reference_Article.Update(NewRefArticleRows)
 
                         'Validation des datas modifiés
-                        Dim ModMaterielRows() As DataRow = UpdateDs.pIns_Materiel.Select("", "", DataViewRowState.ModifiedCurrent)
-                        Dim ModTypeRows() As DataRow = UpdateDs.pIns_Type.Select("", "", DataViewRowState.ModifiedCurrent)
-                        Dim ModTypeSymboleRows() As DataRow = UpdateDs.pIns_TypeSymbole.Select("", "", DataViewRowState.ModifiedCurrent)
-                        Dim ModOptMaterielRows() As DataRow = UpdateDs.pIns_Opt_Materiel.Select("", "", DataViewRowState.ModifiedCurrent)
-                        Dim ModOptTypeRows() As DataRow = UpdateDs.pIns_Opt_Type.Select("", "", DataViewRowState.ModifiedCurrent)
-                        Dim ModOptTypeSymboleRows() As DataRow = UpdateDs.pIns_Opt_TypeSymbole.Select("", "", DataViewRowState.ModifiedCurrent)
-                        Dim ModOptListMatRows() As DataRow = UpdateDs.pIns_Opt_ListInsert.Select("", "", DataViewRowState.ModifiedCurrent)
-                        Dim ModRefArticleRows() As DataRow = UpdateDs.pIns_Reference_Article.Select("", "", DataViewRowState.ModifiedCurrent)
+                        Dim ModMaterielRows() As DataRow = Ds_Pinsert.pIns_Materiel.Select("", "", DataViewRowState.ModifiedCurrent)
+                        Dim ModTypeRows() As DataRow = Ds_Pinsert.pIns_Type.Select("", "", DataViewRowState.ModifiedCurrent)
+                        Dim ModTypeSymboleRows() As DataRow = Ds_Pinsert.pIns_TypeSymbole.Select("", "", DataViewRowState.ModifiedCurrent)
+                        Dim ModOptMaterielRows() As DataRow = Ds_Pinsert.pIns_Opt_Materiel.Select("", "", DataViewRowState.ModifiedCurrent)
+                        Dim ModOptTypeRows() As DataRow = Ds_Pinsert.pIns_Opt_Type.Select("", "", DataViewRowState.ModifiedCurrent)
+                        Dim ModOptTypeSymboleRows() As DataRow = Ds_Pinsert.pIns_Opt_TypeSymbole.Select("", "", DataViewRowState.ModifiedCurrent)
+                        Dim ModOptListMatRows() As DataRow = Ds_Pinsert.pIns_Opt_ListInsert.Select("", "", DataViewRowState.ModifiedCurrent)
+                        Dim ModRefArticleRows() As DataRow = Ds_Pinsert.pIns_Reference_Article.Select("", "", DataViewRowState.ModifiedCurrent)
 
                         ' Modified rows are sent after all inserts, in the same parent-first
                         ' order. An update may therefore point at a row added in this same save.
@@ -526,14 +527,14 @@ Public Class CsPinsertOleDbServer
                         m_DatasModified += DapIns_Reference_Article.Update(ModRefArticleRows)
 
                         'Suppression des Datas
-                        Dim DelRefArticleRows() As DataRow = UpdateDs.pIns_Reference_Article.Select("", "", DataViewRowState.Deleted)
-                        Dim DelOptMaterielRows() As DataRow = UpdateDs.pIns_Opt_ListInsert.Select("", "", DataViewRowState.Deleted)
-                        Dim DelOptTypeSymboleRows() As DataRow = UpdateDs.pIns_Opt_TypeSymbole.Select("", "", DataViewRowState.Deleted)
-                        Dim DelOptTypeRows() As DataRow = UpdateDs.pIns_Opt_Type.Select("", "", DataViewRowState.Deleted)
-                        Dim DelOptMatRows() As DataRow = UpdateDs.pIns_Opt_Materiel.Select("", "", DataViewRowState.Deleted)
-                        Dim DelTypeSymbRows() As DataRow = UpdateDs.pIns_TypeSymbole.Select("", "", DataViewRowState.Deleted)
-                        Dim DelTypeRows() As DataRow = UpdateDs.pIns_Type.Select("", "", DataViewRowState.Deleted)
-                        Dim DelMaterielRows() As DataRow = UpdateDs.pIns_Materiel.Select("", "", DataViewRowState.Deleted)
+                        Dim DelRefArticleRows() As DataRow = Ds_Pinsert.pIns_Reference_Article.Select("", "", DataViewRowState.Deleted)
+                        Dim DelOptMaterielRows() As DataRow = Ds_Pinsert.pIns_Opt_ListInsert.Select("", "", DataViewRowState.Deleted)
+                        Dim DelOptTypeSymboleRows() As DataRow = Ds_Pinsert.pIns_Opt_TypeSymbole.Select("", "", DataViewRowState.Deleted)
+                        Dim DelOptTypeRows() As DataRow = Ds_Pinsert.pIns_Opt_Type.Select("", "", DataViewRowState.Deleted)
+                        Dim DelOptMatRows() As DataRow = Ds_Pinsert.pIns_Opt_Materiel.Select("", "", DataViewRowState.Deleted)
+                        Dim DelTypeSymbRows() As DataRow = Ds_Pinsert.pIns_TypeSymbole.Select("", "", DataViewRowState.Deleted)
+                        Dim DelTypeRows() As DataRow = Ds_Pinsert.pIns_Type.Select("", "", DataViewRowState.Deleted)
+                        Dim DelMaterielRows() As DataRow = Ds_Pinsert.pIns_Materiel.Select("", "", DataViewRowState.Deleted)
 
                         ' Deletions run in the reverse order, children first. This keeps a parent
                         ' row from being removed while option or reference rows still point at it.
@@ -546,8 +547,8 @@ Public Class CsPinsertOleDbServer
                         m_DatasDeleted += DaPins_Type.Update(DelTypeRows)
                         m_DatasDeleted += DaPins_Materiel.Update(DelMaterielRows)
                         ' This is reached only when every Update has returned. If any Update
-                        ' throws, this line is skipped and Ds_Pinsert keeps all its changes
-                        ' pending, including rows that were already written before the failure.
+                        ' throws, this line is skipped; rows already written were marked saved by
+                        ' their Update, and only the remaining changes stay pending.
                         Ds_Pinsert.AcceptChanges()
                     End If
                 End If
