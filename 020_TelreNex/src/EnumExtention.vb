@@ -65,7 +65,7 @@ Public Enum ClearDataError
     ErrorDbCible
     ErrorClear
     ErrorUnknow
-    ErrorVersionDbSource = 6
+    ErrorVersionDbSource
 End Enum
 
 ''' <summary>
@@ -98,7 +98,7 @@ Public Enum ImportDataError
     <Description("Erreur data base cible")> ErrorDbCible
     <Description("Erreur d'importation")> ErrorImport
     <Description("Erreur inconnue")> ErrorUnknow
-    <Description("Erreur de version de la base de donnée")> ErrorVersionDbSource = 6
+    <Description("Erreur de version de la base de donnée")> ErrorVersionDbSource
 End Enum
 
 #End Region
