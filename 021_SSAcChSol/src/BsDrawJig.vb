@@ -856,7 +856,11 @@ Accept:
             draw.SubEntityTraits.LineWeight = LineWeight.LineWeight000
             draw.SubEntityTraits.Thickness = 0
             draw.SubEntityTraits.FillType = Autodesk.AutoCAD.GraphicsInterface.FillType.FillNever
-            draw.Geometry.Polyline(Vertices, Vector3d.ZAxis, New IntPtr(-1))
+            ' The corners are in UCS coordinates, like the layout before SetTransformPoints.
+            For i As Integer = 0 To rect.Count - 1
+                rect(i) = rect(i).TransformBy(m_ucs)
+            Next
+            draw.Geometry.Polyline(rect, Vector3d.ZAxis, New IntPtr(-1))
         End If
 
         'Ajuster la longeur et la hauteur selon la distance au mur 
@@ -885,6 +889,7 @@ Accept:
         ' The generators append to the collection they receive, so it must start empty on every
         ' frame.
         m_Vertices.Clear()
+        m_NbBoucle = 0
 
         'Controle les parametres avant de calculer les vertices
         If CtrlArguments() Then
@@ -1489,7 +1494,7 @@ Accept:
             ' The first side of the next lap is measured from the last corner of this lap.
             lastEpoint = point4
 
-        Loop Until OutBoundsRect Or GetLTotale(Vertices) > Lmax
+        Loop Until OutBoundsRect Or GetLTotale(m_eVertices) + GetLTotale(m_iVertices) > Lmax
 
         '
         ' Recuperer la derniere et la prochaine boucle 
