@@ -347,7 +347,7 @@ Partial Class CFBsiStyle
         Me.PbBsi_VV_2EX_COL.BackColor = System.Drawing.Color.White
         Me.PbBsi_VV_2EX_COL.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.PbBsi_VV_2EX_COL.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.PbBsi_VV_2EX_COL.Image = My.Resources.Resources.Bsi_HV_2EX_COL
+        Me.PbBsi_VV_2EX_COL.Image = My.Resources.Resources.Bsi_VV_2EX_COL
         Me.PbBsi_VV_2EX_COL.Location = New System.Drawing.Point(501, 5)
         Me.PbBsi_VV_2EX_COL.Name = "PbBsi_VV_2EX_COL"
         Me.PbBsi_VV_2EX_COL.Size = New System.Drawing.Size(58, 58)
