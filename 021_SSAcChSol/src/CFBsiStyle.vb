@@ -146,6 +146,7 @@ Public Class CFBsiStyle
     Private Sub CFBsStyle_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Shown
         Application.DoEvents()
         Me.DialogResult = Windows.Forms.DialogResult.None
+        If m_PbSelectedName <> String.Empty Then Me.Controls(m_PbSelectedName).BackColor = Color.White
         m_PbSelectedName = String.Empty
         Dim ctl As Control
         ctl = GetPbBsi()
@@ -176,7 +177,7 @@ Public Class CFBsiStyle
                 End With
             Case Autodesk.AutoCAD.DatabaseServices.UnitsValue.Decimeters
                 With ChpDistanceMur
-                    .MaxValue = 100
+                    .MaxValue = 10
                     .FormatString = "0.00 dm"
                 End With
             Case Autodesk.AutoCAD.DatabaseServices.UnitsValue.Meters
@@ -549,6 +550,14 @@ Public Class CFBsiStyle
         For Each ctl In Controls
             If TypeOf (ctl) Is PictureBox Then
                 pb = CType(ctl, PictureBox)
+                ' Recolouring starts from the resource image in the current orientation, so an
+                ' earlier white, silver or black colour does not stick.
+                Dim BaseImage As Image = GetBaseImage(pb)
+                If Not BaseImage Is Nothing Then
+                    Dim OldImage As Image = pb.Image
+                    pb.Image = BaseImage
+                    If Not OldImage Is Nothing Then OldImage.Dispose()
+                End If
                 ' In ACI, 7 shows as white or black depending on the background, and 255 is white.
                 ' They are drawn black so the loop stays visible on the white preview background.
                 If ColorIndex = 7 Or ColorIndex = 255 Then
@@ -559,6 +568,19 @@ Public Class CFBsiStyle
             End If
         Next
     End Sub
+    Private Function GetBaseImage(ByVal pb As PictureBox) As Image
+        Dim Img As Image
+        Img = My.Resources.ResourceManager.GetObject(pb.Name.Substring(2))
+        If Img Is Nothing Then Return Nothing
+        If m_MirrorX And m_MirrorY Then
+            Img.RotateFlip(RotateFlipType.Rotate180FlipNone)
+        ElseIf m_MirrorX Then
+            Img.RotateFlip(RotateFlipType.RotateNoneFlipX)
+        ElseIf m_MirrorY Then
+            Img.RotateFlip(RotateFlipType.Rotate180FlipX)
+        End If
+        Return Img
+    End Function
     ''' <summary>
     ''' Keeps white, silver and black pixels and paints every other pixel NewColor. The match is on
     ''' exact ARGB, so blended edge pixels also take the new colour. The source is the image
@@ -586,15 +608,16 @@ Public Class CFBsiStyle
                 Next
             Next
             pb.Image = CType(RedirectBitmap, Image)
+            bitmap.Dispose()
         End If
     End Sub
 
     ''' <summary>
-    ''' Also raised when code assigns ChpColorIndex.Value, so previews get recoloured from the raw
-    ''' editor value.
+    ''' Also raised when code assigns ChpColorIndex.Value, so previews get recoloured from the
+    ''' editor value. An index of 0 falls back to the layer colour.
     ''' </summary>
     Private Sub ChpColorIndex_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChpColorIndex.ValueChanged
-        SetIndexColor(ChpColorIndex.Value)
+        If ChpColorIndex.Value = 0 Then SetIndexColor(m_LayerColorIndex) Else SetIndexColor(ChpColorIndex.Value)
     End Sub
 
 End Class
