@@ -332,6 +332,7 @@ Partial Public Class CFChSolDefProperties
                 End If
                 InitLstAliasCadNorm()
             Else
+                m_TypeCadNorm = MelviBex.TypeCadNorm.NomCalque
                 InitLstLayers()
             End If
         End If
@@ -357,9 +358,9 @@ Partial Public Class CFChSolDefProperties
     Handles BtnOk.Click, BtnAppliquer.Click, BtnAnnuler.Click
         Select Case DirectCast(sender, UltraButton).Name
             Case "BtnAnnuler"
-                ' AcceptChanges keeps the edited calibration rows in memory but clears their
-                ' pending state. A later DaPrpCalibrage.Update therefore no longer writes them.
-                Ds_AcDatas.Prp_Calibrage.AcceptChanges()
+                ' RejectChanges discards the edited calibration rows and restores their last
+                ' accepted values.
+                Ds_AcDatas.Prp_Calibrage.RejectChanges()
             Case "BtnOk"
                 ' The fields are read before saving, so the stored values match what is shown.
                 GetValues()
