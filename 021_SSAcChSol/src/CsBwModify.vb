@@ -263,6 +263,7 @@ Public Class CsBwModify
                 End If
             End If
             Tr.Commit()
+            Return True
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
             Return False
         Finally
