@@ -606,11 +606,11 @@ Public Class CsInsertBlock
                     Dim attDef As AttributeDefinition = CType(ent, AttributeDefinition)
                     Dim attRef As AttributeReference = New AttributeReference
                     attRef.SetAttributeFromBlock(attDef, acBlkRef.BlockTransform)
-                    ' Position is recomputed after SetAttributeFromBlock: block position plus the
-                    ' definition offset times the scale, with Z not scaled. Block at (100,50) with
-                    ' an offset of (2,3) and scale 10 gives (120,80). The block reference is never
-                    ' rotated, so rotation is not applied to the offset.
-                    Dim OriPt As Point3d = New Point3d(acBlkRef.Position.X + (attDef.Position.X * BlkScale), acBlkRef.Position.Y + (attDef.Position.Y * BlkScale), acBlkRef.Position.Z + attDef.Position.Z)
+                    ' Position is the definition position mapped through the block transform, so
+                    ' the base point of the definition is taken into account. Block at (100,50)
+                    ' with base point (0,0), an offset of (2,3) and scale 10 gives (120,80). The
+                    ' block reference is never rotated, so rotation is not applied to the offset.
+                    Dim OriPt As Point3d = attDef.Position.TransformBy(acBlkRef.BlockTransform)
                     attRef.Position = OriPt
                     attRef.Rotation = attDef.Rotation
                     attRef.Tag = attDef.Tag
