@@ -639,8 +639,8 @@ Public Class CsInsertBlock
 
     Private Function GetDwgBloc(ByVal StrBlocPath As String, ByVal StrBlocName As String) As String
         Try
-            ' EndsWith is not affected by Option Compare Text, so the check is case-sensitive.
-            If Not (StrBlocName.EndsWith(".dwg")) Then StrBlocName = StrBlocName & ".dwg"
+            ' EndsWith is not affected by Option Compare Text, so the case is ignored explicitly.
+            If Not (StrBlocName.EndsWith(".dwg", StringComparison.OrdinalIgnoreCase)) Then StrBlocName = StrBlocName & ".dwg"
             StrBlocPath = MelviBex.CsFileFolder.AddDirSep(StrBlocPath) & StrBlocName
             ' Returns an empty string when the file does not exist, never Nothing.
             If IO.File.Exists(StrBlocPath) Then Return StrBlocPath

@@ -11,8 +11,8 @@ Public Class CsScharedChSol
     Try
       ' Collapses a doubled extension before the check below, so the result never ends in
       ' ".dwg.dwg".
-      If FileName.EndsWith(".dwg.dwg") Then FileName = FileName.Replace(".dwg.dwg", ".dwg")
-      If FileName.EndsWith(".dwg") = False Then FileName &= ".dwg"
+      If FileName.EndsWith(".dwg.dwg", StringComparison.OrdinalIgnoreCase) Then FileName = FileName.Substring(0, FileName.Length - 4)
+      If FileName.EndsWith(".dwg", StringComparison.OrdinalIgnoreCase) = False Then FileName &= ".dwg"
       If FilePath = String.Empty Then FilePath = GetRacineSupportFolderPath()
       ' A rooted or current-directory path is accepted as is before the support folder is tried.
       If System.IO.File.Exists(FileName) Then Return FileName '## Test si c est un chemin complet 
