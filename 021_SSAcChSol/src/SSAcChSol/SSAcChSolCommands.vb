@@ -215,6 +215,7 @@ Namespace SSAcChSol
 
             If Not Lic.IsValidLicence Then Exit Sub
 
+            Dim CurSysVarOrtho As Integer = Acad.GetSystemVariable("ORTHOMODE")
             Try
                 Dim Edt As Editor = Acad.DocumentManager.MdiActiveDocument.Editor
                 Dim Db As Database = Edt.Document.Database
@@ -225,7 +226,6 @@ Namespace SSAcChSol
 
                 'Orthomode
 
-                Dim CurSysVarOrtho As Integer = Acad.GetSystemVariable("ORTHOMODE")
                 ' ORTHOMODE is off while the jig runs and is restored after drawing.
                 Acad.SetSystemVariable("ORTHOMODE", 0)
 
@@ -411,9 +411,10 @@ Namespace SSAcChSol
                         End With
                     End If
                 End If
-                Acad.SetSystemVariable("ORTHOMODE", CurSysVarOrtho)
             Catch ex As System.Exception
                 MessageBox.Show("SSBWSOL Error" & ControlChars.CrLf & ex.Message, SS_PROP_OBJTYPE, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                Acad.SetSystemVariable("ORTHOMODE", CurSysVarOrtho)
             End Try
 
         End Sub
