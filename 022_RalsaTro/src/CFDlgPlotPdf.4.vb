@@ -46,10 +46,10 @@ Partial Public Class CFDlgPlotPdf
 
                 ' Runs only when no root matched. Example: "\\PC\cartella\a.pdf" loses "\\", then
                 ' "PC" becomes "#", giving "#\cartella\a.pdf".
-                If m_PathPlotSubstring = RootPath Then
+                If m_PathPlotSubstring = RootPath AndAlso RootPath.Replace("\\", "").IndexOf("\") >= 0 Then
                     RootPath = RootPath.Replace("\\", "")
-                    ' Without a "\", IndexOf gives -1 and Substring throws; the empty Catch keeps
-                    ' whatever result was set before the failure.
+                    ' Skipped when no "\" remains, so the "/" pass below can run; the empty Catch keeps
+                    ' whatever result was set before a failure.
                     m_PathPlotSubstring = RootPath.Replace(RootPath.Substring(0, RootPath.IndexOf("\")), "#")
                 End If
 
