@@ -132,9 +132,9 @@ Partial Public Class CFDlgPlotPdf
         m_PathToPrintPdf = CsFileFolder.AddDirSep(CbSubDirEq.Value.ToString())
         If m_FulldwgFileName <> String.Empty Then
             m_PathDrawing = CsFileFolder.AddDirSep(Path.GetDirectoryName(m_FulldwgFileName))
-            ' String.Replace is case-sensitive even under Option Compare Text, and it removes
-            ' every ".dwg" in the name. For example, "Plan.DWG" gives "Plan.DWG.pdf".
-            m_PdfFileName = m_DwgFileName.Replace(".dwg", "") & ".pdf"
+            ' The replace ignores case, and it removes every ".dwg" in the name. For example,
+            ' "Plan.DWG" gives "Plan.pdf".
+            m_PdfFileName = Microsoft.VisualBasic.Strings.Replace(m_DwgFileName, ".dwg", "", 1, -1, CompareMethod.Text) & ".pdf"
             m_FulldwgFileName = Path.Combine(m_PathDrawing, m_DwgFileName)
             ' The source PDF is expected in a "PDF" subfolder beside the drawing. For example,
             ' "\\srv\d\Chassis Test\A.dwg" gives "\\srv\d\Chassis Test\PDF\A.pdf".
@@ -176,16 +176,16 @@ Partial Public Class CFDlgPlotPdf
         ' This is the drawing folder relative to the server root, mirrored under the NAS root. If
         ' the drawing lies outside the server root, the path stays rooted, and Path.Combine then
         ' discards the NAS root.
-        Dim PathEquipement As String = m_PathDrawing.Replace(m_RootPathServerClient, "")
+        Dim PathEquipement As String = Microsoft.VisualBasic.Strings.Replace(m_PathDrawing, m_RootPathServerClient, "", 1, -1, CompareMethod.Text)
         Dim PlotFileName As String
         ' An empty plot name falls back to the drawing name with .pdf.
         If ChpPlotFileName.Text = String.Empty Then
-            PlotFileName = m_DwgFileName.Replace(".dwg", "") & ".pdf"
+            PlotFileName = Microsoft.VisualBasic.Strings.Replace(m_DwgFileName, ".dwg", "", 1, -1, CompareMethod.Text) & ".pdf"
         Else
             PlotFileName = ChpPlotFileName.Text
         End If
-        ' EndsWith ignores Option Compare Text, so "A.PDF" becomes "A.PDF.pdf".
-        If Not PlotFileName.EndsWith(".pdf") Then
+        ' EndsWith ignores Option Compare Text, so the case is ignored explicitly: "A.PDF" stays.
+        If Not PlotFileName.EndsWith(".pdf", StringComparison.OrdinalIgnoreCase) Then
             PlotFileName &= ".pdf"
         End If
         ' This requires a selected folder type. For example, NAS root "\\nas\p\", relative folder

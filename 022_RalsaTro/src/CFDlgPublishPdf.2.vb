@@ -347,9 +347,9 @@ Partial Public Class CFDlgPublishPdf
         Dim SelectedItems As Infragistics.Win.UltraWinListView.UltraListViewItem
         If Me.m_FulldwgFileName <> String.Empty Then
             Me.m_PathDrawing = CsfileFolder.AddDirSep(IO.Path.GetDirectoryName(Me.m_FulldwgFileName))
-            ' String.Replace ignores Option Compare Text and is case-sensitive, so "Plan.DWG"
-            ' becomes "Plan.DWG.pdf". Every ".dwg" in the name is removed, not only the extension.
-            Me.m_PdfFileName = Me.m_DwgFileName.Replace(".dwg", "") & ".pdf"
+            ' The replace ignores case, so "Plan.DWG" becomes "Plan.pdf". Every ".dwg" in the
+            ' name is removed, not only the extension.
+            Me.m_PdfFileName = Microsoft.VisualBasic.Strings.Replace(Me.m_DwgFileName, ".dwg", "", 1, -1, CompareMethod.Text) & ".pdf"
 
             ' Rebuilt from folder and name so it matches the test drawing found in SetValues.
             Me.m_FulldwgFileName = IO.Path.Combine(Me.m_PathDrawing, Me.m_DwgFileName) 'Quand mode Test
@@ -366,13 +366,13 @@ Partial Public Class CFDlgPublishPdf
             Me.ChpPlotFileName.Text = Me.m_PdfFileName
             ' Strips the server root to leave the drawing folder relative to it. Example:
             ' "\\srv\data\A\B\" with root "\\srv\data\" gives "A\B\". This only works when the
-            ' root matches the start of the folder exactly, separator included.
-            Dim Path As String = Me.m_PathDrawing.Replace(Me.m_RootPathServerClient, "")
+            ' root matches the start of the folder, ignoring case, separator included.
+            Dim Path As String = Microsoft.VisualBasic.Strings.Replace(Me.m_PathDrawing, Me.m_RootPathServerClient, "", 1, -1, CompareMethod.Text)
             ' Builds NAS root + drawing folder relative to the server root + equipment subfolder +
             ' drawing name with .pdf. Example: "\\nas\pdf\" + "A\B\" + "Plans" + "X.pdf" gives
             ' "\\nas\pdf\A\B\Plans\X.pdf". If the drawing is not under the server root, Path stays
             ' absolute and Path.Combine starts from it, dropping the NAS root.
-            Me.m_PathToPrintPdf = System.IO.Path.Combine(Me.m_RootPathNasClient, Path, Me.CbSubDirEq.SelectedItem.DataValue.ToString, Me.m_DwgFileName.Replace(".dwg", "") + ".pdf")
+            Me.m_PathToPrintPdf = System.IO.Path.Combine(Me.m_RootPathNasClient, Path, Me.CbSubDirEq.SelectedItem.DataValue.ToString, Microsoft.VisualBasic.Strings.Replace(Me.m_DwgFileName, ".dwg", "", 1, -1, CompareMethod.Text) + ".pdf")
             Me.m_FullPdfFileName = System.IO.Path.Combine(Me.m_PathDrawing, Me.m_PdfFileName)
             ' The print document name always mirrors the target PDF path.
             Me.m_PrintDocumentName = Me.m_PathToPrintPdf
@@ -384,9 +384,11 @@ Partial Public Class CFDlgPublishPdf
         End If
         ' Needs at least one selected layout; this runs even when no drawing is set. The layout's
         ' own file name and folder type override the values set above.
-        SelectedItems = Me.LwLayouts.SelectedItems(0)
-        Me.ChpPlotFileName.Text = SelectedItems.SubItems.Item("FileName").Text
-        Me.CbSubDirEq.Text = SelectedItems.SubItems.Item("TypeFolderName").Text
+        If Me.LwLayouts.SelectedItems.Count > 0 Then
+            SelectedItems = Me.LwLayouts.SelectedItems(0)
+            Me.ChpPlotFileName.Text = SelectedItems.SubItems.Item("FileName").Text
+            Me.CbSubDirEq.Text = SelectedItems.SubItems.Item("TypeFolderName").Text
+        End If
 
         Me.BtnOk.Enabled = (Me.LwLayouts.SelectedItems.Count > 0)
         Me.LwLayouts.MainColumn.Text = "Présentation (" & Me.LwLayouts.SelectedItems.Count.ToString & ")"
@@ -394,11 +396,11 @@ Partial Public Class CFDlgPublishPdf
     End Sub
 
     Private Sub SetPdfFileNameToPrint()
-        Dim Path As String = Me.m_PathDrawing.Replace(Me.m_RootPathServerClient, "")
-        Dim PdfFileName As String = If(Me.ChpPlotFileName.Text = String.Empty, Me.m_DwgFileName.Replace(".dwg", "") & ".pdf", Me.ChpPlotFileName.Text)
-        ' EndsWith is also unaffected by Option Compare Text, so "X.PDF" gets a second extension.
+        Dim Path As String = Microsoft.VisualBasic.Strings.Replace(Me.m_PathDrawing, Me.m_RootPathServerClient, "", 1, -1, CompareMethod.Text)
+        Dim PdfFileName As String = If(Me.ChpPlotFileName.Text = String.Empty, Microsoft.VisualBasic.Strings.Replace(Me.m_DwgFileName, ".dwg", "", 1, -1, CompareMethod.Text) & ".pdf", Me.ChpPlotFileName.Text)
+        ' The extension check ignores case, so "X.PDF" keeps a single extension.
         ' An empty file name box falls back to the drawing name.
-        If Not PdfFileName.EndsWith(".pdf") Then PdfFileName = PdfFileName & ".pdf"
+        If Not PdfFileName.EndsWith(".pdf", StringComparison.OrdinalIgnoreCase) Then PdfFileName = PdfFileName & ".pdf"
         Me.m_PathToPrintPdf = System.IO.Path.Combine(Me.m_RootPathNasClient, Path, Me.CbSubDirEq.SelectedItem.DataValue.ToString, PdfFileName)
         Me.m_PrintDocumentName = Me.m_PathToPrintPdf
     End Sub

@@ -417,9 +417,9 @@ Partial Public Class CFDlgPublishPdf
         If fileName = String.Empty Then
             Return
         End If
-        ' EndsWith is case-sensitive whatever Option Compare says, so "plan.PDF" becomes
-        ' "plan.PDF.pdf".
-        If Not fileName.EndsWith(".pdf") Then
+        ' EndsWith is case-sensitive whatever Option Compare says, so the case is ignored
+        ' explicitly and "plan.PDF" keeps a single extension.
+        If Not fileName.EndsWith(".pdf", StringComparison.OrdinalIgnoreCase) Then
             fileName = fileName & ".pdf"
         End If
         ' This needs a selected layout. An empty field leaves the layout's file name unchanged.
