@@ -97,6 +97,7 @@ Public Class CsPlotFilterKeyTypes
                                           "Les valeurs par défaut seront prisent." + _
                                           vbCrLf + ex.Message, _
                                          "ReadXmlPlotFilterKeyTypes", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                m_FilterKeyDataTable.Clear()
                 m_FilterKeyDataTable = SetDefaultFilterKeyTypes()
             End Try
         Else
