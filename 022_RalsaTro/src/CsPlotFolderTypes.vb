@@ -82,6 +82,7 @@ Public Class CsPlotFolderTypes
                                           "Les valeurs par défaut seront prisent." + _
                                           vbCrLf + ex.Message, _
                                          "ReadXmlPlotFolderTypes", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                m_PlotFolderDataTable.Rows.Clear()
                 m_PlotFolderDataTable = SetDefaultPlotFolderTypes()
             End Try
         Else
