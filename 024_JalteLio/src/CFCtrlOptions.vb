@@ -145,10 +145,10 @@ Public Class CFCtrlOptions
                 End If
 
                 StatusBar.Panels("Status").Text = "Parcourt les FolderPaths..."
-                ' GetFiles throws on an empty, missing or inaccessible path. The empty Catch below
-                ' swallows it, the function returns False and the status text stays at this
-                ' message. A three-letter pattern such as "*.dwg" also matches longer extensions
-                ' that begin with .dwg.
+                ' GetFiles throws on an empty, missing or inaccessible path. The Catch below
+                ' shows the error in the status bar and the function returns False. A
+                ' three-letter pattern such as "*.dwg" also matches longer extensions that begin
+                ' with .dwg.
                 Dim filesarray() As String = System.IO.Directory.GetFiles(FilePath, m_SpecFile, Recurs)
                 ' This counts every matched drawing, including those that already have options.
                 m_NbFiles = filesarray.Length
@@ -203,7 +203,9 @@ Public Class CFCtrlOptions
 
             Return True
 
-        Catch
+        Catch ex As Exception
+            StatusBar.Panels("Status").Text = "Erreur : " & ex.Message
+            Return False
         Finally
             ' This runs even after an error, so the wait cursor is reset and the BeginUpdate above
             ' is always matched.
@@ -223,9 +225,8 @@ Public Class CFCtrlOptions
         If (TblOptInsert.Count > 0) Then
             i = 0
             Dim valuesin(1) As Object
-            ' String.Replace is case-sensitive whatever Option Compare Text says. A directory
-            ' whose case differs from m_BiblioDir keeps its full path in the key.
-            Dim dir As String = Fse.Directory.Replace(m_BiblioDir, "")
+            ' The library prefix is removed without regard to case.
+            Dim dir As String = Replace(Fse.Directory, m_BiblioDir, "", 1, -1, CompareMethod.Text)
             For i = 0 To TblOptInsert.Count - 1
                 valuesin(0) = dir & "\"
                 valuesin(1) = Fse.Name
@@ -259,6 +260,7 @@ Public Class CFCtrlOptions
             ' InsToLayer defaults to True and is saved only when the dialog returns OK.
             CsRegistre.SetRegBOOL(RegRootKey.CURRENT_USER, REG_SECTION_CTRLOPTSYM, "InsToLayer", OptInsert.InsToLayer, False)
         End If
+        OptInsert.Dispose()
         OptInsert = Nothing
     End Sub
 
