@@ -110,6 +110,7 @@ Partial Class CFDlgInsert
         'BtnAnnuler
         '
         Me.BtnAnnuler.ButtonStyle = Infragistics.Win.UIElementButtonStyle.WindowsVista
+        Me.BtnAnnuler.CausesValidation = False
         Me.BtnAnnuler.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.BtnAnnuler.Location = New System.Drawing.Point(8, 95)
         Me.BtnAnnuler.Name = "BtnAnnuler"

@@ -182,23 +182,23 @@ Public Class CFDlgInsert
     End Sub
 
     '-----------------------------------------------------------------------------------------------------------
-    Private Sub ChpDialogue_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ChpDialogue.Validating
+    Private Sub ChpDialogue_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ChpDialogue1.Validating
         Select Case m_Mode
             Case shMode.Rename
-                ChpDialogue.Text = FormatFile(ChpDialogue.Text).Trim
-                If ChpDialogue.Text = "" Then
+                ChpDialogue1.Text = FormatFile(ChpDialogue1.Text).Trim
+                If ChpDialogue1.Text = "" Then
                     ' Spécifiez le Nom du Symbole...
                     MessageBox.Show("Ce Nom de Symbole ne peut pas être Vide !.", "Renommer", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     ' Cancelling keeps focus in the field, and the old symbol name is restored.
                     e.Cancel = True
-                    ChpDialogue.Text = m_BlockName
+                    ChpDialogue1.Text = m_BlockName
                     Exit Sub
                 End If
                 ' Vérifie que le Nom du Symbole n'existe pas déjà...
-                If (ChpDialogue.Text <> m_BlockName) AndAlso File.Exists(m_FileName & ChpDialogue.Text) Then
+                If (ChpDialogue1.Text <> m_BlockName) AndAlso File.Exists(m_FileName & ChpDialogue1.Text) Then
                     MessageBox.Show("Ce Nom de Symbole existe déjà !.", "Renommer", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     e.Cancel = True
-                    ChpDialogue.Text = m_BlockName
+                    ChpDialogue1.Text = m_BlockName
                 End If
         End Select
     End Sub
