@@ -51,7 +51,7 @@ Public Class CFDynamicBloc
             Case "BtnOk"
                 Me.m_DynBlockName = Me.CbDynBlockName.Text.Trim
                 If Me.m_DynBlockName = "" Then
-                    Me.m_IsDynamic = True
+                    Me.m_IsDynamic = False
                 Else
                     Me.m_IsDynamic = True
                 End If
