@@ -110,15 +110,15 @@ Public Class CFFiltre
             Next
         End If
 
-        ' These registry reads run after the property values are copied into the controls, so a
-        ' saved value replaces whatever the caller set. When nothing is saved, each filter falls
+        ' These registry reads run after the property values are copied into the controls and
+        ' apply only to a value the caller left empty. When nothing is saved, such a filter falls
         ' back to "*".
-        Me.ChpFiltre.Text = GetRegSZ(MelviBex.RegRootKey.HKEY_CURRENT_USER, "SSINSERT", "AdvFiltre0", "*", False)
-        Me.ChpFiltre1.Text = GetRegSZ(MelviBex.RegRootKey.HKEY_CURRENT_USER, "SSINSERT", "AdvFiltre1", "*", False)
-        Me.ChpFiltre2.Text = GetRegSZ(MelviBex.RegRootKey.HKEY_CURRENT_USER, "SSINSERT", "AdvFiltre2", "*", False)
-        Me.ChpFiltre3.Text = GetRegSZ(MelviBex.RegRootKey.HKEY_CURRENT_USER, "SSINSERT", "AdvFiltre3", "*", False)
+        If m_Filtre = "" Then Me.ChpFiltre.Text = GetRegSZ(MelviBex.RegRootKey.HKEY_CURRENT_USER, "SSINSERT", "AdvFiltre0", "*", False)
+        If m_Filtre1 = "" Then Me.ChpFiltre1.Text = GetRegSZ(MelviBex.RegRootKey.HKEY_CURRENT_USER, "SSINSERT", "AdvFiltre1", "*", False)
+        If m_Filtre2 = "" Then Me.ChpFiltre2.Text = GetRegSZ(MelviBex.RegRootKey.HKEY_CURRENT_USER, "SSINSERT", "AdvFiltre2", "*", False)
+        If m_Filtre3 = "" Then Me.ChpFiltre3.Text = GetRegSZ(MelviBex.RegRootKey.HKEY_CURRENT_USER, "SSINSERT", "AdvFiltre3", "*", False)
         ' With no saved start path, the folder from GetBiblioPath is used.
-        Me.ChpStartPath.Text = GetRegSZ(MelviBex.RegRootKey.HKEY_CURRENT_USER, "SSINSERT", "AdvStartPath", m_DirBiblio, False)
+        If m_StartPath = "" Then Me.ChpStartPath.Text = GetRegSZ(MelviBex.RegRootKey.HKEY_CURRENT_USER, "SSINSERT", "AdvStartPath", m_DirBiblio, False)
 
         ' Both options stay unchecked when nothing has been saved.
         Me.OptFolderPath.Checked = GetXRegBOOL(MelviBex.RegRootKey.HKEY_CURRENT_USER, "SSINSERT", "AdvOptFolderPath", False)
