@@ -34,13 +34,13 @@ Partial Public Class CFInsertSym
             Ds_CadNorm.Clear()
             Ds_CadNorm.Merge(SourceData)
             BdsCadNormAlias.EndEdit()
+            StatusBar.Panels("BindingLed").Appearance.BackColor = Drawing.Color.Lime
             Return True
         Catch ex As Exception
             ' After this message the function returns False by default. The status text is cleared
             ' in both the success and error paths.
             MessageBox.Show("Erreur lors du chargement des Listes Database de CadNorm !." & vbCrLf & ex.Message, "LoadDbDatas", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
-            StatusBar.Panels("BindingLed").Appearance.BackColor = Drawing.Color.Red
             StatusBar.Panels("Status").Text = ""
 
         End Try
@@ -438,6 +438,9 @@ Partial Public Class CFInsertSym
 
             Return True
         Catch ex As Exception
+            NbFiles = 0
+            StatusBar.Panels("Status").Text = "Aucun Objet"
+            MessageBox.Show(ex.Message, "SetListViewWithDetails", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
 
             Cursor = Cursors.Default
@@ -515,7 +518,6 @@ Partial Public Class CFInsertSym
 
     Private Function CloneImg(ByVal DwgImg As Drawing.Bitmap) As Drawing.Bitmap
         Try
-            DwgImg.GetHbitmap()
             Dim SquareBitmap As New Drawing.Bitmap(DwgImg.Height, DwgImg.Height)
             ' Crops a centred square as tall as the image. Example: 200×120 gives an offset of 40
             ' and a 120×120 result. A failed crop returns the input unchanged.
