@@ -29,7 +29,7 @@ Partial Public Class CFInsertSym
             ' Provide sorting information
             ' Rule #1: Sort by type
             ' Rule #2: Sort by column index/value
-            Dim xItem As UltraWinListView.UltraListViewItem = Nothing, yItem As UltraWinListView.UltraListViewItem = Nothing
+            Dim xItem As UltraWinListView.UltraListViewItem = CType(x, UltraWinListView.UltraListViewItem), yItem As UltraWinListView.UltraListViewItem = CType(y, UltraWinListView.UltraListViewItem)
 
             ' If the two objects are identical, we can just leave things alone.
             '
@@ -49,10 +49,10 @@ Partial Public Class CFInsertSym
 
             ' RULE #2: Sort by column index/value
             Dim result As Integer = 0
-            Dim column As UltraWinListView.UltraListViewMainColumn = CType(Me.column, UltraWinListView.UltraListViewMainColumn)
-            Dim subItemColumn As UltraWinListView.UltraListViewSubItemColumn = CType(Me.column, UltraWinListView.UltraListViewSubItemColumn)
-            Dim xValue As Object = IIf(column Is Nothing, xItem.Value, xItem.SubItems(subItemColumn).Value)
-            Dim yValue As Object = IIf(column Is Nothing, yItem.Value, yItem.SubItems(subItemColumn).Value)
+            Dim column As UltraWinListView.UltraListViewMainColumn = TryCast(Me.column, UltraWinListView.UltraListViewMainColumn)
+            Dim subItemColumn As UltraWinListView.UltraListViewSubItemColumn = TryCast(Me.column, UltraWinListView.UltraListViewSubItemColumn)
+            Dim xValue As Object = If(column IsNot Nothing, xItem.Value, xItem.SubItems(subItemColumn).Value)
+            Dim yValue As Object = If(column IsNot Nothing, yItem.Value, yItem.SubItems(subItemColumn).Value)
 
             ' A missing value sorts before any present value. These returns are not flipped for
             ' descending order.
@@ -376,9 +376,11 @@ Partial Public Class CFInsertSym
                     ' Only the first selected item's extension decides the action. A .dwg raises
                     ' OpenDwg with the active item and all selected items. Any other file is
                     ' opened with its shell association.
-                    Dim File As System.IO.FileInfo = LvwFiles.SelectedItems(0).Tag
+                    Dim File As System.IO.FileInfo = TryCast(LvwFiles.SelectedItems(0).Tag, System.IO.FileInfo)
 
-                    If File.Extension.ToLower = ".dwg" Then
+                    If File Is Nothing Then
+                        ' A folder item has nothing to open here.
+                    ElseIf File.Extension.ToLower = ".dwg" Then
 
                         Dim args As New DwgExplorerEventArgs()
                         ' The active item can differ from the first selected item whose extension
@@ -579,7 +581,7 @@ Partial Public Class CFInsertSym
                                     If OldDesc.ToLower.Contains(Me.ChpHldString.Text.ToLower) Then
                                         '
                                         ' Creation du nouveau nom de fichier
-                                        Dim NewDesc As String = OldDesc.Replace(Me.ChpHldString.Text, Me.ChpNewString.Text)
+                                        Dim NewDesc As String = Microsoft.VisualBasic.Strings.Replace(OldDesc, Me.ChpHldString.Text, Me.ChpNewString.Text, 1, -1, CompareMethod.Text)
 
                                         ' The new name keeps the original folder and extension.
                                         ' When a file with that name already exists, the item is
@@ -603,7 +605,14 @@ Partial Public Class CFInsertSym
 
                                                 Application.DoEvents()
                                             Catch ex As Exception
-
+                                                ' Le fichier source est toujours present : on retire la copie
+                                                If System.IO.File.Exists(Fi.FullName) AndAlso System.IO.File.Exists(NewFileName) Then
+                                                    Try
+                                                        System.IO.File.Delete(NewFileName)
+                                                    Catch
+                                                    End Try
+                                                End If
+                                                MessageBox.Show("Impossible de renommer le fichier : " & Fi.Name & vbCrLf & ex.Message, "Rename Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                             End Try
 
                                         End If
