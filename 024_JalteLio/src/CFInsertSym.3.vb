@@ -226,6 +226,10 @@ Partial Public Class CFInsertSym
                     Case Else
                 End Select
         End Select
+        If e.Cancel Then
+            SetEventsGrids(True)
+            GridFiles.EventManager.AllEventsEnabled = True
+        End If
     End Sub
 
     Private Sub Form_Closed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -261,7 +265,13 @@ Partial Public Class CFInsertSym
             ' changed the function returns None, which callers treat as "close". DataChanged is
             ' cleared only when UpdateDatas returns True.
             DataModified = MessageBox.Show("Des Modifications ont été apportées aux Listes !." & vbCrLf & "Voulez-vous les sauvegardées ?.", "Listes", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button3)
-            If DataModified = DialogResult.Yes Then If UpdateDatas() Then DataChanged = False
+            If DataModified = DialogResult.Yes Then
+                If UpdateDatas() Then
+                    DataChanged = False
+                Else
+                    DataModified = DialogResult.Cancel
+                End If
+            End If
         End If
     End Function
 
@@ -444,9 +454,9 @@ Partial Public Class CFInsertSym
         If ValueChangedDisabledEvents Or Not m_FormLoaded Then Exit Sub
         Dim Msg As String = "CkInsItemUse_CheckedValueChanged"
         System.Console.WriteLine(Msg)
-        ' Unlike GetInsItemUse, this always rebuilds the list. If nothing gets selected, index 0
-        ' is picked, so SetInsItemUse stores the first entry as the new name. For aliases that
-        ' entry is "- Aucun -".
+        ' Unlike GetInsItemUse, this always rebuilds the list. The saved name is selected again;
+        ' if nothing gets selected, index 0 is picked, so SetInsItemUse stores the first entry as
+        ' the new name. For aliases that entry is "- Aucun -".
         InsItemUse = CInt(IIf(CkInsItemUse.Checked, cTypeList.AliasName, cTypeList.LayerName))
         '----- Charge les settings du nouvel Item
         'Récupération du ComboBox Item 
@@ -466,6 +476,12 @@ Partial Public Class CFInsertSym
                 ChpInsLayerName.Text = GetDbAliasLayer(CadNormInsItemName, "0", 7, TypeCadNorm.None).LayerName
         End Select
 
+        Select Case InsItemUse
+            Case cTypeList.LayerName
+                CbInsItemName.Value = LayerInsItemName
+            Case cTypeList.AliasName
+                CbInsItemName.Value = CadNormInsItemName
+        End Select
         'Recupère l'information que la combo vien d'etre bien charger 
         If CbInsItemName.SelectedIndex = -1 Then CbInsItemName.SelectedIndex = 0
         m_cTypeList = InsItemUse 'InsItemUse To cTypeList 
