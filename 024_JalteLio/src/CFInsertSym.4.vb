@@ -772,7 +772,7 @@ Partial Public Class CFInsertSym
                 ClearGridFiles()
                 Exit Sub ' <<<<<<<<<<<<<<<<<<<<<
             End If
-            BdsType.Position = RowPos
+            BdsType.Position = GridType.Rows(RowPos).ListIndex
             SetGridType()
 
         Catch ex As Exception
