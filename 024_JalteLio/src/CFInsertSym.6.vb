@@ -187,8 +187,9 @@ Partial Public Class CFInsertSym
                 End If
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "DwgFilesList", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
-            ' This block also runs after a swallowed exception, so the buttons and header reflect
+            ' This block also runs after an exception, so the buttons and header reflect
             ' whatever rows were added before the failure.
             ImgThumbail.Appearance.Image = Nothing
 
@@ -373,16 +374,18 @@ Partial Public Class CFInsertSym
                             ' The default button is No, so pressing Enter keeps the existing file.
                             If MessageBox.Show("Le fichier <" & NewFile & "> existe déjà !." & vbCrLf & "Voulez-vous le remplacer ?.", "Copy", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
                                 Try
-                                    ' A failed copy is ignored and the loop carries on with the
+                                    ' A failed copy is reported and the loop carries on with the
                                     ' next file.
                                     File.Copy(CurFile, NewFile, True)
                                 Catch ex As Exception
+                                    MessageBox.Show(ex.Message, "Copy", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 End Try
                             End If
                         Else
                             Try
                                 File.Copy(CurFile, NewFile)
                             Catch ex As Exception
+                                MessageBox.Show(ex.Message, "Copy", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             End Try
                         End If
 
