@@ -183,7 +183,7 @@ Partial Public Class CFInsertSym
 								m_FiltreFile &= "*.dwg"
 							End If
 							m_StartPath = .StartPath
-							' The filter dialog is disposed only on OK.
+							' On OK the filter dialog is disposed before the list is reloaded.
 							.Dispose()
 							Application.DoEvents()
 							DwgFilesList(True, True, FilterFile.AllRef)
@@ -192,6 +192,7 @@ Partial Public Class CFInsertSym
 						Case DialogResult.Yes
 					End Select
 				End With
+				HldFrmFiltre.Dispose()
 		End Select
 	End Sub
 
@@ -480,6 +481,7 @@ Partial Public Class CFInsertSym
 		HldDwgRefRows = Ds_Pinsert.pIns_Reference_Article.Select(SqlWhere)
 		' Stored folder paths may or may not end with a separator, so the principal-row search is
 		' retried with one added. FolderPath then keeps that form for the lookup below.
+		Dim HldFolderPath As String = FolderPath
 		If HldDwgRefRows.Length = 0 Then
 			FolderPath = CsFileFolder.AddDirSep(FolderPath)
 			SqlWhere = "FolderPath='" & Replace(FolderPath, "'", "''") & "' And DwgName='" & Replace(DwgName, "'", "''") & "' And NoPrincipal = True"
@@ -490,6 +492,10 @@ Partial Public Class CFInsertSym
 		Try
 			SqlWhere = "FolderPath='" & Replace(FolderPath, "'", "''") & "' And DwgName='" & Replace(DwgName, "'", "''") & "'"
 			SymRefRows = Ds_Pinsert.pIns_Reference_Article.Select(SqlWhere)
+			If SymRefRows.Length = 0 AndAlso HldFolderPath <> FolderPath Then
+				SqlWhere = "FolderPath='" & Replace(HldFolderPath, "'", "''") & "' And DwgName='" & Replace(DwgName, "'", "''") & "'"
+				SymRefRows = Ds_Pinsert.pIns_Reference_Article.Select(SqlWhere)
+			End If
 			If SymRefRows.Length > 0 Then
 				Dim SymRefRow As pIns_Reference_ArticleRow
 				' Every reference row is collected, principal or not. The principal row only feeds
