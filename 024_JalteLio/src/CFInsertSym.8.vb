@@ -35,10 +35,10 @@ Partial Public Class CFInsertSym
             ' written or saved.
             If .DialogResult = DialogResult.OK AndAlso (.IsModified And Not (.Materiel = String.Empty)) Then
                 Try
-                    ' String.Equals is ordinal and case-sensitive whatever Option Compare Text
-                    ' says, so only an identical name skips the duplicate check; a case-only
-                    ' change goes through ExistMateriel.
-                    If .Materiel.Equals(m_CurMaterielRow.Materiel) Then
+                    ' The comparison ignores case like the table key, so a case-only change skips
+                    ' the duplicate check, which would otherwise find the row itself.
+                    If .Materiel.ToLower = m_CurMaterielRow.Materiel.ToLower Then
+                        m_CurMaterielRow.Materiel = .Materiel
                         m_CurMaterielRow.FolderPath = .FolderPath
                         m_CurMaterielRow.InsItemName = .InsItemName
                         m_CurMaterielRow.IsSoudure = .IsSoudure
@@ -78,7 +78,7 @@ Partial Public Class CFInsertSym
             .URL = m_CurMaterielRow.URL
             .ShowDialog(Me)
 
-            If .DialogResult = DialogResult.OK AndAlso (.IsModified Or Not .Materiel = String.Empty) Then
+            If .DialogResult = DialogResult.OK AndAlso (.IsModified AndAlso Not .Materiel = String.Empty) Then
                 m_NewMateriel = True
                 ' The position is saved because adding rows to the tables can move the binding;
                 ' the Finally block restores it on every path.
@@ -372,7 +372,7 @@ Partial Public Class CFInsertSym
                 .Type = m_ReturnDialogue
                 .FolderPath = m_ReturnDialogue1
                 .IsSoudure = False
-                .FolderPath = MelviBex.CsFileFolder.GetBiblioPath
+                If .FolderPath = String.Empty Then .FolderPath = MelviBex.CsFileFolder.GetBiblioPath
                 .InsItemName = "0"
 
                 .URL = String.Empty
