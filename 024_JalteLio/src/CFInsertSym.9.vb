@@ -37,7 +37,7 @@ Partial Public Class CFInsertSym
           .MoveSym = CBool(CurDataRow("OptMove"))
           .MoveRefSym = CBool(CurDataRow("OptMoveRef"))
           .XRef = CDbl(CurDataRow("XRef"))
-          .YRef = CDbl(CurDataRow("XRef"))
+          .YRef = CDbl(CurDataRow("YRef"))
           .Explode = CBool(CurDataRow("OptExplode"))
           .AcPTSmode = CBool(CurDataRow("AcPTSmode"))
           .AcOsmode = CBool(CurDataRow("AcOsmode"))
@@ -87,7 +87,7 @@ Partial Public Class CFInsertSym
           CurDataRow("OptMove") = .MoveSym
           CurDataRow("OptMoveRef") = .MoveRefSym
           CurDataRow("XRef") = .XRef
-          CurDataRow("XRef") = .YRef
+          CurDataRow("YRef") = .YRef
           CurDataRow("OptExplode") = .Explode
           CurDataRow("AcPTSmode") = .AcPTSmode
           CurDataRow("AcOsmode") = .AcOsmode
@@ -338,6 +338,7 @@ Partial Public Class CFInsertSym
         FrmCtrlOptionsInsert.ShowDialog()
         Dim bDataUpdated As Boolean = FrmCtrlOptionsInsert.DataUpdated
     End Select
+    FrmCtrlOptionsInsert.Dispose()
     FrmCtrlOptionsInsert = Nothing
 
   End Sub
@@ -480,6 +481,7 @@ Partial Public Class CFInsertSym
             MessageBox.Show(ex.Message, "GetDynamicBlock Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
           End Try
       End Select
+      FrmDynamicBloc.Dispose()
       FrmDynamicBloc = Nothing
 
 
