@@ -74,10 +74,12 @@ Partial Public Class CFRefArticles
                     End If
             End Select
 
-        Catch ex As Exception
-        Finally
             GridArticle.UpdateData()
             DataChanged = True
+        Catch ex As Exception
+            Row.CancelUpdate()
+            MessageBox.Show("Erreur lors de la mise à jour de l'article" & vbCrLf & vbCrLf & ex.Message, "AfterCellUpdate", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
         End Try
     End Sub
 
@@ -243,12 +245,15 @@ Partial Public Class CFRefArticles
                 If GridFilesList.Rows.Count > 0 Then
                     ' Contrôle dela Présence du No Principal dans le tableaux des articles
                     NoPrincipal = String.Empty
+                    RowList.Cells("AsRef").Value = False
                     ' Rows filtered out of view are skipped. Example: rows A (main), B, C give "A"
                     ' & vbCrLf & "B" & vbCrLf & "C" in the symbol's Désignation.
                     For Each Row In GridArticle.Rows
                         If Not Row.IsFilteredOut Then
                             If CBool(Row.Cells("NoPrincipal").Value) Then
                                 RowList.Cells("AsRef").Value = True
+                                NoPrincipal = Row.Cells("Désignation").Text
+                            ElseIf NoPrincipal = String.Empty Then
                                 NoPrincipal = Row.Cells("Désignation").Text
                             Else
                                 NoPrincipal = NoPrincipal + vbCrLf + Row.Cells("Désignation").Text
