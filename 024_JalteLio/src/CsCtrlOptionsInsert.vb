@@ -99,7 +99,7 @@ Public Class CsCtrlOptionsInsert
                 Next
                 ' Deletions are saved in one batch after the loop. Nothing is saved when no rows
                 ' matched.
-                If Not ObjPinsertOleDbServer.UpdatepIns_Reference_ArticleDatas().UpdateError Then
+                If ObjPinsertOleDbServer.UpdatepIns_Reference_ArticleDatas().UpdateError Then
                     res = CtrlOptionsInsertResult.DataError
                 End If
             End If
