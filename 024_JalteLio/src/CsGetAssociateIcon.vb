@@ -94,7 +94,7 @@ Public Class CsGetAssociateIcon
             If index >= totalCount Then Return Nothing
 
             Dim ph() As IntPtr
-            ph = Nothing
+            ph = New IntPtr(0) {}
 
             'Retrieve a handle identifying an icon from a file and select that icon into the specified device context 
             If iconSize = IconSize.Small Then
@@ -103,9 +103,9 @@ Public Class CsGetAssociateIcon
                 ExtractIconEx(iconSB, index, ph, Nothing, 1)
             End If
 
-            If ph IsNot Nothing Then
+            If Not ph(0).Equals(IntPtr.Zero) Then
                 handle = ph(0)
-                Return Icon.FromHandle(ph(0))
+                Return CType(Icon.FromHandle(ph(0)).Clone(), Icon)
             Else
                 Return Icon.ExtractAssociatedIcon(fileName)
             End If
@@ -157,7 +157,6 @@ Public Class CsGetAssociateIcon
             Dim FicIcon As Icon = Nothing
             Try
                 FicIcon = Icon.FromHandle(shfi.hIcon)
-                DestroyIcon(shfi.hIcon)
             Catch ex As Exception
             End Try
             If FicIcon IsNot Nothing Then
@@ -172,6 +171,7 @@ Public Class CsGetAssociateIcon
                     End Select
                 End If
             End If
+            DestroyIcon(shfi.hIcon)
             Return ImgIcon
         Catch ex As Exception
             ' Any failure, including a Nothing extension, gives Nothing.
