@@ -5,8 +5,8 @@ Imports System.Runtime.InteropServices
 ''' </summary>
 Friend Structure SHFILEINFO
     Public hIcon As IntPtr
-    Public iIcon As IntPtr
+    Public iIcon As Integer
     Public dwAttributes As Integer
-    <MarshalAs(UnmanagedType.LPTStr)> Public szDisplayName As String
-    <MarshalAs(UnmanagedType.LPTStr)> Public szTypeName As String
+    <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=260)> Public szDisplayName As String
+    <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=80)> Public szTypeName As String
 End Structure
