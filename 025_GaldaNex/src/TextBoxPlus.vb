@@ -177,13 +177,13 @@ Public Class TextBoxPlus
     End Property
     ''' <summary>
     ''' This runs validation again on the current text; folder and file formats check the stored
-    ''' full path again instead of the displayed form.
+    ''' full path again, when one applies, instead of the displayed form.
     ''' </summary>
     Public Sub UpdateText()
         Try
             m_TempText = Text
-            If m_FormatType = FormatType.FmFolder Then m_TempText = m_FullFolderPath
-            If m_FormatType = FormatType.FmFile Then m_TempText = m_FullFilePath
+            If m_FormatType = FormatType.FmFolder And m_FullFolderPath <> "" Then m_TempText = m_FullFolderPath
+            If m_FormatType = FormatType.FmFile And Not (m_UseFolder And m_FileFolder <> "") Then m_TempText = m_FullFilePath
             MyBase.Modified = True
             ContrôleDatas()
             If m_DataValide Then
@@ -654,15 +654,15 @@ Public Class TextBoxPlus
     End Sub
 
     ''' <summary>
-    ''' The key codes are 13 Enter, 38 Up, 40 Down, 113 F2 and 27 Esc. Enter and the arrows are
-    ''' handled on both character and key-down messages.
+    ''' The key codes are 13 Enter, 38 Up, 40 Down, 113 F2 and 27 Esc. Enter is handled on both
+    ''' character and key-down messages, the arrows on key-down only.
     ''' </summary>
     Protected Overrides Function ProcessKeyEventArgs(ByRef m As Message) As Boolean
         Dim ReturnValue As Boolean
         Dim Mykey As Integer = m.WParam.ToInt32()
         Select Case Mykey
             Case 13, Keys.Up, Keys.Down
-                If (m.Msg.ToString = WM_CHAR Or m.Msg.ToString = WM_KEYDOWN) And m_KeyCtrlFocus Then
+                If ((m.Msg.ToString = WM_CHAR And Mykey = 13) Or m.Msg.ToString = WM_KEYDOWN) And m_KeyCtrlFocus Then
                     ' False turns off Enter, Up and Down navigation on every box, single-line ones
                     ' included, not only multiline ones.
                     If m_KeyCtrlMlReturn = False Then
@@ -803,13 +803,13 @@ Public Class TextBoxPlus
         Select Case m_FormatNumType
             Case NumType.NtSingle
                 m_DataValide = ConvToSingle()
-                m_DataValide = CustomNum()
+                If m_DataValide Then m_DataValide = CustomNum()
             Case NumType.NtDecimal
                 m_DataValide = ConvToDecimal()
-                m_DataValide = CustomNum()
+                If m_DataValide Then m_DataValide = CustomNum()
             Case NumType.NtGeneral, NumType.NtDouble
                 m_DataValide = ConvToDouble()
-                m_DataValide = CustomNum()
+                If m_DataValide Then m_DataValide = CustomNum()
             Case NumType.NtInt
                 m_DataValide = ConvToInt32()
         End Select
@@ -876,11 +876,12 @@ Public Class TextBoxPlus
                     m_DataValide = False
                 End If
             Case FormatType.FmPercent
-                If IsNumeric(m_TempText) Then
+                Dim PctValue As Double
+                If IsNumeric(m_TempText) AndAlso Double.TryParse(CStr(m_NumValue), PctValue) Then
                     ' m_NumValue was set by IsNumeric just above. Typed "15" becomes 0.15 and is
                     ' shown through "{0:P}" as 15.00 % in the current culture's pattern;
                     ' validating that text again filters back to "15.00" and gives 0.15 again.
-                    m_Value = Convert.ToDouble(m_NumValue) / 100.0
+                    m_Value = PctValue / 100.0
                     If m_CustomNum = String.Empty Then
                         m_TempText = String.Format(FM_Percent, m_Value)
                     Else
@@ -980,9 +981,11 @@ Public Class TextBoxPlus
                 ' Replace below compare with case.
                 If StrValue = m_PrefixFolder Then
                     ExistFolder = Directory.Exists(StrValue)
+                    If ExistFolder Then m_Value = StrValue
                 Else
                     If m_PrefixFolderName = "" Then
                         ExistFolder = Directory.Exists(AddDirSep(m_PrefixFolder) & StrValue)
+                        If ExistFolder Then m_Value = AddDirSep(m_PrefixFolder) & StrValue
                     Else
                         ' The real prefix or its display name is stripped and both forms are
                         ' rebuilt. With PrefixFolder "C:\Work" and PrefixFolderName "[W]", typing
@@ -1014,6 +1017,7 @@ Public Class TextBoxPlus
                 End If
             Else
                 ExistFolder = Directory.Exists(StrValue)
+                If ExistFolder Then m_Value = StrValue
             End If
         Catch ex As Exception
             ExistFolder = False
