@@ -194,7 +194,11 @@ Public Class CFFilesCleaner
   ''' </summary>
   Private Sub RemoveLwToCleaner()
     If Me.LwToCleaner.SelectedItems.Count > 0 Then
+      Dim ToRemove As New System.Collections.Generic.List(Of Infragistics.Win.UltraWinListView.UltraListViewItem)
       For Each Io As Infragistics.Win.UltraWinListView.UltraListViewItem In Me.LwToCleaner.SelectedItems
+        ToRemove.Add(Io)
+      Next
+      For Each Io As Infragistics.Win.UltraWinListView.UltraListViewItem In ToRemove
         Me.LwToCleaner.Items.Remove(Io)
       Next
     End If
