@@ -111,6 +111,11 @@ Public Class UltraListViewSelectedImageDrawFilter
         lockedData = New BitmapData()
         Dim rect As New Rectangle(0, 0, width, height)
 
+        ' Formats below 24 bits per pixel have no blue, green, red bytes, so tint a 32 bpp copy instead
+        If Image.GetPixelFormatSize(bitmap.PixelFormat) < 24 Then
+          bitmap = bitmap.Clone(rect, PixelFormat.Format32bppArgb)
+        End If
+
         ' Lock the bitmap so we can perform fast memory operations
         lockedData = bitmap.LockBits(rect, ImageLockMode.ReadWrite, bitmap.PixelFormat)
 
@@ -118,7 +123,7 @@ Public Class UltraListViewSelectedImageDrawFilter
         Dim stride As Integer = lockedData.Stride
 
         ' Calculate the number of bytes to represent a pixel
-        Dim pixelByteCount As Integer = CType(stride / bitmap.Width, Integer)
+        Dim pixelByteCount As Integer = Image.GetPixelFormatSize(bitmap.PixelFormat) \ 8
 
         ' Create a byte array to hold pixels
         Dim bitmapBytes(stride * height - 1) As Byte
