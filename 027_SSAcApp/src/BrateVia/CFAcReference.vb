@@ -259,8 +259,10 @@ Public Class CFAcReference
                 MyBindingManagerBase.EndCurrentEdit()
 
                 iPosition = Me.BindingContext.Item(Ds_Reference, "TblSymbole").Position
-                Dim cSymbole As DsReference.TblSymboleRow = Ds_Reference.TblSymbole.Rows.Item(iPosition)
-                Dim cEntity As DsReference.TblEntityRow = Ds_Reference.TblEntity.Rows.Item(iPosition)
+                If iPosition >= 0 Then
+                    Dim cSymbole As DsReference.TblSymboleRow = Ds_Reference.TblSymbole.Rows.Item(iPosition)
+                    Dim cEntity As DsReference.TblEntityRow = Ds_Reference.TblEntity.Rows.Item(iPosition)
+                End If
 
                 ' Window size, options and the default tarif reach the registry only through OK.
                 ' Annuler and Sélectionner do not save them.
@@ -1015,7 +1017,7 @@ Public Class CFAcReference
 
             Case "CtxDelRef"
                 ' Suppression de la Références
-                If GridReference.Rows.Count > 1 Then
+                If GridReference.Rows.Count > 0 Then
                     CollRowSel = GridReference.Selected.Rows
                     If CollRowSel.Count > 0 Then GridReference.DeleteSelectedRows()
                 End If
