@@ -19,6 +19,8 @@ Public Class CFXrecord
 
     Public Sub GetObjet()
         ObjId = LorbeNia.CsGetEntity.GetEntity(vbCrLf & "Sélectionnez un Objet  : ")
+        LstDic.Items.Clear()
+        LstXrecord.Items.Clear()
         ' Erased or invalid ids are skipped before any transaction opens.
         If ObjId.IsValid And Not ObjId.IsErased And Not ObjId.IsEffectivelyErased Then
             Dim Db As Autodesk.AutoCAD.DatabaseServices.Database
