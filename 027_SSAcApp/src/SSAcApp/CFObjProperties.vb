@@ -273,7 +273,7 @@ Public Class CFObjProperties
         If m_BtnResult = ObpBtnResult.None Then GoTo SuiteInitProperties
 
         ' S'il y a une ou plusieurs UR à ajouter ou soustraire du tube inox
-        If m_UR = 1 Then
+        If m_NbObjSel = 1 Then
             strInfoSup = m_NbObjSel.ToString & " Tube Inox sélectionné"
         Else
             strInfoSup = m_NbObjSel.ToString & " Tubes Inox sélectionnés"
@@ -287,6 +287,7 @@ Public Class CFObjProperties
                     If route = DialogResult.Yes Then
                         Dim ioResult As Double = CDbl(Me.ChpUR.Text) + m_UR
                         Me.ChpUR.Text = ioResult.ToString
+                        m_UR = ioResult
                     End If
                 End If
             Case ObpBtnResult.RemoveUR
@@ -297,6 +298,7 @@ Public Class CFObjProperties
                         ' The result is clamped at zero, so 3 minus 5 gives 0, not -2.
                         If ioResult < 0 Then ioResult = 0
                         Me.ChpUR.Text = ioResult.ToString
+                        m_UR = ioResult
                     End If
                 End If
         End Select
@@ -445,8 +447,8 @@ SuiteInitProperties:
             ' Récupérer l'Index des longueurs des dernières valeurs de l'Objet Type Selectionné dans l'Utilisateur
             m_IndexLDEPART = GetRegDWORD(MelviBex.RegRootKey.SsAcProjet, SubName, "IndexLDEPART", 0, False)
             m_IndexLFin = GetRegDWORD(MelviBex.RegRootKey.SsAcProjet, SubName, "IndexLFIN", 0, False)
-            If Me.LstLongdépart.Items(m_IndexLDEPART).ToString = Nothing Then m_IndexLDEPART = 0
-            If Me.LstLongFin.Items(m_IndexLFin).ToString = Nothing Then m_IndexLFin = 0
+            If m_IndexLDEPART >= Me.LstLongdépart.Items.Count OrElse Me.LstLongdépart.Items(m_IndexLDEPART).ToString = Nothing Then m_IndexLDEPART = 0
+            If m_IndexLFin >= Me.LstLongFin.Items.Count OrElse Me.LstLongFin.Items(m_IndexLFin).ToString = Nothing Then m_IndexLFin = 0
         Else
             m_IndexLDEPART = 0
             m_IndexLFin = 0
@@ -685,8 +687,10 @@ SuiteInitProperties:
             ' Si le Chp ChpLongdépart.Validated, ChpLongFin.Validated
             Case "ChpLongdépart", "ChpLongFin"
                 ' Total = start + end + horizontal, for example 0.5 + 0.6 + 2.00 = 3.1.
-                Dim ioRtn As Double = CDbl(Me.ChpLongdépart.Text) + CDbl(Me.ChpLongFin.Text) + CDbl(Me.ChpLongHorizontal.Text)
-                Me.ChpLongTotal.Text = ioRtn.ToString
+                If IsNumeric(Me.ChpLongdépart.Text) AndAlso IsNumeric(Me.ChpLongFin.Text) AndAlso IsNumeric(Me.ChpLongHorizontal.Text) Then
+                    Dim ioRtn As Double = CDbl(Me.ChpLongdépart.Text) + CDbl(Me.ChpLongFin.Text) + CDbl(Me.ChpLongHorizontal.Text)
+                    Me.ChpLongTotal.Text = ioRtn.ToString
+                End If
             Case "ChpUR"
                 ' With UR "0" or empty, m_Diametre keeps its previous value. Any other UR replaces
                 ' it, including with "" when no calibrage row is large enough.
@@ -927,7 +931,7 @@ SuiteInitProperties:
             Select Case Lst.Name
                 Case "CbObjectType"
                     Me.SelectNextControl(CbObjectType, True, True, True, True)
-                Case "LstDiamètre"
+                Case "LstDiametre"
                     Me.SelectNextControl(LstDiametre, True, True, True, True)
             End Select
         End If
