@@ -69,6 +69,7 @@ Public Class CsAcReference
                         Case System.Windows.Forms.DialogResult.Cancel
                         Case System.Windows.Forms.DialogResult.Retry
                     End Select
+                    .Dispose()
                 End With
             End If
         End If
