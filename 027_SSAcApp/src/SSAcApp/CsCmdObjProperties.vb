@@ -434,10 +434,11 @@ Public Class CsCmdObjProperties
                         End If
                     Next
                     ' All labels are changed in one transaction. Any AutoCAD exception aborts the
-                    ' whole batch, so no label is updated, and no message is shown.
+                    ' whole batch, so no label is updated, and the error message is shown.
                     Trans.Commit()
                 Catch ex As Autodesk.AutoCAD.Runtime.Exception
                     Trans.Abort()
+                    MessageBox.Show(ex.Message, "SSUMLEADER Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End Using
         End If
