@@ -573,7 +573,7 @@ Public Class CsInox
                             .TypeName = "TUBE INOX SSIGE"
                             .CFC = "SS_S"
                             Pc.Key("ObjectType").Data = "SSTBINOX"
-                            Pc.Key("TypeName").Data = "TUBE INOX SSIG"
+                            Pc.Key("TypeName").Data = "TUBE INOX SSIGE"
                             Pc.Key("CFC").Data = "SS_S"
                             ' The new diameter replaces DIEXT in the existing properties. The
                             ' other stored values, including lengths and UR, are kept.
