@@ -463,6 +463,8 @@ Namespace SSAcApp
 					InsHldOsmode = Application.GetSystemVariable("OSMODE")
 					InsHldPolarAng = Application.GetSystemVariable("POLARANG")
 					InsHldAngBase = Application.GetSystemVariable("ANGBASE")
+					Dim acBlkRef As BlockReference = Nothing
+					Try
 					' OSMODE and POLARANG are forced only when the browser options ask for it.
 					' ANGBASE is always forced to 0 so angles are measured from the X axis.
 					If m_AcOsmode Then Application.SetSystemVariable("OSMODE", CInt(m_OSMODE))
@@ -495,21 +497,18 @@ Namespace SSAcApp
 					End With
 
 					' In alias mode the layer comes from the CAD norm alias, with "0" and colour 7
-					' as defaults. The stored layer name and colour are replaced only when that
-					' layer is newly created.
+					' as defaults. The stored layer name and colour are replaced when that layer
+					' exists or is newly created.
 					If m_InsItemUse = cTypeList.AliasName Then
 
 						Dim Layer As LayerItem = CsAcCadNormes.GetAliasLayer(m_InsItemName, "0", 7, TypeCadNorm.Layer, False)
-						If Not CsLayers.ExistLayer(Layer.LayerName) Then
-							Dim objId As ObjectId = CsLayers.CreateLayer(Layer, True, False)
-							If objId.IsValid Then
-								m_InsLayerName = Layer.LayerName
-								m_LayerIndexColor = Layer.ColorIndex
-								With objInsOpt
-									.LayerName = m_InsLayerName
-									.LayerIndexColor = m_LayerIndexColor
-								End With
-							End If
+						If CsLayers.ExistLayer(Layer.LayerName) OrElse CsLayers.CreateLayer(Layer, True, False).IsValid Then
+							m_InsLayerName = Layer.LayerName
+							m_LayerIndexColor = Layer.ColorIndex
+							With objInsOpt
+								.LayerName = m_InsLayerName
+								.LayerIndexColor = m_LayerIndexColor
+							End With
 						End If
 
 					Else
@@ -536,7 +535,7 @@ Namespace SSAcApp
 																 REG_SECTION_INSERTSYM,
 																 "EnabledPositionZ", False)
 
-					Dim acBlkRef As BlockReference = CsInsertDynBlock.InsertDynBlock(objInsOpt)
+					acBlkRef = CsInsertDynBlock.InsertDynBlock(objInsOpt)
 
 					' objInsOpt.Explode must allways be false to set infos when insert
 					If acBlkRef IsNot Nothing Then
@@ -552,10 +551,12 @@ Namespace SSAcApp
 						End If
 					End If
 
+					Finally
 					' restore AutoCAD envs
 					Application.SetSystemVariable("OSMODE", InsHldOsmode)
 					Application.SetSystemVariable("POLARANG", InsHldPolarAng)
 					Application.SetSystemVariable("ANGBASE", InsHldAngBase)
+					End Try
 
 					' Souder
 					If m_BtnSouder And acBlkRef IsNot Nothing Then
@@ -768,9 +769,9 @@ Namespace SSAcApp
 							With objInsOpt
 								.DynBlockPropertyColl = DynPropColl
 								.LayerName = m_InsLayerName
-								' The copy keeps the picked reference's unit factor instead of the
+								' The copy keeps the picked reference's scale instead of the
 								' drawing scale factor.
-								.ScaleFactor = blRef.UnitFactor
+								.ScaleFactor = Math.Abs(blRef.ScaleFactors.X)
 								.Rotate = True
 								.Mirror = True
 								.Explode = False
@@ -800,6 +801,8 @@ Namespace SSAcApp
 				End Using
 
 			Catch Exp As Autodesk.AutoCAD.Runtime.Exception
+				MessageBox.Show("Une Erreur c'est produite lors de la copie d'un symbole !." & vbCrLf & Exp.Message, "SSINSERTSRCEENSYM",
+								MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End Try
 
 		End Sub
@@ -987,7 +990,8 @@ Namespace SSAcApp
 				End If
 
 			Catch Exp As Autodesk.AutoCAD.Runtime.Exception
-
+				MessageBox.Show("Erreur lors du collage des informations !." & vbCrLf & Exp.Message, "Informations SELREVEL",
+								MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End Try
 
 		End Sub
@@ -1152,6 +1156,8 @@ Namespace SSAcApp
 											CsSymInformations.SetInformations(objId, InsInformations)
 											CsInsertOptions.SetInsOptions(objId, objItem)
 										End If
+									Else
+										InsBlockName = ""
 									End If
 								Else
 									objId = CsDynBlocks.GetDynBlocExt(NewFilePath, FileName, FilePath, False, True)
@@ -1350,7 +1356,8 @@ Namespace SSAcApp
 						ObjCFInsertSym.ListDynBlock = CsDynBlocks.GetListDynBloc(e.FullFolderPath)
 
 					Catch Exp As Autodesk.AutoCAD.Runtime.Exception
-
+						MessageBox.Show("Erreur lors de la lecture des blocs dynamiques !." & vbCrLf & Exp.Message, "DynBlockList",
+										MessageBoxButtons.OK, MessageBoxIcon.Error)
 					End Try
 
 				End If
