@@ -219,6 +219,7 @@ Public Class CsObjProperties
             If ObjId.IsValid And Not ObjId.IsNull Then CsGetEntity.Highlight(ObjId, False)
         End Try
         ' A fresh form is created at the next call.
+        If CsApplication.ObjCFProperties IsNot Nothing Then CsApplication.ObjCFProperties.Dispose()
         CsApplication.ObjCFProperties = Nothing
     End Sub
 
@@ -544,6 +545,7 @@ Public Class CsObjProperties
                 End Using
 
             Catch ex As Autodesk.AutoCAD.Runtime.Exception
+                Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor.WriteMessage(vbCrLf & "*Error MajEtiquette* " & ex.Message)
             End Try
 
         End If
@@ -773,6 +775,7 @@ Public Class CsObjProperties
             ed.WriteMessage(vbCrLf & IdMajOk.ToString & " Object(s) sur " & idCols.Count.ToString & " Mis à jour.")
 
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
+            ed.WriteMessage(vbCrLf & "*Error UpdateObjects* " & ex.Message)
         Finally
             ' Runs in Finally so the highlight is removed even when an update fails.
             If idCols.Count > 0 Then CsGetEntity.Highlight(idCols, False) 'Puis on le repasse en mode normal
