@@ -66,12 +66,14 @@ Public Class CsSymMateriel
                 Case DialogResult.Cancel
                 Case DialogResult.Abort
                     ObjsMateriel = Nothing
+                    .Dispose()
                     Exit Sub
             End Select
 
             If .TypeSelect = SelMatType.Selection Then 'Selection 
                 CsSelectionSet.SetHighlight(.HandleColl, False)
             End If
+            .Dispose()
         End With
     End Sub
 
@@ -232,7 +234,7 @@ Public Class CsSymMateriel
                                                     ' all selected objects.
                                                     .Index = objGrdMatériel_Rows.Length
                                                     .Handle = CInt(Ent.ObjectId.Handle.Value)
-                                                    .ObjectType = .ObjectType
+                                                    .ObjectType = objInf.ObjectType
                                                     .Tarif = objRef.Tarif
                                                     .NoTarifCAN = 0
                                                     .NoCAN = 0
