@@ -27,7 +27,7 @@ Public Class CsHandleValidation
         End If
 
         ' The parser depends on the runtime type of Value. For example, a Double accepts "2.5" but
-        ' not "abc". Empty text also fails here.
+        ' not "abc". Empty text passes here.
         If RequiresNumeric Then
             Select Case Value.GetType.Name
                 Case "Double"
@@ -48,7 +48,7 @@ Public Class CsHandleValidation
 
             End Select
             If Text.Length = 0 Then
-                bAlertNull = True
+                bAlertFormat = False
             End If
         End If
         If bAlertFormat Then

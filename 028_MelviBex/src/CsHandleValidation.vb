@@ -42,7 +42,7 @@ Public Class CsHandleValidation
                     ErrValide = Not IsNumeric(Text)
             End Select
             If Text.Length = 0 Then
-                ErrFormat = True
+                ErrValide = False
             End If
         End If
 
