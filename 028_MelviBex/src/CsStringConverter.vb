@@ -15,17 +15,17 @@ Public Class CsStringConverter
 
 	Public Shared Function ConvertToInteger(ByVal Value As String, ByVal EmptyValue As Integer, ByVal NoNumericValue As Integer) As Integer
 		If String.IsNullOrEmpty(Value) Then Return EmptyValue
-		If IsNumeric(Value) Then Return Convert.ToInt32(Value) Else Return EmptyValue
+		If IsNumeric(Value) Then Return CInt(Value) Else Return EmptyValue
 	End Function
 
 	Public Shared Function ConvertToLong(ByVal Value As String, ByVal EmptyValue As Long, ByVal NoNumericValue As Long) As Long
 		If String.IsNullOrEmpty(Value) Then Return EmptyValue
-		If IsNumeric(Value) Then Return Convert.ToInt64(Value) Else Return EmptyValue
+		If IsNumeric(Value) Then Return CLng(Value) Else Return EmptyValue
 	End Function
 
 	Public Shared Function ConvertToShort(ByVal Value As String, ByVal EmptyValue As Short, ByVal NoNumericValue As Short) As Short
 		If String.IsNullOrEmpty(Value) Then Return EmptyValue
-		If IsNumeric(Value) Then Return Convert.ToInt16(Value) Else Return EmptyValue
+		If IsNumeric(Value) Then Return CShort(Value) Else Return EmptyValue
 	End Function
 
 	Public Shared Function ConvertToBoolean(ByVal Value As String, ByVal EmptyValue As Boolean, ByVal NoNumericValue As Boolean) As Boolean
