@@ -45,7 +45,9 @@ Public Class CFAlriLix
 
         ' Stretches the picture over the whole form; with no border, Width and Height equal the
         ' client area.
-        pevent.Graphics.DrawImage(My.Resources.AlriLix, New Drawing.Rectangle(0, 0, Me.Width, Me.Height))
+        Using img As Drawing.Image = My.Resources.AlriLix
+            pevent.Graphics.DrawImage(img, New Drawing.Rectangle(0, 0, Me.Width, Me.Height))
+        End Using
     End Sub
 
 End Class
