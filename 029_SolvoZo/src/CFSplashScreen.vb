@@ -3,6 +3,8 @@ Public Class CFSplashScreen
 
 #Region "      Fields"
 
+    Private _backgroundImage As Image
+
 #End Region
 
 #Region "     Properties"
@@ -52,8 +54,19 @@ Public Class CFSplashScreen
     ''' </summary>
     Protected Overrides Sub OnPaintBackground(pevent As System.Windows.Forms.PaintEventArgs)
 
-        pevent.Graphics.DrawImage(My.Resources.AlriLix, New Rectangle(0, 0, Me.Width, Me.Height))
+        If _backgroundImage Is Nothing Then
+            _backgroundImage = My.Resources.AlriLix
+        End If
+        pevent.Graphics.DrawImage(_backgroundImage, New Rectangle(0, 0, Me.Width, Me.Height))
 
+    End Sub
+
+    Protected Overrides Sub OnHandleDestroyed(e As System.EventArgs)
+        MyBase.OnHandleDestroyed(e)
+        If _backgroundImage IsNot Nothing Then
+            _backgroundImage.Dispose()
+            _backgroundImage = Nothing
+        End If
     End Sub
 
 End Class
