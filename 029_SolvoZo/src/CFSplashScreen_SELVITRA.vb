@@ -51,7 +51,9 @@ Public Class CFSplashScreen_SELVITRA
     ''' </summary>
     Protected Overrides Sub OnPaintBackground(pevent As System.Windows.Forms.PaintEventArgs)
 
-        pevent.Graphics.DrawImage(My.Resources.SplashScreen_Selvitra, New Rectangle(0, 0, Me.Width, Me.Height))
+        Using img As Bitmap = My.Resources.SplashScreen_Selvitra
+            pevent.Graphics.DrawImage(img, New Rectangle(0, 0, Me.Width, Me.Height))
+        End Using
 
     End Sub
 
