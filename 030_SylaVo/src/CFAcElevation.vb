@@ -35,7 +35,8 @@ Public Class CFAcElevation
     End Sub
 
     ''' <summary>
-    ''' BtnOk and BtnAnnuler carry a DialogResult, so the form closes once this handler returns;
+    ''' BtnOk and BtnAnnuler carry a DialogResult, so the form closes once this handler returns,
+    ''' unless a failed save on BtnOk resets it to None;
     ''' BtnAppliquer has none and leaves the dialog open after saving.
     ''' </summary>
     Private Sub BtnEvents(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAnnuler.Click, BtnOk.Click, BtnAppliquer.Click
@@ -45,7 +46,9 @@ Public Class CFAcElevation
         Select Case Btn.Name
             Case "BtnAnnuler"
             Case "BtnOk"
-                UpdateDatas()
+                If Not UpdateDatas() Then
+                    Me.DialogResult = DialogResult.None
+                End If
             Case "BtnAppliquer"
                 UpdateDatas()
         End Select
