@@ -342,7 +342,7 @@ Public Class CFAcElevation
         Finally
             ' The rows stay in TblElevation after the connection closes; later saves go through
             ' DaElevation.
-            If Me.CnDatas.DataBaseIsValid Then
+            If Me.CnDatas IsNot Nothing AndAlso Me.CnDatas.DataBaseIsValid Then
                 If Me.CnDatas.Connection.State = ConnectionState.Open Then Me.CnDatas.Connection.Close()
             End If
         End Try

@@ -227,7 +227,7 @@ Public Class CFAcEtiquette
         OptMemorise.Checked = m_TextRemember
         OptCache.Checked = m_EnableCacheText
         OptFrame.Checked = m_EnableFrameText
-        OptCalibrage.Checked = GetRegBOOL(HKEY_CURRENT_USER, "SSYMBOLE\ETIQUETTE", "OptCalibrage", False)
+        OptCalibrage.Checked = OptCalibrage.Checked AndAlso GetRegBOOL(HKEY_CURRENT_USER, "SSYMBOLE\ETIQUETTE", "OptCalibrage", False)
     End Sub
 
     Private Sub SetValues()
@@ -466,7 +466,7 @@ Public Class CFAcEtiquette
             '-------------------------------------------------------------------
             'ferme la connexion quoi qu'il se passe
             '-------------------------------------------------------------------
-            If CnDatas.DataBaseIsValid Then
+            If CnDatas IsNot Nothing AndAlso CnDatas.DataBaseIsValid Then
                 If CnDatas.Connection.State = ConnectionState.Open Then
                     CnDatas.Connection.Close()
                 End If
