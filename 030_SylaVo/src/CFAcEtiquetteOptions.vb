@@ -171,6 +171,10 @@ Public Class CFAcEtiquetteOptions
 
     End Sub
 
+    Private Function ChampsNumeriques() As Boolean
+        Return IsNumeric(ChpTextHeight.Text) AndAlso IsNumeric(ChpLandingGap.Text) AndAlso IsNumeric(ChpDoglegLength.Text) AndAlso IsNumeric(ChpArrowSize.Text)
+    End Function
+
     Private Sub BtnEvents(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAnnuler.Click, BtnOk.Click, BtnAppliquer.Click
 
         ' Dispatches on the control Name, so renaming a button silently disables its branch.
@@ -182,6 +186,7 @@ Public Class CFAcEtiquetteOptions
 
             Case "BtnOk"
 
+                If Not ChampsNumeriques() Then Me.DialogResult = DialogResult.None : Exit Sub
                 ' SetValues must come first because SetRegValues writes the fields, not the
                 ' controls.
                 SetValues()
@@ -190,6 +195,7 @@ Public Class CFAcEtiquetteOptions
             ' Saves like OK, but without closing, since this button has no DialogResult.
             Case "BtnAppliquer"
 
+                If Not ChampsNumeriques() Then Exit Sub
                 SetValues()
                 SetRegValues()
 
