@@ -18,9 +18,9 @@ Partial Public Class CFAcPercement
         ' Dispatch is on the control name, so renaming a label silently breaks this method. An
         ' unmatched name leaves NewColor at 0, which passes the -1 test below but changes nothing.
         Select Case lblColor.Name
-            Case "LblColorPer_H" : NewColor = (GetDlgColor(m_LayerColorPer_H))
-            Case "LblColorEti_H" : NewColor = (GetDlgColor(m_LayerColorEti_H))
-            Case "LblColorCot_H" : NewColor = (GetDlgColor(m_LayerColorCot_H))
+            Case "LblColorPer_H" : NewColor = (GetDlgColor(If(m_OptHVLayers, m_LayerColorPer_H, m_LayerColorPer_HV)))
+            Case "LblColorEti_H" : NewColor = (GetDlgColor(If(m_OptHVLayers, m_LayerColorEti_H, m_LayerColorEti_HV)))
+            Case "LblColorCot_H" : NewColor = (GetDlgColor(If(m_OptHVLayers, m_LayerColorCot_H, m_LayerColorCot_HV)))
             Case "LblColorPer_V" : NewColor = (GetDlgColor(m_LayerColorPer_V))
             Case "LblColorEti_V" : NewColor = (GetDlgColor(m_LayerColorEti_V))
             Case "LblColorCot_V" : NewColor = (GetDlgColor(m_LayerColorCot_V))

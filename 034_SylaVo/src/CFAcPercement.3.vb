@@ -258,11 +258,11 @@ Partial Public Class CFAcPercement
       ' fall to Case Else and do nothing.
       Select Case LeObj.Name
          Case "LblColorPer_H"
-            LeColor = GetDlgColor(m_LayerColorPer_H)
+            LeColor = GetDlgColor(If(m_OptHVLayers, m_LayerColorPer_H, m_LayerColorPer_HV))
          Case "LblColorEti_H"
-            LeColor = GetDlgColor(m_LayerColorEti_H)
+            LeColor = GetDlgColor(If(m_OptHVLayers, m_LayerColorEti_H, m_LayerColorEti_HV))
          Case "LblColorCot_H"
-            LeColor = GetDlgColor(m_LayerColorCot_H)
+            LeColor = GetDlgColor(If(m_OptHVLayers, m_LayerColorCot_H, m_LayerColorCot_HV))
          Case "LblColorPer_V"
             LeColor = GetDlgColor(m_LayerColorPer_V)
          Case "LblColorEti_V"
