@@ -251,7 +251,8 @@ Partial Public Class CFAcPercement
 
 
         'Reference
-        m_RefSolValue = ChpRefSolValue.Text
+        Dim refSolValue As Double
+        If Double.TryParse(ChpRefSolValue.Text, refSolValue) Then m_RefSolValue = refSolValue
         m_RefSolText = ChpRefSolText.Text
         m_PrefixRefSol = ChpPrefixRefSol.Text
         m_FileDefaut = ChpFilePercement.Text

@@ -268,7 +268,8 @@ Partial Public Class CFAcPercement
                 TrbTransparencyCurrent.Value = m_Transparency_V
         End Select
 
-        m_RefSolValue = ChpRefSolValue.Text
+        Dim refSolValue As Double
+        If Double.TryParse(ChpRefSolValue.Text, refSolValue) Then m_RefSolValue = refSolValue
         m_RefSolText = ChpRefSolText.Text
         m_PrefixRefSol = ChpPrefixRefSol.Text
 
