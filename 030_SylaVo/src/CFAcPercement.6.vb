@@ -372,6 +372,7 @@ Partial Public Class CFAcPercement
                         Pen = New Pen(System.Drawing.Color.Black, 2)
                         Dim p() As Point = {PtBase, PtAdd10, PtRadius}
                         g.DrawLines(Pen, p)
+                        Pen.Dispose()
                     End If
                 Case "OP", "EP"
                     If m_OptSIA = True Then
@@ -387,6 +388,7 @@ Partial Public Class CFAcPercement
                         Pen = New Pen(System.Drawing.Color.Black, 2)
                         Dim p() As Point = {PtBase, PtAddnewWidth, PtRadius}
                         g.DrawLines(Pen, p)
+                        Pen.Dispose()
                     End If
                 Case "TM", "TD", "TS", "TF"
                     'Draw Cercle
@@ -420,6 +422,9 @@ Partial Public Class CFAcPercement
                             g.DrawEllipse(PenTMCirCent, RectCirInt)
                             OptCE.BackColor = DrawPanel.BackColor
                     End Select
+                    p2.Dispose()
+                    PenTMCirCent.Dispose()
+                    PenTMCirDash.Dispose()
 
                 Case "TP"
                     Dim PenTMCirDash As Pen
@@ -434,7 +439,9 @@ Partial Public Class CFAcPercement
                             ' This paints a background band along the axis through the filled
                             ' tube. The dashed axis drawn afterwards then stays visible on the
                             ' fill.
-                            g.DrawLine(New Pen(DrawPanel.BackColor, 5), 10, 85, 160, 85)
+                            Using BandPen As New Pen(DrawPanel.BackColor, 5)
+                                g.DrawLine(BandPen, 10, 85, 160, 85)
+                            End Using
                         Case "Double"
                             OptCE.BackColor = DrawPanel.BackColor
                             DrawTP(rect1, LineColor, False)
@@ -447,6 +454,7 @@ Partial Public Class CFAcPercement
                     PenTMCirDash = New Pen(LineColor, 1)
                     PenTMCirDash.DashPattern = New Single() {10, 4, 2, 4}
                     g.DrawLine(PenTMCirDash, 10, 85, 160, 85)
+                    PenTMCirDash.Dispose()
 
                 Case "PBOX_H"
                     Dim p As New Point(20, 20)
@@ -485,9 +493,12 @@ Partial Public Class CFAcPercement
                     PenTMCirDash = New Pen(LineColor, 1)
                     PenTMCirDash.DashPattern = New Single() {10, 4, 2, 4}
                     g.DrawLine(PenTMCirDash, 10, 85, 160, 85)
+                    PenTMCirDash.Dispose()
             End Select
 
             Dim p1 As Brush = New SolidBrush(Color.Black)
+            p1.Dispose()
+            g.Dispose()
         End If
     End Sub
     ''' <summary>
@@ -523,6 +534,9 @@ Partial Public Class CFAcPercement
 
         g.DrawRectangle(Pen, Rect)
         OptCE.BackColor = DrawPanel.BackColor
+        Pen.Dispose()
+        p2.Dispose()
+        g.Dispose()
     End Sub
     ''' <summary>
     ''' The filled half gets a solid outline and the other half a dashed one. The centre option
@@ -563,6 +577,10 @@ Partial Public Class CFAcPercement
         Else
             OptCE.BackColor = DrawPanel.BackColor
         End If
+        PenDash.Dispose()
+        Pen.Dispose()
+        p2.Dispose()
+        g.Dispose()
 
     End Sub
     Private Sub DrawRectangleSIA(ByVal Rect As Rectangle, ByVal rColor As Color, ByVal AsColor As Boolean)
@@ -577,7 +595,10 @@ Partial Public Class CFAcPercement
             p2 = New SolidBrush(rColor)
             g.FillRectangle(p2, Rect)
             OptCE.BackColor = rColor
+            p2.Dispose()
         End If
+        Pen.Dispose()
+        g.Dispose()
     End Sub
     Private Sub DrawTP(ByVal Rect As Rectangle, ByVal rColor As Color, ByVal AsColor As Boolean)
         Dim g = DrawPanel.CreateGraphics()
@@ -592,7 +613,10 @@ Partial Public Class CFAcPercement
             p2 = New SolidBrush(rColor)
             g.FillRectangle(p2, Rect)
             OptCE.BackColor = rColor
+            p2.Dispose()
         End If
+        Pen.Dispose()
+        g.Dispose()
     End Sub
     Private Sub DrawPbox_V(ByVal Rect As Rectangle)
         Dim g = DrawPanel.CreateGraphics()
@@ -602,6 +626,9 @@ Partial Public Class CFAcPercement
         g.FillRectangle(p2, Rect)
         g.DrawRectangle(Pen, Rect)
         OptCE.BackColor = DrawPanel.BackColor
+        Pen.Dispose()
+        p2.Dispose()
+        g.Dispose()
     End Sub
 
     Private Sub DrawPanel_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DrawPanel.DoubleClick

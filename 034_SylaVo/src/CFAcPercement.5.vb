@@ -409,6 +409,7 @@ Partial Public Class CFAcPercement
                     If blDimL And m_OptSIA Then
                         Pen1 = New Drawing.Pen(Color.Black, 2)
                         pGraphics.DrawLines(Pen1, {PtCompC, PtStartInter, PtCompL})
+                        Pen1.Dispose()
                     End If
 
 
@@ -427,6 +428,7 @@ Partial Public Class CFAcPercement
                     If blDimL And m_OptSIA Then
                         Pen1 = New Drawing.Pen(Color.Black, 2)
                         pGraphics.DrawLines(Pen1, {PtCompC, PtEnd, PtCompL})
+                        Pen1.Dispose()
                     End If
 
 
@@ -461,6 +463,9 @@ Partial Public Class CFAcPercement
                             OptCE.BackColor = DrawPanel.BackColor
 
                     End Select
+                    myBrush.Dispose()
+                    Pen.Dispose()
+                    pPenD.Dispose()
 
                 Case "TP" 'Tuile profil
                     Select Case m_Style
@@ -477,6 +482,7 @@ Partial Public Class CFAcPercement
                             Dim cBrush As New Pen(DrawPanel.BackColor, 5)
 
                             pGraphics.DrawLine(cBrush, 10, 85, 160, 85)
+                            cBrush.Dispose()
 
 
                         Case "Double"
@@ -492,6 +498,7 @@ Partial Public Class CFAcPercement
                     Dim pPenD = New Drawing.Pen(rColor, 1) With {.DashPattern = New Single() {10, 4, 2, 4}}
                     Dim PenZero = pPenD
                     pGraphics.DrawLine(PenZero, 10, 85, 160, 85)
+                    pPenD.Dispose()
 
 
                 Case "PBOX_H" 'Profil laminé
@@ -540,10 +547,13 @@ Partial Public Class CFAcPercement
                     Dim pPenD = New Drawing.Pen(rColor, 1) With {.DashPattern = New Single() {10, 4, 2, 4}}
                     Dim PenZero = pPenD
                     pGraphics.DrawLine(PenZero, 10, 85, 160, 85)
+                    pPenD.Dispose()
 
             End Select
 
             myBrush = New SolidBrush(Color.Black)
+            myBrush.Dispose()
+            pGraphics.Dispose()
 
         End If
 
@@ -590,6 +600,9 @@ Partial Public Class CFAcPercement
 
         pGraphics.DrawRectangle(Pen, Rect)
         OptCE.BackColor = DrawPanel.BackColor
+        Pen.Dispose()
+        myBrush.Dispose()
+        pGraphics.Dispose()
     End Sub
 
     ''' <summary>
@@ -638,6 +651,10 @@ Partial Public Class CFAcPercement
         Else
             OptCE.BackColor = DrawPanel.BackColor
         End If
+        pPenD.Dispose()
+        Pen.Dispose()
+        myBrush.Dispose()
+        pGraphics.Dispose()
 
     End Sub
 
@@ -655,7 +672,10 @@ Partial Public Class CFAcPercement
             Dim myBrush As New SolidBrush(rColor)
             pGraphics.FillRectangle(myBrush, Rect)
             OptCE.BackColor = rColor
+            myBrush.Dispose()
         End If
+        Pen.Dispose()
+        pGraphics.Dispose()
 
     End Sub
 

@@ -27,7 +27,10 @@ Partial Public Class CFAcPercement
 			Dim LGrphSolidBursh As New SolidBrush(rColor)
 			LGrphGraphics.FillRectangle(LGrphSolidBursh, Rect)
 			Me.OptCE.BackColor = rColor
+			LGrphSolidBursh.Dispose()
 		End If
+		LGrphPens.Dispose()
+		LGrphGraphics.Dispose()
 	End Sub
 
 	Private Sub DrawPbox_V(ByVal Rect As Rectangle)
@@ -38,6 +41,9 @@ Partial Public Class CFAcPercement
 		Dim LGrphPens As New Pen(Color.Black, 1)
 		LGrphGraphics.DrawRectangle(LGrphPens, Rect)
 		Me.OptCE.BackColor = Me.DrawPanel.BackColor
+		LGrphPens.Dispose()
+		LGrphSolidBursh.Dispose()
+		LGrphGraphics.Dispose()
 	End Sub
 
 	''' <summary>
