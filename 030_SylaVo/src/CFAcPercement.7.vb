@@ -398,11 +398,16 @@ Partial Public Class CFAcPercement
                 If mButton.Name = "BtnFilePercement" Then
                     ' Only the file name is passed, and CtrlPerFile looks it up under
                     ' m_PercementPath.
+                    Dim mOldPath As String = m_PercementPath
+                    m_PercementPath = Path.GetDirectoryName(.FileName)
                     If CtrlPerFile(Path.GetFileName(.FileName)) Then
+                        ChpDirPercement.Text = m_PercementPath
                         ' The file is stored without its extension.
                         m_FileDefaut = Path.GetFileNameWithoutExtension(.FileName)
                         ChpFilePercement.Text = m_FileDefaut
                         SetChpFilePercement()
+                    Else
+                        m_PercementPath = mOldPath
                     End If
                 End If
 
@@ -518,8 +523,11 @@ Partial Public Class CFAcPercement
 	Private Sub MajStandardLayers(ByVal MajLayers As Boolean)
 
 		If FormAcadShowMode Then
-			MajLayers_HV(MajLayers)
-			MajLayers_H(MajLayers)
+			If m_OptHVLayers Then
+				MajLayers_H(MajLayers)
+			Else
+				MajLayers_HV(MajLayers)
+			End If
 			MajLayers_V(MajLayers)
 			m_DwgLayerColl = CL.LstLayers(False, False)
 		End If

@@ -407,12 +407,17 @@ Partial Public Class CFAcPercement
 			If .ShowDialog = DialogResult.OK Then
 				If oSender.Name = "BtnFilePercement" Then
 					' Only the file name is passed, and CtrlPerFile looks it up under
-					' m_PercementPath, not in the folder chosen in the dialog.
+					' m_PercementPath, set first to the folder chosen in the dialog.
+					Dim LOldPath As String = m_PercementPath
+					m_PercementPath = Path.GetDirectoryName(.FileName)
 					If Me.CtrlPerFile(Path.GetFileName(.FileName)) Then
+						Me.ChpDirPercement.Text = m_PercementPath
 						' The name is stored without its extension.
 						m_FileDefaut = Path.GetFileNameWithoutExtension(.FileName)
 						Me.ChpFilePercement.Text = m_FileDefaut
 						Me.SetChpFilePercement()
+					Else
+						m_PercementPath = LOldPath
 					End If
 				End If
 			End If
@@ -508,14 +513,17 @@ Partial Public Class CFAcPercement
 
 	''' <summary>
 	''' This runs only when FormAcadShowMode is set. MajLayers_HV and MajLayers_H both target the
-	''' layers named in the _H lists, and the _H colours are applied after the _HV ones.
+	''' layers named in the _H lists, so only the one matching m_OptHVLayers is applied.
 	''' </summary>
 	Private Sub MajStandardLayers(ByVal MajLayers As Boolean)
 		'----------------------------------------------------
 
 		If FormAcadShowMode Then
-			Me.MajLayers_HV(MajLayers)
-			Me.MajLayers_H(MajLayers)
+			If m_OptHVLayers Then
+				Me.MajLayers_H(MajLayers)
+			Else
+				Me.MajLayers_HV(MajLayers)
+			End If
 			Me.MajLayers_V(MajLayers)
 
 			' The layer list is read again so that layers just created appear in the lists.
