@@ -333,7 +333,7 @@ Partial Public Class CFAcPercement
                     Case "BtnFileDialogue_Eti_V"
                         If .FileName <> m_DwgEtiFileName_V Then
 
-                            If ReadDWG(.FileName, TypePer.Horizontal) Then
+                            If ReadDWG(.FileName, TypePer.Vertical) Then
 
                                 m_DwgEtiFileName_V = .FileName
                                 m_EtiFileName_V = Path.GetFileName(.FileName)
@@ -558,9 +558,13 @@ Partial Public Class CFAcPercement
             ' target for ReadDwgFile.
             Using ReadDb As New Database(False, False)
 
-                ' This call is outside the Try, so a file that cannot be read throws to the caller
-                ' instead of returning False.
-                ReadDb.ReadDwgFile(DwgName, System.IO.FileShare.Read, False, String.Empty)
+                ' A file that cannot be read returns False instead of throwing to the caller.
+                Try
+                    ReadDb.ReadDwgFile(DwgName, System.IO.FileShare.Read, False, String.Empty)
+                Catch ex As System.Exception
+                    ed.WriteMessage("ReadDWG *Error*")
+                    Return False
+                End Try
 
                 Using tr As Transaction = currentDb.TransactionManager.StartTransaction()
 

@@ -304,9 +304,13 @@ Partial Public Class CFAcPercement
         ' manager, although the objects are read from the side database.
         Using AcDoc.LockDocument
             Using Db As New Database(False, False)
-                ' Sits outside the Try, so an unreadable file throws to the caller instead of
-                ' returning False.
-                Db.ReadDwgFile(DwgName, System.IO.FileShare.Read, False, String.Empty)
+                ' An unreadable file returns False instead of throwing to the caller.
+                Try
+                    Db.ReadDwgFile(DwgName, System.IO.FileShare.Read, False, String.Empty)
+                Catch ex As System.Exception
+                    Eddi.WriteMessage("ReadDWG *Error*")
+                    Return False
+                End Try
                 Using Trans As Autodesk.AutoCAD.DatabaseServices.Transaction = AcDb.TransactionManager.StartTransaction
                     Try
                         ' Open the Block table for read
