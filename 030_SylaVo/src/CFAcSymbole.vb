@@ -315,7 +315,8 @@ Public Class CFAcSymbole
         ' A cancelled browse changes nothing; a chosen folder is saved to the registry at once.
         If Not Canceled Then
             LstDossier.Value = retDir
-            m_DirBiblio = LstDossier.Text
+            m_LastDir = LstDossier.Text
+            Call SetRecent()
 
             Call SetRegValues()
         End If
