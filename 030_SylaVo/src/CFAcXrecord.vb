@@ -92,6 +92,7 @@ Public Class CFAcXrecord
             If OptAllProperties.Checked Then
                 For iInd = 0 To m_iCollProperties.Count - 1
                     SDRow = DsProperties.Rows.Add()
+                    SDRow("Label") = m_iCollProperties(iInd).Label
                     If m_iCollProperties(iInd).DataFormat = "" Then
                         SDRow("Data") = m_iCollProperties(iInd).Data
                     Else
