@@ -171,9 +171,9 @@ Partial Public Class CsAcPercement
                                     RetDis = acCurEd.GetDistance(PtDis)
                                     If RetDis.Status <> PromptStatus.OK Then Continue Do
                                     Select Case ObjPercement.BtnResult
-                                        Case PbtnResult.PickLargueur : ObjPercement.Largeur = RetDis.Value
-                                        Case PbtnResult.PickLongueur : ObjPercement.Longueur = RetDis.Value
-                                        Case PbtnResult.PickHauteur : ObjPercement.Hauteur = RetDis.Value
+                                        Case PbtnResult.PickLargueur : ObjPercement.Largeur = RetDis.Value / ScaleFactor
+                                        Case PbtnResult.PickLongueur : ObjPercement.Longueur = RetDis.Value / ScaleFactor
+                                        Case PbtnResult.PickHauteur : ObjPercement.Hauteur = RetDis.Value / ScaleFactor
                                     End Select
 
                                 Case PbtnResult.PickPointBase
@@ -255,7 +255,7 @@ Partial Public Class CsAcPercement
                             If PtBlkResult.ObjectId.IsValid = True And PtBlkResult.ObjectId.IsErased = False Then
 
                                 ' BlockPercId stays set after the command ends. The label step
-                                ' below checks it rather than PtBlkResult.
+                                ' below checks it together with PtBlkResult.
                                 CsAcAppUtils.BlockPercId = PtBlkResult.ObjectId
 
                                 ' HandleEti is 0 because no label exists yet. It is filled in
@@ -287,7 +287,7 @@ Partial Public Class CsAcPercement
 
                         If ObjPercement.OptionInsEtiquette = True Then
 
-                            If CsAcAppUtils.BlockPercId.IsValid = True And CsAcAppUtils.BlockPercId.IsErased = False Then
+                            If Not PtBlkResult Is Nothing AndAlso PtBlkResult.ObjectId = CsAcAppUtils.BlockPercId AndAlso CsAcAppUtils.BlockPercId.IsValid = True AndAlso CsAcAppUtils.BlockPercId.IsErased = False Then
 
                                 ' The label data comes from a new CsAcPercementInfos built
                                 ' from the block id, not from CsPerInfos above.
@@ -373,7 +373,7 @@ Partial Public Class CsAcPercement
 
                         If CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, DEF_PERHV_LAYERNAME_PER, "OptHVLayers", True) = True Then
 
-                            LayerName = CsAcCadNormes.GetAliasLayer(CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, DEF_PERHV_LAYERNAME_PER, "AliasNameEti_V", DEF_PERH_LAYERNAME_ETI, False), TypeCadNorm.SSLayers)
+                            LayerName = CsAcCadNormes.GetAliasLayer(CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, DEF_PERHV_LAYERNAME_PER, "AliasNameEti_V", DEF_PERV_CADNORMNAME_ETI, False), TypeCadNorm.SSLayers)
                         Else
                             LayerName = CsAcCadNormes.GetAliasLayer(CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, DEF_PERHV_LAYERNAME_PER, "AliasNameEti_HV", DEF_PERH_LAYERNAME_ETI, False), TypeCadNorm.SSLayers)
                         End If
@@ -464,9 +464,9 @@ Partial Public Class CsAcPercement
                                         RetDis = acCurEd.GetDistance(PtDis)
                                         If RetDis.Status <> PromptStatus.OK Then Continue Do
                                         Select Case .BtnResult
-                                            Case PbtnResult.PickLargueur : .Largeur = RetDis.Value
-                                            Case PbtnResult.PickLongueur : .Longueur = RetDis.Value
-                                            Case PbtnResult.PickHauteur : .Hauteur = RetDis.Value
+                                            Case PbtnResult.PickLargueur : .Largeur = RetDis.Value / ScaleFactor
+                                            Case PbtnResult.PickLongueur : .Longueur = RetDis.Value / ScaleFactor
+                                            Case PbtnResult.PickHauteur : .Hauteur = RetDis.Value / ScaleFactor
                                         End Select
 
                                     Case PbtnResult.PickPointBase
@@ -488,8 +488,8 @@ Partial Public Class CsAcPercement
                                         RetCorner = acCurEd.GetCorner(PtCorner)
                                         If RetCorner.Status = PromptStatus.OK Then
 
-                                            .Longueur = Math.Abs(RetCorner.Value.X - RetPoint.Value.X)
-                                            .Largeur = Math.Abs(RetCorner.Value.Y - RetPoint.Value.Y)
+                                            .Longueur = Math.Abs(RetCorner.Value.X - RetPoint.Value.X) / ScaleFactor
+                                            .Largeur = Math.Abs(RetCorner.Value.Y - RetPoint.Value.Y) / ScaleFactor
                                             If .OptionFenêtre = True Then .DialogResult = DialogResult.OK
                                         End If
 
@@ -583,7 +583,7 @@ Partial Public Class CsAcPercement
                     ' OpenDwgFile returns Nothing when the file is missing or a document with
                     ' that name is already open.
                     AcDoc = OpenDwgFile(.OpenDwgFileName)
-                    Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument = AcDoc
+                    If Not AcDoc Is Nothing Then Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument = AcDoc
                 End If
 
                 If .MajStyleEti = True Then
@@ -1155,6 +1155,8 @@ Partial Public Class CsAcPercement
 
         If Tranparence = -1 Then
             acCurEd.WriteMessage("Aucun Bloc nommé : SSPERDYN_V dans les références de blocs")
+        Else
+            acCurEd.WriteMessage("Transparence du bloc  : SSPERDYN_V =" & Tranparence.ToString)
         End If
 
     End Sub

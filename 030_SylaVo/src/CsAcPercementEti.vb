@@ -251,7 +251,7 @@ Public Class CsAcPercementEti
 
                     If CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptLayerEti_V", True) = True Then
                         If CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "OptHVLayers", True) = True Then
-                            EtiLayername = CsAcCadNormes.GetAliasLayer(CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "AliasNameEti_V", "SSPERCEMENT_H_ETI", False), TypeCadNorm.Layer)
+                            EtiLayername = CsAcCadNormes.GetAliasLayer(CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "AliasNameEti_V", "PER_ETI_V", False), TypeCadNorm.Layer)
                         Else
                             EtiLayername = CsAcCadNormes.GetAliasLayer(CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSPERCEMENT", "AliasNameEti_HV", "SSPERCEMENT_H_ETI", False), TypeCadNorm.Layer)
                         End If
