@@ -563,6 +563,8 @@ Public Class CsAcPercementInfos
                 .RefSolValue = m_RefSolValue
                 .RefSolTexte = m_RefSolText
                 .PrefixRefSol = m_PrefixRefSol
+                .StyleColor = m_StyleColor
+                .StyleSIA = m_StyleSIA
             End With
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
             MessageBox.Show("SePerrInfosItem Error" + vbCrLf + ex.Message, "SePerrInfosItem", MessageBoxButtons.OK, MessageBoxIcon.Warning)
