@@ -152,6 +152,8 @@ Public Class CsAcPickSetLineType
                             Catch ex As Autodesk.AutoCAD.Runtime.Exception
                                 oEditor.WriteMessage(ex.Message)
                                 cTransAc.Abort()
+                            Finally
+                                cTransAc.Dispose()
                             End Try
                         End If
                     End If
