@@ -118,7 +118,7 @@ Public Class CsAcSymbole
 
                                         'Deplacer L'origine par rapport à la selection si besoin
                                         If Not oBasePoint.Equals(UserPoint) Then
-                                            Dim ScriptCommand As String = oBasePoint.X.ToString & "," & oBasePoint.Y.ToString & "," & oBasePoint.Z.ToString
+                                            Dim ScriptCommand As String = oBasePoint.X.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & oBasePoint.Y.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & oBasePoint.Z.ToString(System.Globalization.CultureInfo.InvariantCulture)
                                             ' Queued strings run after this command returns, in
                                             ' the order sent: displacement, view, then save to
                                             ' OSymboleFile.
