@@ -99,7 +99,7 @@ Partial Public Class CsDimStyle
                     ed.WriteMessage(vbCrLf + "Texte à l'intérieur : " + .Dimtix.ToString)
                     ed.WriteMessage(vbCrLf + "Type de ligne d'attache 1 : " + GetDbObject(trans, .Dimltex1))
                     ed.WriteMessage(vbCrLf + "Type de ligne de cote : " + GetDbObject(trans, .Dimltype))
-                    ed.WriteMessage(vbCrLf + "Type ligne de l'attache 2 : " + .Dimltex2.ToString)
+                    ed.WriteMessage(vbCrLf + "Type ligne de l'attache 2 : " + GetDbObject(trans, .Dimltex2))
                     ed.WriteMessage(vbCrLf + "Unités alt. : " + .Dimaltu.ToString)
                     ed.WriteMessage(vbCrLf + "Unités de longueur : " + .Dimlunit.ToString)
                     ed.WriteMessage(vbCrLf + "Zéros alt. : " + .Dimaltz.ToString)
@@ -135,7 +135,7 @@ Partial Public Class CsDimStyle
             Dim DimStyleId As ObjectId
 
             For Each DimStyleId In DimStyleTable
-                Dim DimStyleTableRecord As DimStyleTableRecord = trans.GetObject(DimStyleId, OpenMode.ForRead)
+                Dim DimStyleTableRecord As DimStyleTableRecord = trans.GetObject(DimStyleId, OpenMode.ForWrite)
 
                 With DimStyleTableRecord
                     ' ACI index 256 is the ByLayer colour, so dimension lines and text take the
@@ -225,6 +225,7 @@ Partial Public Class CsDimStyle
                     .Dimalttz = 8                               'UNITE ALT: Suppression zéros de la tolérance
                 End With
             Next
+            trans.Commit()
         Catch ex As Exception
             ed.WriteMessage("Error ListDimStyle")
         Finally
