@@ -102,6 +102,7 @@ Public Class CsWcsText
             Dim pr As PromptSelectionResult = acDoc.Editor.SelectLast()
             Dim jigOpts As New PromptDragOptions(pr.Value, vbLf & "Pick point for text: ", AddressOf MyDragCallback)
             Dim pdr As PromptPointResult = acDoc.Editor.Drag(jigOpts)
+            If pdr.Status <> PromptStatus.OK Then Exit Sub
             ' The drag point is in UCS and is converted to WCS before taking the vector from
             ' mtLoc. A UCS origin of (100,0,0) and a converted point of (150,20,0) move the
             ' text by (50,20,0).
