@@ -229,6 +229,9 @@ Public Class CsSymEtiquette
                         strTexte = pr.StringResult
                     End If
 
+                Case Autodesk.AutoCAD.EditorInput.PromptStatus.Cancel
+                    Annuler = True
+
             End Select
 
         Else
