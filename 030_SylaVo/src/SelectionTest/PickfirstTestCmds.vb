@@ -72,6 +72,8 @@ Public Class PickfirstTestCmds
                 Catch ex As Autodesk.AutoCAD.Runtime.Exception
                     AcEditor.WriteMessage(ex.Message)
                     cTransAc.Abort()
+                Finally
+                    cTransAc.Dispose()
                 End Try
             End If
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
