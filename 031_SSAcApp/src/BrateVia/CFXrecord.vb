@@ -35,6 +35,8 @@ Public Class CFXrecord
     Public Sub GetObjet()
         '' --- Get Object
         ObjId = CsGetEntity.GetEntity(vbCrLf & "Sélectionnez un Objet  : ")
+        LstDic.Items.Clear()
+        LstXrecord.Items.Clear()
 
         '' --- Object selected
         If ObjId.IsValid And Not ObjId.IsErased And Not ObjId.IsEffectivelyErased Then
@@ -49,7 +51,7 @@ Public Class CFXrecord
                         '' --- ext dic found
                         Dim edic As DBDictionary = lTrans.GetObject(ent.ExtensionDictionary, OpenMode.ForRead, False)
 
-                        ' An object with no stores leaves both lists as they were.
+                        ' An object with no stores leaves both lists empty.
                         If edic.Count > 0 Then
                             LstDic.Items.Clear()
                             LstXrecord.Items.Clear()
