@@ -456,7 +456,7 @@ Partial Class CFAcReference
         Me.OptSelect.Appearance = Appearance13
         Me.OptSelect.BorderStyle = Infragistics.Win.UIElementBorderStyle.None
         Me.OptSelect.ItemOrigin = New System.Drawing.Point(2, 2)
-        ValueListItem4.DataValue = False
+        ValueListItem4.DataValue = True
         ValueListItem4.DisplayText = "Sélectionner"
         ValueListItem5.DataValue = False
         ValueListItem5.DisplayText = "Surbrillence"

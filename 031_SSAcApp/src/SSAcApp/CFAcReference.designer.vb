@@ -459,7 +459,7 @@ Partial Class CFAcReference
         Me.OptSelect.Appearance = Appearance10
         Me.OptSelect.BorderStyle = Infragistics.Win.UIElementBorderStyle.None
         Me.OptSelect.ItemOrigin = New System.Drawing.Point(2, 2)
-        ValueListItem4.DataValue = False
+        ValueListItem4.DataValue = True
         ValueListItem4.DisplayText = "Sélectionner"
         ValueListItem5.DataValue = False
         ValueListItem5.DisplayText = "Surbrillence"
