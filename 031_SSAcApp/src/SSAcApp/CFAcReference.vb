@@ -304,8 +304,10 @@ Partial Public Class CFAcReference
                 ' Récupération du rowIndex sur la ligne sélectionnée du Grid
                 Dim SelIndex As Integer = Me.BindingContext(Ds_Reference, "TblSymbole").Position
                 ' Extraction des informations à partir de la ligne en cours par index
-                Dim RowSym As TblSymboleRow = Ds_Reference.TblSymbole.Rows(SelIndex)
-                Dim RowEnt As TblEntityRow = Ds_Reference.TblEntity.Rows(SelIndex)
+                If SelIndex >= 0 Then
+                    Dim RowSym As TblSymboleRow = Ds_Reference.TblSymbole.Rows(SelIndex)
+                    Dim RowEnt As TblEntityRow = Ds_Reference.TblEntity.Rows(SelIndex)
+                End If
                 ' Sauvegarde des paramètres
                 SetRegValues()
 
@@ -429,7 +431,7 @@ Partial Public Class CFAcReference
             End With
 
             With .Columns("Tarif")
-                .CellActivation = Activation.Disabled
+                .CellActivation = Activation.ActivateOnly
                 .CellClickAction = CellClickAction.RowSelect
                 .CellMultiLine = DefaultableBoolean.False
                 .Style = Infragistics.Win.UltraWinGrid.ColumnStyle.EditButton
@@ -1143,7 +1145,7 @@ Partial Public Class CFAcReference
                 Me.GridReference.DisplayLayout.Bands(0).AddNew()
 
             Case "CtxDelRef"
-                If Me.GridReference.Rows.Count > 1 Then
+                If Me.GridReference.Rows.Count > 0 Then
                     Me.CollRowSel = Me.GridReference.Selected.Rows()
                     If Me.CollRowSel.Count > 0 Then
                         ' Goes through BeforeRowsDeleted, so the confirmation and change marks
