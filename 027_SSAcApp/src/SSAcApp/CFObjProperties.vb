@@ -319,6 +319,9 @@ SuiteInitProperties:
 
                 ' Charger (si il y a) les valeurs du registre
                 GetRegValues()
+                Me.ChpLongdépart.Text = m_LgDepart.ToString
+                Me.ChpLongFin.Text = m_LgFin.ToString
+                Me.ChpLongTotal.Text = (m_LgHorizontal + m_LgDepart + m_LgFin).ToString
 
                 ' Sélection de l'objet dans la liste
                 SetObjectType()
@@ -1063,12 +1066,12 @@ SuiteInitProperties:
         Dim RetFirstDiametre As String = String.Empty
         Try
             ' Throws when no type row is selected, which the Catch turns into an empty result.
-            If Me.CbObjectType.SelectedRow.Cells("FirstDiamètre").Text = "" Then
+            If Me.CbObjectType.SelectedRow.Cells("FirstDiamètre").Text = "" OrElse Me.CbObjectType.SelectedRow.Cells("TypeName").Text <> TypeName Then
                 Dim dau As DsAcDatas.Prp_CalibrageDataTable = Ds_AcDatas.Prp_Calibrage
                 If Not dau Is Nothing Then
                     If dau.Count > 0 Then
                         Dim rows() As DataRow
-                        Dim rowFilters As String = "ObjectType='" & Replace(m_ObjectType, "'", "''") & " ' And " & "TypeName='" & Replace(m_TypeName, "'", "''") & "'"
+                        Dim rowFilters As String = "TypeName='" & Replace(TypeName, "'", "''") & "'"
                         Dim rowSort As String = "Diamètre ASC"
                         rows = dau.Select(rowFilters, rowSort)
                         If Not rows Is Nothing Then

@@ -290,7 +290,7 @@ Public Class CFObjProperties
         FormLoaded = True
         Select Case m_BtnResult
             Case ObpBtnResult.AddUR, ObpBtnResult.RemoveUR
-                If m_UR = 1 Then
+                If m_NbObjSel = 1 Then
                     sMsg = m_NbObjSel.ToString & " Tube Inox sélectionné"
                 Else
                     sMsg = m_NbObjSel.ToString & " Tubes Inox sélectionnés"
@@ -306,6 +306,7 @@ Public Class CFObjProperties
                     If MessageBox.Show(sMsg & vbCrLf & "Voulez-vous Additionner les unités de Raccordement ?.", "Sélection de tubes Inox", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
                         dVal = CDbl(ChpUR.Text) + m_UR
                         Me.ChpUR.Text = dVal.ToString
+                        m_UR = dVal
                     End If
                 End If
 
@@ -317,6 +318,7 @@ Public Class CFObjProperties
                         ' 0, not -3.
                         If dVal < 0.0 Then dVal = 0.0
                         Me.ChpUR.Text = dVal.ToString
+                        m_UR = dVal
                     End If
                 End If
         End Select
@@ -335,6 +337,9 @@ Public Class CFObjProperties
                 ' Reads the per-type registry key, so m_ObjectType must already hold the type to
                 ' restore.
                 GetRegValues()
+                Me.ChpLongdépart.Text = m_LgDepart.ToString()
+                Me.ChpLongFin.Text = m_LgFin.ToString()
+                Me.ChpLongTotal.Text = (m_LgHorizontal + m_LgDepart + m_LgFin).ToString()
                 SetObjectType()
                 If Not m_IsNew Then
                     If m_AsEtiquette Then
@@ -467,8 +472,8 @@ Public Class CFObjProperties
 
             ' In VB, comparing with Nothing also matches an empty string, so an entry with no text
             ' also resets the index to 0.
-            If Me.LstLongdépart.Items(m_IndexLDEPART).ToString() = Nothing Then m_IndexLDEPART = 0
-            If Me.LstLongFin.Items(m_IndexLFin).ToString() = Nothing Then m_IndexLFin = 0
+            If m_IndexLDEPART < 0 OrElse m_IndexLDEPART >= Me.LstLongdépart.Items.Count OrElse Me.LstLongdépart.Items(m_IndexLDEPART).ToString() = Nothing Then m_IndexLDEPART = 0
+            If m_IndexLFin < 0 OrElse m_IndexLFin >= Me.LstLongFin.Items.Count OrElse Me.LstLongFin.Items(m_IndexLFin).ToString() = Nothing Then m_IndexLFin = 0
         Else
             m_IndexLDEPART = 0
             m_IndexLFin = 0
@@ -697,11 +702,12 @@ Public Class CFObjProperties
 
     End Sub
 
-    Private Sub Chp_Validated(sender As Object, e As EventArgs) Handles ChpLongFin.Validated, ChpLongdépart.Validated, ChpUR.Validated
+    Private Sub Chp_Validated(sender As Object, e As EventArgs) Handles ChpLongFin.Validated, ChpLongdépart.Validated, ChpLongHorizontal.Validated, ChpUR.Validated
         Dim ctlName As String = CType(sender, TextBoxPlus).Name
 
-        If ctlName = "ChpLongdépart" OrElse ctlName = "ChpLongFin" Then
+        If ctlName = "ChpLongdépart" OrElse ctlName = "ChpLongFin" OrElse ctlName = "ChpLongHorizontal" Then
             ' Total = start + end + horizontal. For example, 0.6 + 1.5 + 3.2 = 5.3.
+            If Me.ChpLongdépart.Text = "" Or Me.ChpLongFin.Text = "" Or Me.ChpLongHorizontal.Text = "" Then Exit Sub
             Dim tmplgTotal As Double = CDbl(Me.ChpLongdépart.Text) + CDbl(Me.ChpLongFin.Text) + CDbl(Me.ChpLongHorizontal.Text)
             Me.ChpLongTotal.Text = tmplgTotal.ToString()
         ElseIf ctlName = "ChpUR" Then
@@ -1042,7 +1048,7 @@ Public Class CFObjProperties
     End Sub
 
     ''' <summary>
-    ''' Prefers the FirstDiamètre of the selected type row, and otherwise the first Diamètre from
+    ''' Prefers the FirstDiamètre of the selected type row when it has this TypeName, and otherwise the first Diamètre from
     ''' Prp_Calibrage in ascending order. With no selected row, the exception is swallowed and "" is
     ''' returned.
     ''' </summary>
@@ -1050,12 +1056,12 @@ Public Class CFObjProperties
         Dim Diamètre As String = String.Empty
 
         Try
-            If CbObjectType.SelectedRow.Cells("FirstDiamètre").Text = "" Then
+            If CbObjectType.SelectedRow.Cells("FirstDiamètre").Text = "" OrElse CbObjectType.SelectedRow.Cells("TypeName").Text <> TypeName Then
                 If Me.Ds_AcDatas.Prp_Calibrage IsNot Nothing Then
                     If Me.Ds_AcDatas.Prp_Calibrage.Count > 0 Then
 
                         '-Recherche le Diamètre
-                        Dim sWhere As String = "ObjectType='" & Replace(Me.m_ObjectType, "'", "''") & " ' And TypeName='" & Replace(Me.m_TypeName, "'", "''") & "'"
+                        Dim sWhere As String = "TypeName='" & Replace(TypeName, "'", "''") & "'"
                         Dim listRows() As DataRow = Me.Ds_AcDatas.Prp_Calibrage.Select(sWhere, "Diamètre ASC")
                         If Not listRows Is Nothing Then
                             If listRows.Length > 0 Then
@@ -1120,8 +1126,8 @@ Public Class CFObjProperties
     End Function
 
     ''' <summary>
-    ''' An empty name returns Nothing without a lookup. Find with one value needs a one-column
-    ''' primary key, and a throw returns Nothing.
+    ''' An empty name returns Nothing without a lookup. The first row with this TypeName is
+    ''' returned whatever the primary key, and a throw returns Nothing.
     ''' </summary>
     Public Function GetTypeName(TypeName As String) As TelreNex.DsAcDatas.Prp_ObjectTypeRow
         Dim pRetVal As TelreNex.DsAcDatas.Prp_ObjectTypeRow = Nothing
@@ -1130,7 +1136,8 @@ Public Class CFObjProperties
             If TypeName <> "" Then
                 If Not Me.Ds_AcDatas.Prp_ObjectType Is Nothing Then
                     If Me.Ds_AcDatas.Prp_ObjectType.Count > 0 Then
-                        pRetVal = CType(Me.Ds_AcDatas.Prp_ObjectType.Rows.Find(TypeName), TelreNex.DsAcDatas.Prp_ObjectTypeRow)
+                        Dim pRows() As DataRow = Me.Ds_AcDatas.Prp_ObjectType.Select("TypeName='" & Replace(TypeName, "'", "''") & "'")
+                        If pRows.Length > 0 Then pRetVal = CType(pRows(0), TelreNex.DsAcDatas.Prp_ObjectTypeRow)
                     End If
                 End If
             End If
