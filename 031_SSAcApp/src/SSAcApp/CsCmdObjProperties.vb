@@ -532,6 +532,7 @@ Namespace SSAcApp
                     ' Only AutoCAD runtime exceptions reach this Abort. Other exceptions leave
                     ' through the Using block, which discards the uncommitted changes.
                     DbTrans.Abort()
+                    MessageBox.Show("Erreur mise à jour des étiquettes !." & vbCrLf & Err.Message, "Mis à jour des étiquettes", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 End Try
 
