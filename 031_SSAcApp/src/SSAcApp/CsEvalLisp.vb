@@ -8,7 +8,7 @@ Namespace SSAcApp
         ''' .
         ''' </summary>
         Public Shared Function EvalPoint3D(Pt As Point3d) As String
-            Return " """ + Pt.X.ToString + "," + Pt.Y.ToString + "," + Pt.Z.ToString + """ "
+            Return " """ + Pt.X.ToString(System.Globalization.CultureInfo.InvariantCulture) + "," + Pt.Y.ToString(System.Globalization.CultureInfo.InvariantCulture) + "," + Pt.Z.ToString(System.Globalization.CultureInfo.InvariantCulture) + """ "
         End Function
     End Class
 End Namespace
