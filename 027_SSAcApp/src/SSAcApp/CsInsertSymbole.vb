@@ -1168,10 +1168,9 @@ Namespace SSAcApp
 											CsSymInformations.SetInformations(objId, InsInformations)
 											CsInsertOptions.SetInsOptions(objId, objItem)
 										End If
+									Else
+										InsBlockName = ""
 									End If
-									' InsBlockName takes the dynamic block name whether or not the
-									' definition was found.
-									InsBlockName = FilePath
 								End If
 
 								' The insert settings above must all be stored in the shared

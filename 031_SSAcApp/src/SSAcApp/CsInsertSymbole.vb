@@ -402,6 +402,7 @@ Partial Public Class CsInsertSymbole
 
             Dim AcEditor As Autodesk.AutoCAD.EditorInput.Editor = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor
 
+            Dim VarsSaved As Boolean = False
             Try
                 If InsBlockName = "" Then
                     MessageBox.Show("AUCUN NOM DE BLOC DANS LA FILE D'ATTENTE", REG_SECTION_INSERTSYM)
@@ -412,6 +413,8 @@ Partial Public Class CsInsertSymbole
                     InsHldOsmode = CType(Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("OSMODE"), Integer)
                     InsHldPolarAng = CType(Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("POLARANG"), Double)
                     InsHldAngBase = CType(Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("ANGBASE"), Double)
+
+                    VarsSaved = True
 
                     ' Maj des system variables qui concernent l'insertion des symboles
                     ' pour l'insertion des symboles
@@ -451,9 +454,8 @@ Partial Public Class CsInsertSymbole
                     End If
 
 
-                    ' These values are replaced only when the alias layer did not exist and was
-                    ' created. If the alias layer already exists, the insertion uses
-                    ' m_InsLayerName as it was.
+                    ' These values are replaced by the alias layer when it already exists or
+                    ' was created.
                     InsertOption.LayerName = m_InsLayerName
                     InsertOption.LayerIndexColor = m_LayerIndexColor
                     ' Insert the block
@@ -461,15 +463,13 @@ Partial Public Class CsInsertSymbole
                     If m_InsItemUse = cTypeList.AliasName Then
                         ' "0" and 7 are passed as the fallback layer and color for GetAliasLayer.
                         Dim myLay As LayerItem = GarriVia.CsAcCadNormes.GetAliasLayer(m_InsItemName, "0", 7, TypeCadNorm.Tous)
-                        If Not LorbeNia.CsLayers.ExistLayer(myLay.LayerName) Then
-                            If LorbeNia.CsLayers.CreateLayer(myLay, True).IsValid Then
-                                ' These shared fields keep the alias layer, so later insertions
-                                ' use it even outside the alias branch.
-                                m_InsLayerName = myLay.LayerName
-                                m_LayerIndexColor = myLay.ColorIndex
-                                InsertOption.LayerName = m_InsLayerName
-                                InsertOption.LayerIndexColor = m_LayerIndexColor
-                            End If
+                        If LorbeNia.CsLayers.ExistLayer(myLay.LayerName) OrElse LorbeNia.CsLayers.CreateLayer(myLay, True).IsValid Then
+                            ' These shared fields keep the alias layer, so later insertions
+                            ' use it even outside the alias branch.
+                            m_InsLayerName = myLay.LayerName
+                            m_LayerIndexColor = myLay.ColorIndex
+                            InsertOption.LayerName = m_InsLayerName
+                            InsertOption.LayerIndexColor = m_LayerIndexColor
                         End If
                     ElseIf InsLayerName <> String.Empty Then
                         ' A missing layer is created from the insertion options, with a continuous
@@ -525,6 +525,11 @@ Partial Public Class CsInsertSymbole
                 End If
             Catch ex As Autodesk.AutoCAD.Runtime.Exception
                 AcEditor.WriteMessage(vbCrLf & "*SSINSERT Error*")
+                If VarsSaved Then
+                    Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("OSMODE", InsHldOsmode)
+                    Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("POLARANG", InsHldPolarAng)
+                    Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("ANGBASE", InsHldAngBase)
+                End If
                 MessageBox.Show("Une Erreur c'est produite lors de l'insertion d'un symbole !." & vbCrLf & ex.Message, REG_SECTION_INSERTSYM, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
@@ -719,9 +724,9 @@ Partial Public Class CsInsertSymbole
                             With InsertOption
                                 .DynBlockPropertyColl = DynBlkProperties
                                 .LayerName = m_InsLayerName
-                                ' The new block takes the unit factor of the picked reference, not
+                                ' The new block takes the scale of the picked reference, not
                                 ' the drawing scale factor.
-                                .ScaleFactor = InsBlkRef.UnitFactor
+                                .ScaleFactor = Math.Abs(InsBlkRef.ScaleFactors.X)
                                 .Rotate = True
                                 .Mirror = True
                                 .Explode = False
@@ -742,6 +747,7 @@ Partial Public Class CsInsertSymbole
                     acTrans.Commit()
                 End Using
             Catch ex As Autodesk.AutoCAD.Runtime.Exception
+                MessageBox.Show("Une Erreur c'est produite lors de l'insertion d'un symbole !." & vbCrLf & ex.Message, "SSINSERTSRCEENSYM", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
     End Sub
@@ -913,6 +919,7 @@ Partial Public Class CsInsertSymbole
                 End If
 
             Catch ex As Autodesk.AutoCAD.Runtime.Exception
+                MessageBox.Show("Erreur lors du collage des informations !." & vbCrLf & ex.Message, "SSPASTEINFOS", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Finally
             End Try
         End If
@@ -999,6 +1006,7 @@ Partial Public Class CsInsertSymbole
                         Dim IsDynamic As Boolean = e.IsDynamic
 
                         Dim BlkIdReturn As ObjectId
+                        Dim QueueInsert As Boolean = True
 
                         If e.OpenDwg Then
                             '****************************************************************************************
@@ -1091,6 +1099,8 @@ Partial Public Class CsInsertSymbole
                                         CsInsertOptions.SetInsOptions(BlkIdReturn, InsOptionsItem)
 
                                     End If
+                                Else
+                                    QueueInsert = False
                                 End If
                             Else
                                 ' C'est un bloc dynamique "Recup ID
@@ -1107,11 +1117,9 @@ Partial Public Class CsInsertSymbole
 
                                     End If
                                 End If
-                                ' This is assigned whether or not the dynamic definition was
-                                ' found. SSINSERT will therefore try this name even when the
-                                ' lookup above failed. In the internal-block branch, a failed
-                                ' lookup leaves the previous name in place.
-                                InsBlockName = DynBlocName
+                                ' SSINSERT is queued only when the dynamic definition was
+                                ' found.
+                                QueueInsert = BlkIdReturn.IsValid And Not BlkIdReturn.IsErased
                             End If
                             If e.BtnName = "BtnSouder" Then
                                 ' On active m_BtnSouder pour que la
@@ -1122,7 +1130,9 @@ Partial Public Class CsInsertSymbole
                                 m_BtnSouder = False
                             End If
                             ' ensuite on, lance l'insert
-                            Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.SendStringToExecute("_SSINSERT" & vbCr, False, False, True)
+                            If QueueInsert Then
+                                Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.SendStringToExecute("_SSINSERT" & vbCr, False, False, True)
+                            End If
                         End If
                     End If
                 End If
@@ -1271,6 +1281,7 @@ Partial Public Class CsInsertSymbole
                 Try
                     ObjCFInsertSym.ListDynBlock = LorbeNia.CsDynBlocks.GetListDynBloc(e.FullFolderPath)
                 Catch ex As Autodesk.AutoCAD.Runtime.Exception
+                    MessageBox.Show("Erreur lors de la lecture des blocs dynamiques !." & vbCrLf & ex.Message, "DynBlockList", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Finally
                 End Try
             End If
