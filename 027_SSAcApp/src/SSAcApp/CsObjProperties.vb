@@ -447,7 +447,7 @@ Public Class CsObjProperties
 
                 ' Lit les informations de l'AuDatabase a Partir de l'object Symbole 
                 Dim InfoItem As InformationItem = CsSymInformations.GetInformations(ObjId)
-                If InfoItem IsNot Nothing Then
+                If InfoItem IsNot Nothing AndAlso NewPrpColl.Count > 100 Then
                     With InfoItem
                         ' The quantity is the total length, not a count of pieces.
                         .Qte = CType(NewPrpColl(103).Data, Double)
@@ -609,7 +609,10 @@ Public Class CsObjProperties
             If IdColl.Count > 0 Then
                 For Each Item In IdColl
                     If CsXrecord.IsSSobject(Item, "SELREVEL", New ArrayList From {"SSTbEuPe"}, "") Then
-                        Lname = LayerName
+                        Using LayTr As Transaction = HostApplicationServices.WorkingDatabase.TransactionManager.StartTransaction
+                            Lname = CType(LayTr.GetObject(Item, OpenMode.ForRead, False), Entity).Layer
+                            LayTr.Commit()
+                        End Using
                         If Not TmpColl.Contains(Item) Then
                             If IdemLayer Then
                                 If Lname = LayerName Then

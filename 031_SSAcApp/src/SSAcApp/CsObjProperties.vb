@@ -158,6 +158,7 @@ Public Class CsObjProperties
       ' The selection highlight is removed even when an AutoCAD error ends the edit early.
       If ObjId.IsValid = True And ObjId.IsNull = False Then CsGetEntity.Highlight(ObjId, False)
     End Try
+    If ObjCFProperties IsNot Nothing Then ObjCFProperties.Dispose()
     ObjCFProperties = Nothing
   End Sub
   Public Sub SetProperties(ObjIdSource As ObjectId, ObjIdCible As ObjectId)
@@ -366,7 +367,7 @@ Public Class CsObjProperties
         End If
 
         ItemInfos = CsSymInformations.GetInformations(ObjId)
-        If ItemInfos IsNot Nothing Then
+        If ItemInfos IsNot Nothing AndAlso PrpColl.Count > 100 Then
           ' The quantity recorded for take-off is the total length from item 103.
           ItemInfos.Qte = PrpColl.Item(103).Data
           ItemInfos.PrpLongueur = PrpColl.Item(102).Data
@@ -446,6 +447,7 @@ Public Class CsObjProperties
           ' changed.
           Trans0.Commit()
         Catch Ex As Autodesk.AutoCAD.Runtime.Exception
+          Application.DocumentManager.MdiActiveDocument.Editor.WriteMessage(vbCrLf & "*Error MajEtiquette* " & Ex.Message)
         End Try
       End Using
     End If
@@ -500,7 +502,10 @@ Public Class CsObjProperties
           Dim TypeName = New ArrayList
           TypeName.Add("SSTbEuPe")
           If CsXrecord.IsSSobject(ObjId, "SELREVEL", TypeName) = True Then
-            LayName = LayerName
+            Using LayTrans As Transaction = HostApplicationServices.WorkingDatabase.TransactionManager.StartTransaction
+              LayName = DirectCast(LayTrans.GetObject(ObjId, OpenMode.ForRead, False), Entity).Layer
+              LayTrans.Commit()
+            End Using
             If ObjIdColFilt.Contains(ObjId) = True Then
             Else
               If IdemLayer = True Then
@@ -633,6 +638,7 @@ Public Class CsObjProperties
       MajLength(idCols, False)
       Ed.WriteMessage(vbCrLf & MaxCount.ToString & " Object(s) sur " & idCols.Count.ToString & " Mis à jour.")
     Catch Ex As Autodesk.AutoCAD.Runtime.Exception
+      Ed.WriteMessage(vbCrLf & "*Error UpdateObjects* " & Ex.Message)
     Finally
       ' Every object in the collection is unhighlighted, whatever happened above.
       If idCols.Count > 0 Then CsGetEntity.Highlight(idCols, False)
