@@ -68,6 +68,7 @@ Public Class CsSymMateriel
                             CsSelectionSet.SetHighlight(.HandleColl, False)
                         End If
                 End Select
+                .Dispose()
             End With
         End If
     End Sub
@@ -177,7 +178,7 @@ Public Class CsSymMateriel
                                                 ' at 0.
                                                 .Index = Rows.Length
                                                 .Handle = acEnt.ObjectId.Handle.Value
-                                                .ObjectType = .ObjectType
+                                                .ObjectType = Information.ObjectType
                                                 .Tarif = Ref.Tarif
                                                 .NoTarifCAN = 0
                                                 .NoCAN = 0
