@@ -361,7 +361,11 @@ Public Class AcCommands
                             For Each EntId As ObjectId In CurrentSSet.GetObjectIds
                                 ' Editor.Command runs synchronously, so each FILLET finishes before
                                 ' the next id is passed.
-                                ed.Command("_FILLET", "P", EntId)
+                                Try
+                                    ed.Command("_FILLET", "P", EntId)
+                                Catch exF As System.Exception
+                                    ed.WriteMessage(vbCrLf & exF.Message)
+                                End Try
                             Next
                         Finally
                             ' Set la valeur par default avant tout modif.
@@ -525,6 +529,7 @@ Public Class AcCommands
         ' Reference the Editor object
         Dim ed As Editor = Application.DocumentManager.MdiActiveDocument.Editor
 
+        If DwgDataSetCadNorm Is Nothing Then Exit Sub
         Dim DtCadNorm As DsAcCadNorm.CadNorm_AliasDataTable = DwgDataSetCadNorm.CadNorm_Alias
         ' An empty alias table triggers LoadDwgDatasCadNorm. The table is then read again from
         ' DwgDataSetCadNorm, so the count reflects what the load put there.
@@ -627,6 +632,7 @@ Public Class AcCommands
             ' A ConstraintException is reported, then ObjAcDatasServer.ControlConstraints runs on
             ' the CadNorm dataset.
             MessageBox.Show("Erreur lors de l'enregistrement des Listes de CadNorm !." & vbCrLf & EcException.Message, "EnforceConstraints", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            e.UpdateError = True
             ObjAcDatasServer.ControlConstraints(ObjAcDatasServer.DataSetCadNorm)
             e.UpdateError = True
         Catch ex As Runtime.Exception
@@ -735,6 +741,7 @@ Public Class AcCommands
         ' DoEvents lets pending Windows messages run before the modal form opens.
         System.Windows.Forms.Application.DoEvents()
         ObjAcCtrlLayers.ShowDialog()
+        ObjAcCtrlLayers.Dispose()
 
     End Sub
 
@@ -1026,13 +1033,15 @@ Public Class AcCommands
             Dim OPrsI As New PromptIntegerOptions(vbCrLf & "Couleur du Calque : ")
             OPrsI.DefaultValue = LyColor
             OPrsI.UseDefaultValue = True
+            OPrsI.LowerLimit = 1
+            OPrsI.UpperLimit = 255
             Dim SIRes As PromptIntegerResult = ed.GetInteger(OPrsI)
             Select Case SIRes.Status
                 Case PromptStatus.Cancel, PromptStatus.Error
                     bCancel = True
                 Case PromptStatus.OK
                     ' CShort throws an OverflowException for values outside -32768 to 32767. The
-                    ' prompt itself sets no range.
+                    ' prompt limits the value to the layer colour range 1 to 255.
                     LyColor = CShort(SIRes.Value)
             End Select
 
@@ -2475,6 +2484,7 @@ Public Class AcCommands
                 ' transaction, which leaves the layers unchanged.
                 acTrans.Commit()
             Catch ex As Runtime.Exception
+                ed.WriteMessage(vbCrLf & ex.Message)
             End Try
         End Using
 
