@@ -222,10 +222,10 @@ Public Class AcDwgCleanerItem
 
     Public Property ModHatchSolidInDoc() As Boolean
         Get
-            Return CBool(Me.m_OptHatchSolid)
+            Return CBool(Me.m_OptHatchSolidInDoc)
         End Get
         Set(ByVal Value As Boolean)
-            Me.m_OptHatchSolid = Value
+            Me.m_OptHatchSolidInDoc = Value
         End Set
     End Property
 
