@@ -38,7 +38,7 @@ Public Class CFAcCtrlLayers
 
 			' A False result skips all later steps; the form still closes.
 			If CsLayers.RenameLayers("SSCHASSIS", "BRIROREN_CHASSIS", "") = False Then Exit Try
-			If CsLayers.RenameLayers("SS", PreFixLayer, "") = False Then Exit Try
+			If UsePreFixLayer AndAlso CsLayers.RenameLayers("SS", PreFixLayer, "") = False Then Exit Try
 
 			'Purge tous les calques non utilises'
 			CsAcPurge.PurgeLayers()
@@ -61,6 +61,8 @@ Public Class CFAcCtrlLayers
 			Me.Refresh()
 
 		Catch ex As Exception
+			LblStatus.Text = ex.Message
+			System.Windows.Forms.MessageBox.Show(ex.Message, Me.Text, System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
 		End Try
 		' Runs after success, early stop or exception alike.
 		Me.Close()

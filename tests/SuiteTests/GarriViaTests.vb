@@ -778,7 +778,7 @@ Public Class GarriViaTests
         Assert.True(LayerOf("GV_OTHER_" & S).IsOff)
     End Sub
 
-    ''' <summary>SSRENAMELAYERS renames SSCHASSIS… to BRIROREN_CHASSIS… and SS… to the drawing's prefix (the
+    ''' <summary>SSRENAMELAYERS, the CadNorm option "use the prefix" on, renames SSCHASSIS… to BRIROREN_CHASSIS… and SS… to the drawing's prefix (the
     ''' entities follow their layer), then purges the layers nothing uses.</summary>
     <Fact>
     Public Sub RenameLayers_RenamesTheSSLayersAndPurges()
@@ -788,8 +788,13 @@ Public Class GarriViaTests
         Dim S As String = Suffix()
         Dim Chassis As ObjectId = AddLine("SSCHASSIS_" & S), Pipe As ObjectId = AddLine("SSGV_" & S)
         AddLayer("GV_EMPTY_" & S, 4)
-
-        Run("SSRENAMELAYERS")
+        Dim SavedUse As Boolean = CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UsePreFixLayer", True)
+        Try
+            CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UsePreFixLayer", True)
+            Run("SSRENAMELAYERS")
+        Finally
+            CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UsePreFixLayer", SavedUse)
+        End Try
 
         Using Tr As Transaction = Db.TransactionManager.StartTransaction()
             Dim Lt As LayerTable = Tr.GetObject(Db.LayerTableId, OpenMode.ForRead)
