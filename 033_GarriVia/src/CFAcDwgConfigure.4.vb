@@ -244,10 +244,13 @@ Partial Public Class CFAcDwgConfigure
                 Catch ex As Autodesk.AutoCAD.Runtime.Exception
                     System.Windows.Forms.MessageBox.Show("Une Erreur c'est produite lors de la lecture du fichier de Configuration par défaut !." & vbCrLf & vbCrLf & ex.Message, "Fichier de Configuration par défaut", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
+                Catch ex As System.InvalidOperationException
+                    System.Windows.Forms.MessageBox.Show("Une Erreur c'est produite lors de la lecture du fichier de Configuration par défaut !." & vbCrLf & vbCrLf & ex.Message, "Fichier de Configuration par défaut", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
                 Finally
                     ' Finally also runs after the Exit Sub in the Catch, so the stream is closed
                     ' on error too.
-                    myStream.Close()
+                    If myStream IsNot Nothing Then myStream.Close()
                 End Try
             Else
                 System.Windows.Forms.MessageBox.Show("Le Fichier de configuration <" & ChpFileXML.Text & "> n'exite pas !." & vbCrLf & vbCrLf & "Contrôlez le dossier support SELREVEL.", "Fichier de Configuration par défaut", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -376,9 +379,8 @@ Partial Public Class CFAcDwgConfigure
         OptReverse.Checked = m_TextReverse
 
         Dim InfragisticsCasModes = myTextStyle.Font
-        ' String.EndsWith is case-sensitive regardless of Option Compare Text, so only a lowercase
-        ' ".shx" takes this branch.
-        If m_CurFileName.EndsWith(".shx") Then
+        ' The comparison ignores case, so ".shx" and ".SHX" both take this branch.
+        If m_CurFileName.EndsWith(".shx", StringComparison.OrdinalIgnoreCase) Then
             m_CurPoliceName = m_CurFileName
             m_CurTypeFace = ""
             m_CurBigFontFileName = myTextStyle.BigFontFileName
@@ -403,7 +405,7 @@ Partial Public Class CFAcDwgConfigure
 
         ' CbPoliceStyle is refilled by the SelectionChanged handler triggered by the selection
         ' above, so the index must be set after that call.
-        If Not CbPoliceStyle.Items.Count < m_PoliceStyle Then
+        If Not CbPoliceStyle.Items.Count <= m_PoliceStyle Then
             CbPoliceStyle.SelectedIndex = m_PoliceStyle
         Else
             CbPoliceStyle.SelectedIndex = 0
@@ -450,13 +452,13 @@ Partial Public Class CFAcDwgConfigure
             .BigFontFileName = m_CurBigFontFileName
             .FlagBits = m_TextFlagBits
             .IsVertical = m_TextVertical
-            .ObliquingAngle = m_TextAngle
+            .ObliquingAngle = m_TextAngle * System.Math.PI / 180
             .TextSize = m_TextHeigth
             .XScale = m_TextExpand
 
             ' A shape font carries no typeface, bold or italic. A TrueType font takes its typeface
             ' from m_CurTypeFace and bold and italic from bits 1 and 2 of m_PoliceStyle.
-            If m_CurPoliceName.EndsWith(".shx") Then
+            If m_CurPoliceName.EndsWith(".shx", StringComparison.OrdinalIgnoreCase) Then
                 .IsShapeFile = False
                 .PriorSize = 20
                 .TypeFace = ""
@@ -502,6 +504,11 @@ Partial Public Class CFAcDwgConfigure
             m_TextReverse = IIf((m_TextFlagBits And 4) = 4, True, False)
             m_TextReflet = IIf((m_TextFlagBits And 2) = 2, True, False)
 
+            m_CurTypeFace = .TypeFace
+            m_PoliceStyle = 0
+            If .Bold Then m_PoliceStyle = m_PoliceStyle Or 1
+            If .Italic Then m_PoliceStyle = m_PoliceStyle Or 2
+
             ' A TrueType file name is built as FontFamily.Name & ".ttf" in
             ' CbPoliceNames_SelectionChanged. Removing ".ttf" gives back the family name shown in
             ' CbPoliceNames. For example, "Arial.ttf" becomes "Arial".
@@ -524,7 +531,7 @@ Partial Public Class CFAcDwgConfigure
         '*** Affiche la police Type de texte qui cette dans m_textstyle. ***'
         CbPoliceNamesSelectItem(m_CurPoliceName, "ARIAL")
 
-        If Not CbPoliceStyle.Items.Count < m_PoliceStyle Then
+        If Not CbPoliceStyle.Items.Count <= m_PoliceStyle Then
             CbPoliceStyle.SelectedIndex = m_PoliceStyle
         Else
             CbPoliceStyle.SelectedIndex = 0
