@@ -299,7 +299,7 @@ Partial Public Class CFAcDwgConfigure
 
     '-------------------------------- COMBO : PDSIZE ------------------------------
     With Me.OptPDSIZE
-      .Items(0).DisplayText = "% de la hauteur de la zone de dessin"
+      .Items(0).DisplayText = "5 % de la hauteur de la zone de dessin"
 
       .Items(1).DisplayText = "Spécifie une taille absolue"
 
