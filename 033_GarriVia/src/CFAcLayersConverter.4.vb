@@ -498,7 +498,7 @@ Partial Public Class CFAcLayersConverter
         StatusBar.Panels("Status").Text = "Annuler..."
         Try
             ' Rendre interrogeable Ds_AcLyConvert 
-            Ds_AcLyConvert.AcceptChanges()
+            Ds_AcLyConvert.RejectChanges()
             DataChanged = False
             CancelUpdate = True
         Catch ex As System.Exception
@@ -542,10 +542,10 @@ Partial Public Class CFAcLayersConverter
             GetXmlDataPath = IO.Path.GetDirectoryName(m_DataXmlFile)
             ChpFileXmlData.Text = m_DataXmlFile
         ElseIf IO.Directory.Exists(ChpFileXmlData.Text) = True Then
-            ' GetDirectoryName drops the last segment: "C:\Data\Lyc" gives "C:\Data", while
-            ' "C:\Data\Lyc\" gives "C:\Data\Lyc".
-            GetXmlDataPath = IO.Path.GetDirectoryName(ChpFileXmlData.Text)
-            m_DataXmlFile = ChpFileXmlData.Text
+            ' AddDirSep first, so GetDirectoryName keeps the folder named: "C:\Data\Lyc" and
+            ' "C:\Data\Lyc\" both give "C:\Data\Lyc".
+            GetXmlDataPath = IO.Path.GetDirectoryName(CsFileFolder.AddDirSep(ChpFileXmlData.Text))
+            m_DataXmlFile = CsFileFolder.AddDirSep(ChpFileXmlData.Text) & "DataLyConvert.cly"
         Else
             If IO.File.Exists(m_DataXmlFile) = False Then
                 m_DataXmlFile = CsFileFolder.AddDirSep(CsFileFolder.GetDataPath) & "DataLyConvert.cly"
