@@ -443,6 +443,10 @@ Partial Public Class CFAcLayersConverter
 
         Select Case e.Cell.Column.Key
             Case "ColorIndex"
+                If e.NewValue Is DBNull.Value Then
+                    e.Cancel = True
+                    Exit Sub
+                End If
                 _iValue = CInt(e.NewValue)
                 ' A color of 0 is refused without a message. Any other value outside 1 to 255,
                 ' such as 300, shows an error.
