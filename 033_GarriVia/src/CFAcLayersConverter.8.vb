@@ -39,6 +39,7 @@ Partial Public Class CFAcLayersConverter
                CFInfosDataBase.VersionDataBase = .VersionDataBase
          End Select
          CFInfosDataBase.ShowDialog()
+         CFInfosDataBase.Dispose()
          CFInfosDataBase = Nothing
       End With
    End Sub
