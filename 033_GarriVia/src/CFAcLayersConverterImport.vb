@@ -680,9 +680,9 @@ Public Class CFAcLayersConverterImport
 
     Private Sub GetModelToImport()
         Try
-            ' Cleared first so that importing the current model twice into this dialog's set does
-            ' not accumulate rows.
-            m_DataSetImport.Clear()
+            ' A fresh set is started first so that importing the current model twice does not
+            ' accumulate rows, and the loaded set handed over by an all-models import is left intact.
+            m_DataSetImport = New DsAcLyConvert
 
             ' Throws if BdsModel has no current row. The Catch below then reports it, and the
             ' import set stays cleared.
@@ -718,6 +718,7 @@ Public Class CFAcLayersConverterImport
     ''' </summary>
     Private Sub GetSelLayers()
         Try
+            m_DataSetImport = New DsAcLyConvert
             If GridLayers.Selected.Rows.Count > 0 Then
                 Dim NewModelRow As DsAcLyConvert.CadNorm_LyConvert_ModelRow = CType(m_DataSetImport.CadNorm_LyConvert_Model.NewRow, DsAcLyConvert.CadNorm_LyConvert_ModelRow)
                 NewModelRow.ModelName = m_ModelToImport
