@@ -93,7 +93,7 @@ Public Class CFAcOptElements
     Private Sub SetRegValues()
 
         Call CsRegistre.SetRegDouble(RegRootKey.HkeyCurrentUser, REG_SECTION_SSELEMENTS, "DAxeFactor", ChpDAxeFactor.Text, False)
-        Call CsRegistre.SetRegDouble(RegRootKey.HkeyCurrentUser, REG_SECTION_SSELEMENTS, "DDLtScale", ChpDLtScale.Text, False)
+        Call CsRegistre.SetRegDouble(RegRootKey.HkeyCurrentUser, REG_SECTION_SSELEMENTS, "DLtScale", ChpDLtScale.Text, False)
 
         Call CsRegistre.SetRegDouble(RegRootKey.HkeyCurrentUser, REG_SECTION_SSELEMENTS, "DDPercentArc", ChpPercentArc.Text, False)
         Call CsRegistre.SetRegDouble(RegRootKey.HkeyCurrentUser, REG_SECTION_SSELEMENTS, "DDAxeFactor", ChpDDAxeFactor.Text, False)
@@ -105,7 +105,7 @@ Public Class CFAcOptElements
 
         ' Fallback values match the designer defaults.
         ChpDAxeFactor.Text = CsRegistre.GetRegDouble(RegRootKey.HkeyCurrentUser, REG_SECTION_SSELEMENTS, "DAxeFactor", 1.2, False).ToString
-        ChpDLtScale.Text = CsRegistre.GetRegDouble(RegRootKey.HkeyCurrentUser, REG_SECTION_SSELEMENTS, "DDLtScale", 0.1, False).ToString
+        ChpDLtScale.Text = CsRegistre.GetRegDouble(RegRootKey.HkeyCurrentUser, REG_SECTION_SSELEMENTS, "DLtScale", 0.1, False).ToString
 
         ChpPercentArc.Text = CsRegistre.GetRegDouble(RegRootKey.HkeyCurrentUser, REG_SECTION_SSELEMENTS, "DDPercentArc", 50, False).ToString
         ChpDDAxeFactor.Text = CsRegistre.GetRegDouble(RegRootKey.HkeyCurrentUser, REG_SECTION_SSELEMENTS, "DDAxeFactor", 1.2, False).ToString
