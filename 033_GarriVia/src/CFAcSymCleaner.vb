@@ -94,13 +94,12 @@ Public Class CFAcSymCleaner
     ''' or the excluded layers, until OK or Appliquer.
     ''' </summary>
     Private Sub BtnDefaut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDefaut.Click
-        m_OptAllDrawing = False
-        m_OptEntity = True
-        m_OptRefBlocks = True
-        m_OptPurgeAll = False
-        m_OptLineWidth = True
-        m_OptPolylignes = True
-        GetValues()
+        OptAlls.Checked = False
+        OptEntities.Checked = True
+        OptRefBlocks.Checked = True
+        OptPurgeAll.Checked = False
+        OptLineWidth.Checked = True
+        OptPolylignes.Checked = True
     End Sub
 
     Private Sub CFAcDialog_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
