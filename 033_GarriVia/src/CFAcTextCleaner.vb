@@ -439,7 +439,7 @@ Public Class CFAcTextCleaner
         CbPoliceNamesSelectItem(m_CurPoliceName, "ARIAL")
 
         ' remplit le police style
-        If Me.CbPoliceStyle.Items.Count >= Me.m_PoliceStyle Then
+        If Me.CbPoliceStyle.Items.Count > Me.m_PoliceStyle Then
             ' m_PoliceStyle is the FontStyle bit mask (Bold = 1, Italic = 2, both = 3), used
             ' directly as the list index. In the shx branch m_PoliceStyle keeps its previous
             ' value.
@@ -457,7 +457,7 @@ Public Class CFAcTextCleaner
         ' police
         m_CurTextStyle = ConvertNullString(Me.CbTextStyles.Text, "STANDARD")
         m_CurPoliceName = Me.CbPoliceNames.Text
-        m_PoliceStyle = Me.CbPoliceStyle.SelectedIndex
+        m_PoliceStyle = If(Me.CbPoliceStyle.SelectedItem Is Nothing, Me.CbPoliceStyle.SelectedIndex, CInt(Me.CbPoliceStyle.SelectedItem.DataValue))
 
         ' contrôles
         m_TextHeigth = CDbl(Me.ChpTextSize.Text)
@@ -561,7 +561,7 @@ Public Class CFAcTextCleaner
         CbPoliceNamesSelectItem(m_CurPoliceName, "ARIAL")
 
         ' remplit le police style
-        If Me.CbPoliceStyle.Items.Count >= Me.m_PoliceStyle Then
+        If Me.CbPoliceStyle.Items.Count > Me.m_PoliceStyle Then
             Me.CbPoliceStyle.SelectedIndex = Me.m_PoliceStyle
         Else
             Me.CbPoliceStyle.SelectedIndex = 0
