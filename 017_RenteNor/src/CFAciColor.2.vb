@@ -438,7 +438,7 @@ Partial Public Class CFAciColor
         End If
         ' Index 0 covers both empty text and by-block, and shows the neutral Control color rather
         ' than a table color.
-        If IndexColor > 0 Then
+        If IndexColor > 0 And IndexColor <= 255 Then
             Dim R, G, B As Integer
             GetACIColor(IndexColor, R, G, B)
             Me.Color.BackColor = System.Drawing.Color.FromArgb(R, G, B)
