@@ -982,7 +982,7 @@ Public Class CFAcDwgCleaner
             GrpHatch.ContentAreaAppearance.BackColor = Color.Transparent
         End If
 
-        If OptHatchBlocks.Checked And OptRefBlocks.Checked Then
+        If (OptHatchBlocks.Checked And OptRefBlocks.Checked) Or (OptHatch.Checked And OptEntities.Checked) Then
             GrpHatch.ContentAreaAppearance.BackColor = Color.FromArgb(255, 224, 192)
         Else
             GrpHatch.ContentAreaAppearance.BackColor = Color.Transparent
@@ -994,7 +994,7 @@ Public Class CFAcDwgCleaner
             GrpSolide.ContentAreaAppearance.BackColor = Color.Transparent
         End If
 
-        If OptSolideBlocks.Checked And OptRefBlocks.Checked Then
+        If (OptSolideBlocks.Checked And OptRefBlocks.Checked) Or (OptSolide.Checked And OptEntities.Checked) Then
             GrpSolide.ContentAreaAppearance.BackColor = Color.FromArgb(192, 255, 192)
         Else
             GrpSolide.ContentAreaAppearance.BackColor = Color.Transparent
