@@ -249,8 +249,8 @@ Public Class CFAcRectangle
     End Sub
 
     Private Sub GetRegValues()
-        ' If any read fails, the remaining fields keep their earlier values and the controls are
-        ' not refreshed.
+        ' If any read fails, the remaining fields keep their earlier values and a message is
+        ' shown.
         Try
             m_Longueur = GetRegSZ(RegRootKey.HkeyCurrentUser, REGNET_SECTION_RECTANGLE, "Longueur", "10", False)
             m_Largeur = GetRegSZ(RegRootKey.HkeyCurrentUser, REGNET_SECTION_RECTANGLE, "Largeur", "10", False)
@@ -258,13 +258,13 @@ Public Class CFAcRectangle
             m_OptFenêtre = GetRegBOOL(RegRootKey.HkeyCurrentUser, REGNET_SECTION_RECTANGLE, "OptFenêtre", True)
             m_OptInsBase = GetRegBOOL(RegRootKey.HkeyCurrentUser, REGNET_SECTION_RECTANGLE, "OptInsBase", True)
             m_InsertPoint = GetRegDWORD(RegRootKey.HkeyCurrentUser, REGNET_SECTION_RECTANGLE, "InsertPoint", 0, False)
-            ' SetInsPoint runs before SetValues, which draws on the controls, so this must stay
-            ' after InitializeComponent in New.
-            SetInsPoint()
-            SetValues()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
+        ' SetInsPoint runs before SetValues, which draws on the controls, so this must stay
+        ' after InitializeComponent in New.
+        SetInsPoint()
+        SetValues()
     End Sub
 
     Private Function GetInsPoint() As rInsertPoint
@@ -303,7 +303,7 @@ Public Class CFAcRectangle
         Dim ScaleRecW As Integer = Panel1.Width * ScaleRectancle
         Dim ScaleRecH As Integer = Panel1.Height * ScaleRectancle
         Dim MySizeRec As Size = New Size()
-        Dim MyPen = New System.Drawing.Pen(System.Drawing.Color.Black, 2)
+        Using MyPen = New System.Drawing.Pen(System.Drawing.Color.Black, 2)
         ' Only both sizes at zero skip drawing. If one is zero, the ratio is zero and a flat line
         ' is drawn.
         If (m_Longueur = 0) And (m_Largeur = 0) Then
@@ -331,7 +331,10 @@ Public Class CFAcRectangle
         ' The preview is drawn straight onto the panel, outside any Paint handler, so the next
         ' repaint wipes it. That is why Activated, Shown, Chp_Validated and a double-click on the
         ' panel all call SetRectangle again.
-        Panel1.CreateGraphics.DrawRectangle(MyPen, MyRectangle)
+        Using MyGraphics = Panel1.CreateGraphics
+            MyGraphics.DrawRectangle(MyPen, MyRectangle)
+        End Using
+        End Using
     End Sub
 
     Private Sub Panel1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel1.DoubleClick
