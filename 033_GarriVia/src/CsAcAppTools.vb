@@ -149,7 +149,8 @@ Public Class CsAcAppTools
                         Ed.WriteMessage(vbCrLf & "Initialise les Datas de CadNorm..." & vbCrLf)
                         Ed.UpdateScreen()
                     End If
-                    ' Relies on ObjAcDatasServer having been assigned by InitDbDatas.
+                    ' Relies on ObjAcDatasServer having been assigned by InitDbDatas; without it the load stops and reports failure.
+                    If CsAcAppTools.ObjAcDatasServer Is Nothing Then Exit Try
                     .VersionDataBase = CsAcAppTools.ObjAcDatasServer.VersionDataBase
                     .WriteXrdCadNorm(DwgDataSetCadNorm)
                     If ShowMessage Then
