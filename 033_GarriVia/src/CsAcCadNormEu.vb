@@ -334,8 +334,8 @@ Public Class CsAcCadNormEu
     Public Sub Refresh(ByVal MajColor As Boolean)
         GetTpeLayers_EU(m_PrfType)
         SetTpeLayers_Eu()
-        ' Only EuCadNormLayerColl is applied, never EuDwgLayerColl, whatever PrfTypeCadNorm holds.
-        CsLayers.SetLayers(m_EuCadNormLayerColl, MajColor)
+        ' EuDwgLayerColl is applied in Acad mode, EuCadNormLayerColl in any other mode.
+        CsLayers.SetLayers(If(m_PrfTypeCadNorm = TypeCadNorm.Acad, m_EuDwgLayerColl, m_EuCadNormLayerColl), MajColor)
     End Sub
 
     '*********************************************************************************************************
@@ -346,7 +346,7 @@ Public Class CsAcCadNormEu
         m_PrfType = PrfType
         GetTpeLayers_EU(m_PrfType)
         SetTpeLayers_Eu()
-        CsLayers.SetLayers(m_EuCadNormLayerColl, MajColor)
+        CsLayers.SetLayers(If(m_PrfTypeCadNorm = TypeCadNorm.Acad, m_EuDwgLayerColl, m_EuCadNormLayerColl), MajColor)
     End Sub
 
     '*******************************************************************************************************************
@@ -444,7 +444,7 @@ Public Class CsAcCadNormEu
                 Me.m_LayerNameEti = CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, REGNET_SECTION_PCTPRFPE, "LayerNameEti_ch", DEF_PRTPE_LAYERNAME_ETI_CH, False)
                 Me.m_LayerNameCot = CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, REGNET_SECTION_PCTPRFPE, "LayerNameCot_ch", DEF_PRTPE_LAYERNAME_COT_CH, False)
 
-                Me.m_LayerColorTpe = Convert.ToInt16(CsRegistre.GetRegDWORD(RegRootKey.HKEY_CURRENT_USER, REGNET_SECTION_PCTPRFPE, "LayerColorTpe_ch", 7, False))
+                Me.m_LayerColorTpe = Convert.ToInt16(CsRegistre.GetRegDWORD(RegRootKey.HKEY_CURRENT_USER, REGNET_SECTION_PCTPRFPE, "LayerColorTpe_ch", DEF_PRTPE_LAYERCOLOR_TPE_CH, False))
                 Me.m_LayerColorEti = Convert.ToInt16(CsRegistre.GetRegDWORD(RegRootKey.HKEY_CURRENT_USER, REGNET_SECTION_PCTPRFPE, "LayerColorEti_ch", DEF_PRTPE_LAYERCOLOR_ETI_CH, False))
                 Me.m_LayerColorCot = Convert.ToInt16(CsRegistre.GetRegDWORD(RegRootKey.HKEY_CURRENT_USER, REGNET_SECTION_PCTPRFPE, "LayerColorCot_ch", DEF_PRTPE_LAYERCOLOR_COT_CH, False))
 
