@@ -43,6 +43,7 @@ Public Class CsAcCadNormXrd
   
   Public Sub New()
     MyBase.New()
+    Me.m_DataSetCadNorm = New TelreNex.DsAcCadNorm
     ' Keeps the chunk size inside 256 to 32768, falling back to 1024 rather than to the nearest
     ' bound.
     If Me.m_BufferSize = 0 Or Me.m_BufferSize < MIN_BUFFER_SIZE Or Me.m_BufferSize > MAX_BUFFER_SIZE Then
@@ -246,11 +247,11 @@ Public Class CsAcCadNormXrd
           DataSetReturn.EnforceConstraints = True
         End If
       End If
-    Catch eAutoCAD As Autodesk.AutoCAD.Runtime.Exception
+    Catch eAutoCAD As System.Exception When TypeOf eAutoCAD Is Autodesk.AutoCAD.Runtime.Exception OrElse TypeOf eAutoCAD Is System.Xml.XmlException OrElse TypeOf eAutoCAD Is System.Data.DataException
       MessageBox.Show("Erreur lors de la récupérations des Datas !." & vbCrLf & eAutoCAD.Message, "GetXrdCadNorm", MessageBoxButtons.OK, MessageBoxIcon.Error)
       m_ReadXrdAsError = True
       ' Save File MemoryStream to file to resolve the issue of XML data corruption.
-      WriteMemoryStreamToFile(Me.m_MsData)
+      If Me.m_MsData IsNot Nothing Then WriteMemoryStreamToFile(Me.m_MsData)
     Finally
       If m_MsData IsNot Nothing Then
         m_MsData.Close()
