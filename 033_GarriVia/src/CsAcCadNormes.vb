@@ -71,8 +71,8 @@ Public Class CsAcCadNormes
         Dim strWhere As String = String.Empty
         ' With IsXref set, only rows in the XREF category match, in both the drawing table and the
         ' central table.
-        If IsXref = True Then strWhere = "AliasName='" & AliasName & "'" & " And " & "Categorie='XREF'"
-        If IsXref = False Then strWhere = "AliasName='" & AliasName & "'"
+        If IsXref = True Then strWhere = "AliasName='" & AliasName.Replace("'", "''") & "'" & " And " & "Categorie='XREF'"
+        If IsXref = False Then strWhere = "AliasName='" & AliasName.Replace("'", "''") & "'"
         ' These defaults are returned when the alias is found nowhere: the given layer name or
         ' "0", and colour index 7 when DefColorIndex is 0. AliasName stays unset, so callers
         ' detect a miss by comparing LayerName with the default they passed.
@@ -215,7 +215,7 @@ Public Class CsAcCadNormes
         Try
 
             If ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias.Rows.Count > 0 Then
-                Dim rowsAlias() As DsAcCadNorm.CadNorm_AliasRow = ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias.Select("AliasName='" & AliasName & "'")
+                Dim rowsAlias() As DsAcCadNorm.CadNorm_AliasRow = ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias.Select("AliasName='" & AliasName.Replace("'", "''") & "'")
                 If rowsAlias.Length > 0 Then
                     Dim rowAlias As CadNorm_AliasRow = rowsAlias(0)
                     Select Case TypeCadNorm
@@ -292,7 +292,7 @@ Public Class CsAcCadNormes
                 objCadNormesData = DwgDataSetCadNorm.CadNorm_Alias
             End If
             If objCadNormesData.Rows.Count > 0 Then
-                Dim rowsAlias() As DsAcCadNorm.CadNorm_AliasRow = objCadNormesData.Select("AliasName='" & AliasName & "'")
+                Dim rowsAlias() As DsAcCadNorm.CadNorm_AliasRow = objCadNormesData.Select("AliasName='" & AliasName.Replace("'", "''") & "'")
                 If rowsAlias.Length > 0 Then
                     Dim rowAlias As CadNorm_AliasRow = rowsAlias(0)
                     Select Case TypeCadNorm
@@ -366,7 +366,7 @@ Public Class CsAcCadNormes
                     objCadNormesData = DwgDataSetCadNorm.CadNorm_Alias
                 End If
                 If objCadNormesData.Rows.Count > 0 Then
-                    Dim rowsAlias() As DsAcCadNorm.CadNorm_AliasRow = objCadNormesData.Select("AliasName='" & AliasName & "'")
+                    Dim rowsAlias() As DsAcCadNorm.CadNorm_AliasRow = objCadNormesData.Select("AliasName='" & AliasName.Replace("'", "''") & "'")
                     If rowsAlias.Length > 0 Then
                         Dim rowAlias As CadNorm_AliasRow = rowsAlias(0)
                         Select Case TypeCadNorm
@@ -393,7 +393,7 @@ Public Class CsAcCadNormes
             If LayerName = String.Empty Then
 
                 If ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias.Rows.Count > 0 Then
-                    Dim rowsAlias() As DsAcCadNorm.CadNorm_AliasRow = ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias.Select("AliasName='" & AliasName & "'")
+                    Dim rowsAlias() As DsAcCadNorm.CadNorm_AliasRow = ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias.Select("AliasName='" & AliasName.Replace("'", "''") & "'")
                     If rowsAlias.Length > 0 Then
                         Dim rowAlias As CadNorm_AliasRow = rowsAlias(0)
                         Select Case TypeCadNorm
@@ -405,12 +405,14 @@ Public Class CsAcCadNormes
                         Dim newRow As CadNorm_AliasRow
 
                         'Ajoute l'Alias dans le fichier .xrd du Dessin
-                        newRow = CType(DwgDataSetCadNorm.CadNorm_Alias.NewRow, CadNorm_AliasRow)
-                        newRow.ItemArray = rowAlias.ItemArray
-                        DwgDataSetCadNorm.CadNorm_Alias.Rows.Add(newRow)
-                        ' The central row is copied into the drawing dataset and the .xrd file is
-                        ' rewritten, as in the five-argument overload.
-                        objCadNormXrd.WriteXrdCadNorm(DwgDataSetCadNorm)
+                        If DwgDataSetCadNorm IsNot Nothing Then
+                            newRow = CType(DwgDataSetCadNorm.CadNorm_Alias.NewRow, CadNorm_AliasRow)
+                            newRow.ItemArray = rowAlias.ItemArray
+                            DwgDataSetCadNorm.CadNorm_Alias.Rows.Add(newRow)
+                            ' When a drawing dataset exists, the central row is copied into it and
+                            ' the .xrd file is rewritten, as in the five-argument overload.
+                            objCadNormXrd.WriteXrdCadNorm(DwgDataSetCadNorm)
+                        End If
 
                     End If
                 End If
@@ -456,7 +458,7 @@ Public Class CsAcCadNormes
                 ' Compute over no matching rows returns DBNull, not Nothing. The sum of ColorIndex
                 ' serves only as an existence test, so a matching alias whose colours sum to zero
                 ' still counts as found.
-                Dim strObj As Object = objCadNormesData.Compute("Sum([ColorIndex])", "AliasName ='" & AliasName & "'")
+                Dim strObj As Object = objCadNormesData.Compute("Sum([ColorIndex])", "AliasName ='" & AliasName.Replace("'", "''") & "'")
                 If Not strObj Is Nothing AndAlso Not TypeOf strObj Is DBNull Then
                     Existe = True
                 End If
@@ -465,7 +467,7 @@ Public Class CsAcCadNormes
                 If ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias.Rows.Count > 0 Then
                     Dim objCadNormesBdd As DsAcCadNorm.CadNorm_AliasDataTable = ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias
                     If objCadNormesBdd.Rows.Count > 0 Then
-                        Dim strObj As Object = objCadNormesBdd.Compute("Sum([ColorIndex])", "AliasName ='" & AliasName & "'")
+                        Dim strObj As Object = objCadNormesBdd.Compute("Sum([ColorIndex])", "AliasName ='" & AliasName.Replace("'", "''") & "'")
                         If Not strObj Is Nothing AndAlso Not TypeOf strObj Is DBNull Then
                             Existe = True
                         End If
@@ -507,7 +509,7 @@ Public Class CsAcCadNormes
             If ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias.Rows.Count > 0 Then
                 Dim objCadNormesBdd As DsAcCadNorm.CadNorm_AliasDataTable = ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias
                 If objCadNormesBdd.Rows.Count > 0 Then
-                    Dim strObj As Object = objCadNormesBdd.Compute("Sum([ColorIndex])", "AliasName ='" & AliasName & "'")
+                    Dim strObj As Object = objCadNormesBdd.Compute("Sum([ColorIndex])", "AliasName ='" & AliasName.Replace("'", "''") & "'")
                     If Not strObj Is Nothing AndAlso Not TypeOf strObj Is DBNull Then
                         Existe = True
                     End If
@@ -552,7 +554,7 @@ Public Class CsAcCadNormes
                 objCadNormesData = DwgDataSetCadNorm.CadNorm_Alias
             End If
             If objCadNormesData.Rows.Count > 0 Then
-                Dim strObj As Object = objCadNormesData.Compute("Sum([ColorIndex])", "AliasName ='" & AliasName & "'")
+                Dim strObj As Object = objCadNormesData.Compute("Sum([ColorIndex])", "AliasName ='" & AliasName.Replace("'", "''") & "'")
                 If strObj Is Nothing Then
                     Existe = lstLayersXref.ExistAliasName(AliasName)
                 Else
@@ -779,7 +781,7 @@ Public Class CsAcCadNormes
         ' returns how many were removed.
         Try
             'Accepte les changement de ligne puis Ecrit dans le fichier .xrd du dessin
-            DwgDataSetCadNorm.AcceptChanges()
+            If DwgDataSetCadNorm IsNot Nothing Then DwgDataSetCadNorm.AcceptChanges()
 
             If DwgDataSetCadNorm IsNot Nothing Then
                 If DwgDataSetCadNorm.CadNorm_Alias.Rows.Count > 0 Then
@@ -1030,7 +1032,7 @@ Public Class CsAcCadNormes
 
                 'Obtient les paramétres de Cadnorm
                 Dim CadNorm_UseCatPreFixLayer As Boolean = MelviBex.CsRegistre.GetRegBOOL(MelviBex.RegRootKey.HKCU, "SSCADNORM", "UseCatPreFixLayer", False)
-                Dim CadNorm_UsePreFixLayer As Boolean = MelviBex.CsRegistre.GetRegBOOL(MelviBex.RegRootKey.HKCU, "SSCADNORM", "UsePreFixLayer", False)
+                Dim CadNorm_UsePreFixLayer As Boolean = MelviBex.CsRegistre.GetRegBOOL(MelviBex.RegRootKey.HKCU, "SSCADNORM", "UsePreFixLayer", True)
                 Dim PreFixLayer As String = String.Empty
                 ' The drawing header prefix DwgPrefix wins; the registry DefaultPreFixLayer is
                 ' used only when the header value is empty.
@@ -1269,7 +1271,7 @@ Public Class CsAcCadNormes
                 End If
                 'L'Alias du dessin est mis à jour par rapport à l’Alias de la BDD 
                 For Each rowAliasBdd As CadNorm_AliasRow In tableAliasBdd
-                    Dim selectRowAliasDwg() As CadNorm_AliasRow = tableAliasDwg.Select("AliasName ='" & rowAliasBdd.AliasName & "'")
+                    Dim selectRowAliasDwg() As CadNorm_AliasRow = tableAliasDwg.Select("AliasName ='" & rowAliasBdd.AliasName.Replace("'", "''") & "'")
                     If selectRowAliasDwg.Length > 0 Then
                         'Obtient la ligne des Alias du Dwg à modifier
                         Dim curRowAliasDwg As CadNorm_AliasRow = selectRowAliasDwg(0)
