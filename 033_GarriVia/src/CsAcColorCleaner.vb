@@ -159,7 +159,8 @@ Public Class CsAcColorCleaner
     Dim Ta As Transaction
     Dim En As IEnumerator = Nothing
     Dim Id As ObjectId
-    ' Unlock Layer.
+    ' Unlock Layer, keeping the layers that were locked so they can be locked again.
+    Dim LockedLayers As ObjectIdCollection = GetLockedLayerIds()
     Call CsLayers.LockLayers(False)
     Dim Edt As Editor = Application.DocumentManager.MdiActiveDocument.Editor
     Dim Db As Database = HostApplicationServices.WorkingDatabase
@@ -212,6 +213,7 @@ Public Class CsAcColorCleaner
         Ta.Abort()
       End Try
     End Using
+    RelockLayers(LockedLayers)
 
   End Sub
 
@@ -220,7 +222,8 @@ Public Class CsAcColorCleaner
     Dim myBt As BlockTable
     Dim myId As ObjectId
     Dim idx As Integer
-    ' Unlock Layer.
+    ' Unlock Layer, keeping the layers that were locked so they can be locked again.
+    Dim LockedLayers As ObjectIdCollection = GetLockedLayerIds()
     Call CsLayers.LockLayers(False)
     Dim Edt As Editor = Application.DocumentManager.MdiActiveDocument.Editor
     Dim Db As Database = HostApplicationServices.WorkingDatabase
@@ -268,6 +271,36 @@ Public Class CsAcColorCleaner
       ' Close.
       Ta.Dispose()
     End Try
+    RelockLayers(LockedLayers)
+
+  End Sub
+
+  Private Function GetLockedLayerIds() As ObjectIdCollection
+
+    Dim LockedIds As New ObjectIdCollection
+    Dim Db As Database = HostApplicationServices.WorkingDatabase
+    Using Ta As Transaction = Db.TransactionManager.StartTransaction
+      Dim Lt As LayerTable = DirectCast(Ta.GetObject(Db.LayerTableId, OpenMode.ForRead), LayerTable)
+      For Each LayId As ObjectId In Lt
+        Dim Ltr As LayerTableRecord = DirectCast(Ta.GetObject(LayId, OpenMode.ForRead), LayerTableRecord)
+        If Ltr.IsLocked Then LockedIds.Add(LayId)
+      Next
+      Ta.Commit()
+    End Using
+    Return LockedIds
+
+  End Function
+
+  Private Sub RelockLayers(ByVal LockedIds As ObjectIdCollection)
+
+    Dim Db As Database = HostApplicationServices.WorkingDatabase
+    Using Ta As Transaction = Db.TransactionManager.StartTransaction
+      For Each LayId As ObjectId In LockedIds
+        Dim Ltr As LayerTableRecord = DirectCast(Ta.GetObject(LayId, OpenMode.ForWrite), LayerTableRecord)
+        Ltr.IsLocked = True
+      Next
+      Ta.Commit()
+    End Using
 
   End Sub
 
