@@ -23,11 +23,12 @@ Public Class CsAcConfigure
         'Récupère le facteur d'échelle
         Call LorbeNia.CsAcFunctions.GetScaleFactor()
         'Création du modèle de données
-        Dim WithConfigure As New CFAcDwgConfigure
+        Using WithConfigure As New CFAcDwgConfigure
         Dim pt3d As Point3d
         Dim pt2d As Point2d
         With WithConfigure
             'Extrait les variables système
+            .ATTDIA = accadApp.GetSystemVariable("ATTDIA")
             .CMDDIA = accadApp.GetSystemVariable("CMDDIA")
             .FILEDIA = accadApp.GetSystemVariable("FILEDIA")
             .COORDS = accadApp.GetSystemVariable("COORDS")
@@ -77,6 +78,7 @@ Public Class CsAcConfigure
                         ' SetSystemVariable throws, the ones before it stay applied and the rest
                         ' are skipped.
                         accadApp.SetSystemVariable("ATTDIA", .ATTDIA)
+                        accadApp.SetSystemVariable("CMDDIA", .CMDDIA)
                         accadApp.SetSystemVariable("FILEDIA", .FILEDIA)
                         accadApp.SetSystemVariable("COORDS", .COORDS)
                         accadApp.SetSystemVariable("LUNITS", .LUNITS)
@@ -130,6 +132,7 @@ Public Class CsAcConfigure
             End If
 
         End With
+        End Using
 
     End Sub
 
