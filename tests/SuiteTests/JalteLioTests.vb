@@ -264,6 +264,32 @@ Public Class JalteLioTests
     End Sub
 
     <Fact>
+    Public Sub CheckOfTheReferences_ReportsSuccessWhenTheDeletionsAreSaved()
+        SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [pIns_Reference_Article] ([FolderPath], [DwgName], [Tarif], [NoArticle], [Qte], [NoPrincipal]) VALUES (?, ?, 'SELREVEL', ?, 1, 1)", "\Sanitaire\", "Siphon DN40.dwg", "362.040")
+        Dim Shared_ As Reflection.FieldInfo = GetType(CsPinsertOleDbServer).GetField("_SharedPinsertServer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim Saved As Object = Shared_.GetValue(Nothing)
+        Shared_.SetValue(Nothing, Nothing)
+        Try
+            CsPinsertOleDbServer.SharedPinsertServer.FillDatas(True, False)
+            OpenBrowser()
+            Dim Status As String = Nothing
+            Using SelrevelTestData.OnDialog(Of CFCtrlOptionsInsert)(Sub(D)
+                                                                        SelrevelTestData.Find(Of Infragistics.Win.Misc.UltraButton)(D, "BtnRecFiles").PerformClick()
+                                                                        SelrevelTestData.Find(Of Infragistics.Win.Misc.UltraButton)(D, "BtnStart").PerformClick()
+                                                                        Status = SelrevelTestData.Find(Of Control)(D, "LblStatus").Text
+                                                                        D.Close()
+                                                                    End Sub)
+                CType(SelrevelTestData.Find(Of Control)(Frm, "LstMateriel").ContextMenuStrip.Items("CtxContrôle"), ToolStripMenuItem).DropDownItems("CtxCtrlOptions").PerformClick()
+                Application.DoEvents()
+            End Using
+            Assert.Equal("Contrôle terminé avec succès...", Status)
+            Assert.Empty(Messages)
+        Finally
+            Shared_.SetValue(Nothing, Saved)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AdvancedFilter_ListsTheMatchingDrawingsOfTheStartFolderAndItsSubfolders()
         Using Db As New Autodesk.AutoCAD.DatabaseServices.Database(True, True)
             Db.SaveAs(Path.Combine(Data.Root, "Bibliothèque", "Chauffage", "Coude 45 DN40.dwg"), Autodesk.AutoCAD.DatabaseServices.DwgVersion.Current)
@@ -317,6 +343,24 @@ Public Class JalteLioTests
     End Sub
 
     <Fact>
+    Public Sub RenameOfASymbol_ToTheNameOfAnotherSymbol_IsRefused()
+        OpenBrowser()
+        SelectFile("Coude 45 DN50.dwg")
+        Using SelrevelTestData.OnDialog(Of CFDlgInsert)(Sub(D)
+                                                            Dim NewName = SelrevelTestData.Find(Of Control)(D, "ChpDialogue1")
+                                                            NewName.Focus() : NewName.Text = "Coude 88.5 DN50"
+                                                            ' Leaving the field checks the new name; the old one is put back.
+                                                            SelrevelTestData.Find(Of Control)(D, "BtnOk").Focus()
+                                                            SelrevelTestData.Find(Of Infragistics.Win.Misc.UltraButton)(D, "BtnOk").PerformClick()
+                                                        End Sub)
+            ClickMenu("CtxRenommer")
+        End Using
+        Assert.Equal({"Renommer: Ce Nom de Symbole existe déjà !."}, Messages)
+        Assert.True(File.Exists(Path.Combine(Library, "Coude 45 DN50.dwg")))
+        Assert.True(File.Exists(Path.Combine(Library, "Coude 88.5 DN50.dwg")))
+    End Sub
+
+    <Fact>
     Public Sub DeleteOfASymbol_RemovesItsFileAfterTheQuestion()
         OpenBrowser()
         SelectFile("Coude 45 DN50.dwg")
@@ -348,6 +392,23 @@ Public Class JalteLioTests
         ' The symbol list is read again.
         Assert.NotNull(FileRow("Coude 45 DN56.dwg"))
         Assert.Null(FileRow("Coude 45 DN50.dwg"))
+    End Sub
+
+    <Fact>
+    Public Sub ReplaceInTheFolderTab_FindsTheTextWhateverItsCase()
+        Using Key = Registry.CurrentUser.CreateSubKey(InsertKey)
+            Key.SetValue("FileExplorerPath", Library)
+        End Using
+        OpenBrowser()
+        CType(SelrevelTestData.Find(Of Control)(Frm, "Tab"), Infragistics.Win.UltraWinTabControl.UltraTabControl).Tabs("Dossiers").Selected = True
+        Dim List = SelrevelTestData.Find(Of Infragistics.Win.UltraWinListView.UltraListView)(Frm, "LvwFiles")
+        For Each Item In List.Items.All : List.SelectedItems.Add(Item) : Next
+        Application.DoEvents()
+        SelrevelTestData.Find(Of Control)(Frm, "ChpHldString").Text = "dn50"
+        SelrevelTestData.Find(Of Control)(Frm, "ChpNewString").Text = "DN56"
+        SelrevelTestData.Find(Of Infragistics.Win.Misc.UltraButton)(Frm, "BtnReplace").PerformClick()
+        Application.DoEvents()
+        Assert.Equal({"Coude 45 DN56.dwg", "Coude 88.5 DN56.dwg"}, Directory.GetFiles(Library).Select(Function(F) Path.GetFileName(F)).OrderBy(Function(N) N))
     End Sub
 
     <Fact>
@@ -384,6 +445,19 @@ Public Class JalteLioTests
         Assert.Equal("COUDE45", SelrevelTestData.Scalar(Data.DataBase, "SELECT [DynBlockName]" & Where, "..\Sanitaire\Coudes", "Coude 45 DN50.dwg"))
         Assert.True(CBool(SelrevelTestData.Scalar(Data.DataBase, "SELECT [IsDynamic]" & Where, "..\Sanitaire\Coudes", "Coude 45 DN50.dwg")))
         Assert.Equal("COUDE45", FileRow("Coude 45 DN50.dwg").Cells("DynBlockName").Text)
+    End Sub
+
+    <Fact>
+    Public Sub DynamicBlockOfASymbol_LeftEmpty_IsSavedAsNotDynamic()
+        OpenBrowser()
+        SelectFile("Coude 45 DN50.dwg")
+        Using SelrevelTestData.OnDialog(Of CFDynamicBloc)(Sub(D) SelrevelTestData.Find(Of Infragistics.Win.Misc.UltraButton)(D, "BtnOk").PerformClick())
+            ClickMenu("CtxOptBlocDynamic")
+        End Using
+        Assert.Empty(Messages)
+        Const Where As String = " FROM [pIns_Opt_ListInsert] WHERE [FolderPath] = ? AND [DwgName] = ?"
+        Assert.Equal("", SelrevelTestData.Scalar(Data.DataBase, "SELECT [DynBlockName]" & Where, "..\Sanitaire\Coudes", "Coude 45 DN50.dwg"))
+        Assert.False(CBool(SelrevelTestData.Scalar(Data.DataBase, "SELECT [IsDynamic]" & Where, "..\Sanitaire\Coudes", "Coude 45 DN50.dwg")))
     End Sub
 
     <Fact>
