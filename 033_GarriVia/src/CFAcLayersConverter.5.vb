@@ -111,6 +111,7 @@ Partial Public Class CFAcLayersConverter
 
             End If
         End If
+        Frm.Dispose()
         Frm = Nothing
     End Sub
 
@@ -162,6 +163,7 @@ Partial Public Class CFAcLayersConverter
                 End If
             End With
         End If
+        Frm.Dispose()
     End Sub
 
 #End Region
@@ -441,7 +443,7 @@ Partial Public Class CFAcLayersConverter
                 Try
                     ACIColorList.Items(i).Appearance.Image = CsAcColor.GetColorBimap(ValueColor)
                 Catch ex As Exception
-                    ACIColorList.Items(i).Appearance.Image = CsAcColor.GetColorBimap(ValueColor)
+                    ACIColorList.Items(i).Appearance.Image = Nothing
                 End Try
             End If
         Next i
