@@ -580,6 +580,7 @@ Partial Public Class CFAcLayersConverter
                             Next
                             ObjGrid.EventManager.AllEventsEnabled = True
                         End If
+                        objLineWeightDlg.Dispose()
                         RefreshGridLayers(False)
                     End If
 
