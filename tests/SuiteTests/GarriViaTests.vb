@@ -805,6 +805,29 @@ Public Class GarriViaTests
         End Using
     End Sub
 
+    ''' <summary>SSRENAMELAYERS with the CadNorm option "use the prefix" off: SSCHASSIS… is still renamed, the
+    ''' other SS… layers keep their name.</summary>
+    <Fact>
+    Public Sub RenameLayers_WithoutThePrefixOption_KeepsTheSSLayers()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        LorbeNia.CsXrdVariable.DwgSetVar("DwgPrefix", "LEP_")
+        Dim SavedUse As Boolean = CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UsePreFixLayer", True)
+        Dim S As String = Suffix()
+        Dim Chassis As ObjectId = AddLine("SSCHASSIS_" & S), Pipe As ObjectId = AddLine("SSGV_" & S)
+        Try
+            CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UsePreFixLayer", False)
+            Run("SSRENAMELAYERS")
+        Finally
+            CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UsePreFixLayer", SavedUse)
+        End Try
+
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Assert.Equal("BRIROREN_CHASSIS_" & S, CType(Tr.GetObject(Chassis, OpenMode.ForRead), Entity).Layer)
+            Assert.Equal("SSGV_" & S, CType(Tr.GetObject(Pipe, OpenMode.ForRead), Entity).Layer)
+        End Using
+    End Sub
+
     ''' <summary>What the converter's Appliquer runs: the layers of the model are renamed, take the model's
     ''' colour, keep their entities, and the success is shown.</summary>
     <Fact>
@@ -1884,6 +1907,38 @@ Public Class GarriViaTests
         Assert.Equal(1.0, CDbl(Shown))
         Assert.Equal(2.5, CDbl(Get_("LTSCALE")))
         Assert.Equal(840.0, CType(Get_("LIMMAX"), Point2d).X)
+    End Sub
+
+    ''' <summary>The configuration dialog shows the text style's oblique angle in degrees; confirmed with OK, the
+    ''' style made in the drawing keeps the same angle (15°).</summary>
+    <Fact>
+    Public Sub Configure_KeepsTheObliqueAngleOfTheTextStyle()
+        EnsureLoaded()
+        DrivingErrors.Clear()
+        AcStandIn.HostSession.NewDrawing()
+        AcStandIn.HostSession.Output = TextWriter.Null
+        Dim StyleName As String = CStr(Core.Application.GetSystemVariable("TEXTSTYLE"))
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Ts As TextStyleTable = Tr.GetObject(Db.TextStyleTableId, OpenMode.ForRead)
+            CType(Tr.GetObject(Ts(StyleName), OpenMode.ForWrite), TextStyleTableRecord).ObliquingAngle = 15 * Math.PI / 180
+            Tr.Commit()
+        End Using
+        Dim Shown As String = ""
+
+        LorbeNia.CsAcFunctions.GetScaleFactor()
+        Dim W As New CFAcDwgConfigure With {.CurTextStyle = StyleName}
+        Using Boxer = Answering(WinForms.DialogResult.OK, New List(Of String)),
+              Driver = Driving(Sub(F As CFAcDwgConfigure)
+                          Shown = Ctl(Of WinForms.Control)(F, "ChpTextAngleOblique").Text
+                          Ctl(Of WinForms.Button)(F, "BtnOk").PerformClick()
+                      End Sub)
+            Autodesk.AutoCAD.ApplicationServices.Application.ShowModalDialog(W)
+        End Using
+        Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors))
+        LorbeNia.CsTextStyle.SetTextStyle(W.TextStyle, True)
+
+        Assert.Equal(15.0, CDbl(Shown), 2)
+        Assert.Equal(15 * Math.PI / 180, LorbeNia.CsTextStyle.GetTextStyle(StyleName).ObliquingAngle, 6)
     End Sub
 
     ''' <summary>SSDetachXref detaches the xref named XrefTest from the active drawing (SSAttachXref works
