@@ -539,6 +539,26 @@ Public Class GarriViaTests
                  End Sub)
     End Sub
 
+    ''' <summary>The module's BtnTypeLine handler, the linetype dialog cancelled: the form gets an empty name,
+    ''' which it reads as "no change", not the name of an earlier pick.</summary>
+    <Fact>
+    Public Sub CadNorm_BtnTypeLine_Cancelled_GivesAnEmptyName()
+        EnsureLoaded()
+        DrivingErrors.Clear()
+        Using Frm As New RenteNor.CFCadNorm With {.FormShowMode = frmShowMode.Dialog, .LineTypeName = "DASHED"}
+            AcCommands.ObjAwCadNorm = Frm
+            Try
+                Using Driver = Driving(Sub(F As WinForms.Form) F.DialogResult = WinForms.DialogResult.Cancel)
+                    Handler("ObjAwCadNorm_BtnTypeLine").Invoke(Nothing, {Frm, "DASHED"})
+                End Using
+                Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors))
+                Assert.Equal("", Frm.LineTypeName)
+            Finally
+                AcCommands.ObjAwCadNorm = Nothing
+            End Try
+        End Using
+    End Sub
+
     ''' <summary>Behind SSCADNORM's check: the database list's "new alias" button adds an alias with the next
     ''' free name and the default layer prefix; its layer typed and saved (Enregistrer) reaches the data base.</summary>
     <Fact>
