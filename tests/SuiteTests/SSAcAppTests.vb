@@ -204,6 +204,17 @@ Public Class SSAcAppTests
         Assert.Contains("1 Tube(s) Inox trouvé(s)", Run("SSINOXSELECT", {""}))
     End Sub
 
+    ''' <summary>A second diameter command on the same stainless pipe modifies it: its stored type name stays the
+    ''' one of a new pipe and of its information (TUBE INOX SSIGE).</summary>
+    <Fact>
+    Public Sub Inox_ModifiedPipe_KeepsItsTypeName()
+        Dim Ids = NewPolylines(1)
+        Run("SSINOX22", {HandleList(Ids), ""})
+        Run("SSINOX28", {HandleList(Ids), ""})
+        Assert.Equal("28", CsSymInformations.GetInformations(Ids(0)).PrpDiamètre)
+        Assert.Equal("TUBE INOX SSIGE", CStr(New CsSymProperties().GetAt(Ids(0)).Key("TypeName").Data))
+    End Sub
+
     ''' <summary>SSNEWVAR makes the variables' dictionary of a new drawing (the names' Xrecord); SSINTLISP sets a drawing variable (kept in the drawing's SELREVEL_APPLICATION
     ''' Xrecords), SSGETVAR reads it back, SSETVAR changes it; an unknown name echoes nothing.</summary>
     <Fact>
