@@ -474,6 +474,24 @@ Public Class SSAcAppTests
                End Sub,
                Sub(Data) SelrevelTestData.MakeDb(Data.DataBase, "PrpObjectType.sql"))
     End Sub
+    ''' <summary>SSUPDOBJECT (Tous, answered Yes) over a PEX pipe and a polyline that carries a PEX information record
+    ''' but no properties: the pipe's length is still brought up to date once the polyline is longer.</summary>
+    <Fact>
+    Public Sub UpdateObjects_InformationWithoutProperties_DoesNotStopTheLengths()
+        OnData(Sub(Data)
+                   Dim Ids = NewPolylines(2)
+                   CsSymInformations.SetInformations(Ids(0), New MelviBex.InformationItem With {.ObjectType = "SSTBPEX"})
+                   Run("SSPEXSET16", {HandleList(Ids.Skip(1)), ""})
+                   Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                       CType(Tr.GetObject(Ids(1), OpenMode.ForWrite), Polyline).SetPointAt(2, New Point2d(1000, 1100))
+                       Tr.Commit()
+                   End Using
+                   Dim Log = Run("SSUPDOBJECT", {"Tous"})
+                   Assert.True(Log.Contains("Object(s) sur"), Log)
+                   Assert.Equal(2.0, CsSymInformations.GetInformations(Ids(1)).PrpLongueur, 2)
+               End Sub,
+               Sub(Data) SelrevelTestData.MakeDb(Data.DataBase, "PrpObjectType.sql"))
+    End Sub
     ''' <summary>SSOBJECTS takes the type from the registry without a prompt; a type that does not exist
     ''' there is put back to the default one, which the tube then gets.</summary>
     <Fact>
