@@ -381,7 +381,7 @@ Partial Public Class CFAcRedefBlock
             BtnRechercher.Text = "Mapper les listes"
             BtnFlag = ButtonFlag.btMap
         Else
-            BtnFlag = ButtonFlag.btFind
+            BtnFlag = ButtonFlag.btNone
             BtnRechercher.Text = "Recherche"
         End If
         LblSearchFileBlocks.Text = "Liste de recherche (" & LwSearchFilesAndBlocks.Items.Count.ToString() & ")"
