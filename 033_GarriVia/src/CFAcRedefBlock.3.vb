@@ -482,8 +482,8 @@ Partial Public Class CFAcRedefBlock
     Private Function MajLwSearchItem(ByVal BlockItem As FindBlockItem) As UltraListViewItem
         Dim Rst As UltraListViewItem = Nothing
         Dim Key = BlockItem.InternalBlockName & "." & BlockItem.TypeBlock.ToString
-        ' This key uses the actual block type, like the keys built in AddLwSearchItem, not the
-        ' ".File" keys of the collection. Nothing is returned when the row isn't listed.
+        ' This key uses the actual block type, like the keys built in AddLwSearchItem. Nothing is
+        ' returned when the row isn't listed.
         If LwSearchFilesAndBlocks.Items.Exists(Key) Then
             Rst = LwSearchFilesAndBlocks.Items.Item(LwSearchFilesAndBlocks.Items.IndexOf(Key))
             Rst.SubItems("DwgFileDate").Value = BlockItem.DwgFileDate
@@ -597,7 +597,7 @@ Partial Public Class CFAcRedefBlock
             End If
         End With
         Me.LblStatus.Text = "Rénégère le Dessin ... "
-        ' The regen runs once after all rows, and also when the list was too short to process.
+        ' The regen runs once after all rows, and also when the list was empty.
         Ed.Regen()
         Me.LblStatus.Text = "Terminé"
     End Sub
