@@ -24,8 +24,8 @@ Partial Public Class CFAcRedefBlock
         Dim oEditor As Editor = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor
         Try
             With LwMain
-                If .Items.Count > 1 Then
-                    Dim ItmArray(0) As UltraListViewItem
+                If .Items.Count > 0 Then
+                    Dim ItmArray(-1) As UltraListViewItem
                     Dim i As Integer
                     Dim oItem As UltraListViewItem
                     For Each oItem In .Items
@@ -49,7 +49,7 @@ Partial Public Class CFAcRedefBlock
                         ' Lets the rebuilt list repaint before the redefinition loop holds the UI
                         ' thread.
                         System.Windows.Forms.Application.DoEvents()
-                        If .Items.Count > 1 Then
+                        If .Items.Count > 0 Then
                             Try
                                 For i = 0 To .Items.Count - 1
                                     m_Item = LwMain.Items.Item(i)
@@ -141,12 +141,10 @@ Partial Public Class CFAcRedefBlock
             ' Open file to Xml serialization
             Dim index As New XmlSerializer(GetType(FindBlockCollection))
             ' Create a FileStream to Xml file
-            Dim writer As New StreamWriter(XmlFileName)
-            ' Serialize the collection to xml file.
-            index.Serialize(writer, m_FindBlockColl)
-            ' Close file.
-            writer.Close()
-            writer.Dispose()
+            Using writer As New StreamWriter(XmlFileName)
+                ' Serialize the collection to xml file.
+                index.Serialize(writer, m_FindBlockColl)
+            End Using
         Catch ex As SerializationException
             MessageBox.Show("Erreur : " & ex.Message, "SerializeFindBlockColl")
         Catch ex As System.Exception
@@ -194,12 +192,10 @@ Partial Public Class CFAcRedefBlock
             ' Open file to Xml serialization
             Dim index As New XmlSerializer(GetType(List(Of String)))
             ' Create a FileStream to Xml file
-            Dim writer As New StreamWriter(XmlFileName)
-            ' Serialize the collection to xml file.
-            index.Serialize(writer, m_ExcludeBlocklist)
-            ' Close file.
-            writer.Close()
-            writer.Dispose()
+            Using writer As New StreamWriter(XmlFileName)
+                ' Serialize the collection to xml file.
+                index.Serialize(writer, m_ExcludeBlocklist)
+            End Using
         Catch ex As SerializationException
             MessageBox.Show("Erreur : " & ex.Message, "SerializeExcludeBlockslist")
         Catch ex As System.Exception
@@ -247,12 +243,10 @@ Partial Public Class CFAcRedefBlock
             ' Open file to Xml serialization
             Dim index As New XmlSerializer(GetType(List(Of String)))
             ' Create a FileStream to Xml file
-            Dim writer As New StreamWriter(XmlFileName)
-            ' Serialize the collection to xml file.
-            index.Serialize(writer, m_ExcludeFilelist)
-            ' Close file.
-            writer.Close()
-            writer.Dispose()
+            Using writer As New StreamWriter(XmlFileName)
+                ' Serialize the collection to xml file.
+                index.Serialize(writer, m_ExcludeFilelist)
+            End Using
         Catch ex As SerializationException
             MessageBox.Show("Erreur : " & ex.Message, "SerializeExcludeFileslist")
         Catch ex As System.Exception
@@ -307,12 +301,10 @@ Partial Public Class CFAcRedefBlock
             ' Open file to Xml serialization
             Dim index As New XmlSerializer(GetType(List(Of SearchFolderItem)))
             ' Create a FileStream to Xml file
-            Dim writer As New StreamWriter(XmlFileName)
-            ' Serialize the collection to xml file.
-            index.Serialize(writer, m_SearchFolderlist)
-            ' Close file.
-            writer.Close()
-            writer.Dispose()
+            Using writer As New StreamWriter(XmlFileName)
+                ' Serialize the collection to xml file.
+                index.Serialize(writer, m_SearchFolderlist)
+            End Using
         Catch ex As SerializationException
             MessageBox.Show("Erreur : " & ex.Message, "SerializeSearchFolderlist")
         Catch ex As System.Exception
@@ -365,11 +357,21 @@ Partial Public Class CFAcRedefBlock
         ' Needs a non-empty list and exactly one selected row.
         If LwSearchFilesAndBlocks.Items.Count > 0 AndAlso LwSearchFilesAndBlocks.SelectedItems.Count = 1 Then
             Dim oBlockName As String = LwSearchFilesAndBlocks.SelectedItems.First.SubItems("BlockName").Value.ToString()
-            If Not LwExcludeBlock.Items.Contains(oBlockName) Then
+            If Not ExcludeItemExists(LwExcludeBlock, oBlockName) Then
                 LwExcludeBlock.Items.Add(Guid.NewGuid.ToString, oBlockName)
             End If
         End If
     End Sub
+
+    ''' <summary>
+    ''' The rows are keyed by a new identifier, so a name is looked for in the rows' text.
+    ''' </summary>
+    Private Function ExcludeItemExists(ByVal Lw As UltraListView, ByVal Name As String) As Boolean
+        For Each oItem As UltraListViewItem In Lw.Items
+            If oItem.Text = Name Then Return True
+        Next
+        Return False
+    End Function
 
     Private Sub BtnRemoveExcludeBlock_Click(sender As Object, e As EventArgs) Handles BtnRemoveExcludeBlock.Click
         ' Removes only when exactly one row is selected.
@@ -396,7 +398,7 @@ Partial Public Class CFAcRedefBlock
     Private Sub BtnAddExcludeFile_Click(sender As Object, e As EventArgs) Handles BtnAddExcludeFile.Click
         If LwSearchFilesAndBlocks.Items.Count > 0 AndAlso LwSearchFilesAndBlocks.SelectedItems.Count = 1 Then
             Dim oFileName As String = CType(LwSearchFilesAndBlocks.SelectedItems.First.Tag, FindBlockItem).DwgFileName
-            If Not LwExcludeFile.Items.Contains(oFileName) Then
+            If Not ExcludeItemExists(LwExcludeFile, oFileName) Then
                 LwExcludeFile.Items.Add(Guid.NewGuid.ToString, oFileName)
             End If
         End If
