@@ -649,6 +649,31 @@ Public Class GarriViaTests
         Assert.Equal("\C252;Note", Read(Of MText)(Txt).Contents)
     End Sub
 
+    ''' <summary>SSCOLORCLEANER's steps on a drawing with a locked layer: the black entity on it takes the new colour,
+    ''' and each layer keeps its lock (the locked one is locked again, the other stays unlocked).</summary>
+    <Fact>
+    Public Sub ColorCleaner_KeepsTheLockedLayersLocked()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        AcStandIn.HostSession.Output = TextWriter.Null
+        Dim Locked As String = "GV_CCL_" & Suffix(), Free As String = "GV_CCF_" & Suffix()
+        Dim LockedId As ObjectId = AddLayer(Locked, 1)
+        AddLayer(Free, 2)
+        Dim Ln As ObjectId = AddEntity(New Line(Point3d.Origin, New Point3d(5, 0, 0)) With {.Layer = Locked, .Color = Autodesk.AutoCAD.Colors.Color.FromRgb(0, 0, 0)})
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            CType(Tr.GetObject(LockedId, OpenMode.ForWrite), LayerTableRecord).IsLocked = True
+            Tr.Commit()
+        End Using
+
+        Dim Cmd As New CsAcColorCleaner
+        Step_(Of CsAcColorCleaner)("ModEntity").Invoke(Cmd, {Step_(Of CsAcColorCleaner)("GetAllsEntitiesIds").Invoke(Cmd, Nothing), 252S})
+        Cmd.ModRefBlock(252S)
+
+        Assert.Equal(252, Read(Of Entity)(Ln).ColorIndex)
+        Assert.True(LayerOf(Locked).IsLocked)
+        Assert.False(LayerOf(Free).IsLocked)
+    End Sub
+
     ''' <summary>SSTEXTCLEANER (behind its check, its OK branch): the MTexts of model space and of the block
     ''' definitions lose their formatting codes.</summary>
     <Fact>
@@ -728,6 +753,27 @@ Public Class GarriViaTests
                      Assert.Equal("GV_XR_" & S, Xref.LayerName)
                      Assert.Equal(3S, Xref.ColorIndex)
                      Assert.Equal("0", CsAcCadNormes.GetAliasLayer("PL_" & S, "0", 7, TypeCadNorm.Standard, True).LayerName)
+                 End Sub)
+    End Sub
+
+    ''' <summary>The alias look-ups of the drawing's CadNorm list on an alias whose name holds an apostrophe, as French
+    ''' names do: the alias gives its layer and is found in the drawing's list.</summary>
+    <Fact>
+    Public Sub AliasLookUp_FindsAnAliasWithAnApostrophe()
+        EnsureLoaded()
+        WithData(Sub(Data)
+                     AcStandIn.HostSession.NewDrawing()
+                     Dim S As String = Suffix()
+                     Dim Name As String = "CONDUITE D'EAU " & S
+                     Dim Ds As New TelreNex.DsAcCadNorm
+                     AddAlias(Ds.CadNorm_Alias, Name, "GV_EAU_" & S, 5)
+                     Assert.True(New CsAcCadNormXrd().WriteXrdCadNorm(Ds))
+                     Assert.True(CsAcAppTools.LoadDwgDatasCadNorm(False))
+
+                     Dim Found As LayerItem = CsAcCadNormes.GetAliasLayer(Name, "0", 7, TypeCadNorm.Standard, False)
+                     Assert.Equal("GV_EAU_" & S, Found.LayerName)
+                     Assert.Equal(5S, Found.ColorIndex)
+                     Assert.True(CsAcCadNormes.ExistDwgAliasName(Name))
                  End Sub)
     End Sub
 
@@ -1344,6 +1390,35 @@ Public Class GarriViaTests
             End Using
             Assert.Equal(30.0, CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DDPercentArc", 0, False))
             Assert.Equal(1.5, CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DDAxeFactor", 0, False))
+        Finally
+            For I As Integer = 0 To Keys.Length - 1
+                If Saved(I) <> "" Then CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, Section, Keys(I), Saved(I), False)
+            Next
+        End Try
+    End Sub
+
+    ''' <summary>SSDOPTION: the linetype scales of the single and of the double diameter symbol are typed, OK: each is
+    ''' kept under its own key, DLtScale (which SSDIAMETRE reads) and DDLtScale (SSDDIAMETRE).</summary>
+    <Fact>
+    Public Sub OptElements_KeepsTheSingleAndTheDoubleLinetypeScalesApart()
+        EnsureLoaded()
+        Const Section As String = "SSELEMENTS"
+        Dim Keys = {"DLtScale", "DDLtScale"}
+        Dim Saved = Keys.Select(Function(K) CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, Section, K, "", False)).ToArray()
+        DrivingErrors.Clear()
+        Try
+            CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DLtScale", 0.1)
+            CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DDLtScale", 0.1)
+            Using Frm As New CFAcOptElements, Driver = Driving(Of CFAcOptElements)(Sub(F)
+                                                                                        TypeIn(F, "ChpPercentArc", "ChpDLtScale", "0.3", "ChpDDLtScale", "0.2")
+                                                                                        Ctl(Of WinForms.Button)(F, "BtnOk").PerformClick()
+                                                                                    End Sub)
+                Autodesk.AutoCAD.ApplicationServices.Application.ShowModalDialog(Frm)
+                Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors))
+                Assert.Equal(WinForms.DialogResult.OK, Frm.DialogResult)
+            End Using
+            Assert.Equal(0.3, CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DLtScale", 0, False))
+            Assert.Equal(0.2, CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DDLtScale", 0, False))
         Finally
             For I As Integer = 0 To Keys.Length - 1
                 If Saved(I) <> "" Then CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, Section, Keys(I), Saved(I), False)
