@@ -118,6 +118,14 @@ Public Class MelviBexTests
     End Sub
 
     <Fact>
+    Public Sub StringConverter_NumericTextWithFractionOrHexPrefix_Converts()
+        ' IsNumeric accepts these texts, so they convert rather than throw.
+        Assert.Equal(12, CsStringConverter.ConvertToInteger("12.0", -1, -2))
+        Assert.Equal(16L, CsStringConverter.ConvertToLong("&H10", -1L, -2L))
+        Assert.Equal(3S, CsStringConverter.ConvertToShort("3.0", -1S, -2S))
+    End Sub
+
+    <Fact>
     Public Sub LayerColl_FindsByNameIgnoringCase_AndSorts()
         Dim Coll As New LayerColl
         Coll.add(New LayerItem With {.LayerName = "Walls", .AliasName = "MUR"})
