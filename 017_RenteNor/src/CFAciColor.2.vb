@@ -11,7 +11,7 @@ Partial Public Class CFAciColor
     ''' three groups is then painted from its own name. A child whose name does not reduce to an
     ''' integer throws in CInt, and the empty Catch skips it.
     ''' </summary>
-    Private Sub Form_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetACIColor()
         Dim I As Integer
         Dim R, G, B As Integer
@@ -51,7 +51,7 @@ Partial Public Class CFAciColor
     ''' <summary>
     ''' DoEvents lets pending paint messages run once the form is on screen.
     ''' </summary>
-    Private Sub Form_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         System.Windows.Forms.Application.DoEvents()
     End Sub
 

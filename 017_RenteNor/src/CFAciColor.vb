@@ -38,10 +38,9 @@ Partial Public Class CFAciColor
     Private m_BtnDuBlocEnabled As Boolean
 
     ''' <summary>
-    ''' ArrayColor is declared without bounds, so it stays Nothing until an array is assigned or
-    ''' ReDim'd. Indexing it before then throws.
+    ''' ArrayColor holds the 256 entries that SetACIColor fills, one per ACI index 0 to 255.
     ''' </summary>
-    Private ArrayColor() As String
+    Private ArrayColor(255) As String
     ''' <summary>
     ''' IndexColor starts at 0 until assigned.
     ''' </summary>

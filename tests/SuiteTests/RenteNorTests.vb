@@ -66,6 +66,23 @@ Public Class RenteNorTests
         End Using
     End Sub
 
+    ''' <summary>"Autres" in a colour cell asks the ACI colour dialog: the swatch clicked, then Ok, gives its index.</summary>
+    <Fact>
+    Public Sub CadNorm_OtherColour_GivesTheClickedSwatch()
+        Using Frm As New CFCadNorm With {.FormShowMode = frmShowMode.OpenForm}
+            Frm.DataSetDb = CadNormData("CH")
+            Dim Picked As Integer
+            Drive(Frm, Sub() Picked = CInt(GetType(CFCadNorm).GetMethod("GetCFAciColor", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Frm, {False, False})),
+                  DialogResult.OK, Setup:=Sub(Box)
+                                              If Picked <> 0 Then Exit Sub
+                                              Picked = -1
+                                              Click(Find(Of Label)(Box, "Color12"))
+                                              Click(Find(Of Button)(Box, "BtnOk"))
+                                          End Sub)
+            Assert.Equal(12, Picked)
+        End Using
+    End Sub
+
     ''' <summary>A right-click on the database list and its menu's "Rechercher/Remplacer" rename the
     ''' layers of the list through CFCadNormReplace.</summary>
     <Fact>
