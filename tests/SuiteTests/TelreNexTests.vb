@@ -171,6 +171,47 @@ Public Class TelreNexTests
         Assert.Equal("m2", Reread.DataSetCatalogue.Article_Unité.FindByNoUnité(3).Unité)
     End Sub
 
+    ''' <summary>The catalogue settings of CatalogueServer_FillsTarifAndWritesUnitsBack; returns the catalogue.</summary>
+    Private Function MakeCatalogue() As String
+        Dim CatalogueDir = Path.Combine(Dir, "Catalogues")
+        Dim Catalogue = MakeDb(Path.Combine(CatalogueDir, "SSCVSE.accdb"), "SSDBCAT.sql", "SSCVSE.sql")
+        SetUserValue(AppKey, "CkLocal", 1)
+        SetUserValue(AppKey, "AppSupportLocal", Dir)
+        SetUserValue(AppKey, "CatalogueDir", CatalogueDir)
+        SetUserValue(AppKey, "OledbProvider", "Microsoft.ACE.OLEDB.12.0")
+        SetUserValue(AppKey, "OleDbCatalogueConnectionString", "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Catalogue)
+        SetUserValue(CatalogueKey, "Tarif", "SELREVEL")
+        Return Catalogue
+    End Function
+
+    <Fact>
+    Public Sub CatalogueServer_UnitsWithoutUnitZero_LoadAddsIt()
+        RunSql(MakeCatalogue(), "INSERT INTO [Article Unité] ([NoUnité], [Unité]) VALUES (3, 'm2');")
+        Using SelrevelTestData.AnswerBoxes()
+            Dim Server As New CsCatalogueOleDbServer(True, True)
+            Assert.True(Server.DataLoaded)
+            Assert.NotNull(Server.DataSetCatalogue.Article_Unité.FindByNoUnité(0))
+            Assert.NotNull(New CsCatalogueOleDbServer(True, True).DataSetCatalogue.Article_Unité.FindByNoUnité(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CatalogueServer_SavingUnits_KeepsTheOtherPendingEdits()
+        MakeCatalogue()
+        Using SelrevelTestData.AnswerBoxes()
+            Dim Server As New CsCatalogueOleDbServer(True, True)
+            Assert.True(Server.DataLoaded)
+            Server.DataSetCatalogue.Article_Texte.FindByTarifNoArticle("SELREVEL", "361.050").Désignation = "Coude 90° PE"
+            Server.DataSetCatalogue.Article_Unité.AddArticle_UnitéRow(3, "m2")
+            Assert.True(Server.UpdateUnités())
+            Assert.False(Server.UpdateCatalogue().UpdateError)
+
+            Dim Reread As New CsCatalogueOleDbServer(True, True)
+            Assert.Equal("m2", Reread.DataSetCatalogue.Article_Unité.FindByNoUnité(3).Unité)
+            Assert.Equal("Coude 90° PE", Reread.DataSetCatalogue.Article_Texte.FindByTarifNoArticle("SELREVEL", "361.050").Désignation)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ImportData_CopiesOnlyTheNewCadNormGroups()
         Dim Source = MakeDb(Path.Combine(Dir, "Data", "Backup", "SELREVEL.accdb"), "SELREVEL.sql")
@@ -190,6 +231,25 @@ Public Class TelreNexTests
         Dim Groupes = New CsAcDatasOleDbServer(sTypeDatas.OleDb, True, Db, True).DataSetCadNorm.CadNorm_Groupe
         Assert.Equal("Sanitaire", Groupes.FindByGroupeName("SAN").Description)
         Assert.NotNull(Groupes.FindByGroupeName("CHA"))
+    End Sub
+
+    <Fact>
+    Public Sub ImportData_OlderSourceMaterialHeadersKeepTheirNoSortie()
+        Dim Source = MakeDb(Path.Combine(Dir, "Data", "Backup", "SELREVEL.accdb"), "SELREVEL.sql")
+        RunSql(Source, "INSERT INTO [sMat_Entete] ([NoSortie], [Date], [Objet]) VALUES ('S1', '2012-03-01', 'Chaufferie'), ('S2', '2012-03-02', 'Sanitaire');")
+        Dim Import As New CsImportData With {.DbSourceVersion = "2010.12.00",
+                                             .DbSourceDataOleDbConnection = New CsDatasOleDbConnection(Source, False, True),
+                                             .DbCibleDataOleDbConnection = New CsDatasOleDbConnection(Db, False, True)}
+        Dim Ended As ImportDataEndEventArgs = Nothing
+        AddHandler Import.EndImport, Sub(sender, e) Ended = e
+
+        Assert.Equal(ImportDataResult.Success, Import.ImportMatEntête())
+        Assert.Equal(2, Ended.RowsAdd)
+        Assert.True(Import.UpdateMatEntête(False))
+
+        Dim Entetes = New CsDatasOleDbServer(sTypeDatas.OleDb, True, Db, True).DataSetDatas.sMat_Entete
+        Assert.Equal("Chaufferie", Entetes.FindByNoSortie("S1").Objet)
+        Assert.Equal("Sanitaire", Entetes.FindByNoSortie("S2").Objet)
     End Sub
 
     <Fact>
