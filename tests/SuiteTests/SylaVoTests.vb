@@ -221,6 +221,27 @@ Public Class SylaVoTests
         Assert.Equal(200 * Scale, CDbl(DynValue(Id, "LONGUEUR")), 6)
     End Sub
 
+    ''' <summary>An opening inserted with the SIA colour option off keeps that option in its stored data.</summary>
+    <Fact>
+    Public Sub Percement_StoresTheSIAColourOption()
+        Run("SSPERCEMENT", {"100,50", "0", "", ""},
+            Sub(F)
+                Dim P As CFAcPercement = F
+                P.TypeSIA = "OD" : P.TypePer = TypePer.Horizontal
+                P.InsertPoint = CsAcPercement.PtInsertPoint.PtBasGauche : P.OptionInsEtiquette = False
+                CType(F.Controls.Find("OptColor", True).Single(), CheckBox).Checked = False
+                Click(F, "BtnOk")
+            End Sub, "CFAcPercement")
+        Assert.False(CsAcPerXrecord.GetXrdPerInfos(Openings().Last()).StyleColor)
+    End Sub
+
+    ''' <summary>SSGETPERVTRANS reports the transparency of the vertical opening definition.</summary>
+    <Fact>
+    Public Sub GetPerVTrans_IsReported()
+        LorbeNia.CsDynBlocks.GetDynBlocExt(Path.Combine(Dir, "Bibliothèque", "Percement"), "SSPERDYN_HV", CsAcPercement.PERSYM_V_BLOCNAME, False, False)
+        Assert.Contains("SSPERDYN_V =", Run("SSGETPERVTRANS", {}))
+    End Sub
+
     ''' <summary>SSSETPERHTRANS gives the opening definition transparency 70, which SSGETPERHTRANS reports.</summary>
     <Fact>
     Public Sub SetPerHTrans_IsReportedBack()
