@@ -36,6 +36,14 @@ Public Class CsAcCadNormes
     ''' </summary>
     Public Const REPLACE_PREFIX_CAR As String = "%"
 
+    ''' <summary>
+    ''' The row filter on an alias name, its quotes doubled so that a name such as "L'ALIAS" is
+    ''' matched rather than breaking the expression.
+    ''' </summary>
+    Private Shared Function AliasNameFilter(ByVal AliasName As String) As String
+        Return "AliasName='" & AliasName.Replace("'", "''") & "'"
+    End Function
+
 
     '''<summary>
     '''Retourne une valeur de retour LayerItem avec les informations de 
@@ -71,8 +79,8 @@ Public Class CsAcCadNormes
         Dim strWhere As String = String.Empty
         ' With IsXref set, only rows in the XREF category match, in both the drawing table and the
         ' central table.
-        If IsXref = True Then strWhere = "AliasName='" & AliasName.Replace("'", "''") & "'" & " And " & "Categorie='XREF'"
-        If IsXref = False Then strWhere = "AliasName='" & AliasName.Replace("'", "''") & "'"
+        If IsXref = True Then strWhere = AliasNameFilter(AliasName) & " And " & "Categorie='XREF'"
+        If IsXref = False Then strWhere = AliasNameFilter(AliasName)
         ' These defaults are returned when the alias is found nowhere: the given layer name or
         ' "0", and colour index 7 when DefColorIndex is 0. AliasName stays unset, so callers
         ' detect a miss by comparing LayerName with the default they passed.
@@ -215,7 +223,7 @@ Public Class CsAcCadNormes
         Try
 
             If ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias.Rows.Count > 0 Then
-                Dim rowsAlias() As DsAcCadNorm.CadNorm_AliasRow = ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias.Select("AliasName='" & AliasName.Replace("'", "''") & "'")
+                Dim rowsAlias() As DsAcCadNorm.CadNorm_AliasRow = ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias.Select(AliasNameFilter(AliasName))
                 If rowsAlias.Length > 0 Then
                     Dim rowAlias As CadNorm_AliasRow = rowsAlias(0)
                     Select Case TypeCadNorm
@@ -292,7 +300,7 @@ Public Class CsAcCadNormes
                 objCadNormesData = DwgDataSetCadNorm.CadNorm_Alias
             End If
             If objCadNormesData.Rows.Count > 0 Then
-                Dim rowsAlias() As DsAcCadNorm.CadNorm_AliasRow = objCadNormesData.Select("AliasName='" & AliasName.Replace("'", "''") & "'")
+                Dim rowsAlias() As DsAcCadNorm.CadNorm_AliasRow = objCadNormesData.Select(AliasNameFilter(AliasName))
                 If rowsAlias.Length > 0 Then
                     Dim rowAlias As CadNorm_AliasRow = rowsAlias(0)
                     Select Case TypeCadNorm
@@ -366,7 +374,7 @@ Public Class CsAcCadNormes
                     objCadNormesData = DwgDataSetCadNorm.CadNorm_Alias
                 End If
                 If objCadNormesData.Rows.Count > 0 Then
-                    Dim rowsAlias() As DsAcCadNorm.CadNorm_AliasRow = objCadNormesData.Select("AliasName='" & AliasName.Replace("'", "''") & "'")
+                    Dim rowsAlias() As DsAcCadNorm.CadNorm_AliasRow = objCadNormesData.Select(AliasNameFilter(AliasName))
                     If rowsAlias.Length > 0 Then
                         Dim rowAlias As CadNorm_AliasRow = rowsAlias(0)
                         Select Case TypeCadNorm
@@ -393,7 +401,7 @@ Public Class CsAcCadNormes
             If LayerName = String.Empty Then
 
                 If ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias.Rows.Count > 0 Then
-                    Dim rowsAlias() As DsAcCadNorm.CadNorm_AliasRow = ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias.Select("AliasName='" & AliasName.Replace("'", "''") & "'")
+                    Dim rowsAlias() As DsAcCadNorm.CadNorm_AliasRow = ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias.Select(AliasNameFilter(AliasName))
                     If rowsAlias.Length > 0 Then
                         Dim rowAlias As CadNorm_AliasRow = rowsAlias(0)
                         Select Case TypeCadNorm
@@ -458,7 +466,7 @@ Public Class CsAcCadNormes
                 ' Compute over no matching rows returns DBNull, not Nothing. The sum of ColorIndex
                 ' serves only as an existence test, so a matching alias whose colours sum to zero
                 ' still counts as found.
-                Dim strObj As Object = objCadNormesData.Compute("Sum([ColorIndex])", "AliasName ='" & AliasName.Replace("'", "''") & "'")
+                Dim strObj As Object = objCadNormesData.Compute("Sum([ColorIndex])", AliasNameFilter(AliasName))
                 If Not strObj Is Nothing AndAlso Not TypeOf strObj Is DBNull Then
                     Existe = True
                 End If
@@ -467,7 +475,7 @@ Public Class CsAcCadNormes
                 If ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias.Rows.Count > 0 Then
                     Dim objCadNormesBdd As DsAcCadNorm.CadNorm_AliasDataTable = ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias
                     If objCadNormesBdd.Rows.Count > 0 Then
-                        Dim strObj As Object = objCadNormesBdd.Compute("Sum([ColorIndex])", "AliasName ='" & AliasName.Replace("'", "''") & "'")
+                        Dim strObj As Object = objCadNormesBdd.Compute("Sum([ColorIndex])", AliasNameFilter(AliasName))
                         If Not strObj Is Nothing AndAlso Not TypeOf strObj Is DBNull Then
                             Existe = True
                         End If
@@ -509,7 +517,7 @@ Public Class CsAcCadNormes
             If ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias.Rows.Count > 0 Then
                 Dim objCadNormesBdd As DsAcCadNorm.CadNorm_AliasDataTable = ObjAcDatasServer.DataSetCadNorm.CadNorm_Alias
                 If objCadNormesBdd.Rows.Count > 0 Then
-                    Dim strObj As Object = objCadNormesBdd.Compute("Sum([ColorIndex])", "AliasName ='" & AliasName.Replace("'", "''") & "'")
+                    Dim strObj As Object = objCadNormesBdd.Compute("Sum([ColorIndex])", AliasNameFilter(AliasName))
                     If Not strObj Is Nothing AndAlso Not TypeOf strObj Is DBNull Then
                         Existe = True
                     End If
@@ -554,7 +562,7 @@ Public Class CsAcCadNormes
                 objCadNormesData = DwgDataSetCadNorm.CadNorm_Alias
             End If
             If objCadNormesData.Rows.Count > 0 Then
-                Dim strObj As Object = objCadNormesData.Compute("Sum([ColorIndex])", "AliasName ='" & AliasName.Replace("'", "''") & "'")
+                Dim strObj As Object = objCadNormesData.Compute("Sum([ColorIndex])", AliasNameFilter(AliasName))
                 If strObj Is Nothing Then
                     Existe = lstLayersXref.ExistAliasName(AliasName)
                 Else
@@ -781,9 +789,8 @@ Public Class CsAcCadNormes
         ' returns how many were removed.
         Try
             'Accepte les changement de ligne puis Ecrit dans le fichier .xrd du dessin
-            If DwgDataSetCadNorm IsNot Nothing Then DwgDataSetCadNorm.AcceptChanges()
-
             If DwgDataSetCadNorm IsNot Nothing Then
+                DwgDataSetCadNorm.AcceptChanges()
                 If DwgDataSetCadNorm.CadNorm_Alias.Rows.Count > 0 Then
                     'Parcours chaque Row
                     Dim RowsCount = DwgDataSetCadNorm.CadNorm_Alias.Rows.Count - 1
@@ -1271,7 +1278,7 @@ Public Class CsAcCadNormes
                 End If
                 'L'Alias du dessin est mis à jour par rapport à l’Alias de la BDD 
                 For Each rowAliasBdd As CadNorm_AliasRow In tableAliasBdd
-                    Dim selectRowAliasDwg() As CadNorm_AliasRow = tableAliasDwg.Select("AliasName ='" & rowAliasBdd.AliasName.Replace("'", "''") & "'")
+                    Dim selectRowAliasDwg() As CadNorm_AliasRow = tableAliasDwg.Select(AliasNameFilter(rowAliasBdd.AliasName))
                     If selectRowAliasDwg.Length > 0 Then
                         'Obtient la ligne des Alias du Dwg à modifier
                         Dim curRowAliasDwg As CadNorm_AliasRow = selectRowAliasDwg(0)
