@@ -877,13 +877,12 @@ Public Class CsCatalogueOleDbServer
 			If System.IO.Directory.Exists(DirCatalogue) Then
 
 				m_Files = System.IO.Directory.GetFiles(DirCatalogue, "*.accdb")
-				' The member list is cleared and refilled in place. The table returned is this
-				' same instance, not a copy.
-				m_TblListCatalogue.Rows.Clear()
 			Else
 				m_Files = New String() {}
-				m_TblListCatalogue.Rows.Clear()
 			End If
+			' The member list is cleared and refilled in place. The table returned is this
+			' same instance, not a copy.
+			m_TblListCatalogue.Rows.Clear()
 
 			If m_Files.Length > 0 Then
 				Dim File As String
