@@ -634,7 +634,6 @@ Public Class AcCommands
             MessageBox.Show("Erreur lors de l'enregistrement des Listes de CadNorm !." & vbCrLf & EcException.Message, "EnforceConstraints", MessageBoxButtons.OK, MessageBoxIcon.Error)
             e.UpdateError = True
             ObjAcDatasServer.ControlConstraints(ObjAcDatasServer.DataSetCadNorm)
-            e.UpdateError = True
         Catch ex As Runtime.Exception
             MessageBox.Show("Erreur lors de l'enregistrement des Listes de CadNorm !." & vbCrLf & ex.Message, "UpdateDatas", MessageBoxButtons.OK, MessageBoxIcon.Error)
             e.UpdateError = True
