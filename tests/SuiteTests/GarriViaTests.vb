@@ -1368,20 +1368,23 @@ Public Class GarriViaTests
     End Sub
 
     ''' <summary>SSDOPTION behind its licence check: 033's CFAcOptElements is shown as the command shows it, the
-    ''' arc percentage and axis factor of the diameter symbol are typed, OK: they are kept in HKCU SSELEMENTS, where
-    ''' SSDDIAMETRE reads them.</summary>
+    ''' arc percentage and axis factor of the diameter symbol and the linetype scales of the single and of the double
+    ''' diameter symbol are typed, OK: they are kept in HKCU SSELEMENTS, where SSDDIAMETRE reads them, each linetype
+    ''' scale under its own key, DLtScale (which SSDIAMETRE reads) and DDLtScale (SSDDIAMETRE).</summary>
     <Fact>
     Public Sub OptElements_KeepsTheTypedDiameterSymbolOptions()
         EnsureLoaded()
         Const Section As String = "SSELEMENTS"
-        Dim Keys = {"DDPercentArc", "DDAxeFactor"}
+        Dim Keys = {"DDPercentArc", "DDAxeFactor", "DLtScale", "DDLtScale"}
         Dim Saved = Keys.Select(Function(K) CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, Section, K, "", False)).ToArray()
         DrivingErrors.Clear()
         Try
             CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DDPercentArc", 50)
             CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DDAxeFactor", 1.2)
+            CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DLtScale", 0.1)
+            CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DDLtScale", 0.1)
             Using Frm As New CFAcOptElements, Driver = Driving(Of CFAcOptElements)(Sub(F)
-                                                                                        TypeIn(F, "ChpDLtScale", "ChpPercentArc", "30", "ChpDDAxeFactor", "1.5")
+                                                                                        TypeIn(F, "ChpPercentArc", "ChpPercentArc", "30", "ChpDDAxeFactor", "1.5", "ChpDLtScale", "0.3", "ChpDDLtScale", "0.2")
                                                                                         Ctl(Of WinForms.Button)(F, "BtnOk").PerformClick()
                                                                                     End Sub)
                 Autodesk.AutoCAD.ApplicationServices.Application.ShowModalDialog(Frm)
@@ -1390,33 +1393,6 @@ Public Class GarriViaTests
             End Using
             Assert.Equal(30.0, CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DDPercentArc", 0, False))
             Assert.Equal(1.5, CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DDAxeFactor", 0, False))
-        Finally
-            For I As Integer = 0 To Keys.Length - 1
-                If Saved(I) <> "" Then CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, Section, Keys(I), Saved(I), False)
-            Next
-        End Try
-    End Sub
-
-    ''' <summary>SSDOPTION: the linetype scales of the single and of the double diameter symbol are typed, OK: each is
-    ''' kept under its own key, DLtScale (which SSDIAMETRE reads) and DDLtScale (SSDDIAMETRE).</summary>
-    <Fact>
-    Public Sub OptElements_KeepsTheSingleAndTheDoubleLinetypeScalesApart()
-        EnsureLoaded()
-        Const Section As String = "SSELEMENTS"
-        Dim Keys = {"DLtScale", "DDLtScale"}
-        Dim Saved = Keys.Select(Function(K) CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, Section, K, "", False)).ToArray()
-        DrivingErrors.Clear()
-        Try
-            CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DLtScale", 0.1)
-            CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DDLtScale", 0.1)
-            Using Frm As New CFAcOptElements, Driver = Driving(Of CFAcOptElements)(Sub(F)
-                                                                                        TypeIn(F, "ChpPercentArc", "ChpDLtScale", "0.3", "ChpDDLtScale", "0.2")
-                                                                                        Ctl(Of WinForms.Button)(F, "BtnOk").PerformClick()
-                                                                                    End Sub)
-                Autodesk.AutoCAD.ApplicationServices.Application.ShowModalDialog(Frm)
-                Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors))
-                Assert.Equal(WinForms.DialogResult.OK, Frm.DialogResult)
-            End Using
             Assert.Equal(0.3, CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DLtScale", 0, False))
             Assert.Equal(0.2, CsRegistre.GetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "DDLtScale", 0, False))
         Finally
