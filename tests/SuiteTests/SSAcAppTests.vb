@@ -447,36 +447,6 @@ Public Class SSAcAppTests
                End Sub,
                Sub(Data) SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [sMat_Entete] ([NoSortie], [Date], [Objet]) VALUES (?, ?, ?)", "S1", Date.Today, "Chaufferie"))
     End Sub
-    ''' <summary>SSGETMATERIEL's pick (Retry) on a PE pipe that carries an article reference: the row made from the
-    ''' reference takes the pipe's object type from its information.</summary>
-    <Fact>
-    Public Sub Materiel_ReferenceRow_TakesTheObjectType()
-        OnData(Sub(Data)
-                   Dim Ids = NewPolylines(1)
-                   Run("SSPE110", {HandleList(Ids), ""})
-                   Dim Refs As New MelviBex.ReferenceColl
-                   Refs.Add(New MelviBex.ReferenceItem With {.Tarif = "SELREVEL", .NoArticle = "A-100", .Qte = 1})
-                   CsSymReference.SetXrdReference(Ids(0), Refs)
-                   Dim Shown As Integer = 0
-                   Dim ObjectType As String = Nothing
-                   RunDialog("SSGETMATERIEL", {HandleList(Ids), ""}, "CFsMateriel", Sub(Frm)
-                                                                                 Shown += 1
-                                                                                 If Shown = 1 Then
-                                                                                     Press(Frm, "BtnSelect")
-                                                                                     Return
-                                                                                 End If
-                                                                                 Dim Grid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridAcReference")
-                                                                                 Dim Until = Date.Now.AddSeconds(5)
-                                                                                 Do While Grid.Rows.Count = 0 AndAlso Date.Now < Until
-                                                                                     SelrevelTestData.Pump()
-                                                                                 Loop
-                                                                                 ObjectType = CStr(Grid.Rows(0).Cells("ObjectType").Value)
-                                                                                 Frm.DialogResult = DialogResult.Cancel
-                                                                             End Sub)
-                   Assert.Equal("SSTBEUPE", ObjectType)
-               End Sub,
-               Sub(Data) SelrevelTestData.Scalar(Data.DataBase, "INSERT INTO [sMat_Entete] ([NoSortie], [Date], [Objet]) VALUES (?, ?, ?)", "S1", Date.Today, "Chaufferie"))
-    End Sub
     ''' <summary>SSOBJECT on a polyline opens the tube properties (CFObjProperties) on the default type
     ''' that ships (PrpObjectType.sql); its OK writes the properties and the information of the tube; once the
     ''' polyline is longer, SSUPDOBJECT (Tous, answered Yes) refreshes its length.</summary>
@@ -711,7 +681,8 @@ Public Class SSAcAppTests
     End Sub
 
     ''' <summary>From a caller: on SSGETMATERIEL's reference list (016) the No Article cell's button opens
-    ''' 005's article list (CFDlgArticle) on the row's tariff; the article picked there goes into the cell.</summary>
+    ''' 005's article list (CFDlgArticle) on the row's tariff; the article picked there goes into the cell. The row made from
+    ''' the pipe's reference takes the pipe's object type from its information.</summary>
     <Fact>
     Public Sub Materiel_ArticlePickedInTheList_IsHandedBackToTheRow()
         OnData(Sub(Data)
@@ -722,7 +693,7 @@ Public Class SSAcAppTests
                    Refs.Add(New MelviBex.ReferenceItem With {.Tarif = "SELREVEL", .NoArticle = "A-100", .Qte = 1})
                    CsSymReference.SetXrdReference(Ids(0), Refs)
                    Dim Shown As Integer = 0
-                   Dim Tarif As String = Nothing, Picked As String = Nothing
+                   Dim Tarif As String = Nothing, Picked As String = Nothing, ObjectType As String = Nothing
                    RunDialog("SSGETMATERIEL", {HandleList(Ids), ""}, "CFsMateriel", Sub(Frm)
                                                                                  Shown += 1
                                                                                  If Shown = 1 Then
@@ -736,6 +707,7 @@ Public Class SSAcAppTests
                                                                                      SelrevelTestData.Pump()
                                                                                  Loop
                                                                                  Tarif = Grid.Rows(0).Cells("Tarif").Text
+                                                                                 ObjectType = CStr(Grid.Rows(0).Cells("ObjectType").Value)
                                                                                  ' A click on the button at the right end of the No Article cell; the list's A-200 row picked with OK.
                                                                                  Dim View = Grid.Controls.OfType(Of DataGridView)().Single()
                                                                                  Dim Col = View.Columns("NoArticle")
@@ -754,6 +726,7 @@ Public Class SSAcAppTests
                                                                              End Sub)
                    Assert.Equal(2, Shown)
                    Assert.Equal("SELREVEL", Tarif)
+                   Assert.Equal("SSTBEUPE", ObjectType)
                    Assert.Equal("A-200", Picked)
                End Sub,
                Sub(Data)
