@@ -444,7 +444,7 @@ Public Class CsAcDwgCleaner
                         ModInEntityAndRefBlock(Trans, Ent, DwgCleanerItem)
 
                         If (.ModHatch) Then 'Si on modifie les Hatch
-                            If TypeOf Ent Is Hatch Then 'Si c'est un HATCH
+                            If TypeOf Ent Is Hatch AndAlso Not Ent.IsErased Then 'Si c'est un HATCH
                                 Dim Hat As Hatch = Ent
                                 If .EraseHatch Then
                                     Ent.Erase() 'Efface le Hatch
@@ -502,23 +502,23 @@ Public Class CsAcDwgCleaner
 
     ''' <summary>
     ''' Rewrites inline \C colour codes in MText contents to the given index. Codes are collected
-    ''' from \C255 down to \C0, so a longer code is replaced before its prefix. For "{\C1;A}\C12;B"
-    ''' with 256, \C12 goes first and the result is "{\C256;A}\C256;B"; replacing \C1 first would
-    ''' have turned \C12 into \C2562. Contains and Replace are ordinal and case-sensitive whatever
+    ''' from \C255 down to \C0 and matched with their closing semicolon, so one code never matches
+    ''' inside another. For "{\C1;A}\C12;B" with 256 the result is "{\C256;A}\C256;B", and a
+    ''' rewritten \C256; is not matched again by \C25; or \C2;. Contains and Replace are ordinal and case-sensitive whatever
     ''' Option Compare says, so lowercase \c true-colour codes stay as they are.
     ''' </summary>
     Private Function SetColorContents(ByVal Contents As String, ByVal ColorIndex As AcColorIndex) As String
         Dim ColorArr As New ArrayList
         Dim i As Integer = 255
         Do
-            If ((Contents.Contains("\C" & i.ToString)) AndAlso _
-                  (Not ColorArr.Contains("\C" & i.ToString))) Then _
-                  ColorArr.Add("\C" & i.ToString)
+            If ((Contents.Contains("\C" & i.ToString & ";")) AndAlso _
+                  (Not ColorArr.Contains("\C" & i.ToString & ";"))) Then _
+                  ColorArr.Add("\C" & i.ToString & ";")
             i -= 1
         Loop Until i < 0
 
         For Each ColorStr As String In ColorArr
-            Contents = Contents.Replace(ColorStr, "\C" & CType(ColorIndex, Short).ToString)
+            Contents = Contents.Replace(ColorStr, "\C" & CType(ColorIndex, Short).ToString & ";")
         Next
 
         Return Contents
@@ -618,7 +618,7 @@ Public Class CsAcDwgCleaner
                                 ModInEntityAndRefBlock(Trans, Ent, DwgCleanerItem)
 
                                 If .ModHatchBlocks Then 'Supprimer les Hatch dans les blocks
-                                    If TypeOf Ent Is Hatch Then 'Si c'est un HATCH
+                                    If TypeOf Ent Is Hatch AndAlso Not Ent.IsErased Then 'Si c'est un HATCH
                                         If .EraseHatch Then
                                             Ent.Erase() 'Efface le Hatch
                                         Else
