@@ -118,7 +118,7 @@ Public Class CsAcLayerIsol
               Else
                 ' ArrayList.Contains compares with Equals, so this match is case-sensitive even
                 ' under Option Compare Text.
-                If Layers.Contains(oLyTbRc1.Name) = False Then
+                If Layers.Contains(oLyTbRc1.Name) = False And oLyTbRc1.Name <> CurLayerName Then
                   ' Layers whose name contains "XREF" (ordinal, case-sensitive) are never frozen
                   ' here, even when they are outside the group.
                   If oLyTbRc1.Name.Contains("XREF") = False Then
@@ -363,7 +363,7 @@ Public Class CsAcLayerIsol
       tmp_LayerName = iRow("LayerName").ToString
       If tmp_LayerName.Contains("*") Then
         'On a un caractére joker
-        If tmp_LayerName.EndsWith("*") Then
+        If tmp_LayerName.EndsWith("*") And Not tmp_LayerName.StartsWith("*") Then
           'Commence par
           tmp_LayerName = tmp_LayerName.Replace("*", "")
           ' All asterisks are removed before matching. For example, "MUR*" gives the prefix "MUR",
