@@ -207,22 +207,23 @@ Public Class CsAcRectangle
         Dim bt As BlockTable = tr.GetObject(db.BlockTableId, OpenMode.ForWrite)
         Dim modelSpace As BlockTableRecord = CType(tr.GetObject(CType(bt(BlockTableRecord.ModelSpace), ObjectId), OpenMode.ForWrite), BlockTableRecord)
         Try
-            Dim pX As New Point3d(ptIns.X + Longueur, ptIns.Y, 0)
-            Dim pXY As New Point3d(ptIns.X + Longueur, ptIns.Y + Largeur, 0)
-            Dim pY As New Point3d(ptIns.X, ptIns.Y + Largeur, 0)
+            Dim pX As New Point3d(ptIns.X + Longueur, ptIns.Y, ptIns.Z)
+            Dim pXY As New Point3d(ptIns.X + Longueur, ptIns.Y + Largeur, ptIns.Z)
+            Dim pY As New Point3d(ptIns.X, ptIns.Y + Largeur, ptIns.Z)
             Dim idRect As ObjectId
+            Dim newEnts As New DBObjectCollection
             Select Case OptionLigne
 
                 Case rTypeLine.Ligne
 
                     oLine = New Autodesk.AutoCAD.DatabaseServices.Line(ptIns, pX)
-                    rectangles.Add(modelSpace.AppendEntity(oLine))
+                    rectangles.Add(modelSpace.AppendEntity(oLine)) : newEnts.Add(oLine)
                     oLine = New Autodesk.AutoCAD.DatabaseServices.Line(pX, pXY)
-                    rectangles.Add(modelSpace.AppendEntity(oLine))
+                    rectangles.Add(modelSpace.AppendEntity(oLine)) : newEnts.Add(oLine)
                     oLine = New Autodesk.AutoCAD.DatabaseServices.Line(pXY, pY)
-                    rectangles.Add(modelSpace.AppendEntity(oLine))
+                    rectangles.Add(modelSpace.AppendEntity(oLine)) : newEnts.Add(oLine)
                     oLine = New Autodesk.AutoCAD.DatabaseServices.Line(pY, ptIns)
-                    rectangles.Add(modelSpace.AppendEntity(oLine))
+                    rectangles.Add(modelSpace.AppendEntity(oLine)) : newEnts.Add(oLine)
 
                 Case rTypeLine.Polyline
 
@@ -234,20 +235,20 @@ Public Class CsAcRectangle
                     plRect.AddVertexAt(0, pXY.Convert2d(New Plane), 0, 0, 0)
                     plRect.AddVertexAt(0, pY.Convert2d(New Plane), 0, 0, 0)
                     plRect.Closed = True
-                    rectangles.Add(modelSpace.AppendEntity(plRect))
+                    rectangles.Add(modelSpace.AppendEntity(plRect)) : newEnts.Add(plRect)
 
             End Select
 
             ' Entities added to model space must also be registered with the transaction before
             ' Commit. Otherwise they are not kept when it commits.
-            For Each idRect In rectangles
-                Dim Xent As Entity = tr.GetObject(idRect, OpenMode.ForWrite, False)
+            For Each Xent As Entity In newEnts
                 tr.AddNewlyCreatedDBObject(Xent, True)
             Next
 
             tr.Commit()
 
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
+            rectangles.Clear()
             MessageBox.Show("Erreur lors de la création d'un rectangle" & vbCrLf & ex.Message, "Création d'un rectangle", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             tr.Dispose()
