@@ -96,6 +96,7 @@ Public Class CsAcSymCleaner
                 acTrans.Commit()
             Catch ex As Autodesk.AutoCAD.Runtime.Exception
                 acTrans.Abort()
+                Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor.WriteMessage(vbLf & ex.Message)
             End Try
         End Using
     End Sub
@@ -160,7 +161,7 @@ Public Class CsAcSymCleaner
                         Case "GEB-TEXT"
                             acEnt.Erase()
                     End Select
-                    If TypeOf (acEnt) Is BlockReference Then
+                    If TypeOf (acEnt) Is BlockReference AndAlso Not acEnt.IsErased Then
                         Dim B As BlockReference = acTrans.GetObject(acEnt.ObjectId, OpenMode.ForWrite, False)
                         ' The effective dynamic block name is matched, not B.Name, so anonymous
                         ' dynamic variants of the marker are also found.
@@ -181,6 +182,7 @@ Public Class CsAcSymCleaner
                 acTrans.Commit()
             Catch ex As Autodesk.AutoCAD.Runtime.Exception
                 acTrans.Abort()
+                Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor.WriteMessage(vbLf & ex.Message)
             End Try
         End Using
     End Sub
@@ -307,6 +309,7 @@ Public Class CsAcSymCleaner
                 acTrans.Commit()
             Catch ex As Autodesk.AutoCAD.Runtime.Exception
                 acTrans.Abort()
+                Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor.WriteMessage(vbLf & ex.Message)
             End Try
         End Using
     End Sub
