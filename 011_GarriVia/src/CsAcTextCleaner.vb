@@ -126,6 +126,7 @@ Public Class CsAcTextCleaner
 
     Private Sub ModEntity(ByVal ObjIds As ObjectIdCollection)
         Dim NbEnt As Integer = 0
+        Dim LockedLayers As ObjectIdCollection = GetLockedLayerIds()
         BriviToShared.CsLayers.LockLayers(False)
         Dim ed As Editor = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor
         Dim db As Database = HostApplicationServices.WorkingDatabase()
@@ -175,6 +176,7 @@ Public Class CsAcTextCleaner
                 Ta.Abort()
             End Try
         End Using
+        RelockLayers(LockedLayers)
 
     End Sub
 
@@ -201,6 +203,7 @@ Public Class CsAcTextCleaner
 
     Public Sub ModRefBlock()
         Dim NbEnt As Integer = 0
+        Dim LockedLayers As ObjectIdCollection = GetLockedLayerIds()
         BriviToShared.CsLayers.LockLayers(False)
 
         Dim ed As Editor = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor
@@ -240,7 +243,33 @@ Public Class CsAcTextCleaner
                 ed.WriteMessage("ModRefBlock *Error*")
             End Try
         End Using
+        RelockLayers(LockedLayers)
 
+    End Sub
+
+    Private Function GetLockedLayerIds() As ObjectIdCollection
+        Dim Locked As New ObjectIdCollection
+        Dim db As Database = HostApplicationServices.WorkingDatabase()
+        Using Ta As Transaction = db.TransactionManager.StartTransaction()
+            Dim Lt As LayerTable = DirectCast(Ta.GetObject(db.LayerTableId, OpenMode.ForRead), LayerTable)
+            For Each LayId As ObjectId In Lt
+                Dim Ltr As LayerTableRecord = DirectCast(Ta.GetObject(LayId, OpenMode.ForRead), LayerTableRecord)
+                If Ltr.IsLocked Then Locked.Add(LayId)
+            Next
+            Ta.Commit()
+        End Using
+        Return Locked
+    End Function
+
+    Private Sub RelockLayers(ByVal Locked As ObjectIdCollection)
+        Dim db As Database = HostApplicationServices.WorkingDatabase()
+        Using Ta As Transaction = db.TransactionManager.StartTransaction()
+            For Each LayId As ObjectId In Locked
+                Dim Ltr As LayerTableRecord = DirectCast(Ta.GetObject(LayId, OpenMode.ForWrite), LayerTableRecord)
+                Ltr.IsLocked = True
+            Next
+            Ta.Commit()
+        End Using
     End Sub
 
 End Class

@@ -275,7 +275,7 @@ Public Class CsAcColorCleaner
 
   End Sub
 
-  Private Function GetLockedLayerIds() As ObjectIdCollection
+  Friend Shared Function GetLockedLayerIds() As ObjectIdCollection
 
     Dim LockedIds As New ObjectIdCollection
     Dim Db As Database = HostApplicationServices.WorkingDatabase
@@ -291,7 +291,7 @@ Public Class CsAcColorCleaner
 
   End Function
 
-  Private Sub RelockLayers(ByVal LockedIds As ObjectIdCollection)
+  Friend Shared Sub RelockLayers(ByVal LockedIds As ObjectIdCollection)
 
     Dim Db As Database = HostApplicationServices.WorkingDatabase
     Using Ta As Transaction = Db.TransactionManager.StartTransaction

@@ -117,6 +117,7 @@ Public Class CsAcTextCleaner
     ''' entity on a locked layer for write throws.
     ''' </summary>
     Private Sub ModEntity(ByVal ObjIds As Autodesk.AutoCAD.DatabaseServices.ObjectIdCollection)
+        Dim LockedLayers As ObjectIdCollection = CsAcColorCleaner.GetLockedLayerIds()
         LorbeNia.CsLayers.LockLayers(False)
         Dim Ed As Autodesk.AutoCAD.EditorInput.Editor = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor
         Dim Trans As Transaction = HostApplicationServices.WorkingDatabase.TransactionManager.StartTransaction
@@ -163,6 +164,7 @@ Public Class CsAcTextCleaner
                 Trans.Abort()
             End Try
         End Using
+        CsAcColorCleaner.RelockLayers(LockedLayers)
     End Sub
 
     ''' <summary>
@@ -189,6 +191,7 @@ Public Class CsAcTextCleaner
     ''' Cleans MText inside block definitions. Every reference to a definition shows the change.
     ''' </summary>
     Public Sub ModRefBlock()
+        Dim LockedLayers As ObjectIdCollection = CsAcColorCleaner.GetLockedLayerIds()
         LorbeNia.CsLayers.LockLayers(False)
         Dim Ed As Autodesk.AutoCAD.EditorInput.Editor = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor
         Dim Db As Database = Autodesk.AutoCAD.DatabaseServices.HostApplicationServices.WorkingDatabase
@@ -223,6 +226,7 @@ Public Class CsAcTextCleaner
             ' Disposing without a commit, as happens after an error, rolls back every change made
             ' in this transaction.
             Trans.Dispose()
+            CsAcColorCleaner.RelockLayers(LockedLayers)
         End Try
     End Sub
 
