@@ -29,7 +29,7 @@ Public Class CsAcXrefs
                 Dim Ed As Autodesk.AutoCAD.EditorInput.Editor = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor
                 Dim Trans As Transaction = Db.TransactionManager.StartTransaction
                 Try
-                    Dim xrefId As ObjectId = OtherDb.AttachXref(FromFile, "")
+                    Dim xrefId As ObjectId = OtherDb.AttachXref(FromFile, xrefName)
                     Dim otherBt As BlockTable = CType(Trans.GetObject(OtherDb.BlockTableId, OpenMode.ForRead, False), BlockTable)
                     Dim acBlkTblRec As BlockTableRecord = CType(Trans.GetObject(xrefId, OpenMode.ForWrite), BlockTableRecord)
 
@@ -40,12 +40,16 @@ Public Class CsAcXrefs
                     Trans.AddNewlyCreatedDBObject(acBRef, True)
                     ' Commit the changes
                     Trans.Commit()
+                    OtherDb.CloseInput(True)
+                    OtherDb.SaveAs(ToFile, DwgVersion.Current)
                 Catch ex As Autodesk.AutoCAD.Runtime.Exception
+                    Ed.WriteMessage(vbLf & ex.Message)
                 Finally
                     Trans.Dispose()
                     ' CloseInput(True) loads the whole drawing into memory and releases the file
                     ' handle on ToFile.
                     OtherDb.CloseInput(True)
+                    OtherDb.Dispose()
                     OtherDb = Nothing
                 End Try
             End If
@@ -67,7 +71,7 @@ Public Class CsAcXrefs
         Dim hostPath As String = "D:\XrefTest\HostTest.dwg"
 
         Dim xrefName As String = System.Io.Path.GetFileNameWithoutExtension(xrefPath)
-        Dim oDb As New Database(False, True)
+        Using oDb As New Database(False, True)
         oDb.ReadDwgFile(hostPath, FileOpenMode.OpenForReadAndWriteNoShare, True, DBNull.Value.ToString)
         Using oTr As Transaction = oDb.TransactionManager.StartTransaction
             Try
@@ -85,12 +89,14 @@ Public Class CsAcXrefs
                 ' ReadDwgFile keeps the host file open. It has to be released with CloseInput
                 ' before SaveAs can write to the same path.
                 oDb.CloseInput(True)
-                oDb.SaveAs(hostPath, DwgVersion.Current)
                 oTr.Commit()
+                oDb.SaveAs(hostPath, DwgVersion.Current)
             Catch ex As Autodesk.AutoCAD.Runtime.Exception
+                Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor.WriteMessage(vbLf & ex.Message)
             Finally
                 oTr.Dispose()
             End Try
+        End Using
         End Using
 
     End Sub
@@ -121,13 +127,18 @@ Public Class CsAcXrefs
                     Dim xNode As XrefGraphNode = xg.GetXrefNode(i)
                     If xNode.Name.ToLower = xrefName.ToLower Then
                         Dim nodeId As ObjectId = xNode.BlockTableRecordId
-                        If (nodeId.IsValid) Or Not (nodeId.IsErased) Then
-                            db.DetachXref(nodeId)
+                        If (nodeId.IsValid) AndAlso Not (nodeId.IsErased) Then
+                            Try
+                                db.DetachXref(nodeId)
+                            Catch detachEx As Autodesk.AutoCAD.Runtime.Exception
+                                Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor.WriteMessage(vbLf & detachEx.Message)
+                            End Try
                         End If
                     End If
                 Next
                 tr.Commit()
             Catch ex As Autodesk.AutoCAD.Runtime.Exception
+                Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor.WriteMessage(vbLf & ex.Message)
                 tr.Dispose()
             End Try
         End Using
