@@ -240,9 +240,6 @@ Public Class CsCtrlPosition
         ' thickness counts 2, and a spline counts each moved fit or control point.
         Dim NumEnt As Integer
 
-        ' Replacements for 3D polylines are appended here, to the current space, whichever block
-        ' owned the original.
-        Dim acBlkTblRec As BlockTableRecord = CType(acTrans.GetObject(acCurDb.CurrentSpaceId, OpenMode.ForWrite), BlockTableRecord)
         Try
             For Each ObjId As ObjectId In ObjectIds
                 Dim acEnt As Entity = acTrans.GetObject(ObjId, OpenMode.ForWrite, False)
@@ -520,8 +517,8 @@ Public Class CsCtrlPosition
                                     acFace.SetVertexAt(i, New Point3d(pt.X, pt.Y, 0))
                                     Nbl += 1
                                 End If
-                                If Nbl > 0 Then NumEnt += 1
                             Next
+                            If Nbl > 0 Then NumEnt += 1
 
                         Case Is = "AcDbPoint"
                             Dim acPoint As DBPoint = acEnt
@@ -546,7 +543,8 @@ Public Class CsCtrlPosition
                             ' of 0.
                             tPoly.SetPropertiesFrom(Polyline)
                             If tPoly.NumberOfVertices > 0 Then
-                                acBlkTblRec.AppendEntity(tPoly)
+                                Dim acOwnerRec As BlockTableRecord = CType(acTrans.GetObject(Polyline.OwnerId, OpenMode.ForWrite), BlockTableRecord)
+                                acOwnerRec.AppendEntity(tPoly)
                                 acTrans.AddNewlyCreatedDBObject(tPoly, True)
                             End If
                             ' The original is erased in every case, including when no replacement
@@ -562,6 +560,7 @@ Public Class CsCtrlPosition
                         Case Is = "AcDbRasterImage"
                             Dim RImage As RasterImage = acEnt
                             Dim basepoint As Point3d = RImage.Position
+                            If basepoint.Z <> 0 Then NumEnt += 1
                             ' The displacement runs from the image position to its XY projection,
                             ' which is (0,0,-Z). The image is moved as a whole and keeps any tilt.
                             Dim moveMatrix As Matrix3d = Matrix3d.Displacement(basepoint.GetVectorTo(New Point3d(RImage.Position.X, RImage.Position.Y, 0)))
@@ -571,16 +570,19 @@ Public Class CsCtrlPosition
                             Dim Wipeout As Wipeout = acEnt
                             If Wipeout.Position.Z <> 0 Then
                                 Flatten(Wipeout, Wipeout.Position)
+                                NumEnt += 1
                             End If
 
                         Case Is = "AcDbSolid"
                             Dim acSolid As Solid = acEnt
+                            Dim SolidMoved As Boolean = False
                             For cnt As Short = 0 To 3
                                 If acSolid.GetPointAt(cnt).Z <> 0 Then
                                     acSolid.SetPointAt(cnt, New Point3d(acSolid.GetPointAt(cnt).X, acSolid.GetPointAt(cnt).Y, 0))
+                                    SolidMoved = True
                                 End If
                             Next
-                            NumEnt += 1
+                            If SolidMoved Then NumEnt += 1
 
                         Case Else
                             ' Each unhandled class is reported once per call, so a class may be
@@ -602,6 +604,7 @@ Public Class CsCtrlPosition
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
             ed.WriteMessage("ModEntity ***Error***")
             acTrans.Abort()
+            NumEnt = 0
 
         Finally
             If Not (acTrans Is Nothing) Then
@@ -691,6 +694,7 @@ Public Class CsCtrlPosition
             For i As Integer = 0 To ptxy2dlist.Count - 1
                 NewPoly.AddVertexAt(i, ptxy2dlist(i), 0, 0, 0)
             Next
+            NewPoly.Closed = Polyline.Closed
 
             acTrans.Commit()
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
