@@ -77,8 +77,11 @@ Partial Public Class CsUpgrader
 
                     End If
                 Else
-                    Fl.LastWriteTime = New Date(2024, 5, 25)
-                    Fl.CreationTime = New Date(2024, 5, 25)
+                    Try
+                        Fl.LastWriteTime = New Date(2024, 5, 25)
+                        Fl.CreationTime = New Date(2024, 5, 25)
+                    Catch ex As UnauthorizedAccessException
+                    End Try
                 End If
             Next
             MyForm.Close()
@@ -248,20 +251,21 @@ Partial Public Class CsUpgrader
             Return True
         End If
         Dim directory As DirectoryInfo = New DirectoryInfo(Path)
-        Dim attributes As FileAttributes = File.GetAttributes(Path)
-        ' Read the fileinfo of the examined Path file
-        ' Sort out non interesting files and directories
-        If ((attributes And FileAttributes.[ReadOnly]) = FileAttributes.[ReadOnly] Or (attributes And FileAttributes.Hidden) = FileAttributes.Hidden Or (attributes And FileAttributes.System) = FileAttributes.System) Then
-            Return False
-        End If
-
         Try
+            Dim attributes As FileAttributes = File.GetAttributes(Path)
+            ' Read the fileinfo of the examined Path file
+            ' Sort out non interesting files and directories
+            If ((attributes And FileAttributes.[ReadOnly]) = FileAttributes.[ReadOnly] Or (attributes And FileAttributes.Hidden) = FileAttributes.Hidden Or (attributes And FileAttributes.System) = FileAttributes.System) Then
+                Return False
+            End If
+
             ' The ACL is read only as an access probe and its result is discarded. A denied or
             ' missing folder yields False.
             directory.GetAccessControl()
             Return True
         Catch ex As UnauthorizedAccessException
         Catch ex As DirectoryNotFoundException
+        Catch ex As FileNotFoundException
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
             MessageBox.Show(ex.Message, "Erreur inatendue", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
