@@ -135,6 +135,8 @@ Public Class FindExternalBlock
                 ' Blocks added before the failure stay in RetCol, so the caller may get a partial
                 ' list. Neither the file name nor the error is reported.
                 Ed.WriteMessage("GetListBlocExt *Error*")
+            Finally
+                If tmpdb IsNot Nothing Then tmpdb.Dispose()
             End Try
         End If
         Return RetCol
