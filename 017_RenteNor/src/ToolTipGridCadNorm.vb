@@ -244,7 +244,7 @@ Public Class ToolTipGridCadNorm
         toolTipInfo.ToolTipText = "Click ici pour tous sélectionner"
         toolTipInfo.ToolTipTitle = "Sélectionner"
         toolTipInfo.ToolTipImage = ToolTipImage.Info
-        Return False
+        Return True
     End Function
 
     Private Function PrepareRowSelectorToolTip(ByVal Element As UIElement, ByVal ToolTipInfo As UltraToolTipInfo) As Boolean
