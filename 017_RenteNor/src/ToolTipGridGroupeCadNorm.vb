@@ -237,7 +237,7 @@ Public Class ToolTipGridGroupeCadNorm : Inherits ToolTipGridBase
       toolTipInfo.ToolTipText = "Click ici pour tous sélectionner"
       toolTipInfo.ToolTipTitle = "Sélectionner"
       toolTipInfo.ToolTipImage = ToolTipImage.Info
-      Return False
+      Return True
     End If
   End Function
 
