@@ -313,9 +313,8 @@ Public Class ToolTipGridLyConvert
         toolTipInfo.ToolTipTitle = "Sélectionner"
         toolTipInfo.ToolTipImage = ToolTipImage.Info
 
-        ' Returns False after filling the info, so the chain goes on to PrepareRowSelectorToolTip
-        ' and PrepareGridToolTip. Either one may replace these values.
-        Return False
+        ' Returns True after filling the info, so no later handler replaces these values.
+        Return True
 
     End Function
     ''' <summary>
