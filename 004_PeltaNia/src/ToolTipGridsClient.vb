@@ -184,8 +184,7 @@ Public Class ToolTipGridsClient
         ' Strict off.
         Cell = CellUIElement.GetContext(GetType(Infragistics.Win.UltraWinGrid.UltraGridCell))
         Row = Cell.Row
-        ' For other columns no title or text is set, yet the cell still returns True. That keeps
-        ' later helpers from handling it.
+        ' A column not listed returns False and leaves the element to the later helpers.
         Select Case Cell.Column.Key
             Case "NoPrincipal"
                 ToolTipInfo.ToolTipTitle = "NoPrincipal"
@@ -195,6 +194,8 @@ Public Class ToolTipGridsClient
                 ' For example, a cell showing "12.50" gives "Tarif : 12.50", which is the
                 ' formatted text rather than the raw value.
                 ToolTipInfo.ToolTipText = "Tarif : " & Cell.Text
+            Case Else
+                Return False
         End Select
         ToolTipInfo.ToolTipImage = Infragistics.Win.ToolTipImage.Info
 

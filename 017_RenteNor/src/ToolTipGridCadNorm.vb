@@ -123,10 +123,11 @@ Public Class ToolTipGridCadNorm
                 ToolTipInfo.ToolTipTitle = "Nom du Calque SIA"
                 ToolTipInfo.ToolTipText = "Cliquez ici pour éditer la structure du calque"
                 ToolTipInfo.ToolTipImage = ToolTipImage.Info
+            Case Else
+                Return False
         End Select
 
-        ' Returns True for every edit button. For a column not listed, ToolTipInfo keeps what it
-        ' came in with and the later preparers are skipped.
+        ' A column not listed returns False and leaves the element to the later preparers.
         Return True
     End Function
 
@@ -177,10 +178,11 @@ Public Class ToolTipGridCadNorm
             Case "LineWeight"
                 ToolTipInfo.ToolTipTitle = "Epaisseur de ligne"
                 ToolTipInfo.ToolTipText = "Spécifiez ou sélectionnez une Epaisseur de ligne dans la Liste"
+            Case Else
+                Return False
         End Select
 
-        ' Columns not listed still get the Info image and return True, keeping the title and text
-        ' passed in.
+        ' A column not listed returns False and leaves the element to the later preparers.
         ToolTipInfo.ToolTipImage = ToolTipImage.Info
 
         Return True

@@ -177,9 +177,10 @@ Public Class ToolTipGridLyIsolGroupe : Inherits ToolTipGridBase
       ElseIf Cell.Column.Key = "Description" Then
         ToolTipInfo.ToolTipTitle = "Description"
         ToolTipInfo.ToolTipText = "Spécifiez une description du groupe"
+      Else
+        Return False
       End If
-      ' A column not listed above keeps whatever title and text the ToolTipInfo already held, yet
-      ' the helper still returns True and gets the Info image.
+      ' A column not listed above returns False and leaves the element to the later helpers.
       ToolTipInfo.ToolTipImage = ToolTipImage.Info 'Or you can use ToolTipImage.Custom with a custom image list.
       Return True
     End If
@@ -246,7 +247,7 @@ Public Class ToolTipGridLyIsolGroupe : Inherits ToolTipGridBase
       toolTipInfo.ToolTipText = "Click ici pour tous sélectionner"
       toolTipInfo.ToolTipTitle = "Sélectionner"
       toolTipInfo.ToolTipImage = ToolTipImage.Info
-      Return False
+      Return True
     End If
   End Function
 
