@@ -1728,13 +1728,15 @@ Public Class AcCommands
                                     Dim User As String = "Voulez-vous mettre à l'échelle le dessin ?."
                                     Select Case MessageBox.Show("Le Facteur d'échelle mesuré est différent de 1 !." & vbCrLf & User, "Mise à l'échelle du dessin", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                                         Case System.Windows.Forms.DialogResult.Yes
-                                            ' Drawing, dimension styles and global linetype scale
-                                            ' all use the same factor. When IsConvertUnits is set,
+                                            ' The drawing takes the scale factor; the dimension
+                                            ' styles and the global linetype scale take the
+                                            ' dialog's fields, the same factor unless the user
+                                            ' typed another. When IsConvertUnits is set,
                                             ' ConvertInsUnits then replaces the INSUNITS written
                                             ' above.
                                             LorbeNia.CsAcFunctions.SetScaleFactor(.ScaleFactor)
-                                            CsDimStyle.ScaleDimStyles(.ScaleFactor)
-                                            CsLineType.ScaleLtGlobaleScale(.ScaleFactor)
+                                            CsDimStyle.ScaleDimStyles(.DimStyleScale)
+                                            CsLineType.ScaleLtGlobaleScale(.LtGlobaleScale)
                                             If .IsConvertUnits Then acCurDb.Insunits = .ConvertInsUnits
                                             Ed.UpdateScreen()
                                             ' Regenaire la vue

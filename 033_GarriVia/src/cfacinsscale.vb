@@ -75,8 +75,10 @@ Public Class CFAcInsScale
     <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)> _
     Public Property DimStyleScale() As Double
         Get
-            ' Reads the editor, so a value typed by the user is what the caller gets.
+            ' Reads the editor, so a value typed by the user is what the caller gets; the value
+            ' computed by SetScaleFactor gives the unrounded drawing scale.
             m_DimStyleScale = CType(ChpDimStyleScale.Value, Double)
+            If m_DimStyleScale = Math.Round(m_ScaleFactor, m_Digits) Then m_DimStyleScale = m_ScaleFactor
             Return m_DimStyleScale
         End Get
         Set(ByVal Value As Double)
@@ -89,6 +91,7 @@ Public Class CFAcInsScale
     Public Property LtGlobaleScale() As Double
         Get
             m_LtGlobaleScale = CType(ChpLtGlobaleScale.Value, Double)
+            If m_LtGlobaleScale = Math.Round(m_ScaleFactor, m_Digits) Then m_LtGlobaleScale = m_ScaleFactor
             Return m_LtGlobaleScale
         End Get
         Set(ByVal Value As Double)
@@ -155,9 +158,14 @@ Public Class CFAcInsScale
         Select Case CType(sender, Infragistics.Win.Misc.UltraButton).Name
             Case "BtnAnnuler"
             Case "BtnOk"
-                ' Recomputes before the dialog closes; this also rewrites the dimension-style and
-                ' linetype fields with the drawing scale.
+                ' Recomputes before the dialog closes; a dimension-style or linetype value that the
+                ' user typed (one that differs from the computed scale) is kept.
+                Dim oldScale As Double = Math.Round(m_ScaleFactor, m_Digits)
+                Dim dimScale As Double = CType(ChpDimStyleScale.Value, Double)
+                Dim ltScale As Double = CType(ChpLtGlobaleScale.Value, Double)
                 SetScaleFactor()
+                If dimScale <> oldScale Then DimStyleScale = dimScale
+                If ltScale <> oldScale Then LtGlobaleScale = ltScale
         End Select
     End Sub
 
@@ -178,9 +186,9 @@ Public Class CFAcInsScale
             m_Mesure = 1
             m_ScaleFactor = CsAcUnits.GetConvertScale(m_InsUnits, m_ConvertInsUnits)
         Else
-            ' Negative entries become positive; non-numeric text makes CDbl throw.
-            m_Mesure = Math.Abs(CDbl(ChpMesure.Text))
-            m_Distance = Math.Abs(CDbl(ChpDistance.Text))
+            ' Negative entries become positive; non-numeric text counts as zero.
+            m_Mesure = Math.Abs(If(IsNumeric(ChpMesure.Text), CDbl(ChpMesure.Text), 0.0))
+            m_Distance = Math.Abs(If(IsNumeric(ChpDistance.Text), CDbl(ChpDistance.Text), 0.0))
 
             ' A zero would make the ratio infinite or zero, so it is replaced by 1 and the field
             ' is reset to show that.
