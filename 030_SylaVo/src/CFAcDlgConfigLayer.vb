@@ -21,7 +21,7 @@ Public Class CFAcDlgConfigLayer
 
     Private Sub ChpGroupeName_OnValidated(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ChpGroupeName.OnValidated
         ' Option Compare Text makes this case-insensitive, so a case-only rename skips the check.
-        If EditMode And ChpGroupeName.Text <> HoldValue Then
+        If Not EditMode OrElse ChpGroupeName.Text <> HoldValue Then
             If ExitGroupe(ChpGroupeName.Text) Then
                 MessageBox.Show("Ce Groupe existe déjà !.", Me.Text.Trim, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 ' Cancel keeps focus in the name field.

@@ -27,7 +27,7 @@ Public Class CFAcDlgConfigLayer
 
     ' Option Compare Text makes this comparison case-insensitive, so changing only the letter case
     ' of the held name skips the duplicate check.
-    If EditMode And ChpGroupeName.Text <> HoldValue AndAlso ExitGroupe(ChpGroupeName.Text) Then
+    If (Not EditMode OrElse ChpGroupeName.Text <> HoldValue) AndAlso ExitGroupe(ChpGroupeName.Text) Then
       MessageBox.Show("Ce Groupe existe déjà !.", Me.Text.Trim, MessageBoxButtons.OK, MessageBoxIcon.Warning)
       e.Cancel = True
     End If
