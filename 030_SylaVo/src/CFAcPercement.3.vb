@@ -210,6 +210,7 @@ Partial Public Class CFAcPercement
             ' FormLoaded stays False.
             FormLoaded = True
         Catch ex As Exception
+            m_EnabledEvents = False
             MessageBox.Show("Une Erreur c'est produite lors de l'initialisation des percements !.", "Initialisation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub

@@ -546,6 +546,7 @@ System.ComponentModel.DesignerSerializationVisibility.Hidden)>
 			m_OpenDwg = False
 			FormLoaded = True
 		Catch ex As Exception
+			m_EnabledEvents = False
 			MessageBox.Show("Une Erreur c'est produite lors de l'initialisation des percements !.", "Initialisation Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 		End Try
 
