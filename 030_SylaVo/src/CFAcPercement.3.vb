@@ -511,7 +511,9 @@ Partial Public Class CFAcPercement
                     m_EnabledTranparencyEvents = False
                 End If
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message)
+            Finally
+                m_EnabledTranparencyEvents = False
             End Try
         End If
 
@@ -553,7 +555,9 @@ Partial Public Class CFAcPercement
                 End If
 
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message)
+            Finally
+                m_EnabledTranparencyEvents = False
             End Try
 
         End If

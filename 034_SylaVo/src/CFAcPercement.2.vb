@@ -891,7 +891,9 @@ System.ComponentModel.DesignerSerializationVisibility.Hidden)>
 				m_EnabledTranparencyEvents = False
 			End If
 		Catch ex As Exception
-
+			MessageBox.Show(ex.Message)
+		Finally
+			m_EnabledTranparencyEvents = False
 		End Try
 
 	End Sub

@@ -180,8 +180,9 @@ Partial Public Class CFAcPercement
          End If
 
       Catch ex As Exception
-
-
+         MessageBox.Show(ex.Message)
+      Finally
+         m_EnabledTranparencyEvents = False
       End Try
 
 
