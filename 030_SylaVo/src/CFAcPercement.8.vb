@@ -82,7 +82,8 @@ Partial Public Class CFAcPercement
             SetOptHVLayers()
 
         Catch ex As System.Exception
-
+            ClearList()
+            MessageBox.Show(ex.Message, "Liste des calques", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub

@@ -443,8 +443,8 @@ Partial Public Class CFAcPercement
 	End Function
 
 	''' <summary>
-	''' All six lists get the same layers in the same order. Any exception is discarded, and the
-	''' remaining steps, including SetLayersValues, are then skipped.
+	''' All six lists get the same layers in the same order. On an exception the lists are emptied
+	''' and the error is shown; the remaining steps, including SetLayersValues, are skipped.
 	''' </summary>
 	Private Sub InitLstLayers()
 		'---------------------
@@ -506,7 +506,8 @@ Partial Public Class CFAcPercement
 			Me.SetOptHVLayers()
 
 		Catch ex As Exception
-
+			Me.ClearList()
+			MessageBox.Show(ex.Message, "Liste des calques", MessageBoxButtons.OK, MessageBoxIcon.Error)
 		End Try
 
 	End Sub
