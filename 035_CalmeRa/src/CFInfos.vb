@@ -232,7 +232,7 @@ Public Class CFInfos
     End Sub
     Private Sub LstIDApplication_SelectedIndexChanged(sender As Object, e As EventArgs) Handles LstIDApplication.SelectedIndexChanged
 
-        ChpVersion.Text = LstVersion.Text
+        If LstVersion.Items.Count > 0 Then ChpVersion.Text = LstVersion.Text
         ' Only the details under the chosen identifier are reread. The identifier list is kept.
         ChpIDApplication.Text = LstIDApplication.Text
 
