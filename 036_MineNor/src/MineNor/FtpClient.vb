@@ -365,7 +365,7 @@ Public Class FtpClient
             m_FileIndex = i
             ' The local file name is taken from the remote path. An existing local copy is deleted
             ' unless it can be resumed.
-            DownloadFile(RemoteFiles(i), IO.Path.Combine(LocalPath, IO.Path.GetFileName(RemoteFiles(i))), ResumeDownload, 1024)
+            DownloadFile(RemoteFiles(i), IO.Path.Combine(LocalPath, IO.Path.GetFileName(RemoteFiles(i))), ResumeDownload, Buffer)
 
         Next
     End Sub
@@ -398,6 +398,8 @@ Public Class FtpClient
         'et determination d'une offset secondaire pour reprendre les téléchargements
         ' http://www.codeproject.com/Articles/2106/Simple-Background-File-Copy
         m_Cancel = False
+        Dim response As FtpWebResponse = Nothing
+        Dim streamLocal As FileStream = Nothing
         Try
 
             CreateFtpWebRequest(FtpUriUtils.CombineUri(m_BaseAddress, RemoteFile))
@@ -407,7 +409,9 @@ Public Class FtpClient
 
             ' Resume applies only when the local file is shorter than RemoteFileSize. For example,
             ' local 4000 and remote 10000 gives offset 4000. An equal or larger local file,
-            ' ResumeDownload False, or a size of 0 deletes it and downloads from zero.
+            ' ResumeDownload False, or a size of 0 deletes it once the server answers and downloads
+            ' from zero, unless IfResumeFailedOverwriteFile is False for a requested resume.
+            Dim deleteLocal As Boolean = False
             If File.Exists(LocalFilePath) Then
 
                 If ResumeDownload = True AndAlso New IO.FileInfo(LocalFilePath).Length < RemoteFileSize Then
@@ -415,19 +419,22 @@ Public Class FtpClient
                     ' ContentOffset must be set before GetResponse starts the request. The server
                     ' then sends only the bytes from this offset.
                     m_WebClient.ContentOffset = New IO.FileInfo(LocalFilePath).Length
+                ElseIf ResumeDownload = False OrElse m_OverwriteIfResumeFailed Then
+                    deleteLocal = True
                 Else
-                    File.Delete(LocalFilePath)
+                    Return False
                 End If
 
             End If
 
 
-            Dim response As FtpWebResponse = CType(m_WebClient.GetResponse(), FtpWebResponse)
+            response = CType(m_WebClient.GetResponse(), FtpWebResponse)
+            If deleteLocal Then File.Delete(LocalFilePath)
             Dim responseStream As Stream = response.GetResponseStream()
 
             ' Append creates the file when missing and writes after existing bytes. Resumed data
             ' therefore follows the partial file, and a deleted file restarts at zero.
-            Dim streamLocal = New FileStream(LocalFilePath, FileMode.Append, FileAccess.Write, FileShare.None, Buffer)
+            streamLocal = New FileStream(LocalFilePath, FileMode.Append, FileAccess.Write, FileShare.None, Buffer)
             Dim binaryLocalWriter = New BinaryWriter(streamLocal)
 
             Dim byteBuffer() As Byte = New Byte(Buffer - 1) {}
@@ -484,6 +491,15 @@ Public Class FtpClient
             ' Status contains the error code.
             RaiseEvent ErrorMessage(Me, New FtpErrorMessageEventArgs(e.Message))
 
+        Finally
+            ' Releases the local file and the response after an error or a cancel as well.
+            If streamLocal IsNot Nothing Then streamLocal.Dispose()
+            If response IsNot Nothing Then
+                Try
+                    response.Close()
+                Catch ex As WebException
+                End Try
+            End If
         End Try
     End Function
     ''' <summary>
@@ -498,7 +514,7 @@ Public Class FtpClient
     Public Function DownloadFile(ByVal RemoteFile As String, ByVal LocalFilePath As String, ByVal ResumeDownload As Boolean, Optional ByVal Buffer As Integer = 1024) As Boolean
 
         ' Costs an extra listing request. A size of 0, when no entry matched, disables resume and
-        ' forces a full download.
+        ' forces a full download unless IfResumeFailedOverwriteFile is False.
         Dim filesize As Long = GetFileSize(RemoteFile)
         Return DownloadFile(RemoteFile, filesize, LocalFilePath, ResumeDownload, Buffer)
 
@@ -510,7 +526,7 @@ Public Class FtpClient
             m_FileIndex = i
             ' Path.Combine joins with a backslash on Windows unless RemotePath already ends with a
             ' separator.
-            UploadFile(LocalFiles(i), IO.Path.Combine(RemotePath, IO.Path.GetFileName(LocalFiles(i))), 1024)
+            UploadFile(LocalFiles(i), IO.Path.Combine(RemotePath, IO.Path.GetFileName(LocalFiles(i))), Buffer)
 
         Next
     End Sub
@@ -525,6 +541,8 @@ Public Class FtpClient
     Public Function UploadFile(ByVal LocalFile As String, ByVal RemoteFilePath As String, Optional ByVal Buffer As Integer = 1024) As Boolean
 
         Dim fstream As FileStream = Nothing
+        Dim remoteStream As Stream = Nothing
+        m_Cancel = False
 
         Try
             ' FileInfo.Length throws FileNotFoundException for a missing file. That exception is
@@ -543,7 +561,7 @@ Public Class FtpClient
             fstream = New FileStream(LocalFile, FileMode.Open, FileAccess.Read, FileShare.Read, Buffer)
             Dim filestreamLocal As New BinaryReader(fstream)
 
-            Dim remoteStream As Stream = m_WebClient.GetRequestStream()
+            remoteStream = m_WebClient.GetRequestStream()
             Dim byteBuffer() As Byte = New Byte(Buffer - 1) {}
             Dim nLen As Integer = 1
             Do While nLen > 0
@@ -552,10 +570,16 @@ Public Class FtpClient
                 remoteStream.Write(byteBuffer, 0, nLen)
                 ' Both transfer directions pass source before destination, so here LocalFile comes
                 ' first.
-                RaiseEvent Transfert(Me, New FtpTransfertEventArgs(TransfertMode.Upload, LocalFile, RemoteFilePath, filesize, filestreamLocal.BaseStream.Position, m_FileIndex, m_Cancel))
+                Dim updateArgs As New FtpTransfertEventArgs(TransfertMode.Upload, LocalFile, RemoteFilePath, filesize, filestreamLocal.BaseStream.Position, m_FileIndex, m_Cancel)
+                RaiseEvent Transfert(Me, updateArgs)
 
 
                 Application.DoEvents()
+                If updateArgs.Cancel OrElse m_Cancel Then
+                    m_Cancel = True
+                    nLen = 0
+                    m_WebClient.Abort()
+                End If
 
             Loop
 
@@ -569,7 +593,7 @@ Public Class FtpClient
             fstream.Dispose()
 
             RaiseEvent TransfertCompleted(Me, New EventArgs)
-            Return True
+            Return Me.m_Cancel = False
 
         Catch e As WebException
 
@@ -582,6 +606,16 @@ Public Class FtpClient
                 fstream.Dispose()
             End If
 
+        Finally
+            If Not fstream Is Nothing Then
+                fstream.Dispose()
+            End If
+            If Not remoteStream Is Nothing Then
+                Try
+                    remoteStream.Dispose()
+                Catch ex As WebException
+                End Try
+            End If
         End Try
 
     End Function
