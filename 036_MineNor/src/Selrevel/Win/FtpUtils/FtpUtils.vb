@@ -218,8 +218,6 @@ Public Class FtpUtils
                     blnRet = True
                 End If
 
-                blnRet = True
-
             Catch ex As Exception
                 ' Gérer les erreurs de téléchargement
                 Throw
@@ -338,9 +336,8 @@ Public Class FtpUtils
         Dim blnRet As Boolean = False
         Try
             ' Telechargement du Fichier de versions et identifiants depuis le serveur FTP
-            Await DownloadFtpDatasAsync()
+            blnRet = Await DownloadFtpDatasAsync()
             IsIdentFound()
-            blnRet = True
         Catch ex As Exception
 
         End Try
@@ -386,8 +383,6 @@ Public Class FtpUtils
                 If SetDatasIdents(TempFilePath) Then
                     blnRet = True
                 End If
-
-                blnRet = True
 
             Catch ex As Exception
                 ' Gérer les erreurs de téléchargement
