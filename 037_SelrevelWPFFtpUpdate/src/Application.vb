@@ -5,11 +5,13 @@ Imports System.Windows
 
 Partial Public Class App
 
+    Private Shared iMutex As Mutex
+
     <STAThread()> _
     Private Sub App_Startup(ByVal sender As Object, ByVal e As Windows.StartupEventArgs)
         Dim InstanceIsFirst As Boolean
         ' InstanceIsFirst is True only when this call created the named mutex.
-        Dim iMutex As New Mutex(True, "f93baf51-ecfd-4f28-83fc-ffa2e817b80c", InstanceIsFirst)
+        iMutex = New Mutex(True, "f93baf51-ecfd-4f28-83fc-ffa2e817b80c", InstanceIsFirst)
 
         If Not InstanceIsFirst Then
             Environment.Exit(0)
