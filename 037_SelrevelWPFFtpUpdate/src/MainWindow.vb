@@ -748,7 +748,8 @@ Implements INotifyPropertyChanged
     Public Async Function DownloadFileAsyncWithProgress(LocalPath As String, FtpFilePath As String, FtpFileName As String) As Task
         ' Annuler un téléchargement précédent s'il y en a un
         If m_cts IsNot Nothing Then m_cts.Cancel()
-        m_cts = New CancellationTokenSource()
+        Dim cts As New CancellationTokenSource()
+        m_cts = cts
 
         ' Définir le chemin FTP complet
         Dim remoteFilePath = Path.Combine(FtpFilePath, FtpFileName).Replace("\", "/")
@@ -758,7 +759,7 @@ Implements INotifyPropertyChanged
 
             Try
                 ' Connexion au serveur FTP
-                Await client.Connect(m_cts.Token)
+                Await client.Connect(cts.Token)
 
                 ' Vérifie si le fichier existe
                 If Not Await client.FileExists(remoteFilePath) Then
@@ -775,14 +776,14 @@ Implements INotifyPropertyChanged
                                                                    End Sub)
 
                 ' Téléchargement du fichier
-                Await client.DownloadFile(LocalPath, remoteFilePath, FtpLocalExists.Overwrite, FtpVerify.None, progressHandler, m_cts.Token)
+                Await client.DownloadFile(LocalPath, remoteFilePath, FtpLocalExists.Overwrite, FtpVerify.None, progressHandler, cts.Token)
 
             Catch ex As Exception
                 Throw
             Finally
                 ' Nettoyer le token après usage
-                m_cts.Dispose()
-                m_cts = Nothing
+                cts.Dispose()
+                If m_cts Is cts Then m_cts = Nothing
             End Try
         End Using
     End Function
@@ -875,6 +876,8 @@ Implements INotifyPropertyChanged
             End If
         End If
 
+        If iResult <> FtpClientResult.FtpClientOk Then SetStatusButtons(StatusButtons.Start)
+
         Return iResult
 
     End Function
@@ -906,7 +909,7 @@ Implements INotifyPropertyChanged
 
         Try
             ' Appeler la méthode de téléchargement asynchrone
-            Await DownloadFileAsyncWithProgress(iTempFile, iFtpPath, iPath)
+            Await DownloadFileAsyncWithProgress(iTempFile, iFtpPath, m_FileDownload)
             iResult = FtpClientResult.FtpClientDownOk
 
         Catch exs As OperationCanceledException
@@ -1143,42 +1146,49 @@ Implements INotifyPropertyChanged
         ' Se connecter au serveur
         DataVersion = New ObservableCollection(Of VersionItem)()
         Dim DownLoadVersion As String = String.Empty
-        Dim client As New AsyncFtpClient(m_FtpHost, m_FtpUser, m_FtpPassword)
-        Dim BasePath As String = "/data/download/SELREVEL"
-        Select Case m_TypeLicence
-            Case TypeLicence.SELREVEL
-                BasePath = "/data/download/SELREVEL/LastFull"
-            Case TypeLicence.Petrochimie
-                BasePath = "/data/download/BRIROREN/LastFull"
-            Case TypeLicence.DwgCleanTools
-                BasePath = "/data/download/DWGCLEANTOOLS/LastFull"
-        End Select
-        Await client.AutoConnect()
+        Using client As New AsyncFtpClient(m_FtpHost, m_FtpUser, m_FtpPassword)
+            Dim BasePath As String = "/data/download/SELREVEL"
+            Select Case m_TypeLicence
+                Case TypeLicence.SELREVEL
+                    BasePath = "/data/download/SELREVEL/LastFull"
+                Case TypeLicence.Petrochimie
+                    BasePath = "/data/download/BRIROREN/LastFull"
+                Case TypeLicence.DwgCleanTools
+                    BasePath = "/data/download/DWGCLEANTOOLS/LastFull"
+            End Select
+            Try
+                Await client.AutoConnect()
 
-        ' Lister les dossiers à la racine
-        Dim rootItems = Await client.GetListing(BasePath)
-        For Each item In rootItems
-            If item.Type = FtpObjectType.Directory Then
-                ' Lister le contenu du sous-dossier
-                DownLoadVersion = String.Empty
+                ' Lister les dossiers à la racine
+                Dim rootItems = Await client.GetListing(BasePath)
+                For Each item In rootItems
+                    If item.Type = FtpObjectType.Directory Then
+                        ' Lister le contenu du sous-dossier
+                        DownLoadVersion = String.Empty
 
-                Dim subItems = Await client.GetListing(item.FullName)
-                For Each subItem In subItems
-                    ' Vérifier si cest un fichier ZIP
-                    If subItem.Type = FtpObjectType.File Then
-                        DownLoadVersion = subItem.Name
-                    End If
-                    If Not DownLoadVersion = String.Empty Then
+                        Dim subItems = Await client.GetListing(item.FullName)
+                        For Each subItem In subItems
+                            ' Vérifier si cest un fichier ZIP
+                            If subItem.Type = FtpObjectType.File Then
+                                DownLoadVersion = subItem.Name
+                            End If
+                            If Not DownLoadVersion = String.Empty Then
 
-                        DataVersion.Add(New VersionItem() With {.Version = item.Name, .FileName = DownLoadVersion, .FtpPath = item.FullName})
-                        Exit For
+                                DataVersion.Add(New VersionItem() With {.Version = item.Name, .FileName = DownLoadVersion, .FtpPath = item.FullName})
+                                Exit For
+                            End If
+                        Next
                     End If
                 Next
-            End If
-        Next
 
-        ' Déconnexion
-        Await client.Disconnect()
+                ' Déconnexion
+                Await client.Disconnect()
+            Catch ex As Exception
+                MessageBox.Show("Erreur FTP : " & ex.Message, "Téléchargement du fichier",
+                                MessageBoxButton.OK, MessageBoxImage.Error)
+                Return
+            End Try
+        End Using
 
         Dim DownLoadVersion20XX As VersionItem = Nothing
 
@@ -1245,6 +1255,9 @@ Implements INotifyPropertyChanged
 
         Catch ex As Exception
             iResult = FtpClientResult.FtpClientNotSetupFile
+            Sb.Append(vbCrLf)
+            Sb.Append("Téléchargement a échoué.. " & ex.Message)
+            Status = Sb.ToString
 
         End Try
 
