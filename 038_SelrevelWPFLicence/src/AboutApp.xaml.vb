@@ -393,7 +393,8 @@ Partial Public Class AboutApp
             OpenLicenseManager = True
             Me.Close()
         Catch ex As System.Exception
-
+            Status = "Erreur..."
+            MessageBox.Show(String.Format("Une erreur c'est produite lors de l'enregistrement du paramètre.{0}{0}{1}", vbNewLine, ex.Message), "AboutApp", MessageBoxButton.OK, MessageBoxImage.Error)
         End Try
 
     End Sub
@@ -442,7 +443,7 @@ Partial Public Class AboutApp
             End If
 
             Dim vers = ParentAssembyInfos.Version
-            Call String.Format("{0}.{1}.{2}", vers.Major, Format(vers.Minor, "00"), Format(vers.MajorRevision, "00"))
+            CurVersion = String.Format("{0}.{1}.{2}", vers.Major, Format(vers.Minor, "00"), Format(vers.MajorRevision, "00"))
 
             ' This text stays for any status not listed below.
             InfoLicense = "Aucune Info..."
