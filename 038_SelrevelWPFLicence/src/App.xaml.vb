@@ -6,13 +6,16 @@ Imports System.Windows.Media.Animation
 
 Class App
 
+    ' Held for the lifetime of the application so the named mutex stays open.
+    Private mutex As System.Threading.Mutex
+
     <STAThread>
     Private Sub App_Startup(sender As Object, e As StartupEventArgs)
 
         ' A second launch finds this named mutex already held and exits with code 0 before any
         ' window opens.
         Dim createNew As Boolean
-        Dim mutex As New System.Threading.Mutex(True, "504bf4e2-9c92-4ed9-bbfc-fa5733a2baf8", createNew)
+        mutex = New System.Threading.Mutex(True, "504bf4e2-9c92-4ed9-bbfc-fa5733a2baf8", createNew)
         If Not createNew Then Environment.Exit(0)
 
         'si passage de parametres,ici ouverture about box
