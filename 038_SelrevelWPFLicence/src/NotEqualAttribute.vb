@@ -23,7 +23,7 @@ Public Class NotEqualAttribute : Inherits ValidationAttribute
 
         ' Compares ToString text ordinally, so values of different types that print alike count as
         ' equal, and case matters.
-        If value.ToString().Equals(vFieldTwoValue.ToString()) Then
+        If String.Equals(value?.ToString(), vFieldTwoValue?.ToString()) Then
             Dim vMessage = $"{validationContext.MemberName} should not be equal to {OtherPropertyName}."
             vReturn = New ValidationResult(vMessage)
         else
