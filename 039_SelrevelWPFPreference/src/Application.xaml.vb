@@ -6,6 +6,8 @@ Imports System.Windows
 ''' </summary>
 Partial Public Class App
 
+    Private m As Mutex
+
     <STAThread>
     Private Sub App_Startup(sender As Object, e As StartupEventArgs)
 
@@ -13,7 +15,7 @@ Partial Public Class App
 
         ' A second instance finds this named mutex already owned, so hasHandle stays False and
         ' it exits with code 0 before any window opens.
-        Dim m As New Mutex(True, "62546352-ae38-4484-a9aa-365f4307f9d6", hasHandle)
+        m = New Mutex(True, "62546352-ae38-4484-a9aa-365f4307f9d6", hasHandle)
 
         If hasHandle = False Then
             Environment.Exit(0)
