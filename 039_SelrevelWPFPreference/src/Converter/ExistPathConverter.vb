@@ -17,10 +17,10 @@ Namespace Converter
 
             'cette implementation est utilisée en binding On/Oneway
             'on peut mettre en paramètres ce que l'on veut
-            Dim Folder As String = value.ToString()
+            Dim Folder As String = If(value Is Nothing, String.Empty, value.ToString())
             ' True signals an error: the folder is missing or empty. There is no support root
             ' substitution here, so ..\Data is tested against the current directory, and a Nothing
-            ' value throws at ToString.
+            ' value is treated as empty.
             Dim bExist As Boolean = Not IO.Directory.Exists(Folder) Or Folder = String.Empty
 
             Return (bExist)
