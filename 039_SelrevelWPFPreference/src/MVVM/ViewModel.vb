@@ -641,7 +641,7 @@ Public Class ViewModel : Inherits ViewBase(Of ViewModel)
 
         m_ApplyCmd = New RelayCommand(
             Sub(Parameter)
-                ' Any exception ends the command with no message and leaves DataChanged as it was.
+                ' Any exception ends the command, shows its message in Status and leaves DataChanged as it was.
                 Try
 
                     ' Nothing is saved unless the user answers Yes.
@@ -653,7 +653,7 @@ Public Class ViewModel : Inherits ViewBase(Of ViewModel)
                         Status = "..."
                     End If
                 Catch ex As Exception
-
+                    Status = ex.Message
                 End Try
             End Sub,
             AddressOf CanApply)
@@ -669,7 +669,7 @@ Public Class ViewModel : Inherits ViewBase(Of ViewModel)
                         Status = "..."
                     End If
                 Catch ex As Exception
-
+                    Status = ex.Message
                 End Try
 
             End Sub,
@@ -686,7 +686,7 @@ Public Class ViewModel : Inherits ViewBase(Of ViewModel)
                     ' The command parameter must be the Window itself.
                     CType(Parameter, Window).Close()
                 Catch ex As Exception
-
+                    Status = ex.Message
                 End Try
 
             End Sub,

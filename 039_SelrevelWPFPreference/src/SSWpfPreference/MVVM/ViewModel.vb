@@ -502,7 +502,7 @@ Public Class ViewModel
                                                   End If
                                               End If
                                           Catch ex As Exception
-
+                                              Status = ex.Message
                                           End Try
 
                                       End Sub _
@@ -518,7 +518,7 @@ Public Class ViewModel
                                                     Status = "..."
                                                 End If
                                             Catch ex As Exception
-
+                                                Status = ex.Message
                                             End Try
                                         End Sub _
                             , Function(Parameter) CanDefault(Parameter))
@@ -535,7 +535,7 @@ Public Class ViewModel
                                               ' Fermeture de la fenêtre
                                               Application.Current.Windows.Cast(Of Window).Single(Function(w) w.DataContext Is Me).Close()
                                           Catch ex As Exception
-
+                                              Status = ex.Message
                                           End Try
                                       End Sub _
                             , Function(Parameter) CanClose(Parameter))
