@@ -240,4 +240,99 @@ Public Class RenteNorTests
             Directory.Delete(Dir, True)
         End Try
     End Sub
+
+    ''' <summary>The tool tip of the grid GridName of Frm once the mouse rests on the point of the grid that At gives
+    ''' (the tab page that holds the grid shown first).</summary>
+    Private Shared Function Hover(Frm As Form, GridName As String, At As Func(Of DataGridView, Drawing.Point)) As Infragistics.Win.UltraWinToolTip.UltraToolTipInfo
+        Dim Grid = Find(Of Control)(Frm, GridName)
+        Dim Parent As Control = Grid
+        Do While Parent IsNot Nothing
+            If TypeOf Parent Is TabPage AndAlso TypeOf Parent.Parent Is TabControl Then CType(Parent.Parent, TabControl).SelectedTab = CType(Parent, TabPage)
+            Parent = Parent.Parent
+        Loop
+        Application.DoEvents()
+        Dim View = Grid.Controls.OfType(Of DataGridView)().Single()
+        Dim P = At(View)
+        GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(View, {New MouseEventArgs(MouseButtons.None, 0, P.X, P.Y, 0)})
+        Dim Manager = CType(Frm.GetType().GetProperty("UltraToolTipManager", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Frm), Infragistics.Win.UltraWinToolTip.UltraToolTipManager)
+        Return Manager.GetUltraToolTip(Grid)
+    End Function
+
+    ''' <summary>The row selectors' header (top left corner of the grid).</summary>
+    Private Shared ReadOnly TopLeft As Func(Of DataGridView, Drawing.Point) = Function(V) New Drawing.Point(V.RowHeadersWidth \ 2, V.ColumnHeadersHeight \ 2)
+
+    ''' <summary>The header of the first column shown.</summary>
+    Private Shared ReadOnly FirstHeader As Func(Of DataGridView, Drawing.Point) =
+        Function(V)
+            Dim R = V.GetCellDisplayRectangle(V.Columns.Cast(Of DataGridViewColumn)().Where(Function(C) C.Visible).OrderBy(Function(C) C.DisplayIndex).First().Index, -1, False)
+            Return New Drawing.Point(R.X + R.Width \ 2, R.Y + R.Height \ 2)
+        End Function
+
+    ''' <summary>The cell of Column in the first row.</summary>
+    Private Shared Function CellOf(Column As String) As Func(Of DataGridView, Drawing.Point)
+        Return Function(V)
+                   Dim R = V.GetCellDisplayRectangle(V.Columns(Column).Index, 0, False)
+                   Return New Drawing.Point(R.X + R.Width \ 2, R.Y + R.Height \ 2)
+               End Function
+    End Function
+
+    Private Shared Function LyIsolData() As DsAcLyIsol
+        Dim Data As New DsAcLyIsol
+        Data.LyIsol_GroupeName.AddLyIsol_GroupeNameRow("G1", "USER", "", "", False, False, Date.Today, "1")
+        Dim Row = Data.LyIsol_LayersName.NewLyIsol_LayersNameRow()
+        Row.GroupeName = "G1" : Row.Id = "A*" : Row.LayerName = "A*" : Row.ItemUse = 0
+        Data.LyIsol_LayersName.AddLyIsol_LayersNameRow(Row)
+        Data.AcceptChanges()
+        Return Data
+    End Function
+
+    ''' <summary>The row selectors' header of each grid of both editors, reached from a column header, gives its own
+    ''' tip ("select all"), not the grid's.</summary>
+    <Fact>
+    Public Sub CadNormAndLayerIsol_RowSelectorHeader_ShowsTheSelectAllTip()
+        Dim Titles As New List(Of String)
+        Using Frm As New CFCadNorm With {.FormShowMode = frmShowMode.OpenForm}
+            Frm.DataSetDb = CadNormData("CH", "EU")
+            Drive(Frm, Sub()
+                           For Each Grid In {"GridDbAlias", "GridDbGroupeToAlias"}
+                               Hover(Frm, Grid, FirstHeader)
+                               Titles.Add(Hover(Frm, Grid, TopLeft).ToolTipTitle)
+                           Next
+                       End Sub, DialogResult.No)
+        End Using
+        Dim Data = LyIsolData()
+        Using Frm As New CFLayerIsol With {.FormShowMode = frmShowMode.OpenForm, .LayerColl = New LayerColl}
+            Drive(Frm, Sub()
+                           For Each Grid In {"GridLayers", "GridGroupe"}
+                               Hover(Frm, Grid, FirstHeader)
+                               Titles.Add(Hover(Frm, Grid, TopLeft).ToolTipTitle)
+                           Next
+                       End Sub, DialogResult.No, Load:=Sub() Frm.DataSetDatas = Data)
+        End Using
+        Assert.Equal({"Sélectionner", "Sélectionner", "Sélectionner", "Sélectionner"}, Titles)
+    End Sub
+
+    ''' <summary>A cell (or its edit button) of a column that has no tip of its own, reached from a cell that has one,
+    ''' shows the grid's tip, not the previous cell's.</summary>
+    <Fact>
+    Public Sub LayerIsolAndCadNorm_UnlistedColumn_ShowsNoStaleCellTip()
+        Dim Titles As New List(Of String)
+        Dim Data = LyIsolData()
+        Using Frm As New CFLayerIsol With {.FormShowMode = frmShowMode.OpenForm, .LayerColl = New LayerColl}
+            Drive(Frm, Sub()
+                           Hover(Frm, "GridLayers", CellOf("LayerName"))
+                           Titles.Add(Hover(Frm, "GridLayers", CellOf("Description")).ToolTipTitle)
+                       End Sub, DialogResult.No, Load:=Sub() Frm.DataSetDatas = Data)
+        End Using
+        Using Frm As New CFCadNorm With {.FormShowMode = frmShowMode.OpenForm}
+            Frm.DataSetDb = CadNormData("CH", "EU")
+            Drive(Frm, Sub()
+                           For Each Column In {"Description", "Categorie"}
+                               Hover(Frm, "GridDbAlias", CellOf("LayerName"))
+                               Titles.Add(Hover(Frm, "GridDbAlias", CellOf(Column)).ToolTipTitle)
+                           Next
+                       End Sub, DialogResult.No)
+        End Using
+        Assert.Equal({"Liste des Calques, Alias, Groupe d'Alias", "Liste des Alias", "Liste des Alias"}, Titles)
+    End Sub
 End Class
