@@ -64,6 +64,19 @@ Public Class MineNorTests
         Client.SetConfiguration(LocalFtpServer.Address, LocalFtpServer.User, LocalFtpServer.Password)
     End Sub
 
+    ''' <summary>Closes each message box that the code under test shows on this thread, keeping its title.</summary>
+    Friend Shared Function ClosingMessageBoxes(Titles As List(Of String)) As System.Windows.Forms.Timer
+        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler Closer.Tick, Sub()
+                                    For Each Box In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(F) F.Modal).ToList()
+                                        Titles.Add(Box.Text)
+                                        Box.Close()
+                                    Next
+                                End Sub
+        Closer.Start()
+        Return Closer
+    End Function
+
     <Fact>
     Public Sub FtpClient_ListsAFolder_WithFileSizes()
         Dim Entries = Client.GetDirectoryDetails("/data/download/SELREVEL")
@@ -123,6 +136,28 @@ Public Class MineNorTests
 
         Assert.True(Client.Canceled)
         Assert.True(New FileInfo(Local).Length < 5000)
+    End Sub
+
+    <Fact>
+    Public Sub FtpClient_ResumeThatCannotResume_KeepsTheLocalFile()
+        ' A login error: the listing fails (its message box is closed), so the size is 0; the partial file stays.
+        Dim Local As String = Path.Combine(Server.Root, "keep-" & Guid.NewGuid().ToString("N") & ".bin")
+        File.WriteAllBytes(Local, Server.SetupBytes.Take(2000).ToArray())
+        Dim Refused As New FtpClient()
+        Refused.SetConfiguration(LocalFtpServer.Address, "durand", LocalFtpServer.Password)
+        Dim Boxes As New List(Of String)
+        Using Closer = ClosingMessageBoxes(Boxes)
+            Assert.False(Refused.DownloadFile("/data/download/SELREVEL/setup.bin", Local, True))
+        End Using
+        Assert.Equal({"Erreur de connection"}, Boxes)
+        Assert.Equal(Server.SetupBytes.Take(2000).ToArray(), File.ReadAllBytes(Local))
+
+        ' IfResumeFailedOverwriteFile False: a local file as long as the remote one is not replaced.
+        Dim Mine As Byte() = Enumerable.Repeat(CByte(7), 5000).ToArray()
+        File.WriteAllBytes(Local, Mine)
+        Client.IfResumeFailedOverwriteFile = False
+        Assert.False(Client.DownloadFile("/data/download/SELREVEL/setup.bin", Local, True))
+        Assert.Equal(Mine, File.ReadAllBytes(Local))
     End Sub
 
     <Fact>
