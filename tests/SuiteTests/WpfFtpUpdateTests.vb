@@ -103,6 +103,17 @@ Public Class WpfFtpUpdateTests
     End Sub
 
     <Fact>
+    Public Sub Search_AMalformedVersionFile_Fails()
+        File.WriteAllText(Path.Combine(Manager, "UpdVersionIdent.xml"), "<DsVersionIdents><TblIdent><Ident>ABCD 1234 EFGH</Ident>") ' cut short
+        Dim Boxes As New List(Of String)
+
+        Using Closer = MineNorTests.ClosingMessageBoxes(Boxes)
+            Assert.False(New FtpUtils().DownloadFtpDatasSync())
+        End Using
+        Assert.Equal({"Erreur"}, Boxes) ' the load's error
+    End Sub
+
+    <Fact>
     Public Sub Updater_TakesItsServerSettingsFromTheRegistry()
         Dim Utils As New FtpUtils("ABCD1234EFGH") ' as the updater's start (InitFtpClient) makes it
 
