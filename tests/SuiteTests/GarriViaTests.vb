@@ -330,6 +330,26 @@ Public Class GarriViaTests
         Assert.True(Changed >= 2, Changed.ToString())
     End Sub
 
+    ''' <summary>SSCTRLZPOS's block pass on a closed 3D polyline of a block definition: it is replaced, in that block,
+    ''' by a closed polyline through its corners at Z=0; model space gets nothing.</summary>
+    <Fact>
+    Public Sub CtrlZRefBlock_ReplacesA3dPolylineInItsOwnBlock()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        AcStandIn.HostSession.Output = TextWriter.Null
+        Dim Block As String = "GV_Z3D_" & Suffix()
+        Dim Corners As New Point3dCollection({New Point3d(0, 0, 5), New Point3d(10, 0, 5), New Point3d(10, 10, 8)})
+        Dim Poly As ObjectId = AddEntity(New Polyline3d(Poly3dType.SimplePoly, Corners, True), Block)
+
+        Call New CsCtrlPosition().CtrlZRefBlock()
+
+        Assert.True(Poly.IsErased)
+        Dim Flat As Polyline = BlockContent(Block).OfType(Of Polyline)().Single()
+        Assert.True(Flat.Closed)
+        Assert.Equal({New Point2d(0, 0), New Point2d(10, 0), New Point2d(10, 10)}, Vertices(Flat))
+        Assert.Empty(BlockContent(BlockTableRecord.ModelSpace))
+    End Sub
+
     ''' <summary>Behind the licence check of SSDDIAMETRE: the diameter symbol is an arc of the given
     ''' percentage of the circle, centred on the left side, and two axis lines through the picked centre, each
     ''' AxeFactor times the radius out from it, drawn in the SSAXE linetype; the diameter is kept for the next time.</summary>
@@ -649,10 +669,11 @@ Public Class GarriViaTests
         Assert.Equal("\C252;Note", Read(Of MText)(Txt).Contents)
     End Sub
 
-    ''' <summary>SSCOLORCLEANER's steps on a drawing with a locked layer: the black entity on it takes the new colour,
-    ''' and each layer keeps its lock (the locked one is locked again, the other stays unlocked).</summary>
+    ''' <summary>SSCOLORCLEANER's steps, then SSTEXTCLEANER's, on a drawing with a locked layer: the black entity on it
+    ''' takes the new colour, the MText on it loses its formatting, and each layer keeps its lock (the locked one is
+    ''' locked again, the other stays unlocked).</summary>
     <Fact>
-    Public Sub ColorCleaner_KeepsTheLockedLayersLocked()
+    Public Sub ColorAndTextCleaners_KeepTheLockedLayersLocked()
         EnsureLoaded()
         AcStandIn.HostSession.NewDrawing()
         AcStandIn.HostSession.Output = TextWriter.Null
@@ -660,6 +681,7 @@ Public Class GarriViaTests
         Dim LockedId As ObjectId = AddLayer(Locked, 1)
         AddLayer(Free, 2)
         Dim Ln As ObjectId = AddEntity(New Line(Point3d.Origin, New Point3d(5, 0, 0)) With {.Layer = Locked, .Color = Autodesk.AutoCAD.Colors.Color.FromRgb(0, 0, 0)})
+        Dim Txt As ObjectId = AddEntity(New MText With {.Contents = "{\C1;Note}", .Layer = Locked})
         Using Tr As Transaction = Db.TransactionManager.StartTransaction()
             CType(Tr.GetObject(LockedId, OpenMode.ForWrite), LayerTableRecord).IsLocked = True
             Tr.Commit()
@@ -668,8 +690,12 @@ Public Class GarriViaTests
         Dim Cmd As New CsAcColorCleaner
         Step_(Of CsAcColorCleaner)("ModEntity").Invoke(Cmd, {Step_(Of CsAcColorCleaner)("GetAllsEntitiesIds").Invoke(Cmd, Nothing), 252S})
         Cmd.ModRefBlock(252S)
+        Dim TextCmd As New CsAcTextCleaner
+        Step_(Of CsAcTextCleaner)("ModEntity").Invoke(TextCmd, {Step_(Of CsAcTextCleaner)("GetAllsEntitiesIds").Invoke(TextCmd, Nothing)})
+        TextCmd.ModRefBlock()
 
         Assert.Equal(252, Read(Of Entity)(Ln).ColorIndex)
+        Assert.Equal("Note", Read(Of MText)(Txt).Contents)
         Assert.True(LayerOf(Locked).IsLocked)
         Assert.False(LayerOf(Free).IsLocked)
     End Sub
@@ -716,6 +742,31 @@ Public Class GarriViaTests
 
         Assert.Equal(256, Read(Of Entity)(Red).ColorIndex)
         Assert.Equal(252, LayerOf(Layer).Color.ColorIndex)
+    End Sub
+
+    ''' <summary>SSDWGCLEANER's steps with ByLayer colours, the hatch options and the SOLID-hatch option all set: a
+    ''' SOLID hatch of model space and one of a block definition are erased (once: the shared step erases them
+    ''' first) and the rest of each pass is kept: each colour code of the MTexts becomes \C256; alone.</summary>
+    <Fact>
+    Public Sub DwgCleaner_ErasesTheSolidHatchesOnceAndRewritesEachColourCode()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        AcStandIn.HostSession.Output = TextWriter.Null
+        Dim Block As String = "GV_DH_" & Suffix()
+        Dim Hat As ObjectId = AddEntity(New Hatch())
+        Dim Txt As ObjectId = AddEntity(New MText With {.Contents = "{\C25;A}\C2;B"})
+        Dim InnerHat As ObjectId = AddEntity(New Hatch(), Block)
+        Dim InnerTxt As ObjectId = AddEntity(New MText With {.Contents = "{\C12;C}\C2;D"}, Block)
+
+        Dim Item As New AcDwgCleanerItem With {.ModColorByLayer = True, .ModHatch = True, .ModHatchBlocks = True, .EraseHatch = True, .ModHatchSolid = True, .ModHatchSolidInDoc = True, .ModTextStyle = False}
+        Dim Cmd As New CsAcDwgCleaner
+        Step_(Of CsAcDwgCleaner)("ModEntity").Invoke(Cmd, {Step_(Of CsAcDwgCleaner)("GetAllsEntitiesIds").Invoke(Cmd, Nothing), Item})
+        Cmd.ModRefBlock(Item)
+
+        Assert.True(Hat.IsErased)
+        Assert.Equal("{\C256;A}\C256;B", Read(Of MText)(Txt).Contents)
+        Assert.True(InnerHat.IsErased)
+        Assert.Equal("{\C256;C}\C256;D", Read(Of MText)(InnerTxt).Contents)
     End Sub
 
     ''' <summary>Behind SSMOVEINSBASE's check, its step: every entity of the drawing is moved by the vector
@@ -1524,6 +1575,32 @@ Public Class GarriViaTests
             Assert.Equal("SSYM_COTE", Dm.Layer)
             Assert.Equal(256S, Dm.ColorIndex)
         End Using
+    End Sub
+
+    ''' <summary>SSPURGESYMGEBERIT's Geberit step: a block reference on GEB-TEXT is erased with the other entities of
+    ''' that layer, and the step is kept: the axis on GEB-AXE goes to SSYM_AXES in the SSAXE linetype.</summary>
+    <Fact>
+    Public Sub PurgeSymGeberit_ErasesTheTextLayerAndKeepsTheAxes()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        AcStandIn.HostSession.Output = TextWriter.Null
+        AddAxeLinetype()
+        AddLayer("SSYM_AXES", 1)
+        AddLayer("GEB-TEXT", 7)
+        Dim Axe As ObjectId = AddLine("GEB-AXE")
+        Dim Mark As String = "GV_GEB_" & Suffix()
+        AddEntity(New Circle(Point3d.Origin, Vector3d.ZAxis, 1), Mark)
+        Dim BlockId As ObjectId
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            BlockId = CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(Mark)
+        End Using
+        Dim Ref As ObjectId = AddEntity(New BlockReference(New Point3d(5, 5, 0), BlockId) With {.Layer = "GEB-TEXT"})
+
+        GetType(CsAcSymCleaner).GetMethod("SetComGeberit", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, Nothing)
+
+        Assert.True(Ref.IsErased)
+        Assert.Equal("SSYM_AXES", Read(Of Line)(Axe).Layer)
+        Assert.Equal("SSAXE", Read(Of Line)(Axe).Linetype)
     End Sub
 
     ''' <summary>SSREDUCTION's pick loop behind its licence read: in 007's CFReduction the pick button of
