@@ -1845,8 +1845,8 @@ Public Class GarriViaTests
                                 If .ScaleFactor <> 1 Then
                                     If WinForms.MessageBox.Show("Le Facteur d'échelle mesuré est différent de 1 !.", "Mise à l'échelle du dessin", WinForms.MessageBoxButtons.YesNo) = WinForms.DialogResult.Yes Then
                                         LorbeNia.CsAcFunctions.SetScaleFactor(.ScaleFactor)
-                                        LorbeNia.CsDimStyle.ScaleDimStyles(.ScaleFactor)
-                                        LorbeNia.CsLineType.ScaleLtGlobaleScale(.ScaleFactor)
+                                        LorbeNia.CsDimStyle.ScaleDimStyles(.DimStyleScale)
+                                        LorbeNia.CsLineType.ScaleLtGlobaleScale(.LtGlobaleScale)
                                     End If
                                 End If
                             Case WinForms.DialogResult.Retry
