@@ -382,7 +382,7 @@ Partial Public Class CFAcPercement
                             DrawRectangleSIA(rect1, Color.Brown, m_OptColor)
                         End If
                     Else
-                        DrawTriangle(rect1, False)
+                        DrawTriangle(rect1, True)
                     End If
                     If ShowTX = True And m_OptSIA = True Then
                         Pen = New Pen(System.Drawing.Color.Black, 2)
@@ -588,8 +588,6 @@ Partial Public Class CFAcPercement
         Dim Pen = New Pen(Color.Black, 2)
         Dim p2 As Brush
 
-        ' The outline is drawn first, so a fill covers the inner half of the 2 px pen.
-        g.DrawRectangle(Pen, Rect)
         OptCE.BackColor = DrawPanel.BackColor
         If AsColor = True Then
             p2 = New SolidBrush(rColor)
@@ -597,6 +595,8 @@ Partial Public Class CFAcPercement
             OptCE.BackColor = rColor
             p2.Dispose()
         End If
+        ' The outline is drawn after the fill, so the fill does not cover its inner half.
+        g.DrawRectangle(Pen, Rect)
         Pen.Dispose()
         g.Dispose()
     End Sub

@@ -422,7 +422,7 @@ Partial Public Class CFAcPercement
                             DrawRectangleSIA(RectDess, Color.Brown, m_OptColor)
                         End If
                     Else
-                        DrawTriangle(RectDess, False)
+                        DrawTriangle(RectDess, True)
 
                     End If
                     If blDimL And m_OptSIA Then
@@ -665,7 +665,6 @@ Partial Public Class CFAcPercement
     Private Sub DrawRectangleSIA(Rect As Rectangle, rColor As Color, AsColor As Boolean)
         Dim pGraphics As Graphics = DrawPanel.CreateGraphics
         Dim Pen As Drawing.Pen = New Drawing.Pen(Color.Black, 2)
-        pGraphics.DrawRectangle(Pen, Rect)
 
         OptCE.BackColor = DrawPanel.BackColor
         If AsColor Then
@@ -674,6 +673,8 @@ Partial Public Class CFAcPercement
             OptCE.BackColor = rColor
             myBrush.Dispose()
         End If
+        ' The outline is drawn after the fill, so the fill does not cover its inner half.
+        pGraphics.DrawRectangle(Pen, Rect)
         Pen.Dispose()
         pGraphics.Dispose()
 
