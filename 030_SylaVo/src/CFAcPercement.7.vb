@@ -413,6 +413,7 @@ Partial Public Class CFAcPercement
 
             End If
         End With
+        mOpenFile.Dispose()
 
     End Sub
 

@@ -422,6 +422,7 @@ Partial Public Class CFAcPercement
 				End If
 			End If
 		End With
+		LOpenDialog.Dispose()
 
 	End Sub
 
