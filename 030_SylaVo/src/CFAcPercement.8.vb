@@ -354,6 +354,7 @@ Partial Public Class CFAcPercement
                 End Select
             End If
         End With
+        openFileDialogue.Dispose()
 
     End Sub
 

@@ -89,6 +89,7 @@ Partial Public Class CFAcPercement
                 End Select
             End If
         End With
+        FileD.Dispose()
 
     End Sub
 
