@@ -626,6 +626,27 @@ Public Class SylaVoTests
         End Try
     End Sub
 
+    ''' <summary>In the opening dialog, a transparency typed outside the range of a Short (default: 40000) or of its
+    ''' trackbar (current: 95) is refused; the next value typed still moves the trackbar.</summary>
+    <Fact>
+    Public Sub OptionsPercement_TransparencyFollowsAfterAValueOutOfRange()
+        Dim Def As Integer, Cur As Integer
+        Run("SSOPTIONSPERCEMENT", {},
+            Sub(F)
+                CType(F, CFAcPercement).TypePer = TypePer.Horizontal
+                Using SelrevelTestData.AnswerBoxes(DialogResult.OK)
+                    SetText(F, "ChpTransparencyDefault", "40000") : SetText(F, "ChpTransparencyDefault", "30")
+                    Def = CType(F.Controls.Find("TrbTransparencyDefault", True).Single(), TrackBar).Value
+                    SetText(F, "ChpTransparencyCurrent", "95") : SetText(F, "ChpTransparencyCurrent", "40")
+                    Cur = CType(F.Controls.Find("TrbTransparencyCurrent", True).Single(), TrackBar).Value
+                End Using
+                Click(F, "BtnAnnuler")
+                If F.Visible Then F.Close()
+            End Sub, "CFAcPercement")
+        Assert.Equal(30, Def)
+        Assert.Equal(40, Cur)
+    End Sub
+
     ''' <summary>SSNEWSTYLETIPER makes the two label styles; SSECHETIPER gives the openings' labels the typed scale;
     ''' SSMAJPERETI puts the label block named in the settings into the selected label.</summary>
     <Fact>
