@@ -416,75 +416,33 @@ Public Class CFBsiStyle
         SetMirror()
     End Sub
     ''' <summary>
-    ''' Reloads every preview from resources on each call, so flips never stack on an image that was
-    ''' already flipped. The resource name is the PictureBox name without its two-letter "Pb"
-    ''' prefix, so a renamed picture box loses its image.
+    ''' Sets the orientation and the status bar from the mirror flags. SetIndexColor then reloads every
+    ''' preview from resources in that orientation, so flips never stack on an image that was
+    ''' already flipped.
     ''' </summary>
     Private Sub SetMirror()
-        Dim ctl As Control
-        Dim pb As PictureBox
-
         If m_MirrorX = False And m_MirrorY = False Then
             m_BsInOrientation = BsInOrientation.Sud_Ouest
             StatusBar.Panels("Mirror_X").Text = "MX = 1"
             StatusBar.Panels("Mirror_Y").Text = "MY = 1"
-            ' Only direct children of the form are walked. All preview PictureBoxes sit on the
-            ' form, and the entry buttons inside UltraPanel1 are not touched.
-            For Each ctl In Controls
-                If TypeOf (ctl) Is PictureBox Then
-                    pb = CType(ctl, PictureBox)
-                    pb.Image = My.Resources.ResourceManager.GetObject(pb.Name.Substring(2))
-                End If
-            Next
         End If
         If m_MirrorX = True And m_MirrorY = False Then
             m_BsInOrientation = BsInOrientation.Sud_Est
             StatusBar.Panels("Mirror_X").Text = "MX = -1"
             StatusBar.Panels("Mirror_Y").Text = "MY = 1"
-            For Each ctl In Controls
-                If TypeOf (ctl) Is PictureBox Then
-                    pb = CType(ctl, PictureBox)
-                    Dim Img As Image
-                    Img = My.Resources.ResourceManager.GetObject(pb.Name.Substring(2))
-                    Img.RotateFlip(RotateFlipType.RotateNoneFlipX)
-                    pb.Image = Img
-                End If
-            Next
         End If
         If m_MirrorX = False And m_MirrorY = True Then
             m_BsInOrientation = BsInOrientation.Nord_Ouest
             StatusBar.Panels("Mirror_X").Text = "MX = 1"
             StatusBar.Panels("Mirror_Y").Text = "MY = -1"
-            For Each ctl In Controls
-                If TypeOf (ctl) Is PictureBox Then
-                    pb = CType(ctl, PictureBox)
-                    Dim Img As Image
-                    Img = My.Resources.ResourceManager.GetObject(pb.Name.Substring(2))
-                    ' A 180° turn followed by an X flip gives a flip about the horizontal axis
-                    ' only, so the loop entry moves to the north side.
-                    Img.RotateFlip(RotateFlipType.Rotate180FlipX)
-                    pb.Image = Img
-                End If
-            Next
         End If
         If m_MirrorX = True And m_MirrorY = True Then
             m_BsInOrientation = BsInOrientation.Nord_Est
             StatusBar.Panels("Mirror_X").Text = "MX = -1"
             StatusBar.Panels("Mirror_Y").Text = "MY = -1"
-            For Each ctl In Controls
-                If TypeOf (ctl) Is PictureBox Then
-                    pb = CType(ctl, PictureBox)
-                    Dim Img As Image
-                    Img = My.Resources.ResourceManager.GetObject(pb.Name.Substring(2))
-                    ' A 180° turn mirrors both axes at once, which puts the entry in the
-                    ' north-east corner.
-                    Img.RotateFlip(RotateFlipType.Rotate180FlipNone)
-                    pb.Image = Img
-                End If
-            Next
         End If
-        ' Recolouring has to come after the reload, because the reload brings back the resource
-        ' colours. An index of 0 falls back to the layer colour.
+        ' SetIndexColor reloads each preview in the new orientation, then recolours it, because the
+        ' reload brings back the resource colours. An index of 0 falls back to the layer colour.
         If m_BsColorIndex = 0 Then SetIndexColor(m_LayerColorIndex) Else SetIndexColor(m_BsColorIndex)
 
     End Sub
@@ -547,6 +505,8 @@ Public Class CFBsiStyle
     Public Sub SetIndexColor(ByVal ColorIndex As Short)
         Dim ctl As Control
         Dim pb As PictureBox
+        ' Only direct children of the form are walked. All preview PictureBoxes sit on the
+        ' form, and the entry buttons inside UltraPanel1 are not touched.
         For Each ctl In Controls
             If TypeOf (ctl) Is PictureBox Then
                 pb = CType(ctl, PictureBox)
@@ -568,15 +528,23 @@ Public Class CFBsiStyle
             End If
         Next
     End Sub
+    ''' <summary>
+    ''' The preview's resource image in the current orientation. The resource name is the PictureBox
+    ''' name without its two-letter "Pb" prefix, so a renamed picture box keeps the image it has.
+    ''' </summary>
     Private Function GetBaseImage(ByVal pb As PictureBox) As Image
         Dim Img As Image
         Img = My.Resources.ResourceManager.GetObject(pb.Name.Substring(2))
         If Img Is Nothing Then Return Nothing
         If m_MirrorX And m_MirrorY Then
+            ' A 180° turn mirrors both axes at once, which puts the entry in the
+            ' north-east corner.
             Img.RotateFlip(RotateFlipType.Rotate180FlipNone)
         ElseIf m_MirrorX Then
             Img.RotateFlip(RotateFlipType.RotateNoneFlipX)
         ElseIf m_MirrorY Then
+            ' A 180° turn followed by an X flip gives a flip about the horizontal axis
+            ' only, so the loop entry moves to the north side.
             Img.RotateFlip(RotateFlipType.Rotate180FlipX)
         End If
         Return Img
