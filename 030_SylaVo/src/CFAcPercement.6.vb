@@ -496,8 +496,6 @@ Partial Public Class CFAcPercement
                     PenTMCirDash.Dispose()
             End Select
 
-            Dim p1 As Brush = New SolidBrush(Color.Black)
-            p1.Dispose()
             g.Dispose()
         End If
     End Sub

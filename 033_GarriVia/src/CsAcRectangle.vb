@@ -210,7 +210,6 @@ Public Class CsAcRectangle
             Dim pX As New Point3d(ptIns.X + Longueur, ptIns.Y, ptIns.Z)
             Dim pXY As New Point3d(ptIns.X + Longueur, ptIns.Y + Largeur, ptIns.Z)
             Dim pY As New Point3d(ptIns.X, ptIns.Y + Largeur, ptIns.Z)
-            Dim idRect As ObjectId
             Dim newEnts As New DBObjectCollection
             Select Case OptionLigne
 

@@ -551,8 +551,6 @@ Partial Public Class CFAcPercement
 
             End Select
 
-            myBrush = New SolidBrush(Color.Black)
-            myBrush.Dispose()
             pGraphics.Dispose()
 
         End If
