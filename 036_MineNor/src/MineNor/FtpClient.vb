@@ -601,11 +601,6 @@ Public Class FtpClient
             ' Status contains the error code.
             RaiseEvent ErrorMessage(Me, New FtpErrorMessageEventArgs(e.Message))
 
-            If Not fstream Is Nothing Then
-                fstream.Close()
-                fstream.Dispose()
-            End If
-
         Finally
             If Not fstream Is Nothing Then
                 fstream.Dispose()
