@@ -3,8 +3,6 @@ Public Class CFSplashScreen
 
 #Region "      Fields"
 
-    Private _backgroundImage As Image
-
 #End Region
 
 #Region "     Properties"
@@ -54,19 +52,10 @@ Public Class CFSplashScreen
     ''' </summary>
     Protected Overrides Sub OnPaintBackground(pevent As System.Windows.Forms.PaintEventArgs)
 
-        If _backgroundImage Is Nothing Then
-            _backgroundImage = My.Resources.AlriLix
-        End If
-        pevent.Graphics.DrawImage(_backgroundImage, New Rectangle(0, 0, Me.Width, Me.Height))
+        Using img As Image = My.Resources.AlriLix
+            pevent.Graphics.DrawImage(img, New Rectangle(0, 0, Me.Width, Me.Height))
+        End Using
 
-    End Sub
-
-    Protected Overrides Sub OnHandleDestroyed(e As System.EventArgs)
-        MyBase.OnHandleDestroyed(e)
-        If _backgroundImage IsNot Nothing Then
-            _backgroundImage.Dispose()
-            _backgroundImage = Nothing
-        End If
     End Sub
 
 End Class
