@@ -67,11 +67,12 @@ Public Class LanvoViaTests
 
     ''' <summary>
     ''' Answers every message box the window shows (with Answer, else its default button) and keeps
-    ''' its text, so that no test is left waiting on one.
+    ''' its text and title, so that no test is left waiting on one.
     ''' </summary>
     Friend NotInheritable Class Boxes
         Implements IDisposable
         Public ReadOnly Texts As New List(Of String)
+        Public ReadOnly Titles As New List(Of String)
         Public Answer As DialogResult = DialogResult.None
         Private ReadOnly Tm As New Timer With {.Interval = 50}
 
@@ -80,6 +81,7 @@ Public Class LanvoViaTests
                                     For Each F As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                         If F.GetType().FullName = "System.Windows.Forms.MessageBox+MessageBoxForm" AndAlso F.Visible Then
                                             Texts.Add(CStr(F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F)))
+                                            Titles.Add(F.Text)
                                             F.DialogResult = If(Answer = DialogResult.None, DialogResult.OK, Answer)
                                         End If
                                     Next

@@ -64,19 +64,6 @@ Public Class MineNorTests
         Client.SetConfiguration(LocalFtpServer.Address, LocalFtpServer.User, LocalFtpServer.Password)
     End Sub
 
-    ''' <summary>Closes each message box that the code under test shows on this thread, keeping its title.</summary>
-    Friend Shared Function ClosingMessageBoxes(Titles As List(Of String)) As System.Windows.Forms.Timer
-        Dim Closer As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler Closer.Tick, Sub()
-                                    For Each Box In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(F) F.Modal).ToList()
-                                        Titles.Add(Box.Text)
-                                        Box.Close()
-                                    Next
-                                End Sub
-        Closer.Start()
-        Return Closer
-    End Function
-
     <Fact>
     Public Sub FtpClient_ListsAFolder_WithFileSizes()
         Dim Entries = Client.GetDirectoryDetails("/data/download/SELREVEL")
@@ -145,11 +132,10 @@ Public Class MineNorTests
         File.WriteAllBytes(Local, Server.SetupBytes.Take(2000).ToArray())
         Dim Refused As New FtpClient()
         Refused.SetConfiguration(LocalFtpServer.Address, "durand", LocalFtpServer.Password)
-        Dim Boxes As New List(Of String)
-        Using Closer = ClosingMessageBoxes(Boxes)
+        Using Boxes As New LanvoViaTests.Boxes
             Assert.False(Refused.DownloadFile("/data/download/SELREVEL/setup.bin", Local, True))
+            Assert.Equal({"Erreur de connection"}, Boxes.Titles)
         End Using
-        Assert.Equal({"Erreur de connection"}, Boxes)
         Assert.Equal(Server.SetupBytes.Take(2000).ToArray(), File.ReadAllBytes(Local))
 
         ' IfResumeFailedOverwriteFile False: a local file as long as the remote one is not replaced.

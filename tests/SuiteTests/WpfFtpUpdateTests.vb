@@ -105,12 +105,11 @@ Public Class WpfFtpUpdateTests
     <Fact>
     Public Sub Search_AMalformedVersionFile_Fails()
         File.WriteAllText(Path.Combine(Manager, "UpdVersionIdent.xml"), "<DsVersionIdents><TblIdent><Ident>ABCD 1234 EFGH</Ident>") ' cut short
-        Dim Boxes As New List(Of String)
 
-        Using Closer = MineNorTests.ClosingMessageBoxes(Boxes)
+        Using Boxes As New LanvoViaTests.Boxes
             Assert.False(New FtpUtils().DownloadFtpDatasSync())
+            Assert.Equal({"Erreur"}, Boxes.Titles) ' the load's error
         End Using
-        Assert.Equal({"Erreur"}, Boxes) ' the load's error
     End Sub
 
     <Fact>
