@@ -146,46 +146,46 @@ Public Class CsXrdVariable
                             ' slots give 40 entries. Insert new names only by replacing a RESERVED
                             ' slot, never by shifting.
                             newXrec.Data = New ResultBuffer(New TypedValue() _
-                                        {New TypedValue(OdDxf.Text, XRD_VAR_APPNAME),
-                                        New TypedValue(OdDxf.Text, XRD_VAR_APPVERSION),
-                                        New TypedValue(OdDxf.Text, XRD_VAR_CADNORM_DWGPREFIX),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED"),
-                                        New TypedValue(OdDxf.Text, "RESERVED")})
+                                        {New TypedValue(DxfCode.Text, XRD_VAR_APPNAME),
+                                        New TypedValue(DxfCode.Text, XRD_VAR_APPVERSION),
+                                        New TypedValue(DxfCode.Text, XRD_VAR_CADNORM_DWGPREFIX),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED"),
+                                        New TypedValue(DxfCode.Text, "RESERVED")})
                             Xrec = newXrec
                             dict.SetAt(XRD_VAR_VARNAME, Xrec)
                             tr.AddNewlyCreatedDBObject(Xrec, True)
@@ -203,46 +203,46 @@ Public Class CsXrdVariable
                             ' application version) and entry 2 with DWGPREFIX. GetOptionalValue
                             ' and GetVarNewValue pick the value type from these same ranges.
                             newXrec.Data = New ResultBuffer(New TypedValue() _
-                                        {New TypedValue(OdDxf.Text, "SELREVEL"),
-                                        New TypedValue(OdDxf.Text, CsFileFolder.GetAppVersion),
-                                        New TypedValue(OdDxf.Text, ""),
-                                        New TypedValue(OdDxf.Text, ""),
-                                        New TypedValue(OdDxf.Text, ""),
-                                        New TypedValue(OdDxf.Text, ""),
-                                        New TypedValue(OdDxf.Text, ""),
-                                        New TypedValue(OdDxf.Text, ""),
-                                        New TypedValue(OdDxf.Text, ""),
-                                        New TypedValue(OdDxf.Text, ""),
-                                        New TypedValue(OdDxf.Text, ""),
-                                        New TypedValue(OdDxf.Text, ""),
-                                        New TypedValue(OdDxf.Text, ""),
-                                        New TypedValue(OdDxf.Text, ""),
-                                        New TypedValue(OdDxf.Text, ""),
-                                        New TypedValue(OdDxf.Text, ""),
-                                        New TypedValue(OdDxf.Text, ""),
-                                        New TypedValue(OdDxf.Text, ""),
-                                        New TypedValue(OdDxf.Text, ""),
-                                        New TypedValue(OdDxf.Text, ""),
-                                        New TypedValue(OdDxf.Int32, 0),
-                                        New TypedValue(OdDxf.Int32, 0),
-                                        New TypedValue(OdDxf.Int32, 0),
-                                        New TypedValue(OdDxf.Int32, 0),
-                                        New TypedValue(OdDxf.Int32, 0),
-                                        New TypedValue(OdDxf.Int32, 0),
-                                        New TypedValue(OdDxf.Int32, 0),
-                                        New TypedValue(OdDxf.Int32, 0),
-                                        New TypedValue(OdDxf.Int32, 0),
-                                        New TypedValue(OdDxf.Int32, 0),
-                                        New TypedValue(OdDxf.Real, 0),
-                                        New TypedValue(OdDxf.Real, 0),
-                                        New TypedValue(OdDxf.Real, 0),
-                                        New TypedValue(OdDxf.Real, 0),
-                                        New TypedValue(OdDxf.Real, 0),
-                                        New TypedValue(OdDxf.Real, 0),
-                                        New TypedValue(OdDxf.Real, 0),
-                                        New TypedValue(OdDxf.Real, 0),
-                                        New TypedValue(OdDxf.Real, 0),
-                                        New TypedValue(OdDxf.Real, 0)})
+                                        {New TypedValue(DxfCode.Text, "SELREVEL"),
+                                        New TypedValue(DxfCode.Text, CsFileFolder.GetAppVersion),
+                                        New TypedValue(DxfCode.Text, ""),
+                                        New TypedValue(DxfCode.Text, ""),
+                                        New TypedValue(DxfCode.Text, ""),
+                                        New TypedValue(DxfCode.Text, ""),
+                                        New TypedValue(DxfCode.Text, ""),
+                                        New TypedValue(DxfCode.Text, ""),
+                                        New TypedValue(DxfCode.Text, ""),
+                                        New TypedValue(DxfCode.Text, ""),
+                                        New TypedValue(DxfCode.Text, ""),
+                                        New TypedValue(DxfCode.Text, ""),
+                                        New TypedValue(DxfCode.Text, ""),
+                                        New TypedValue(DxfCode.Text, ""),
+                                        New TypedValue(DxfCode.Text, ""),
+                                        New TypedValue(DxfCode.Text, ""),
+                                        New TypedValue(DxfCode.Text, ""),
+                                        New TypedValue(DxfCode.Text, ""),
+                                        New TypedValue(DxfCode.Text, ""),
+                                        New TypedValue(DxfCode.Text, ""),
+                                        New TypedValue(DxfCode.Int32, 0),
+                                        New TypedValue(DxfCode.Int32, 0),
+                                        New TypedValue(DxfCode.Int32, 0),
+                                        New TypedValue(DxfCode.Int32, 0),
+                                        New TypedValue(DxfCode.Int32, 0),
+                                        New TypedValue(DxfCode.Int32, 0),
+                                        New TypedValue(DxfCode.Int32, 0),
+                                        New TypedValue(DxfCode.Int32, 0),
+                                        New TypedValue(DxfCode.Int32, 0),
+                                        New TypedValue(DxfCode.Int32, 0),
+                                        New TypedValue(DxfCode.Real, 0),
+                                        New TypedValue(DxfCode.Real, 0),
+                                        New TypedValue(DxfCode.Real, 0),
+                                        New TypedValue(DxfCode.Real, 0),
+                                        New TypedValue(DxfCode.Real, 0),
+                                        New TypedValue(DxfCode.Real, 0),
+                                        New TypedValue(DxfCode.Real, 0),
+                                        New TypedValue(DxfCode.Real, 0),
+                                        New TypedValue(DxfCode.Real, 0),
+                                        New TypedValue(DxfCode.Real, 0)})
                             XrecD = newXrec
                             dict.SetAt(XRD_VAR_VARDATA, XrecD)
                             tr.AddNewlyCreatedDBObject(XrecD, True)
@@ -503,7 +503,7 @@ Public Class CsXrdVariable
             Select Case IndexVar
                 Case 0 To 19 'string
                     ''recuperer la valeur 
-                    XrecList.SetValue(New TypedValue(OdDxf.Text, Value), IndexVar)
+                    XrecList.SetValue(New TypedValue(DxfCode.Text, Value), IndexVar)
                     Return True
                 Case 20 To 29 'integer
                     ''recupere la valeur            
@@ -511,14 +511,14 @@ Public Class CsXrdVariable
                         ' Convert.ToInt32 rounds fractions to the nearest even integer: 2.5
                         ' becomes 2, 3.5 becomes 4. The text "2.5" throws, and IsInt32 has already
                         ' turned that case into False.
-                        XrecList.SetValue(New TypedValue(OdDxf.Int32, Convert.ToInt32(Value)), IndexVar)
+                        XrecList.SetValue(New TypedValue(DxfCode.Int32, Convert.ToInt32(Value)), IndexVar)
                         Return True
                     Else
                         Return False
                     End If
                 Case 30 To 39 'Double
                     If IsDouble(Value) Then
-                        XrecList.SetValue(New TypedValue(OdDxf.Real, Convert.ToDouble(Value)), IndexVar)
+                        XrecList.SetValue(New TypedValue(DxfCode.Real, Convert.ToDouble(Value)), IndexVar)
                         Return True
                     Else
                         Return False
@@ -548,7 +548,7 @@ Public Class CsXrdVariable
                     If psr.Status = PromptStatus.OK Then
                         ' Empty input is refused, so this prompt cannot clear a text value.
                         If Not psr.StringResult = "" Then
-                            XrecList.SetValue(New TypedValue(OdDxf.Text, psr.StringResult), IndexVar)
+                            XrecList.SetValue(New TypedValue(DxfCode.Text, psr.StringResult), IndexVar)
                         Else
                             Return False
                         End If
@@ -565,7 +565,7 @@ Public Class CsXrdVariable
                     ' AllowNone False means Enter alone is not accepted as an answer.
                     Dim pir As PromptIntegerResult = ed.GetInteger(pio)
                     If pir.Status = PromptStatus.OK Then
-                        XrecList.SetValue(New TypedValue(OdDxf.Int32, pir.Value), IndexVar)
+                        XrecList.SetValue(New TypedValue(DxfCode.Int32, pir.Value), IndexVar)
                     Else
                         Return False
                     End If
@@ -576,7 +576,7 @@ Public Class CsXrdVariable
                     }
                     Dim pir As PromptDoubleResult = ed.GetDouble(pio)
                     If pir.Status = PromptStatus.OK Then
-                        XrecList.SetValue(New TypedValue(OdDxf.Real, pir.Value), IndexVar)
+                        XrecList.SetValue(New TypedValue(DxfCode.Real, pir.Value), IndexVar)
                     Else
                         Return False
                     End If
