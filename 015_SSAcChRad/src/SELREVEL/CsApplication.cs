@@ -175,8 +175,7 @@ namespace SSAcChRad.SELREVEL
                 }
                 else
                 {
-                    Entity Ent = (Entity)e.DBObject;
-                    if (!ModifiedObjIds.Contains(Ent.ObjectId))
+                    if (!ModifiedObjIds.Contains(e.DBObject.ObjectId))
                     {
                         ModifiedObjIds.Add(e.DBObject.ObjectId);
                     }
@@ -272,16 +271,12 @@ namespace SSAcChRad.SELREVEL
         {
             Editor ed = AC.Core.Application.DocumentManager.MdiActiveDocument.Editor;
 
-            SolreLin.CFRadiateur Fenetre1 = new SolreLin.CFRadiateur();
-
-            SolreLin.CFRadiateur Fenetre = Fenetre1;
+            SolreLin.CFRadiateur Fenetre = new SolreLin.CFRadiateur();
 
             do
             {
-                AC.Application.ShowModalDialog(Fenetre1);
-                System.Windows.Forms.DialogResult res0 = Fenetre.DialogResult;
-
-                switch (res0)
+                AC.Application.ShowModalDialog(Fenetre);
+                switch (Fenetre.DialogResult)
                 {
                     case DialogResult.Retry:        // Pick Function
                         {
@@ -338,12 +333,11 @@ namespace SSAcChRad.SELREVEL
                 // with a scale of 1000 gives a LONGUEUR of 1200 drawing units.
                 double Scal = LorbeNia.CsAcFunctions.GetScaleFactor();
 
-                var DynPropartyColl = new LorbeNia.DynBlockPropertyColl {
+                var DynProCol = new LorbeNia.DynBlockPropertyColl {
                     new LorbeNia.DynBlockProperty("LONGUEUR", Fenetre.Longueur * Scal),
                     new LorbeNia.DynBlockProperty("PROFONDEUR", Fenetre.Profondeur * Scal),
                     new LorbeNia.DynBlockProperty("DMUR", Fenetre.DistanceMur * Scal)
                 };
-                LorbeNia.DynBlockPropertyColl DynProCol = DynPropartyColl;
                 // A connection value of zero is written as the text "Aucun"; any other value is
                 // passed as its number in text form.
                 if (Fenetre.Raccordement == 0)
@@ -355,11 +349,10 @@ namespace SSAcChRad.SELREVEL
                     DynProCol.Add(new LorbeNia.DynBlockProperty("RACCORDEMENT", Fenetre.Raccordement.ToString()));
                 }
 
-                var DynAttCol = new LorbeNia.DynBlockAttributeColl {
+                var DynAttrColl = new LorbeNia.DynBlockAttributeColl {
                     new LorbeNia.DynBlockAttributeItem("DESIGNATION", Fenetre.Désignation),
                     new LorbeNia.DynBlockAttributeItem("DIMENSION", Fenetre.Dimension)
                 };
-                LorbeNia.DynBlockAttributeColl DynAttrColl = DynAttCol;
 
                 // The comparison ignores case, so only a truly empty name blocks the insertion.
                 if (Operators.CompareString(sfRad, "", true) != 0)
