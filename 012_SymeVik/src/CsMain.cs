@@ -243,9 +243,7 @@ namespace SymeVik
         public static string[] GetCommandLineArgs() {
 
             var Sep = @" "; // ce qui sépare les chemins ( si path avec espace ca marche pas non plus )!
-            var ArgsList = Microsoft.VisualBasic.Interaction.Command().Split(Sep.ToCharArray());
-
-            return ArgsList;
+            return Microsoft.VisualBasic.Interaction.Command().Split(Sep.ToCharArray());
         }
 
 
