@@ -120,8 +120,7 @@ Public Class CFPreferences
     End Property
     Public ReadOnly Property LoadMenu() As Boolean
         Get
-            Dim bReturn As Boolean = Me.OptLoadMnu.Checked
-            Return bReturn
+            Return Me.OptLoadMnu.Checked
         End Get
     End Property
 

@@ -178,8 +178,7 @@ Public Class CsTextStyle
     ''' Reads the name from the TEXTSTYLE system variable, not the style record.
     ''' </summary>
     Public Shared Function GetCurrentTextStyle() As String
-        Dim strCurrentStyle = Application.GetSystemVariable("TEXTSTYLE").ToString
-        Return strCurrentStyle
+        Return Application.GetSystemVariable("TEXTSTYLE").ToString
     End Function
 
     Public Shared Function GetCurrentIdTextStyle() As ObjectId

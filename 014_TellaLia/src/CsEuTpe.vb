@@ -527,8 +527,7 @@ Public Class TpeInfosColl
     Default Public ReadOnly Property Item(ByVal Index As Integer) As TpeInfosItem
         Get
             ' An index outside 0 to Count-1 throws from the underlying list.
-            Dim oItem As TpeInfosItem = DirectCast(Me.List(Index), TpeInfosItem)
-            Return oItem
+            Return DirectCast(Me.List(Index), TpeInfosItem)
         End Get
     End Property
 

@@ -336,8 +336,7 @@ Public Class CoupeInfosColl
     ''' </summary>
     Default Public ReadOnly Property Item(Index As Integer) As CoupeInfosItem
         Get
-            Dim Value As CoupeInfosItem = CType(MyBase.List(Index), CoupeInfosItem)
-            Return Value
+            Return CType(MyBase.List(Index), CoupeInfosItem)
         End Get
     End Property
     Public Function Contains(ByVal KLabel As String) As Boolean
