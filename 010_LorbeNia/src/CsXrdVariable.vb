@@ -594,7 +594,7 @@ Public Class CsXrdVariable
     ''' </summary>
     Private Shared Function IsInt32(ByVal Value As Object) As Boolean
         Try
-            Dim toto = CDbl(Convert.ToInt32(Value))
+            Dim ParsedValue = CDbl(Convert.ToInt32(Value))
             Return True
         Catch ex As Exception
             Return False
@@ -608,7 +608,7 @@ Public Class CsXrdVariable
     ''' </summary>
     Private Shared Function IsDouble(ByVal Value As Object) As Boolean
         Try
-            Dim toto = Convert.ToDouble(Value)
+            Dim ParsedValue = Convert.ToDouble(Value)
             Return True
         Catch ex As Exception
             Return False
