@@ -243,8 +243,8 @@ Public Class CFOptEpPe
         If m_TypeCadNorm = MelviBex.TypeCadNorm.CadNormAlias Then
             With GrpLayers
                 .Text = "CadNorm"
-                .HeaderAppearance.BackColor = System.Drawing.Color.FromArgb(CInt(0), CInt(192), CInt(0))
-                .HeaderAppearance.BackColor2 = System.Drawing.Color.FromArgb(CInt(128), CInt(255), CInt(128))
+                .HeaderAppearance.BackColor = System.Drawing.Color.FromArgb(0, 192, 0)
+                .HeaderAppearance.BackColor2 = System.Drawing.Color.FromArgb(128, 255, 128)
                 .HeaderAppearance.BackGradientStyle = Infragistics.Win.GradientStyle.VertBumpy
 
                 ' The No cursor matches GetColor, which ignores clicks unless the mode is
