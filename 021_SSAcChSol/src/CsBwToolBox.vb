@@ -259,8 +259,7 @@ Public Class BwPropertiesItem
 
     Public Property TypeName() As String
         Get
-            Dim stTypeName As String = m_TypeName
-            Return stTypeName
+            Return m_TypeName
         End Get
         Set(ByVal Value As String)
             m_TypeName = Value
@@ -269,8 +268,7 @@ Public Class BwPropertiesItem
 
     Public Property Tarif() As String
         Get
-            Dim shTarif As String = m_Tarif
-            Return shTarif
+            Return m_Tarif
         End Get
         Set(ByVal Value As String)
             m_Tarif = Value
@@ -279,8 +277,7 @@ Public Class BwPropertiesItem
 
     Public Property NoArticle() As String
         Get
-            Dim shNoArticle As String = m_NoArticle
-            Return shNoArticle
+            Return m_NoArticle
         End Get
         Set(ByVal Value As String)
             m_NoArticle = Value
@@ -289,8 +286,7 @@ Public Class BwPropertiesItem
 
     Public Property Diamètre() As Double
         Get
-            Dim shDiam As Double = m_Diamètre
-            Return shDiam
+            Return m_Diamètre
         End Get
         Set(ByVal Value As Double)
             m_Diamètre = Value
@@ -371,8 +367,7 @@ Public Class BwPropertiesItem
 
     Public Property LocalName() As String
         Get
-            Dim stLocalName As String = m_LocalName
-            Return stLocalName
+            Return m_LocalName
         End Get
         Set(ByVal Value As String)
             m_LocalName = Value
@@ -381,8 +376,7 @@ Public Class BwPropertiesItem
 
     Public Property NoBoucle() As Integer
         Get
-            Dim shNumber As Integer = m_NoBoucle
-            Return shNumber
+            Return m_NoBoucle
         End Get
         Set(ByVal Value As Integer)
             m_NoBoucle = Value
@@ -391,8 +385,7 @@ Public Class BwPropertiesItem
 
     Public Property Débit() As Double
         Get
-            Dim shDebit As Double = m_Debit
-            Return shDebit
+            Return m_Debit
         End Get
         Set(ByVal Value As Double)
             m_Debit = Value
@@ -401,8 +394,7 @@ Public Class BwPropertiesItem
 
     Public Property Réglage() As Double
         Get
-            Dim shReglage As Double = m_Reglage
-            Return shReglage
+            Return m_Reglage
         End Get
         Set(ByVal Value As Double)
             m_Reglage = Value
@@ -411,8 +403,7 @@ Public Class BwPropertiesItem
 
     Public Property NoColonne() As Integer
         Get
-            Dim shNumber As Integer = m_NoColonne
-            Return shNumber
+            Return m_NoColonne
         End Get
         Set(ByVal Value As Integer)
             m_NoColonne = Value
@@ -421,8 +412,7 @@ Public Class BwPropertiesItem
 
     Public Property NoCollecteur() As Integer
         Get
-            Dim shNumber As Integer = m_NoCollecteur
-            Return shNumber
+            Return m_NoCollecteur
         End Get
         Set(ByVal Value As Integer)
             m_NoCollecteur = Value
@@ -431,8 +421,7 @@ Public Class BwPropertiesItem
 
     Public Property Surface() As Double
         Get
-            Dim shSurface As Double = m_Surface
-            Return shSurface
+            Return m_Surface
         End Get
         Set(ByVal Value As Double)
             m_Surface = Value
@@ -441,8 +430,7 @@ Public Class BwPropertiesItem
 
     Public Property EtiquetteName() As String
         Get
-            Dim stEtiquette As String = m_EtiquetteName
-            Return stEtiquette
+            Return m_EtiquetteName
         End Get
         Set(ByVal Value As String)
             m_EtiquetteName = Value
@@ -451,8 +439,7 @@ Public Class BwPropertiesItem
 
     Public Property EtiquetteInsert() As Boolean
         Get
-            Dim shOptInsert As Boolean = m_EtiquetteInsert
-            Return shOptInsert
+            Return m_EtiquetteInsert
         End Get
         Set(ByVal Value As Boolean)
             m_EtiquetteInsert = Value
@@ -461,8 +448,7 @@ Public Class BwPropertiesItem
 
     Public Property Rayon() As Double
         Get
-            Dim shRayon As Double = m_Rayon
-            Return shRayon
+            Return m_Rayon
         End Get
         Set(ByVal Value As Double)
             m_Rayon = Value
@@ -471,8 +457,7 @@ Public Class BwPropertiesItem
 
     Public Property Arrondir() As Boolean
         Get
-            Dim shArrondir As Boolean = m_Arrondir
-            Return shArrondir
+            Return m_Arrondir
         End Get
         Set(ByVal Value As Boolean)
             m_Arrondir = Value

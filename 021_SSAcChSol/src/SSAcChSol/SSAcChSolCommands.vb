@@ -1100,7 +1100,7 @@ Namespace SSAcChSol
                 .FileShortPath = ""
                 .NbReference = Nothing
                 .Tarif = SS_REGVAL_APPNAME
-                .NoArticle = SS_PROP_TYPENAME & CStr("16")
+                .NoArticle = SS_PROP_TYPENAME & "16"
                 .Désignation = "Tube de Chauffage de sol"
                 ' Qte here is LongueurTotale alone, not the sum used in SetNewBwInformations.
                 .Qte = BwPropertiesItem.LongueurTotale
