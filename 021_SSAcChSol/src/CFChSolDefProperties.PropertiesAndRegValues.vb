@@ -622,13 +622,13 @@ Partial Public Class CFChSolDefProperties
         ' The bounds are 5 and 50 with NbExt_Max as the fallback argument. EcartExt below uses
         ' EcartExt_Max as its upper argument instead of 50.
         m_DistanceMur = CtrlValue(GetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSCHSOL",
-                                               "DistanceMur", NbExt_Max, False), 5, 50, NbExt_Max)
+                                               "DistanceMur", NbExt_Max, False), DistanceMur_Min, DistanceMur_Max, NbExt_Max)
 
         m_EcartExt = CtrlValue(GetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSCHSOL",
-                                            "EcartExt", NbExt_Max, False), 5, EcartExt_Max, NbExt_Max)
+                                            "EcartExt", NbExt_Max, False), EcartExt_Min, EcartExt_Max, NbExt_Max)
 
         m_EcartInt = CtrlValue(GetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSCHSOL",
-                                            "EcartInt", EcartExt_Max, False), 5, 50, EcartExt_Max)
+                                            "EcartInt", EcartExt_Max, False), EcartInt_Min, EcartInt_Max, EcartExt_Max)
 
         m_LongBoucleMax = GetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSCHSOL",
                                        "LongMax", 80, False)
@@ -657,7 +657,7 @@ Partial Public Class CFChSolDefProperties
         ' The last two CtrlValue arguments come from m_EcartExt, so EcartExt must be read before
         ' Rayon. For example, with m_EcartExt = 20 both are 20 / 2 - 1 = 9.
         m_Rayon = CtrlValue(GetRegDouble(RegRootKey.HKEY_CURRENT_USER, "SSCHSOL",
-                                        "Rayon", 5, False), 1, m_EcartExt / 2 - 1, m_EcartExt / 2 - 1)
+                                        "Rayon", 5, False), Rayon_Min, m_EcartExt / 2 - 1, m_EcartExt / 2 - 1)
 
         OptBsiStyle.Value = GetRegDWORD(RegRootKey.HKEY_CURRENT_USER, "SSCHSOL",
                                         "StyleBsInt", 1, False)

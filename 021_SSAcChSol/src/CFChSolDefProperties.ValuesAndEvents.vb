@@ -139,14 +139,14 @@ Partial Public Class CFChSolDefProperties
 
                 Select Case ChpNum.Name
                     Case "ChpEcartInt"
-                        m_MinValue = 5
-                        m_MaxValue = 50
+                        m_MinValue = EcartInt_Min
+                        m_MaxValue = EcartInt_Max
                     Case "ChpEcartExt"
-                        m_MinValue = 5
+                        m_MinValue = EcartExt_Min
                         m_MaxValue = EcartExt_Max
 
                     Case "ChpNbExt"
-                        m_MinValue = 0
+                        m_MinValue = NbExt_Min
                         m_MaxValue = NbExt_Max
 
                     Case "ChpRayon"
@@ -154,10 +154,10 @@ Partial Public Class CFChSolDefProperties
                         ' text still being typed in a spacing editor. A spacing of 20 allows a
                         ' radius from 1 to 9.
                         If OptZoneExt.Checked Then
-                            m_MinValue = 1
+                            m_MinValue = Rayon_Min
                             m_MaxValue = m_EcartExt / 2 - 1
                         Else
-                            m_MinValue = 1
+                            m_MinValue = Rayon_Min
                             m_MaxValue = m_EcartInt / 2 - 1
                         End If
                 End Select
