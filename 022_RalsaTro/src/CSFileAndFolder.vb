@@ -27,9 +27,9 @@ Public Class CsFileAndFolder
         ' itself is returned.
         Select Case TypePlotList
             Case TypePlotList.FilterKeyTypes
-                FileNameData = "PlotFiltrerKeyTypes.dat"
+                FileNameData = CsSharedDeclaration.PLOT_FILTERKEY_TYPE_DATAFILENAME
             Case TypePlotList.FolderTypes
-                FileNameData = "PlotFoldersTypes.dat"
+                FileNameData = CsSharedDeclaration.PLOT_FOLDERS_TYPE_DATAFILENAME
         End Select
         Return Path.Combine(PathDatas, FileNameData)
     End Function

@@ -21,7 +21,7 @@ Public Class CsNetwortUltil
     Public Shared Function GetBrirorenSupport() As String
         Dim SupportPath As String = String.Empty
 
-        Dim BrirorenSup As String = MelviBex.CsRegistre.GetRegSZ(MelviBex.RegRootKey.HKLM, CsRegistre.REG_SECTION_BRIROREN_APPLICATION, "AppDirSupport", False)
+        Dim BrirorenSup As String = MelviBex.CsRegistre.GetRegSZ(MelviBex.RegRootKey.HKLM, CsRegistre.REG_SECTION_BRIROREN_APPLICATION, CsRegistre.REG_VALUE_BRIROREN_DIRSUPPORT, False)
         ' A leading "#" stands for the server root and is replaced by the "\\"-prefixed server
         ' address. Example: "#\Support" with server "srv" gives "\\srv\Support". Any other value,
         ' empty included, is returned unchanged.
@@ -37,7 +37,7 @@ Public Class CsNetwortUltil
 
     Public Shared Function GetBrirorenSupport_Default() As String
 
-        Dim BrirorenSupportDefault As String = MelviBex.CsRegistre.GetRegSZ(MelviBex.RegRootKey.HKLM, CsRegistre.REG_SECTION_BRIROREN_APPLICATION, "AppDirSupport_default", False)
+        Dim BrirorenSupportDefault As String = MelviBex.CsRegistre.GetRegSZ(MelviBex.RegRootKey.HKLM, CsRegistre.REG_SECTION_BRIROREN_APPLICATION, CsRegistre.REG_VALUE_BRIROREN_DIRSUPPORT_DEFAULT, False)
         Return BrirorenSupportDefault
     End Function
     ''' <summary>

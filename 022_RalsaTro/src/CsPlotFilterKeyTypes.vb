@@ -81,7 +81,7 @@ Public Class CsPlotFilterKeyTypes
     Public Function ReadXmlPlotFilterKeyTypes() As DataTable
         ' Must match the path in WriteXmlPlotFilterKeyTypes, spelling included, or saved keys are
         ' not found.
-        Dim PlotFolderTypesFileName As String = Path.Combine(CsRegistre.GetBrirorenSupport, "Datas", "PlotFiltrerKeyTypes.dat")
+        Dim PlotFolderTypesFileName As String = Path.Combine(CsRegistre.GetBrirorenSupport, "Datas", CsSharedDeclaration.PLOT_FILTERKEY_TYPE_DATAFILENAME)
 
         If File.Exists(PlotFolderTypesFileName) Then
             Try
@@ -111,7 +111,7 @@ Public Class CsPlotFilterKeyTypes
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub WriteXmlPlotFilterKeyTypes()
-        Dim PlotFolderTypesFileName As String = Path.Combine(CsRegistre.GetBrirorenSupport, "Datas", "PlotFiltrerKeyTypes.dat")
+        Dim PlotFolderTypesFileName As String = Path.Combine(CsRegistre.GetBrirorenSupport, "Datas", CsSharedDeclaration.PLOT_FILTERKEY_TYPE_DATAFILENAME)
         ' An empty table never overwrites the file; write errors are not caught here.
         If m_FilterKeyDataTable.Rows.Count > 0 Then
             Me.m_FilterKeyDataTable.WriteXml(PlotFolderTypesFileName)

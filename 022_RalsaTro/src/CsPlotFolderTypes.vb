@@ -67,7 +67,7 @@ Public Class CsPlotFolderTypes
     ''' <remarks></remarks>
     Public Function ReadXmlPlotFolderTypes() As DataTable
         ' Must be the same path as in WriteXmlPlotFolderTypes or saved types are not found.
-        Dim PlotFolderTypesFileName As String = Path.Combine(CsRegistre.GetBrirorenSupport, "Datas", "PlotFoldersTypes.dat")
+        Dim PlotFolderTypesFileName As String = Path.Combine(CsRegistre.GetBrirorenSupport, "Datas", CsSharedDeclaration.PLOT_FOLDERS_TYPE_DATAFILENAME)
 
         If File.Exists(PlotFolderTypesFileName) Then
             Try
@@ -96,7 +96,7 @@ Public Class CsPlotFolderTypes
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub WriteXmlPlotFolderTypes()
-        Dim PlotFolderTypesFileName As String = Path.Combine(CsRegistre.GetBrirorenSupport, "Datas", "PlotFoldersTypes.dat")
+        Dim PlotFolderTypesFileName As String = Path.Combine(CsRegistre.GetBrirorenSupport, "Datas", CsSharedDeclaration.PLOT_FOLDERS_TYPE_DATAFILENAME)
         ' An empty table never overwrites the file; write errors are not caught here.
         If m_PlotFolderDataTable.Rows.Count > 0 Then
             Me.m_PlotFolderDataTable.WriteXml(PlotFolderTypesFileName)
