@@ -81,11 +81,11 @@ Public Class CsPlotFilterKeyTypes
     Public Function ReadXmlPlotFilterKeyTypes() As DataTable
         ' Must match the path in WriteXmlPlotFilterKeyTypes, spelling included, or saved keys are
         ' not found.
-        Dim PlotFolderTypesFileName As String = Path.Combine(CsRegistre.GetBrirorenSupport, "Datas", CsSharedDeclaration.PLOT_FILTERKEY_TYPE_DATAFILENAME)
+        Dim PlotFilterKeyTypesFileName As String = Path.Combine(CsRegistre.GetBrirorenSupport, "Datas", CsSharedDeclaration.PLOT_FILTERKEY_TYPE_DATAFILENAME)
 
-        If File.Exists(PlotFolderTypesFileName) Then
+        If File.Exists(PlotFilterKeyTypesFileName) Then
             Try
-                m_FilterKeyDataTable.ReadXml(PlotFolderTypesFileName)
+                m_FilterKeyDataTable.ReadXml(PlotFilterKeyTypesFileName)
                 ' An existing file with no rows falls back to defaults, like a missing one.
                 If m_FilterKeyDataTable.Rows.Count = 0 Then
                     m_FilterKeyDataTable = SetDefaultFilterKeyTypes()
@@ -111,10 +111,10 @@ Public Class CsPlotFilterKeyTypes
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub WriteXmlPlotFilterKeyTypes()
-        Dim PlotFolderTypesFileName As String = Path.Combine(CsRegistre.GetBrirorenSupport, "Datas", CsSharedDeclaration.PLOT_FILTERKEY_TYPE_DATAFILENAME)
+        Dim PlotFilterKeyTypesFileName As String = Path.Combine(CsRegistre.GetBrirorenSupport, "Datas", CsSharedDeclaration.PLOT_FILTERKEY_TYPE_DATAFILENAME)
         ' An empty table never overwrites the file; write errors are not caught here.
         If m_FilterKeyDataTable.Rows.Count > 0 Then
-            Me.m_FilterKeyDataTable.WriteXml(PlotFolderTypesFileName)
+            Me.m_FilterKeyDataTable.WriteXml(PlotFilterKeyTypesFileName)
         End If
     End Sub
 
