@@ -1,5 +1,5 @@
-' Written for the tree: the dialogs declare locals of these types (never assigned or used); the
-' types themselves are not in the first commit.
+' Written from their use: the dialogs declare locals of these types (never assigned or used),
+' whose own source is missing.
 ''' <summary>A scrollable message box (declared, unused, in the grids' delete and add handlers).</summary>
 Public Class MessageBoxScrollable
 End Class
