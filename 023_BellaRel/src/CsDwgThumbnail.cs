@@ -554,8 +554,7 @@ namespace BellaRel
         private string GetDwgFormat(short sPrwVersion)
         {
             string strVersion = string.Empty;
-            short GetDwgFormat = sPrwVersion;
-            switch (GetDwgFormat)
+            switch (sPrwVersion)
             {
                 case 15:
                     {
