@@ -37,8 +37,7 @@ Public Class CsNetwortUltil
 
     Public Shared Function GetBrirorenSupport_Default() As String
 
-        Dim BrirorenSupportDefault As String = MelviBex.CsRegistre.GetRegSZ(MelviBex.RegRootKey.HKLM, CsRegistre.REG_SECTION_BRIROREN_APPLICATION, CsRegistre.REG_VALUE_BRIROREN_DIRSUPPORT_DEFAULT, False)
-        Return BrirorenSupportDefault
+        Return MelviBex.CsRegistre.GetRegSZ(MelviBex.RegRootKey.HKLM, CsRegistre.REG_SECTION_BRIROREN_APPLICATION, CsRegistre.REG_VALUE_BRIROREN_DIRSUPPORT_DEFAULT, False)
     End Function
     ''' <summary>
     ''' Chemin réseau Busines Object et Dgr
