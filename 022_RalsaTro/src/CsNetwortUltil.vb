@@ -133,20 +133,20 @@ Public Class CsNetwortUltil
         'VERIFIER QUE C'EST BIEN UN CHEMIN UNC
         If Not CheminUNC = InputValue Then
 
-            Dim SvgName As String()
+            Dim UncParts As String()
             ' Example: "\\srv\share\dir" loses its "\\" and splits into "srv", "share", "dir", so
             ' element 0 is the host name.
-            SvgName = CheminUNC.Replace("\\", "").Split("\"c)
+            UncParts = CheminUNC.Replace("\\", "").Split("\"c)
             Try
                 ' A host name is resolved through DNS, while an address literal resolves to
                 ' itself. Only SocketException is caught here, so any other exception reaches the
                 ' caller.
-                OutPutValue = Dns.GetHostAddresses(SvgName(0))
+                OutPutValue = Dns.GetHostAddresses(UncParts(0))
                 r = True
 
             Catch Exp As SocketException
                 If ErrorMessage Then
-                    MessageBox.Show(SvgName(0) & " " & Exp.Message, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show(UncParts(0) & " " & Exp.Message, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End Try
 
