@@ -21,7 +21,7 @@ Public Enum ShowModes
     Normal = 0
     Flottant = 1
     ' Other spellings used by callers: 013 CRTE_Modeless, the window that is not floating, as the
-    ' default of the callers' registry reads (0); CFInsertSym.5.vb desmodal (modeless), the window
+    ' default of the callers' registry reads (0); CFInsertSym.TypeAndFilesGrids.vb desmodal (modeless), the window
     ' that hides after an insertion as Flottant does in the other handlers.
     CRTE_Modeless = Normal : desmodal = Flottant
 End Enum

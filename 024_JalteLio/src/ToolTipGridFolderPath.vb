@@ -5,7 +5,7 @@ Imports Infragistics.Win.UltraWinToolTip
 ''' <summary>
 ''' Tooltip of the Explorer tab's file list (LvwFiles): the item under the pointer shows the full
 ''' path of its file or folder (the item's Tag), through the form's UltraToolTipManager. Written
-''' from its caller (CFInsertSym.12.vb AcFileList_Load); it is not in the first commit.
+''' from its caller (CFInsertSym.ListViewGroupsAndToolbar.vb AcFileList_Load); it is not in the first commit.
 ''' </summary>
 Public Class ToolTipGridFolderPath
 
