@@ -19,7 +19,7 @@ Partial Public Class CFInsertSym
     Dim m_CurTypeSymbole As String = ""
     Dim m_CurLinkUrl As String = String.Empty
 
-    Dim Gd As New BellaRel.CsDwgThumbnail
+    Dim ObjDwgThumbnail As New BellaRel.CsDwgThumbnail
     Dim m_LayerColl As New MelviBex.LayerColl
     Dim m_DynBlockList As New MelviBex.DynBlockListColl
 

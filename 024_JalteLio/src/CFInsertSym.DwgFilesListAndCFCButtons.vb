@@ -421,7 +421,7 @@ Partial Public Class CFInsertSym
             ' disk on every entry.
             Dim FullFolderPath As String = row.Cells("FullFolderPath").Text
             StatusBar.Panels("Status").Text = FullFolderPath
-            ImgThumbail.Appearance.Image = Gd.GetDwgThumbnail(FullFolderPath, False)
+            ImgThumbail.Appearance.Image = ObjDwgThumbnail.GetDwgThumbnail(FullFolderPath, False)
         End If
 
     End Sub
@@ -438,7 +438,7 @@ Partial Public Class CFInsertSym
             ' left.
             Dim FullFolderPath As String = GridFiles.ActiveRow.Cells("FullFolderPath").Text
             StatusBar.Panels("Status").Text = FullFolderPath
-            ImgThumbail.Appearance.Image = Gd.GetDwgThumbnail(FullFolderPath, False)
+            ImgThumbail.Appearance.Image = ObjDwgThumbnail.GetDwgThumbnail(FullFolderPath, False)
 
 
         End If

@@ -413,7 +413,7 @@ Partial Public Class CFInsertSym
                     subItemStrings(1).Value = currentFile.Extension
                     subItemStrings(2).Value = currentFile.LastWriteTime
                     If currentFile.Extension.ToLower = ".dwg" Then
-                        subItemStrings(3).Value = Gd.GetDwgVersion(currentFile.FullName)
+                        subItemStrings(3).Value = ObjDwgThumbnail.GetDwgVersion(currentFile.FullName)
                     Else
                         subItemStrings(3).Value = ""
                     End If
@@ -493,7 +493,7 @@ Partial Public Class CFInsertSym
             ' associated icon.
             If extension.ToLower = ".dwg" And SizeOfIcon = IconSize.Large Then
                 DwgPreview.BackColor = System.Drawing.Color.White
-                DwgImg = Gd.GetDwgThumbnail(Filename, False)
+                DwgImg = ObjDwgThumbnail.GetDwgThumbnail(Filename, False)
                 item.Appearance.ImageBackgroundStyle = ImageBackgroundStyle.Stretched
                 item.Appearance.Image = DwgImg
 
@@ -628,13 +628,13 @@ Partial Public Class CFInsertSym
 
                     If selFile.Extension.ToLower = ".dwg" Then
                         DwgPreview.BackColor = System.Drawing.Color.White
-                        DwgPreview.Image = Gd.GetDwgThumbnail(selFile.FullName, False)
+                        DwgPreview.Image = ObjDwgThumbnail.GetDwgThumbnail(selFile.FullName, False)
                         StatusBar.Panels("Status").Text = StatusBar.Panels("Status").Text & " " & selFile.FullName
 
-                        ' Gd.Status is read right after GetDwgThumbnail, so it describes this
+                        ' ObjDwgThumbnail.Status is read right after GetDwgThumbnail, so it describes this
                         ' file's preview.
-                        Select Case Gd.Status
-                            Case BellaRel.PreviewStatus.Success : PreviewStatus.Text = Gd.DwgFormat
+                        Select Case ObjDwgThumbnail.Status
+                            Case BellaRel.PreviewStatus.Success : PreviewStatus.Text = ObjDwgThumbnail.DwgFormat
                             Case BellaRel.PreviewStatus.NoPreview : PreviewStatus.Text = "No Preview"
                             Case BellaRel.PreviewStatus.Error : PreviewStatus.Text = "Error"
                             Case BellaRel.PreviewStatus.NoSupported : PreviewStatus.Text = "No Supported"

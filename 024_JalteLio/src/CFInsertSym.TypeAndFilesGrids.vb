@@ -441,7 +441,7 @@ Partial Public Class CFInsertSym
                 GridFiles.ActiveRow.Selected = True
                 Dim Path As String = curRow.Cells("FullFolderPath").Text
                 StatusBar.Panels("Status").Text = Path
-                ImgThumbail.Appearance.Image = Gd.GetDwgThumbnail(Path, False)
+                ImgThumbail.Appearance.Image = ObjDwgThumbnail.GetDwgThumbnail(Path, False)
                 ' On calcule le ShortPath
                 If m_CurSubFolderPath = "" Then
                     m_FileShortPath = ChpDirMateriel.Text
