@@ -47,21 +47,21 @@ Partial Public Class CFInsertSym
     End Function
     Private Function GetDbAliasLayer(ByVal AliasName As String, ByVal DefLayerName As String, ByVal DefColorIndex As Int16, ByVal CadNormType As TypeCadNorm) As LayerItem
 
-        Dim DbAlais As New LayerItem
+        Dim DbAliasLayer As New LayerItem
 
         Dim LayerNewName As String = AliasName
 
         ' These defaults are returned when the table is empty, no row matches, or the lookup
         ' throws. An empty layer name becomes "0" and colour 0 becomes 7. AliasName is only set
         ' when a row matches.
-        DbAlais.LayerName = CStr(IIf(DefLayerName = String.Empty, "0", DefLayerName))
-        DbAlais.Freeze = False
-        DbAlais.LayerOn = True
-        DbAlais.Lock = False
-        DbAlais.ColorIndex = CType(IIf(DefColorIndex = 0, 7, DefColorIndex), Int16)
-        DbAlais.LineType = "Continuous"
-        DbAlais.LineWeight = -3
-        DbAlais.ColorBimap = Nothing
+        DbAliasLayer.LayerName = CStr(IIf(DefLayerName = String.Empty, "0", DefLayerName))
+        DbAliasLayer.Freeze = False
+        DbAliasLayer.LayerOn = True
+        DbAliasLayer.Lock = False
+        DbAliasLayer.ColorIndex = CType(IIf(DefColorIndex = 0, 7, DefColorIndex), Int16)
+        DbAliasLayer.LineType = "Continuous"
+        DbAliasLayer.LineWeight = -3
+        DbAliasLayer.ColorBimap = Nothing
 
         Try
             If Ds_CadNorm.CadNorm_Alias.Rows.Count > 0 Then
@@ -82,16 +82,16 @@ Partial Public Class CFInsertSym
                         End Select
 
                         With AliasCad(0)
-                            DbAlais.AliasName = AliasName
-                            DbAlais.LayerName = LayerNewName
-                            DbAlais.LayerNewName = LayerNewName
-                            DbAlais.Freeze = .Freeze
-                            DbAlais.LayerOn = .LayerOn
-                            DbAlais.Lock = .Lock
-                            DbAlais.ColorIndex = .ColorIndex
-                            DbAlais.LineType = .LineType
-                            DbAlais.LineWeight = .LineWeight
-                            DbAlais.ColorBimap = Nothing
+                            DbAliasLayer.AliasName = AliasName
+                            DbAliasLayer.LayerName = LayerNewName
+                            DbAliasLayer.LayerNewName = LayerNewName
+                            DbAliasLayer.Freeze = .Freeze
+                            DbAliasLayer.LayerOn = .LayerOn
+                            DbAliasLayer.Lock = .Lock
+                            DbAliasLayer.ColorIndex = .ColorIndex
+                            DbAliasLayer.LineType = .LineType
+                            DbAliasLayer.LineWeight = .LineWeight
+                            DbAliasLayer.ColorBimap = Nothing
 
                         End With
                     End With
@@ -101,7 +101,7 @@ Partial Public Class CFInsertSym
             MessageBox.Show("Une Erreur c'est produite lors de l'obtension de l'Alias !.", "Error GetDbAliasLayer", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
-        Return DbAlais
+        Return DbAliasLayer
 
     End Function
     ''' <summary>
