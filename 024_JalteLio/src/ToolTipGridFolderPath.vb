@@ -4,8 +4,8 @@ Imports Infragistics.Win.UltraWinToolTip
 
 ''' <summary>
 ''' Tooltip of the Explorer tab's file list (LvwFiles): the item under the pointer shows the full
-''' path of its file or folder (the item's Tag), through the form's UltraToolTipManager. Written
-''' from its caller (CFInsertSym.ListViewGroupsAndToolbar.vb AcFileList_Load); it is not in the first commit.
+''' path of its file or folder (the item's Tag), through the form's UltraToolTipManager. Created
+''' by CFInsertSym.ListViewGroupsAndToolbar.vb AcFileList_Load.
 ''' </summary>
 Public Class ToolTipGridFolderPath
 
