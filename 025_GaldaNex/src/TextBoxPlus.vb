@@ -661,21 +661,21 @@ Public Class TextBoxPlus
         Dim ReturnValue As Boolean
         Dim Mykey As Integer = m.WParam.ToInt32()
         Select Case Mykey
-            Case 13, Keys.Up, Keys.Down
-                If ((m.Msg.ToString = WM_CHAR And Mykey = 13) Or m.Msg.ToString = WM_KEYDOWN) And m_KeyCtrlFocus Then
+            Case Keys.Enter, Keys.Up, Keys.Down
+                If ((m.Msg.ToString = WM_CHAR And Mykey = Keys.Enter) Or m.Msg.ToString = WM_KEYDOWN) And m_KeyCtrlFocus Then
                     ' False turns off Enter, Up and Down navigation on every box, single-line ones
                     ' included, not only multiline ones.
                     If m_KeyCtrlMlReturn = False Then
                         ReturnValue = MyBase.ProcessKeyEventArgs(m)
                     ElseIf (Not (Me.Multiline) Or (Me.Multiline And m_KeyCtrlMlReturn)) Then
                         Select Case m.WParam.ToInt32()
-                            Case 13
+                            Case Keys.Enter
                                 'Move cursor down to next control  to the one currently having focus (=current control).
                                 Me.Parent.SelectNextControl(Me, True, True, True, True)
-                            Case 38
+                            Case Keys.Up
                                 'Move cursor up to previous control
                                 Me.Parent.SelectNextControl(Me, False, True, True, True)
-                            Case 40
+                            Case Keys.Down
                                 'Move cursor down to next control.
                                 Me.Parent.SelectNextControl(Me, True, True, True, True)
                         End Select
@@ -689,7 +689,7 @@ Public Class TextBoxPlus
                     ReturnValue = MyBase.ProcessKeyEventArgs(m)
                 End If
 
-            Case 113
+            Case Keys.F2
                 ' F2 acts on key-down and sets Modified, so the next validation applies the
                 ' EmptyValide rule to the cleared box.
                 If m.Msg.ToString = WM_KEYDOWN And m_KeyCtrlF2 Then
@@ -700,7 +700,7 @@ Public Class TextBoxPlus
                 Else
                     ReturnValue = MyBase.ProcessKeyEventArgs(m)
                 End If
-            Case 27
+            Case Keys.Escape
                 ' Esc arrives as character 27 in WM_CHAR. It restores the text saved at GotFocus
                 ' without setting Modified.
                 If m.Msg.ToString = WM_CHAR And m_KeyCtrlESC Then
