@@ -113,7 +113,7 @@ Public Class CFFilesCleaner
 
     ' Pattern entries such as "*.dwl" are looked up as ".dwl". Plain names like "acad.err" are
     ' looked up as they stand and usually fall back to the blank icon.
-    If Item.StartsWith("*.") Then Item = CStr(Item.Replace("*.", "."))
+    If Item.StartsWith("*.") Then Item = Item.Replace("*.", ".")
     If Not String.IsNullOrEmpty(Item) AndAlso _
       Me.iconsInfo(Item) IsNot Nothing Then
       Dim Icon As System.Drawing.Icon = RegisteredFileType.ExtractIconFromFile(iconsInfo(Item).ToString, False)
@@ -180,7 +180,7 @@ Public Class CFFilesCleaner
         ' searched as "*.dwg".
         If Not Me.LwToCleaner.Items.Exists(Io.Key) Then
           Dim Item As New Infragistics.Win.UltraWinListView.UltraListViewItem(Io.Key)
-          Item.Value = CStr("*" & Io.Key)
+          Item.Value = "*" & Io.Key
           Item.Appearance.Image = Io.Appearance.Image
           Me.LwToCleaner.Items.Add(Item)
         End If
@@ -368,7 +368,7 @@ Public Class CFFilesCleaner
           Dim Item As New Infragistics.Win.UltraWinListView.UltraListViewItem(Me.ChpNewFilter.Text)
           If Not Me.LwToCleaner.Items.Exists(Item.Key) Then
             With Item
-              If Me.ChpNewFilter.Text.StartsWith(".") Then .Value = CStr("*" & Me.ChpNewFilter.Text) Else .Value = CStr(Me.ChpNewFilter.Text)
+              If Me.ChpNewFilter.Text.StartsWith(".") Then .Value = "*" & Me.ChpNewFilter.Text Else .Value = Me.ChpNewFilter.Text
               .Appearance.Image = Me.GetLwImage(Me.ChpNewFilter.Text)
             End With
             Me.LwToCleaner.Items.Add(Item)
@@ -402,8 +402,6 @@ Public Class CFFilesCleaner
 
       If IO.Directory.Exists(Me.ChpFolder.Text) Then
         Dim FilesDeleted As Integer = 0
-
-        Dim DirCount As IO.DirectoryInfo = New IO.DirectoryInfo(Me.ChpFolder.Text)
 
         Dim Files() As IO.FileInfo = Nothing
 

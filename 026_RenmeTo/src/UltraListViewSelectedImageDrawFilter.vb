@@ -144,7 +144,7 @@ Public Class UltraListViewSelectedImageDrawFilter
           Do While (x < width)
             ' Bytes are read in blue, green, red order because that is how GDI+ lays out these
             ' pixels in memory. Any alpha byte is never read or written.
-            Dim pixelColor As Color = Color.FromArgb(CInt(bitmapBytes(pixelIndex + 2)), CInt(bitmapBytes(pixelIndex + 1)), CInt(bitmapBytes(pixelIndex)))
+            Dim pixelColor As Color = Color.FromArgb(bitmapBytes(pixelIndex + 2), bitmapBytes(pixelIndex + 1), bitmapBytes(pixelIndex))
             ' For example, a red value of 200 with factor 0.59 becomes 118. Factors above 1
             ' could push past 255, which Math.Min caps.
             Dim red As Integer = Math.Min(CInt(pixelColor.R * redFactor), 255)
