@@ -175,13 +175,13 @@ Public Class CFFilesCleaner
   ''' </summary>
   Private Sub AddLwToCleaner()
     If Me.LwRegistre.SelectedItems.Count > 0 Then
-      For Each Io As Infragistics.Win.UltraWinListView.UltraListViewItem In Me.LwRegistre.SelectedItems
+      For Each ListItem As Infragistics.Win.UltraWinListView.UltraListViewItem In Me.LwRegistre.SelectedItems
         ' Duplicates are detected by key. The stored Value gets a leading "*", so ".dwg" is
         ' searched as "*.dwg".
-        If Not Me.LwToCleaner.Items.Exists(Io.Key) Then
-          Dim Item As New Infragistics.Win.UltraWinListView.UltraListViewItem(Io.Key)
-          Item.Value = "*" & Io.Key
-          Item.Appearance.Image = Io.Appearance.Image
+        If Not Me.LwToCleaner.Items.Exists(ListItem.Key) Then
+          Dim Item As New Infragistics.Win.UltraWinListView.UltraListViewItem(ListItem.Key)
+          Item.Value = "*" & ListItem.Key
+          Item.Appearance.Image = ListItem.Appearance.Image
           Me.LwToCleaner.Items.Add(Item)
         End If
       Next
@@ -195,11 +195,11 @@ Public Class CFFilesCleaner
   Private Sub RemoveLwToCleaner()
     If Me.LwToCleaner.SelectedItems.Count > 0 Then
       Dim ToRemove As New System.Collections.Generic.List(Of Infragistics.Win.UltraWinListView.UltraListViewItem)
-      For Each Io As Infragistics.Win.UltraWinListView.UltraListViewItem In Me.LwToCleaner.SelectedItems
-        ToRemove.Add(Io)
+      For Each ListItem As Infragistics.Win.UltraWinListView.UltraListViewItem In Me.LwToCleaner.SelectedItems
+        ToRemove.Add(ListItem)
       Next
-      For Each Io As Infragistics.Win.UltraWinListView.UltraListViewItem In ToRemove
-        Me.LwToCleaner.Items.Remove(Io)
+      For Each ListItem As Infragistics.Win.UltraWinListView.UltraListViewItem In ToRemove
+        Me.LwToCleaner.Items.Remove(ListItem)
       Next
     End If
     Me.EnabledBtn()
@@ -523,10 +523,10 @@ Public Class CFFilesCleaner
     Dim File() As IO.FileInfo = Nothing
     If Me.LwToCleaner.Items.Count > 0 Then
       Dim WildCard As String = String.Empty
-      For Each Io As Infragistics.Win.UltraWinListView.UltraListViewItem In Me.LwToCleaner.Items
+      For Each ListItem As Infragistics.Win.UltraWinListView.UltraListViewItem In Me.LwToCleaner.Items
         ' All patterns are lowercased and joined with "|", with a trailing separator: "*.bak" and
         ' "*.tmp" give "*.bak|*.tmp|".
-        WildCard &= (Io.Value).ToString.ToLower() & "|"
+        WildCard &= (ListItem.Value).ToString.ToLower() & "|"
       Next
       ' Recursion is passed to the searcher separately from GetDirectories, so both follow the
       ' same checkbox.
