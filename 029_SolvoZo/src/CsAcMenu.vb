@@ -44,7 +44,6 @@ Public Class CsAcMenu
             If SSAcAppInterop.SSAcInterop.CsAcApplication.ExistMenuGroupe(MnuGroupeName) Then
                 ' Reload menu ?
                 If SupportPath <> String.Empty Then
-                    Dim Rep As String = String.Empty
                     ' Declining leaves the loaded group as it is and returns False.
                     If MessageBox.Show("Voulez-vous recharger le menu " + MenuName + " ?.", "Menu " + MenuName, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
                         If System.IO.File.Exists(MenuFilePath) Then
