@@ -144,7 +144,7 @@ Public Class CsFileFolder
     End Function
 
     Public Shared Function GetPercementPath() As String
-        Return GetSupportSubPath("PercementDir", CsRegistre.DEF_PATH_PERCEMDENT)
+        Return GetSupportSubPath("PercementDir", CsRegistre.DEF_PATH_PERCEMENT)
     End Function
 
     Public Shared Function GetCataloguePath() As String

@@ -118,7 +118,7 @@ Public Class CsRegistre
     ''' </summary>
     Public Const DEF_PATH_DATA As String = "..\Data"
 
-    Public Const DEF_PATH_PERCEMDENT As String = "..\Bibliothèque\Percement"
+    Public Const DEF_PATH_PERCEMENT As String = "..\Bibliothèque\Percement"
     Public Const DEF_PATH_BIBLIO As String = "..\Bibliothèque"
     Public Const DEF_PATH_CATALOGUE As String = "..\Catalogues\2025"
     Public Const DEF_PATH_IMAGES As String = "..\Images"
