@@ -1,5 +1,5 @@
 ' Designer part of CFCadNorm: creates, places and binds the controls declared in CFCadNorm.vb,
-' CFCadNorm.3.vb and the CFCadNorm designer files; their events are wired by the Handles clauses.
+' CFCadNorm.LstGroupeFields.vb and the CFCadNorm designer files; their events are wired by the Handles clauses.
 Partial Class CFCadNorm
 
     <System.Diagnostics.DebuggerStepThrough()> _
