@@ -1,4 +1,0 @@
-Partial Class CFLayerIsol
-    Inherits System.Windows.Forms.Form
-
-End Class
