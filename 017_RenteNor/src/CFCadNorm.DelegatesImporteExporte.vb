@@ -268,17 +268,17 @@ Partial Public Class CFCadNorm
         If Grid.Selected.Rows.Count > 0 Then
             ' Only the selected rows go into a fresh dataset of the same schema, which is then
             ' written as XML.
-            Dim Datasset As New CadNormDatas
+            Dim SelectedDataSet As New CadNormDatas
             Dim rowEnum As RowEnumerator = Grid.Selected.Rows.GetEnumerator()
             While rowEnum.MoveNext()
                 Dim aRow As UltraGridRow = rowEnum.Current
                 Dim dv As DataRowView = CType(aRow.ListObject, DataRowView)
-                Dim NewRow As CadNormDatas.CadNorm_AliasRow = Datasset.CadNorm_Alias.NewRow
+                Dim NewRow As CadNormDatas.CadNorm_AliasRow = SelectedDataSet.CadNorm_Alias.NewRow
                 NewRow.ItemArray = dv.Row.ItemArray
-                Datasset.CadNorm_Alias.Rows.Add(NewRow)
+                SelectedDataSet.CadNorm_Alias.Rows.Add(NewRow)
             End While
-            Datasset.AcceptChanges()
-            SaveSelectedListToFile(Datasset)
+            SelectedDataSet.AcceptChanges()
+            SaveSelectedListToFile(SelectedDataSet)
         End If
     End Sub
 

@@ -428,27 +428,27 @@ Partial Public Class CFLayerIsol
     ' Return a new Groupe name
     Private Function GetNewGroupeName() As String
         Dim I As Integer
-        Dim Stop_Renamed As Boolean
+        Dim Duplicate As Boolean
         Dim StartAtNumber As Integer
 
         StartAtNumber = 0
-        Stop_Renamed = True
+        Duplicate = True
 
         ' Ajout d'un nouveau Groupe
         GetNewGroupeName = "Groupe_"
 
         ' After each clash the scan restarts from the first row with the next number. The result
         ' is the lowest free suffix. With Groupe_0 and Groupe_1 present it returns Groupe_2.
-        Do While Stop_Renamed
+        Do While Duplicate
 
-            Stop_Renamed = False
+            Duplicate = False
 
             For I = 0 To GridGroupe.Rows.Count - 1
                 ' Option Compare Text makes this test case-insensitive, so an existing "groupe_0"
                 ' also blocks "Groupe_0".
                 If GridGroupe.Rows(I).Cells("GroupeName").Text = (GetNewGroupeName & StartAtNumber.ToString) Then
                     StartAtNumber = StartAtNumber + 1
-                    Stop_Renamed = True
+                    Duplicate = True
                     Exit For
                 End If
             Next I
