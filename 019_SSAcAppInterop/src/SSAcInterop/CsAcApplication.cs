@@ -20,9 +20,9 @@ namespace SSAcAppInterop.SSAcInterop
         #region Public Sub Initialize
         public void Initialize()
         {
-            AppDomain loadedAsm;
-            loadedAsm = AppDomain.CurrentDomain;
-            loadedAsm.GetAssemblies();
+            AppDomain currentDomain;
+            currentDomain = AppDomain.CurrentDomain;
+            currentDomain.GetAssemblies();
         }
         #endregion
 
@@ -42,7 +42,7 @@ namespace SSAcAppInterop.SSAcInterop
             // The editor is fetched outside the try, so with no active document this throws before
             // any purge is attempted.
             Editor acDocEd = Application.DocumentManager.MdiActiveDocument.Editor;
-            bool ilReturn = false;
+            bool result = false;
             try
             {
                 AcadApplication AcadApp = (AcadApplication)Application.AcadApplication;
@@ -58,9 +58,9 @@ namespace SSAcAppInterop.SSAcInterop
             catch (Autodesk.AutoCAD.Runtime.Exception)
             {
                 acDocEd.WriteMessage("\r\nSetComPurgeAll *Error*");
-                ilReturn = false;
+                result = false;
             }
-            return ilReturn;
+            return result;
         }
         #endregion // End SetComPurgeAll
 
@@ -73,11 +73,11 @@ namespace SSAcAppInterop.SSAcInterop
         {
             // AddDirSep is used so that "Fonts" is appended after a separator whether or not Path
             // already ends with one.
-            string sFile = MelviBex.CsFileFolder.AddDirSep(((AcadApplication)Application.AcadApplication).Path) + "Fonts";
+            string fontsFolder = MelviBex.CsFileFolder.AddDirSep(((AcadApplication)Application.AcadApplication).Path) + "Fonts";
             ArrayList ArrList = new ArrayList();
-            if (System.IO.Directory.Exists(sFile))
+            if (System.IO.Directory.Exists(fontsFolder))
             {
-                string[] strFiles = System.IO.Directory.GetFiles(sFile, "*.shx", System.IO.SearchOption.TopDirectoryOnly);
+                string[] strFiles = System.IO.Directory.GetFiles(fontsFolder, "*.shx", System.IO.SearchOption.TopDirectoryOnly);
                 if (strFiles.Length > 0)
                 {
                     for (int i = 0; i <= strFiles.Length - 1; i++)
@@ -97,18 +97,18 @@ namespace SSAcAppInterop.SSAcInterop
         /// </summary>
         public static string GetAcadSupportPath()
         {
-            string sFileName = string.Empty;
+            string supportPath = string.Empty;
             Editor acDocEd = Application.DocumentManager.MdiActiveDocument.Editor;
             try
             {
-                sFileName = ((AcadPreferences)Application.Preferences).Files.SupportPath;
+                supportPath = ((AcadPreferences)Application.Preferences).Files.SupportPath;
             }
             catch (Autodesk.AutoCAD.Runtime.Exception)
             {
                 string Str = "*Error GetLineTypeFile*";
                 acDocEd.WriteMessage(Str);
             }
-            return sFileName;
+            return supportPath;
         }
         #endregion // End GetAcadSupportPath
 
@@ -119,10 +119,10 @@ namespace SSAcAppInterop.SSAcInterop
         /// </summary>
         public static bool IsMenuLoaded(string MenuGroupeName)
         {
-            AppDomain loadedAsm;
-            loadedAsm = AppDomain.CurrentDomain;
-            loadedAsm.GetAssemblies();
-            bool ilReturn = false;
+            AppDomain currentDomain;
+            currentDomain = AppDomain.CurrentDomain;
+            currentDomain.GetAssemblies();
+            bool result = false;
             try
             {
                 AcadMenuGroups acadMnuGrp = (AcadMenuGroups)Application.MenuGroups;
@@ -132,14 +132,14 @@ namespace SSAcAppInterop.SSAcInterop
                     // yields true.
                     if (string.Compare(acadMnuGrp.Item(i).Name, MenuGroupeName, true) == 0)
                     {
-                        ilReturn = true;
+                        result = true;
                     }
                 }
             }
             catch (Autodesk.AutoCAD.Runtime.Exception)
             {
             }
-            return ilReturn;
+            return result;
         }
         #endregion // End Function IsMenuLoaded
 
@@ -147,7 +147,7 @@ namespace SSAcAppInterop.SSAcInterop
         // Verify if the Menu <PopupName> is exist or not
         public static bool ExistPopup(string PopupName)
         {
-            bool ilReturn = false;
+            bool result = false;
             Editor acDocEd = Application.DocumentManager.MdiActiveDocument.Editor;
             AcadMenuBar acadMenuBar = ((AcadApplication)Application.AcadApplication).MenuBar;
             try
@@ -158,7 +158,7 @@ namespace SSAcAppInterop.SSAcInterop
                     {
                         if (string.Compare(acadMenuBar.Item(i).Name, PopupName, true) == 0)
                         {
-                            ilReturn = true;
+                            result = true;
                         }
                     }
                 }
@@ -167,7 +167,7 @@ namespace SSAcAppInterop.SSAcInterop
             {
                 acDocEd.WriteMessage("*Error ExistPopup*");
             }
-            return ilReturn;
+            return result;
         }
         #endregion // End ExistPopup
 
@@ -178,7 +178,7 @@ namespace SSAcAppInterop.SSAcInterop
         /// </summary>
         public static bool ExistMenuGroupe(string MenuGroupeName)
         {
-            bool ilReturn = false;
+            bool result = false;
             Editor acDocEd = Application.DocumentManager.MdiActiveDocument.Editor;
             AcadMenuGroups AcadMenuGrp = ((AcadApplication)Application.AcadApplication).MenuGroups;
             AcadMenuGroup mnuGrp;
@@ -189,7 +189,7 @@ namespace SSAcAppInterop.SSAcInterop
                     if (string.Compare(AcadMenuGrp.Item(i).Name, MenuGroupeName, true) == 0)
                     {
                         mnuGrp = AcadMenuGrp.Item(i);
-                        ilReturn = true;
+                        result = true;
                     }
                 }
             }
@@ -197,7 +197,7 @@ namespace SSAcAppInterop.SSAcInterop
             {
                 acDocEd.WriteMessage("*Error ExistMenuGroupe*");
             }
-            return ilReturn;
+            return result;
         }
         #endregion // End ExistMenuGroupe
 
@@ -208,7 +208,7 @@ namespace SSAcAppInterop.SSAcInterop
         /// </summary>
         public static bool UnloadMenuGroupe(string MenuGroupeName)
         {
-            bool ilReturn = false;
+            bool result = false;
             Editor acDocEd = Application.DocumentManager.MdiActiveDocument.Editor;
             AcadMenuGroups acadMenuGrp = ((AcadApplication)Application.AcadApplication).MenuGroups;
             try
@@ -222,7 +222,7 @@ namespace SSAcAppInterop.SSAcInterop
                         // exception of another type than the AutoCAD runtime one escapes the
                         // catch.
                         mnuGrp.Unload();
-                        ilReturn = true;
+                        result = true;
                     }
                 }
             }
@@ -230,7 +230,7 @@ namespace SSAcAppInterop.SSAcInterop
             {
                 acDocEd.WriteMessage("*Error UnloadMenuGroupe*");
             }
-            return ilReturn;
+            return result;
         }
         #endregion // Fin UnloadMenuGroupe
 
@@ -241,7 +241,7 @@ namespace SSAcAppInterop.SSAcInterop
         /// </summary>
         public static bool LoadMenuGroupe(string MenuGroupeName)
         {
-            bool ilReturn = false;
+            bool result = false;
             Editor acDocEd = Application.DocumentManager.MdiActiveDocument.Editor;
             AcadMenuGroups acadMenuGrp = ((AcadApplication)Application.AcadApplication).MenuGroups;
             try
@@ -257,7 +257,7 @@ namespace SSAcAppInterop.SSAcInterop
             {
                 acDocEd.WriteMessage("*Error LoadMenuGroupe*");
             }
-            return ilReturn;
+            return result;
         }
         #endregion // Fin LoadMenuGroupe
 
@@ -410,7 +410,7 @@ namespace SSAcAppInterop.SSAcInterop
         /// </summary>
         public static bool SetToolBars(string MenuGroupeName, bool Visible)
         {
-            bool ilReturn = false;
+            bool result = false;
             Editor acDocEd = Application.DocumentManager.MdiActiveDocument.Editor;
             AcadMenuGroups acadMenuGroups = ((AcadApplication)Application.AcadApplication).MenuGroups;
             object acadDocWin = Application.DocumentManager.MdiActiveDocument.Window;
@@ -429,13 +429,13 @@ namespace SSAcAppInterop.SSAcInterop
                         tb.Visible = Visible;
                     }
                 }
-                ilReturn = true;
+                result = true;
             }
             catch (Autodesk.AutoCAD.Runtime.Exception)
             {
                 acDocEd.WriteMessage("\r\n" + "SetToolBars ***Error***");
             }
-            return ilReturn;
+            return result;
         } // Fin SetToolBars
         #endregion // End Function SetToolBars
     }
