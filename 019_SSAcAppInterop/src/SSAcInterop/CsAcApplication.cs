@@ -105,8 +105,7 @@ namespace SSAcAppInterop.SSAcInterop
             }
             catch (Autodesk.AutoCAD.Runtime.Exception)
             {
-                string Str = "*Error GetLineTypeFile*";
-                acDocEd.WriteMessage(Str);
+                acDocEd.WriteMessage("*Error GetLineTypeFile*");
             }
             return supportPath;
         }
@@ -291,9 +290,7 @@ namespace SSAcAppInterop.SSAcInterop
             }
             catch (Autodesk.AutoCAD.Runtime.Exception Ex)
             {
-                string str = "Une Erreur de Menu !.";
-                string str1 = "AddMenuGroup";
-                System.Windows.Forms.MessageBox.Show(str + "\r\n" + Ex.Message, str1,
+                System.Windows.Forms.MessageBox.Show("Une Erreur de Menu !." + "\r\n" + Ex.Message, "AddMenuGroup",
                     System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error);
             }
         }
