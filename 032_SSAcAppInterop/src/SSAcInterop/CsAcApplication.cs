@@ -26,7 +26,7 @@ namespace SSAcAppInterop.SSAcInterop {
         /// </summary>
         public static bool SetComPurgeAll(bool Zoom) {
             var ed = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor;
-            bool SetComPurgeAll = false;
+            bool result = false;
             try {
                 Autodesk.AutoCAD.Interop.AcadApplication acapplication = (Autodesk.AutoCAD.Interop.AcadApplication)Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication;
                 acapplication.ActiveDocument.PurgeAll();
@@ -37,16 +37,16 @@ namespace SSAcAppInterop.SSAcInterop {
                     // fills 80% of the view, which leaves a margin of about 10% on each side.
                     acapplication.ZoomScaled(0.8, Autodesk.AutoCAD.Interop.Common.AcZoomScaleType.acZoomScaledRelative);
                 }
-                SetComPurgeAll = true;
+                result = true;
             }
             catch (Autodesk.AutoCAD.Runtime.Exception ex)
             {
                 ProjectData.SetProjectError(ex);
                 ed.WriteMessage("\r\nSetComPurgeAll *Error*");
-                SetComPurgeAll = false;
+                result = false;
                 ProjectData.ClearProjectError();
             }
-            return SetComPurgeAll;
+            return result;
         }
 
         /// <summary>
@@ -58,19 +58,19 @@ namespace SSAcAppInterop.SSAcInterop {
             // AddDirSep is applied before "Fonts" so the folder name is not glued onto the last
             // path segment.
             var path = CsFileFolder.AddDirSep(((Autodesk.AutoCAD.Interop.AcadApplication)Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication).Path) + "Fonts";
-            var GetShxFont = new ArrayList();
+            var result = new ArrayList();
             if (Directory.Exists(path)) {
                 string[] files = Directory.GetFiles(path, "*.shx", SearchOption.TopDirectoryOnly);
                 if (files.Length > 0) {
                     int num = files.Length - 1;
                     int i = 0;
                     while (i <= num) {
-                        GetShxFont.Add(Path.GetFileName(files[i]));
+                        result.Add(Path.GetFileName(files[i]));
                         checked { ++i; }
                     }
                 }
             }
-            return GetShxFont;
+            return result;
         }
 
         /// <summary>
@@ -80,7 +80,7 @@ namespace SSAcAppInterop.SSAcInterop {
         public static bool IsMenuLoaded(string MenuGroupeName) {
             AppDomain CurrentDomain = AppDomain.CurrentDomain;
             CurrentDomain.GetAssemblies();
-            bool IsMenuLoaded = false;
+            bool result = false;
             try {
                 Autodesk.AutoCAD.Interop.AcadMenuGroups menuGroups = (Autodesk.AutoCAD.Interop.AcadMenuGroups)Autodesk.AutoCAD.ApplicationServices.Application.MenuGroups;
                 int num = menuGroups.Count - 1;
@@ -89,7 +89,7 @@ namespace SSAcAppInterop.SSAcInterop {
                     // The loop does not stop on a match. One matching group is enough to return
                     // true.
                     if (Operators.CompareString(menuGroups.Item(i).Name, MenuGroupeName, true) == 0) {
-                        IsMenuLoaded = true;
+                        result = true;
                     }
                     checked { ++i; }
                 }
@@ -98,7 +98,7 @@ namespace SSAcAppInterop.SSAcInterop {
                 ProjectData.SetProjectError(ex);
                 ProjectData.ClearProjectError();
             }
-            return IsMenuLoaded;
+            return result;
         }
 
         /// <summary>
@@ -106,7 +106,7 @@ namespace SSAcAppInterop.SSAcInterop {
         /// Errors are written to the command line and give false.
         /// </summary>
         public static bool ExistPopup(string PopupName) {
-            bool ExistPopup = false;
+            bool result = false;
             var ed = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor;
             Autodesk.AutoCAD.Interop.AcadMenuBar menuBar = ((Autodesk.AutoCAD.Interop.AcadApplication)Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication).MenuBar;
             try {
@@ -115,7 +115,7 @@ namespace SSAcAppInterop.SSAcInterop {
                     int i = 0;
                     while (i <= num) {
                         if (Operators.CompareString(menuBar.Item(i).Name, PopupName, true) == 0) {
-                            ExistPopup = true;
+                            result = true;
                         }
                         checked { ++i; }
                     }
@@ -127,7 +127,7 @@ namespace SSAcAppInterop.SSAcInterop {
                 ed.WriteMessage("*Error ExistPopup*");
                 ProjectData.ClearProjectError();
             }
-            return ExistPopup;
+            return result;
         }
 
         /// <summary>
@@ -135,7 +135,7 @@ namespace SSAcAppInterop.SSAcInterop {
         /// and reports errors on the command line.
         /// </summary>
         public static bool ExistMenuGroupe(string MenuGroupeName) {
-            bool ExistMenuGroupe = false;
+            bool result = false;
             var ed = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor;
             Autodesk.AutoCAD.Interop.AcadMenuGroups menuGroups = ((Autodesk.AutoCAD.Interop.AcadApplication)Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication).MenuGroups;
             try {
@@ -144,7 +144,7 @@ namespace SSAcAppInterop.SSAcInterop {
                 while (i <= num) {
                     if (Operators.CompareString(menuGroups.Item(i).Name, MenuGroupeName, true) == 0) {
                         _ = menuGroups.Item(i);
-                        ExistMenuGroupe = true;
+                        result = true;
                     }
                     checked { ++i; }
                 }
@@ -155,7 +155,7 @@ namespace SSAcAppInterop.SSAcInterop {
                 ed.WriteMessage("*Error ExistMenuGroupe*");
                 ProjectData.ClearProjectError();
             }
-            return ExistMenuGroupe;
+            return result;
         }
 
         /// <summary>
@@ -163,7 +163,7 @@ namespace SSAcAppInterop.SSAcInterop {
         /// one was unloaded, and false if none matched or an AutoCAD runtime error occurred.
         /// </summary>
         public static bool UnloadMenuGroupe(string MenuGroupeName) {
-            bool UnloadMenuGroupe = false;
+            bool result = false;
             var ed = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor;
             Autodesk.AutoCAD.Interop.AcadMenuGroups menuGroups = ((Autodesk.AutoCAD.Interop.AcadApplication)Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication).MenuGroups;
             Autodesk.AutoCAD.Interop.AcadMenuGroup acadMenuGroup = null;
@@ -175,7 +175,7 @@ namespace SSAcAppInterop.SSAcInterop {
                         if (Operators.CompareString(acadMenuGroup.Name, MenuGroupeName, true) == 0) {
                             ed.WriteMessage("\r\nDécharge le groupe de menu " + MenuGroupeName);
                             acadMenuGroup.Unload();
-                            UnloadMenuGroupe = true;
+                            result = true;
                         }
                     }
                 }
@@ -191,7 +191,7 @@ namespace SSAcAppInterop.SSAcInterop {
                 ed.WriteMessage("*Error UnloadMenuGroupe*");
                 ProjectData.ClearProjectError();
             }
-            return UnloadMenuGroupe;
+            return result;
         }
 
         /// <summary>
@@ -199,13 +199,13 @@ namespace SSAcAppInterop.SSAcInterop {
         /// raised no AutoCAD runtime exception.
         /// </summary>
         public static bool LoadMenuGroupe(string MenuGroupeName) {
-            bool LoadMenuGroupe = false;
+            bool result = false;
             var ed = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor;
             Autodesk.AutoCAD.Interop.AcadMenuGroups menuGroups = ((Autodesk.AutoCAD.Interop.AcadApplication)Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication).MenuGroups;
             try {
                 ed.WriteMessage("\r\nCharge le groupe de menu " + MenuGroupeName);
                 menuGroups.Load(MenuGroupeName);
-                LoadMenuGroupe = true;
+                result = true;
             }
             catch (Autodesk.AutoCAD.Runtime.Exception ex)
             {
@@ -217,7 +217,7 @@ namespace SSAcAppInterop.SSAcInterop {
             {
                 ed.WriteMessage("*Error LoadMenuGroupe*");
             }
-            return LoadMenuGroupe;
+            return result;
         }
 
         /// <summary>
@@ -317,33 +317,33 @@ namespace SSAcAppInterop.SSAcInterop {
         public static string GetCuiMenuName() {
             var ed = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor;
             Version version = Autodesk.AutoCAD.ApplicationServices.Core.Application.Version;
-            string getCuiMenuName = ".cui";
+            string result = ".cui";
             switch (version.Major) {
                 case 17:
                     int minor = version.Minor;
                     // The unsigned cast makes a negative minor compare as very large, so only 0, 1
                     // and 2 pass.
                     if ((uint)minor <= 2u) {
-                        getCuiMenuName = ".cui";
+                        result = ".cui";
                     }
                     break;
                 case 18:
                     int minor2 = version.Minor;
                     if ((uint)minor2 <= 2u) {
-                        getCuiMenuName = ".cuix";
+                        result = ".cuix";
                     }
                     break;
                 case 19:
                     int minor3 = version.Minor;
                     if ((uint)minor3 <= 2u) {
-                        getCuiMenuName = ".cuix";
+                        result = ".cuix";
                     }
                     break;
                 default:
-                    getCuiMenuName = ".cuix";
+                    result = ".cuix";
                     break;
             }
-            return getCuiMenuName;
+            return result;
         }
     }
 }
