@@ -26,8 +26,8 @@ namespace SSAcAppInterop.SSAcInterop {
 
             var section = new CustomizationSection(MenuName);
 
-            ToolbarCollection ToolbarCollection2 = section.MenuGroup.Toolbars;
-            IEnumerator enumerator = ((IEnumerable)ToolbarCollection2).GetEnumerator();
+            ToolbarCollection toolbars = section.MenuGroup.Toolbars;
+            IEnumerator enumerator = ((IEnumerable)toolbars).GetEnumerator();
             try {
                 while (enumerator.MoveNext()) {
                     Toolbar toolbar = (Toolbar)enumerator.Current;
@@ -45,14 +45,14 @@ namespace SSAcAppInterop.SSAcInterop {
                 IEnumerator enumerator2 = PartialCuiFiles.GetEnumerator();
                 try {
                     while (enumerator2.MoveNext()) {
-                        var s = Conversions.ToString(enumerator2.Current);
+                        var cui = Conversions.ToString(enumerator2.Current);
                         
                         // Substring match that is case-sensitive. Every partial path containing
                         // "selrevel.cuix" is opened, not only the first one.
-                        if (s.Contains("selrevel.cuix")) {
-                            MenuName = s;
-                            ToolbarCollection2 = new CustomizationSection(MenuName).MenuGroup.Toolbars;
-                            IEnumerator enumerator3 = ((IEnumerable)ToolbarCollection2).GetEnumerator();
+                        if (cui.Contains("selrevel.cuix")) {
+                            MenuName = cui;
+                            toolbars = new CustomizationSection(MenuName).MenuGroup.Toolbars;
+                            IEnumerator enumerator3 = ((IEnumerable)toolbars).GetEnumerator();
                             try {
                                 while (enumerator3.MoveNext()) {
                                     Toolbar toolbar = (Toolbar)enumerator3.Current;
