@@ -13,7 +13,7 @@ Public Class FtpDownload
   Dim WithEvents Ftp As New MineNor.FtpClient()
 
   Private m_Credential As NetworkCredential
-  Private m_WebClient As FtpWebRequest
+  Private m_FtpRequest As FtpWebRequest
   Private m_FtpBaseAdresse As String
   Private m_FtpPath As String
   Private m_FtpUser As String
@@ -380,12 +380,12 @@ Public Class FtpDownload
 
     Ftp.SetConfiguration(mUrl, m_FtpUser, m_FtpPass)
 
-    m_WebClient = DirectCast(WebRequest.Create(mRemote), FtpWebRequest)
-    m_WebClient.Credentials = m_Credential
-    m_WebClient.KeepAlive = True
-    m_WebClient.Method = WebRequestMethods.Ftp.ListDirectory
+    m_FtpRequest = DirectCast(WebRequest.Create(mRemote), FtpWebRequest)
+    m_FtpRequest.Credentials = m_Credential
+    m_FtpRequest.KeepAlive = True
+    m_FtpRequest.Method = WebRequestMethods.Ftp.ListDirectory
     Try
-      Dim resp As FtpWebResponse = CType(m_WebClient.GetResponse(), FtpWebResponse)
+      Dim resp As FtpWebResponse = CType(m_FtpRequest.GetResponse(), FtpWebResponse)
       resp.Close()
       Return True
     Catch ex As WebException
@@ -645,13 +645,13 @@ Public Class FtpDownload
     Dim LocalFileLength As Long = New IO.FileInfo(LocalFile).Length
 
     Try
-      m_WebClient = DirectCast(WebRequest.Create(RemoteFilePath), FtpWebRequest)
-      m_WebClient.Method = WebRequestMethods.Ftp.UploadFile
-      m_WebClient.Credentials = New System.Net.NetworkCredential("uploaduser", "<UPLOAD_PASSWORD>")
+      m_FtpRequest = DirectCast(WebRequest.Create(RemoteFilePath), FtpWebRequest)
+      m_FtpRequest.Method = WebRequestMethods.Ftp.UploadFile
+      m_FtpRequest.Credentials = New System.Net.NetworkCredential("uploaduser", "<UPLOAD_PASSWORD>")
 
       Using oFileStream As New System.IO.FileStream(LocalFile, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read, Buffer)
       Using oFileReader As New System.IO.BinaryReader(oFileStream)
-      Using oStream As System.IO.Stream = m_WebClient.GetRequestStream()
+      Using oStream As System.IO.Stream = m_FtpRequest.GetRequestStream()
 
       Dim mBytes() As Byte = New Byte(Buffer - 1) {}, mRead As Integer = 1
 
