@@ -566,10 +566,10 @@ Partial Public Class CFCadNorm
 
                 Case Windows.Forms.DialogResult.OK
                     m_NewGroupeName = .ChpGroupeName.Text.Trim
-                    m_NewGroupeDescription = CStr(.ChpDescription.Text).Trim
-                    m_NewPrefixLayer = CStr(.ChpPrefixLayer.Text).Trim
-                    m_NewPrefixAlias = CStr(.ChpPrefixAlias.Text).Trim
-                    m_NewPrefixCadNorm = CStr(.ChpPrefixCadNorm.Text).Trim
+                    m_NewGroupeDescription = .ChpDescription.Text.Trim
+                    m_NewPrefixLayer = .ChpPrefixLayer.Text.Trim
+                    m_NewPrefixAlias = .ChpPrefixAlias.Text.Trim
+                    m_NewPrefixCadNorm = .ChpPrefixCadNorm.Text.Trim
 
                     If Not ExistDbGroupeName(m_NewGroupeName, True) Then
                         ' The row is created through the bound view. It becomes part of the table
@@ -641,7 +641,7 @@ Partial Public Class CFCadNorm
                 Case Windows.Forms.DialogResult.OK
 
                     m_NewGroupeName = .ChpGroupeName.Text.Trim
-                    m_NewGroupeDescription = CStr(.ChpDescription.Text).Trim
+                    m_NewGroupeDescription = .ChpDescription.Text.Trim
                     m_NewPrefixLayer = .ChpPrefixLayer.Text.Trim
                     m_NewPrefixAlias = .ChpPrefixAlias.Text.Trim
                     m_NewPrefixCadNorm = .ChpPrefixCadNorm.Text.Trim
@@ -717,7 +717,7 @@ Partial Public Class CFCadNorm
                 Case Windows.Forms.DialogResult.OK
 
                     m_NewGroupeName = .ChpGroupeName.Text.Trim
-                    m_NewGroupeDescription = CStr(.ChpDescription.Text).Trim
+                    m_NewGroupeDescription = .ChpDescription.Text.Trim
                     m_NewPrefixLayer = .ChpPrefixLayer.Text.Trim
                     m_NewPrefixAlias = .ChpPrefixAlias.Text.Trim
                     m_NewPrefixCadNorm = .ChpPrefixCadNorm.Text.Trim
@@ -782,7 +782,7 @@ Partial Public Class CFCadNorm
                 Case Windows.Forms.DialogResult.OK
 
                     m_NewGroupeName = .ChpGroupeName.Text.Trim
-                    m_NewGroupeDescription = CStr(.ChpDescription.Text).Trim
+                    m_NewGroupeDescription = .ChpDescription.Text.Trim
                     m_NewPrefixLayer = .ChpPrefixLayer.Text.Trim
                     m_NewPrefixAlias = .ChpPrefixAlias.Text.Trim
                     m_NewPrefixCadNorm = .ChpPrefixCadNorm.Text.Trim

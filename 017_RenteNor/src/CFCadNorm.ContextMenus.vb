@@ -367,7 +367,7 @@ Partial Public Class CFCadNorm
                             ' Rows change only when m_LineTypeName is non-empty after the event. A
                             ' Nothing value compares equal to an empty string in Visual Basic, so
                             ' it is skipped too.
-                            If CStr(m_LineTypeName) <> String.Empty Then
+                            If m_LineTypeName <> String.Empty Then
 
                                 Grid.EventManager.AllEventsEnabled = False
                                 For Each TestRow As UltraGridRow In Grid.Selected.Rows
@@ -553,7 +553,7 @@ Partial Public Class CFCadNorm
                         Case frmShowMode.FormMode 'CalriBexWinCNorme.exe
                             'Get linetype
                             RaiseEvent BtnTypeLine(Me, m_LineTypeName)
-                            If CStr(m_LineTypeName) <> String.Empty Then
+                            If m_LineTypeName <> String.Empty Then
 
                                 Grid.EventManager.AllEventsEnabled = False
                                 For Each TestRow As UltraGridRow In Grid.Selected.Rows
