@@ -606,7 +606,7 @@ Partial Public Class CFCadNorm
             Dim LayerName As String = cRow.Cells("LayerName").Text
             Dim NewLayerName As String = String.Empty
             Select Case ReplaceOption
-                Case 0
+                Case CFCadNormReplace.SearchOptions.cFirstChar
                     ' Option Compare Text only affects VB operators such as = and <>. StartsWith,
                     ' EndsWith and Replace here use the String methods' own comparison, and
                     ' Replace is case-sensitive.
@@ -617,7 +617,7 @@ Partial Public Class CFCadNorm
                             NewLayerName = ReplaceText & LayerName.Substring(FindText.Length)
                         End If
                     End If
-                Case 1
+                Case CFCadNormReplace.SearchOptions.cAll
                     If FindText <> String.Empty Then
                         NewLayerName = LayerName.Replace(FindText, ReplaceText)
                     Else
@@ -625,7 +625,7 @@ Partial Public Class CFCadNorm
                         ' check runs per row.
                         MessageBox.Show("Le champ Rechercher ne peut pas être vide !.", "Rechercher/Remplacer", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     End If
-                Case 2
+                Case CFCadNormReplace.SearchOptions.cLastChar
                     If LayerName.EndsWith(FindText) Then
                         If ReplaceText = String.Empty Then
                             NewLayerName = LayerName.Substring(0, LayerName.Length - FindText.Length) & ReplaceText

@@ -100,6 +100,6 @@ Public Class CFCadNormReplace
 
     Private Sub OptReplace_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptReplace.ValueChanged
         ' OK is disabled only for whole-field mode with an empty find text.
-        BtnOk.Enabled = Not (OptReplace.CheckedIndex = 1 And CbFindText.Text = String.Empty)
+        BtnOk.Enabled = Not (OptReplace.CheckedIndex = SearchOptions.cAll And CbFindText.Text = String.Empty)
     End Sub
 End Class
