@@ -14,7 +14,7 @@ Public Class CFCadNormReplace
     Private CurIndexReplace As Integer
 
     ''' <summary>
-    ''' The values of Options (written for the build from its callers, 033 CFAcLayersConverter.7.vb).
+    ''' The values of Options: replace at the start, in the whole field, or at the end.
     ''' </summary>
     Public Enum SearchOptions
         cFirstChar = 0
