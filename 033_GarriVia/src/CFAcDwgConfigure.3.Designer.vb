@@ -1,4 +1,0 @@
-Partial Class CFAcDwgConfigure
-    Inherits System.Windows.Forms.Form
-
-End Class

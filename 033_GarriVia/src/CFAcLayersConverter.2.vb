@@ -1,4 +1,0 @@
-Partial Public Class CFAcLayersConverter
-    Inherits System.Windows.Forms.Form
-
-End Class
