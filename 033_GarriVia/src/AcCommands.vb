@@ -917,18 +917,18 @@ Public Class AcCommands
 
                 Dim AcadColl As LayerColl = .LayerCollToConvert
                 ' Rename les calques
-                For Each AtticObj As LayerItem In AcadColl
+                For Each LyItem As LayerItem In AcadColl
                     ' Option Compare Text makes these comparisons ignore case, so a rename that
                     ' only changes letter case (for example "Murs" to "MURS") fails the <> test
                     ' and is skipped. A rename also needs a target name that does not exist yet.
-                    If Not CsLayers.ExistLayer(AtticObj.LayerNewName) And AtticObj.LayerNewName <> AtticObj.LayerName Then
+                    If Not CsLayers.ExistLayer(LyItem.LayerNewName) And LyItem.LayerNewName <> LyItem.LayerName Then
                         ' Layer "0" cannot be renamed in AutoCAD, and "0" and "ASHADE" are never
                         ' renamed here. An empty new name is skipped too.
-                        If AtticObj.LayerNewName <> String.Empty And AtticObj.LayerName <> "0" And AtticObj.LayerName <> "ASHADE" Then
-                            CsLayers.LayerRename(AtticObj.LayerName, AtticObj.LayerNewName)
+                        If LyItem.LayerNewName <> String.Empty And LyItem.LayerName <> "0" And LyItem.LayerName <> "ASHADE" Then
+                            CsLayers.LayerRename(LyItem.LayerName, LyItem.LayerNewName)
                             ' LayerName takes the new name, so the property, entity and block
                             ' steps below work on the renamed layer.
-                            AtticObj.LayerName = AtticObj.LayerNewName
+                            LyItem.LayerName = LyItem.LayerNewName
                         End If
                     End If
                 Next
