@@ -314,7 +314,7 @@ Partial Public Class CFAcLayersConverter
 	End Sub
 
 	Private Sub ImportLayers()
-		Dim boolImportLayer As Boolean
+		Dim ExcludeLayer0 As Boolean
 
 		Try
 			If Not m_LayerColl Is Nothing Then
@@ -324,8 +324,8 @@ Partial Public Class CFAcLayersConverter
 					For Each cLayer As LayerItem In m_LayerColl
 						' True means layer "0" is being excluded. Option Compare Text makes
 						' this and the "ASHADE" test below case-insensitive.
-						boolImportLayer = (cLayer.LayerName = "0" And Not CkInclude_0.Checked)
-						If Not (cLayer.LayerName = "ASHADE") And Not boolImportLayer Then
+						ExcludeLayer0 = (cLayer.LayerName = "0" And Not CkInclude_0.Checked)
+						If Not (cLayer.LayerName = "ASHADE") And Not ExcludeLayer0 Then
 							' The lookup uses LayerName while the new row stores the name in
 							' cLayerName.
 							If ExistLayer(CbModel.Text, cLayer.LayerName) = False Then

@@ -283,10 +283,10 @@ Partial Public Class CFAcLayersConverter
                 For Each _Layer As LayerItem In m_LayerColl
                     ' Option Compare Text makes this test and the "ASHADE" test below
                     ' case-insensitive. Layer "0" is imported only when CkInclude_0 is checked.
-                    Dim judge = _Layer.LayerName = "0" And CkInclude_0.Checked = False
+                    Dim ExcludeLayer0 = _Layer.LayerName = "0" And CkInclude_0.Checked = False
 
                     ' on exclu le calque "ASHADE" , ajouter par AutoCAD sur les vue alignée et on exclu "0" 
-                    If _Layer.LayerName <> "ASHADE" And Not judge Then
+                    If _Layer.LayerName <> "ASHADE" And Not ExcludeLayer0 Then
 
                         ' Layers already present for this model are skipped, so importing twice
                         ' adds no duplicate rows.
