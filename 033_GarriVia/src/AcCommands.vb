@@ -584,7 +584,6 @@ Public Class AcCommands
                 .OwnerIdent = AcLicenceManager.GetIdent(GetXRegBOOL(RegRootKey.CurrentUser, "Licence\SELREVEL", "FormatWithSpace", True))
             End With
 
-            Dim Dummy = ObjAwCadNorm
             ' ShowModalDialog shows the form modally under AutoCAD's main window. DataUpdated,
             ' Appliquer and the other events are raised while it is open.
             Application.ShowModalDialog(ObjAwCadNorm)

@@ -121,7 +121,7 @@ Public Class CFAcLayersConverterImport
         Dim IsTrue As Boolean
         ' With no model rows, the combo and the grid are disabled. LimitToList is switched off
         ' together with them.
-        IsTrue = CType(Ds_AcLyConvert.CadNorm_LyConvert_Model.Count > 0, Boolean)
+        IsTrue = Ds_AcLyConvert.CadNorm_LyConvert_Model.Count > 0
         CbModel.Enabled = IsTrue
         CbModel.LimitToList = IsTrue
         GridLayers.Enabled = IsTrue
@@ -611,19 +611,19 @@ Public Class CFAcLayersConverterImport
             .Text = "Aucune Sélection"
             .Visible = True
             ' The selection commands are disabled when the grid has no rows.
-            .Enabled = CBool(Grid.Rows.Count > 0)
+            .Enabled = Grid.Rows.Count > 0
         End With
         Dim CtxSelAll As ToolStripItem = CtxMenu.Items("CtxSelAll")
         With CtxSelAll
             .Text = "Sélectionner Tout"
             .Visible = True
-            .Enabled = CBool(Grid.Rows.Count > 0)
+            .Enabled = Grid.Rows.Count > 0
         End With
         Dim CtxSelInverse As ToolStripItem = CtxMenu.Items("CtxSelInverse")
         With CtxSelInverse
             .Text = "Sélection Inverse"
             .Visible = True
-            .Enabled = CBool(Grid.Rows.Count > 0)
+            .Enabled = Grid.Rows.Count > 0
         End With
     End Sub
 

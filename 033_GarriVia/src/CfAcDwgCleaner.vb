@@ -186,12 +186,12 @@ Public Class CFAcDwgCleaner
         m_OptHatchSolidInBlock = True
 
         m_OptHatch = False
-        m_OptSetHatch = CInt(0)
+        m_OptSetHatch = 0
         m_LayerColorHatch = 252
         m_LayerHatchName = LstLayerHatch.Text
 
         m_OptSolide = False
-        m_OptSetSolide = CInt(0)
+        m_OptSetSolide = 0
         m_LayerColorSolide = 252
         m_LayerSolideName = LstLayerSolide.Text
 
@@ -232,11 +232,11 @@ Public Class CFAcDwgCleaner
         m_OptHatchSolidInDoc = True
         m_OptHatchSolidInBlock = True
 
-        m_OptSetHatch = CInt(0)
+        m_OptSetHatch = 0
         m_LayerColorHatch = 252
         m_LayerHatchName = LstLayerHatch.Text
 
-        m_OptSetSolide = CInt(0)
+        m_OptSetSolide = 0
         m_LayerColorSolide = 252
         m_LayerSolideName = LstLayerSolide.Text
 
@@ -278,11 +278,11 @@ Public Class CFAcDwgCleaner
         m_OptHatchSolidInDoc = True
         m_OptHatchSolidInBlock = True
 
-        m_OptSetHatch = CInt(0)
+        m_OptSetHatch = 0
         m_LayerColorHatch = 252
         m_LayerHatchName = LstLayerHatch.Text
 
-        m_OptSetSolide = CInt(0)
+        m_OptSetSolide = 0
         m_LayerColorSolide = 252
         m_LayerSolideName = LstLayerSolide.Text
 
