@@ -118,13 +118,13 @@ Public Class CFAcLayersConverterImport
     Private Sub EnabledDbList()
         ' Reloads the rows a second time on every RefreshGridLayers call.
         GridLayers.Rows.Refresh(Infragistics.Win.UltraWinGrid.RefreshRow.ReloadData)
-        Dim IsTrue As Boolean
+        Dim HasModels As Boolean
         ' With no model rows, the combo and the grid are disabled. LimitToList is switched off
         ' together with them.
-        IsTrue = Ds_AcLyConvert.CadNorm_LyConvert_Model.Count > 0
-        CbModel.Enabled = IsTrue
-        CbModel.LimitToList = IsTrue
-        GridLayers.Enabled = IsTrue
+        HasModels = Ds_AcLyConvert.CadNorm_LyConvert_Model.Count > 0
+        CbModel.Enabled = HasModels
+        CbModel.LimitToList = HasModels
+        GridLayers.Enabled = HasModels
     End Sub
 
 
