@@ -342,7 +342,7 @@ Partial Public Class CFAcLayersConverter
 								' message is shown.
 								aNewRow.LineWeight = CShort(cLayer.LineWeight)
 								aNewRow.LineType = cLayer.LineType
-								aNewRow.ItemUse = 0
+								aNewRow.ItemUse = clType.LayerName
 								Ds_AcLyConvert.CadNorm_LyConvert.Rows.Add(aNewRow)
 							End If
 						End If

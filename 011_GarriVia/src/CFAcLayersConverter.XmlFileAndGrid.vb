@@ -416,7 +416,7 @@ Partial Public Class CFAcLayersConverter
         ' AliasName and hides every cell except the four kept by EnabledItemUse. Any other value
         ' leaves the row as it is.
         Select Case CInt(tRow.Cells("ItemUse").Value)
-            Case 0
+            Case clType.LayerName
                 tRow.Cells("LayerName").Activation = Activation.Disabled
                 tRow.Cells("LayerName").Appearance.BackColor = Color.FromArgb(&HFF, &HE0, &HC0)
                 tRow.Cells("AliasName").Activation = Activation.NoEdit
@@ -424,7 +424,7 @@ Partial Public Class CFAcLayersConverter
                 ' instead of the shaded one.
                 tRow.Cells("AliasName").Appearance.BackColor = tRow.Cells("Id").Appearance.BackColor
                 EnabledItemUse(False, e.Row)
-            Case 1
+            Case clType.AliasName
                 tRow.Cells("LayerName").Activation = Activation.NoEdit
                 tRow.Cells("LayerName").Appearance.BackColor = tRow.Cells("Id").Appearance.BackColor
                 tRow.Cells("AliasName").Activation = Activation.Disabled

@@ -303,7 +303,7 @@ Partial Public Class CFAcLayersConverter
                             ' layer stay in the table.
                             LyRow.LineWeight = CShort(_Layer.LineWeight)
                             LyRow.LineType = _Layer.LineType
-                            LyRow.ItemUse = 0
+                            LyRow.ItemUse = clType.LayerName
 
 
                             Me.Ds_AcLyConvert.CadNorm_LyConvert.Rows.Add(LyRow)

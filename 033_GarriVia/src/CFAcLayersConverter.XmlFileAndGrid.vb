@@ -483,7 +483,7 @@ Partial Public Class CFAcLayersConverter
             ' ItemUse 1 does the opposite and hides the other columns. Any other value leaves the
             ' row as it is.
             Select Case CInt(.Cells("ItemUse").Value)
-                Case 0
+                Case clType.LayerName
 
                     .Cells("LayerName").Activation = Infragistics.Win.UltraWinGrid.Activation.AllowEdit
                     ' The editable cell is tinted light orange. The locked one takes the Id cell's
@@ -493,7 +493,7 @@ Partial Public Class CFAcLayersConverter
                     .Cells("AliasName").Appearance.BackColor = .Cells("Id").Appearance.BackColor
                     EnabledItemUse(False, e.Row)
 
-                Case 1
+                Case clType.AliasName
                     .Cells("LayerName").Activation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
                     .Cells("LayerName").Appearance.BackColor = .Cells("Id").Appearance.BackColor
                     .Cells("AliasName").Activation = Infragistics.Win.UltraWinGrid.Activation.AllowEdit
