@@ -1049,8 +1049,7 @@ Public Class CFAcReference
     ''' match.
     ''' </summary>
     Private Function GetNoArticle(ByVal DataBasePath As String, ByVal iRow As Infragistics.Win.UltraWinGrid.UltraGridRow) As DsCatalogue.Article_TexteRow
-        Dim NoArticle As DsCatalogue.Article_TexteRow = ObjCsArticle.GetNoArticle(iRow.Cells("Tarif").Text, iRow.Cells("NoArticle").Text)
-        Return NoArticle
+        Return ObjCsArticle.GetNoArticle(iRow.Cells("Tarif").Text, iRow.Cells("NoArticle").Text)
     End Function
 
 #End Region

@@ -1003,8 +1003,7 @@ Namespace SSAcApp
         ''' VERNUM holds the running AutoCAD build number as a string.
         ''' </summary>
         Private Function GetAcadVersion() As String
-            Dim AcadVersion As String = Application.GetSystemVariable("VERNUM").ToString()
-            Return AcadVersion
+            Return Application.GetSystemVariable("VERNUM").ToString()
         End Function
 
     End Class
