@@ -35,14 +35,14 @@ Partial Public Class CFAcPercement
 	''' </summary>
 	Private Sub SetGenreDim()
 		Dim mGenreDim As String = ""
-		Dim mMeterToCm As Double = 10
+		Dim mMmPerCm As Double = 10
 
 		' A type that is not listed here leaves the label empty.
 		Select Case m_TypeSIA
 			Case "OD", "OS", "OF", "ED", "ES", "EF"
-				mGenreDim = m_TypeSIA & " " & (m_Longueur / mMeterToCm).ToString & "/" & (m_Largeur / mMeterToCm).ToString & "cm"
+				mGenreDim = m_TypeSIA & " " & (m_Longueur / mMmPerCm).ToString & "/" & (m_Largeur / mMmPerCm).ToString & "cm"
 			Case "OP", "EP"
-				mGenreDim = m_TypeSIA & " " & (m_Longueur / mMeterToCm).ToString & "/" & (m_Hauteur / mMeterToCm).ToString & "cm"
+				mGenreDim = m_TypeSIA & " " & (m_Longueur / mMmPerCm).ToString & "/" & (m_Hauteur / mMmPerCm).ToString & "cm"
 			Case "TM", "TD", "TS", "TF"
 				mGenreDim = m_TypeSIA & " " & m_Diametre.ToString & "mm"
 			Case "TP"

@@ -72,14 +72,14 @@ Partial Public Class CFAcPercement
 		Dim LDimension As String = ""
 		' Lengths are stored in millimetres and shown in centimetres. For example, OD with length
 		' 300 and width 200 gives "OD 30/20cm". The decimal separator follows the current culture.
-		Dim LConst As Double = 10
+		Dim LMmPerCm As Double = 10
 
 		Select Case m_TypeSIA
 			Case "OD", "OS", "OF", "ED", "ES", "EF"
-				LDimension = m_TypeSIA.ToString & " " & (m_Longueur / LConst).ToString & "/" & (m_Largeur / LConst).ToString & "cm"
+				LDimension = m_TypeSIA.ToString & " " & (m_Longueur / LMmPerCm).ToString & "/" & (m_Largeur / LMmPerCm).ToString & "cm"
 			' Vertical openings show the height in place of the width.
 			Case "OP", "EP"
-				LDimension = m_TypeSIA.ToString & " " & (m_Longueur / LConst).ToString & "/" & (m_Hauteur / LConst).ToString & "cm"
+				LDimension = m_TypeSIA.ToString & " " & (m_Longueur / LMmPerCm).ToString & "/" & (m_Hauteur / LMmPerCm).ToString & "cm"
 			' The tube diameter is shown as stored, in mm, without the division.
 			Case "TM", "TD", "TS", "TF"
 				LDimension = m_TypeSIA.ToString & " " & m_Diametre.ToString & "mm"
