@@ -140,7 +140,7 @@ Partial Public Class CsDimStyle
                 With DimStyleTableRecord
                     ' ACI index 256 is the ByLayer colour, so dimension lines and text take the
                     ' colour of their layer.
-                    Dim rgb_bblack As Color = Color.FromColorIndex(ColorMethod.ByLayer, 256)
+                    Dim ByLayerColor As Color = Color.FromColorIndex(ColorMethod.ByLayer, 256)
                     Dim cmyk_bblack As Color = Color.FromColorIndex(ColorMethod.ByBlock, 0)
 
                     ed.WriteMessage(vbCrLf + .Name)
@@ -158,10 +158,10 @@ Partial Public Class CsDimStyle
                     ' While Dimalt is False, the alternate-unit settings below (Dimaltf, Dimaltd,
                     ' Dimaltu, Dimaltz, Dimalttz, Dimalttd, Dimapost) are stored but not drawn.
                     .Dimalt = False                             'UNITE ALT: Changer les unités ? (= DIMALT=0)
-                    .Dimtfillclr = rgb_bblack                   'TEXT: Couleur de l'arrière-plan du texte : .Dimtfillclr.ColorNameForDisplay
-                    .Dimclrd = rgb_bblack                       'LIGNE: Couleur de la ligne de cote : .Dimclrd.ColorNameForDisplay
-                    .Dimclre = rgb_bblack                       'LIGNE: Couleur de la ligne de prolongement : .Dimclre.ColorNameForDisplay
-                    .Dimclrt = rgb_bblack                       'TEXT: Couleur du texte : .Dimclrt.ColorNameForDisplay
+                    .Dimtfillclr = ByLayerColor                 'TEXT: Couleur de l'arrière-plan du texte : .Dimtfillclr.ColorNameForDisplay
+                    .Dimclrd = ByLayerColor                     'LIGNE: Couleur de la ligne de cote : .Dimclrd.ColorNameForDisplay
+                    .Dimclre = ByLayerColor                     'LIGNE: Couleur de la ligne de prolongement : .Dimclre.ColorNameForDisplay
+                    .Dimclrt = ByLayerColor                     'TEXT: Couleur du texte : .Dimclrt.ColorNameForDisplay
                     .Dimtm = 0.0                                'TOLERANCE: Précision dév tol infer : (= DIMDEC=0)
                     .Dimtp = 0.0                                'TOLERANCE: Précision dév tol supé : (= DIMDEC=0)
                     .Dimasz = 20.0                              'Dimension de la flèche : (= DIMDSIZE=0.1)
@@ -252,12 +252,12 @@ Partial Public Class CsDimStyle
 
                 With DimStyleTableRecord
                     ' Set all Colors ByLayer
-                    Dim rgb_bblack As Color = Color.FromColorIndex(ColorMethod.ByLayer, 256)
+                    Dim ByLayerColor As Color = Color.FromColorIndex(ColorMethod.ByLayer, 256)
                     Dim cmyk_bblack As Color = Color.FromColorIndex(ColorMethod.ByBlock, 0)
-                    .Dimtfillclr = rgb_bblack                           'TEXT: Couleur de l'arrière-plan du texte : .Dimtfillclr.ColorNameForDisplay
-                    .Dimclrd = rgb_bblack                               'LIGNE: Couleur de la ligne de cote : .Dimclrd.ColorNameForDisplay
-                    .Dimclre = rgb_bblack                               'LIGNE: Couleur de la ligne de prolongement : .Dimclre.ColorNameForDisplay
-                    .Dimclrt = rgb_bblack                               'TEXT: Couleur du texte : .Dimclrt.ColorNameForDisplay
+                    .Dimtfillclr = ByLayerColor                         'TEXT: Couleur de l'arrière-plan du texte : .Dimtfillclr.ColorNameForDisplay
+                    .Dimclrd = ByLayerColor                             'LIGNE: Couleur de la ligne de cote : .Dimclrd.ColorNameForDisplay
+                    .Dimclre = ByLayerColor                             'LIGNE: Couleur de la ligne de prolongement : .Dimclre.ColorNameForDisplay
+                    .Dimclrt = ByLayerColor                             'TEXT: Couleur du texte : .Dimclrt.ColorNameForDisplay
                 End With
             Next
             ' The commit comes only after every style is updated. A failure on any style leaves
@@ -292,12 +292,12 @@ Partial Public Class CsDimStyle
                         Dim DimStyleTableRecord As DimStyleTableRecord = trans.GetObject(ObjId, OpenMode.ForWrite)
                         With DimStyleTableRecord
                             ' Set all Colors ByLayer
-                            Dim rgb_bblack As Color = Color.FromColorIndex(ColorMethod.ByLayer, 256)
+                            Dim ByLayerColor As Color = Color.FromColorIndex(ColorMethod.ByLayer, 256)
                             Dim cmyk_bblack As Color = Color.FromColorIndex(ColorMethod.ByBlock, 0)
-                            .Dimtfillclr = rgb_bblack                           'TEXT: Couleur de l'arrière-plan du texte : .Dimtfillclr.ColorNameForDisplay
-                            .Dimclrd = rgb_bblack                               'LIGNE: Couleur de la ligne de cote : .Dimclrd.ColorNameForDisplay
-                            .Dimclre = rgb_bblack                               'LIGNE: Couleur de la ligne de prolongement : .Dimclre.ColorNameForDisplay
-                            .Dimclrt = rgb_bblack                               'TEXT: Couleur du texte : .Dimclrt.ColorNameForDisplay
+                            .Dimtfillclr = ByLayerColor                         'TEXT: Couleur de l'arrière-plan du texte : .Dimtfillclr.ColorNameForDisplay
+                            .Dimclrd = ByLayerColor                             'LIGNE: Couleur de la ligne de cote : .Dimclrd.ColorNameForDisplay
+                            .Dimclre = ByLayerColor                             'LIGNE: Couleur de la ligne de prolongement : .Dimclre.ColorNameForDisplay
+                            .Dimclrt = ByLayerColor                             'TEXT: Couleur du texte : .Dimclrt.ColorNameForDisplay
                         End With
                     Next
                 End If
