@@ -141,7 +141,6 @@ Partial Public Class CsDimStyle
                     ' ACI index 256 is the ByLayer colour, so dimension lines and text take the
                     ' colour of their layer.
                     Dim ByLayerColor As Color = Color.FromColorIndex(ColorMethod.ByLayer, 256)
-                    Dim cmyk_bblack As Color = Color.FromColorIndex(ColorMethod.ByBlock, 0)
 
                     ed.WriteMessage(vbCrLf + .Name)
                     .Dimtmove = 2                               'AJUSTEMENT: Mouvement de texte  (= DIMTMOVE=2)
@@ -253,7 +252,6 @@ Partial Public Class CsDimStyle
                 With DimStyleTableRecord
                     ' Set all Colors ByLayer
                     Dim ByLayerColor As Color = Color.FromColorIndex(ColorMethod.ByLayer, 256)
-                    Dim cmyk_bblack As Color = Color.FromColorIndex(ColorMethod.ByBlock, 0)
                     .Dimtfillclr = ByLayerColor                         'TEXT: Couleur de l'arrière-plan du texte : .Dimtfillclr.ColorNameForDisplay
                     .Dimclrd = ByLayerColor                             'LIGNE: Couleur de la ligne de cote : .Dimclrd.ColorNameForDisplay
                     .Dimclre = ByLayerColor                             'LIGNE: Couleur de la ligne de prolongement : .Dimclre.ColorNameForDisplay
@@ -293,7 +291,6 @@ Partial Public Class CsDimStyle
                         With DimStyleTableRecord
                             ' Set all Colors ByLayer
                             Dim ByLayerColor As Color = Color.FromColorIndex(ColorMethod.ByLayer, 256)
-                            Dim cmyk_bblack As Color = Color.FromColorIndex(ColorMethod.ByBlock, 0)
                             .Dimtfillclr = ByLayerColor                         'TEXT: Couleur de l'arrière-plan du texte : .Dimtfillclr.ColorNameForDisplay
                             .Dimclrd = ByLayerColor                             'LIGNE: Couleur de la ligne de cote : .Dimclrd.ColorNameForDisplay
                             .Dimclre = ByLayerColor                             'LIGNE: Couleur de la ligne de prolongement : .Dimclre.ColorNameForDisplay
