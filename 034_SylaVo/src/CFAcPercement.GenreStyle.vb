@@ -76,15 +76,15 @@ Partial Public Class CFAcPercement
 
 		Select Case m_TypeSIA
 			Case "OD", "OS", "OF", "ED", "ES", "EF"
-				LDimension = m_TypeSIA.ToString & " " & (m_Longueur / LMmPerCm).ToString & "/" & (m_Largeur / LMmPerCm).ToString & "cm"
+				LDimension = m_TypeSIA & " " & (m_Longueur / LMmPerCm).ToString & "/" & (m_Largeur / LMmPerCm).ToString & "cm"
 			' Vertical openings show the height in place of the width.
 			Case "OP", "EP"
-				LDimension = m_TypeSIA.ToString & " " & (m_Longueur / LMmPerCm).ToString & "/" & (m_Hauteur / LMmPerCm).ToString & "cm"
+				LDimension = m_TypeSIA & " " & (m_Longueur / LMmPerCm).ToString & "/" & (m_Hauteur / LMmPerCm).ToString & "cm"
 			' The tube diameter is shown as stored, in mm, without the division.
 			Case "TM", "TD", "TS", "TF"
-				LDimension = m_TypeSIA.ToString & " " & m_Diametre.ToString & "mm"
+				LDimension = m_TypeSIA & " " & m_Diametre.ToString & "mm"
 			Case "TP"
-				LDimension = m_TypeSIA.ToString & " " & m_Diametre.ToString & "mm"
+				LDimension = m_TypeSIA & " " & m_Diametre.ToString & "mm"
 			' A PBOX shows the combo text, not the stored dimensions. An unlisted type clears the
 			' summary.
 			Case "PBOX_H"

@@ -727,7 +727,7 @@ System.ComponentModel.DesignerSerializationVisibility.Hidden)>
 			m_TypeSIA = Opt.CheckedItem.DataValue.ToString
 			m_OptGenreEnEvents = True
 			With Opt
-				Select Case CStr(.Name)
+				Select Case .Name
 					Case "OptTypeSIA_H"
 						m_TypePer = SylaVo.TypePer.Horizontal
 						' The transparency editor always shows the value stored for the type
