@@ -395,7 +395,7 @@ Public Class CsInsertDynBlock
                         li.Lock = False
                         li.ColorIndex = LayerIndexColor
                         li.LineType = "Continuous"
-                        li.ColorBimap = Nothing
+                        li.ColorBitmap = Nothing
                         CsLayers.CreateLayer(li, True, False)
                     End If
                     blk.Layer = LayerName

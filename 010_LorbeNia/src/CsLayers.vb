@@ -38,7 +38,7 @@ Public Class CsLayers
         Dim ListBitmap As New MelviBex.BitmapColl
         ' Création des bitmaps 
         For Idx = 0 To 255
-            ListBitmap.add(CsAcColor.GetColorBimap(Idx))
+            ListBitmap.add(CsAcColor.GetColorBitmap(Idx))
         Next
         Return ListBitmap
     End Function
@@ -296,7 +296,7 @@ Public Class CsLayers
                 ' When no item is given, a default layer is built: on, thawed, unlocked, ACI 7 and
                 ' Continuous. The layer is then created and made current.
                 If LItemNew Is Nothing Then
-                    LItemNew = New LayerItem With {.LayerName = StrLayerName, .Freeze = False, .LayerOn = True, .Lock = False, .ColorIndex = 7, .LineType = "Continuous", .ColorBimap = Nothing}
+                    LItemNew = New LayerItem With {.LayerName = StrLayerName, .Freeze = False, .LayerOn = True, .Lock = False, .ColorIndex = 7, .LineType = "Continuous", .ColorBitmap = Nothing}
                 End If
                 ' Creation du calque
                 CreateLayer(LItemNew, True, False)
@@ -371,7 +371,7 @@ Public Class CsLayers
                                 .ColorIndex = Layer.Color.ColorIndex
                                 .LineType = CsLineType.GetLineTypeName(Layer.LinetypeObjectId)
                                 .LineWeight = Layer.LineWeight
-                                .ColorBimap = BitmapColl(.ColorIndex)
+                                .ColorBitmap = BitmapColl(.ColorIndex)
                                 .Description = Layer.Description
                                 .Handle = ob.Handle.Value
                             End With
@@ -400,7 +400,7 @@ Public Class CsLayers
             Dim LayItem As New LayerItem
             LayItem.LayerName = "0"
             LayItem.ColorIndex = 1
-            LayItem.ColorBimap = BitmapColl(1)
+            LayItem.ColorBitmap = BitmapColl(1)
             lColl.add(LayItem)
             Tr.Abort()
             ' Retour de la liste
@@ -431,7 +431,7 @@ Public Class CsLayers
                     ' Display text and data value are both the layer name. The colour image is
                     ' built fresh for each item, not taken from BitmapColl.
                     ItmValue = ListReturn.ValueListItems.Add(Layitm.LayerName, Layitm.LayerName)
-                    ItmValue.Appearance.Image = CsAcColor.GetColorBimap(Layitm.ColorIndex)
+                    ItmValue.Appearance.Image = CsAcColor.GetColorBitmap(Layitm.ColorIndex)
                 Next
             End If
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
@@ -1298,7 +1298,7 @@ Public Class CsLayers
                     ' lineweight.
                     If Not ExistLayer(LayerName, False).IsValid Then
                         ' Creation du calque
-                        CreateLayer(New LayerItem With {.LayerName = LayerName, .Freeze = False, .LayerOn = True, .Lock = False, .ColorIndex = LayerColorIndex, .LineType = LineType, .LineWeight = LineWeight, .ColorBimap = Nothing}, False, False)
+                        CreateLayer(New LayerItem With {.LayerName = LayerName, .Freeze = False, .LayerOn = True, .Lock = False, .ColorIndex = LayerColorIndex, .LineType = LineType, .LineWeight = LineWeight, .ColorBitmap = Nothing}, False, False)
                     End If
                 Else
                     Ed.WriteMessage("*Error LayerColor*")

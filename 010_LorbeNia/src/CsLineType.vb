@@ -347,7 +347,7 @@ Public Class CsLineType
                             ' Each name is echoed to the command line as it is collected.
                             Ed.WriteMessage(vbCrLf & "LineType Name : " & LtTableRecord.Name)
                             AcLtItem.Name = LtTableRecord.Name
-                            AcLtItem.Image = GetLtBimap(LtTableRecord, White, Black)
+                            AcLtItem.Image = GetLtBitmap(LtTableRecord, White, Black)
                             LtColl.Add(AcLtItem)
                         End If
                     Next LtId
@@ -362,7 +362,7 @@ Public Class CsLineType
         End Using
     End Function
     '
-    Public Shared Function GetLtBimap(ByVal Ltr As LinetypeTableRecord,
+    Public Shared Function GetLtBitmap(ByVal Ltr As LinetypeTableRecord,
                                       ByVal BackColor As Color,
                                       ByVal DascheColor As Color) As Bitmap
         ' This is a 66 x 11 preview. All dashes and dots are drawn on row 5.

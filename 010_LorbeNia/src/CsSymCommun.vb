@@ -89,7 +89,7 @@ Public Class CsSymCommun
             CurColor = 7
             ItemLayer.ColorIndex = CShort(CurColor)
             ItemLayer.LineType = "Continuous"
-            ItemLayer.ColorBimap = Nothing
+            ItemLayer.ColorBitmap = Nothing
 
             CurLayer = CsLayers.SetLayers(ItemLayer, True)
 
@@ -101,7 +101,7 @@ Public Class CsSymCommun
             CurColor = 7
             ItemLayer.ColorIndex = CShort(CurColor)
             ItemLayer.LineType = "Continuous"
-            ItemLayer.ColorBimap = Nothing
+            ItemLayer.ColorBitmap = Nothing
 
             CurLayer = CsLayers.SetLayers(ItemLayer, True)
 
@@ -113,7 +113,7 @@ Public Class CsSymCommun
             CurColor = 7
             ItemLayer.ColorIndex = CShort(CurColor)
             ItemLayer.LineType = "Continuous"
-            ItemLayer.ColorBimap = Nothing
+            ItemLayer.ColorBitmap = Nothing
 
             CurLayer = CsLayers.SetLayers(ItemLayer, True)
 
@@ -126,7 +126,7 @@ Public Class CsSymCommun
             CurColor = 1
             ItemLayer.ColorIndex = CShort(CurColor)
             ItemLayer.LineType = "Continuous"
-            ItemLayer.ColorBimap = Nothing
+            ItemLayer.ColorBitmap = Nothing
 
             CurLayer = CsLayers.SetLayers(ItemLayer, True)
 
@@ -138,7 +138,7 @@ Public Class CsSymCommun
             CurColor = 7
             ItemLayer.ColorIndex = CShort(CurColor)
             ItemLayer.LineType = "Continuous"
-            ItemLayer.ColorBimap = Nothing
+            ItemLayer.ColorBitmap = Nothing
 
             CurLayer = CsLayers.SetLayers(ItemLayer, True)
 

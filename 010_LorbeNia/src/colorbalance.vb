@@ -91,7 +91,7 @@ Public Class CsColor
     ''' bevel frame, a gray inner border at 3, and the color filling pixels 4 to 11. Later loops
     ''' overwrite earlier ones, so their order sets the result.
     ''' </summary>
-    Private Shared Function GetColorBimap(ByVal ColorIndex As Integer) As System.Drawing.Bitmap
+    Private Shared Function GetColorBitmap(ByVal ColorIndex As Integer) As System.Drawing.Bitmap
         Dim RetBitmap As System.Drawing.Bitmap = New System.Drawing.Bitmap(16, 16)
         Dim i As Integer
         Dim j As Integer

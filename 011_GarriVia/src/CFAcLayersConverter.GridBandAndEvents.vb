@@ -421,7 +421,7 @@ Partial Public Class CFAcLayersConverter
                 Grid.EventManager.AllEventsEnabled = False
                 ' On met à jour la Liste.
                 With ACIColorList.Items.Add(RetColor, RetColor.ToString)
-                    .Appearance.Image = MelviBex.CsAcColor.GetColorBimap(RetColor)
+                    .Appearance.Image = MelviBex.CsAcColor.GetColorBitmap(RetColor)
                 End With
                 ' On met à jour la Grille.
                 e.Cell.Value = RetColor

@@ -258,7 +258,7 @@ Partial Public Class CFAcLayersConverter
                         For I = 0 To m_LayerColl.Count - 1
                             Lay = m_LayerColl.Item(I)
                             .Items.Add(Lay.LayerName)
-                            .Items(I).Appearance.Image = Lay.ColorBimap
+                            .Items(I).Appearance.Image = Lay.ColorBitmap
                         Next
                     End With
                     CbLayers.Text = LayerText
@@ -283,7 +283,7 @@ Partial Public Class CFAcLayersConverter
             Dim TbRow As DsAcCadNorm.CadNorm_AliasRow
             TbRow = CType(CType(e.ValueListItem.ListObject, DataRowView).Row, DsAcCadNorm.CadNorm_AliasRow)
             ' Any failure here leaves the item without an icon instead of interrupting the list.
-            e.ValueListItem.Appearance.Image = MelviBex.CsAcColor.GetColorBimap(TbRow.ColorIndex)
+            e.ValueListItem.Appearance.Image = MelviBex.CsAcColor.GetColorBitmap(TbRow.ColorIndex)
         Catch ex As Exception
 
         End Try
@@ -296,7 +296,7 @@ Partial Public Class CFAcLayersConverter
         While EnumUltraItem.MoveNext
             vListItem = EnumUltraItem.Current
             ' Each line-weight item gets a 40 by 16 icon drawn from its own DataValue.
-            vListItem.Appearance.Image = MelviBex.CsAcColor.GetLineWeightBimap(CInt(vListItem.DataValue), 40, 16)
+            vListItem.Appearance.Image = MelviBex.CsAcColor.GetLineWeightBitmap(CInt(vListItem.DataValue), 40, 16)
         End While
     End Sub
 
@@ -373,9 +373,9 @@ Partial Public Class CFAcLayersConverter
                 ACIColorList.Items(I).Appearance.Image = ImageList1.Images(0)
             Else
                 Try
-                    ACIColorList.Items(I).Appearance.Image = MelviBex.CsAcColor.GetColorBimap(Icolor)
+                    ACIColorList.Items(I).Appearance.Image = MelviBex.CsAcColor.GetColorBitmap(Icolor)
                 Catch ex As Exception
-                    ACIColorList.Items(I).Appearance.Image = MelviBex.CsAcColor.GetColorBimap(Icolor)
+                    ACIColorList.Items(I).Appearance.Image = MelviBex.CsAcColor.GetColorBitmap(Icolor)
                 End Try
 
             End If

@@ -421,7 +421,7 @@ Public Class CFOptEgPe
                     For I = 0 To m_DwgLayerColl.Count - 1
                         LayerItem = m_DwgLayerColl(I)
                         .Items.Add(LayerItem.LayerName)
-                        .Items(I).Appearance.Image = LayerItem.ColorBimap
+                        .Items(I).Appearance.Image = LayerItem.ColorBitmap
                     Next
                     ' Text is set after the fill so the saved name is shown even if it is not in
                     ' the drawing.
@@ -432,7 +432,7 @@ Public Class CFOptEgPe
                     For I = 0 To m_DwgLayerColl.Count - 1
                         LayerItem = m_DwgLayerColl(I)
                         .Items.Add(LayerItem.LayerName)
-                        .Items(I).Appearance.Image = LayerItem.ColorBimap
+                        .Items(I).Appearance.Image = LayerItem.ColorBitmap
                     Next
                     .Text = m_LayerNameEti
                 End With
@@ -441,7 +441,7 @@ Public Class CFOptEgPe
                     For I = 0 To m_DwgLayerColl.Count - 1
                         LayerItem = m_DwgLayerColl(I)
                         .Items.Add(LayerItem.LayerName)
-                        .Items(I).Appearance.Image = LayerItem.ColorBimap
+                        .Items(I).Appearance.Image = LayerItem.ColorBitmap
                     Next
                     .Text = m_LayerNameCot
                 End With
@@ -464,7 +464,7 @@ Public Class CFOptEgPe
             .Lock = False
             .ColorIndex = m_LayerColorTpe
             .LineType = "Continuous"
-            .ColorBimap = Nothing
+            .ColorBitmap = Nothing
         End With
         m_StandardColl.add(LayerItem)
         LayerItem = New LayerItem
@@ -475,7 +475,7 @@ Public Class CFOptEgPe
             .Lock = False
             .ColorIndex = m_LayerColorEti
             .LineType = "Continuous"
-            .ColorBimap = Nothing
+            .ColorBitmap = Nothing
         End With
         m_StandardColl.add(LayerItem)
         LayerItem = New LayerItem
@@ -486,7 +486,7 @@ Public Class CFOptEgPe
             .Lock = False
             .ColorIndex = m_LayerColorCot
             .LineType = "Continuous"
-            .ColorBimap = Nothing
+            .ColorBitmap = Nothing
         End With
         m_StandardColl.add(LayerItem)
         ' With MajLayers False only the collection is rebuilt. With True the layers are written to
@@ -529,7 +529,7 @@ Public Class CFOptEgPe
                         CadNormItem = CadNormLayerColl(I)
                         ' The combos list alias names, so LstLayer*.Text is an alias in this mode.
                         .Items.Add(CadNormItem.AliasName)
-                        .Items(I).Appearance.Image = CadNormItem.ColorBimap
+                        .Items(I).Appearance.Image = CadNormItem.ColorBitmap
                     Next
                     .Text = m_AliasNameTpe
                 End With
@@ -538,7 +538,7 @@ Public Class CFOptEgPe
                     For I = 0 To CadNormLayerColl.Count - 1
                         CadNormItem = CadNormLayerColl(I)
                         .Items.Add(CadNormItem.AliasName)
-                        .Items(I).Appearance.Image = CadNormItem.ColorBimap
+                        .Items(I).Appearance.Image = CadNormItem.ColorBitmap
                     Next
                     .Text = m_AliasNameEti
                 End With
@@ -547,7 +547,7 @@ Public Class CFOptEgPe
                     For I = 0 To CadNormLayerColl.Count - 1
                         CadNormItem = CadNormLayerColl(I)
                         .Items.Add(CadNormItem.AliasName)
-                        .Items(I).Appearance.Image = CadNormItem.ColorBimap
+                        .Items(I).Appearance.Image = CadNormItem.ColorBitmap
                     Next
                     .Text = m_AliasNameCot
                 End With

@@ -429,7 +429,7 @@ Public Class CFOptEpPe
                         For ii = 0 To m_DwgLayerColl.Count - 1
                             TmpItem = m_DwgLayerColl.Item(ii)
                             .Items.Add(TmpItem.LayerName)
-                            .Items(ii).Appearance.Image = TmpItem.ColorBimap
+                            .Items(ii).Appearance.Image = TmpItem.ColorBitmap
                         Next
                         .Text = m_LayerNameTpe
                     End With
@@ -440,7 +440,7 @@ Public Class CFOptEpPe
                         For ii = 0 To m_DwgLayerColl.Count - 1
                             TmpItem = m_DwgLayerColl.Item(ii)
                             .Items.Add(TmpItem.LayerName)
-                            .Items(ii).Appearance.Image = TmpItem.ColorBimap
+                            .Items(ii).Appearance.Image = TmpItem.ColorBitmap
                         Next
                         .Text = m_LayerNameEti
                     End With
@@ -451,7 +451,7 @@ Public Class CFOptEpPe
                         For ii = 0 To m_DwgLayerColl.Count - 1
                             TmpItem = m_DwgLayerColl.Item(ii)
                             .Items.Add(TmpItem.LayerName)
-                            .Items(ii).Appearance.Image = TmpItem.ColorBimap
+                            .Items(ii).Appearance.Image = TmpItem.ColorBitmap
                         Next
                         .Text = m_LayerNameCot
                     End With
@@ -480,7 +480,7 @@ Public Class CFOptEpPe
             .Lock = False
             .ColorIndex = m_LayerColorTpe
             .LineType = "Continuous"
-            .ColorBimap = Nothing
+            .ColorBitmap = Nothing
         End With
         m_StandardColl.add(TmpItem)
         TmpItem = New MelviBex.LayerItem
@@ -491,7 +491,7 @@ Public Class CFOptEpPe
             .Lock = False
             .ColorIndex = m_LayerColorEti
             .LineType = "Continuous"
-            .ColorBimap = Nothing
+            .ColorBitmap = Nothing
         End With
         m_StandardColl.add(TmpItem)
         TmpItem = New MelviBex.LayerItem
@@ -502,7 +502,7 @@ Public Class CFOptEpPe
             .Lock = False
             .ColorIndex = m_LayerColorCot
             .LineType = "Continuous"
-            .ColorBimap = Nothing
+            .ColorBitmap = Nothing
         End With
         m_StandardColl.add(TmpItem)
 
@@ -559,7 +559,7 @@ Public Class CFOptEpPe
                         For ii = 0 To CollAliasLayers.Count - 1
                             TmpItem = CollAliasLayers.Item(ii)
                             .Items.Add(TmpItem.AliasName)
-                            .Items(ii).Appearance.Image = TmpItem.ColorBimap
+                            .Items(ii).Appearance.Image = TmpItem.ColorBitmap
                         Next
                         .Text = m_AliasNameTpe
                     End With
@@ -570,7 +570,7 @@ Public Class CFOptEpPe
                         For ii = 0 To CollAliasLayers.Count - 1
                             TmpItem = CollAliasLayers.Item(ii)
                             .Items.Add(TmpItem.AliasName)
-                            .Items(ii).Appearance.Image = TmpItem.ColorBimap
+                            .Items(ii).Appearance.Image = TmpItem.ColorBitmap
                         Next
                         .Text = m_AliasNameEti
                     End With
@@ -581,7 +581,7 @@ Public Class CFOptEpPe
                         For ii = 0 To CollAliasLayers.Count - 1
                             TmpItem = CollAliasLayers.Item(ii)
                             .Items.Add(TmpItem.AliasName)
-                            .Items(ii).Appearance.Image = TmpItem.ColorBimap
+                            .Items(ii).Appearance.Image = TmpItem.ColorBitmap
                         Next
                         .Text = m_AliasNameCot
                     End With

@@ -609,7 +609,7 @@ Public Class CFOptEuPe
                     For I = 0 To m_DwgLayerColl.Count - 1
                         ItemLayer = m_DwgLayerColl.Item(I)
                         .Items.Add(ItemLayer.LayerName)
-                        .Items(I).Appearance.Image = ItemLayer.ColorBimap()
+                        .Items(I).Appearance.Image = ItemLayer.ColorBitmap()
                     Next I
                     .Text = m_LayerNameTpe
                 End With
@@ -621,7 +621,7 @@ Public Class CFOptEuPe
                     For I = 0 To m_DwgLayerColl.Count - 1
                         ItemLayer = m_DwgLayerColl.Item(I)
                         .Items.Add(ItemLayer.LayerName)
-                        .Items(I).Appearance.Image = ItemLayer.ColorBimap()
+                        .Items(I).Appearance.Image = ItemLayer.ColorBitmap()
                     Next I
                     .Text = m_LayerNameEti
                 End With
@@ -633,7 +633,7 @@ Public Class CFOptEuPe
                     For I = 0 To m_DwgLayerColl.Count - 1
                         ItemLayer = m_DwgLayerColl.Item(I)
                         .Items.Add(ItemLayer.LayerName)
-                        .Items(I).Appearance.Image = ItemLayer.ColorBimap()
+                        .Items(I).Appearance.Image = ItemLayer.ColorBitmap()
                     Next I
                     .Text = m_LayerNameCot
                 End With
@@ -665,7 +665,7 @@ Public Class CFOptEuPe
             .Lock = False
             .ColorIndex = m_LayerColorTpe
             .LineType = "Continuous"
-            .ColorBimap = Nothing
+            .ColorBitmap = Nothing
         End With
         m_StandardColl.Add(ItemLayer)
 
@@ -677,7 +677,7 @@ Public Class CFOptEuPe
             .Lock = False
             .ColorIndex = m_LayerColorEti
             .LineType = "Continuous"
-            .ColorBimap = Nothing
+            .ColorBitmap = Nothing
         End With
         m_StandardColl.Add(ItemLayer)
 
@@ -689,7 +689,7 @@ Public Class CFOptEuPe
             .Lock = False
             .ColorIndex = m_LayerColorCot
             .LineType = "Continuous"
-            .ColorBimap = Nothing
+            .ColorBitmap = Nothing
         End With
         m_StandardColl.Add(ItemLayer)
 
@@ -748,7 +748,7 @@ Public Class CFOptEuPe
                     For I = 0 To m_LayerColl.Count - 1
                         ItemLayer = m_LayerColl.Item(I)
                         .Items.Add(ItemLayer.AliasName)
-                        .Items(I).Appearance.Image = ItemLayer.ColorBimap()
+                        .Items(I).Appearance.Image = ItemLayer.ColorBitmap()
                     Next
                     .Text = m_AliasNameTpe
                 End With
@@ -759,7 +759,7 @@ Public Class CFOptEuPe
                     For I = 0 To m_LayerColl.Count - 1
                         ItemLayer = m_LayerColl.Item(I)
                         .Items.Add(ItemLayer.AliasName)
-                        .Items(I).Appearance.Image = ItemLayer.ColorBimap()
+                        .Items(I).Appearance.Image = ItemLayer.ColorBitmap()
                     Next I
                     .Text = m_AliasNameEti
                 End With
@@ -770,7 +770,7 @@ Public Class CFOptEuPe
                     For I = 0 To m_LayerColl.Count - 1
                         ItemLayer = m_LayerColl.Item(I)
                         .Items.Add(ItemLayer.AliasName)
-                        .Items(I).Appearance.Image = ItemLayer.ColorBimap()
+                        .Items(I).Appearance.Image = ItemLayer.ColorBitmap()
                     Next I
                     .Text = m_AliasNameCot
                 End With

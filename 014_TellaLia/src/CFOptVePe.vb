@@ -545,7 +545,7 @@ Public Class CFOptVePe
                     For I = 0 To Me.m_DwgLayerColl.Count - 1
                         LayerItem = Me.m_DwgLayerColl.Item(I)
                         .Items.Add(LayerItem.LayerName)
-                        .Items(I).Appearance.Image = LayerItem.ColorBimap
+                        .Items(I).Appearance.Image = LayerItem.ColorBitmap
                     Next
 
                     ' Set after filling so the saved name is shown even when that layer is absent
@@ -559,7 +559,7 @@ Public Class CFOptVePe
                     For I = 0 To Me.m_DwgLayerColl.Count - 1
                         LayerItem = Me.m_DwgLayerColl.Item(I)
                         .Items.Add(LayerItem.LayerName)
-                        .Items(I).Appearance.Image = LayerItem.ColorBimap
+                        .Items(I).Appearance.Image = LayerItem.ColorBitmap
                     Next
 
                     .Text = Me.m_LayerNameEti
@@ -571,7 +571,7 @@ Public Class CFOptVePe
                     For I = 0 To Me.m_DwgLayerColl.Count - 1
                         LayerItem = Me.m_DwgLayerColl.Item(I)
                         .Items.Add(LayerItem.LayerName)
-                        .Items(I).Appearance.Image = LayerItem.ColorBimap
+                        .Items(I).Appearance.Image = LayerItem.ColorBitmap
                     Next
 
                     .Text = Me.m_LayerNameCot
@@ -606,7 +606,7 @@ Public Class CFOptVePe
         LayerItem.Lock = False
         LayerItem.ColorIndex = m_LayerColorTpe
         LayerItem.LineType = "Continuous"
-        LayerItem.ColorBimap = Nothing
+        LayerItem.ColorBitmap = Nothing
         m_StandardColl.add(LayerItem)
 
         LayerItem = New LayerItem
@@ -616,7 +616,7 @@ Public Class CFOptVePe
         LayerItem.Lock = False
         LayerItem.ColorIndex = m_LayerColorEti
         LayerItem.LineType = "Continuous"
-        LayerItem.ColorBimap = Nothing
+        LayerItem.ColorBitmap = Nothing
         m_StandardColl.add(LayerItem)
 
         LayerItem = New LayerItem
@@ -626,7 +626,7 @@ Public Class CFOptVePe
         LayerItem.Lock = False
         LayerItem.ColorIndex = m_LayerColorCot
         LayerItem.LineType = "Continuous"
-        LayerItem.ColorBimap = Nothing
+        LayerItem.ColorBitmap = Nothing
         m_StandardColl.add(LayerItem)
 
         If Me.m_StandardColl.Count > 0 Then
@@ -693,7 +693,7 @@ Public Class CFOptVePe
                     For I = 0 To CadNormLayerColl.Count - 1
                         LayerItem = CadNormLayerColl.Item(I)
                         .Items.Add(LayerItem.AliasName)
-                        .Items(I).Appearance.Image = LayerItem.ColorBimap
+                        .Items(I).Appearance.Image = LayerItem.ColorBitmap
                     Next
 
                     .Text = Me.m_AliasNameTpe
@@ -705,7 +705,7 @@ Public Class CFOptVePe
                     For I = 0 To CadNormLayerColl.Count - 1
                         LayerItem = CadNormLayerColl.Item(I)
                         .Items.Add(LayerItem.AliasName)
-                        .Items(I).Appearance.Image = LayerItem.ColorBimap
+                        .Items(I).Appearance.Image = LayerItem.ColorBitmap
                     Next
 
                     .Text = Me.m_AliasNameEti
@@ -717,7 +717,7 @@ Public Class CFOptVePe
                     For I = 0 To CadNormLayerColl.Count - 1
                         LayerItem = CadNormLayerColl.Item(I)
                         .Items.Add(LayerItem.AliasName)
-                        .Items(I).Appearance.Image = LayerItem.ColorBimap
+                        .Items(I).Appearance.Image = LayerItem.ColorBitmap
                     Next
 
                     .Text = Me.m_AliasNameCot

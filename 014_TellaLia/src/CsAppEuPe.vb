@@ -1498,7 +1498,7 @@ Public Class CsAppEuPe
                     .Lock = False
                     .ColorIndex = LayerColor
                     .LineType = "Continuous"
-                    .ColorBimap = Nothing
+                    .ColorBitmap = Nothing
                 End With
                 LayerOk = CsLayers.SetLayers(ColorLayer, True)
             End If

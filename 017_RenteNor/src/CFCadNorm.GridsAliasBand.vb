@@ -614,7 +614,7 @@ Partial Public Class CFCadNorm
             Else
               itm = ACIDwgColorList.Items.Add(LayerColor, LayerColor.ToString)
             End If
-            itm.Appearance.Image = CsAcColor.GetColorBimap(LayerColor)
+            itm.Appearance.Image = CsAcColor.GetColorBitmap(LayerColor)
             e.Cell.Value = LayerColor
             Grd.EventManager.AllEventsEnabled = True
           End If
@@ -638,7 +638,7 @@ Partial Public Class CFCadNorm
             If LayerColor = 0 Or LayerColor = 256 Then
               itm.Appearance.Image = Nothing
             Else
-              itm.Appearance.Image = CsAcColor.GetColorBimap(LayerColor)
+              itm.Appearance.Image = CsAcColor.GetColorBitmap(LayerColor)
             End If
             e.Cell.Value = LayerColor
             Grd.EventManager.AllEventsEnabled = True

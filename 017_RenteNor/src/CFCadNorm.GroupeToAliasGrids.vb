@@ -180,7 +180,7 @@ Partial Public Class CFCadNorm
 
     Private Sub DropDownAlias_InitializeRow(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeRowEventArgs) Handles DropDownAlias.InitializeRow
         ' ColorIndex must hold an integer here; the cast throws on DBNull.
-        e.Row.Cells("ColorIndex").Appearance.Image = CsAcColor.GetColorBimap(CType(e.Row.Cells("ColorIndex").Value, Integer))
+        e.Row.Cells("ColorIndex").Appearance.Image = CsAcColor.GetColorBitmap(CType(e.Row.Cells("ColorIndex").Value, Integer))
     End Sub
 
     ''' <summary>
@@ -320,9 +320,9 @@ Partial Public Class CFCadNorm
                 ACIDwgColorList.Items(i).Appearance.Image = Me.ImageList1.Images(0)
             Else
                 Try
-                    ACIDwgColorList.Items(i).Appearance.Image = CsAcColor.GetColorBimap(ColorIndex)
+                    ACIDwgColorList.Items(i).Appearance.Image = CsAcColor.GetColorBitmap(ColorIndex)
                 Catch ex As Exception
-                    ACIDwgColorList.Items(i).Appearance.Image = CsAcColor.GetColorBimap(ColorIndex)
+                    ACIDwgColorList.Items(i).Appearance.Image = CsAcColor.GetColorBitmap(ColorIndex)
                 End Try
             End If
         Next
@@ -395,9 +395,9 @@ Partial Public Class CFCadNorm
                     CeDwgColorList.Items(i).Appearance.Image = Me.ImageList1.Images(0)
                 Case Else
                     Try
-                        CeDwgColorList.Items(i).Appearance.Image = CsAcColor.GetColorBimap(ColorIndex)
+                        CeDwgColorList.Items(i).Appearance.Image = CsAcColor.GetColorBitmap(ColorIndex)
                     Catch ex As Exception
-                        CeDwgColorList.Items(i).Appearance.Image = CsAcColor.GetColorBimap(ColorIndex)
+                        CeDwgColorList.Items(i).Appearance.Image = CsAcColor.GetColorBitmap(ColorIndex)
                     End Try
             End Select
         Next
@@ -459,9 +459,9 @@ Partial Public Class CFCadNorm
                 ACIDbColorList.Items(i).Appearance.Image = Me.ImageList1.Images(0)
             Else
                 Try
-                    ACIDbColorList.Items(i).Appearance.Image = CsAcColor.GetColorBimap(ColorIndex)
+                    ACIDbColorList.Items(i).Appearance.Image = CsAcColor.GetColorBitmap(ColorIndex)
                 Catch ex As Exception
-                    ACIDbColorList.Items(i).Appearance.Image = CsAcColor.GetColorBimap(ColorIndex)
+                    ACIDbColorList.Items(i).Appearance.Image = CsAcColor.GetColorBitmap(ColorIndex)
                 End Try
             End If
         Next
@@ -533,9 +533,9 @@ Partial Public Class CFCadNorm
                     CeDbColorList.Items(i).Appearance.Image = Me.ImageList1.Images(0)
                 Case Else
                     Try
-                        CeDbColorList.Items(i).Appearance.Image = CsAcColor.GetColorBimap(ColorIndex)
+                        CeDbColorList.Items(i).Appearance.Image = CsAcColor.GetColorBitmap(ColorIndex)
                     Catch ex As Exception
-                        CeDbColorList.Items(i).Appearance.Image = CsAcColor.GetColorBimap(ColorIndex)
+                        CeDbColorList.Items(i).Appearance.Image = CsAcColor.GetColorBitmap(ColorIndex)
                     End Try
             End Select
         Next

@@ -96,7 +96,7 @@ Partial Public Class CFCadNorm
                         .Items.Add(LocLayer.LayerName)
                         ' Items(LocIndex) is the item just added only because the list was cleared
                         ' first.
-                        .Items(LocIndex).Appearance.Image = LocLayer.ColorBimap
+                        .Items(LocIndex).Appearance.Image = LocLayer.ColorBitmap
                     Next
                 End With
                 CbLayers.Text = LocText
@@ -132,7 +132,7 @@ Partial Public Class CFCadNorm
                     For LocIndex = 0 To m_LayerColl.Count - 1
                         LocLayer = m_LayerColl.Item(LocIndex)
                         .Items.Add(LocLayer.LayerName)
-                        .Items(LocIndex).Appearance.Image = LocLayer.ColorBimap
+                        .Items(LocIndex).Appearance.Image = LocLayer.ColorBitmap
                     Next
                 End With
                 CbcLayers.Text = LocText
@@ -160,7 +160,7 @@ Partial Public Class CFCadNorm
             LocItem = LocList.Current
             ' Each line-weight item gets a 40 by 16 preview drawn from its DataValue, so the items
             ' must already be filled when this runs.
-            LocItem.Appearance.Image = CsAcColor.GetLineWeightBimap(LocItem.DataValue, 40, 16)
+            LocItem.Appearance.Image = CsAcColor.GetLineWeightBitmap(LocItem.DataValue, 40, 16)
 
         End While
     End Sub
@@ -493,7 +493,7 @@ Partial Public Class CFCadNorm
     Private Sub GridsAlias_InitializeRow(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.InitializeRowEventArgs) Handles GridDwgAlias.InitializeRow, GridDbAlias.InitializeRow
         ' This runs for each row as it is initialized or refreshed, so the colour swatch always
         ' follows ColorIndex.
-        e.Row.Cells("ColorIndex").Appearance.Image = CsAcColor.GetColorBimap(e.Row.Cells("ColorIndex").Value)
+        e.Row.Cells("ColorIndex").Appearance.Image = CsAcColor.GetColorBitmap(e.Row.Cells("ColorIndex").Value)
 
     End Sub
 

@@ -539,7 +539,7 @@ Partial Public Class CFCadNorm
                     ' The cell shows the text form of the colour index plus a swatch image built
                     ' from the same index.
                     .Cells("ColorIndex").Value = GetStringColorIndex(CurrentRow.ColorIndex)
-                    .Cells("ColorIndex").Appearance.Image = MelviBex.CsAcColor.GetColorBimap(CurrentRow.ColorIndex)
+                    .Cells("ColorIndex").Appearance.Image = MelviBex.CsAcColor.GetColorBitmap(CurrentRow.ColorIndex)
                     .Cells("Freeze").Value = CurrentRow.Freeze
                     .Cells("Lock").Value = CurrentRow.Lock
                     .Cells("LayerOn").Value = CurrentRow.LayerOn

@@ -222,7 +222,7 @@ Partial Public Class CFLayerIsol
                         .Items.Add(oLayerItem.LayerName)
                         ' The item index equals NLayer because the list was cleared and then
                         ' filled in collection order.
-                        .Items(NLayer).Appearance.Image = oLayerItem.ColorBimap
+                        .Items(NLayer).Appearance.Image = oLayerItem.ColorBitmap
                     Next
                     CbLayers.Text = CurText
                 End With
@@ -371,7 +371,7 @@ Partial Public Class CFLayerIsol
             ' Any failure reading the alias row leaves that item without an image instead of
             ' stopping the list.
             aliasdatarow = CType(CType(e.ValueListItem.ListObject, DataRowView).Row, DsAcCadNorm.CadNorm_AliasRow)
-            e.ValueListItem.Appearance.Image = CsAcColor.GetColorBimap(aliasdatarow.ColorIndex)
+            e.ValueListItem.Appearance.Image = CsAcColor.GetColorBitmap(aliasdatarow.ColorIndex)
         Catch ex As Exception
         End Try
     End Sub

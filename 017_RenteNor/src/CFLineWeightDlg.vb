@@ -53,79 +53,79 @@ Public Class CFLineWeightDlg
     Private Sub InitLineWeigth()
         With LwLineWeigth
             With .Items.Add("-3", "Defaut").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(-3, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(-3, 128, 16)
             End With
             With .Items.Add("0", "0.00mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(0, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(0, 128, 16)
             End With
             With .Items.Add("5", "0.05mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(5, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(5, 128, 16)
             End With
             With .Items.Add("9", "0.09mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(9, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(9, 128, 16)
             End With
             With .Items.Add("13", "0.13mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(13, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(13, 128, 16)
             End With
             With .Items.Add("15", "0.15mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(15, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(15, 128, 16)
             End With
             With .Items.Add("18", "0.18mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(18, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(18, 128, 16)
             End With
             With .Items.Add("20", "0.20mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(20, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(20, 128, 16)
             End With
             With .Items.Add("25", "0.25mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(25, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(25, 128, 16)
             End With
             With .Items.Add("30", "0.30mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(30, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(30, 128, 16)
             End With
             With .Items.Add("35", "0.35mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(35, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(35, 128, 16)
             End With
             With .Items.Add("40", "0.40mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(40, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(40, 128, 16)
             End With
             With .Items.Add("50", "0.50mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(50, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(50, 128, 16)
             End With
             With .Items.Add("53", "0.53mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(53, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(53, 128, 16)
             End With
             With .Items.Add("60", "0.60mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(60, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(60, 128, 16)
             End With
             With .Items.Add("70", "0.70mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(70, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(70, 128, 16)
             End With
             With .Items.Add("80", "0.80mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(80, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(80, 128, 16)
             End With
             With .Items.Add("90", "0.90mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(90, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(90, 128, 16)
             End With
             With .Items.Add("100", "1.00mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(100, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(100, 128, 16)
             End With
             With .Items.Add("106", "1.06mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(106, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(106, 128, 16)
             End With
             With .Items.Add("120", "1.20mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(120, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(120, 128, 16)
             End With
             With .Items.Add("140", "1.40mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(140, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(140, 128, 16)
             End With
             With .Items.Add("158", "1.58mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(158, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(158, 128, 16)
             End With
             With .Items.Add("200", "2.00mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(200, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(200, 128, 16)
             End With
             With .Items.Add("211", "2.11mm").Appearance
-                .Image = CsAcColor.GetLineWeightBimap(211, 128, 16)
+                .Image = CsAcColor.GetLineWeightBitmap(211, 128, 16)
             End With
         End With
     End Sub

@@ -202,7 +202,7 @@ Partial Public Class CFChSolDefProperties
                 For I = 0 To m_DwgLayerColl.Count - 1
                     Item = m_DwgLayerColl.Item(I)
                     .Items.Add(Item.LayerName)
-                    .Items(I).Appearance.Image = Item.ColorBimap
+                    .Items(I).Appearance.Image = Item.ColorBitmap
                 Next
                 ' Exceptions are swallowed, so a failure can leave the list partly filled.
                 .Text = m_InsLayerName
@@ -228,7 +228,7 @@ Partial Public Class CFChSolDefProperties
         StandardItem.Lock = False
         StandardItem.ColorIndex = m_InsLayerColorIndex
         StandardItem.LineType = "Continuous"
-        StandardItem.ColorBimap = Nothing
+        StandardItem.ColorBitmap = Nothing
         m_StandardColl.add(StandardItem)
 
         If m_StandardColl.Count > 0 Then
@@ -284,7 +284,7 @@ Partial Public Class CFChSolDefProperties
                 For I = 0 To m_CadNormLayerColl.Count - 1
                     Item = m_CadNormLayerColl.Item(I)
                     .Items.Add(Item.AliasName)
-                    .Items(I).Appearance.Image = Item.ColorBimap
+                    .Items(I).Appearance.Image = Item.ColorBitmap
                 Next
                 .Text = m_InsAliasName
             End With

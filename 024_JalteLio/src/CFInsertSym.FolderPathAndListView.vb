@@ -61,7 +61,7 @@ Partial Public Class CFInsertSym
         DbAliasLayer.ColorIndex = CType(IIf(DefColorIndex = 0, 7, DefColorIndex), Int16)
         DbAliasLayer.LineType = "Continuous"
         DbAliasLayer.LineWeight = -3
-        DbAliasLayer.ColorBimap = Nothing
+        DbAliasLayer.ColorBitmap = Nothing
 
         Try
             If Ds_CadNorm.CadNorm_Alias.Rows.Count > 0 Then
@@ -91,7 +91,7 @@ Partial Public Class CFInsertSym
                             DbAliasLayer.ColorIndex = .ColorIndex
                             DbAliasLayer.LineType = .LineType
                             DbAliasLayer.LineWeight = .LineWeight
-                            DbAliasLayer.ColorBimap = Nothing
+                            DbAliasLayer.ColorBitmap = Nothing
 
                         End With
                     End With

@@ -516,7 +516,7 @@ Partial Public Class CFInsertSym
             'Remplissage du ComboBox Item
             If m_LayerColl Is Nothing Then Exit Function
             For Each CurLayer As LayerItem In m_LayerColl
-                GetLstLayers.ValueListItems.Add(CurLayer.LayerName, CurLayer.LayerName).Appearance.Image = CsAcColor.GetColorBimap(CurLayer.ColorIndex)
+                GetLstLayers.ValueListItems.Add(CurLayer.LayerName, CurLayer.LayerName).Appearance.Image = CsAcColor.GetColorBitmap(CurLayer.ColorIndex)
             Next
         Catch exp As Exception
             MessageBox.Show("Une Erreur c'est produite lors de l'obtension de la liste des Calques !.", "Error LstLayers", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -537,9 +537,9 @@ Partial Public Class CFInsertSym
         Dim CadnormAliasItem As New ValueListItem
         ' "- Aucun -" is always the first entry, with colour index 7. The alias list is therefore
         ' never empty, and index 0 matches the default CadNormInsItemName.
-        LstAlias.ValueListItems.Add("- Aucun -", "- Aucun -").Appearance.Image = CsAcColor.GetColorBimap(7)
+        LstAlias.ValueListItems.Add("- Aucun -", "- Aucun -").Appearance.Image = CsAcColor.GetColorBitmap(7)
         For Each Cadnormrow As DsAcCadNorm.CadNorm_AliasRow In Ds_CadNorm.CadNorm_Alias
-            LstAlias.ValueListItems.Add(Cadnormrow.AliasName, Cadnormrow.AliasName).Appearance.Image = CsAcColor.GetColorBimap(Cadnormrow.ColorIndex)
+            LstAlias.ValueListItems.Add(Cadnormrow.AliasName, Cadnormrow.AliasName).Appearance.Image = CsAcColor.GetColorBitmap(Cadnormrow.ColorIndex)
         Next
         Return LstAlias
     End Function

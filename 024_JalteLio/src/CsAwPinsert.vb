@@ -7,7 +7,7 @@ Public Class CsAwPinsert
     Public Shared Function SetCollBitmap() As MelviBex.BitmapColl
         Dim CollBitmap As New MelviBex.BitmapColl()
         For Idx As Integer = 0 To 255
-            CollBitmap.add(MelviBex.CsAcColor.GetColorBimap(Idx))
+            CollBitmap.add(MelviBex.CsAcColor.GetColorBitmap(Idx))
         Next
         Return CollBitmap
     End Function
@@ -28,7 +28,7 @@ Public Class CsAwPinsert
             With NewLayerItem
                 .LayerName = "0"
                 .ColorIndex = 1
-                .ColorBimap = BitmapColl(1)
+                .ColorBitmap = BitmapColl(1)
                 LayerColl.add(NewLayerItem)
             End With
         Catch Ex As Exception
@@ -46,7 +46,7 @@ Public Class CsAwPinsert
                 For Each ObjLayers As MelviBex.LayerItem In LayerColl
                     ' The layer name is both the stored value and the displayed text. The image is
                     ' created again for each item rather than taken from the shared collection.
-                    vLst.ValueListItems.Add(ObjLayers.LayerName, ObjLayers.LayerName).Appearance.Image = MelviBex.CsAcColor.GetColorBimap(ObjLayers.ColorIndex)
+                    vLst.ValueListItems.Add(ObjLayers.LayerName, ObjLayers.LayerName).Appearance.Image = MelviBex.CsAcColor.GetColorBitmap(ObjLayers.ColorIndex)
                 Next
             End If
         Catch E As Exception

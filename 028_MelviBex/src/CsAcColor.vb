@@ -13,11 +13,11 @@ Public Class CsAcColor
     Private Shared ArrayColor(255) As String
 
     ''' <summary>
-    ''' Draws the same 16x16 swatch as GetColorBimap, using Bitmap.SetPixel directly. Row is passed
+    ''' Draws the same 16x16 swatch as GetColorBitmap, using Bitmap.SetPixel directly. Row is passed
     ''' as x here, and the picture is the same only because the bitmap is square and both loops
     ''' cover the full range.
     ''' </summary>
-    Public Shared Function GetColorBimap1(ACIColor As Integer) As Bitmap
+    Public Shared Function GetColorBitmap1(ACIColor As Integer) As Bitmap
         'Return Bitmap color
         Dim bm As New Bitmap(16, 16)
         Dim Row As Integer, col As Integer
@@ -71,10 +71,10 @@ Public Class CsAcColor
         Return bm
     End Function
     ''' <summary>
-    ''' Draws the same swatch as GetColorBimap1, written through CsFastPixel. Every SetPixel call
+    ''' Draws the same swatch as GetColorBitmap1, written through CsFastPixel. Every SetPixel call
     ''' sits between Lock and Unlock, and the bitmap is returned only after Unlock.
     ''' </summary>
-    Public Shared Function GetColorBimap(ACIColorIndex As Integer) As Bitmap
+    Public Shared Function GetColorBitmap(ACIColorIndex As Integer) As Bitmap
         'Return Bitmap color
         Dim bm As New Bitmap(16, 16)
         Dim pixel As New CsFastPixel(bm)
@@ -128,7 +128,7 @@ Public Class CsAcColor
     ''' Draws a black horizontal band across a white Width x Height bitmap. The band is LineWeight /
     ''' Height pixels thick after rounding, at least 1, and centred vertically.
     ''' </summary>
-    Public Shared Function GetLineWeightBimap(LineWeight As Integer,
+    Public Shared Function GetLineWeightBitmap(LineWeight As Integer,
                                               Width As Integer,
                                               Height As Integer) As Bitmap
         'Return Bitmap linetype

@@ -7,7 +7,7 @@ Public Class LayerItem
     Public Property AliasName As String = String.Empty
     Public Property CadNormName As String = String.Empty
     Public Property ColorIndex As Short
-    Public Property ColorBimap As Bitmap
+    Public Property ColorBitmap As Bitmap
     Public Property LineType As String = String.Empty
     Public Property LineWeight As Integer
     Public Property Lock As Boolean

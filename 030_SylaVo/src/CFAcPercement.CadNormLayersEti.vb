@@ -31,21 +31,21 @@ Partial Public Class CFAcPercement
                     Dim layeritem As LayerItem = m_CadNormLayerColl(i)
                     With LstLayerPer_H
                         .Items.Add(layeritem.AliasName)
-                        .Items(i).Appearance.Image = layeritem.ColorBimap
+                        .Items(i).Appearance.Image = layeritem.ColorBitmap
                     End With
                 Next
                 For i As Integer = 0 To m_CadNormLayerColl.Count - 1
                     Dim layeritem As LayerItem = m_CadNormLayerColl(i)
                     With LstLayerEti_H
                         .Items.Add(layeritem.AliasName)
-                        .Items(i).Appearance.Image = layeritem.ColorBimap
+                        .Items(i).Appearance.Image = layeritem.ColorBitmap
                     End With
                 Next
                 For i As Integer = 0 To m_CadNormLayerColl.Count - 1
                     Dim layeritem As LayerItem = m_CadNormLayerColl(i)
                     With LstLayerCot_H
                         .Items.Add(layeritem.AliasName)
-                        .Items(i).Appearance.Image = layeritem.ColorBimap
+                        .Items(i).Appearance.Image = layeritem.ColorBitmap
                     End With
                 Next
 
@@ -54,21 +54,21 @@ Partial Public Class CFAcPercement
                     Dim layeritem As LayerItem = m_CadNormLayerColl(i)
                     With LstLayerPer_V
                         .Items.Add(layeritem.AliasName)
-                        .Items(i).Appearance.Image = layeritem.ColorBimap
+                        .Items(i).Appearance.Image = layeritem.ColorBitmap
                     End With
                 Next
                 For i As Integer = 0 To m_CadNormLayerColl.Count - 1
                     Dim layeritem As LayerItem = m_CadNormLayerColl(i)
                     With LstLayerEti_V
                         .Items.Add(layeritem.AliasName)
-                        .Items(i).Appearance.Image = layeritem.ColorBimap
+                        .Items(i).Appearance.Image = layeritem.ColorBitmap
                     End With
                 Next
                 For i As Integer = 0 To m_CadNormLayerColl.Count - 1
                     Dim layeritem As LayerItem = m_CadNormLayerColl(i)
                     With LstLayerCot_V
                         .Items.Add(layeritem.AliasName)
-                        .Items(i).Appearance.Image = layeritem.ColorBimap
+                        .Items(i).Appearance.Image = layeritem.ColorBitmap
                     End With
                 Next
 

@@ -467,42 +467,42 @@ Partial Public Class CFAcPercement
 				For i = 0 To m_DwgLayerColl.Count - 1
                     mLayer = m_DwgLayerColl.Item(i)
 					mLstLayerItems.Items.Add(mLayer.LayerName)
-                    mLstLayerItems.Items(i).Appearance.Image = mLayer.ColorBimap
+                    mLstLayerItems.Items(i).Appearance.Image = mLayer.ColorBitmap
                 Next
 
 				mLstLayerItems = LstLayerEti_H
 				For i = 0 To m_DwgLayerColl.Count - 1
 					mLayer = m_DwgLayerColl.Item(i)
 					mLstLayerItems.Items.Add(mLayer.LayerName)
-                    mLstLayerItems.Items(i).Appearance.Image = mLayer.ColorBimap
+                    mLstLayerItems.Items(i).Appearance.Image = mLayer.ColorBitmap
 				Next
 
 				mLstLayerItems = LstLayerCot_H
 				For i = 0 To m_DwgLayerColl.Count - 1
                     mLayer = m_DwgLayerColl.Item(i)
 					mLstLayerItems.Items.Add(mLayer.LayerName)
-                    mLstLayerItems.Items(i).Appearance.Image = mLayer.ColorBimap
+                    mLstLayerItems.Items(i).Appearance.Image = mLayer.ColorBitmap
                 Next
 
 				mLstLayerItems = LstLayerPer_V
 				For i = 0 To m_DwgLayerColl.Count - 1
                     mLayer = m_DwgLayerColl.Item(i)
 					mLstLayerItems.Items.Add(mLayer.LayerName)
-                    mLstLayerItems.Items(i).Appearance.Image = mLayer.ColorBimap
+                    mLstLayerItems.Items(i).Appearance.Image = mLayer.ColorBitmap
                 Next
 
 				mLstLayerItems = LstLayerEti_V
 				For i = 0 To m_DwgLayerColl.Count - 1
 					mLayer = m_DwgLayerColl.Item(i)
 					mLstLayerItems.Items.Add(mLayer.LayerName)
-                    mLstLayerItems.Items(i).Appearance.Image = mLayer.ColorBimap
+                    mLstLayerItems.Items(i).Appearance.Image = mLayer.ColorBitmap
 				Next
 
 				mLstLayerItems = LstLayerCot_V
 				For i = 0 To m_DwgLayerColl.Count - 1
                     mLayer = m_DwgLayerColl.Item(i)
 					mLstLayerItems.Items.Add(mLayer.LayerName)
-                    mLstLayerItems.Items(i).Appearance.Image = mLayer.ColorBimap
+                    mLstLayerItems.Items(i).Appearance.Image = mLayer.ColorBitmap
                 Next
 
 			End If
@@ -553,7 +553,7 @@ Partial Public Class CFAcPercement
 		mLayerItem.Lock = False
 		mLayerItem.ColorIndex = m_LayerColorPer_HV
 		mLayerItem.LineType = "Continuous"
-		mLayerItem.ColorBimap = Nothing
+		mLayerItem.ColorBitmap = Nothing
 		mLayerColl.add(mLayerItem)
 
 		mLayerItem = New LayerItem
@@ -563,7 +563,7 @@ Partial Public Class CFAcPercement
 		mLayerItem.Lock = False
 		mLayerItem.ColorIndex = m_LayerColorEti_HV
 		mLayerItem.LineType = "Continuous"
-		mLayerItem.ColorBimap = Nothing
+		mLayerItem.ColorBitmap = Nothing
 		mLayerColl.add(mLayerItem)
 
 		mLayerItem = New LayerItem
@@ -573,7 +573,7 @@ Partial Public Class CFAcPercement
 		mLayerItem.Lock = False
 		mLayerItem.ColorIndex = m_LayerColorCot_HV
 		mLayerItem.LineType = "Continuous"
-		mLayerItem.ColorBimap = Nothing
+		mLayerItem.ColorBitmap = Nothing
 		mLayerColl.add(mLayerItem)
 
 		If mLayerColl.Count > 0 Then
@@ -596,7 +596,7 @@ Partial Public Class CFAcPercement
 		mLayerItem.Lock = False
 		mLayerItem.ColorIndex = m_LayerColorPer_H
 		mLayerItem.LineType = "Continuous"
-		mLayerItem.ColorBimap = Nothing
+		mLayerItem.ColorBitmap = Nothing
 		mLayerColl.add(mLayerItem)
 
 		mLayerItem = New LayerItem
@@ -606,7 +606,7 @@ Partial Public Class CFAcPercement
 		mLayerItem.Lock = False
 		mLayerItem.ColorIndex = m_LayerColorEti_H
 		mLayerItem.LineType = "Continuous"
-		mLayerItem.ColorBimap = Nothing
+		mLayerItem.ColorBitmap = Nothing
 		mLayerColl.add(mLayerItem)
 
 		mLayerItem = New LayerItem
@@ -616,7 +616,7 @@ Partial Public Class CFAcPercement
 		mLayerItem.Lock = False
 		mLayerItem.ColorIndex = m_LayerColorCot_H
 		mLayerItem.LineType = "Continuous"
-		mLayerItem.ColorBimap = Nothing
+		mLayerItem.ColorBitmap = Nothing
 		mLayerColl.add(mLayerItem)
 
 		If mLayerColl.Count > 0 Then
@@ -637,7 +637,7 @@ Partial Public Class CFAcPercement
 		mLayerItem.Lock = False
 		mLayerItem.ColorIndex = m_LayerColorPer_V
 		mLayerItem.LineType = "Continuous"
-		mLayerItem.ColorBimap = Nothing
+		mLayerItem.ColorBitmap = Nothing
 		mLayerColl.add(mLayerItem)
 
 		mLayerItem = New LayerItem
@@ -647,7 +647,7 @@ Partial Public Class CFAcPercement
 		mLayerItem.Lock = False
 		mLayerItem.ColorIndex = m_LayerColorEti_V
 		mLayerItem.LineType = "Continuous"
-		mLayerItem.ColorBimap = Nothing
+		mLayerItem.ColorBitmap = Nothing
 		mLayerColl.add(mLayerItem)
 
 		mLayerItem = New LayerItem
@@ -657,7 +657,7 @@ Partial Public Class CFAcPercement
 		mLayerItem.Lock = False
 		mLayerItem.ColorIndex = m_LayerColorCot_V
 		mLayerItem.LineType = "Continuous"
-		mLayerItem.ColorBimap = Nothing
+		mLayerItem.ColorBitmap = Nothing
 		mLayerColl.add(mLayerItem)
 
 		If mLayerColl.Count > 0 Then

@@ -515,7 +515,7 @@ Partial Public Class CFAcLayersConverter
 
             ' The picked color is added to the shared list with its swatch, so the cell can show
             ' it like the built-in entries.
-            ACIColorList.Items.Add(_iAciColor, _iAciColor.ToString).Appearance.Image = GetColorBimap(_iAciColor)
+            ACIColorList.Items.Add(_iAciColor, _iAciColor.ToString).Appearance.Image = GetColorBitmap(_iAciColor)
             e.Cell.Value = _iAciColor
 
             _oGridSender.EventManager.AllEventsEnabled = True

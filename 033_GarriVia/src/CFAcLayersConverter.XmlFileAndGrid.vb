@@ -323,7 +323,7 @@ Partial Public Class CFAcLayersConverter
                         .Items.Add(m_Layer.LayerName)
                         ' Index i matches the item just added only because the list was cleared
                         ' first and items are added in collection order.
-                        .Items.Item(i).Appearance.Image = m_Layer.ColorBimap
+                        .Items.Item(i).Appearance.Image = m_Layer.ColorBitmap
                     Next
                 End With
                 CbLayers.Text = CurrentValue
@@ -348,7 +348,7 @@ Partial Public Class CFAcLayersConverter
     Private Sub CbAliasName_InitializeDataItem(sender As Object, e As Infragistics.Win.InitializeDataItemEventArgs) Handles CbAliasName.InitializeDataItem
         Try
             Dim CurrentRow As DsAcCadNorm.CadNorm_AliasRow = CType(e.ValueListItem.ListObject, Data.DataRowView).Row
-            e.ValueListItem.Appearance.Image = CsAcColor.GetColorBimap(CurrentRow.ColorIndex)
+            e.ValueListItem.Appearance.Image = CsAcColor.GetColorBitmap(CurrentRow.ColorIndex)
         Catch ex As Exception
         End Try
 
@@ -359,7 +359,7 @@ Partial Public Class CFAcLayersConverter
         For Each cbitem In CbLineWeight.Items
             ' Each DataValue must be an integer line weight. The preview bitmap is 40 by 16
             ' pixels.
-            cbitem.Appearance.Image = CsAcColor.GetLineWeightBimap(CInt(cbitem.DataValue), 40, 16)
+            cbitem.Appearance.Image = CsAcColor.GetLineWeightBitmap(CInt(cbitem.DataValue), 40, 16)
         Next
     End Sub
 
@@ -441,7 +441,7 @@ Partial Public Class CFAcLayersConverter
 
             Else
                 Try
-                    ACIColorList.Items(i).Appearance.Image = CsAcColor.GetColorBimap(ValueColor)
+                    ACIColorList.Items(i).Appearance.Image = CsAcColor.GetColorBitmap(ValueColor)
                 Catch ex As Exception
                     ACIColorList.Items(i).Appearance.Image = Nothing
                 End Try

@@ -1038,7 +1038,7 @@ Public Class CFAcDwgCleaner
                         For J = 0 To m_LayerColl.Count - 1
                             Item = m_LayerColl(J)
                             .Items.Add(Item.LayerName)
-                            .Items(J).Appearance.Image = Item.ColorBimap
+                            .Items(J).Appearance.Image = Item.ColorBitmap
                         Next J
                     End With
                     With LstLayerSolide
@@ -1048,7 +1048,7 @@ Public Class CFAcDwgCleaner
                         For J = 0 To m_LayerColl.Count - 1
                             Item = m_LayerColl(J)
                             .Items.Add(Item.LayerName)
-                            .Items(J).Appearance.Image = Item.ColorBimap
+                            .Items(J).Appearance.Image = Item.ColorBitmap
                         Next J
                     End With
                 End If

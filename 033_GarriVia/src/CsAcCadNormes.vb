@@ -91,7 +91,7 @@ Public Class CsAcCadNormes
         objLayer.ColorIndex = IIf(DefColorIndex = 0, 7, DefColorIndex)
         objLayer.LineType = "Continuous"
         objLayer.LineWeight = LineWeight.ByLineWeightDefault
-        objLayer.ColorBimap = Nothing
+        objLayer.ColorBitmap = Nothing
 
         Try
 
@@ -128,7 +128,7 @@ Public Class CsAcCadNormes
                         objLayer.ColorIndex = .ColorIndex
                         objLayer.LineType = .LineType
                         objLayer.LineWeight = .LineWeight
-                        objLayer.ColorBimap = Nothing
+                        objLayer.ColorBitmap = Nothing
                     End With
                     Existe = True
                 End If
@@ -158,7 +158,7 @@ Public Class CsAcCadNormes
                             objLayer.ColorIndex = .ColorIndex
                             objLayer.LineType = .LineType
                             objLayer.LineWeight = .LineWeight
-                            objLayer.ColorBimap = Nothing
+                            objLayer.ColorBitmap = Nothing
                         End With
                         Dim newRow As CadNorm_AliasRow
                         'Ajoute l'Alias dans le fichier .xrd du Dessin
@@ -218,7 +218,7 @@ Public Class CsAcCadNormes
         objLayer.ColorIndex = IIf(DefColorIndex = 0, 7, DefColorIndex)
         objLayer.LineType = "Continuous"
         objLayer.LineWeight = LineWeight.ByLineWeightDefault
-        objLayer.ColorBimap = Nothing
+        objLayer.ColorBitmap = Nothing
 
         Try
 
@@ -242,7 +242,7 @@ Public Class CsAcCadNormes
                         objLayer.ColorIndex = .ColorIndex
                         objLayer.LineType = .LineType
                         objLayer.LineWeight = .LineWeight
-                        objLayer.ColorBimap = Nothing
+                        objLayer.ColorBitmap = Nothing
                     End With
                 End If
             End If
@@ -289,7 +289,7 @@ Public Class CsAcCadNormes
         objLayer.ColorIndex = IIf(DefColorIndex = 0, 7, DefColorIndex)
         objLayer.LineType = "Continuous"
         objLayer.LineWeight = LineWeight.ByLineWeightDefault
-        objLayer.ColorBimap = Nothing
+        objLayer.ColorBitmap = Nothing
 
         Try
 
@@ -324,7 +324,7 @@ Public Class CsAcCadNormes
                         objLayer.ColorIndex = .ColorIndex
                         objLayer.LineType = .LineType
                         objLayer.LineWeight = .LineWeight
-                        objLayer.ColorBimap = Nothing
+                        objLayer.ColorBitmap = Nothing
                     End With
                 End If
             End If
@@ -640,7 +640,7 @@ Public Class CsAcCadNormes
                             objLayer.ColorIndex = .ColorIndex
                             objLayer.LineType = .LineType
                             objLayer.LineWeight = .LineWeight
-                            objLayer.ColorBimap = MelviBex.CsAcColor.GetColorBimap(.ColorIndex)
+                            objLayer.ColorBitmap = MelviBex.CsAcColor.GetColorBitmap(.ColorIndex)
                         End With
                         colLayerItem.add(objLayer)
                     Next
@@ -680,7 +680,7 @@ Public Class CsAcCadNormes
                                     objLayer.ColorIndex = .ColorIndex
                                     objLayer.LineType = .LineType
                                     objLayer.LineWeight = .LineWeight
-                                    objLayer.ColorBimap = MelviBex.CsAcColor.GetColorBimap(.ColorIndex)
+                                    objLayer.ColorBitmap = MelviBex.CsAcColor.GetColorBitmap(.ColorIndex)
                                 End With
                                 colLayerItem.add(objLayer)
                             End If
@@ -741,7 +741,7 @@ Public Class CsAcCadNormes
                 If objCadNormesData.Rows.Count > 0 Then
                     For Each Row As CadNorm_AliasRow In objCadNormesData
                         With Row
-                            vListAliasLayer.ValueListItems.Add(.AliasName, .AliasName).Appearance.Image = MelviBex.CsAcColor.GetColorBimap(.ColorIndex)
+                            vListAliasLayer.ValueListItems.Add(.AliasName, .AliasName).Appearance.Image = MelviBex.CsAcColor.GetColorBitmap(.ColorIndex)
                         End With
                     Next
                 End If
@@ -752,7 +752,7 @@ Public Class CsAcCadNormes
                     For Each Row As CadNorm_AliasRow In objCadNormesBdd
                         With Row
                             If vListAliasLayer.ValueListItems.Contains(Row.AliasName) = False Then
-                                vListAliasLayer.ValueListItems.Add(.AliasName, .AliasName).Appearance.Image = MelviBex.CsAcColor.GetColorBimap(.ColorIndex)
+                                vListAliasLayer.ValueListItems.Add(.AliasName, .AliasName).Appearance.Image = MelviBex.CsAcColor.GetColorBitmap(.ColorIndex)
                             End If
                         End With
                     Next
@@ -853,7 +853,7 @@ Public Class CsAcCadNormes
         For Each rowAliasLayer As CadNorm_AliasRow In AliasDataTable
 
             ' Fields of a Deleted row cannot be read without an exception, so those rows are
-            ' skipped. ColorBimap is not set on these items.
+            ' skipped. ColorBitmap is not set on these items.
             If Not rowAliasLayer.RowState = DataRowState.Deleted Then
                 Dim objLayerItem As New LayerItem
                 With rowAliasLayer

@@ -136,14 +136,14 @@ Public Class CsAcDwgCleaner
                                     ' fails, and that step's transaction is rolled back. It is
                                     ' created only when hatches are moved, not erased.
                                     If Not CsLayers.ExistLayer(.LayerHatchName) Then _
-                                    CsLayers.CreateLayer(New LayerItem With {.LayerName = ACDwgCleanerDialog.LayerHatchName, .Freeze = False, .LayerOn = True, .Lock = False, .ColorIndex = 7S, .LineType = "Continuous", .ColorBimap = Nothing}, False, True)
+                                    CsLayers.CreateLayer(New LayerItem With {.LayerName = ACDwgCleanerDialog.LayerHatchName, .Freeze = False, .LayerOn = True, .Lock = False, .ColorIndex = 7S, .LineType = "Continuous", .ColorBitmap = Nothing}, False, True)
                                 End If
 
                                 'Création du calque des solides si besoin
                                 If (.ModSolide Or .ModSolideBlocks) And Not .EraseSolide Then
                                     ' Same rule for the layer that receives moved 2D solids.
                                     If Not CsLayers.ExistLayer(.LayerSolideName) Then _
-                                    CsLayers.CreateLayer(New LayerItem With {.LayerName = ACDwgCleanerDialog.LayerSolideName, .Freeze = False, .LayerOn = True, .Lock = False, .ColorIndex = 7S, .LineType = "Continuous", .ColorBimap = Nothing}, False, True)
+                                    CsLayers.CreateLayer(New LayerItem With {.LayerName = ACDwgCleanerDialog.LayerSolideName, .Freeze = False, .LayerOn = True, .Lock = False, .ColorIndex = 7S, .LineType = "Continuous", .ColorBitmap = Nothing}, False, True)
                                 End If
 
                                 ' Saved before layer colours are changed. The first run keeps the

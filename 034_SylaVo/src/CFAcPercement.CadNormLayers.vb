@@ -109,7 +109,7 @@ Partial Public Class CFAcPercement
                     For I = 0 To m_CadNormLayerColl.Count - 1
                         ItemLayer = m_CadNormLayerColl.Item(I)
                         .Items.Add(ItemLayer.AliasName)
-                        .Items(I).Appearance.Image = ItemLayer.ColorBimap
+                        .Items(I).Appearance.Image = ItemLayer.ColorBitmap
                     Next
                 End With
 
@@ -117,7 +117,7 @@ Partial Public Class CFAcPercement
                     For I = 0 To m_CadNormLayerColl.Count - 1
                         ItemLayer = m_CadNormLayerColl.Item(I)
                         .Items.Add(ItemLayer.AliasName)
-                        .Items(I).Appearance.Image = ItemLayer.ColorBimap
+                        .Items(I).Appearance.Image = ItemLayer.ColorBitmap
                     Next
                 End With
 
@@ -125,7 +125,7 @@ Partial Public Class CFAcPercement
                     For I = 0 To m_CadNormLayerColl.Count - 1
                         ItemLayer = m_CadNormLayerColl.Item(I)
                         .Items.Add(ItemLayer.AliasName)
-                        .Items(I).Appearance.Image = ItemLayer.ColorBimap
+                        .Items(I).Appearance.Image = ItemLayer.ColorBitmap
                     Next
                 End With
 
@@ -133,21 +133,21 @@ Partial Public Class CFAcPercement
                     For I = 0 To m_CadNormLayerColl.Count - 1
                         ItemLayer = m_CadNormLayerColl.Item(I)
                         .Items.Add(ItemLayer.AliasName)
-                        .Items(I).Appearance.Image = ItemLayer.ColorBimap
+                        .Items(I).Appearance.Image = ItemLayer.ColorBitmap
                     Next
                 End With
                 With LstLayerEti_V
                     For I = 0 To m_CadNormLayerColl.Count - 1
                         ItemLayer = m_CadNormLayerColl.Item(I)
                         .Items.Add(ItemLayer.AliasName)
-                        .Items(I).Appearance.Image = ItemLayer.ColorBimap
+                        .Items(I).Appearance.Image = ItemLayer.ColorBitmap
                     Next
                 End With
                 With LstLayerCot_V
                     For I = 0 To m_CadNormLayerColl.Count - 1
                         ItemLayer = m_CadNormLayerColl.Item(I)
                         .Items.Add(ItemLayer.AliasName)
-                        .Items(I).Appearance.Image = ItemLayer.ColorBimap
+                        .Items(I).Appearance.Image = ItemLayer.ColorBitmap
                     Next
                 End With
 

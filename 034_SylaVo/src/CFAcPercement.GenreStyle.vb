@@ -462,42 +462,42 @@ Partial Public Class CFAcPercement
 						.Items.Add(LayerItemShp.LayerName)
 						' Item(i) points at the item just added only while the list was empty
 						' before the loop.
-						.Items.Item(i).Appearance.Image = LayerItemShp.ColorBimap
+						.Items.Item(i).Appearance.Image = LayerItemShp.ColorBitmap
 					Next
 				End With
 				With Me.LstLayerEti_H
 					For i = 0 To m_DwgLayerColl.Count - 1
 						LayerItemShp = m_DwgLayerColl.item(i)
 						.Items.Add(LayerItemShp.LayerName)
-						.Items.Item(i).Appearance.Image = LayerItemShp.ColorBimap
+						.Items.Item(i).Appearance.Image = LayerItemShp.ColorBitmap
 					Next
 				End With
 				With Me.LstLayerCot_H
 					For i = 0 To m_DwgLayerColl.Count - 1
 						LayerItemShp = m_DwgLayerColl.item(i)
 						.Items.Add(LayerItemShp.LayerName)
-						.Items.Item(i).Appearance.Image = LayerItemShp.ColorBimap
+						.Items.Item(i).Appearance.Image = LayerItemShp.ColorBitmap
 					Next
 				End With
 				With Me.LstLayerPer_V
 					For i = 0 To m_DwgLayerColl.Count - 1
 						LayerItemShp = m_DwgLayerColl.item(i)
 						.Items.Add(LayerItemShp.LayerName)
-						.Items.Item(i).Appearance.Image = LayerItemShp.ColorBimap
+						.Items.Item(i).Appearance.Image = LayerItemShp.ColorBitmap
 					Next
 				End With
 				With Me.LstLayerEti_V
 					For i = 0 To m_DwgLayerColl.Count - 1
 						LayerItemShp = m_DwgLayerColl.item(i)
 						.Items.Add(LayerItemShp.LayerName)
-						.Items.Item(i).Appearance.Image = LayerItemShp.ColorBimap
+						.Items.Item(i).Appearance.Image = LayerItemShp.ColorBitmap
 					Next
 				End With
 				With Me.LstLayerCot_V
 					For i = 0 To m_DwgLayerColl.Count - 1
 						LayerItemShp = m_DwgLayerColl.item(i)
 						.Items.Add(LayerItemShp.LayerName)
-						.Items.Item(i).Appearance.Image = LayerItemShp.ColorBimap
+						.Items.Item(i).Appearance.Image = LayerItemShp.ColorBitmap
 					Next
 				End With
 			End If
@@ -548,7 +548,7 @@ Partial Public Class CFAcPercement
 			' ACIToSysColor.
 			.ColorIndex = m_LayerColorPer_HV
 			.LineType = "Continuous"
-			.ColorBimap = Nothing
+			.ColorBitmap = Nothing
 		End With
 		LayerColl.add(LayerItem)
 
@@ -561,7 +561,7 @@ Partial Public Class CFAcPercement
 
 			.ColorIndex = m_LayerColorEti_HV
 			.LineType = "Continuous"
-			.ColorBimap = Nothing
+			.ColorBitmap = Nothing
 		End With
 		LayerColl.add(LayerItem)
 
@@ -574,7 +574,7 @@ Partial Public Class CFAcPercement
 
 			.ColorIndex = m_LayerColorCot_HV
 			.LineType = "Continuous"
-			.ColorBimap = Nothing
+			.ColorBitmap = Nothing
 		End With
 		LayerColl.add(LayerItem)
 
@@ -602,7 +602,7 @@ Partial Public Class CFAcPercement
 
 			.ColorIndex = m_LayerColorPer_H
 			.LineType = "Continuous"
-			.ColorBimap = Nothing
+			.ColorBitmap = Nothing
 		End With
 		LayerColl.add(LayerItem)
 
@@ -615,7 +615,7 @@ Partial Public Class CFAcPercement
 
 			.ColorIndex = m_LayerColorEti_H
 			.LineType = "Continuous"
-			.ColorBimap = Nothing
+			.ColorBitmap = Nothing
 		End With
 		LayerColl.add(LayerItem)
 
@@ -628,7 +628,7 @@ Partial Public Class CFAcPercement
 
 			.ColorIndex = m_LayerColorCot_H
 			.LineType = "Continuous"
-			.ColorBimap = Nothing
+			.ColorBitmap = Nothing
 		End With
 		LayerColl.add(LayerItem)
 
@@ -656,7 +656,7 @@ Partial Public Class CFAcPercement
 
 			.ColorIndex = m_LayerColorPer_V
 			.LineType = "Continuous"
-			.ColorBimap = Nothing
+			.ColorBitmap = Nothing
 		End With
 		LayerColl.add(LayerItem)
 
@@ -669,7 +669,7 @@ Partial Public Class CFAcPercement
 
 			.ColorIndex = m_LayerColorEti_V
 			.LineType = "Continuous"
-			.ColorBimap = Nothing
+			.ColorBitmap = Nothing
 		End With
 		LayerColl.add(LayerItem)
 
@@ -682,7 +682,7 @@ Partial Public Class CFAcPercement
 
 			.ColorIndex = m_LayerColorCot_V
 			.LineType = "Continuous"
-			.ColorBimap = Nothing
+			.ColorBitmap = Nothing
 		End With
 		LayerColl.add(LayerItem)
 

@@ -85,7 +85,7 @@ Public Class MelviBexTests
 
     <Fact>
     Public Sub AcColor_Swatch_HasColourCentreAndBlackBorder()
-        Dim Bmp As Bitmap = CsAcColor.GetColorBimap(1)
+        Dim Bmp As Bitmap = CsAcColor.GetColorBitmap(1)
         Assert.Equal(CsAcColor.ACIToSysColor(1).ToArgb(), Bmp.GetPixel(8, 8).ToArgb())
         Assert.Equal(Color.Black.ToArgb(), Bmp.GetPixel(15, 5).ToArgb())
         Assert.Equal(Color.Gray.ToArgb(), Bmp.GetPixel(3, 6).ToArgb())
@@ -94,7 +94,7 @@ Public Class MelviBexTests
     <Fact>
     Public Sub AcColor_LineWeight_BandIsCentred()
         ' Weight 50 on a 16-pixel height gives a 3-pixel band on rows 6..8.
-        Dim Bmp As Bitmap = CsAcColor.GetLineWeightBimap(50, 20, 16)
+        Dim Bmp As Bitmap = CsAcColor.GetLineWeightBitmap(50, 20, 16)
         Assert.Equal(Color.White.ToArgb(), Bmp.GetPixel(10, 5).ToArgb())
         Assert.Equal(Color.Black.ToArgb(), Bmp.GetPixel(10, 6).ToArgb())
         Assert.Equal(Color.Black.ToArgb(), Bmp.GetPixel(10, 8).ToArgb())

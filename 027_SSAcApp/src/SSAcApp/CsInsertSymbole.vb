@@ -524,7 +524,7 @@ Namespace SSAcApp
 									.Lock = False
 									.ColorIndex = objInsOpt.LayerIndexColor
 									.LineType = "Continuous"
-									.ColorBimap = Nothing
+									.ColorBitmap = Nothing
 								End With
 								CsLayers.CreateLayer(Layer, True, False)
 							End If

@@ -482,7 +482,7 @@ Partial Public Class CsInsertSymbole
                                     .[Lock] = False,
                                     .ColorIndex = InsertOption.LayerIndexColor,
                                     .LineType = "Continuous",
-                                    .ColorBimap = Nothing
+                                    .ColorBitmap = Nothing
                                 }, True)
                         End If
                     End If
