@@ -1,4 +1,0 @@
-Partial Class CFClient
-    Inherits System.Windows.Forms.Form
-
-End Class
