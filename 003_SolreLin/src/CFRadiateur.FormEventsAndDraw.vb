@@ -265,15 +265,15 @@ Partial Public Class CFRadiateur
     Private Sub GetRegValues()
         ' Defaults apply when a key is missing. Sizes are in millimetres (the dimension text ends
         ' in "mm"), and OptDimText 2 selects the labelled format.
-        m_Longueur = CType(GetRegDouble(REGNET_USER, REGNET_SECTION_RADIATEUR, "Longueur", 500, False), Double)
-        m_Hauteur = CType(GetRegDouble(REGNET_USER, REGNET_SECTION_RADIATEUR, "Hauteur", 350, False), Double)
-        m_Profondeur = CType(GetRegDouble(REGNET_USER, REGNET_SECTION_RADIATEUR, "Profondeur", 47, False), Double)
-        m_DistanceMur = CType(GetRegDouble(REGNET_USER, REGNET_SECTION_RADIATEUR, "DistanceMur", 30, False), Double)
-        m_Préfixe = CType(GetRegSZ(REGNET_USER, REGNET_SECTION_RADIATEUR, "PrefixDesign", "Type :", False), String)
+        m_Longueur = GetRegDouble(REGNET_USER, REGNET_SECTION_RADIATEUR, "Longueur", 500, False)
+        m_Hauteur = GetRegDouble(REGNET_USER, REGNET_SECTION_RADIATEUR, "Hauteur", 350, False)
+        m_Profondeur = GetRegDouble(REGNET_USER, REGNET_SECTION_RADIATEUR, "Profondeur", 47, False)
+        m_DistanceMur = GetRegDouble(REGNET_USER, REGNET_SECTION_RADIATEUR, "DistanceMur", 30, False)
+        m_Préfixe = GetRegSZ(REGNET_USER, REGNET_SECTION_RADIATEUR, "PrefixDesign", "Type :", False)
         m_Modèle = String.Empty
-        m_Désignation = CType(GetRegSZ(REGNET_USER, REGNET_SECTION_RADIATEUR, "Designation", String.Empty, False), String)
-        m_TypeRacc = CType(GetRegDWORD(REGNET_USER, REGNET_SECTION_RADIATEUR, "TypeRacc", 12, False), Integer)
-        m_OptDimText = CType(GetRegDWORD(REGNET_USER, REGNET_SECTION_RADIATEUR, "OptDimText", 2, False), Integer)
+        m_Désignation = GetRegSZ(REGNET_USER, REGNET_SECTION_RADIATEUR, "Designation", String.Empty, False)
+        m_TypeRacc = GetRegDWORD(REGNET_USER, REGNET_SECTION_RADIATEUR, "TypeRacc", 12, False)
+        m_OptDimText = GetRegDWORD(REGNET_USER, REGNET_SECTION_RADIATEUR, "OptDimText", 2, False)
     End Sub
     Private Sub SetRegValues()
         SetRegDouble(REGNET_USER, REGNET_SECTION_RADIATEUR, "DistanceMur", m_DistanceMur, False)
@@ -321,7 +321,7 @@ Partial Public Class CFRadiateur
     Private Sub Chp_OnValidated(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ChpLongueur.OnValidated, ChpHauteur.OnValidated, ChpProfondeur.OnValidated
         Dim C As TextBoxPlus = CType(sender, TextBoxPlus)
         Try
-            Dim ChpVal As Double = CType(Convert.ToDouble(C.Text), Double)
+            Dim ChpVal As Double = Convert.ToDouble(C.Text)
             If (C.Name = "ChpA") OrElse (Not ChpVal <= 0) Then
             Else
                 MessageBox.Show("Valeur négative interdite !.", "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -350,7 +350,7 @@ Partial Public Class CFRadiateur
         Dim C As TextBoxPlus = CType(sender, TextBoxPlus)
         m_ChpValidatedEvent = True
         Try
-            Dim ChpVal As Double = CType(Convert.ToDouble(C.Text), Double)
+            Dim ChpVal As Double = Convert.ToDouble(C.Text)
             Select Case C.Name
                 Case "ChpLongueur" : m_Longueur = ChpVal
                 Case "ChpHauteur" : m_Hauteur = ChpVal
@@ -365,8 +365,7 @@ Partial Public Class CFRadiateur
         m_ChpValidatedEvent = False
     End Sub
     Private Function DegToRad(ByVal Value As Double) As Double
-        Dim Deg As Double = CType(Value / 180 * Math.PI, Double)
-        Return Deg
+        Return Value / 180 * Math.PI
     End Function
     Private Sub TrackBar_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar.ValueChanged
         ' Redraws only for changes that do not come from field rewrites or the option set.

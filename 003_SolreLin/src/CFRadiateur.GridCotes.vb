@@ -179,7 +179,7 @@ Partial Public Class CFRadiateur
                     Dim aRow As Infragistics.Win.UltraWinGrid.UltraGridRow = GridCotes.ActiveRow
                     If Not aRow.IsAddRow And Not aRow.IsFilterRow Then
                         ' Text is used here, so the default takes the value as displayed.
-                        m_DefModèle = CType(aRow.Cells("Désignation").Text, String)
+                        m_DefModèle = aRow.Cells("Désignation").Text
                         m_DefTypeRacc = CType(aRow.Cells("RType").Value, Integer)
 
                         ' These defaults apply only to rows added after this point.
