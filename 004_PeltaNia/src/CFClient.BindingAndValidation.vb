@@ -430,8 +430,8 @@ Partial Class CFClient
                 If Not chp.SelectedRow Is Nothing Then
                     chp.ActiveRow = chp.SelectedRow
 
-                    ChpCodePostal.Text = CStr(chp.ActiveRow.Cells("CodePostal").Text)
-                    ChpCanton.Text = CStr(chp.ActiveRow.Cells("Canton").Text)
+                    ChpCodePostal.Text = chp.ActiveRow.Cells("CodePostal").Text
+                    ChpCanton.Text = chp.ActiveRow.Cells("Canton").Text
                 Else
                     ' Apostrophes are doubled so the town can sit inside the quoted literal of the
                     ' DataTable filter. Several matching towns leave postal code and canton as
@@ -441,8 +441,8 @@ Partial Class CFClient
                     If Drvs.Length > 0 Then
                         If Drvs.Length = 1 Then
                             With Drvs(0)
-                                ChpCodePostal.Text = CStr(Drvs(0).Item("CodePostal").ToString)
-                                ChpCanton.Text = CStr(Drvs(0).Item("Canton").ToString)
+                                ChpCodePostal.Text = Drvs(0).Item("CodePostal").ToString
+                                ChpCanton.Text = Drvs(0).Item("Canton").ToString
                             End With
                         End If
                     Else
@@ -481,8 +481,8 @@ Partial Class CFClient
                     If DRVs.Length > 0 Then
                         If DRVs.Length = 1 Then
                             With DRVs(0)
-                                ChpVille.Text = CStr(DRVs(0).Item("Ville").ToString)
-                                ChpCanton.Text = CStr(DRVs(0).Item("Canton").ToString)
+                                ChpVille.Text = DRVs(0).Item("Ville").ToString
+                                ChpCanton.Text = DRVs(0).Item("Canton").ToString
                             End With
                         Else
                             With ObjCFDlgCodePostal
@@ -494,8 +494,8 @@ Partial Class CFClient
 
                                 If .SelectedIndex <> -1 Then
                                     With DRVs(.SelectedIndex)
-                                        ChpVille.Text = CStr(.Item("Ville").ToString)
-                                        ChpCanton.Text = CStr(.Item("Canton").ToString)
+                                        ChpVille.Text = .Item("Ville").ToString
+                                        ChpCanton.Text = .Item("Canton").ToString
                                     End With
                                 End If
 

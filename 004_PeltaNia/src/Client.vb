@@ -383,7 +383,7 @@ Partial Public Class CFClient
                     ' several postcodes gives an empty string. A Nothing argument throws at Trim,
                     ' shows the error box and also returns empty.
                     If rowsFound.Length = 1 Then
-                        CP = CType(rowsFound(0).Item("CodePostal").ToString, String)
+                        CP = rowsFound(0).Item("CodePostal").ToString
                     End If
                 End If
             End If
@@ -409,7 +409,7 @@ Partial Public Class CFClient
                     ' A Ville is returned only for exactly one matching row, so a postcode shared
                     ' by several towns gives an empty string.
                     If rowsFound.Length = 1 Then
-                        V = CType(rowsFound(0).Item("Ville").ToString, String)
+                        V = rowsFound(0).Item("Ville").ToString
                     End If
                 End If
             End If
