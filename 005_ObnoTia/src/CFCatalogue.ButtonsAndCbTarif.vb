@@ -524,7 +524,7 @@ Partial Public Class CFCatalogue
                 ' Filter row cells are skipped because an empty filter value is valid there.
                 If cell.DataChanged And Not cell.IsFilterRowCell Then
                     ' == Si Vide remet l'Ancienne valeur
-                    If CStr(cell.Text) = String.Empty Then
+                    If cell.Text = String.Empty Then
                         MessageBox.Show("Le Numéro d'Article ne peut pas être Vide !.",
                                         "Erreur No Article", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         ' When the exit is forced it cannot be cancelled, so the cell's edit is
@@ -546,7 +546,7 @@ Partial Public Class CFCatalogue
         ' BeforeExitEditMode cannot see.
         If e.Row.DataChanged Then
             ' == Contrôle la saisence du No Article
-            If CStr(e.Row.Cells("NoArticle").Text) = String.Empty Then
+            If e.Row.Cells("NoArticle").Text = String.Empty Then
                 MessageBox.Show("Le Numéro d'Article ne peut pas être Vide !.",
                                     "Erreur No Article", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Cancel = True
