@@ -356,7 +356,7 @@ Public Class CFCoude
         m_ChpValidatedEvent = False
     End Sub
     Private Function DegToRad(ByVal Value As Double) As Double
-        DegToRad = CDbl((Value / 180) * System.Math.PI)
+        DegToRad = (Value / 180) * System.Math.PI
     End Function
 
     Private Sub UltraTrackBar1_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
@@ -488,7 +488,7 @@ Public Class CFCoude
                         If Not pointsA Is Nothing Then
                             Dim xx As Double = m_Angle
                             If xx > 90 Then xx = 90
-                            m_x = CDbl(m_r * System.Math.Tan(DegToRad(xx / 2)))
+                            m_x = m_r * System.Math.Tan(DegToRad(xx / 2))
                             Dim Xscale As Single = CType(m_x * ScaleEch, Single)
                             pXa = New PointF(pointsA(0).X - Xscale, pointsA(0).Y)
                             Dim PenRef As New Pen(Color.LightGray, 1)

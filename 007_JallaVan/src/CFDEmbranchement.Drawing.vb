@@ -113,8 +113,7 @@ Partial Public Class CFDEmbranchement
 #Region "Subs privées"
 
     Private Function DegToRad(ByVal Value As Double) As Double
-        Dim vTmp As Double = CDbl(Value / 180.0# * Math.PI)
-        Return vTmp
+        Return Value / 180.0# * Math.PI
     End Function
 
     ''' <summary>

@@ -58,8 +58,7 @@ Partial Public Class CFReduction
     End Sub
     Private Function DegToRad(ByVal Value As Double) As Double
         ' Example: 180 gives π.
-        Dim f As Double = Value / 180 * Math.PI
-        Return f
+        Return Value / 180 * Math.PI
     End Function
 
     Private Sub TrackBar_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
