@@ -156,7 +156,7 @@ Partial Public Class CFDEmbranchement
 
 #End Region
 
-    Private Sub CFCoude_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CFDEmbranchement_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The guard keeps a second Load from reloading registry values over what the user has
         ' entered, and from repeating the grid localisation.
         If (Not m_FormIsLoaded) Then
@@ -205,7 +205,7 @@ Partial Public Class CFDEmbranchement
         End If
     End Sub
 
-    Private Sub CFCoude_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub CFDEmbranchement_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' A non-zero m_PickButton means the form is being shown again after a pick; a failed
         ' CtrlArguments puts back the value saved in BtnPick_Click.
         If (m_FormIsLoaded AndAlso m_PickButton <> 0) Then

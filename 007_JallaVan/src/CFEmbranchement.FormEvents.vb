@@ -141,7 +141,7 @@ Partial Public Class CFEmbranchement
 #Region " Evènements "
 
     '------------------------------------------------------------------------------ Initialisation de la fiche
-    Private Sub CFCoude_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub CFEmbranchement_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         ' Load can run more than once for this instance, so the guard stops a second run from
         ' reloading saved values over the current ones and repeating the grid setup.
         If Not m_FormIsLoaded Then
@@ -192,7 +192,7 @@ Partial Public Class CFEmbranchement
         End If
     End Sub
     '
-    Private Sub CFCoude_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub CFEmbranchement_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ' A pick set by BtnPick_Click is only checked here, once the form is shown again.
         If m_FormIsLoaded Then
             If m_PickButton <> PkeButton.None Then

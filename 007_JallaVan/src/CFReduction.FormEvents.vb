@@ -155,7 +155,7 @@ Partial Public Class CFReduction
     ''' The flag keeps this setup to a single run per instance. Registry values must be loaded
     ''' before SetValues so that the controls show them.
     ''' </summary>
-    Private Sub CFCoude_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CFReduction_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not m_FormIsLoaded Then
             'Récupère les valeurs de registre
             GetRegValues()
@@ -210,7 +210,7 @@ Partial Public Class CFReduction
     ''' saved in BtnPick_Click is put back for the picked field. The preview is then redrawn before
     ''' the modal message, so the drawing behind it shows the restored value.
     ''' </summary>
-    Private Sub CFCoude_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub CFReduction_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If m_FormIsLoaded Then
             If m_PickButton <> PkrButton.None Then
                 If CtrlArguments() Then
