@@ -193,7 +193,7 @@ Public Class CFImportXmlDatas
                 Dim drInsertMateriel As DsPinsert.pIns_MaterielRow = Nothing
 
                 With m_DsPinsert_Source.pIns_Materiel
-                    For i As Integer = 0 To CInt((.Rows.Count - 1))
+                    For i As Integer = 0 To .Rows.Count - 1
                         vCFC = .Rows(i).Item("CFC").ToString()
                         vMateriel = .Rows(i).Item("Materiel").ToString()
                         ' The key values must follow the column order of the table's primary key,
@@ -305,7 +305,7 @@ Public Class CFImportXmlDatas
                 Dim drInsertOptMateriel As DsPinsert.pIns_Opt_MaterielRow = Nothing
 
                 With m_DsPinsert_Source.pIns_Opt_Materiel
-                    For i As Integer = 0 To CInt((.Rows.Count - 1))
+                    For i As Integer = 0 To .Rows.Count - 1
                         vCFC = .Rows(i).Item("CFC").ToString()
                         vMateriel = .Rows(i).Item("Materiel").ToString()
                         keys(0) = vCFC
@@ -413,7 +413,7 @@ Public Class CFImportXmlDatas
                 Dim drInsertType As DsPinsert.pIns_TypeRow = Nothing
 
                 With m_DsPinsert_Source.pIns_Type
-                    For i As Integer = 0 To CInt((.Rows.Count - 1))
+                    For i As Integer = 0 To .Rows.Count - 1
                         vCFC = .Rows(i).Item("CFC").ToString()
                         vMateriel = .Rows(i).Item("Materiel").ToString()
                         vType = .Rows(i).Item("Type").ToString()
@@ -518,7 +518,7 @@ Public Class CFImportXmlDatas
                 Dim drInsertTypeSymbole As DsPinsert.pIns_TypeSymboleRow = Nothing
 
                 With m_DsPinsert_Source.pIns_TypeSymbole
-                    For i As Integer = 0 To CInt((.Rows.Count - 1))
+                    For i As Integer = 0 To .Rows.Count - 1
                         vCFC = .Rows(i).Item("CFC").ToString()
                         vMateriel = .Rows(i).Item("Materiel").ToString()
                         vType = .Rows(i).Item("Type").ToString()
@@ -629,7 +629,7 @@ Public Class CFImportXmlDatas
                 Dim drInsertArticle As DsPinsert.pIns_Reference_ArticleRow = Nothing
 
                 With m_DsPinsert_Source.pIns_Reference_Article
-                    For i As Integer = 0 To CInt((.Rows.Count - 1))
+                    For i As Integer = 0 To .Rows.Count - 1
                         vFolderPath = .Rows(i).Item("FolderPath").ToString()
                         vDwgName = .Rows(i).Item("DwgName").ToString()
                         vTarif = .Rows(i).Item("Tarif").ToString()
