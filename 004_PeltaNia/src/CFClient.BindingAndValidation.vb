@@ -232,10 +232,10 @@ Partial Class CFClient
     End Sub
 
     Private Sub GridResize(ByVal Grid As UltraGrid)
-        Dim ActualGridEngravure, TotalWidthButName, WidthName As Integer
+        Dim ActualGridWidth, TotalWidthButName, WidthName As Integer
 
         If Grid.DisplayLayout.Bands(0).Columns.Count > 0 Then
-            ActualGridEngravure = Grid.Width
+            ActualGridWidth = Grid.Width
             Dim col As UltraGridColumn
 
             For Each col In Grid.DisplayLayout.Bands(0).Columns
@@ -248,7 +248,7 @@ Partial Class CFClient
 
             ' The Nom column takes whatever width is left. Example: grid 800, other visible band-0
             ' columns 500, offset 21 gives Nom 279. At 75 or less, Nom keeps its current width.
-            WidthName = ActualGridEngravure - TotalWidthButName - m_BandOffset ' enleve 21 pour la barre scroll
+            WidthName = ActualGridWidth - TotalWidthButName - m_BandOffset ' enleve 21 pour la barre scroll
 
             If WidthName > 75 Then
                 Grid.DisplayLayout.Bands(0).Columns("Nom").Width = WidthName
