@@ -446,20 +446,20 @@ Partial Public Class CFRadiateur
             With ObjPath
                 .AddLines(FigurePaths) 'Crée un ligne sur base des points et le referme
                 .CloseFigure()
-                Dim BontourObj As RectangleF = .GetBounds 'Recupère la box contour de l'objet
+                Dim ContourObj As RectangleF = .GetBounds 'Recupère la box contour de l'objet
                 ' Mise de de l'objet englobant à la limite de l'axe du x
                 Dim TrlMtx As New Drawing2D.Matrix
                 ' Moves the bounding box to the origin so that scaling does not also scale an
                 ' offset.
-                TrlMtx.Translate(BontourObj.Left * -1, BontourObj.Top * -1)
+                TrlMtx.Translate(ContourObj.Left * -1, ContourObj.Top * -1)
                 .Transform(TrlMtx) ' Transformation du chemin.
                 TrlMtx.Dispose()
                 ' Example in an 800x400 box with 500x47: the scale is 1.3, giving 650x61.1, and
                 ' the move below shifts it by (75, 169.45) to centre it.
                 TrsfMtx = GetMtxScale(PictureBox.Size, .GetBounds)
                 .Transform(TrsfMtx) ' Transformationn 
-                BontourObj = .GetBounds ' Contour de la figure
-                MatriceMove = GetMtxMove(BontourObj) ' Centre la piece dans la PictureBox
+                ContourObj = .GetBounds ' Contour de la figure
+                MatriceMove = GetMtxMove(ContourObj) ' Centre la piece dans la PictureBox
                 .Transform(MatriceMove)
                 ' After the transforms, in screen coordinates with Y pointing down: 0 top-left, 1
                 ' top-right, 2 bottom-right, 3 bottom-left.
