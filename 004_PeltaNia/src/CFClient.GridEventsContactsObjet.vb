@@ -21,7 +21,7 @@ Partial Public Class CFClient
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
 
         With GridBand
-            ' This band has the same columns and combo editors as GridGridObjetInitBand. Here,
+            ' This band has the same columns and combo editors as GridObjetInitBand. Here,
             ' however, rows can be deleted, and new ones are typed into a fixed add row at the
             ' bottom.
             .HeaderVisible = True
@@ -516,7 +516,7 @@ Partial Public Class CFClient
                 .Header.VisiblePosition = 0
             End With
 
-            GridGridObjetInitBand(e.Layout.Bands(0))
+            GridObjetInitBand(e.Layout.Bands(0))
             e.Layout.ScrollStyle = ScrollStyle.Immediate
             e.Layout.ScrollBounds = ScrollBounds.ScrollToFill
             e.Layout.AutoFitStyle = AutoFitStyle.ExtendLastColumn
@@ -544,7 +544,7 @@ Partial Public Class CFClient
 
     End Sub
 
-    Private Sub GridGridObjetInitBand(ByVal GridBand As Infragistics.Win.UltraWinGrid.UltraGridBand)
+    Private Sub GridObjetInitBand(ByVal GridBand As Infragistics.Win.UltraWinGrid.UltraGridBand)
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
         'Initialise les propriétés de la bande du Grid
         '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
