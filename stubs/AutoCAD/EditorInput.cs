@@ -850,8 +850,7 @@ namespace Autodesk.AutoCAD.EditorInput
 
         internal PromptResult AcquirePoint(JigPromptPointOptions o)
         {
-            var r = ReadPoint(o.Text, o.Keywords, (o.UserInputControls & UserInputControls.NullResponseAccepted) != 0, (o.UserInputControls & UserInputControls.AcceptOtherInputString) != 0, o.UseBasePoint ? o.BasePoint : (Point3d?)null);
-            return r;
+            return ReadPoint(o.Text, o.Keywords, (o.UserInputControls & UserInputControls.NullResponseAccepted) != 0, (o.UserInputControls & UserInputControls.AcceptOtherInputString) != 0, o.UseBasePoint ? o.BasePoint : (Point3d?)null);
         }
         internal PromptDoubleResult AcquireNumber(JigPromptOptions o, bool angle, Point3d? basePoint, bool useBase)
         {

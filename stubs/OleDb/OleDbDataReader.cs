@@ -69,8 +69,7 @@ namespace System.Data.OleDb
         public override object GetValue(int ordinal)
         {
             object v = _inner.IsDBNull(ordinal) ? DBNull.Value : _inner.GetValue(ordinal);
-            object c = AccessSql.ToClr(v, Types[ordinal]);
-            return c;
+            return AccessSql.ToClr(v, Types[ordinal]);
         }
 
         public override int GetValues(object[] values)

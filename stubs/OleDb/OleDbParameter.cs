@@ -144,8 +144,7 @@ namespace System.Data.OleDb
 
         public object Clone()
         {
-            var p = (OleDbParameter)MemberwiseClone();
-            return p;
+            return MemberwiseClone();
         }
 
         public override string ToString() { return _name; }

@@ -543,8 +543,7 @@ namespace Autodesk.AutoCAD.DatabaseServices
         public AttributeReference GetBlockAttributeValue(ObjectId attDefId)
         {
             var def = attDefId.Obj as AttributeDefinition;
-            var a = new AttributeReference { Tag = def?.Tag ?? "", TextString = blockAttrs.TryGetValue(attDefId, out var v) ? v : def?.TextString ?? "" };
-            return a;
+            return new AttributeReference { Tag = def?.Tag ?? "", TextString = blockAttrs.TryGetValue(attDefId, out var v) ? v : def?.TextString ?? "" };
         }
         public AttributeReference GetBlockAttribute(ObjectId attDefId) => GetBlockAttributeValue(attDefId);
         public void SetBlockAttribute(ObjectId attDefId, AttributeReference att) => SetBlockAttributeValue(attDefId, att);

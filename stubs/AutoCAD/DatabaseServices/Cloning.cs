@@ -86,8 +86,7 @@ namespace Autodesk.AutoCAD.DatabaseServices
 
         static DBObject Shallow(DBObject src)
         {
-            var c = (DBObject)src.Clone();
-            return c;
+            return (DBObject)src.Clone();
         }
 
         DBObject CloneOwned(DBObject src, ObjectId owner, bool primary)

@@ -393,8 +393,7 @@ namespace Autodesk.AutoCAD.DatabaseServices
         }
         internal static object Take(DBObject o)
         {
-            var vals = Fields(o.GetType()).Select(f => CopyValue(f.GetValue(o))).ToArray();
-            return vals;
+            return Fields(o.GetType()).Select(f => CopyValue(f.GetValue(o))).ToArray();
         }
         internal static void Restore(DBObject o, object snap)
         {
