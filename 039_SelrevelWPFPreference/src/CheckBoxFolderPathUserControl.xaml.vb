@@ -54,8 +54,7 @@ Partial Public Class CheckBoxFolderPath
     ''' </summary>
     Public ReadOnly Property DisplayedImagePath As String
         Get
-            Dim sPath As String = "/SSWpfPreference;component/Images/Find.png"
-            Return sPath
+            Return "/SSWpfPreference;component/Images/Find.png"
         End Get
     End Property
 
