@@ -17,9 +17,9 @@ Partial Public Class App
             Environment.Exit(0)
         Else
             Dim adi As String = CsFileFolder.GetAddInVersion()
-            Dim j As String = CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSAPPLICATION", "Language", "", False)
+            Dim Language As String = CsRegistre.GetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSAPPLICATION", "Language", "", False)
             ' Set before MainWindow is created so its text loads in the stored language.
-            Thread.CurrentThread.CurrentUICulture = CultureInfo.GetCultureInfo(j)
+            Thread.CurrentThread.CurrentUICulture = CultureInfo.GetCultureInfo(Language)
 
             Dim fenetre As New MainWindow()
             fenetre.Show()

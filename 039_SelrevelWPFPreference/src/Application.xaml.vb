@@ -6,7 +6,7 @@ Imports System.Windows
 ''' </summary>
 Partial Public Class App
 
-    Private m As Mutex
+    Private m_Mutex As Mutex
 
     <STAThread>
     Private Sub App_Startup(sender As Object, e As StartupEventArgs)
@@ -15,7 +15,7 @@ Partial Public Class App
 
         ' A second instance finds this named mutex already owned, so hasHandle stays False and
         ' it exits with code 0 before any window opens.
-        m = New Mutex(True, "62546352-ae38-4484-a9aa-365f4307f9d6", hasHandle)
+        m_Mutex = New Mutex(True, "62546352-ae38-4484-a9aa-365f4307f9d6", hasHandle)
 
         If hasHandle = False Then
             Environment.Exit(0)
@@ -26,7 +26,7 @@ Partial Public Class App
 
         End If
 
-        m.ReleaseMutex()
+        m_Mutex.ReleaseMutex()
 
 
     End Sub
