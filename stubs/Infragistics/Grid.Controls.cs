@@ -518,7 +518,6 @@ namespace Infragistics.Win.UltraWinGrid
         public event EventHandler<ClickCellEventArgs> ClickCell;
         public event EventHandler<DoubleClickCellEventArgs> DoubleClickCell;
         public event EventHandler<DoubleClickRowEventArgs> DoubleClickRow;
-        public event EventHandler<DoubleClickRowEventArgs> DoubleClickHeader2;
         public event EventHandler AfterRowActivate;
         public event EventHandler<RowEventArgs> BeforeRowActivate;
         public event EventHandler<CancelableCellEventArgs> BeforeCellCancelUpdate;
