@@ -466,7 +466,6 @@ namespace Autodesk.AutoCAD.EditorInput
         public void SwitchToPaperSpace() { }
         public void TurnForcedPickOn() { }
         public void TurnForcedPickOff() { }
-        public void TraceBoundary2() { }
         public ViewTableRecord GetCurrentView() => (ViewTableRecord)view.Clone();
         public void SetCurrentView(ViewTableRecord v) { view = (ViewTableRecord)v.Clone(); }
         public Point3d PointToWorld(System.Drawing.Point p) => new Point3d(p.X, p.Y, 0);

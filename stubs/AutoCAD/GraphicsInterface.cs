@@ -8,7 +8,6 @@ namespace Autodesk.AutoCAD.GraphicsInterface
 {
     public enum FillType { FillAlways = 1, FillNever = 2 }
     public enum DrawableType { Geometry = 0, DistantLight = 1, PointLight = 2, SpotLight = 3, AmbientLight = 4, SolidBackground = 5 }
-    public enum TextVerticalMode2 { }
 
     public abstract class Drawable : RXObject
     {

@@ -426,8 +426,6 @@ namespace Infragistics.Win.UltraWinGrid
         public void EndUpdate() { EndUpdate(true); }
         public void EndUpdate(bool invalidate) { if (suspendSync > 0) suspendSync--; if (suspendSync == 0) SyncView(); }
         public void UpdateData() { EndCurrentEdit(); }
-        public virtual void Refresh2() => Refresh();
-        public virtual string Text2 => Text;
     }
 
     /// <summary>Data grid on a DataGridView: shows the bound list's rows and the band's columns, edits through the cells.</summary>
@@ -722,9 +720,7 @@ namespace Infragistics.Win.UltraWinGrid
             if (c == null) return false;
             view.CurrentCell = view.Rows[cur.RowIndex].Cells[c.Index]; return true;
         }
-        public UltraGridRow[] GetRowsFromPoint2() => new UltraGridRow[0];
         public new void Refresh() { base.Refresh(); view.Refresh(); }
-        public void ExportToExcel2() { }
         public bool IsInEditMode => view.IsCurrentCellInEditMode;
         public UltraGridRow GetRow(ChildRow which) => Rows.Count == 0 ? null : which == ChildRow.Last ? Rows[Rows.Count - 1] : Rows[0];
         public bool ShowColumnChooser() => ShowColumnChooser(null, false);
@@ -746,7 +742,6 @@ namespace Infragistics.Win.UltraWinGrid
             }
             return true;
         }
-        public void Print2() { }
 
         protected override void OnBound()
         {
@@ -1396,6 +1391,5 @@ namespace Infragistics.Win.UltraWinGrid
             box.SelectedIndex = -1;
             if (box.DropDownStyle != ComboBoxStyle.DropDownList) box.Text = Convert.ToString(value);
         }
-        public void BeginUpdate2() { }
     }
 }

@@ -163,7 +163,6 @@ namespace Infragistics.Win.UltraWinGrid
         public DefaultableBoolean SummaryFooterCaptionVisible { get; set; }
         public SummaryPosition SummaryDisplayArea { get; set; }
         public ButtonDisplayStyle ButtonStyle { get; set; }
-        public UIElementButtonStyle ButtonStyle2 { get; set; }
         public ShowExpansionIndicator ExpansionIndicator { get; set; }
         public MergedCellStyle MergedCellStyle { get; set; }
         public InvalidValueBehavior InvalidValueBehavior { get; set; }
@@ -171,16 +170,12 @@ namespace Infragistics.Win.UltraWinGrid
         public ColumnAutoSizeMode ColumnAutoSizeMode { get; set; }
         public ColumnSizingArea ColumnSizingArea { get; set; }
         public Nullable NullableOverride { get; set; }
-        public DefaultableBoolean FixedHeaderIndicator2 { get; set; }
-        public DefaultableBoolean AllowColSizing2 { get; set; }
         public DefaultableBoolean AllowAddNewFirst { get; set; }
         public DefaultableBoolean ActiveAppearancesEnabled { get; set; }
         public DefaultableBoolean SelectedAppearancesEnabled { get; set; }
         public object TemplateAddRowPrompt { get; set; }
         public object RowSpacingAfter { get; set; }
         public object GroupByColumnsHidden { get; set; }
-        public DefaultableBoolean AllowUpdate2 { get; set; }
-        public DefaultableBoolean CellMultiLine2 { get; set; }
         public DefaultableBoolean RowSelectorNumberStyle { get; set; }
         public UIElementBorderStyle BorderStyleSummaryFooterCaption { get; set; }
         public string FilterRowPrompt { get; set; }
@@ -201,7 +196,6 @@ namespace Infragistics.Win.UltraWinGrid
         public Appearance PromptAppearance { get => _PromptAppearance ?? (_PromptAppearance = new Appearance()); set => _PromptAppearance = value; } Appearance _PromptAppearance;
         public UIElementBorderStyle BorderStyle { get; set; }
         public string Prompt { get; set; }
-        public bool ShowBandLabels2 { get; set; }
     }
 
     public class EmptyRowSettings { public bool ShowEmptyRows { get; set; } public int Style { get; set; } }
@@ -246,7 +240,6 @@ namespace Infragistics.Win.UltraWinGrid
         public UltraGridRow ActiveRow { get => grid?.ActiveRowInternal; set { if (grid != null) grid.ActiveRowInternal = value; } }
         public UIElement UIElement => grid?.GridUIElement;
         public Infragistics.Win.UltraWinScrollBar.ScrollBarLook ScrollBarLook { get; } = new Infragistics.Win.UltraWinScrollBar.ScrollBarLook();
-        public ColumnChooserStyle ColumnChooserStyle2 { get; set; }
         public DefaultableBoolean LoadStyle { get; set; }
         public void PerformAutoResizeColumns(bool sizeHiddenColumns, PerformAutoSizeType type) => grid?.AutoResizeColumns();
         public void Reset() { }
@@ -320,7 +313,6 @@ namespace Infragistics.Win.UltraWinGrid
         public UltraGridBand ParentBand => layout != null && ParentIndex >= 0 && ParentIndex < layout.B.Count ? layout.B[ParentIndex] : null;
         public UltraGridColumn ParentColumn => null;
         public int Indentation { get; set; }
-        public Appearance CardView2 { get => _CardView2 ?? (_CardView2 = new Appearance()); set => _CardView2 = value; } Appearance _CardView2;
         public bool CardView { get; set; }
         public RowLayoutStyle RowLayoutStyle { get; set; }
         public bool UseRowLayout { get; set; }
@@ -434,7 +426,6 @@ namespace Infragistics.Win.UltraWinGrid
         public bool Selected { get; set; }
         public UltraGridBand Band => column?.Band;
         public DefaultableBoolean FixedHeaderIndicator { get; set; }
-        public HeaderStyle HeaderStyle2 { get; set; }
         public bool Hidden { get => column != null && column.Hidden; set { if (column != null) column.Hidden = value; } }
         public int Height => 20;
         public int Width => column?.Width ?? 0;
@@ -511,11 +502,9 @@ namespace Infragistics.Win.UltraWinGrid
         public bool AutoEdit { get; set; }
         public int FieldLen { get; set; }
         public object Tag { get; set; }
-        public string InvalidValueBehavior2 { get; set; }
         public InvalidValueBehavior InvalidValueBehavior { get; set; }
         public string Formula { get; set; }
         public DefaultableBoolean SupportDataErrorInfo { get; set; }
-        public HAlign CellHAlign2 { get; set; }
         public CellDisplayStyle CellDisplayStyle { get; set; }
         public bool IsVisibleInLayout => !hidden;
         public bool IsReadOnly => activation != Activation.AllowEdit || (PropertyDescriptor != null && PropertyDescriptor.IsReadOnly);
@@ -757,7 +746,6 @@ namespace Infragistics.Win.UltraWinGrid
         public void Select() => Selected = true;
         public UltraGridRow GetSibling(SiblingRow which) => grid?.GetSibling(this, which);
         public UIElement GetUIElement() => grid?.GridUIElement;
-        public int VisibleIndex2 => Index;
         public override string ToString() => ListObject?.ToString() ?? base.ToString();
     }
     public enum ChildRow { First, Last }

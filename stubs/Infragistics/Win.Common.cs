@@ -320,7 +320,6 @@ namespace Infragistics.Win
     public class EventManagerBase
     {
         public bool AllEventsEnabled { get; set; } = true;
-        public bool InProgress2 { get; set; }
     }
 
     public interface IValueList

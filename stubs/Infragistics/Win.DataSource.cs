@@ -18,7 +18,6 @@ namespace Infragistics.Win.UltraWinDataSource
         Type type = typeof(string);
         public Type DataType { get => type; set { type = value; band?.Sync(); } }
         public object DefaultValue { get; set; }
-        public bool ReadOnly2 { get; set; }
         public Infragistics.Win.DefaultableBoolean ReadOnly { get; set; }
         public bool AllowDBNull { get; set; } = true;
         public object Tag { get; set; }

@@ -145,9 +145,7 @@ namespace Infragistics.Win.UltraWinEditors
         public bool UseAppStyling { get; set; } = true;
         public DefaultableBoolean UseOsThemes { get; set; }
         public bool AlwaysInEditMode { get; set; }
-        public bool AutoSize2 { get; set; }
         public EmbeddableElementDisplayStyle DisplayStyle { get; set; }
-        public UIElementBorderStyle BorderStyle2 { get; set; }
         UIElementBorderStyle borderStyle;
         /// <summary>Border of the editor: None, Solid (a line) or a 3D border.</summary>
         public new UIElementBorderStyle BorderStyle
@@ -161,7 +159,6 @@ namespace Infragistics.Win.UltraWinEditors
         public object Editor => this;
         public object FormatProvider { get; set; }
         public string FormatString { get; set; }
-        public ButtonDisplayStyle ButtonsDisplayStyle2 { get; set; }
         public Color ImageTransparentColor { get; set; }
         public Appearance NullTextAppearance { get => _NullTextAppearance ?? (_NullTextAppearance = new Appearance()); set => _NullTextAppearance = value; } Appearance _NullTextAppearance;
         /// <summary>Converts the Value between the editor's text and its owner.</summary>
@@ -222,7 +219,6 @@ namespace Infragistics.Win.UltraWinEditors
     public class UltraTextEditor : TextEditorControlBase
     {
         public DefaultableBoolean AutoSizeEdit { get; set; }
-        public CharacterCasing CharacterCasing2 { get; set; }
     }
 
     /// <summary>Masked editor stand-in of the numeric editor: a TextBox whose Value is the number typed.</summary>
@@ -489,9 +485,7 @@ namespace Infragistics.Win.UltraWinEditors
         public DefaultableBoolean UseOsThemes { get; set; }
         public UIElementButtonStyle ButtonStyle { get; set; }
         public EmbeddableElementDisplayStyle GlyphInfo { get; set; }
-        public HAlign CheckAlign2 { get; set; }
         public bool HideSelection { get; set; }
-        public bool AutoSize2 { get; set; }
         public new UIElementBorderStyle BorderStyle { get; set; }
         public Color BackColorInternal { get => BackColor; set { try { BackColor = value; } catch (ArgumentException) { } } }
         public event EventHandler ValueChanged;
@@ -524,7 +518,6 @@ namespace Infragistics.Win.UltraWinEditors
         void ApplyAppearance() => appearance?.ApplyTo(this);
         public Appearance ItemAppearance { get => _ItemAppearance ?? (_ItemAppearance = new Appearance()); set => _ItemAppearance = value; } Appearance _ItemAppearance;
         public ValueListItemsCollection Items => valueList.ValueListItems;
-        public UIElementBorderStyle BorderStyle2 { get; set; }
         public new UIElementBorderStyle BorderStyle { get; set; }
         public Point ItemOrigin { get; set; }
         public int ItemSpacingVertical { get; set; }
@@ -537,7 +530,6 @@ namespace Infragistics.Win.UltraWinEditors
         public bool HorizontalItems { get; set; }
         public int RowsPerColumn { get; set; }
         public bool ReadOnly { get; set; }
-        public object Tag2 { get; set; }
         public UIElementButtonStyle ButtonStyle { get; set; }
         public int TextIndentation { get; set; }
         public Color BackColorInternal { get => BackColor; set { try { BackColor = value; } catch (ArgumentException) { } } }
@@ -603,8 +595,6 @@ namespace Infragistics.Win.UltraWinEditors
         public new UIElementBorderStyle BorderStyle { get; set; }
         /// <summary>Horizontal and vertical padding as a Size (the radiator dialog's hover sets it).</summary>
         public new Size Padding { get => new Size(base.Padding.Left, base.Padding.Top); set => base.Padding = new Padding(value.Width, value.Height, value.Width, value.Height); }
-        public bool AutoSize2 { get; set; }
-        public HAlign ImageHAlign2 { get; set; }
         public ScaleImage ScaleImage { get => SizeMode == PictureBoxSizeMode.Zoom ? ScaleImage.Always : ScaleImage.Never; set => SizeMode = value == ScaleImage.Never ? PictureBoxSizeMode.CenterImage : PictureBoxSizeMode.Zoom; }
         public bool MaintainAspectRatio { get; set; }
         public bool UseAppStyling { get; set; } = true;

@@ -27,7 +27,6 @@ namespace Infragistics.Win.UltraWinListView
         public int Width { get => header?.Width ?? width; set { width = value; if (header != null) header.Width = value; } }
         public Type DataType { get; set; } = typeof(string);
         public Sorting Sorting { get; set; }
-        public bool Visible2 { get; set; }
         public int VisiblePositionInDetailsView { get; set; }
         public ColumnAutoSizeMode AutoSizeMode { get; set; }
         public DefaultableBoolean AllowSizing { get; set; }
@@ -210,7 +209,6 @@ namespace Infragistics.Win.UltraWinListView
         public Size ImageSize { get; set; }
         public HeaderStyle ColumnHeaderStyle { get; set; }
         public Appearance ColumnHeaderAppearance { get => _ColumnHeaderAppearance ?? (_ColumnHeaderAppearance = new Appearance()); set => _ColumnHeaderAppearance = value; } Appearance _ColumnHeaderAppearance;
-        public bool SubItemsAreMultiline2 { get; set; }
         public SubItemTipStyle SubItemTipStyle { get; set; }
     }
     public class ViewSettingsList
@@ -350,7 +348,6 @@ namespace Infragistics.Win.UltraWinListView
         public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public bool UseAppStyling { get; set; } = true;
         public DefaultableBoolean UseOsThemes { get; set; }
-        public UIElementBorderStyle BorderStyle2 { get; set; }
         public new UIElementBorderStyle BorderStyle { get; set; }
         public new UltraListViewStyle View { get => style; set { bool changed = style != value; style = value; if (changed) ViewChanged?.Invoke(this, EventArgs.Empty); base.View = value == UltraListViewStyle.Details ? System.Windows.Forms.View.Details : value == UltraListViewStyle.List ? System.Windows.Forms.View.List : value == UltraListViewStyle.Tiles ? System.Windows.Forms.View.Tile : System.Windows.Forms.View.LargeIcon; ApplyViewSettings(); } }
         public UltraListViewItem ActiveItem { get => FocusedItem?.Tag as UltraListViewItem; set { if (value?.lvi != null) { value.lvi.Focused = true; value.lvi.Selected = true; value.lvi.EnsureVisible(); } } }

@@ -30,10 +30,8 @@ namespace Infragistics.Win.Misc
         public Size ImageSize { get; set; }
         public bool UseAppStyling { get; set; } = true;
         public DefaultableBoolean UseOsThemes { get; set; }
-        public bool UseHotTracking2 { get; set; }
         public DefaultableBoolean UseHotTracking { get; set; }
         public bool WrapText { get; set; } = true;
-        public HAlign ImageTransparentColor2 { get; set; }
         public Color ImageTransparentColor { get; set; }
         public bool AcceptsFocus { get; set; } = true;
         public Color BackColorInternal { get => BackColor; set { try { BackColor = value; } catch (ArgumentException) { } } }
@@ -69,7 +67,6 @@ namespace Infragistics.Win.Misc
         public DefaultableBoolean UseOsThemes { get; set; }
         public bool WrapText { get; set; } = true;
         public Size ImageSize { get; set; }
-        public bool UseMnemonic2 { get; set; }
         public Color ImageTransparentColor { get; set; }
         public DefaultableBoolean UseFlatMode { get; set; }
         public Color BackColorInternal { get => BackColor; set { try { BackColor = value; } catch (ArgumentException) { } } }
@@ -104,7 +101,6 @@ namespace Infragistics.Win.Misc
         public GroupBoxBorderStyle HeaderBorderStyle { get; set; }
         public GroupBoxCaptionAlignment CaptionAlignment { get; set; }
         public GroupBoxHeaderPosition HeaderPosition { get; set; }
-        public Padding ContentPadding2 { get; set; }
         public bool UseAppStyling { get; set; } = true;
         public DefaultableBoolean UseOsThemes { get; set; }
         public bool SupportThemes { get; set; }
@@ -177,9 +173,7 @@ namespace Infragistics.Win.Misc
     {
         public UltraSplitter() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
         public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
-        public bool RestoreExtent2 { get; set; }
         public int RestoreExtent { get; set; }
-        public bool CollapseUIType2 { get; set; }
         public Appearance ButtonAppearance { get => _ButtonAppearance ?? (_ButtonAppearance = new Appearance()); set => _ButtonAppearance = value; } Appearance _ButtonAppearance;
         public Appearance CollapsedAppearance { get => _CollapsedAppearance ?? (_CollapsedAppearance = new Appearance()); set => _CollapsedAppearance = value; } Appearance _CollapsedAppearance;
         public Appearance CollapsedButtonAppearance { get => _CollapsedButtonAppearance ?? (_CollapsedButtonAppearance = new Appearance()); set => _CollapsedButtonAppearance = value; } Appearance _CollapsedButtonAppearance;
@@ -198,7 +192,6 @@ namespace Infragistics.Win.Misc
         public UltraValidator() { }
         public UltraValidator(IContainer container) { container?.Add(this); }
         public Control ContainingControl { get; set; }
-        public bool NotificationSettings2 { get; set; }
         public void BeginInit() { }
         public void EndInit() { }
     }
@@ -267,7 +260,6 @@ namespace Infragistics.Win.UltraWinProgressBar
         public Appearance FillAppearance { get => _FillAppearance ?? (_FillAppearance = new Appearance()); set => _FillAppearance = value; } Appearance _FillAppearance;
         public new ProgressBarStyle Style { get => base.Style == System.Windows.Forms.ProgressBarStyle.Marquee ? ProgressBarStyle.Marquee : ProgressBarStyle.Continuous; set => base.Style = value == ProgressBarStyle.Marquee ? System.Windows.Forms.ProgressBarStyle.Marquee : System.Windows.Forms.ProgressBarStyle.Continuous; }
         public UIElementBorderStyle BorderStyle { get; set; }
-        public string TextFormat2 { get; set; }
         public bool UseAppStyling { get; set; } = true;
         public DefaultableBoolean UseOsThemes { get; set; }
         public new int Value { get => base.Value; set => base.Value = Math.Max(Minimum, Math.Min(Maximum, value)); }

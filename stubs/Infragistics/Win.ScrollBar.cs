@@ -2,5 +2,5 @@
 namespace Infragistics.Win.UltraWinScrollBar
 {
     public enum ScrollBarDisplayStyle { Default, Automatic, Always, Never }
-    public class ScrollBarLook { public ScrollBarDisplayStyle ViewStyle2 { get; set; } public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance; }
+    public class ScrollBarLook { public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance; }
 }

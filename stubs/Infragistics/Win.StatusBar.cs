@@ -51,13 +51,11 @@ namespace Infragistics.Win.UltraWinStatusBar
         public Appearance Appearance { get => appearance ?? (appearance = new Appearance()); set { appearance = value; Refresh(); } }
         public Appearance PressedAppearance { get => _PressedAppearance ?? (_PressedAppearance = new Appearance()); set => _PressedAppearance = value; } Appearance _PressedAppearance;
         public UIElementBorderStyle BorderStyle { get; set; }
-        public UIElementMargins Padding2 { get; set; }
         public Size Padding { get; set; }
         public string ToolTipText { get; set; }
         public ProgressBarInfo ProgressBarInfo { get; }
         public int Index => owner?.Panels.IndexOf(this) ?? -1;
         public string DateTimeFormat { get; set; }
-        public HAlign WrapText2 { get; set; }
         public DefaultableBoolean WrapText { get; set; }
         internal void Refresh()
         {
@@ -114,7 +112,6 @@ namespace Infragistics.Win.UltraWinStatusBar
         public DefaultableBoolean UseOsThemes { get; set; }
         public int InterPanelSpacing { get; set; }
         public bool WrapText { get; set; }
-        public bool ResizeStyle2 { get; set; }
         public new string Text { get => base.Text; set => base.Text = value; }
         public bool ShowToolTips { get => ShowItemToolTips; set => ShowItemToolTips = value; }
         public new UIElementMargins Padding { get; set; } = new UIElementMargins();

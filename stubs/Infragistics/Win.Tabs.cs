@@ -105,7 +105,6 @@ namespace Infragistics.Win.UltraWinTabControl
         public bool UseAppStyling { get; set; } = true;
         public DefaultableBoolean UseOsThemes { get; set; }
         public int MinTabWidth { get; set; }
-        public int TabPadding2 { get; set; }
         public Size TabPadding3 { get; set; }
         public DefaultableBoolean ShowTabListButton { get; set; }
         public bool ShowButtonSeparators { get; set; }
@@ -113,7 +112,6 @@ namespace Infragistics.Win.UltraWinTabControl
         public int InterTabSpacing { get; set; }
         public DefaultableBoolean MultiRow { get; set; }
         public int TabsPerRow { get; set; }
-        public ImageList ImageList2 { get; set; }
         public Size ImageSize { get; set; }
         public Color BorderColor { get; set; }
         public bool ShowPartialTab { get; set; }

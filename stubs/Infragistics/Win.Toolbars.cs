@@ -36,9 +36,8 @@ namespace Infragistics.Win.UltraWinToolbars
         public string CustomizerCaption { get; set; }
         public object Tag { get; set; }
         public int Width { get; set; }
-        public bool MergeOrder2 { get; set; }
     }
-    public class InstanceProps { public bool IsFirstInGroup { get; set; } public string Caption { get; set; } public bool Visible2 { get; set; } public ToolDisplayStyle DisplayStyle { get; set; } public int Width { get; set; } }
+    public class InstanceProps { public bool IsFirstInGroup { get; set; } public string Caption { get; set; } public ToolDisplayStyle DisplayStyle { get; set; } public int Width { get; set; } }
 
     /// <summary>A tool (button, state button, popup menu).</summary>
     public abstract class ToolBase
@@ -68,7 +67,6 @@ namespace Infragistics.Win.UltraWinToolbars
         public StateButtonTool(string key) : base(key) { }
         public bool Checked { get => (manager?.Tools.Find(Key) as StateButtonTool ?? this).chk; set { (manager?.Tools.Find(Key) as StateButtonTool ?? this).chk = value; manager?.Render(); } }
         public int MenuDisplayStyle { get; set; }
-        public OptionSet OptionSet2 { get; set; }
     }
     public class OptionSet { }
     public class PopupMenuTool : ToolBase
@@ -112,7 +110,6 @@ namespace Infragistics.Win.UltraWinToolbars
         public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public bool ShowInToolbarList { get; set; } = true;
         public ToolbarSettings Settings { get; } = new ToolbarSettings();
-        public bool FloatingLocation2 { get; set; }
     }
     public class ToolbarSettings { public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance; public Appearance ToolAppearance { get => _ToolAppearance ?? (_ToolAppearance = new Appearance()); set => _ToolAppearance = value; } Appearance _ToolAppearance; }
     public class ToolbarsCollection : KeyedList<UltraToolbar>
@@ -156,7 +153,6 @@ namespace Infragistics.Win.UltraWinToolbars
         public ToolbarStyle Style { get; set; }
         public bool ShowFullMenusDelay { get; set; }
         public bool ShowQuickCustomizeButton { get; set; }
-        public bool MenuAnimationStyle2 { get; set; }
         public DefaultableBoolean AlwaysShowMenusExpanded { get; set; }
         public Appearance Appearance { get => _Appearance ?? (_Appearance = new Appearance()); set => _Appearance = value; } Appearance _Appearance;
         public bool UseAppStyling { get; set; } = true;

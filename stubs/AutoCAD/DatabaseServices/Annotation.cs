@@ -456,7 +456,6 @@ namespace Autodesk.AutoCAD.DatabaseServices
         public int MaxLeaderSegmentsPoints { get; set; } = 2;
         public AngleConstraint FirstSegmentAngleConstraint { get; set; }
         public AngleConstraint SecondSegmentAngleConstraint { get; set; }
-        public bool Annotative2 { get; set; }
         public double BreakSize { get; set; } = 3.75;
         public double AlignSpace { get; set; } = 4;
         public MText DefaultMText { get; set; }
@@ -848,7 +847,6 @@ namespace Autodesk.AutoCAD.DatabaseServices
         public bool TabSelected { get; set; }
         public ObjectId BlockTableRecordId { get => blockRecord; set => blockRecord = value; }
         public bool ModelType => string.Equals(LayoutName, "Model", StringComparison.OrdinalIgnoreCase);
-        public Point2d Limits2 => new Point2d(0, 0);
         public Point2d PlotPaperSize => new Point2d(297, 210);
         public string PlotConfigurationName => "None";
         public string CanonicalMediaName => "ISO_A4_(297.00_x_210.00_MM)";

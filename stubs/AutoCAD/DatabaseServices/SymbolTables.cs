@@ -275,7 +275,6 @@ namespace Autodesk.AutoCAD.DatabaseServices
         public bool IsShapeFile { get; set; }
         public bool IsVertical { get; set; }
         public byte FlagBits { get; set; }
-        public bool Annotative2 { get; set; }
         internal string fontTypeface = ""; internal bool fontBold, fontItalic; internal int fontCharset, fontPitch;
         public GraphicsInterface.FontDescriptor Font
         {
