@@ -621,8 +621,7 @@ namespace Infragistics.Win.UltraWinEditors
         public bool UseAppStyling { get; set; } = true;
         public ButtonDisplayStyle DropDownButtonDisplayStyle { get; set; }
         public bool ReadOnly { get => !Enabled; set => Enabled = !value; }
-        public event EventHandler ValueChanged2;
-        protected override void OnValueChanged(EventArgs e) { isNull = false; base.OnValueChanged(e); ValueChanged2?.Invoke(this, e); }
+        protected override void OnValueChanged(EventArgs e) { isNull = false; base.OnValueChanged(e); }
         protected override void OnValidating(CancelEventArgs e) { if (!CloseValidation.Skips(this)) base.OnValidating(e); }
         public void BeginInit() { }
         public void EndInit() { }

@@ -352,7 +352,6 @@ namespace Infragistics.Win.UltraWinListView
         public new UltraListViewStyle View { get => style; set { bool changed = style != value; style = value; if (changed) ViewChanged?.Invoke(this, EventArgs.Empty); base.View = value == UltraListViewStyle.Details ? System.Windows.Forms.View.Details : value == UltraListViewStyle.List ? System.Windows.Forms.View.List : value == UltraListViewStyle.Tiles ? System.Windows.Forms.View.Tile : System.Windows.Forms.View.LargeIcon; ApplyViewSettings(); } }
         public UltraListViewItem ActiveItem { get => FocusedItem?.Tag as UltraListViewItem; set { if (value?.lvi != null) { value.lvi.Focused = true; value.lvi.Selected = true; value.lvi.EnsureVisible(); } } }
         public event EventHandler<ItemDoubleClickEventArgs> ItemDoubleClick;
-        public event EventHandler<ItemSelectionChangedEventArgs> ItemSelectionChanged2;
         public new event EventHandler<ItemSelectionChangedEventArgs> ItemSelectionChanged;
         public event EventHandler<ItemCheckStateChangedEventArgs> ItemCheckStateChanged;
         public event EventHandler<ItemCheckStateChangingEventArgs> ItemCheckStateChanging;
@@ -430,7 +429,7 @@ namespace Infragistics.Win.UltraWinListView
         {
             selPending = false;
             var a = new ItemSelectionChangedEventArgs(SelectedItems);
-            ItemSelectionChanged?.Invoke(this, a); ItemSelectionChanged2?.Invoke(this, a);
+            ItemSelectionChanged?.Invoke(this, a);
             var act = ActiveItem; if (act != null) ItemActivated?.Invoke(this, new ItemActivatedEventArgs(act));
         }
         protected override void OnMouseDoubleClick(MouseEventArgs e)
