@@ -374,10 +374,10 @@ namespace Infragistics.Win.UltraWinListView
             var il = style == UltraListViewStyle.List ? ViewSettingsList.ImageList : ViewSettingsDetails.ImageList;
             if (il != null) SmallImageList = il;
             FullRowSelect = ViewSettingsDetails.FullRowSelect;
-            HeaderStyle = ViewSettingsDetails.ColumnHeadersVisible ? ColumnHeaderStyle2() : System.Windows.Forms.ColumnHeaderStyle.None;
+            HeaderStyle = ViewSettingsDetails.ColumnHeadersVisible ? SortingHeaderStyle() : System.Windows.Forms.ColumnHeaderStyle.None;
             MultiSelect = ItemSettings.SelectionType != SelectionType.Single;
         }
-        System.Windows.Forms.ColumnHeaderStyle ColumnHeaderStyle2() => ViewSettingsDetails.AllowColumnSorting ? System.Windows.Forms.ColumnHeaderStyle.Clickable : System.Windows.Forms.ColumnHeaderStyle.Nonclickable;
+        System.Windows.Forms.ColumnHeaderStyle SortingHeaderStyle() => ViewSettingsDetails.AllowColumnSorting ? System.Windows.Forms.ColumnHeaderStyle.Clickable : System.Windows.Forms.ColumnHeaderStyle.Nonclickable;
         internal void Attach(UltraListViewItem it)
         {
             it.owner = this; it.SubItems.Attach();
