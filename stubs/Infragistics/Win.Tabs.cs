@@ -105,7 +105,6 @@ namespace Infragistics.Win.UltraWinTabControl
         public bool UseAppStyling { get; set; } = true;
         public DefaultableBoolean UseOsThemes { get; set; }
         public int MinTabWidth { get; set; }
-        public Size TabPadding3 { get; set; }
         public DefaultableBoolean ShowTabListButton { get; set; }
         public bool ShowButtonSeparators { get; set; }
         public UIElementBorderStyle TabButtonStyle { get; set; }
