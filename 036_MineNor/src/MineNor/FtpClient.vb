@@ -7,7 +7,7 @@ Imports System.Windows.Forms
 
 Namespace MineNor
 ''' <summary>
-''' Each operation builds a new FtpWebRequest into the single m_WebClient field, so one instance
+''' Each operation builds a new FtpWebRequest into the single m_FtpRequest field, so one instance
 ''' runs one operation at a time. SetConfiguration must be called before any remote call.
 ''' </summary>
 Public Class FtpClient
@@ -49,7 +49,7 @@ Public Class FtpClient
     ''' Replaced by every call to CreateFtpWebRequest. The download cancel path aborts whatever
     ''' request this field holds at that moment.
     ''' </summary>
-    Private m_WebClient As FtpWebRequest
+    Private m_FtpRequest As FtpWebRequest
     Private m_BaseAddress As String
     Private m_CurrentDirectoryPath As String
     Private m_OverwriteIfResumeFailed As Boolean = True
@@ -124,7 +124,7 @@ Public Class FtpClient
         Dim List As New List(Of EntryInfo)
         Try
 
-            response = m_WebClient.GetResponse()
+            response = m_FtpRequest.GetResponse()
             Dim webStream As Stream = response.GetResponseStream()
             Dim reader As New BinaryReader(webStream)
             ' Only the first 262144 bytes of the listing are read. Any listing text beyond that
@@ -186,7 +186,7 @@ Public Class FtpClient
         SetFtpMethod(WebRequestMethods.Ftp.MakeDirectory)
         Try
 
-            Dim response As WebResponse = m_WebClient.GetResponse()
+            Dim response As WebResponse = m_FtpRequest.GetResponse()
             Dim webStream As Stream = response.GetResponseStream()
             Dim reader As New StreamReader(webStream)
 
@@ -273,7 +273,7 @@ Public Class FtpClient
         Try
             ' Any WebException counts as "does not exist", including login or connection failures.
             ' Other exception types propagate.
-            m_WebClient.GetResponse().Close()
+            m_FtpRequest.GetResponse().Close()
             Return True
 
         Catch ex As WebException
@@ -295,7 +295,7 @@ Public Class FtpClient
         SetFtpMethod(WebRequestMethods.Ftp.DeleteFile)
         Try
 
-            Dim response As WebResponse = m_WebClient.GetResponse()
+            Dim response As WebResponse = m_FtpRequest.GetResponse()
             Dim webStream As Stream = response.GetResponseStream()
             Dim reader As New StreamReader(webStream)
 
@@ -329,13 +329,13 @@ Public Class FtpClient
 
         CreateFtpWebRequest(FtpUriUtils.CombineUri(m_BaseAddress, RemotePath))
 
-        m_WebClient.UseBinary = True
+        m_FtpRequest.UseBinary = True
         SetFtpMethod(WebRequestMethods.Ftp.Rename)
         ' RenameTo takes a server path, not a URI, so the base address is not prepended.
-        m_WebClient.RenameTo = newpath
+        m_FtpRequest.RenameTo = newpath
         Try
 
-            Dim response As WebResponse = m_WebClient.GetResponse()
+            Dim response As WebResponse = m_FtpRequest.GetResponse()
             Dim webStream As Stream = response.GetResponseStream()
             Dim reader As New StreamReader(webStream)
 
@@ -404,7 +404,7 @@ Public Class FtpClient
 
             CreateFtpWebRequest(FtpUriUtils.CombineUri(m_BaseAddress, RemoteFile))
             SetFtpMethod(WebRequestMethods.Ftp.DownloadFile)
-            m_WebClient.UseBinary = True
+            m_FtpRequest.UseBinary = True
 
 
             ' Resume applies only when the local file is shorter than RemoteFileSize. For example,
@@ -418,7 +418,7 @@ Public Class FtpClient
 
                     ' ContentOffset must be set before GetResponse starts the request. The server
                     ' then sends only the bytes from this offset.
-                    m_WebClient.ContentOffset = New IO.FileInfo(LocalFilePath).Length
+                    m_FtpRequest.ContentOffset = New IO.FileInfo(LocalFilePath).Length
                 ElseIf ResumeDownload = False OrElse m_OverwriteIfResumeFailed Then
                     deleteLocal = True
                 Else
@@ -428,7 +428,7 @@ Public Class FtpClient
             End If
 
 
-            response = CType(m_WebClient.GetResponse(), FtpWebResponse)
+            response = CType(m_FtpRequest.GetResponse(), FtpWebResponse)
             If deleteLocal Then File.Delete(LocalFilePath)
             Dim responseStream As Stream = response.GetResponseStream()
 
@@ -453,7 +453,7 @@ Public Class FtpClient
                 Dim updateArgs As New FtpTransfertEventArgs(TransfertMode.Download, RemoteFile, LocalFilePath, RemoteFileSize, binaryLocalWriter.BaseStream.Position, m_FileIndex, False)
                 RaiseEvent Transfert(Me, updateArgs)
                 ' Lets the UI process input such as a cancel button while the transfer runs on its
-                ' thread. A handler that starts another operation here replaces m_WebClient.
+                ' thread. A handler that starts another operation here replaces m_FtpRequest.
                 Application.DoEvents()
                 If updateArgs.Cancel Then
 
@@ -461,7 +461,7 @@ Public Class FtpClient
                         Me.m_Cancel = updateArgs.Cancel
                         nLen = 0
                         ' Only a WebException from Abort is ignored.
-                        m_WebClient.Abort()
+                        m_FtpRequest.Abort()
 
                     Catch ex As WebException
                     End Try
@@ -552,16 +552,16 @@ Public Class FtpClient
 
             CreateFtpWebRequest(uri)
             ' Must be set before GetRequestStream opens the upload.
-            m_WebClient.ContentLength = filesize
+            m_FtpRequest.ContentLength = filesize
             SetFtpMethod(WebRequestMethods.Ftp.UploadFile)
 
-            m_WebClient.UseBinary = True
+            m_FtpRequest.UseBinary = True
 
 
             fstream = New FileStream(LocalFile, FileMode.Open, FileAccess.Read, FileShare.Read, Buffer)
             Dim filestreamLocal As New BinaryReader(fstream)
 
-            remoteStream = m_WebClient.GetRequestStream()
+            remoteStream = m_FtpRequest.GetRequestStream()
             Dim byteBuffer() As Byte = New Byte(Buffer - 1) {}
             Dim nLen As Integer = 1
             Do While nLen > 0
@@ -578,7 +578,7 @@ Public Class FtpClient
                 If updateArgs.Cancel OrElse m_Cancel Then
                     m_Cancel = True
                     nLen = 0
-                    m_WebClient.Abort()
+                    m_FtpRequest.Abort()
                 End If
 
             Loop
@@ -628,7 +628,7 @@ Public Class FtpClient
 
         Try
 
-            Dim response As WebResponse = m_WebClient.GetResponse()
+            Dim response As WebResponse = m_FtpRequest.GetResponse()
             Dim webStream As Stream = response.GetResponseStream()
             Dim reader As New StreamReader(webStream)
 
@@ -649,10 +649,10 @@ Public Class FtpClient
     Private Sub CreateFtpWebRequest(ByVal path As String)
         ' The combined address must use the ftp scheme, because another scheme yields a different
         ' request type and this cast throws.
-        m_WebClient = CType(WebRequest.Create(path), FtpWebRequest)
-        m_WebClient.Credentials = m_Credential
+        m_FtpRequest = CType(WebRequest.Create(path), FtpWebRequest)
+        m_FtpRequest.Credentials = m_Credential
         ' The control connection closes after each request, so every call logs in again.
-        m_WebClient.KeepAlive = False
+        m_FtpRequest.KeepAlive = False
     End Sub
 
     ''' <summary>
@@ -665,7 +665,7 @@ Public Class FtpClient
         CreateFtpWebRequest(FtpUriUtils.CombineUri(m_BaseAddress, path))
         SetFtpMethod(WebRequestMethods.Ftp.GetDateTimestamp)
         Try
-            Dim response As FtpWebResponse = CType(m_WebClient.GetResponse(), FtpWebResponse)
+            Dim response As FtpWebResponse = CType(m_FtpRequest.GetResponse(), FtpWebResponse)
             Dim outdatetime As DateTime = response.LastModified
             response.Close()
             Return outdatetime
@@ -678,7 +678,7 @@ Public Class FtpClient
     End Function
 
     Private Sub SetFtpMethod(ByVal method As String)
-        m_WebClient.Method = method
+        m_FtpRequest.Method = method
     End Sub
 
 End Class

@@ -17,7 +17,7 @@ Public Class FtpConnect
     Private m_FtpPass As String
 
     Private m_Credential As NetworkCredential
-    Private m_WebClient As FtpWebRequest
+    Private m_FtpRequest As FtpWebRequest
     Private m_WebResp As FtpWebResponse
 
     Private m_Connected As Boolean
@@ -279,17 +279,17 @@ Public Class FtpConnect
     End Sub
 
     Private Sub CreateFtpWebRequest(ByVal path As String)
-        m_WebClient = DirectCast(WebRequest.Create(path), FtpWebRequest)
-        m_WebClient.Credentials = m_Credential
-        m_WebClient.Method = WebRequestMethods.Ftp.ListDirectoryDetails
+        m_FtpRequest = DirectCast(WebRequest.Create(path), FtpWebRequest)
+        m_FtpRequest.Credentials = m_Credential
+        m_FtpRequest.Method = WebRequestMethods.Ftp.ListDirectoryDetails
     End Sub
 
     Public Function Connection(ByVal KeepAlive As Boolean) As Boolean
-        m_WebClient.KeepAlive = KeepAlive
+        m_FtpRequest.KeepAlive = KeepAlive
         RaiseEvent Message(Me, New FtpStatusMessageEventArgs("Connection au serveur de licence..."))
 
         Try
-            m_WebResp = DirectCast(m_WebClient.GetResponse(), FtpWebResponse)
+            m_WebResp = DirectCast(m_FtpRequest.GetResponse(), FtpWebResponse)
 
             If m_WebResp.StatusCode = FtpStatusCode.OpeningData Then
                 RaiseEvent Message(Me, New FtpStatusMessageEventArgs("Serveur de licence connecté..."))
@@ -309,7 +309,7 @@ Public Class FtpConnect
         If Me.Connection(KeepAlive) Then
 
             Try
-                Dim response As FtpWebResponse = DirectCast(m_WebClient.GetResponse(), FtpWebResponse)
+                Dim response As FtpWebResponse = DirectCast(m_FtpRequest.GetResponse(), FtpWebResponse)
 
                 m_ConnectionEstablished = response.StatusCode = FtpStatusCode.OpeningData
 
