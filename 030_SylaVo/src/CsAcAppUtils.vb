@@ -985,7 +985,9 @@ Public Class CsAcAppUtils
                     Dim StyleId As ObjectId = MlEtiq.MLeaderStyle
                     Dim EtiStyle As MLeaderStyle = CType(Trans.GetObject(StyleId, OpenMode.ForWrite, False), MLeaderStyle)
                     'Set readings
-                    MlEtiq.MText.Contents = "TEXTE"
+                    Dim EtiText As MText = MlEtiq.MText
+                    EtiText.Contents = "TEXTE"
+                    MlEtiq.MText = EtiText
 
                 End If
             End If

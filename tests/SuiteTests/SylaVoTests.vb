@@ -394,6 +394,31 @@ Public Class SylaVoTests
         End Using
     End Sub
 
+    ''' <summary>An MLeader added while the labelling process runs gets the label text when the MLEADER
+    ''' command ends (the module's reactors: ObjectAppended collects it, CmdEnded sets its text).</summary>
+    <Fact>
+    Public Sub MLeaderEnd_InLabellingProcess_SetsTheLeaderText()
+        CsAcAppUtils.CurProcess = "SSETIQUETTE"
+        Dim Id As ObjectId
+        Try
+            Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+                Dim Ms As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Db.BlockTableId, OpenMode.ForRead), BlockTable)(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+                Dim Leader As New MLeader()
+                Leader.SetDatabaseDefaults()
+                Leader.MText = New MText With {.Contents = "Saisi", .Location = New Point3d(400, 300, 0)}
+                Id = Ms.AppendEntity(Leader)
+                Tr.AddNewlyCreatedDBObject(Leader, True)
+                Tr.Commit()
+            End Using
+            AcStandIn.HostSession.Applications.OfType(Of CsAcAppUtils)().Single().CmdEnded(Nothing, New CommandEventArgs("MLEADER"))
+        Finally
+            CsAcAppUtils.CurProcess = ""
+        End Try
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Assert.Equal("TEXTE", CType(Tr.GetObject(Id, OpenMode.ForRead), MLeader).MText.Contents)
+        End Using
+    End Sub
+
     ''' <summary>SSELEVATION: two rows typed in the elevation grid's add-row and saved with Ok are written
     ''' to Prp_Elevation; a blank text is refused (BeforeCellUpdate), and a new row left with Escape after a value its
     ''' column refuses is dropped.</summary>
