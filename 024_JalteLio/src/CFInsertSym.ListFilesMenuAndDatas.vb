@@ -184,7 +184,7 @@ Partial Public Class CFInsertSym
     Private Sub OnGroupBoxExpandedStateChanged(ByVal sender As Object, ByVal e As EventArgs)
         Dim CurGroupBox As UltraExpandableGroupBox = CType(sender, UltraExpandableGroupBox)
         If Not CurGroupBox Is Nothing Then
-            Dim ModifH As Integer = HeightOptFilterDiff
+            Dim ModifH As Integer = If(CurGroupBox Is ExpGrpOptInsert, HeightOptInsertDiff, HeightOptFilterDiff)
             ' Expanding grows the form by the difference and collapsing shrinks it by the same
             ' amount.
             If Not CurGroupBox.Expanded Then ModifH *= -1
