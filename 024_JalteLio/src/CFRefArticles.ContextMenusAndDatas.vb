@@ -593,9 +593,12 @@ Partial Public Class CFRefArticles
         Try
             If FolderPath <> "" And DwgName <> "" Then
                 Dim RowRef As TelreNex.DsPinsert.pIns_Reference_ArticleRow
-                Dim PkRef(1) As Object
+                Dim PkRef(3) As Object
                 PkRef(0) = FolderPath
                 PkRef(1) = DwgName
+                ' The key also holds Tarif and NoArticle, empty as in the row added below.
+                PkRef(2) = String.Empty
+                PkRef(3) = String.Empty
 
                 If Me.Ds_Pinsert.pIns_Reference_Article.Rows.Contains(PkRef) Then
                     RowRef = CType(Me.Ds_Pinsert.pIns_Reference_Article.Rows.Find(PkRef), TelreNex.DsPinsert.pIns_Reference_ArticleRow)
