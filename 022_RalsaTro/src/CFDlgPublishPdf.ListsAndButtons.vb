@@ -58,7 +58,7 @@ Partial Public Class CFDlgPublishPdf
             LwLayouts.ViewSettingsDetails.ImageSize = Size.Empty
 
             ' Outside AutoCAD the list gets four fixed layouts with fixed names. From AutoCAD it
-            ' is built from m_LayoutsColl in the same order, so positions match MajList.
+            ' is built from m_LayoutsColl, each item keyed by its layout name as MajList reads it.
             If Not m_FromAutocad Then
                 LwLayouts.Items.Clear()
                 With LwLayouts.Items.Add("A3 PPE", "A3 PPE")
@@ -133,12 +133,13 @@ Partial Public Class CFDlgPublishPdf
         For i As Integer = 0 To LwLayouts.Items.Count - 1
             Dim itm As UltraListViewItem = LwLayouts.Items(i)
             If itm.CheckState = CheckState.Unchecked Then
-                m_LayoutsColl.RemoveAt(i)
+                ' A layout removed by an earlier call is no longer in the collection.
+                If m_LayoutsColl.ExistLayoutName(itm.Key) Then CType(m_LayoutsColl, System.Collections.IList).Remove(m_LayoutsColl.Key(itm.Key))
             Else
-                ' List items are matched to collection entries by position, so the list has to
-                ' keep the order of m_LayoutsColl. ElementAtOrDefault returns Nothing past the end
-                ' of the collection, and such items are skipped.
-                Dim layoutItem As PublishLayoutItem = m_LayoutsColl.Cast(Of Object).ElementAtOrDefault(i)
+                ' List items are matched to collection entries by their layout name (the item's
+                ' key), so the entries removed above shift nothing. Key returns Nothing for a name
+                ' the collection lacks, and such items are skipped.
+                Dim layoutItem As PublishLayoutItem = m_LayoutsColl.Key(itm.Key)
                 If layoutItem IsNot Nothing Then
                     layoutItem.TypeFolderName = CStr(itm.SubItems("TypeFolderName").Value)
                     layoutItem.FileName = CStr(itm.SubItems("FileName").Value)
@@ -156,9 +157,10 @@ Partial Public Class CFDlgPublishPdf
             Dim itm As UltraListViewItem = enumi.Current
             ' The base name comes from the collection and not from the cell, so toggling the
             ' option never stacks suffixes. With FileName "Plan" and layout "A3" the cell becomes
-            ' "Plan - A3.pdf", or "Plan.pdf" without the layout name. Every list item needs a
-            ' collection entry at the same index.
-            Dim fileName As String = m_LayoutsColl.Item(itm.Index).FileName
+            ' "Plan - A3.pdf", or "Plan.pdf" without the layout name. An item whose layout is no
+            ' longer in the collection (unchecked, then removed by MajList) keeps its name.
+            If Not m_LayoutsColl.ExistLayoutName(itm.Key) Then Continue While
+            Dim fileName As String = m_LayoutsColl.Key(itm.Key).FileName
             If m_IncludeLayoutName Then
                 itm.SubItems("FileName").Value = fileName & " - " & itm.Text & ".pdf"
             Else
