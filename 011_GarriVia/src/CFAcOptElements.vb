@@ -83,7 +83,7 @@ Public Class CFAcOptElements
 
         '** Element Diamètre
         SetRegDouble(MelviBex.RegRootKey.CurrentUser, REG_SECTION_SSELEMENTS, "DAxeFactor", ChpDAxeFactor.Text, False)
-        SetRegDouble(MelviBex.RegRootKey.CurrentUser, REG_SECTION_SSELEMENTS, "DDLtScale", ChpDLtScale.Text, False)
+        SetRegDouble(MelviBex.RegRootKey.CurrentUser, REG_SECTION_SSELEMENTS, "DLtScale", ChpDLtScale.Text, False)
         SetRegDouble(MelviBex.RegRootKey.CurrentUser, REG_SECTION_SSELEMENTS, "DDPercentArc", ChpPercentArc.Text, False)
         SetRegDouble(MelviBex.RegRootKey.CurrentUser, REG_SECTION_SSELEMENTS, "DDAxeFactor", ChpDDAxeFactor.Text, False)
         SetRegDouble(MelviBex.RegRootKey.CurrentUser, REG_SECTION_SSELEMENTS, "DDLtScale", ChpDDLtScale.Text, False)
@@ -98,7 +98,7 @@ Public Class CFAcOptElements
 
         '** Element Diamètre
         ChpDAxeFactor.Text = MelviBex.CsRegistre.GetRegDouble(MelviBex.RegRootKey.CurrentUser, REG_SECTION_SSELEMENTS, "DAxeFactor", 1.2, False).ToString()
-        ChpDLtScale.Text = MelviBex.CsRegistre.GetRegDouble(MelviBex.RegRootKey.CurrentUser, REG_SECTION_SSELEMENTS, "DDLtScale", 0.1, False).ToString()
+        ChpDLtScale.Text = MelviBex.CsRegistre.GetRegDouble(MelviBex.RegRootKey.CurrentUser, REG_SECTION_SSELEMENTS, "DLtScale", 0.1, False).ToString()
         ChpPercentArc.Text = MelviBex.CsRegistre.GetRegDouble(MelviBex.RegRootKey.CurrentUser, REG_SECTION_SSELEMENTS, "DDPercentArc", 50.0, False).ToString()
         ChpDDAxeFactor.Text = MelviBex.CsRegistre.GetRegDouble(MelviBex.RegRootKey.CurrentUser, REG_SECTION_SSELEMENTS, "DDAxeFactor", 1.2, False).ToString()
         ChpDDLtScale.Text = MelviBex.CsRegistre.GetRegDouble(MelviBex.RegRootKey.CurrentUser, REG_SECTION_SSELEMENTS, "DDLtScale", 0.1, False).ToString()
