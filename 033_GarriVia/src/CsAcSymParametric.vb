@@ -181,10 +181,10 @@ Public Class CsAcSymParametric
                                 Try
                                     Errmsg = "Valeur de l'Angle incorrect !."
                                     Dim PrDoubleResult As LorbeNia.PrDoubleResult = New LorbeNia.PrDoubleResult
-                                    ' GetAngle is asked for radians, and its value goes into
-                                    ' .Angle as it is returned.
+                                    ' GetAngle is asked for degrees, the unit SetCoude and the
+                                    ' dialog give .Angle.
                                     PrDoubleResult = LorbeNia.CsGeometrie.GetAngle(LorbeNia.PickAglOptions.Poind3D,
-                                                                        LorbeNia.AglResult.Radians)
+                                                                        LorbeNia.AglResult.Degres)
                                     If PrDoubleResult.Status = PromptStatus.OK Then
                                         .Angle = PrDoubleResult.Value
                                     End If

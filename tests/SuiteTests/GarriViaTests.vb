@@ -1268,6 +1268,49 @@ Public Class GarriViaTests
         End Using
     End Sub
 
+    ''' <summary>SSCOUDE's angle pick: in 007's CFCoude the angle's pick button closes the dialog with Retry; the angle
+    ''' then picked on screen (base 0,0, points 100,0 and 0,100: a right angle) comes back in the dialog as 90 degrees,
+    ''' the unit of its field, and OK draws the elbow's arcs over a quarter turn.</summary>
+    <Fact>
+    Public Sub Coude_TakesTheAnglePickedOnScreenInDegrees()
+        Const Section As String = JallaVan.CFCoude.REGNET_SECTION_V_COUDE
+        For Each V In {("Diamètre", 100.0), ("Rayon", 200.0), ("Angle", 45.0), ("EchTlAxe", 1.0)}
+            CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, V.Item1, V.Item2)
+        Next
+        CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, Section, "OptBloc", True)
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        AddAxeLinetype()
+        DrivingErrors.Clear()
+        Dim Answers As New Queue(Of String)({"0,0", "100,0", "0,100", "500,500"})
+        Dim Out As New StringWriter()
+        AcStandIn.HostSession.LineReader = Function() If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+        AcStandIn.HostSession.Output = Out
+        Dim Shown As Integer, AngleShown As String = Nothing
+        Try
+            Using Boxer = Answering(WinForms.DialogResult.OK, New List(Of String)), Driver = Driving(Of JallaVan.CFCoude)(Sub(F)
+                                                                                                                           Shown += 1
+                                                                                                                           If Shown = 2 Then AngleShown = Ctl(Of WinForms.TextBox)(F, "ChpAngle").Text
+                                                                                                                           Ctl(Of WinForms.Button)(F, If(Shown = 1, "BtnPickAngle", If(Shown = 2, "BtnOk", "BtnAnnuler"))).PerformClick()
+                                                                                                                       End Sub)
+                Assert.True(AcStandIn.HostSession.RunCommand("SSCOUDE"))
+            End Using
+        Finally
+            AcStandIn.HostSession.Output = TextWriter.Null
+        End Try
+        Assert.True(DrivingErrors.Count = 0, String.Join(vbLf, DrivingErrors))
+        Assert.DoesNotContain("; error", Out.ToString())
+        Assert.Equal(2, Shown)
+        Assert.Equal(90.0, CDbl(AngleShown), 6)
+
+        Dim Arcs = BlockContent("SSCOUDE__0").OfType(Of Arc)().ToList()
+        Assert.Equal(3, Arcs.Count)
+        Assert.All(Arcs, Sub(A)
+                             Assert.Equal(Math.PI, A.StartAngle, 6)
+                             Assert.Equal(1.5 * Math.PI, A.EndAngle, 6)
+                         End Sub)
+    End Sub
+
     ''' <summary>Types each value into its field as a user would: the field takes the focus, its text is replaced, and
     ''' the focus moves on, which validates it; the last one is validated by focusing Leave.</summary>
     Private Shared Sub TypeIn(Frm As WinForms.Form, Leave As String, ParamArray NameValue() As String)
