@@ -605,7 +605,7 @@ Public Class CsLayers
     End Function
     Public Shared Sub LayerDescription(layerName As String, Description As String)
         'récupération de la base de données dans un document Autocad
-        Using db As Database = HostApplicationServices.WorkingDatabase
+        Dim db As Database = HostApplicationServices.WorkingDatabase
             'Démarrage de la transaction
             Using tr As Transaction = db.TransactionManager.StartTransaction()
                 Try
@@ -623,7 +623,6 @@ Public Class CsLayers
                     ' Traitement de l'exception
                 End Try
             End Using
-        End Using
     End Sub
     Public Shared Function CreateLayer(ByVal LayerName As String, ByVal LayerColorIndex As Short, ByVal SetLayerActif As Boolean) As ObjectId
         ' Open the Layer table for read

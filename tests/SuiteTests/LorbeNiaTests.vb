@@ -222,6 +222,26 @@ Public Class LorbeNiaTests
     End Sub
 
     <Fact>
+    Public Sub CreateLayer_WritesTheAliasAndLeavesTheDrawingDatabaseOpen()
+        ' CreateLayer writes the alias tag through LayerDescription, on the drawing's working database.
+        Dim item As New LayerItem()
+        item.LayerName = Unique("LN_D_")
+        item.AliasName = "MUR"
+        item.ColorIndex = 3
+        item.LineType = "Continuous"
+        Dim destroyed As Boolean = False
+        Dim onDestroy As EventHandler = Sub(s, e) destroyed = True
+        AddHandler Db.DatabaseToBeDestroyed, onDestroy
+        Try
+            Assert.False(CsLayers.CreateLayer(item, False, False).IsNull)
+        Finally
+            RemoveHandler Db.DatabaseToBeDestroyed, onDestroy
+        End Try
+        Assert.False(destroyed)
+        Assert.Equal("MUR", CsLayers.LstLayers(False, False).Cast(Of LayerItem)().Single(Function(l) l.LayerName = item.LayerName).AliasName)
+    End Sub
+
+    <Fact>
     Public Sub GetFilterSelAll_KeepsOnlySelrevelObjectsOfTheAskedTypes()
         Dim tagged As ObjectId = AddToModel(Db, New Circle(New Point3d(7, 7, 0), Vector3d.ZAxis, 1))
         Dim plain As ObjectId = AddToModel(Db, New Circle(New Point3d(8, 8, 0), Vector3d.ZAxis, 1))
