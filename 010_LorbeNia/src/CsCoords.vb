@@ -159,12 +159,12 @@ Public Class CsCoords
     End Function
     ' /////////////////////////////////////////////////////////////////////////////////////////////////////
     Public Shared Function WcsToUcs(ByRef UcsPoint As Point3d) As Point3d
-        ' Applies the editor's current UCS matrix, which maps UCS coordinates to world. UcsPoint
-        ' is not modified despite being ByRef.
+        ' Applies the inverse of the editor's current UCS matrix, which maps UCS coordinates to
+        ' world. UcsPoint is not modified despite being ByRef.
         Dim acDoc As Document = Application.DocumentManager.MdiActiveDocument
         Dim ucsMtx As Matrix3d
         ucsMtx = acDoc.Editor.CurrentUserCoordinateSystem
-        Return UcsPoint.TransformBy(ucsMtx)
+        Return UcsPoint.TransformBy(ucsMtx.Inverse())
     End Function
     ' /////////////////////////////////////////////////////////////////////////////////////////////////////
     Public Shared Function UcsToWcs(ByVal pt As Point3d) As Point3d

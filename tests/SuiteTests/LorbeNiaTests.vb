@@ -292,6 +292,23 @@ Public Class LorbeNiaTests
         Assert.Equal(10 * Math.PI, CsPolyline.GetLwLength(AddToModel(Db, round)), 6)
     End Sub
 
+    <Fact>
+    Public Sub WcsToUcsGivesThePickedPointInTheCurrentUcs()
+        ' UCS origin at world 10,20: the point typed 5,5 at the pick is world 15,25, and WcsToUcs
+        ' gives it back in the UCS.
+        Dim ed = Core.Application.DocumentManager.MdiActiveDocument.Editor
+        Dim circle As ObjectId = AddToModel(Db, New Circle(New Point3d(15, 25, 0), Vector3d.ZAxis, 1))
+        ed.CurrentUserCoordinateSystem = Matrix3d.Displacement(New Vector3d(10, 20, 0))
+        Try
+            Answer(circle.Handle.ToString() & " 5,5")
+            Assert.Equal(circle, CsGetEntity.GetEntity("Objet : "))
+            Assert.Equal(New Point3d(15, 25, 0), CsGetEntity.PikedPoint)
+            Assert.Equal(New Point3d(5, 5, 0), CsCoords.WcsToUcs(CsGetEntity.PikedPoint))
+        Finally
+            ed.CurrentUserCoordinateSystem = Matrix3d.Identity
+        End Try
+    End Sub
+
     ' ---------------------------------------------------------------- jobs
 
     <Fact>
