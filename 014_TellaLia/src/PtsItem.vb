@@ -282,22 +282,20 @@ Public Class PtsColl
     End Function
 
     ''' <summary>
-    ''' Returns Nothing on an empty list. When several items share a label, only the first one in
-    ''' list order is returned.
+    ''' Returns Nothing on an empty list or when no item carries the label. When several items share
+    ''' a label, only the first one in list order is returned.
     ''' </summary>
     Public Function GetAtItem(KLabel As String) As PtsItem
 
         Dim Item As PtsItem = Nothing
         If Not List.Count = 0 Then
-            ' Item is declared outside the loop, so after Exit For it still holds the matching
-            ' element.
             For Each Item In List
                 If Item.Klabel = KLabel Then
-                    Exit For
+                    Return Item
                 End If
             Next
         End If
-        Return Item
+        Return Nothing
     End Function
 
 End Class

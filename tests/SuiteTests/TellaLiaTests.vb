@@ -531,6 +531,24 @@ Public Class TellaLiaTests
         Assert.Equal(Piece.Handle.Value, Link.HandleObject)
     End Sub
 
+    ''' <summary>MOVE of a piece labelled by SSCOUPEETI at its point K1, that point since renamed K2: the
+    ''' reactors find no point K1 and leave the label's entry as it was, not filled from another point.</summary>
+    <Fact>
+    Public Sub CoupeEti_Move_LeavesTheEntryOfALabelThatNoPointCarries()
+        Dim Piece As ObjectId = InsertPiece(New Point3d(15000, 2000, 0), "SSTESTPCECPE")
+        Dim Nested As ObjectId
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Def As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Piece, OpenMode.ForRead), BlockReference).BlockTableRecord, OpenMode.ForRead)
+            Nested = Def.Cast(Of ObjectId)().First()
+        End Using
+        Assert.True(New CsPts().SetXrdPts(Nested, New PtsItem With {.Diamètre = 110, .Klabel = "K1", .Kvalue = 30}))
+        Run("SSCOUPEETI", Hex(Piece) & " 15050,2000", "15300,2300")
+        Assert.Equal(110.0, CsEuCpeEti.GetCoupeInfos(Piece).GetAtItem("K1").Diamètre)
+        Assert.True(New CsPts().SetXrdPts(Nested, New PtsItem With {.Diamètre = 125, .Klabel = "K2", .Kvalue = 30}))
+        Dim Out As String = Run("MOVE", Hex(Piece), "", "0,0", "0,500")
+        Assert.True(110.0 = CsEuCpeEti.GetCoupeInfos(Piece).GetAtItem("K1").Diamètre, Out)
+    End Sub
+
     ''' <summary>SSGETLSTPRTPE: the select button hides CFAcEtiEu for a selection (ALL); shown again, it lists
     ''' every pipe of the drawing in its grid, from the pipe's record (section number, length rounded, pipe and label handles).</summary>
     <Fact>
