@@ -350,7 +350,7 @@ Partial Public Class CFLayerIsol
     Private Sub Bds_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles BdsGroupIsol.ListChanged, BdsLayerIsol.ListChanged
 
         ' Activie la commande de suppression tant qu'il reste une/des lignes
-        BdnDeleteItem.Enabled = (GridLayers.Rows.Count > 0)
+        BdnDeleteItem.Enabled = (GridGroupe.Rows.Count > 0)
 
         ' Reset, move and property-descriptor notifications do not mark the data as modified.
         Select Case e.ListChangedType

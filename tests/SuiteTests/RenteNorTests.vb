@@ -175,6 +175,21 @@ Public Class RenteNorTests
         End Using
     End Sub
 
+    ''' <summary>The group toolbar's delete button, clicked with a group selected that has no layer yet, deletes it.</summary>
+    <Fact>
+    Public Sub LayerIsol_DeleteButton_DeletesAGroupWithoutLayers()
+        Dim Data As New DsAcLyIsol
+        Data.LyIsol_GroupeName.AddLyIsol_GroupeNameRow("G1", "USER", "", "", False, False, Date.Today, "1")
+        Data.AcceptChanges()
+        Using Frm As New CFLayerIsol With {.FormShowMode = frmShowMode.OpenForm, .LayerColl = New LayerColl}
+            Drive(Frm, Sub()
+                           Find(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridGroupe").Rows(0).Selected = True
+                           SelrevelTestData.MouseClick(Frm, "BdnGroupe", "BdnDeleteItem")
+                       End Sub, DialogResult.Yes, Load:=Sub() Frm.DataSetDatas = Data)
+            Assert.Equal(0, Frm.DataSetDatas.LyIsol_GroupeName.Select().Length)
+        End Using
+    End Sub
+
     ''' <summary>Answers the file dialog that Box shows (a file dialog's modal form) as a user does: types FileName and presses its Open/Save button.</summary>
     Private Shared Sub AnswerFileDialog(Box As Form, FileName As String)
         Dim Dlg = TryCast(Box.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)?.GetValue(Box), FileDialog)
