@@ -209,7 +209,7 @@ Public Class CsSymProperties
 
         'propriété generique : application
         PrpItem = New PropertiesItem
-        PrpItem.Data = "SELREVEL"
+        PrpItem.Data = m_AppName
         PrpItem.DataType = DxfCode.Text
         PrpItem.Label = "AppName"
         NewPrpColl.Add(PrpItem)
