@@ -91,6 +91,7 @@ Public Class CsSymReference
                             refItem.Désignation = refRow.Désignation
                             refItem.Qte = refRow.Qte
                             refItem.NoPrincipal = refRow.NoPrincipal
+                            refItem.BaseName = refRow.BaseName
                             refCol.Add(refItem)
                         Next
                         '
@@ -257,6 +258,7 @@ Public Class CsSymReference
                                                 .Désignation = xrdReference.Désignation
                                                 .Qte = xrdReference.Qte
                                                 .NoPrincipal = xrdReference.NoPrincipal
+                                                .BaseName = xrdReference.BaseName
                                             End With
                                             '
                                             Ds_Reference.Tables("TblReference").Rows.Add(dr_Reference)

@@ -765,6 +765,8 @@ Partial Public Class DsReference
         
         Private columnDésignation As Global.System.Data.DataColumn
         
+        Private columnBaseName As Global.System.Data.DataColumn
+        
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
         Public Sub New()
@@ -865,6 +867,14 @@ Partial Public Class DsReference
         End Property
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public ReadOnly Property BaseNameColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnBaseName
+            End Get
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0"),  _
          Global.System.ComponentModel.Browsable(false)>  _
         Public ReadOnly Property Count() As Integer
@@ -937,6 +947,7 @@ Partial Public Class DsReference
             Me.columnNoArticle = MyBase.Columns("NoArticle")
             Me.columnQte = MyBase.Columns("Qte")
             Me.columnDésignation = MyBase.Columns("Désignation")
+            Me.columnBaseName = MyBase.Columns("BaseName")
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
@@ -958,6 +969,8 @@ Partial Public Class DsReference
             MyBase.Columns.Add(Me.columnQte)
             Me.columnDésignation = New Global.System.Data.DataColumn("Désignation", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDésignation)
+            Me.columnBaseName = New Global.System.Data.DataColumn("BaseName", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnBaseName)
             Me.columnHandle.AllowDBNull = false
             Me.columnIndex.AutoIncrement = true
             Me.columnIndex.AllowDBNull = false
@@ -2251,6 +2264,21 @@ Partial Public Class DsReference
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Property BaseName() As String
+            Get
+                If Me.IsBaseNameNull Then
+                    Return String.Empty
+                Else
+                    Return CType(Me(Me.tableTblReference.BaseNameColumn),String)
+                End If
+            End Get
+            Set
+                Me(Me.tableTblReference.BaseNameColumn) = value
+            End Set
+        End Property
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
         Public Property TblEntityRow() As TblEntityRow
             Get
                 Return CType(Me.GetParentRow(Me.Table.ParentRelations("TblReference_TblEntity")),TblEntityRow)
@@ -2331,6 +2359,12 @@ Partial Public Class DsReference
         Public Sub SetDésignationNull()
             Me(Me.tableTblReference.DésignationColumn) = Global.System.Convert.DBNull
         End Sub
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "17.0.0.0")>  _
+        Public Function IsBaseNameNull() As Boolean
+            Return Me.IsNull(Me.tableTblReference.BaseNameColumn)
+        End Function
     End Class
     
     '''<summary>
