@@ -64,12 +64,12 @@ Public Class DynBlockAttributeColl
         End Get
     End Property
 
-    Public ReadOnly Property Key(ByVal iKey As String) As DynBlockProperty
+    Public ReadOnly Property Key(ByVal iKey As String) As DynBlockAttributeItem
         Get
-            Dim dynblockprp As DynBlockProperty
+            Dim dynblockprp As DynBlockAttributeItem
             If List.Count > 0 Then
                 For Each dynblockprp In List
-                    If dynblockprp.PropertyName = iKey Then
+                    If dynblockprp.Tag = iKey Then
                         Return dynblockprp
                     End If
                 Next
