@@ -164,6 +164,17 @@ Public Class LorbeNiaTests
         Assert.True(blk.IsErased)
     End Sub
 
+    ''' <summary>An attribute of the list is found by its tag, whatever its case.</summary>
+    <Fact>
+    Public Sub DynBlockAttributes_KeyFindsTheItemByItsTag()
+        Dim atts As New DynBlockAttributeColl()
+        atts.Add(New DynBlockAttributeItem("REF", "A12"))
+        Dim diam As New DynBlockAttributeItem("DIAM", "63")
+        atts.Add(diam)
+        Assert.Same(diam, atts.Key("diam"))
+        Assert.Null(atts.Key("LONG"))
+    End Sub
+
     <Fact>
     Public Sub Xrecord_WrittenOnAnEntityReadsBackAndClears()
         Dim id As ObjectId = AddToModel(Db, New Line(Point3d.Origin, New Point3d(1, 1, 0)))
@@ -173,6 +184,41 @@ Public Class LorbeNiaTests
         Assert.True(CsXrecord.AsDictionary("SS_TEST_XRECORD", id))
         CsXrecord.ClearXrecord("SS_TEST_XRECORD", id)
         Assert.Empty(CsXrecord.GetXrecord("SS_TEST_XRECORD", id))
+    End Sub
+
+    ''' <summary>Properties written by a CsSymProperties made for another application keep its name in their
+    ''' header.</summary>
+    <Fact>
+    Public Sub SymProperties_MadeForAnApplicationStoreItsNameInTheHeader()
+        Dim id As ObjectId = AddToModel(Db, New Line(Point3d.Origin, New Point3d(5, 0, 0)))
+        Dim prps As New PropertiesColl
+        prps.Add(New PropertiesItem("Diamètre", "63", DxfCode.Text, ""))
+        Assert.True(New CsSymProperties("SSCHSOL", "SS_OBJET", "SS_C", "BOUCLE").SetAtProperties(id, prps))
+        Dim back As PropertiesColl = New CsSymProperties().GetAt(id)
+        Assert.Equal("SSCHSOL", back.Key("AppName").Data)
+        Assert.Equal("BOUCLE", back.Key("TypeName").Data)
+        Assert.Equal("63", New CsSymProperties().GetAtProperties(id).Key("Diamètre").Data)
+    End Sub
+
+    ''' <summary>An object's list of references, read and written back after an edit (as SSGETREFERENCE does on
+    ''' OK), keeps the base name that each reference carries.</summary>
+    <Fact>
+    Public Sub SymReference_EditedListKeepsTheBaseNameOfEachReference()
+        Dim id As ObjectId = AddToModel(Db, New Circle(Point3d.Origin, Vector3d.ZAxis, 3))
+        Assert.True(CsSymInformations.SetInformations(id, Symbol("SSTBEUPE")))
+        Dim refs As New ReferenceColl
+        refs.Add(New ReferenceItem With {.Tarif = "SELREVEL", .NoArticle = "A-100", .Désignation = "Tube", .Qte = 1, .NoPrincipal = True, .BaseName = "SSCVSE.accdb"})
+        CsSymReference.SetXrdReference(id, refs)
+        Dim ids As New ObjectIdCollection()
+        ids.Add(id)
+        Dim ds As TelreNex.DsReference = CsSymReference.GetIdsReference(ids)
+        ds.TblEntity(0).Désignation = "Tube PE cuisine"
+        ds.TblEntity(0).DataChanged = True
+        CsSymReference.SetDataChanged(ds)
+        Dim back As ReferenceColl = CsSymReference.GetCollReference(id)
+        Assert.Equal("A-100", back(0).NoArticle)
+        Assert.Equal("SSCVSE.accdb", back(0).BaseName)
+        Assert.Equal("Tube PE cuisine", CsSymInformations.GetXrdInformations(id).Désignation)
     End Sub
 
     <Fact>
