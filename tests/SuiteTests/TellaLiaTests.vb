@@ -516,11 +516,7 @@ Public Class TellaLiaTests
     <Fact>
     Public Sub CoupeEti_LabelsTheCutPiece()
         Dim Piece As ObjectId = InsertPiece(New Point3d(11000, 2000, 0))
-        Dim Nested As ObjectId
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Def As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Piece, OpenMode.ForRead), BlockReference).BlockTableRecord, OpenMode.ForRead)
-            Nested = Def.Cast(Of ObjectId)().First()
-        End Using
+        Dim Nested As ObjectId = FirstPoint(Piece)
         Assert.True(New CsPts().SetXrdPts(Nested, New PtsItem With {.Diamètre = 110, .Klabel = "K1", .Kvalue = 30}))
         Dim Out As String = Run("SSCOUPEETI", Hex(Piece) & " 11050,2000", "11300,2300")
         Assert.True(LorbeNia.CsSymInformations.GetInformations(Piece).ObjectType = "SSPCEUPE", Out)
@@ -536,11 +532,7 @@ Public Class TellaLiaTests
     <Fact>
     Public Sub CoupeEti_Move_LeavesTheEntryOfALabelThatNoPointCarries()
         Dim Piece As ObjectId = InsertPiece(New Point3d(15000, 2000, 0), "SSTESTPCECPE")
-        Dim Nested As ObjectId
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Def As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Piece, OpenMode.ForRead), BlockReference).BlockTableRecord, OpenMode.ForRead)
-            Nested = Def.Cast(Of ObjectId)().First()
-        End Using
+        Dim Nested As ObjectId = FirstPoint(Piece)
         Assert.True(New CsPts().SetXrdPts(Nested, New PtsItem With {.Diamètre = 110, .Klabel = "K1", .Kvalue = 30}))
         Run("SSCOUPEETI", Hex(Piece) & " 15050,2000", "15300,2300")
         Assert.Equal(110.0, CsEuCpeEti.GetCoupeInfos(Piece).GetAtItem("K1").Diamètre)
@@ -703,13 +695,17 @@ Public Class TellaLiaTests
 
     ''' <summary>A piece (its own block Name) whose reference point has the data given, inserted at Position.</summary>
     Private Shared Function InsertPiece(Position As Point3d, Name As String, Item As PtsItem) As ObjectId
-        Dim Piece As ObjectId = InsertPiece(Position, Name), Pt As ObjectId
+        Dim Piece As ObjectId = InsertPiece(Position, Name)
+        Assert.True(New CsPts().SetXrdPts(FirstPoint(Piece), Item))
+        Return Piece
+    End Function
+
+    ''' <summary>The first reference point (50,0) of a piece's block.</summary>
+    Private Shared Function FirstPoint(Piece As ObjectId) As ObjectId
         Using Tr As Transaction = Db.TransactionManager.StartTransaction()
             Dim Def As BlockTableRecord = Tr.GetObject(CType(Tr.GetObject(Piece, OpenMode.ForRead), BlockReference).BlockTableRecord, OpenMode.ForRead)
-            Pt = Def.Cast(Of ObjectId)().First()
+            Return Def.Cast(Of ObjectId)().First()
         End Using
-        Assert.True(New CsPts().SetXrdPts(Pt, Item))
-        Return Piece
     End Function
 
     ''' <summary>SSINSTPEAUTO between a Pe piece and a Pe Silent piece (weld points picked on the pieces)
