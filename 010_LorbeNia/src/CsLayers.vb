@@ -467,12 +467,11 @@ Public Class CsLayers
                         Alias_ = LayerDescription.Substring(7, LastIndex - 7)
                     End If
                 Else
-                    ' When the tag is not at the start, both searches take the first occurrence,
-                    ' so the alias ends at the first "]" anywhere in the description. Example:
-                    ' "Walls [ALIAS!W]" gives FirstIndex 6 and LastIndex 14, then Substring(13, 1)
-                    ' = "W".
+                    ' When the tag is not at the start, the alias ends at the first "]" after the
+                    ' tag. Example: "Walls [ALIAS!W]" gives FirstIndex 6 and LastIndex 14, then
+                    ' Substring(13, 1) = "W".
                     Dim FirstIndex As Integer = LayerDescription.IndexOf("[ALIAS!")
-                    Dim LastIndex As Integer = LayerDescription.IndexOf("]")
+                    Dim LastIndex As Integer = LayerDescription.IndexOf("]", FirstIndex + 1)
                     If FirstIndex <> -1 And LastIndex <> -1 Then
 
                         Alias_ = LayerDescription.Substring(FirstIndex + 7, LastIndex - (FirstIndex + 7))

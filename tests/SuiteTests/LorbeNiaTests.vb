@@ -287,6 +287,12 @@ Public Class LorbeNiaTests
         Assert.Equal("MUR", CsLayers.LstLayers(False, False).Cast(Of LayerItem)().Single(Function(l) l.LayerName = item.LayerName).AliasName)
     End Sub
 
+    ''' <summary>The alias ends at the "]" that closes its tag, after any "]" earlier in the description.</summary>
+    <Fact>
+    Public Sub ExtractAliasName_SkipsABracketBeforeTheTag()
+        Assert.Equal("MUR", CsLayers.ExtractAliasName("Murs (ext] [ALIAS!MUR]"))
+    End Sub
+
     <Fact>
     Public Sub GetFilterSelAll_KeepsOnlySelrevelObjectsOfTheAskedTypes()
         Dim tagged As ObjectId = AddToModel(Db, New Circle(New Point3d(7, 7, 0), Vector3d.ZAxis, 1))
