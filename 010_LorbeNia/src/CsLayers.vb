@@ -1746,7 +1746,7 @@ Public Class CsLayers
                     If LayerTable.Has(LayerName) Then
                         Dim LyerId As ObjectId = LayerTable.Item(LayerName)
                         Dim DwgLayer As LayerTableRecord = Tr.GetObject(LyerId, OpenMode.ForWrite, True)
-                        If DwgLayer.IsUsed = False And DwgLayer.IsReadEnabled = False And DwgLayer.IsErased = False Then
+                        If DwgLayer.IsUsed = False And DwgLayer.IsErased = False Then
                             Dim obj As DBObject = DwgLayer
                             obj.Erase()
                             EraseLayer = True

@@ -294,6 +294,17 @@ Public Class LorbeNiaTests
     End Sub
 
     <Fact>
+    Public Sub EraseLayer_ErasesAnUnusedLayerAndKeepsAUsedOne()
+        Dim unused As String = Unique("LN_E_"), used As String = Unique("LN_U_")
+        CsLayers.CreateLayer(unused, 1, False)
+        CsLayers.CreateLayer(used, 1, False)
+        AddToModel(Db, New Line(Point3d.Origin, New Point3d(1, 0, 0)) With {.Layer = used})
+        Assert.True(CsLayers.EraseLayer(unused))
+        Assert.False(CsLayers.ExistLayer(unused))
+        Assert.False(CsLayers.EraseLayer(used))
+    End Sub
+
+    <Fact>
     Public Sub GetFilterSelAll_KeepsOnlySelrevelObjectsOfTheAskedTypes()
         Dim tagged As ObjectId = AddToModel(Db, New Circle(New Point3d(7, 7, 0), Vector3d.ZAxis, 1))
         Dim plain As ObjectId = AddToModel(Db, New Circle(New Point3d(8, 8, 0), Vector3d.ZAxis, 1))
