@@ -304,15 +304,22 @@ Public Class CsSymProperties
                                 CurPrpColl.RemoveAt(i)
                             Next
                         Case (CurPrpColl.Count >= 1 AndAlso CurPrpColl.Count <= (StartIndexProperties - 1))
-                            ' The assignment shares the object, so the Adds below also append to
-                            ' NewPrpColl itself. Stored data with 1 to 99 items loses its own
-                            ' header, which is replaced by NewPrpColl's.
+                            ' Stored data with 1 to 99 items loses its own header, which is
+                            ' replaced by NewPrpColl's.
                             CurPrpColl = NewPrpColl
                     End Select
 
                 Case Else
                     CurPrpColl = NewPrpColl
             End Select
+            ' The Adds below go to a copy of NewPrpColl, so its header stays as it is for the next
+            ' call.
+            If CurPrpColl Is NewPrpColl Then
+                CurPrpColl = New PropertiesColl
+                For Each Item As PropertiesItem In NewPrpColl
+                    CurPrpColl.Add(Item)
+                Next
+            End If
 
             '------------------------------Ajout des properties
             'Liste des propriétés à ajouter

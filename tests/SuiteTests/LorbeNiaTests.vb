@@ -200,6 +200,19 @@ Public Class LorbeNiaTests
         Assert.Equal("63", New CsSymProperties().GetAtProperties(id).Key("Diamètre").Data)
     End Sub
 
+    ''' <summary>One CsSymProperties writing the properties of two new objects gives each only its own.</summary>
+    <Fact>
+    Public Sub SymProperties_SameInstanceWritesEachObjectOnlyItsOwnProperties()
+        Dim csp As New CsSymProperties()
+        For Each d As String In {"63", "75"}
+            Dim id As ObjectId = AddToModel(Db, New Line(Point3d.Origin, New Point3d(5, 0, 0)))
+            Dim prps As New PropertiesColl
+            prps.Add(New PropertiesItem("Diamètre", d, DxfCode.Text, ""))
+            Assert.True(csp.SetAtProperties(id, prps))
+            Assert.Equal(d, New CsSymProperties().GetAtProperties(id).Cast(Of PropertiesItem)().Single().Data)
+        Next
+    End Sub
+
     ''' <summary>An object's list of references, read and written back after an edit (as SSGETREFERENCE does on
     ''' OK), keeps the base name that each reference carries.</summary>
     <Fact>
