@@ -375,9 +375,9 @@ Public Class CsDynBlocks
                 Dim blkTblRec As BlockTableRecord = DirectCast(tr.GetObject(
                     BlockRef.BlockTableRecord.ConvertToRedirectedId, OpenMode.ForRead, False), BlockTableRecord)
 
-                ' Only references to a *U record are reported as dynamic. A reference that points
-                ' straight at a named record returns False with that name, even if the record is a
-                ' dynamic definition.
+                ' A reference to a *U record is reported as dynamic with the name of its dynamic
+                ' definition. A reference that points straight at a named record gives that name,
+                ' and is dynamic when the record is a dynamic definition.
                 If Microsoft.VisualBasic.Left(blkTblRec.Name, 2) = "*U" Then
                     ' If not Anonymous block && blockname is a static block
                     Dim blkObjId As ObjectId = BlockRef.DynamicBlockTableRecord
@@ -387,6 +387,7 @@ Public Class CsDynBlocks
                     IsDynamicBlock = True
                 Else
                     BlocName = blkTblRec.Name
+                    IsDynamicBlock = blkTblRec.IsDynamicBlock
                 End If
                 ' If an exception is caught, BlocName keeps the value the caller passed in and the
                 ' result is False.

@@ -154,6 +154,20 @@ Public Class LorbeNiaTests
         Assert.Equal(CShort(3), CsLayers.GetLayerIndexColor(opts.LayerName, 7))
     End Sub
 
+    ''' <summary>A reference whose dynamic properties were never changed points straight at the named definition,
+    ''' and is dynamic.</summary>
+    <Fact>
+    Public Sub IsDynamicBlock_ReferenceToTheNamedDefinitionIsDynamic()
+        Dim name As String = Unique("LN_DN_")
+        Dim prop As New BlockPropertyDefinition()
+        prop.PropertyName = "Longueur"
+        Dim br As New BlockReference(Point3d.Origin, AddBlock(Db, name, New Line(Point3d.Origin, New Point3d(1, 0, 0)), prop))
+        AddToModel(Db, br)
+        Dim blocName As String = Nothing
+        Assert.True(CsDynBlocks.IsDynamicBlock(br, blocName))
+        Assert.Equal(name, blocName)
+    End Sub
+
     <Fact>
     Public Sub InsertDynBlock_CancelledPlacementLeavesNoBlock()
         Dim name As String = Unique("LN_CAN_")
