@@ -383,8 +383,8 @@ Partial Public Class CFCadNorm
             Case "CtxChangeLineWeigth"
                 If Grid.Selected.Rows.Count > 0 Then
                     Dim FormLineW As New CFLineWeightDlg
-                    ' The dialog starts at -3. If it is not closed with OK, the value stays -3 and
-                    ' is still written to every selected row.
+                    ' The dialog starts at -3. The selected rows change only when it is closed
+                    ' with OK.
                     Dim LineWeigthIndex As Integer = -3
                     With FormLineW
                         'Get Form Arguments
@@ -394,11 +394,13 @@ Partial Public Class CFCadNorm
                         If .DialogResult = Windows.Forms.DialogResult.OK Then LineWeigthIndex = .LineWeigth
                     End With
 
-                    Grid.EventManager.AllEventsEnabled = False
-                    For Each TestRow As UltraGridRow In Grid.Selected.Rows
-                        TestRow.Cells("LineWeight").Value = LineWeigthIndex
-                    Next
-                    Grid.EventManager.AllEventsEnabled = True
+                    If FormLineW.DialogResult = Windows.Forms.DialogResult.OK Then
+                        Grid.EventManager.AllEventsEnabled = False
+                        For Each TestRow As UltraGridRow In Grid.Selected.Rows
+                            TestRow.Cells("LineWeight").Value = LineWeigthIndex
+                        Next
+                        Grid.EventManager.AllEventsEnabled = True
+                    End If
                     RefreshGridsDb(False)
                 End If
 
@@ -579,11 +581,13 @@ Partial Public Class CFCadNorm
                         If .DialogResult = Windows.Forms.DialogResult.OK Then LineWeigthIndex = .LineWeigth
                     End With
 
-                    Grid.EventManager.AllEventsEnabled = False
-                    For Each TestRow As UltraGridRow In Grid.Selected.Rows
-                        TestRow.Cells("LineWeight").Value = LineWeigthIndex
-                    Next
-                    Grid.EventManager.AllEventsEnabled = True
+                    If FormLineW.DialogResult = Windows.Forms.DialogResult.OK Then
+                        Grid.EventManager.AllEventsEnabled = False
+                        For Each TestRow As UltraGridRow In Grid.Selected.Rows
+                            TestRow.Cells("LineWeight").Value = LineWeigthIndex
+                        Next
+                        Grid.EventManager.AllEventsEnabled = True
+                    End If
                     RefreshGridsDb(False)
                 End If
 

@@ -122,6 +122,23 @@ Public Class RenteNorTests
         End Using
     End Sub
 
+    ''' <summary>The database list's "Change l'épaisseur de ligne" on every alias, cancelled, leaves their line weights.</summary>
+    <Fact>
+    Public Sub CadNorm_LineWeightCancelled_KeepsTheRowsWeights()
+        Using Frm As New CFCadNorm With {.FormShowMode = frmShowMode.OpenForm}
+            Frm.DataSetDb = CadNormData("CH", "EU")
+            For Each Row In Frm.DataSetDb.CadNorm_Alias : Row.LineWeight = 50 : Next
+            Drive(Frm, Sub()
+                           Dim Grid = Find(Of Control)(Frm, "GridDbAlias")
+                           For Each Item In {"CtxSelAll", "CtxChangeLineWeigth"}
+                               SelrevelTestData.PointerClick(Grid, 100, 150, 3)
+                               Grid.ContextMenuStrip.Items(Item).PerformClick()
+                           Next
+                       End Sub, DialogResult.Cancel)
+            Assert.Equal({50S, 50S}, Frm.DataSetDb.CadNorm_Alias.Select(Function(R) R.LineWeight).ToArray())
+        End Using
+    End Sub
+
     ''' <summary>The toolbar macro of an alias ends with the CadNorm type letter.</summary>
     <Fact>
     Public Sub CadNormDlgCmd_MacroEndsWithTheTypeLetter()
