@@ -576,6 +576,9 @@ Partial Public Class CFChSolDefProperties
         SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSCHSOL",
                    "InsLayerName", m_InsLayerName, False)
 
+        SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSCHSOL",
+                   "InsAliasName", m_InsAliasName, False)
+
         SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCHSOL",
                    "OptInsToLayer", OptInsToLayer.Checked, False)
 
