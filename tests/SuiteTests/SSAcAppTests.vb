@@ -265,9 +265,9 @@ Public Class SSAcAppTests
         Select(Function(N) GetType(CsApplication).GetProperty(N, BindingFlags.NonPublic Or BindingFlags.Static)).ToArray()
 
     ''' <summary>Runs Body with 027's data servers made afresh on the test's databases (Seed fills them first) by
-    ''' CsApplication.InitDatas, as its start does (with Setup, on the data of setup.sh); the servers held before are put
-    ''' back afterwards.</summary>
-    Friend Shared Sub OnData(Body As Action(Of SelrevelTestData), Optional Seed As Action(Of SelrevelTestData) = Nothing, Optional Setup As Boolean = False)
+    ''' CsApplication.InitDatas, as its start does (with Setup, on the data of setup.sh), which returns Loads; the servers
+    ''' held before are put back afterwards.</summary>
+    Friend Shared Sub OnData(Body As Action(Of SelrevelTestData), Optional Seed As Action(Of SelrevelTestData) = Nothing, Optional Setup As Boolean = False, Optional Loads As Boolean = True)
         Using Data As New SelrevelTestData(Setup)
             Seed?.Invoke(Data)
             Dim SavedFields = ServerFields.Select(Function(F) F.GetValue(Nothing)).ToArray()
@@ -275,7 +275,7 @@ Public Class SSAcAppTests
             For Each F In ServerFields : F.SetValue(Nothing, Nothing) : Next
             For Each P In AppServers : P.SetValue(Nothing, Nothing) : Next
             Try
-                Assert.True(CsApplication.InitDatas())
+                Assert.Equal(Loads, CsApplication.InitDatas())
                 Body(Data)
             Finally
                 For i = 0 To ServerFields.Length - 1 : ServerFields(i).SetValue(Nothing, SavedFields(i)) : Next
@@ -316,6 +316,16 @@ Public Class SSAcAppTests
             Return String.Join(" ", Enumerable.Range(0, P.NumberOfVertices).Select(Function(i) P.GetPoint2dAt(i).X & "," & P.GetPoint2dAt(i).Y))
         End Using
     End Function
+
+    ''' <summary>027's start on a data file that is not a database: InitDatas reports the failure (its boxes) and returns
+    ''' False, so that the start goes on to its object types and events.</summary>
+    <Fact>
+    Public Sub InitDatas_OnAFileThatIsNotADatabase_ReturnsFalse()
+        Using SelrevelTestData.AnswerBoxes(DialogResult.OK)
+            OnData(Sub(Data)
+                   End Sub, Sub(Data) File.WriteAllText(Data.DataBase, New String("x"c, 4096)), Loads:=False)
+        End Using
+    End Sub
 
     ''' <summary>SSAPPINFOS: CFAcAppInfos shows the data sources 027 loaded and the host's version.</summary>
     <Fact>

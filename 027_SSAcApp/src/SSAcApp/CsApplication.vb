@@ -388,7 +388,7 @@ Namespace SSAcApp
                 End If
                 RetVal = True
 
-            Catch ex As Autodesk.AutoCAD.Runtime.Exception
+            Catch ex As System.Exception
                 LcEd.WriteMessage(vbCrLf & "InitDatas Error")
                 MessageBox.Show("Erreur lors de l'initialisation des datas !." & vbCrLf & ex.Message, "InitDatas", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try

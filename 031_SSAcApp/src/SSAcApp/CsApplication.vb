@@ -289,7 +289,7 @@ Public Class CsApplication
     Friend Shared m_Tarif As String
     ''' <summary>
     ''' Each shared server is filled only once, guarded by its loaded flag. Returns True only if
-    ''' every step ran without a caught runtime exception.
+    ''' every step ran without an exception.
     ''' </summary>
     Shared Function InitDatas() As Boolean
         Dim Flg As Boolean
@@ -328,7 +328,7 @@ Public Class CsApplication
                 m_Tarif = ObjCatalogueServer.Tarif
             End If
             Flg = True
-        Catch ex As Autodesk.AutoCAD.Runtime.Exception
+        Catch ex As System.Exception
             Ed.WriteMessage(vbCrLf & "InitDatas Error")
             MessageBox.Show("Erreur lors de l'initialisation des datas !." & vbCrLf & ex.Message, "InitDatas", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
