@@ -484,6 +484,20 @@ Public Class SSAcAppTests
                End Sub,
                Sub(Data) SelrevelTestData.MakeDb(Data.DataBase, "PrpObjectType.sql"))
     End Sub
+
+    ''' <summary>In a drawing in centimetres, SSUPDOBJECT (Tous, answered Yes) keeps the length of a PEX pipe in metres,
+    ''' as SSPEXSET16 wrote it: 1050 cm gives 10.5.</summary>
+    <Fact>
+    Public Sub UpdateObjects_LengthFollowsTheDrawingUnits()
+        OnData(Sub(Data)
+                   Db.Insunits = UnitsValue.Centimeters
+                   Dim Ids = NewPolylines(1)
+                   Run("SSPEXSET16", {HandleList(Ids), ""})
+                   Run("SSUPDOBJECT", {"Tous"})
+                   Assert.Equal(10.5, CsSymInformations.GetInformations(Ids(0)).PrpLongueur, 2)
+               End Sub,
+               Sub(Data) SelrevelTestData.MakeDb(Data.DataBase, "PrpObjectType.sql"))
+    End Sub
     ''' <summary>SSUPDOBJECT (Tous, answered Yes) over a PEX pipe and a polyline that carries a PEX information record
     ''' but no properties: the pipe's length is still brought up to date once the polyline is longer.</summary>
     <Fact>

@@ -400,15 +400,14 @@ Public Class CsObjProperties
 
                         If TypeOf Ent Is Polyline Then
                             Dim pline As Polyline = trans.GetObject(ObjId, OpenMode.ForRead)
-                            ' No scale factor is applied here, unlike GetProperties, so both give
-                            ' the same value only when GetScaleFactor returns 1. For example,
-                            ' 12340 drawing units gives 12.34.
-                            Lc = Math.Round((CsPolyline.GetLwLength(pline) / 1000), 2)
+                            ' As in GetProperties, the length is divided by 1000 and by the drawing
+                            ' scale. For example, 12340 drawing units with scale 1 gives 12.34.
+                            Lc = Math.Round((CsPolyline.GetLwLength(pline) / 1000 / CsAcFunctions.GetScaleFactor), 2)
                         End If
 
                         If TypeOf Ent Is Spline Then
                             Dim spline As Spline = trans.GetObject(ObjId, OpenMode.ForRead)
-                            Lc = Math.Round((CsSpline.GetSplineLength(spline) / 1000), 2)
+                            Lc = Math.Round((CsSpline.GetSplineLength(spline) / 1000 / CsAcFunctions.GetScaleFactor), 2)
                         End If
                         trans.Commit()
                     End Using

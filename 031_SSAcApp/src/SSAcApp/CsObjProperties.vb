@@ -323,12 +323,12 @@ Public Class CsObjProperties
             LwLenght = 0
             Dim ent As Entity = Trans.GetObject(ObjId, OpenMode.ForRead, False)
             If TypeOf ent Is Polyline Then
-              ' Unlike GetProperties, this length is divided by 1000 only, without the drawing
-              ' scale factor.
-              LwLenght = Math.Round(CsPolyline.GetLwLength(Trans.GetObject(ObjId, OpenMode.ForRead, False)) / 1000, 2)
+              ' As in GetProperties, this length is divided by 1000 and by the drawing scale
+              ' factor.
+              LwLenght = Math.Round(CsPolyline.GetLwLength(Trans.GetObject(ObjId, OpenMode.ForRead, False)) / (1000 * CsAcFunctions.GetScaleFactor()), 2)
             End If
             If TypeOf ent Is Spline Then
-              LwLenght = Math.Round(CsSpline.GetSplineLength(Trans.GetObject(ObjId, OpenMode.ForRead, False)) / 1000, 2)
+              LwLenght = Math.Round(CsSpline.GetSplineLength(Trans.GetObject(ObjId, OpenMode.ForRead, False)) / (1000 * CsAcFunctions.GetScaleFactor()), 2)
             End If
             Trans.Commit()
           Catch Ex As Autodesk.AutoCAD.Runtime.Exception
