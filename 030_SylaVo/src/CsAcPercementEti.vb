@@ -84,7 +84,7 @@ Public Class CsAcPercementEti
 
                         If ObjId.IsValid And Not ObjId.IsErased And Not ObjId.IsEffectivelyErased Then
 
-                            Dim AcEnt As Entity = CType(AcTrans.GetObject(ObjId, OpenMode.ForWrite, False), Entity)
+                            Dim AcEnt As Entity = CType(AcTrans.GetObject(ObjId, OpenMode.ForRead, False), Entity)
 
                             If TypeOf AcEnt Is MLeader Then
 
@@ -394,7 +394,7 @@ Public Class CsAcPercementEti
 
                     If Not ObjId.IsErased And ObjId.IsValid Then
 
-                        Dim AcEnt As Entity = CType(AcTrans.GetObject(ObjId, OpenMode.ForWrite, False), Entity)
+                        Dim AcEnt As Entity = CType(AcTrans.GetObject(ObjId, OpenMode.ForRead, False), Entity)
 
                         If TypeOf AcEnt Is MLeader Then
 
@@ -407,6 +407,7 @@ Public Class CsAcPercementEti
                                 Dim BlockPos As Point3d = AcMleader.BlockPosition
                                 ' Setting Scale on the entity overrides the style scale for this
                                 ' tag only.
+                                AcMleader.UpgradeOpen()
                                 AcMleader.Scale = ScaleEti
                                 ObjIdColl.Add(ObjId)
                             End If
