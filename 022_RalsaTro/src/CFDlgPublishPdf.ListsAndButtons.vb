@@ -142,7 +142,13 @@ Partial Public Class CFDlgPublishPdf
                 Dim layoutItem As PublishLayoutItem = m_LayoutsColl.Key(itm.Key)
                 If layoutItem IsNot Nothing Then
                     layoutItem.TypeFolderName = CStr(itm.SubItems("TypeFolderName").Value)
-                    layoutItem.FileName = CStr(itm.SubItems("FileName").Value)
+                    ' The cell shows the base name with the ".pdf" and, with the option on, the
+                    ' layout suffix that InitList and SetIncludeLayoutName add. Both are taken off,
+                    ' so FileName keeps the base name that those two build the cell from.
+                    Dim fileName As String = CStr(itm.SubItems("FileName").Value)
+                    If fileName.EndsWith(".pdf", StringComparison.OrdinalIgnoreCase) Then fileName = fileName.Substring(0, fileName.Length - 4)
+                    If m_IncludeLayoutName AndAlso fileName.EndsWith(" - " & itm.Text) Then fileName = fileName.Substring(0, fileName.Length - itm.Text.Length - 3)
+                    layoutItem.FileName = fileName
                 End If
             End If
         Next
