@@ -527,7 +527,8 @@ Public Class GarriViaTests
 
     ''' <summary>Behind SSCADNORM's check, the form set up as the command sets it: the form's Appliquer
     ''' hands the new alias to the module's DataUpdated handler, which writes it to the data base; the module's
-    ''' Appliquer handler writes the drawing's list to its Xrecord and gives the drawing's layer the alias's colour.</summary>
+    ''' Appliquer handler writes the drawing's list to its Xrecord, gives the drawing's layer the alias's colour and
+    ''' hands the form back its success flag.</summary>
     <Fact>
     Public Sub CadNorm_DataUpdatedAndAppliquer_WriteTheDataBaseAndTheLayers()
         EnsureLoaded()
@@ -549,7 +550,9 @@ Public Class GarriViaTests
                              End Using
                              Assert.Equal(1L, CLng(SelrevelTestData.Scalar(Data.DataBase, "SELECT COUNT(*) FROM CadNorm_Alias WHERE AliasName = ?", "CN_" & Name)))
 
-                             Handler("ObjAwCadNorm_Appliquer").Invoke(Nothing, {Frm, False})
+                             Dim Args() As Object = {Frm, False}
+                             Handler("ObjAwCadNorm_Appliquer").Invoke(Nothing, Args)
+                             Assert.True(CBool(Args(1)))
                          Finally
                              AcCommands.ObjAwCadNorm = Nothing
                          End Try
