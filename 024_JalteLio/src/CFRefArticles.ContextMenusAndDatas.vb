@@ -353,7 +353,8 @@ Partial Public Class CFRefArticles
 
     ''' <summary>
     ''' The key order FolderPath, DwgName, Tarif, NoArticle must match the table's primary key
-    ''' column order. Contains searches the whole table.
+    ''' column order. Find searches the whole table; a row edited in place finds itself, which is
+    ''' no duplicate.
     ''' </summary>
     Private Function ExistArticle(ByVal iRow As TelreNex.DsPinsert.pIns_Reference_ArticleRow) As Boolean
         Dim PkArticles(3) As Object
@@ -362,7 +363,8 @@ Partial Public Class CFRefArticles
         PkArticles(2) = iRow.Tarif
         PkArticles(3) = iRow.NoArticle
 
-        Return Me.Ds_Pinsert.pIns_Reference_Article.Rows.Contains(PkArticles)
+        Dim Found As DataRow = Me.Ds_Pinsert.pIns_Reference_Article.Rows.Find(PkArticles)
+        Return Found IsNot Nothing AndAlso Found IsNot iRow
 
     End Function
 

@@ -482,6 +482,20 @@ Public Class JalteLioTests
         Assert.True(CBool(SelrevelTestData.Scalar(Data.DataBase, "SELECT [NoPrincipal]" & Where, "..\Sanitaire\Coudes", "Coude 45 DN50.dwg", "361.045")))
     End Sub
 
+    <Fact>
+    Public Sub QuantityOfAnExistingReference_IsSaved()
+        OpenBrowser()
+        SelectFile("Coude 88.5 DN50.dwg")
+        Using SelrevelTestData.OnDialog(Of CFRefArticles)(Sub(D)
+                                                              SelrevelTestData.TypeIn(SelrevelTestData.Find(Of UltraGrid)(D, "GridArticle"), 0, "Qte", "3")
+                                                              D.DialogResult = DialogResult.OK
+                                                          End Sub)
+            ClickMenu("CtxReference")
+        End Using
+        Assert.DoesNotContain(Messages, Function(M) M.StartsWith("Nouvel Article"))
+        Assert.Equal(3.0, CDbl(SelrevelTestData.Scalar(Data.DataBase, "SELECT [Qte] FROM [pIns_Reference_Article] WHERE [DwgName] = ? AND [NoArticle] = ?", "Coude 88.5 DN50.dwg", "361.050")))
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Closer.Dispose()
         ' The reference window that the browser keeps for its next opening.
