@@ -25,6 +25,8 @@ Partial Public Class CFInsertSym
       Dim CurDataRow As DataRow = Nothing
       Dim ColKey As Object()
       If ExistMateriel(m_CurCFC, m_CurMateriel, False) = True Then
+        ' A materiel without option row gets one first, as on its selection.
+        SetNewOptMateriel()
         ColKey = New Object(1) {}
         ColKey(0) = m_CurCFC
         ColKey(1) = m_CurMateriel
