@@ -251,8 +251,8 @@ Partial Public Class CFCatalogue
     Private Sub CbTarifToDimension_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CbTarifToDimension.SelectionChanged
         Dim tmpcb As Infragistics.Win.UltraWinEditors.UltraComboEditor = CType(sender, Infragistics.Win.UltraWinEditors.UltraComboEditor)
         Dim ValoLigne As TelreNex.DsCatalogue.Article_DimensionRow
-        ' A selection without a list object resets the EDV field to 0.
-        If tmpcb.SelectedItem.ListObject IsNot Nothing Then
+        ' A selection without an item or list object resets the EDV field to 0.
+        If tmpcb.SelectedItem IsNot Nothing AndAlso tmpcb.SelectedItem.ListObject IsNot Nothing Then
             ValoLigne = CType(CType(tmpcb.SelectedItem.ListObject, DataRowView).Row, TelreNex.DsCatalogue.Article_DimensionRow)
             ChpRecalculePrix_NoEDV.Value = ValoLigne.EDV
         Else
