@@ -1456,7 +1456,8 @@ Public Class CsEuTpeInsert
 
                 Dim EuTpeId As ObjectId
 
-                For Each EuTpeId In m_EuTpeIds
+                ' A copy is walked, so that removing an erased pipe below skips none.
+                For Each EuTpeId In m_EuTpeIds.Cast(Of ObjectId)().ToArray()
 
                     If EuTpeId.IsValid And Not EuTpeId.IsErased And Not EuTpeId.IsEffectivelyErased Then
 

@@ -325,6 +325,18 @@ Public Class TellaLiaTests
         Assert.Equal(CsEuTpeXrecord.GetXrdTpeInfos(A).NoTroncon - 1, CsEuTpeXrecord.GetXrdTpeInfos(B).NoTroncon)
     End Sub
 
+    ''' <summary>SSINSTPEP after a pipe of the session was erased: the new pipe takes the number after the
+    ''' highest in use, not 1.</summary>
+    <Fact>
+    Public Sub InsertPipe_AfterAnErasedPipe_TakesTheNextNumber()
+        Run("SSCHANGETRONCON", Hex(InsertPipe(0, 1000, 16000)), "990")
+        Dim Erased As ObjectId = InsertPipe(0, 1000, 16500)
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Tr.GetObject(Erased, OpenMode.ForWrite).Erase() : Tr.Commit()
+        End Using
+        Assert.InRange(CsEuTpeXrecord.GetXrdTpeInfos(InsertPipe(0, 1000, 17000)).NoTroncon, 991, Integer.MaxValue)
+    End Sub
+
     ''' <summary>SSEUTPEREFRESH rewrites the record of every numbered pipe from the current settings
     ''' (here the tariff of the catalogue key) and counts them; SSMAJEUTPE keeps the label link.</summary>
     <Fact>
