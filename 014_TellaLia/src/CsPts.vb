@@ -412,13 +412,15 @@ Public Class CsPts
                     Dim Pts As Entity = DirectCast(tr.GetObject(PtsObjId, OpenMode.ForWrite, False), Entity)
 
                     ' The record is read back by position in GetXrdPts. Index 0 is the diameter as
-                    ' Real, 1 is Klabel as Text, 2 is Kvalue as Real, 3 is the type as Int32. Any
-                    ' change here must keep that order. AsUnion and UnionId are not part of the
-                    ' written record.
+                    ' Real, 1 is Klabel as Text, 2 is Kvalue as Real, 3 is the type as Int32, 4 is
+                    ' AsUnion as Int32 and 5 is UnionId as a soft pointer. Any change here must keep
+                    ' that order.
                     Dim ValuesArray As New ResultBuffer(New TypedValue() {New TypedValue(CInt(DxfCode.Real), ItemPts.Diamètre) _
                                                                       , New TypedValue(CInt(DxfCode.Text), ItemPts.Klabel) _
                                                                       , New TypedValue(CInt(DxfCode.Real), ItemPts.Kvalue) _
-                                                                      , New TypedValue(CInt(DxfCode.Int32), Convert.ToInt32(ItemPts.PtsTypePe))})
+                                                                      , New TypedValue(CInt(DxfCode.Int32), Convert.ToInt32(ItemPts.PtsTypePe)) _
+                                                                      , New TypedValue(CInt(DxfCode.Int32), Convert.ToInt32(ItemPts.AsUnion)) _
+                                                                      , New TypedValue(CInt(DxfCode.SoftPointerId), ItemPts.UnionId)})
 
                     ' Création de l'Xrecord
                     Dim Xr As New Xrecord With {.Data = ValuesArray}
@@ -493,9 +495,9 @@ Public Class CsPts
 
                                         ' A record counts as valid only if its first value is a
                                         ' Real. With two values only the diameter is read. Klabel
-                                        ' and Kvalue need at least three values, and the type
-                                        ' needs four, so shorter records fall back to empty, zero
-                                        ' and None.
+                                        ' and Kvalue need at least three values, the type needs
+                                        ' four and the union six, so shorter records fall back to
+                                        ' empty, zero and None.
                                         If PtsInfos(0).TypeCode = CInt(DxfCode.Real) Then
                                             m_PtsItem.Diamètre = CType(PtsInfos(0).Value, Double)
                                             m_PtsItem.Klabel = ""
@@ -506,6 +508,12 @@ Public Class CsPts
                                                 m_PtsItem.Kvalue = CType(PtsInfos(2).Value, Double)
                                                 If PtsInfos.Length > 3 Then
                                                     m_PtsItem.PtsTypePe = CType(PtsInfos(3).Value, EuPeTypePe)
+                                                End If
+                                                If PtsInfos.Length > 5 Then
+                                                    m_PtsItem.AsUnion = CType(PtsInfos(4).Value, Int32) <> 0
+                                                    m_PtsItem.UnionId = CType(PtsInfos(5).Value, ObjectId)
+                                                    m_AsUnion = m_PtsItem.AsUnion
+                                                    m_UnionId = m_PtsItem.UnionId
                                                 End If
                                             End If
                                             m_AsInformations = True

@@ -420,6 +420,20 @@ Public Class TellaLiaTests
         Assert.Contains("TypePe : PeSilent" & vbLf & "Diamètre : 125", Out.Replace(vbCr, ""))
     End Sub
 
+    ''' <summary>The union that InsertUnion records on a piece's reference point (AsUnion, UnionId, then Update)
+    ''' is read back with the point.</summary>
+    <Fact>
+    Public Sub PtsUpdate_KeepsTheUnion()
+        Dim Piece As ObjectId = InsertPiece(New Point3d(23000, 0, 0), "SSTESTPCEUNION", New PtsItem With {.Diamètre = 110, .Klabel = "K1"})
+        Dim Union As ObjectId = InsertPiece(New Point3d(23500, 0, 0))
+        Dim Pts As New CsPts(Piece, "")
+        Pts.AsUnion = True : Pts.UnionId = Union
+        Pts.Update()
+        Dim Back As New CsPts(Piece, "")
+        Assert.True(Back.AsUnion)
+        Assert.Equal(Union, Back.UnionId)
+    End Sub
+
     ''' <summary>SSMOVE moves the first picked piece so that its reference point lands on the second
     ''' piece's (the first stays open for write in the command's transaction while the second pick reads).</summary>
     <Fact>
