@@ -1391,7 +1391,7 @@ Public Class CsAppEuPe
     ' -------------------------------------------------------------------------
     Private Function MajMleaderTpe(ByVal ScaleEti As Double) As ObjectIdCollection
         ' Covers model space only, and only MLeaders whose style is MLEADER_PRTPE_STYLENAME.
-        ' Every entity in model space is opened for write on the way.
+        ' Entities are read, and only those labels are opened for write.
         Dim Ret As New ObjectIdCollection
         Dim Ed As Editor = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Editor
         Dim Db As Database = WorkingDatabase
@@ -1404,10 +1404,11 @@ Public Class CsAppEuPe
 
                 For Each ObjId As ObjectId In BtModel
                     If ObjId.IsErased = False And ObjId.IsValid Then
-                        Dim Ent As Entity = Tr.GetObject(ObjId, OpenMode.ForWrite, False)
+                        Dim Ent As Entity = Tr.GetObject(ObjId, OpenMode.ForRead, False)
                         If TypeOf Ent Is MLeader Then
                             Dim Mldr As MLeader = Ent
                             If CType(Tr.GetObject(Mldr.MLeaderStyle, OpenMode.ForRead, False), MLeaderStyle).Name = MLEADER_PRTPE_STYLENAME Then
+                                Mldr.UpgradeOpen()
                                 ' The position is read before and written back after the scale
                                 ' change, so each label keeps its place.
                                 Dim Pos As Point3d = Mldr.BlockPosition
