@@ -468,6 +468,27 @@ Public Class TellaLiaTests
         Assert.True(2.5 = Slope, Slope & Out)
     End Sub
 
+    ''' <summary>SSOPTPRTPE with a slope typed that is no number, then Ok: the edited row is still written, and
+    ''' the slope that the pipe commands offer stays as it was.</summary>
+    <Fact>
+    Public Sub OptPrTpe_SlopeNoNumber_StillWritesTheRow()
+        Probe.Terminate()
+        Dim Out As String = Nothing
+        KeepSection("SSPRFPE", Sub() Out = RunDialog("SSOPTPRTPE", "CFOptPrTpe",
+                  Sub(F)
+                      CType(Member(F, "Ds_AcDatas"), DataSet).Tables("Prp_EuTpe").Select("Diamètre = 110")(0)("NoArticle") = "363.998"
+                      Dim Slope As TextBox = Member(F, "ChpPente")
+                      Slope.SelectAll() : Slope.SelectedText = "abc" ' as typed, not yet validated
+                      Try
+                          Member(F, "BtnOk").PerformClick()
+                      Finally
+                          If F.Visible Then F.DialogResult = DialogResult.Cancel ' (Close would check the typed text again)
+                      End Try
+                  End Sub))
+        Assert.True("363.998" = SelrevelTestData.Scalar(Data.DataBase, "SELECT NoArticle FROM Prp_EuTpe WHERE Diamètre = 110"), Out)
+        Assert.Equal(2.0, CsAppEuPe.DefTpePente)
+    End Sub
+
     ''' <summary>SSLAYERSETPRFEU Etiquette makes the network's label layer (CadNorm) and sets it
     ''' current, the colour ByLayer.</summary>
     <Fact>
