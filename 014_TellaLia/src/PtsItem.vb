@@ -68,7 +68,7 @@ Public Class PtsItem
 
     Public Sub New(UcsPosition As Point3d, Diamètre As Double)
         MyBase.New
-        m_WcsPosition = UcsPosition
+        m_UcsPosition = UcsPosition
         m_Diamètre = Diamètre
     End Sub
 

@@ -434,6 +434,12 @@ Public Class TellaLiaTests
         Assert.Equal(Union, Back.UnionId)
     End Sub
 
+    ''' <summary>A PtsItem built from a UCS position and a diameter holds that position as its UCS position.</summary>
+    <Fact>
+    Public Sub PtsItem_New_KeepsTheUcsPosition()
+        Assert.Equal(New Point3d(1, 2, 3), New PtsItem(New Point3d(1, 2, 3), 110).UcsPosition)
+    End Sub
+
     ''' <summary>SSMOVE moves the first picked piece so that its reference point lands on the second
     ''' piece's (the first stays open for write in the command's transaction while the second pick reads).</summary>
     <Fact>
