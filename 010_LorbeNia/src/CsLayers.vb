@@ -1576,7 +1576,7 @@ Public Class CsLayers
                     If LyItm.LayerName.StartsWith("SSYM") Or LyItm.LayerName.StartsWith("SSXREF") Or LyItm.LayerName.StartsWith("SS_XREF") Then
                         Continue For
                     End If
-                    LyItm.LayerNewName = LyItm.LayerName.Replace(FindStart, ReplaceStart)
+                    LyItm.LayerNewName = ReplaceStart & LyItm.LayerName.Substring(FindStart.Length)
                     LyColNew.add(LyItm)
                 End If
             Next

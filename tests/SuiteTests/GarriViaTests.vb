@@ -948,6 +948,27 @@ Public Class GarriViaTests
         End Using
     End Sub
 
+    ''' <summary>SSRENAMELAYERS replaces only the leading SS of a layer name by the prefix: an SS further in the name stays.</summary>
+    <Fact>
+    Public Sub RenameLayers_ReplacesOnlyTheLeadingPrefix()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        LorbeNia.CsXrdVariable.DwgSetVar("DwgPrefix", "LEP_")
+        Dim SavedUse As Boolean = CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UsePreFixLayer", True)
+        Dim S As String = Suffix()
+        Dim Pipe As ObjectId = AddLine("SSGV_BASSE_" & S)
+        Try
+            CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UsePreFixLayer", True)
+            Run("SSRENAMELAYERS")
+        Finally
+            CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UsePreFixLayer", SavedUse)
+        End Try
+
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Assert.Equal("LEP_GV_BASSE_" & S, CType(Tr.GetObject(Pipe, OpenMode.ForRead), Entity).Layer)
+        End Using
+    End Sub
+
     ''' <summary>What the converter's Appliquer runs: the layers of the model are renamed, take the model's
     ''' colour, keep their entities, and the success is shown.</summary>
     <Fact>
