@@ -212,13 +212,16 @@ Public Class CsAppEuPe
     End Sub
     Private Shared Sub ObjDataServer_DataLoad(ByVal sender As Object, ByVal MsgLoading As String) Handles ObjAcDatasServer.DataLoad
     End Sub
+    Private Shared Pm As New ProgressMeter
     Private Shared Sub ObjDataServer_Progress(ByVal sender As Object, ByVal e As DataServerProgressEventArgs) Handles ObjAcDatasServer.Progress
-        Dim Pm As New ProgressMeter
+        ' The servers end each load with a Value of 0.
         If e.InitValue Then
             Pm.Start(e.Message)
             Pm.SetLimit(e.Max)
+        ElseIf e.Value = 0 Then
+            Pm.Stop()
         Else
-            System.Threading.Thread.Sleep(e.Value)
+            Pm.MeterProgress()
         End If
         System.Windows.Forms.Application.DoEvents()
 

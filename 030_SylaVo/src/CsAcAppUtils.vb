@@ -189,6 +189,7 @@ Public Class CsAcAppUtils
 
     Private Shared Sub ObjDataServer_DataLoad(ByVal sender As Object, ByVal MsgLoading As String) Handles ObjAcDatasServer.DataLoad
     End Sub
+    Private Shared mProgress As New ProgressMeter
     ''' <summary>
     ''' Evènements Indicateur de progression
     ''' </summary>
@@ -197,13 +198,14 @@ Public Class CsAcAppUtils
     ''' <remarks></remarks>
     Private Shared Sub ObjDataServer_Progress(ByVal sender As Object, ByVal e As DataServerProgressEventArgs) Handles ObjAcDatasServer.Progress
 
-        Dim mProgress As New ProgressMeter
-
+        ' The servers end each load with a Value of 0.
         If e.InitValue Then
             mProgress.Start(e.Message)
             mProgress.SetLimit(e.Max)
+        ElseIf e.Value = 0 Then
+            mProgress.Stop()
         Else
-            Thread.Sleep(e.Value)
+            mProgress.MeterProgress()
         End If
         System.Windows.Forms.Application.DoEvents()
     End Sub
