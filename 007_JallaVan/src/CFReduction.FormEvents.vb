@@ -376,8 +376,8 @@ Partial Public Class CFReduction
         ' number.
         TrackBar.MaxValue = CInt(m_Diamètre)
         TrackBar.MinValue = CInt(m_Diamètre) * -1
-        ' A above D would fall outside the range, so the bar is set to 0 instead.
-        If m_A <= m_Diamètre Then
+        ' A above D or below -D would fall outside the range, so the bar is set to 0 instead.
+        If m_A <= m_Diamètre And m_A >= m_Diamètre * -1 Then
             TrackBar.Value = CInt(m_A)
         Else
             TrackBar.Value = 0

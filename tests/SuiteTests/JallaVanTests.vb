@@ -35,6 +35,25 @@ Public Class JallaVanTests
         End Using
     End Sub
 
+    ''' <summary>The reducer dialog opens with a saved offset A below -D (the slider's bottom, then a smaller D): its
+    ''' Load ends, the slider at 0 and A kept.</summary>
+    <Fact>
+    Public Sub Reduction_OpensWithAnOffsetBelowMinusD()
+        Const Section As String = CFReduction.REGNET_SECTION_V_COUDE
+        CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "Diamètre", 100)
+        CsRegistre.SetRegDouble(RegRootKey.HKEY_CURRENT_USER, Section, "A", -110)
+        Using Boxes = SelrevelTestData.AnswerBoxes(DialogResult.OK), Frm As New CFReduction
+            Frm.Show()
+            Application.DoEvents()
+            Assert.False(Frm.IsDisposed)
+            Dim Bar = CType(Frm.Controls.Find("TrackBar", True)(0), Infragistics.Win.UltraWinEditors.UltraTrackBar)
+            Assert.Equal(-100, Bar.MinValue)
+            Assert.Equal(0, Bar.Value)
+            Assert.Equal(-110.0, Frm.A)
+            Frm.Close()
+        End Using
+    End Sub
+
     ''' <summary>In the tee dialog's dimension grid, an H0 equal to the edited row's own X1 + X3 is accepted, whatever
     ''' X1 and X3 the dialog's fields hold.</summary>
     <Fact>
