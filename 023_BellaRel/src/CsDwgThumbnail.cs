@@ -314,10 +314,9 @@ namespace BellaRel
                                 // indexed formats indexed, so the palette swap below can apply.
                                 Bitmap iPngBmp = BitmapFromPng(msFileBmp);
                                 Color cPxl = iPngBmp.GetPixel(0, 0);
-                                // The black and white swap is applied whenever a palette exists,
-                                // whatever InvBackColor says. Palette is reassigned because GDI+
-                                // hands out a copy of it.
-                                if (iPngBmp.Palette.Entries.Length > 0)
+                                // With InvBackColor, black and white are swapped when a palette
+                                // exists. Palette is reassigned because GDI+ hands out a copy of it.
+                                if (InvBackColor && iPngBmp.Palette.Entries.Length > 0)
                                     iPngBmp.Palette = InvsBackColor(iPngBmp.Palette);
                                 return iPngBmp;
                             default :
