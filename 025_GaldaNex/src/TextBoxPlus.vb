@@ -945,10 +945,11 @@ Public Class TextBoxPlus
         End If
     End Sub
     ''' <summary>
-    ''' Within this class this replaces the VB IsNumeric. It keeps only digits, "." and "'" and
-    ''' drops every other character, so "12a3" gives "123" and "-5" gives "5". A True result stores
-    ''' the filtered text in m_NumValue, which the conversions and the percent branch then read. On
-    ''' False, m_NumValue keeps its earlier content.
+    ''' Within this class this replaces the VB IsNumeric. It keeps digits, ".", "'", the signs and
+    ''' the exponent "E", skips blanks (and "%" in the percent format), and gives False for any other
+    ''' character, so "12a3" is not numeric and "-5" stays "-5". A True result stores the filtered
+    ''' text in m_NumValue, which the conversions and the percent branch then read. On False,
+    ''' m_NumValue keeps its earlier content.
     ''' </summary>
     Private Function IsNumeric(ByVal StrValue As String) As Boolean
         Dim strnum As String
@@ -962,8 +963,10 @@ Public Class TextBoxPlus
                 Select Case charnum
                     Case "0", "1", "2", "3", "4", "5", "6", "7", "8", "9"
                         strnum &= charnum
-                    Case ".", "'"
+                    Case ".", "'", "-", "+", "E"
                         strnum &= charnum
+                    Case Else
+                        If charnum.Trim <> "" And Not (charnum = "%" And m_FormatType = FormatType.FmPercent) Then Return False
                 End Select
             Next
             If (Not String.IsNullOrEmpty(strnum)) Then

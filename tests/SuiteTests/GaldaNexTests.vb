@@ -32,4 +32,32 @@ Public Class GaldaNexTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub NumericBox_TypedNumberWithALetter_IsRefusedOnLeaving()
+        Using Frm As New Form, Box As New TextBoxPlus With {.Format = TextBoxPlus.FormatType.FmNumeric, .FormatNumType = TextBoxPlus.NumType.NtDouble}, Other As New TextBoxPlus With {.EmptyValide = True, .Top = 40}
+            Box.Value = 2
+            Frm.Controls.AddRange({Box, Other})
+            Frm.Show()
+            SelrevelTestData.TypeText(Box, "1a5")
+            Other.Select()
+            SelrevelTestData.Pump()
+            Assert.Equal("2", Box.Text)
+            Assert.True(Box.Focused)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NumericBox_TypedNegativeNumber_KeepsItsSign()
+        Using Frm As New Form, Box As New TextBoxPlus With {.Format = TextBoxPlus.FormatType.FmNumeric, .FormatNumType = TextBoxPlus.NumType.NtDouble}, Other As New TextBoxPlus With {.EmptyValide = True, .Top = 40}
+            Box.Value = 2
+            Frm.Controls.AddRange({Box, Other})
+            Frm.Show()
+            SelrevelTestData.TypeText(Box, "-1.5")
+            Other.Select()
+            SelrevelTestData.Pump()
+            Assert.Equal("-1.5", Box.Text)
+            Assert.Equal(-1.5, CDbl(Box.Value))
+        End Using
+    End Sub
+
 End Class
