@@ -505,10 +505,13 @@ Partial Public Class CFDlgPublishPdf
         ' changes and those made during load.
         If m_FormLoaded And CbSubDirEq.SelectedIndex <> -1 Then
             SetSubStringValues()
-            ' This needs a selected layout. The item stores the folder type key (DataValue), not
+            ' Only a selected layout takes the folder type; with none selected (every layout
+            ' unchecked) nothing is stored. The item stores the folder type key (DataValue), not
             ' the description shown in the combo.
-            Dim itm As Infragistics.Win.UltraWinListView.UltraListViewItem = LwLayouts.SelectedItems(0)
-            itm.SubItems("TypeFolderName").Value = CbSubDirEq.SelectedItem.DataValue
+            If LwLayouts.SelectedItems.Count > 0 Then
+                Dim itm As Infragistics.Win.UltraWinListView.UltraListViewItem = LwLayouts.SelectedItems(0)
+                itm.SubItems("TypeFolderName").Value = CbSubDirEq.SelectedItem.DataValue
+            End If
             LwLayouts.Refresh()
         End If
     End Sub
