@@ -422,7 +422,7 @@ Partial Public Class CFDlgPublishPdf
     ' ChpPlotFileName_Validated
     Private Sub ChpPlotFileName_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChpPlotFileName.Validated
         Dim fileName As String = ChpPlotFileName.Text
-        If fileName = String.Empty Then
+        If fileName = String.Empty OrElse LwLayouts.SelectedItems.Count = 0 Then
             Return
         End If
         ' EndsWith is case-sensitive whatever Option Compare says, so the case is ignored
@@ -430,7 +430,7 @@ Partial Public Class CFDlgPublishPdf
         If Not fileName.EndsWith(".pdf", StringComparison.OrdinalIgnoreCase) Then
             fileName = fileName & ".pdf"
         End If
-        ' This needs a selected layout. An empty field leaves the layout's file name unchanged.
+        ' An empty field, or no selected layout, leaves the layout's file name unchanged.
         LwLayouts.SelectedItems(0).SubItems("FileName").Value = fileName
     End Sub
 
