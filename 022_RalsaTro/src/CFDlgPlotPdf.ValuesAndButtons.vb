@@ -271,8 +271,8 @@ Partial Public Class CFDlgPlotPdf
         Dim RootNasClient As String = ChpRootNasClient.Text
         Dim IpServerClient As String = ChpIpServerClient.Text
         Dim IpNasClient As String = ChpIpNasClient.Text
-        m_RootPathServerClient = m_RootPathServerClient.Replace(RootServerClient, IpServerClient)
-        m_RootPathNasClient = m_RootPathNasClient.Replace(RootNasClient, IpNasClient)
+        If RootServerClient <> String.Empty Then m_RootPathServerClient = m_RootPathServerClient.Replace(RootServerClient, IpServerClient)
+        If RootNasClient <> String.Empty Then m_RootPathNasClient = m_RootPathNasClient.Replace(RootNasClient, IpNasClient)
         ChpRootPathNas.Text = CsFileFolder.AddDirSep(m_RootPathNasClient)
         ChpRootPathServer.Text = CsFileFolder.AddDirSep(m_RootPathServerClient)
     End Sub

@@ -240,8 +240,8 @@ Partial Public Class CFDlgPublishPdf
         Dim ipNasClient As String = ChpIpNasClient.Text
 
         ' Remplacer le root par l'IP
-        m_RootPathServerClient = m_RootPathServerClient.Replace(rootServerClient, ipServerClient)
-        m_RootPathNasClient = m_RootPathNasClient.Replace(rootNasClient, ipNasClient)
+        If rootServerClient <> String.Empty Then m_RootPathServerClient = m_RootPathServerClient.Replace(rootServerClient, ipServerClient)
+        If rootNasClient <> String.Empty Then m_RootPathNasClient = m_RootPathNasClient.Replace(rootNasClient, ipNasClient)
 
         ChpRootPathNas.Text = MelviBex.CsFileFolder.AddDirSep(m_RootPathNasClient)
         ChpRootPathServer.Text = MelviBex.CsFileFolder.AddDirSep(m_RootPathServerClient)
