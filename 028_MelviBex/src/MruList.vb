@@ -59,7 +59,7 @@ Public Class MruList
             Dim Section As String = m_RegSestion & MruKeyName & m_MruListName
             Dim Path As String = IO.Path.Combine(app_root, Section)
             Try
-                If CsRegistre.ExistKey(RootKey, Path) Then
+                If CsRegistre.ExistFullKey(RootKey, Path) Then
                     Col = CsRegistre.GetRegValues(RootKey, Section)
                     For i = 0 To Col.Count - 1
                         MruList.Add(i, Col(i).ToString)
@@ -84,7 +84,7 @@ Public Class MruList
             Dim Section As String = m_RegSestion & MruKeyName & m_MruListName
             Path = IO.Path.Combine(app_root, Section)
             Try
-                If CsRegistre.ExistKey(RootKey, Path) Then
+                If CsRegistre.ExistFullKey(RootKey, Path) Then
                     KeyIsOk = True
                 Else
                     KeyIsOk = CsRegistre.CreateRegKey(RootKey, app_root, CsFileFolder.RemoveStartDirSep(Section))
@@ -112,7 +112,7 @@ Public Class MruList
             Path = IO.Path.Combine(app_root, Section)
             Try
                 Dim Exist As Boolean
-                If CsRegistre.ExistKey(RootKey, Path) Then
+                If CsRegistre.ExistFullKey(RootKey, Path) Then
                     Exist = True
                 End If
                 If Exist Then
@@ -135,7 +135,7 @@ Public Class MruList
             Dim Section As String = m_RegSestion & MruKeyName & m_MruListName
             Path = IO.Path.Combine(app_root, Section)
             Try
-                If CsRegistre.ExistKey(RootKey, Path) Then
+                If CsRegistre.ExistFullKey(RootKey, Path) Then
                     T = CsRegistre.CountRegValues(RootKey, Section)
                 End If
             Catch ex As Exception

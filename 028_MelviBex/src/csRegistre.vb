@@ -1539,7 +1539,7 @@ Public Class CsRegistre
     Public Shared Function CreateRegKey(ByVal RootKey As RegRootKey, sKeyName As String, sSubKeyName As String) As Boolean
 
         'Pour KEY(sub)
-        If Not ExistKey(RootKey, Path.Combine(sKeyName, sSubKeyName)) Then
+        If Not ExistFullKey(RootKey, Path.Combine(sKeyName, sSubKeyName)) Then
 
             ' True only when the subkey was just created. It is False when the subkey already
             ' exists, when the parent sKeyName (full path from the hive root) cannot be opened, or

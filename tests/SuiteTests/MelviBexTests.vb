@@ -31,6 +31,19 @@ Public Class MelviBexTests
         Assert.False(CsRegistre.ExistValue(RegRootKey.HKEY_CURRENT_USER, TEST_SECTION, Name))
     End Sub
 
+    ''' <summary>CreateRegKey under a full parent path is True when it creates the subkey and False when the subkey exists.</summary>
+    <Fact>
+    Public Sub Registre_CreateRegKey_IsFalseForAnExistingKey()
+        Dim Name As String = "K" & Guid.NewGuid().ToString("N")
+        Dim Parent As String = CsRegistre.GetRegAppRacine(RegRootKey.HKEY_CURRENT_USER)
+        Try
+            Assert.True(CsRegistre.CreateRegKey(RegRootKey.HKEY_CURRENT_USER, Parent, Name))
+            Assert.False(CsRegistre.CreateRegKey(RegRootKey.HKEY_CURRENT_USER, Parent, Name))
+        Finally
+            CsRegistre.DeleteRegSubKey(RegRootKey.HKEY_CURRENT_USER, Parent, Name)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Registre_RegKeyCombine_CollapsesDoubledSeparator()
         Assert.Equal("SOFTWARE\SELRILIN\SELREVEL\SSLAYERS", CsRegistre.RegKeyCombine(CsRegistre.REG_KEY_SELREVEL_KEYNAME, "SSLAYERS"))
