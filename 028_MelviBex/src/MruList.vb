@@ -60,7 +60,7 @@ Public Class MruList
             Dim Path As String = IO.Path.Combine(app_root, Section)
             Try
                 If CsRegistre.ExistFullKey(RootKey, Path) Then
-                    Col = CsRegistre.GetRegValues(RootKey, Section)
+                    Col = CsRegistre.GetRegValues(RootKey, Path)
                     For i = 0 To Col.Count - 1
                         MruList.Add(i, Col(i).ToString)
                     Next

@@ -1434,8 +1434,7 @@ Public Class CsRegistre
     ' Remarques :
     Public Shared Function GetRegValues(ByVal RootKey As RegRootKey, sKeyName As String) As List(Of String)
 
-        ' Despite its name, this returns value names rather than data, and sKeyName is a full path
-        ' from the hive root.
+        ' Returns the data of each value as text, and sKeyName is a full path from the hive root.
         Dim Reg As Microsoft.Win32.RegistryKey = Nothing
         Dim Result As New List(Of String)
 
@@ -1454,7 +1453,7 @@ Public Class CsRegistre
                 If Values.Length > 0 Then
 
                     For I As Integer = 0 To Values.Length - 1
-                        Result.Add(Values(I))
+                        Result.Add(CStr(Reg.GetValue(Values(I))))
                     Next
                 End If
 

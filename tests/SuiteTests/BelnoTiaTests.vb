@@ -50,6 +50,26 @@ Public Class BelnoTiaTests
         End Using
     End Sub
 
+    ''' <summary>A source folder applied in one upgrader is in the source list of the next one (HKCU SSUPGRADER\MRU).</summary>
+    <Fact>
+    Public Sub Upgrader_OffersTheAppliedSourceFolderNextTime()
+        CsRegistre.SetRegSZ(RegRootKey.HKEY_CURRENT_USER, "SSUPGRADER", "PathSourceFiles", Root, False)
+        Using Frm As New CFUpgrader
+            Frm.Show()
+            Application.DoEvents()
+            CType(Frm.Controls.Find("BtnAppliquer", True)(0), Button).PerformClick()
+        End Using
+        Using Frm As New CFUpgrader
+            Frm.Show()
+            Application.DoEvents()
+            Dim Listed As New List(Of String)
+            For Each Itm In CObj(Frm.Controls.Find("CbSourcePath", True)(0)).Items
+                Listed.Add(CStr(Itm.DataValue))
+            Next
+            Assert.Contains(Root, Listed)
+        End Using
+    End Sub
+
     ''' <summary>With the Dwt type chosen, the search lists the templates of the folder instead of the drawings.</summary>
     <Fact>
     Public Sub Upgrader_WithTheDwtType_ListsTheTemplates()
