@@ -1598,9 +1598,9 @@ Public Class CsRegistre
 
             Select Case RootKey
                 Case RegRootKey.HKEY_LOCAL_MACHINE
-                    Reg = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(Path.Combine(CsRegistre.GetRegAppRacine(RootKey), sSubKey), True)
+                    Reg = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(Path.Combine(CsRegistre.GetRegAppRacine(RootKey), sSubKey), False)
                 Case RegRootKey.HKEY_CURRENT_USER
-                    Reg = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Path.Combine(CsRegistre.GetRegAppRacine(RootKey), sSubKey), True)
+                    Reg = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(Path.Combine(CsRegistre.GetRegAppRacine(RootKey), sSubKey), False)
             End Select
 
             If Not Reg Is Nothing Then
