@@ -122,7 +122,7 @@ Public Class CFAcSymCleaner
                     Next
                 End If
                 'Exclus Layers
-                m_ExLayer = CsRegistre.GetRegValues(RegRootKey.HKCU, CFAcSymCleaner.REGNET_SECTION_SSYMPURGE_EXLAY)
+                m_ExLayer = CsRegistre.GetRegValues(RegRootKey.HKCU, CsRegistre.RegKeyCombine(CsRegistre.GetRegAppRacine(RegRootKey.HKCU), CFAcSymCleaner.REGNET_SECTION_SSYMPURGE_EXLAY))
                 If m_ExLayer.Count > 0 Then
                     For Each wStr In m_ExLayer
                         LstLayersExcl.Items.Add(wStr)

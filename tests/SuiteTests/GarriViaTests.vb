@@ -724,6 +724,26 @@ Public Class GarriViaTests
         Assert.Equal("Cote", Read(Of MText)(Inner).Contents)
     End Sub
 
+    ''' <summary>SSYMCLEANER: a layer excluded at OK is in the excluded list when the dialog opens again.</summary>
+    <Fact>
+    Public Sub SymCleaner_ExcludedLayerIsListedAtTheNextOpening()
+        EnsureLoaded()
+        AcStandIn.HostSession.NewDrawing()
+        Using Frm As New CFAcSymCleaner
+            Frm.Show()
+            WinForms.Application.DoEvents()
+            Ctl(Of WinForms.TabControl)(Frm, "Tab").SelectedIndex = 1
+            Ctl(Of WinForms.ListBox)(Frm, "LstLayers").SelectedItem = "0"
+            Ctl(Of WinForms.Button)(Frm, "BtnAdd").PerformClick()
+            Ctl(Of WinForms.Button)(Frm, "BtnOk").PerformClick()
+        End Using
+        Using Frm As New CFAcSymCleaner
+            Frm.Show()
+            WinForms.Application.DoEvents()
+            Assert.Equal(New Object() {"0"}, Ctl(Of WinForms.ListBox)(Frm, "LstLayersExcl").Items.Cast(Of Object).ToArray())
+        End Using
+    End Sub
+
     ''' <summary>SSDWGCLEANER (behind its check, its OK branch on the whole drawing with the dialog's default
     ''' options): the entities go ByLayer and the layers take the grey of the options.</summary>
     <Fact>
