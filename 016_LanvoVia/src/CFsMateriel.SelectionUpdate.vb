@@ -267,9 +267,9 @@ Partial Public Class CFsMateriel
                 .NoCAN = ConvertToSingle(iRow("NoCAN").ToString, 0, 0)
                 .NoArticle = iRow("NoArticle").ToString
                 .Désignation = iRow("Désignation").ToString
-                .Qte = CDbl(iRow("Qte"))
+                .Qte = ConvertToDouble(iRow("Qte").ToString, 1, 1)
                 ' MQte starts equal to Qte and is increased alongside it whenever rows merge.
-                .MQte = CDbl(iRow("Qte"))
+                .MQte = ConvertToDouble(iRow("Qte").ToString, 1, 1)
                 .Unité = iRow("Unité").ToString
                 .EDV = CInt(iRow("EDV"))
                 .Dimension = iRow("Dimension").ToString
@@ -296,14 +296,14 @@ Partial Public Class CFsMateriel
                 .NoCAN = ConvertToSingle(iRow.Cells("NoCAN").Value.ToString, 0, 0)
                 .NoArticle = iRow.Cells("NoArticle").Value.ToString
                 .Désignation = iRow.Cells("Désignation").Value.ToString
-                .Qte = CDbl(iRow.Cells("Qte").Value)
-                .MQte = CDbl(iRow.Cells("Qte").Value)
+                .Qte = ConvertToDouble(iRow.Cells("Qte").Value.ToString, 1, 1)
+                .MQte = ConvertToDouble(iRow.Cells("Qte").Value.ToString, 1, 1)
                 .Unité = iRow.Cells("Unité").Value.ToString
                 .EDV = CInt(iRow.Cells("EDV").Value)
                 .Dimension = iRow.Cells("Dimension").Value.ToString
-                .PrixNet = CSng(iRow.Cells("PrixNet").Value)
-                .PrixBrut = CSng(iRow.Cells("PrixBrut").Value)
-                .PrixPrefab = CSng(iRow.Cells("PrixPrefab").Value)
+                .PrixNet = ConvertToSingle(iRow.Cells("PrixNet").Value.ToString, 0, 0)
+                .PrixBrut = ConvertToSingle(iRow.Cells("PrixBrut").Value.ToString, 0, 0)
+                .PrixPrefab = ConvertToSingle(iRow.Cells("PrixPrefab").Value.ToString, 0, 0)
                 .PrixTotal = ConvertToSingle(iRow.Cells("PrixTotal").Value.ToString, 0, 0)
             End With
             Return NewDetailRow

@@ -274,6 +274,33 @@ Public Class LanvoViaTests
         End Using
     End Sub
 
+    ''' <summary>A saved reference with empty price and quantity cells, selected, then the lists rebuilt from the
+    ''' selected rows: its article goes to the material list, priced 0, with the quantity 1 of an empty one.</summary>
+    <Fact>
+    Public Sub ListsFromTheSelection_TakeAReferenceWithNoPriceNorQuantity()
+        Using Data As New SelrevelTestData(), Box As New Boxes
+            Data.SetValue("SSMATERIEL", "OptSetListe", 1)
+            Dim H As New Host
+            Dim NoPrice = H.Picked("S1", 0, 17, "SELREVEL", "T-300", 2)
+            NoPrice.SetPrixNetNull() : NoPrice.SetPrixBrutNull() : NoPrice.SetPrixPrefabNull() : NoPrice.SetQteNull()
+            H.Seed("S1", NoPrice)
+            H.Open()
+            Using Frm = H.Frm
+                Frm.Show()
+                Pump()
+                Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Frm, "GridAcReference").Rows(0).Selected = True
+                Using SelrevelTestData.OnDialog(Of CFdlgSetMatListe)(Sub(D) Ctl(Of Infragistics.Win.Misc.UltraButton)(D, "BtnOk").PerformClick())
+                    Press(Frm, "BtnMajMat")
+                End Using
+                Navigate(Frm, "BdnSaveItem")
+                Assert.True(Box.Texts.Count = 0, String.Join(" | ", Box.Texts))
+            End Using
+            Assert.Equal(1L, Count(Data.DataBase, "sMat_Materiel", "S1"))
+            Assert.Equal(0.0, CDbl(SelrevelTestData.Scalar(Data.DataBase, "SELECT [PrixNet] FROM [sMat_Materiel] WHERE [NoSortie] = ? AND [NoArticle] = ?", "S1", "T-300")))
+            Assert.Equal(1.0, CDbl(SelrevelTestData.Scalar(Data.DataBase, "SELECT [Qte] FROM [sMat_Materiel] WHERE [NoSortie] = ? AND [NoArticle] = ?", "S1", "T-300")))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Prices_AreReadFromTheCatalogue()
         Using Data As New SelrevelTestData(), Box As New Boxes
