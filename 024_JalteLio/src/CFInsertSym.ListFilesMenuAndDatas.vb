@@ -91,10 +91,15 @@ Partial Public Class CFInsertSym
                                 ' The new name is placed in the source file's own folder, which
                                 ' ends with a separator.
                                 Dim DestFile As String = .FileName & ResultText
-                                ' File.Move throws if DestFile already exists. The list is
-                                ' refreshed only after a successful move.
-                                System.IO.File.Move(SourceFile, DestFile)
-                                DwgFilesList(m_GetRef, False, FilterFile.AllRef)
+                                ' File.Move throws if DestFile already exists or the name is not
+                                ' valid: a message is shown, and the list is refreshed only after a
+                                ' successful move.
+                                Try
+                                    System.IO.File.Move(SourceFile, DestFile)
+                                    DwgFilesList(m_GetRef, False, FilterFile.AllRef)
+                                Catch Ex As Exception
+                                    MessageBox.Show("Une Erreur c'est produite lors du renommage du symbole !.", "Renommer un Symbole", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                End Try
                             End If
                         End If
                     End If

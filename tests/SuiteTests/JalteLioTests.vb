@@ -361,6 +361,22 @@ Public Class JalteLioTests
     End Sub
 
     <Fact>
+    Public Sub RenameOfASymbol_ToANameHoldingASlash_IsReportedAndKeepsTheFile()
+        OpenBrowser()
+        SelectFile("Coude 45 DN50.dwg")
+        Using SelrevelTestData.OnDialog(Of CFDlgInsert)(Sub(D)
+                                                            Dim NewName = SelrevelTestData.Find(Of Control)(D, "ChpDialogue1")
+                                                            NewName.Focus() : NewName.Text = "Coude 45 DN50/40"
+                                                            SelrevelTestData.Find(Of Control)(D, "BtnOk").Focus()
+                                                            SelrevelTestData.Find(Of Infragistics.Win.Misc.UltraButton)(D, "BtnOk").PerformClick()
+                                                        End Sub)
+            ClickMenu("CtxRenommer")
+        End Using
+        Assert.Equal({"Renommer un Symbole: Une Erreur c'est produite lors du renommage du symbole !."}, Messages)
+        Assert.True(File.Exists(Path.Combine(Library, "Coude 45 DN50.dwg")))
+    End Sub
+
+    <Fact>
     Public Sub DeleteOfASymbol_RemovesItsFileAfterTheQuestion()
         OpenBrowser()
         SelectFile("Coude 45 DN50.dwg")
