@@ -17,30 +17,18 @@ Public Class GaldaNexTests
         End Using
     End Sub
 
-    <Fact>
-    Public Sub NumericBox_TypedTextThatDoesNotConvert_IsRefusedOnLeaving()
+    <Theory>
+    <InlineData("1.2.3")>
+    <InlineData("1a5")>
+    Public Sub NumericBox_TypedTextThatDoesNotConvert_IsRefusedOnLeaving(Typed As String)
         Using Frm As New Form, Box As New TextBoxPlus With {.Format = TextBoxPlus.FormatType.FmNumeric, .FormatNumType = TextBoxPlus.NumType.NtDouble}, Other As New TextBoxPlus With {.EmptyValide = True, .Top = 40}
             Box.Value = 2
             Frm.Controls.AddRange({Box, Other})
             Frm.Show()
-            SelrevelTestData.TypeText(Box, "1.2.3")
+            SelrevelTestData.TypeText(Box, Typed)
             Other.Select()
             SelrevelTestData.Pump()
             ' Refused: the text held at entry comes back and the focus stays in the box.
-            Assert.Equal("2", Box.Text)
-            Assert.True(Box.Focused)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub NumericBox_TypedNumberWithALetter_IsRefusedOnLeaving()
-        Using Frm As New Form, Box As New TextBoxPlus With {.Format = TextBoxPlus.FormatType.FmNumeric, .FormatNumType = TextBoxPlus.NumType.NtDouble}, Other As New TextBoxPlus With {.EmptyValide = True, .Top = 40}
-            Box.Value = 2
-            Frm.Controls.AddRange({Box, Other})
-            Frm.Show()
-            SelrevelTestData.TypeText(Box, "1a5")
-            Other.Select()
-            SelrevelTestData.Pump()
             Assert.Equal("2", Box.Text)
             Assert.True(Box.Focused)
         End Using

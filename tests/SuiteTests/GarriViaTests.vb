@@ -927,6 +927,8 @@ Public Class GarriViaTests
         LorbeNia.CsXrdVariable.DwgSetVar("DwgPrefix", "LEP_")
         Dim S As String = Suffix()
         Dim Chassis As ObjectId = AddLine("SSCHASSIS_" & S), Pipe As ObjectId = AddLine("SSGV_" & S)
+        ' an SS further in the name stays: only the leading one is replaced
+        Dim Basse As ObjectId = AddLine("SSGV_BASSE_" & S)
         AddLayer("GV_EMPTY_" & S, 4)
         Dim SavedUse As Boolean = CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UsePreFixLayer", True)
         Try
@@ -941,6 +943,7 @@ Public Class GarriViaTests
             Assert.False(Lt.Has("SSCHASSIS_" & S) OrElse Lt.Has("SSGV_" & S) OrElse Lt.Has("GV_EMPTY_" & S))
             Assert.Equal("BRIROREN_CHASSIS_" & S, CType(Tr.GetObject(Chassis, OpenMode.ForRead), Entity).Layer)
             Assert.Equal("LEP_GV_" & S, CType(Tr.GetObject(Pipe, OpenMode.ForRead), Entity).Layer)
+            Assert.Equal("LEP_GV_BASSE_" & S, CType(Tr.GetObject(Basse, OpenMode.ForRead), Entity).Layer)
             Assert.True(Lt.Has("BRIROREN_CHASSIS_" & S) AndAlso Lt.Has("LEP_GV_" & S))
         End Using
     End Sub
@@ -965,27 +968,6 @@ Public Class GarriViaTests
         Using Tr As Transaction = Db.TransactionManager.StartTransaction()
             Assert.Equal("BRIROREN_CHASSIS_" & S, CType(Tr.GetObject(Chassis, OpenMode.ForRead), Entity).Layer)
             Assert.Equal("SSGV_" & S, CType(Tr.GetObject(Pipe, OpenMode.ForRead), Entity).Layer)
-        End Using
-    End Sub
-
-    ''' <summary>SSRENAMELAYERS replaces only the leading SS of a layer name by the prefix: an SS further in the name stays.</summary>
-    <Fact>
-    Public Sub RenameLayers_ReplacesOnlyTheLeadingPrefix()
-        EnsureLoaded()
-        AcStandIn.HostSession.NewDrawing()
-        LorbeNia.CsXrdVariable.DwgSetVar("DwgPrefix", "LEP_")
-        Dim SavedUse As Boolean = CsRegistre.GetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UsePreFixLayer", True)
-        Dim S As String = Suffix()
-        Dim Pipe As ObjectId = AddLine("SSGV_BASSE_" & S)
-        Try
-            CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UsePreFixLayer", True)
-            Run("SSRENAMELAYERS")
-        Finally
-            CsRegistre.SetRegBOOL(RegRootKey.HKEY_CURRENT_USER, "SSCADNORM", "UsePreFixLayer", SavedUse)
-        End Try
-
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Assert.Equal("LEP_GV_BASSE_" & S, CType(Tr.GetObject(Pipe, OpenMode.ForRead), Entity).Layer)
         End Using
     End Sub
 
