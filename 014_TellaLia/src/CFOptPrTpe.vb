@@ -209,11 +209,12 @@ Public Class CFOptPrTpe
         MelviBex.CsRegistre.SetRegSZ(MelviBex.RegRootKey.Hkey_Current_User, m_CurNetRegSection, "EchelleEti", Me.ChpEchEtiq.Text, False)
         MelviBex.CsRegistre.SetRegSZ(MelviBex.RegRootKey.Hkey_Current_User, m_CurNetRegSection, "NoTroncon", Me.ChpNoTroncon.Text, False)
 
-        MelviBex.CsRegistre.SetRegSZ(MelviBex.RegRootKey.Hkey_Current_User, m_CurNetRegSection, "Pente", Me.ChpPente.Text.Replace("%", "").Trim, False)
+        Dim Pente As String = Me.ChpPente.Text.Replace("%", "").Trim
+        MelviBex.CsRegistre.SetRegSZ(MelviBex.RegRootKey.Hkey_Current_User, m_CurNetRegSection, "Pente", Pente, False)
         ' The same stripped text is both stored and converted, e.g. "2.00 %" is stored as "2.00"
         ' and DefTpePente becomes 2. Text that is not a number in the current culture leaves
         ' DefTpePente as it was.
-        If IsNumeric(Me.ChpPente.Text.Replace("%", "").Trim) Then CsAppEuPe.DefTpePente = CDbl(Me.ChpPente.Text.Replace("%", "").Trim)
+        If IsNumeric(Pente) Then CsAppEuPe.DefTpePente = CDbl(Pente)
         MelviBex.CsRegistre.SetRegSZ(MelviBex.RegRootKey.Hkey_Current_User, m_CurNetRegSection, "DistanceCote", Me.ChpDistanceCote.Text, False)
         ' The checkbox is stored as the PrTpeWiewCote value in a DWORD, not as a boolean, so
         ' GetRegValues must read it back through that enum.
